@@ -1,0 +1,464 @@
+Imports System.Data.SqlClient
+Imports MySql.Data.MySqlClient
+Imports HtmlAgilityPack
+Imports BarcodeLib
+
+Partial Public Class f_Clientes_Cad
+    Inherits System.Windows.Forms.Form
+
+    Private Sub cboUF2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboUF2.SelectedIndexChanged
+
+        Dim strSS As String = "SELECT Nome FROM nfe_municipios Where SiglaUF = @SiglaUF Order by Nome"
+        Dim DaS As MySqlDataAdapter = New MySqlDataAdapter(strSS, ADOCom)
+        DaS.SelectCommand.Parameters.AddWithValue("@SiglaUF", cboUF2.Text)
+        Dim DsS As New DataSet
+        DaS.Fill(DsS, "Municipios")
+
+        cboMunicipio2.Items.Clear()
+
+        ' The list is cleared even when the state has no cities, so any earlier city choice is
+        ' lost. Blank names are not added.
+        For nn As Integer = 0 To DsS.Tables("Municipios").Rows.Count - 1
+            If DsS.Tables("Municipios").Rows(nn).Item("Nome").ToString <> "" Then
+                cboMunicipio2.Items.Add(DsS.Tables("Municipios").Rows(nn).Item("Nome").ToString)
+            End If
+        Next
+
+    End Sub
+
+    Private Sub cboUF3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboUF3.SelectedIndexChanged
+        Dim strSS As String = "SELECT Nome FROM nfe_municipios Where SiglaUF = @SiglaUF Order by Nome"
+        Dim DaS As MySqlDataAdapter = New MySqlDataAdapter(strSS, ADOCom)
+        DaS.SelectCommand.Parameters.AddWithValue("@SiglaUF", cboUF3.Text)
+        Dim DsS As New DataSet
+        DaS.Fill(DsS, "Municipios")
+
+        cboMunicipio3.Items.Clear()
+
+        ' Same filling rule as cboMunicipio2, keyed by the state in cboUF3.
+        For nn As Integer = 0 To DsS.Tables("Municipios").Rows.Count - 1
+            If DsS.Tables("Municipios").Rows(nn).Item("Nome").ToString <> "" Then
+                cboMunicipio3.Items.Add(DsS.Tables("Municipios").Rows(nn).Item("Nome").ToString)
+            End If
+        Next
+    End Sub
+
+    Private Sub cmdEstrangeiro_Click(sender As Object, e As EventArgs) Handles cmdEstrangeiro.Click
+
+        ' Switches between the first two document tabs. Any other selected tab goes to the first
+        ' one.
+        If tabDoc.SelectedIndex = 0 Then
+            tabDoc.SelectedIndex = 1
+        Else
+            tabDoc.SelectedIndex = 0
+        End If
+
+    End Sub
+
+    Private Sub lblCredUtilizado_Click(sender As Object, e As EventArgs) Handles lblCredUtilizado.Click
+
+        ' Receivables open only for a loaded customer, which needs the ID, the code and the name
+        ' to be filled.
+        If LblID.Text = "" Or txtCodigo.Text = "" Or txtNome.Text = "" Then Exit Sub
+
+        ' The customer code is set and looked up on the receivables form before its open items are
+        ' processed.
+        f_ContasR_Add.txtCliente.Text = txtCodigo.Text
+        f_ContasR_Add.Procura_Cliente()
+
+        f_ContasR_Add.cmdDate.Checked = False
+        f_ContasR_Add.cmdDataFim.Checked = False
+
+        f_ContasR_Add.Show()
+        f_ContasR_Add.Select()
+
+        f_ContasR_Add.Processa_ContasAberto()
+
+        f_ContasR_Add.Show()
+        f_ContasR_Add.Select()
+
+    End Sub
+
+    Private Sub lblTitulo_Click(sender As Object, e As EventArgs) Handles lblTitulo.Click
+
+    End Sub
+
+    Private Sub grdDep_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdDep.CellEndEdit
+
+        ' sender is the grid. Its members are reached late-bound, which needs Option Strict off.
+        Dim vCol As Integer = e.ColumnIndex.ToString * 1
+        Dim varNomeCol As String = sender.Columns(vCol).Name
+
+        If varNomeCol = "depCodigo" Then
+            Procura_Dependente(sender.CurrentRow.Index)
+        End If
+
+    End Sub
+    ''' <summary>
+    ''' varRowP = -1 keeps the current row; any other value moves to that row first. The code is
+    ''' read before the row is blanked, because the loop below clears it.
+    ''' </summary>
+    Public Sub Procura_Dependente(varRowP As Integer)
+
+        Dim varCodigo As String
+        Dim strSS As String
+        Dim DaS As MySqlDataAdapter
+        Dim DsS As DataTable
+
+        If varRowP <> -1 Then grdDep.CurrentCell = grdDep.Rows(varRowP).Cells(1)
+
+        varCodigo = grdDep.Rows(grdDep.CurrentRow.Index).Cells("depCodigo").FormattedValue.ToString()
+
+        For nn As Integer = 0 To grdDep.Columns.Count - 1
+            grdDep.Rows(grdDep.CurrentRow.Index).Cells(nn).Value = ""
+        Next
+
+        ' Numeric codes are padded to six digits, so "42" becomes "000042". Other text is kept as
+        ' typed.
+        If IsNumeric(varCodigo) Then
+            varCodigo = Format(varCodigo * 1, "000000")
+        End If
+
+        ' An empty code leaves the row blank and exits without a query.
+        If varCodigo = "" Then
+            Exit Sub
+        End If
+
+        ' Editing in the last row adds a row. The current cell is then moved one row up, so the
+        ' writes below still target the edited row.
+        If grdDep.CurrentRow.Index = grdDep.Rows.Count - 1 Then
+            grdDep.Rows.Add()
+            grdDep.CurrentCell = grdDep.Rows(grdDep.CurrentRow.Index - 1).Cells(1)
+        End If
+
+        grdDep.Rows(grdDep.CurrentRow.Index).Cells("depCodigo").Value = varCodigo
+
+        strSS = "Select * from clientes Where Codigo = @Codigo;"
+        DaS = New MySqlDataAdapter(strSS, ADOCom)
+        DaS.SelectCommand.Parameters.AddWithValue("@Codigo", varCodigo)
+        DsS = New DataTable
+        DaS.Fill(DsS)
+
+        ' An unknown code keeps its padded value but gets no name, so Grava_Relacionamento will
+        ' not save that row.
+        If DsS.Rows.Count > 0 Then
+            grdDep.Rows(grdDep.CurrentRow.Index).Cells("depNome").Value = DsS.Rows(0).Item("Nome").ToString
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Same steps as Procura_Dependente, applied to the references grid and its rp columns.
+    ''' </summary>
+    Public Sub Procura_Referencia(varRowP As Integer)
+
+        Dim varCodigo As String
+        Dim strSS As String
+        Dim DaS As MySqlDataAdapter
+        Dim DsS As DataTable
+
+        If varRowP <> -1 Then grdRefP.CurrentCell = grdRefP.Rows(varRowP).Cells(1)
+
+        varCodigo = grdRefP.Rows(grdRefP.CurrentRow.Index).Cells("rpCodigo").FormattedValue.ToString()
+
+        For nn As Integer = 0 To grdRefP.Columns.Count - 1
+            grdRefP.Rows(grdRefP.CurrentRow.Index).Cells(nn).Value = ""
+        Next
+
+        If IsNumeric(varCodigo) Then
+            varCodigo = Format(varCodigo * 1, "000000")
+        End If
+
+        If varCodigo = "" Then
+            Exit Sub
+        End If
+
+        If grdRefP.CurrentRow.Index = grdRefP.Rows.Count - 1 Then
+            grdRefP.Rows.Add()
+            grdRefP.CurrentCell = grdRefP.Rows(grdRefP.CurrentRow.Index - 1).Cells(1)
+        End If
+
+        grdRefP.Rows(grdRefP.CurrentRow.Index).Cells("rpCodigo").Value = varCodigo
+
+        strSS = "Select * from clientes Where Codigo = @Codigo;"
+        DaS = New MySqlDataAdapter(strSS, ADOCom)
+        DaS.SelectCommand.Parameters.AddWithValue("@Codigo", varCodigo)
+        DsS = New DataTable
+        DaS.Fill(DsS)
+
+        If DsS.Rows.Count > 0 Then
+            grdRefP.Rows(grdRefP.CurrentRow.Index).Cells("rpNome").Value = DsS.Rows(0).Item("Nome").ToString
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Saving replaces the whole set: every D and R row of this customer is deleted, then every
+    ''' filled row of both grids is inserted again. An empty grid therefore leaves the customer with
+    ''' no rows of that type.
+    ''' </summary>
+    Private Sub Grava_Relacionamento()
+
+        Dim daRel As MySqlDataAdapter
+
+        Dim strSS As String
+        Dim DRow As DataRow
+        Dim DADOtab As DataTable
+
+        Comando_SQL("Delete from clientes_rel where (TipoDR = 'D' or TipoDR = 'R') and CodigoMestre = '" & MySqlHelper.EscapeString(txtCodigo.Text) & "' ", False)
+
+
+        ' This query only gives the adapter the table's columns, so NewRow has them. Any row it
+        ' does return stays Unchanged, and Update does not write it.
+        strSS = "Select * from clientes_rel Where TipoDR = 'Novo';"
+        daRel = New MySqlDataAdapter(strSS, ADOCom)
+        DADOtab = New DataTable
+
+
+        ' The builder supplies the INSERT that Update runs for the added rows. It is derived from
+        ' the SELECT above, so that query must stay a plain select on clientes_rel.
+        Dim cmd As New MySqlCommandBuilder(daRel)
+        daRel.Fill(DADOtab)
+
+        For ss As Integer = 0 To grdDep.Rows.Count - 1
+
+            ' Rows with no name are skipped. This covers the grid's blank new row and any code
+            ' that Procura_Dependente did not find in clientes.
+            If grdDep.Rows(ss).Cells("depNome").FormattedValue.ToString = "" Then
+                Continue For
+            End If
+
+            DRow = DADOtab.NewRow()
+            DADOtab.Rows.Add(DRow)
+
+            ' The user is stamped as "code - name" from the main form's labels.
+            DRow.Item("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
+            DRow.Item("TipoDR") = "D"
+            DRow.Item("CodigoMestre") = txtCodigo.Text
+            DRow.Item("CodigoFilho") = grdDep.Rows(ss).Cells("depCodigo").FormattedValue.ToString
+            DRow.Item("Nome") = grdDep.Rows(ss).Cells("depNome").FormattedValue.ToString
+            DRow.Item("Relacao") = grdDep.Rows(ss).Cells("depRelacao").FormattedValue.ToString
+            DRow.Item("Telefone") = grdDep.Rows(ss).Cells("depTelefone").FormattedValue.ToString
+            DRow.Item("Observacao") = grdDep.Rows(ss).Cells("depObservacao").FormattedValue.ToString
+
+        Next
+
+        For ss As Integer = 0 To grdRefP.Rows.Count - 1
+
+            If grdRefP.Rows(ss).Cells("rpNome").FormattedValue.ToString = "" Then
+                Continue For
+            End If
+
+            DRow = DADOtab.NewRow()
+            DADOtab.Rows.Add(DRow)
+
+            DRow.Item("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
+            DRow.Item("TipoDR") = "R"
+            DRow.Item("CodigoMestre") = txtCodigo.Text
+            DRow.Item("CodigoFilho") = grdRefP.Rows(ss).Cells("rpCodigo").FormattedValue.ToString
+            DRow.Item("Nome") = grdRefP.Rows(ss).Cells("rpNome").FormattedValue.ToString
+            DRow.Item("Relacao") = grdRefP.Rows(ss).Cells("rpRelacao").FormattedValue.ToString
+            DRow.Item("Telefone") = grdRefP.Rows(ss).Cells("rpTelefone").FormattedValue.ToString
+            DRow.Item("Observacao") = grdRefP.Rows(ss).Cells("rpObservacao").FormattedValue.ToString
+
+        Next
+
+
+        cmd.GetUpdateCommand()
+
+        daRel.Update(DADOtab)
+
+    End Sub
+
+    Private Sub Procura_Relacionamento()
+
+
+        Dim dsRel As DataTable
+        Dim daRel As MySqlDataAdapter
+
+        Dim SqlWhere As String = " "
+        Dim SqlFields As String = " "
+        Dim SqlTables As String = " "
+        Dim SqlOrder As String = " "
+        Dim strSS As String
+
+        dsRel = New DataTable
+        SqlFields = "  "
+
+        SqlWhere = SqlWhere & " CodigoMestre = @CodigoMestre "
+
+        strSS = "Select * " & SqlFields & " from clientes_rel "
+
+        strSS = strSS & SqlTables & " Where " & SqlWhere & SqlOrder
+
+        daRel = New MySqlDataAdapter(strSS, ADOCom)
+        daRel.SelectCommand.Parameters.AddWithValue("@CodigoMestre", txtCodigo.Text)
+        daRel.Fill(dsRel)
+
+        Dim varLin As Integer = 0
+        Dim varLinRef As Integer = 0
+
+        grdDep.Rows.Clear()
+
+        For ss As Integer = 0 To dsRel.Rows.Count - 1
+
+            ' Only "D" goes to dependents. Every other TipoDR value is shown as a reference.
+            If dsRel.Rows(ss).Item("TipoDR").ToString = "D" Then
+
+                grdDep.Rows.Add()
+
+                grdDep.Rows(varLin).Cells("depCodigo").Value = dsRel.Rows(ss).Item("CodigoFilho").ToString
+                grdDep.Rows(varLin).Cells("depNome").Value = dsRel.Rows(ss).Item("Nome").ToString
+                grdDep.Rows(varLin).Cells("depRelacao").Value = dsRel.Rows(ss).Item("Relacao").ToString
+                grdDep.Rows(varLin).Cells("depTelefone").Value = dsRel.Rows(ss).Item("Telefone").ToString
+                grdDep.Rows(varLin).Cells("depObservacao").Value = dsRel.Rows(ss).Item("Observacao").ToString
+
+
+                varLin = varLin + 1
+
+            Else
+
+                grdRefP.Rows.Add()
+
+                grdRefP.Rows(varLinRef).Cells("rpCodigo").Value = dsRel.Rows(ss).Item("CodigoFilho").ToString
+                grdRefP.Rows(varLinRef).Cells("rpNome").Value = dsRel.Rows(ss).Item("Nome").ToString
+                grdRefP.Rows(varLinRef).Cells("rpRelacao").Value = dsRel.Rows(ss).Item("Relacao").ToString
+                grdRefP.Rows(varLinRef).Cells("rpTelefone").Value = dsRel.Rows(ss).Item("Telefone").ToString
+                grdRefP.Rows(varLinRef).Cells("rpObservacao").Value = dsRel.Rows(ss).Item("Observacao").ToString
+
+                varLinRef = varLinRef + 1
+
+            End If
+
+        Next
+
+    End Sub
+
+    Private Sub cmdFindDep_Click(sender As Object, e As EventArgs) Handles cmdFindDep.Click
+        f_Clientes_Find.Show()
+        f_Clientes_Find.varTela = "clientes_grddep"
+        f_Clientes_Find.Select()
+    End Sub
+
+    Private Sub optJuridico_CheckedChanged(sender As Object, e As EventArgs) Handles optJuridico.CheckedChanged
+
+    End Sub
+
+    Private Sub txtEmail_LostFocus(sender As Object, e As EventArgs) Handles txtEmail.LostFocus
+
+        ' Invalid addresses turn Firebrick. Valid ones take txtCodigo's colour as the normal text
+        ' colour. The same check runs on every keystroke.
+        If Verifica_Email(txtEmail.Text) = False Then
+            txtEmail.ForeColor = Color.Firebrick
+        Else
+            txtEmail.ForeColor = txtCodigo.ForeColor
+        End If
+
+    End Sub
+
+    Private Sub txtEmail_TextChanged(sender As Object, e As EventArgs) Handles txtEmail.TextChanged
+
+        If Verifica_Email(txtEmail.Text) = False Then
+            txtEmail.ForeColor = Color.Firebrick
+        Else
+            txtEmail.ForeColor = txtCodigo.ForeColor
+        End If
+
+    End Sub
+
+    Private Sub grdRefP_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdRefP.CellEndEdit
+
+        Dim vCol As Integer = e.ColumnIndex.ToString * 1
+        Dim varNomeCol As String = sender.Columns(vCol).Name
+
+        If varNomeCol = "rpCodigo" Then
+            Procura_Referencia(sender.CurrentRow.Index)
+        End If
+
+
+    End Sub
+
+    Private Sub grdDep_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdDep.CellContentClick
+
+    End Sub
+
+    Private Sub grdDep_KeyDown(sender As Object, e As KeyEventArgs) Handles grdDep.KeyDown
+        If e.KeyCode = Keys.Delete Then
+            ' Only rows with a name are removed, which also leaves the grid's blank new row alone.
+            ' The change reaches the database only when Grava_Relacionamento runs.
+            If grdDep.Rows(sender.CurrentRow.index).Cells("depNome").FormattedValue.ToString <> "" Then
+                sender.Rows.Remove(sender.CurrentRow)
+            End If
+        End If
+    End Sub
+
+    Private Sub grdRefP_KeyDown(sender As Object, e As KeyEventArgs) Handles grdRefP.KeyDown
+        If e.KeyCode = Keys.Delete Then
+            ' Same rule as the dependents grid: only a row with a name can be removed.
+            If grdRefP.Rows(sender.CurrentRow.index).Cells("rpNome").FormattedValue.ToString <> "" Then
+                sender.Rows.Remove(sender.CurrentRow)
+            End If
+        End If
+    End Sub
+
+    Private Sub txtRendaO_LostFocus(sender As Object, e As EventArgs) Handles txtRendaO.LostFocus
+        ' The limit is recomputed when either income field loses focus.
+        Calcula_Limite()
+    End Sub
+    Private Sub txtRendaP_LostFocus(sender As Object, e As EventArgs) Handles txtRendaP.LostFocus
+        Calcula_Limite()
+    End Sub
+
+    Private Sub cmdGrupoFind_Click(sender As Object, e As EventArgs) Handles cmdGrupoFind.Click
+
+        f_FindGeral.LblTitulo.Text = "Pesquisa de grupos clientes"
+        f_FindGeral.varTabela = "clientes_grupos"
+        f_FindGeral.varCampoCodigo = "CodigoGrupo"
+        f_FindGeral.varCampoDescricao = "Descricao"
+        f_FindGeral.ShowDialog()
+        ' The code is read before Dispose. A cancelled search gives an empty code, and
+        ' Procura_Grupo then just clears the label.
+        txtGrupoInterno.Text = f_FindGeral.lblCodigo.Text
+        Procura_Grupo()
+        f_FindGeral.Dispose()
+
+    End Sub
+    Public Sub Procura_Grupo()
+        Dim strSS As String
+        Dim daRel As MySqlDataAdapter
+        Dim dsREl As DataTable
+
+        ' The label is cleared first, so an empty or unknown group code leaves it blank.
+        lblGrupo.Text = ""
+        If txtGrupoInterno.Text = "" Then Exit Sub
+
+        ' The code is normalised by PNFormataSubGrupo and written back to the text box before the
+        ' query, so the lookup uses the same form the user sees.
+        txtGrupoInterno.Text = PNFormataSubGrupo(txtGrupoInterno.Text)
+
+        strSS = "Select * from clientes_grupos Where CodigoGrupo = @CodigoGrupo;"
+        daRel = New MySqlDataAdapter(strSS, ADOCom)
+        daRel.SelectCommand.Parameters.AddWithValue("@CodigoGrupo", txtGrupoInterno.Text)
+        dsREl = New DataTable
+        daRel.Fill(dsREl)
+
+        If dsREl.Rows.Count > 0 Then
+            lblGrupo.Text = dsREl.Rows(0)("Descricao").ToString
+        End If
+    End Sub
+    Private Sub txtGrupoInterno_LostFocus(sender As Object, e As EventArgs) Handles txtGrupoInterno.LostFocus
+        Procura_Grupo()
+    End Sub
+
+    Private Sub grdTelefone_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdTelefone.CellEndEdit
+
+        Dim vCol As Integer = e.ColumnIndex.ToString * 1
+        Dim varNomeCol As String = sender.Columns(vCol).Name
+
+        If varNomeCol = "Telefone" Then
+            ' Only the Telefone column is reformatted. Edits in other columns are left as typed.
+            sender.Rows(sender.CurrentRow.Index).Cells("Telefone").Value = Format_Telefone(sender.Rows(sender.CurrentRow.Index).Cells("Telefone").FormattedValue)
+        End If
+
+
+    End Sub
+End Class

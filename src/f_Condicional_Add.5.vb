@@ -1,0 +1,355 @@
+Imports MySql.Data.MySqlClient
+
+Partial Public Class f_Condicional_Add
+    Inherits System.Windows.Forms.Form
+
+    Public Structure tyOperacao
+        Dim Descricao As String
+        Dim CFOP_N As String
+        Dim CFOP_ST As String
+        Dim TipoES As String
+        Dim TipoNF As String
+        Dim TributaNF As Boolean
+        Dim NFReferenciada As Boolean
+    End Structure
+
+    Public Structure tyClientes
+        Dim Nome As String
+        Dim NomeFantasia As String
+        Dim Telefone As String
+        Dim CPF As String
+        Dim InscEst As String
+        Dim Endereco As String
+        Dim End_Numero As String
+        Dim End_Complemento As String
+        Dim End_Bairro As String
+        Dim End_Municipio As String
+        Dim Municipio_Cod As String
+        Dim End_UF As String
+        Dim End_CEP As String
+        Dim E_mail As String
+    End Structure
+
+    'Variáveis
+
+    Private Sub cmdClientesAdd_Click(sender As Object, e As EventArgs) Handles cmdClientesAdd.Click
+        f_Clientes_Cad.Show()
+        f_Clientes_Cad.Select()
+    End Sub
+
+    Private Sub grdProd_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles grdProd.EditingControlShowing
+
+        Dim varCol As Integer = grdProd.CurrentCell.ColumnIndex
+        Dim varNomeCol As String = grdProd.Columns(varCol).Name
+
+        If varNomeCol = "Quantidade" Or varNomeCol = "ValorUnitario" Or varNomeCol = "Desconto" Then
+            Dim txt As TextBox = CType(e.Control, TextBox)
+            ' Removing before adding keeps a single handler, because the grid reuses the same
+            ' editing TextBox and each edit would otherwise attach another copy.
+            RemoveHandler txt.KeyPress, New KeyPressEventHandler(AddressOf txtEdit_Keypress)
+            AddHandler txt.KeyPress, New KeyPressEventHandler(AddressOf txtEdit_Keypress)
+        End If
+
+        If varNomeCol = "CodigoProduto" Or varNomeCol = "CodBarras" Then
+            Dim txt As TextBox = CType(e.Control, TextBox)
+            RemoveHandler txt.KeyPress, New KeyPressEventHandler(AddressOf txtEventosKey_Keypress)
+            AddHandler txt.KeyPress, New KeyPressEventHandler(AddressOf txtEventosKey_Keypress)
+
+            RemoveHandler txt.KeyDown, New KeyEventHandler(AddressOf grdProd_KeyDown)
+            AddHandler txt.KeyDown, New KeyEventHandler(AddressOf grdProd_KeyDown)
+        End If
+
+    End Sub
+
+    Private Sub txtEdit_Keypress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+        ' Only digits, backspace, '.' and ',' get through; '.' becomes ',' so the comma is always
+        ' the decimal separator typed.
+        If IsNumeric(e.KeyChar.ToString) Or e.KeyChar = Chr(8) Or e.KeyChar = "." Or e.KeyChar = "," Then
+            If e.KeyChar = "." Then
+                e.KeyChar = ","
+            End If
+            e.Handled = False
+        Else
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub txtEventosKey_Keypress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+        ' Typing "*" in a code cell turns the text typed so far into the row's quantity. For
+        ' example, "3*" sets Quantidade to 3; text that is not numeric sets 1.
+        If e.KeyChar.ToString = "*" Then
+            Dim varText As String
+            varText = sender.text
+            If Not IsNumeric(varText) Then
+                varText = "1"
+            End If
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = varText
+            ' The barcode cell and the editor are emptied so the product code can be typed next.
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").Value = ""
+            sender.text = ""
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub cmdMinimizar_Click(sender As Object, e As EventArgs) Handles cmdMinimizar.Click
+        Efect_Form(Me, "Minimize", "D")
+    End Sub
+
+    Private Sub barTitulo_MouseDown(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseDown
+        ' The cursor's offset from the form's corner is kept so the form does not jump while
+        ' dragging.
+        drag = True
+        mousex = System.Windows.Forms.Cursor.Position.X - Me.Left
+        mousey = System.Windows.Forms.Cursor.Position.Y - Me.Top
+    End Sub
+
+    Private Sub barTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseMove
+        If drag Then
+            Me.Top = System.Windows.Forms.Cursor.Position.Y - mousey
+            Me.Left = System.Windows.Forms.Cursor.Position.X - mousex
+        End If
+    End Sub
+
+    Private Sub barTitulo_MouseUp(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseUp
+        drag = False
+    End Sub
+
+    Private Sub cmdGravar_Click(sender As Object, e As EventArgs) Handles cmdGravar.Click
+        ' The form is cleared only after a successful save, so a failed save keeps the entered
+        ' data.
+        If Grava_Registro() Then
+            cmdCancelar.PerformClick()
+        End If
+    End Sub
+
+    Private Sub cmdTassociada_Click(sender As Object, e As EventArgs) Handles cmdTassociada.Click
+        f_Condicional_Mais.Show()
+        f_Condicional_Mais.Select()
+    End Sub
+
+    Private Sub cmdProdutosAdd_Click(sender As Object, e As EventArgs) Handles cmdProdutosAdd.Click
+        f_Produtos.Show()
+        f_Produtos.Select()
+    End Sub
+
+    Private Sub grdProd_SelectionChanged(sender As Object, e As EventArgs) Handles grdProd.SelectionChanged
+        Try
+            ' If the row above has no description, the cursor returns to cell index 2 of that row.
+            ' An unfilled row cannot be left behind. Errors, such as having no current row, are
+            ' ignored.
+            If grdProd.CurrentRow.Index > 0 Then
+                If grdProd.Rows(grdProd.CurrentRow.Index - 1).Cells("Descricao").FormattedValue.ToString = "" Then
+                    grdProd.CurrentCell = grdProd.Rows(grdProd.CurrentRow.Index - 1).Cells(2)
+                    grdProd.BeginEdit(True)
+                End If
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub grdProd_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellDoubleClick
+        Dim varCol As Integer = grdProd.CurrentCell.ColumnIndex
+        Dim varNomeCol As String = grdProd.Columns(varCol).Name
+
+        If varNomeCol = "CodigoProduto" Then
+            ' Double-clicking a code column sets which code type sales use by default for this
+            ' store.
+            Config_VeltaTia("VendaTipoCodigoPadrao", "CodigoProduto", True, True, varVG_Empresa.CodigoLoja, "")
+        End If
+        If varNomeCol = "CodBarras" Then
+            Config_VeltaTia("VendaTipoCodigoPadrao", "CodigoBarras", True, True, varVG_Empresa.CodigoLoja, "")
+        End If
+
+        If varNomeCol = "Estoque" Then
+            f_ProdutosInventarios.Show()
+            f_ProdutosInventarios.Select()
+        End If
+
+    End Sub
+
+    Private Sub cmdVender_Click(sender As Object, e As EventArgs) Handles cmdVender.Click
+        ' Default button is No, so pressing Enter does not invoice.
+        Dim varOp As MsgBoxResult = MsgBox("Deseja fechar e faturar esta condicional ?", MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Confirmação")
+        If varOp = MsgBoxResult.No Then Exit Sub
+        Dim varSqL As String = "Select * from CondicionalC Where Id_Chave = @Id_Chave;"
+        Dim adp As New MySqlDataAdapter(varSqL, ADOCom)
+        adp.SelectCommand.Parameters.AddWithValue("@Id_Chave", lblID.Text)
+        Dim tab As New DataTable
+        Dim cb As New MySqlCommandBuilder(adp)
+        adp.Fill(tab)
+        Dim row As DataRow
+        ' With no header row, the method stops before changing anything.
+        If tab.Rows.Count > 0 Then
+            row = tab.Rows(0)
+        Else
+            MsgBox("Problemas na gravação.", MsgBoxStyle.Information, "Aviso")
+            Exit Sub
+        End If
+        ' The header is marked "Faturada" and saved before the sale form is filled. The status
+        ' stays even if filling the sale fails later.
+        row("Situacao") = "Faturada"
+        row("DataFaturamento") = Format(Date.Now, "yyyy-MM-dd")
+        cb.GetUpdateCommand()
+        adp.Update(tab)
+
+        f_Vendas_Add.Show()
+        ' Cancel is clicked first to clear the sale form before data is copied into it.
+        f_Vendas_Add.cmdCancelar.PerformClick()
+        f_Vendas_Add.txtCliente.Text = txtCliente.Text
+        f_Vendas_Add.Procura_Cliente(1)
+        ' The salesperson is copied only when its panel is shown.
+        If fraVendedor.Visible = True Then
+            f_Vendas_Add.cboVendedor.Text = cboVendedor.Text
+        End If
+
+        Dim varLinha As Integer = 0
+        For i = 0 To grdProd.Rows.Count - 1
+            If grdProd.Rows(i).Cells("Descricao").FormattedValue.ToString <> "" Then
+                Dim vCodigo As String = grdProd.Rows(i).Cells("CodigoProduto").FormattedValue.ToString
+                Dim vDevolvido As String = grdProd.Rows(i).Cells("Devolvido").FormattedValue.ToString
+
+                varSqL = "Select * from CondicionalI Where Id_Referencia = @Id_Referencia and CodigoProduto = @CodigoProduto ;"
+                Dim adpI As New MySqlDataAdapter(varSqL, ADOCom)
+                ' Items are linked to the header by "CDC-" followed by the header ID. Only the
+                ' first matching item row is updated.
+                adpI.SelectCommand.Parameters.AddWithValue("@Id_Referencia", "CDC-" & lblID.Text)
+                adpI.SelectCommand.Parameters.AddWithValue("@CodigoProduto", vCodigo)
+                Dim tabI As New DataTable
+                Dim cbI As New MySqlCommandBuilder(adpI)
+                adpI.Fill(tabI)
+
+                If tabI.Rows.Count > 0 Then
+                    row = tabI.Rows(0)
+                    row("Devolvido") = vDevolvido
+                    cbI.GetUpdateCommand()
+                    adpI.Update(tabI)
+                End If
+
+                ' Returned quantities are saved for every described row. Only rows whose quantity
+                ' text is not exactly "0" go to the sale.
+                If grdProd.Rows(i).Cells("Quantidade").FormattedValue.ToString <> "0" Then
+                    ' varLinha counts only the copied rows, so skipped rows leave no gaps in the
+                    ' sale grid. The code is set and looked up before quantity, discount and total
+                    ' are written.
+                    f_Vendas_Add.grdProd.Rows(varLinha).Cells("CodigoProduto").Value = grdProd.Rows(i).Cells("CodigoProduto").FormattedValue.ToString
+                    f_Vendas_Add.Procura_Produto()
+                    f_Vendas_Add.grdProd.Rows(varLinha).Cells("Quantidade").Value = grdProd.Rows(i).Cells("Quantidade").FormattedValue.ToString
+                    f_Vendas_Add.grdProd.Rows(varLinha).Cells("Desconto").Value = grdProd.Rows(i).Cells("Desconto").FormattedValue.ToString
+                    f_Vendas_Add.grdProd.Rows(varLinha).Cells("Total").Value = grdProd.Rows(i).Cells("Total").FormattedValue.ToString
+                    f_Vendas_Add.grdProd.CurrentCell = f_Vendas_Add.grdProd.Rows(f_Vendas_Add.grdProd.Rows.Count - 1).Cells(1)
+                    varLinha = varLinha + 1
+                End If
+            End If
+        Next
+        ' Totals are recalculated once, after all rows are copied.
+        f_Vendas_Add.Calcula_Total(True, True)
+        f_Vendas_Add.Select()
+    End Sub
+
+    Private Sub grdProd_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles grdProd.CellValueChanged
+        CalculaPecas()
+    End Sub
+
+    Private Sub Carrega_Vendedores()
+        ' A NULL Ativo counts as active. `<> '0'` alone would drop those rows, because a
+        ' comparison with NULL is not true.
+        Dim varSQL As String = "Select * from usuarios Where Ativo <> '0' or Ativo is null ;"
+        Dim ADOAdp As New MySqlDataAdapter(varSQL, ADOCom)
+        Dim ADOTabela As New DataTable
+        ADOAdp.Fill(ADOTabela)
+        ' Each item is the name, padding, "◘" and the code. Procura_Vendedor reads the code back
+        ' after "◘".
+        Dim varSeparador As String = "                                            ◘"
+        cboVendedor.Items.Clear()
+        For i = 0 To ADOTabela.Rows.Count - 1
+            cboVendedor.Items.Add(ADOTabela.Rows(i).Item("Nome").ToString & varSeparador & ADOTabela.Rows(i).Item("Codigo").ToString)
+        Next
+    End Sub
+
+    Private Sub Procura_Vendedor(ByVal varNome As String)
+        For i = 0 To cboVendedor.Items.Count - 1
+            ' This is a substring match and the first item containing the text wins. InStr is
+            ' nonzero (true) when the text is found.
+            If InStr(cboVendedor.Items(i).ToString, varNome) Then
+                ' For example, "Name      ◘12" gives "12". At most 100 characters after the marker
+                ' are kept.
+                lblCodVendedor.Text = Mid(cboVendedor.Items(i).ToString, InStr(cboVendedor.Items(i).ToString, "◘") + 1, 100)
+                ' The index is set only when the text differs. The SelectedIndexChanged it raises
+                ' then passes the full item text, which matches and does not set it again.
+                If cboVendedor.Text <> varNome Then
+                    cboVendedor.SelectedIndex = i
+                End If
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Sub cboVendedor_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboVendedor.SelectedIndexChanged
+        Procura_Vendedor(cboVendedor.Text)
+    End Sub
+
+    Private Sub cmdCCFind_Click(sender As Object, e As EventArgs) Handles cmdCCFind.Click
+        f_Caixa_CC_Find.Show()
+        f_Caixa_CC_Find.varTela = "condicional_add"
+        f_Caixa_CC_Find.Select()
+    End Sub
+
+    Private Sub txtCCusto_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCCusto.KeyDown
+        If e.KeyCode = Keys.Return Then
+            Procura_CCusto()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Enter and leaving the field both run the lookup.
+    ''' </summary>
+    Private Sub txtCCusto_LostFocus(sender As Object, e As EventArgs) Handles txtCCusto.LostFocus
+        Procura_CCusto()
+    End Sub
+
+    Public Sub Procura_CCusto()
+        ' The label is cleared first, so an empty or unknown code leaves it blank.
+        lblCentroCusto.Text = ""
+        If txtCCusto.Text = "" Then Exit Sub
+        ' Numeric input is reformatted by PNFormataSubGrupo before the lookup, and the box shows
+        ' the formatted code.
+        If IsNumeric(txtCCusto.Text) Then txtCCusto.Text = PNFormataSubGrupo(txtCCusto.Text)
+        Dim varSQL As String = "Select * from centrocusto Where Codigo = @Codigo;"
+        Dim ADOAdp As New MySqlDataAdapter(varSQL, ADOCom)
+        ADOAdp.SelectCommand.Parameters.AddWithValue("@Codigo", txtCCusto.Text)
+        Dim ADOTabela As New DataTable
+        ADOAdp.Fill(ADOTabela)
+        If ADOTabela.Rows.Count > 0 Then
+            lblCentroCusto.Text = ADOTabela.Rows(0).Item("Descricao").ToString
+        End If
+    End Sub
+
+    Private Sub grdProd_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles grdProd.CellBeginEdit
+
+        Dim varCol As Integer = e.ColumnIndex
+        Dim varNomeCol As String = grdProd.Columns(varCol).Name
+
+        If varNomeCol = "ValorUnitario" Then
+            Dim varNoAcesso As String = "VendaValorItem"
+            Dim ret As Integer = 1
+            ' Editing the unit price needs the "VendaValorItem" permission; without it the edit is
+            ' cancelled.
+            If Not Usuario_Acesso(varNoAcesso, ret, varSNO.S, "") Then
+                e.Cancel = True
+            End If
+        End If
+    End Sub
+
+    Private Sub picIcone_Click(sender As Object, e As EventArgs) Handles picIcone.Click
+        ' The form is exported to HTML first; GeraPDF builds from that file. The PDF opened is
+        ' assumed to sit at the same path with ".pdf".
+        ExpForm_to_HTML(Me)
+
+        Dim varOrigem As String = "\Relatorios\PDF2-Modelo.html"
+        varOrigem = App_Path() & varOrigem
+        Dim varPDF As New Veltatia_PDF_Form
+        varPDF.GeraPDF(Me, varOrigem)
+        System.Diagnostics.Process.Start(varOrigem.Replace(".html", ".pdf"))
+    End Sub
+
+End Class

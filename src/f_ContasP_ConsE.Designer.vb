@@ -1,0 +1,67 @@
+Partial Class f_ContasP_ConsE
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblTitulo As System.Windows.Forms.Label
+    Friend WithEvents barTitulo As System.Windows.Forms.Panel
+    Friend WithEvents cmdSair As PN_BotaoFlat
+    Friend WithEvents cmdMinimizar As PN_BotaoFlat
+    Friend WithEvents tab1 As PN_Tab
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents picIcone As System.Windows.Forms.PictureBox
+    Friend WithEvents barRodape As System.Windows.Forms.Panel
+    Friend WithEvents cmdImprimir As PN_BotaoFlat
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents LblTotalPesq As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents cboTipo As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdDataFim As System.Windows.Forms.DateTimePicker
+    Friend WithEvents LblVencidas As System.Windows.Forms.Label
+    Friend WithEvents cmdDataIni As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblFornecedor As System.Windows.Forms.Label
+    Friend WithEvents txtFornecedor As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents grdCalendar As System.Windows.Forms.DataGridView
+    Friend WithEvents cmdMesAno As System.Windows.Forms.DateTimePicker
+    Friend WithEvents LblProcessando As System.Windows.Forms.Label
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents Chart1 As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents cmdGrafico As PN_BotaoFlat
+    Friend WithEvents cmdAberto As PN_BotaoFlat
+    Friend WithEvents cmdFind As PN_BotaoFlat
+    Friend WithEvents cmdDetalhar As PN_BotaoFlat
+    Friend WithEvents txtMes As System.Windows.Forms.Label
+    Friend WithEvents txtDia As System.Windows.Forms.Label
+    Friend WithEvents cmdNew As PN_BotaoFlat
+    Friend WithEvents grdPagas As System.Windows.Forms.DataGridView
+    Friend WithEvents tabFiltro As PN_Tab
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents cmdFiltros As PN_BotaoFlat
+    Friend WithEvents chkAbertas As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPagas As System.Windows.Forms.CheckBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cmdAtualizar As PN_BotaoFlat
+    Friend WithEvents cmdDataFimP As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents cmdDataIniP As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtBoleto As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtDocumento As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents LblTitPlanoContas As System.Windows.Forms.Label
+    Friend WithEvents cmdPCFind As PN_BotaoFlat
+    Friend WithEvents LblTitCentroCusto As System.Windows.Forms.Label
+    Friend WithEvents cmdCCFind As PN_BotaoFlat
+    Friend WithEvents txtCCusto As System.Windows.Forms.TextBox
+    Friend WithEvents lblPlanoContas As System.Windows.Forms.Label
+    Friend WithEvents lblCentroCusto As System.Windows.Forms.Label
+    Friend WithEvents txtPContas As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtValorFim As System.Windows.Forms.TextBox
+    Friend WithEvents txtValorIni As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+
+End Class

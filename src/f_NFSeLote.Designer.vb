@@ -1,0 +1,115 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class f_NFSeLote
+    Inherits System.Windows.Forms.Form
+
+    'Requerido pelo Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents lblTitulo As System.Windows.Forms.Label
+    Friend WithEvents barTitulo As System.Windows.Forms.Panel
+    Friend WithEvents cmdSair As ZenteVio.PN_BotaoFlat
+    Friend WithEvents cmdMinimizar As ZenteVio.PN_BotaoFlat
+    Friend WithEvents tab1 As ZenteVio.PN_Tab
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents LblProcessando As System.Windows.Forms.Label
+    Friend WithEvents picIcone As System.Windows.Forms.PictureBox
+    Friend WithEvents grdLote As System.Windows.Forms.DataGridView
+    Friend WithEvents barRodape As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents LblTotalContas As System.Windows.Forms.Label
+    Friend WithEvents cmdFiltros As ZenteVio.PN_BotaoFlat
+    Friend WithEvents cmdNotasLote As ZenteVio.PN_BotaoFlat
+    Friend WithEvents chkTodas As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents txtServico As System.Windows.Forms.TextBox
+    Friend WithEvents cmdPesquisa As ZenteVio.PN_BotaoFlat
+    Friend WithEvents cmdProdutosFind As ZenteVio.PN_BotaoFlat
+    Friend WithEvents txtProduto As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents lblCNAE As System.Windows.Forms.Label
+    Friend WithEvents lblCodPrefeitura As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents cboMunicipio As System.Windows.Forms.ComboBox
+    Friend WithEvents cboUF As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtCliente As System.Windows.Forms.TextBox
+    Friend WithEvents lblCliente As System.Windows.Forms.Label
+    Friend WithEvents txtCPF As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents cmdClientesFind As ZenteVio.PN_BotaoFlat
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtValorFim As System.Windows.Forms.TextBox
+    Friend WithEvents txtValorIni As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents LblTitPlanoContas As System.Windows.Forms.Label
+    Friend WithEvents cmdPCFind As ZenteVio.PN_BotaoFlat
+    Friend WithEvents LblTitCentroCusto As System.Windows.Forms.Label
+    Friend WithEvents cmdCCFind As ZenteVio.PN_BotaoFlat
+    Friend WithEvents txtCCusto As System.Windows.Forms.TextBox
+    Friend WithEvents lblPlanoContas As System.Windows.Forms.Label
+    Friend WithEvents lblCentroCusto As System.Windows.Forms.Label
+    Friend WithEvents txtPContas As System.Windows.Forms.TextBox
+    Friend WithEvents txtBoleto As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtDocumento As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents cboTipo As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdDataFim As System.Windows.Forms.DateTimePicker
+    Friend WithEvents LblVencidas As System.Windows.Forms.Label
+    Friend WithEvents cmdDataIni As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Id As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Seleciona As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents Id_Conta As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Situacao As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents RPS As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CodigoCliente As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Cliente As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Valor As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Retido As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CPF As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Endereco As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Numero As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Bairro As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CEP As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Municipio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Email As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CodMunicipio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents chkRPSPend As System.Windows.Forms.CheckBox
+    Friend WithEvents cmdAtualizar As ZenteVio.PN_BotaoFlat
+    Friend WithEvents cmdReenviar As ZenteVio.PN_BotaoFlat
+    Friend WithEvents cmdCancelar As ZenteVio.PN_BotaoFlat
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents LblStatus As System.Windows.Forms.Label
+    Friend WithEvents LblProximos As System.Windows.Forms.Label
+    Friend WithEvents cmdNotasLote50 As ZenteVio.PN_BotaoFlat
+    Friend WithEvents cmdAtualizaGeral As ZenteVio.PN_BotaoFlat
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents LblTotNEnv As System.Windows.Forms.Label
+    Friend WithEvents LblTotPendentes As System.Windows.Forms.Label
+    Friend WithEvents LblTotAutorizados As System.Windows.Forms.Label
+    Friend WithEvents LblTotal As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+	Friend WithEvents Label27 As System.Windows.Forms.Label
+	Friend WithEvents Label28 As Label
+	Friend WithEvents txtISSQN As TextBox
+	Friend WithEvents PN_BotaoFlat1 As PN_BotaoFlat
+	Friend WithEvents Label29 As Label
+
+    Dim varShow As Boolean
+
+End Class

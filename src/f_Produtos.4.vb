@@ -1,0 +1,578 @@
+Imports MySql.Data
+Imports MySql.Data.MySqlClient
+Partial Public Class f_Produtos
+    Inherits System.Windows.Forms.Form
+
+    Private Sub cmdExcluir_Click(sender As Object, e As EventArgs) Handles cmdExcluir.Click
+        ' A stock movement with history 'CadProduto' does not block deletion. Any other movement
+        ' does, and the user is pointed to making the product inactive.
+        Dim varComando As String = "Select * from produtos_movestoquef Where CodigoHistorico <> 'CadProduto' and CodigoProduto = @CodigoProduto limit 1;"
+        Dim varDAdapter As New MySqlDataAdapter(varComando, ADOCom)
+        varDAdapter.SelectCommand.Parameters.AddWithValue("@CodigoProduto", txtCodigo.Text)
+        Dim varDTable As New DataTable()
+        varDAdapter.Fill(varDTable)
+        If varDTable.Rows.Count > 0 Then
+            MsgBox("Este produto possui histórico de movimentação de estoque e não pode ser excluído." & vbCrLf & _
+                    "Você pode torná-lo inativo.", MsgBoxStyle.Information, "Aviso")
+            Exit Sub
+        Else
+            Dim vResposta As MsgBoxResult
+            ' DefaultButton2 makes No the default, so pressing Enter does not delete.
+            vResposta = MsgBox("Confirma a exclusão deste produto ?" & vbCrLf & txtDescricao.Text, _
+                                             Microsoft.VisualBasic.MsgBoxStyle.YesNo + _
+                                             Microsoft.VisualBasic.MsgBoxStyle.Question + _
+                                             Microsoft.VisualBasic.MsgBoxStyle.DefaultButton2, "Confirmação")
+            If vResposta = vbNo Then Exit Sub
+            Dim varExcluir As New MySqlCommand("DELETE FROM produtos Where CodigoProduto = @CodigoProduto", ADOCom)
+            varExcluir.Parameters.AddWithValue("@CodigoProduto", txtCodigo.Text)
+            varExcluir.ExecuteNonQuery()
+            ' Cancel clears the form after the row is deleted.
+            cmdCancelar.PerformClick()
+        End If
+    End Sub
+
+    Private Sub cmdSubproduto_Click(sender As Object, e As EventArgs) Handles cmdSubproduto.Click
+
+        ' This checks the item text rather than its index, so the text must match the list entry
+        ' exactly.
+        If cboTipoItem.Text = "05 - Subproduto" Then
+            tab1.SelectedIndex = 3
+        End If
+    End Sub
+
+    Private Sub cboTipoItem_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboTipoItem.SelectedIndexChanged
+
+        cmdSubproduto.Visible = False
+        cmdGrade2.Visible = False
+        ' Visibility depends on the position in the list, so the order of the cboTipoItem items
+        ' must not change. Position 9 swaps the ICMS frame for the service frame.
+        If cboTipoItem.SelectedIndex = 5 Then
+            cmdSubproduto.Visible = True
+        End If
+        If cboTipoItem.SelectedIndex = 11 Then
+            cmdGrade2.Visible = True
+        End If
+        If cboTipoItem.SelectedIndex = 9 Then
+            fraServico.Visible = True
+            fraICMS.Visible = False
+        Else
+            fraServico.Visible = False
+            fraICMS.Visible = True
+        End If
+    End Sub
+
+
+
+    Private Sub cmdFiscalVoltar_Click(sender As Object, e As EventArgs) Handles cmdFiscalVoltar.Click
+        tab1.SelectedIndex = 0
+    End Sub
+
+    Private Sub cmdSubprodutosFind_Click(sender As Object, e As EventArgs) Handles cmdSubprodutosFind.Click
+        f_Produtos_Find.Show()
+        f_Produtos_Find.varTela = "subproduto"
+        f_Produtos_Find.Select
+    End Sub
+
+    Public Sub Procura_Produto()
+
+        ' The code, barcode and quantity are saved before every cell in the row is blanked. Only
+        ' the barcode and quantity are put back.
+        Dim varCodProd As String = (grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").FormattedValue.ToString)
+        Dim varCodBarras As String = grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").FormattedValue.ToString
+        Dim varQuantidade As String = grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").FormattedValue.ToString
+
+        For i As Integer = 0 To grdProd.Columns.Count - 1
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells(i).Value = ""
+        Next
+        grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").Value = varCodBarras
+        grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = varQuantidade
+        ' A numeric code is padded to six digits, so "42" becomes "000042".
+        If IsNumeric(varCodProd) Then
+            varCodProd = Format(varCodProd * 1, "000000")
+        End If
+
+        ' An empty code leaves the row blank except for the barcode and quantity.
+        If varCodProd = "" Then
+            Exit Sub
+        End If
+        ' Editing the last row adds another row so the next component can be typed.
+        If grdProd.CurrentRow.Index = (grdProd.Rows.Count - 1) Then
+            grdProd.Rows.Add()
+            grdProd.CurrentCell = grdProd.Rows(grdProd.CurrentRow.Index - 1).Cells(1)
+        End If
+
+        grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").Value = varCodProd
+
+
+        Dim varComando As String = "Select produtos.*, grupo_fiscal.PIS_CST_S as PIS_CST_GF, grupo_fiscal.NCM as NCM_GF, grupo_fiscal.ICMS_Base as ICMS_BaseGF, grupo_fiscal.ICMS_Aliquota as ICMS_AliquotaGF, grupo_fiscal.tipoitem as TipoItemGF, concat(grupo_fiscal.icms_o, grupo_fiscal.icms_st) as CST_ICMS" & _
+                    " from produtos left join grupo_fiscal on produtos.grupof = grupo_fiscal.codigo Where CodigoProduto = @CodigoProduto;"
+        Dim varDAdapter As New MySqlDataAdapter(varComando, ADOCom)
+        varDAdapter.SelectCommand.Parameters.AddWithValue("@CodigoProduto", varCodProd)
+        Dim varDTable As New DataTable()
+        varDAdapter.Fill(varDTable)
+        If varDTable.Rows.Count > 0 Then
+            ' Descricao was blanked above, so whenever the product exists, a blank quantity
+            ' becomes "1".
+            If grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").FormattedValue.ToString = "" Then
+                If grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").FormattedValue.ToString = "" Then
+                    grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = "1"
+                End If
+
+            End If
+
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").Value = varDTable.Rows(0).Item("Descricao").ToString
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("Unidade").Value = varDTable.Rows(0).Item("Unidade").ToString
+        End If
+
+    End Sub
+    Public Function Procura_CodigoBarras(varCodigoBarras) As String
+        Dim varComando As String
+        Dim varQuantidade As Double = 1
+        Procura_CodigoBarras = ""
+        If Trim(varCodigoBarras) = "" Then
+            Exit Function
+        End If
+
+        ' A 13-character code starting with "2" is read as a scale label: characters 8 to 12 are a
+        ' value in hundredths and only the first 7 characters are looked up. For example,
+        ' "2001234012345" gives 12.34 and looks up "2001234".
+        If LeftPN(varCodigoBarras, 1) = "2" And Len(varCodigoBarras) = 13 Then ' É etiqueta balança
+            varQuantidade = CDbl(Mid(varCodigoBarras, 8, 5)) * 1 / 100
+            varCodigoBarras = Mid(varCodigoBarras, 1, 7)
+        End If
+
+        ' CodigoBarras holds several codes separated by pipes, so a code only matches as a whole
+        ' entry between two pipes. When more than one product matches, the first row returned
+        ' wins.
+        varComando = "Select codigoproduto, precovenda from produtos where CodigoBarras like concat('%|', @CodigoBarras, '|%');"
+        Dim varDAdapter As New MySqlDataAdapter(varComando, ADOCom)
+        varDAdapter.SelectCommand.Parameters.AddWithValue("@CodigoBarras", CStr(varCodigoBarras))
+
+        Dim varDTable As New DataTable()
+        varDAdapter.Fill(varDTable)
+        If varDTable.Rows.Count > 0 Then
+            Procura_CodigoBarras = varDTable.Rows(0).Item("codigoproduto").ToString
+            If varQuantidade <> 1 Then
+                ' The label value is divided by the sale price to get the quantity, so 12.34 at a
+                ' price of 6.17 gives 2. A label worth exactly 1.00 leaves the quantity cell
+                ' unchanged.
+                Dim varPrecoVenda As Double = varQuantidade / CDbl(varDTable.Rows(0).Item("precovenda").ToString)
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = varPrecoVenda
+            End If
+        End If
+
+    End Function
+
+    Private Sub grdProd_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
+        Dim varColumnIndex As Integer = e.ColumnIndex.ToString * 1
+        Dim varColumnNome As String = grdProd.Columns(varColumnIndex).Name
+        If varColumnNome = "CodBarras" Then
+            ' A value containing "*" in the barcode column sets the quantity for the next scan
+            ' instead of looking up a product. The last character is dropped, so "3*" gives 3, and
+            ' anything non-numeric gives 1. The barcode is then cleared. Cells(2) must stay the
+            ' CodBarras column.
+            If InStr(grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString, "*") <> 0 Then
+                Dim varCodProduto As String = grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString
+                varCodProduto = LeftPN(varCodProduto, Len(varCodProduto) - 1)
+                If Not IsNumeric(varCodProduto) Then
+                    varCodProduto = "1"
+                End If
+
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = varCodProduto
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").Value = ""
+            Else
+                ' The code found from the barcode is written first, because Procura_Produto reads
+                ' the product code from the current row.
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").Value = Procura_CodigoBarras(grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString)
+                Procura_Produto()
+            End If
+        End If
+        If varColumnNome = "CodigoProduto" Then
+            Procura_Produto()
+        End If
+    End Sub
+    Private Sub Grava_SubProdutos()
+        ' All components of the product are deleted and written again from the grid. Only rows
+        ' with a description, meaning a product was found, are saved.
+        Dim varExcluirSub As New MySqlCommand("Delete from subprodutos where CodigoProduto = @CodigoProduto", ADOCom)
+        varExcluirSub.Parameters.AddWithValue("@CodigoProduto", txtCodigo.Text)
+        varExcluirSub.ExecuteNonQuery()
+        For i As Integer = 0 To grdProd.Rows.Count - 1
+            If grdProd.Rows(i).Cells("Descricao").FormattedValue.ToString <> "" Then
+                ' This query is used to get a table with the subprodutos columns for the command
+                ' builder. If a row with this key exists, that row is overwritten instead of a new
+                ' one being added.
+                Dim varComando = "Select * from subprodutos Where Id_Chave = 'NovoNovo';"
+                Dim varDAdapter As New MySqlDataAdapter(varComando, ADOCom)
+                Dim varDTable As New DataTable()
+                Dim varCommandBuilder As New MySqlCommandBuilder(varDAdapter)
+                varDAdapter.Fill(varDTable)
+                Dim varDRow As DataRow
+                If varDTable.Rows.Count > 0 Then
+                    varDRow = varDTable.Rows(0)
+                Else
+                    varDRow = varDTable.NewRow()
+                    varDTable.Rows.Add(varDRow)
+                    varDRow("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
+                    varDRow("Cabin_Loja") = varVG_Empresa.CodigoLoja
+                End If
+                Dim Randomico As New Random
+                ' The key is yyMMdd, then HHmmss, then the unpadded millisecond, then a random
+                ' number from 0 to 998, so its length varies.
+                Dim varIdChave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & Randomico.Next(0, 999)
+
+                varDRow("Id_Chave") = varIdChave
+                varDRow("CodigoProduto") = txtCodigo.Text
+                varDRow("CodigoComponente") = grdProd.Rows(i).Cells("CodigoProduto").FormattedValue.ToString
+                varDRow("Quantidade") = grdProd.Rows(i).Cells("Quantidade").FormattedValue.ToString
+
+                Dim varUpd = varCommandBuilder.GetUpdateCommand()
+                varDAdapter.Update(varDTable)
+                Dim varIdChaveBD As String = BD_Id_Chave("subprodutos", varIdChave)
+            End If
+        Next
+    End Sub
+
+    Function VerificaEmpresas() As Boolean
+        Dim varComando = "Select empresas.* from empresas Where Empresas.Endereco <> '' Order by Codigo ;"
+        Dim varDAdapter As New MySqlDataAdapter(varComando, ADOCom)
+        Dim varDTable As New DataTable()
+        varDAdapter.Fill(varDTable)
+        ' This is True only when more than one company has a non-empty address.
+        If varDTable.Rows.Count > 1 Then
+            Return True
+        Else
+            Return False
+        End If
+    End Function
+
+    Private Sub Procura_Subprodutos()
+        Dim varComando = "Select * from subprodutos where CodigoProduto =  @CodigoProduto;"
+        Dim varDAdapter As New MySqlDataAdapter(varComando, ADOCom)
+        varDAdapter.SelectCommand.Parameters.AddWithValue("@CodigoProduto", txtCodigo.Text)
+        Dim varDTable As New DataTable()
+        varDAdapter.Fill(varDTable)
+        grdProd.Rows.Clear()
+        For i As Integer = 0 To varDTable.Rows.Count - 1
+            grdProd.Rows.Add()
+            grdProd.Rows(i).Cells("CodigoProduto").Value = varDTable.Rows(i).Item("CodigoComponente").ToString
+            ' Procura_Produto works on the current row, so the current cell is moved to row i
+            ' before each call.
+            grdProd.CurrentCell = grdProd.Rows(i).Cells(1)
+            grdProd.Refresh()
+            Procura_Produto()
+            ' The stored quantity is written after Procura_Produto, which would otherwise leave
+            ' its default of "1".
+            grdProd.Rows(i).Cells("Quantidade").Value = varDTable.Rows(i).Item("Quantidade").ToString
+        Next i
+    End Sub
+
+    Private Sub cmdEstSubproduto_Click(sender As Object, e As EventArgs) Handles cmdEstSubproduto.Click
+
+        If cboTipoItem.Text = "05 - Subproduto" Then
+            tab1.SelectedIndex = 3
+        End If
+    End Sub
+
+    Private Sub cmdVoltarSubproduto_Click(sender As Object, e As EventArgs) Handles cmdVoltarSubproduto.Click
+        tab1.SelectedIndex = 0
+    End Sub
+    Private Function Procura_CodigoBarrasPP(varCodigoBarras) As String
+        Procura_CodigoBarrasPP = ""
+        If Trim(varCodigoBarras) = "" Then
+            Exit Function
+        End If
+
+        Dim varQuantidade As Double = 1
+        If LeftPN(varCodigoBarras, 1) = "2" And Len(varCodigoBarras) = 13 Then ' É etiqueta balança
+            varQuantidade = CDbl(Mid(varCodigoBarras, 8, 5)) * 1 / 100
+            varCodigoBarras = Mid(varCodigoBarras, 1, 7)
+        End If
+
+
+        Dim varCodBarras2 As String
+        Dim varCodBarrasFormatado As String
+        ' A numeric code is also tried padded to 13 digits, so "789123" matches a stored
+        ' "0000000789123". A non-numeric code leaves varCodBarras2 as Nothing, which concatenates
+        ' as empty and compares equal to "", so @CodigoBarras2 is only added when the extra
+        ' condition is in the query.
+        If IsNumeric(varCodigoBarras) Then
+            varCodBarrasFormatado = Format(varCodigoBarras * 1, "0000000000000")
+            varCodBarras2 = " or " & "CodigoBarras like concat('%|', @CodigoBarras2, '|%') "
+        End If
+
+        Dim varComando = "Select codigoproduto, precovenda from produtos where CodigoBarras like concat('%|', @CodigoBarras, '|%') " & varCodBarras2
+        Dim varDAdapter As New MySqlDataAdapter(varComando, ADOCom)
+        varDAdapter.SelectCommand.Parameters.AddWithValue("@CodigoBarras", CStr(varCodigoBarras))
+        If varCodBarras2 <> "" Then
+            varDAdapter.SelectCommand.Parameters.AddWithValue("@CodigoBarras2", varCodBarrasFormatado)
+        End If
+        Dim varDTable As New DataTable()
+        varDAdapter.Fill(varDTable)
+        If varDTable.Rows.Count > 0 Then
+            Procura_CodigoBarrasPP = varDTable.Rows(0).Item("codigoproduto").ToString
+            If varQuantidade <> 1 Then
+                Dim varPrecoVenda As Double = varQuantidade / CDbl(varDTable.Rows(0).Item("precovenda").ToString)
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = varPrecoVenda
+            End If
+        End If
+
+    End Function
+
+    Private Sub grdCodigoBarras_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdCodigoBarras.CellEndEdit
+        Dim varColumnIndex As Integer = e.ColumnIndex.ToString * 1
+        Dim varColumnNome As String = grdCodigoBarras.Columns(varColumnIndex).Name
+        If varColumnNome = "CodigoBarras" Then
+            Dim varCodProduto As String = Procura_CodigoBarrasPP(grdCodigoBarras.Rows(grdCodigoBarras.CurrentRow.Index).Cells(0).FormattedValue.ToString)
+            If varCodProduto <> "" Then
+                txtCodigo.Text = varCodProduto
+                Procura_Registro()
+
+
+            End If
+        End If
+
+    End Sub
+
+    Private Sub cmdPromocao_Click(sender As Object, e As EventArgs) Handles cmdPromocao.Click
+        ' This button toggles between the promotion tab and the main tab.
+        If tab1.SelectedIndex = 4 Then
+            tab1.SelectedIndex = 0
+        Else
+            tab1.SelectedIndex = 4
+
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Only numeric text is reformatted as currency when the box loses focus.
+    ''' </summary>
+    Private Sub txtPromocao_LostFocus(sender As Object, e As EventArgs) Handles txtPromocao.LostFocus
+
+        If IsNumeric(sender.Text) Then
+            sender.Text = FormatMoeda(sender.Text, "")
+        End If
+    End Sub
+
+    Private Sub txtPromocao_TextChanged(sender As Object, e As EventArgs) Handles txtPromocao.TextChanged
+
+        Dim varTextBox As TextBox
+        varTextBox = sender
+        ' The currency mask is applied on every keystroke.
+        TextBoxMoeda(varTextBox)
+        sender = varTextBox
+    End Sub
+
+    Private Sub cmdCusto_Click(sender As Object, e As EventArgs)
+
+    End Sub
+
+    Private Sub cmdCalc_Click(sender As Object, e As EventArgs) Handles cmdCalc.Click
+        f_Produtos_CalcPV.Show()
+        f_Produtos_CalcPV.Select()
+    End Sub
+
+    Private Sub Label7_DoubleClick(sender As Object, e As EventArgs) Handles Label7.DoubleClick
+
+        tab1.SelectedIndex = 1
+
+        tab1.Height = 500
+
+
+        Dim varFoto1 As New Bitmap(My.Resources.Transparente, 2, 2)
+        Dim varFoto2 As New Bitmap(My.Resources.procura, 25, 25)
+        grdMGrupos.Height = 0
+        For kk As Integer = 1 To 5
+            grdMGrupos.Rows.Add()
+            grdMGrupos.CurrentCell = grdMGrupos.Rows(grdMGrupos.Rows.Count - 1).Cells("MGCodigo")
+            grdMGrupos.Rows(grdMGrupos.CurrentRow.Index).Cells("MGFoto").Value = varFoto1
+            grdMGrupos.Rows(grdMGrupos.CurrentRow.Index).Cells("MGCodigo").Value = "Quanto a"
+            grdMGrupos.Rows(grdMGrupos.CurrentRow.Index).Cells("MGDescricao").Value = "Sazonalidade"
+            For iii As Integer = 0 To grdMGrupos.Columns.Count - 1
+                grdMGrupos.Rows(grdMGrupos.CurrentRow.Index).Cells(iii).Style.BackColor = BackColor
+                grdMGrupos.Rows(grdMGrupos.CurrentRow.Index).Cells(iii).Style.ForeColor = Color.White
+            Next
+            grdMGrupos.Rows(grdMGrupos.CurrentRow.Index).Height = 44
+            ' The grid grows by each row's height so every row shows without scrolling: 5 × (44 +
+            ' 27) = 355 pixels added.
+            grdMGrupos.Height += 44
+            grdMGrupos.Rows.Add()
+            grdMGrupos.CurrentCell = grdMGrupos.Rows(grdMGrupos.Rows.Count - 1).Cells("MGCodigo")
+
+
+            grdMGrupos.Rows(grdMGrupos.CurrentRow.Index).Cells("MGCodigo").Value = "001"
+            grdMGrupos.Rows(grdMGrupos.CurrentRow.Index).Cells("MGCodigo").Style.BackColor = Color.White
+            grdMGrupos.Rows(grdMGrupos.CurrentRow.Index).Cells("MGDescricao").Value = "Verão"
+            grdMGrupos.Rows(grdMGrupos.CurrentRow.Index).Cells("MGDescricao").Style.BackColor = Color.FromArgb(77, 165, 175)
+            grdMGrupos.Rows(grdMGrupos.CurrentRow.Index).Cells("MGFoto").Value = varFoto2
+            grdMGrupos.Rows(grdMGrupos.CurrentRow.Index).Cells("MGFoto").Style.BackColor = BackColor
+            grdMGrupos.Rows(grdMGrupos.CurrentRow.Index).Cells("MGObrigatorio").Style.BackColor = BackColor
+            grdMGrupos.Rows(grdMGrupos.CurrentRow.Index).Height = 27
+            grdMGrupos.Height += 27
+        Next
+
+        ' Hiding the grid, processing pending messages and showing it again forces a full repaint.
+        grdMGrupos.Visible = False
+        Application.DoEvents()
+        grdMGrupos.Visible = True
+    End Sub
+    Private Sub Desabilita_Franquia()
+        cmdNew.Visible = False
+        txtDescricao.Enabled = False
+        cboUnidade.Enabled = False
+        txtGrupoInterno.Enabled = False
+        cmdGrupoFind.Visible = False
+        cmdGrupoPAdd.Visible = False
+        txtGrupoFiscal.Enabled = False
+        cmdFindGF.Visible = False
+        cmdGrupoFAdd.Visible = False
+        cmdTributacao.Visible = False
+        cmdNCMFind.Visible = False
+        txtObservacao.Enabled = False
+        grdCodigoBarras.Enabled = False
+    End Sub
+    Private Sub cmdGrupoZAdd_Click(sender As Object, e As EventArgs) Handles cmdGrupoZAdd.Click
+        f_GrupoProdutos_Cad.Show()
+        f_GrupoProdutos_Cad.Select()
+    End Sub
+
+    Private Sub cmdTributacao_Click_1(sender As Object, e As EventArgs) Handles cmdTributacao.Click
+        tab1.SelectedIndex = 2
+    End Sub
+
+    Private Sub lblGrupoFiscal_TextChanged(sender As Object, e As EventArgs) Handles lblGrupoFiscal.TextChanged
+        ' The fiscal fields for a single product are shown only when no fiscal group is selected.
+        If lblGrupoFiscal.Text = "" Then
+            fraTribInd.Visible = True
+            Label17.Visible = True
+            cboTipoItem.Visible = True
+
+        Else
+            fraTribInd.Visible = False
+
+        End If
+    End Sub
+
+    Private Sub cmdFabPAdd_Click(sender As Object, e As EventArgs) Handles cmdFabPAdd.Click
+        f_CadastroSimples_Cad.lblTitulo.Text = "Fabricante / marca"
+        f_CadastroSimples_Cad.LblTabela.Text = "fabricantes"
+        f_CadastroSimples_Cad.Show()
+        f_CadastroSimples_Cad.Select()
+    End Sub
+
+    Private Sub PN_BotaoFlat1_Click(sender As Object, e As EventArgs) Handles PN_BotaoFlat1.Click
+        tab1.SelectedIndex = 0
+    End Sub
+
+    Private Sub cboGrade_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboGrade.SelectedIndexChanged
+        Carrega_GradeAtributos()
+        ' Creating variants needs a saved product, so the button only appears when lblID is
+        ' filled.
+        If lblID.Text = "" Then
+            LblMsgGrade.Visible = True
+            cmdCriarGrade.Visible = False
+        Else
+            LblMsgGrade.Visible = False
+            cmdCriarGrade.Visible = True
+        End If
+    End Sub
+
+    Private Sub cmdCriarGrade_Click(sender As Object, e As EventArgs) Handles cmdCriarGrade.Click
+        ' The variant is a new form instance filled from this one, saved with Gravar and then
+        ' closed. Each code is set before its lookup routine runs, because those routines read the
+        ' text boxes.
+        Dim frm As New f_Produtos
+        frm.Show()
+        frm.cmdNew.PerformClick()
+        Dim varSomaPosfixo As String = " - " & cboItem.Text
+        Dim varDescricao As String = txtDescricao.Text
+        ' Text from the first " - " onward is dropped before the item suffix is added, so
+        ' "Camiseta - P" with item "M" becomes "Camiseta - M".
+        If InStr(varDescricao, " - ") <> 0 Then
+            varDescricao = Mid(varDescricao, 1, InStr(varDescricao, " - ") - 1)
+        End If
+        varDescricao = varDescricao & varSomaPosfixo
+        frm.txtDescricao.Text = varDescricao
+        frm.cboUnidade.Text = cboUnidade.Text
+        frm.txtGrupoInterno.Text = txtGrupoInterno.Text
+        frm.Procura_GrupoInt()
+        frm.txtGrupoFiscal.Text = txtGrupoFiscal.Text
+        frm.Procura_GrupoF()
+        frm.txtNCM.Text = txtNCM.Text
+        frm.Procura_NCM()
+        frm.txtPrecoVenda.Text = txtPrecoVenda.Text
+        frm.txtFabricante.Text = txtFabricante.Text
+        frm.Procura_Fabricante()
+        frm.cboGrade.SelectedIndex = cboGrade.SelectedIndex
+        frm.cboItem.SelectedIndex = cboItem.SelectedIndex
+        frm.cboTipoItem.SelectedIndex = cboTipoItem.SelectedIndex
+        frm.cmdGravar.PerformClick()
+        frm.Close()
+    End Sub
+
+    Private Sub txtFabricante_LostFocus(sender As Object, e As EventArgs) Handles txtFabricante.LostFocus
+        Procura_Fabricante()
+    End Sub
+
+    Private Sub cmdFabFind_Click(sender As Object, e As EventArgs) Handles cmdFabFind.Click
+        f_FindGeral.LblTitulo.Text = "Pesquisa de fabricantes"
+        f_FindGeral.varTabela = "fabricantes"
+        f_FindGeral.varCampoCodigo = "Codigo"
+        f_FindGeral.varCampoDescricao = "Descricao"
+        ' ShowDialog blocks until the search closes, so lblCodigo is read before the form is
+        ' disposed.
+        f_FindGeral.ShowDialog()
+
+        txtFabricante.Text = f_FindGeral.lblCodigo.Text
+        Procura_Fabricante()
+        f_FindGeral.Dispose()
+    End Sub
+    Public Sub Procura_Fabricante()
+        ' The label is cleared first, so a blank or unknown code leaves it empty.
+        lblFabricante.Text = ""
+        If txtFabricante.Text = "" Then
+            Exit Sub
+        End If
+        ' The code is formatted before the query, so the lookup and the text box both use the
+        ' formatted form.
+        txtFabricante.Text = PNFormataSubGrupo(txtFabricante.Text)
+        Dim varComando = "Select * from fabricantes Where Codigo = @Codigo;"
+        Dim varDAdapter As New MySqlDataAdapter(varComando, ADOCom)
+        varDAdapter.SelectCommand.Parameters.AddWithValue("@Codigo", txtFabricante.Text)
+        Dim varDTable As New DataTable()
+        varDAdapter.Fill(varDTable)
+
+        If varDTable.Rows.Count > 0 Then
+            lblFabricante.Text = varDTable.Rows(0).Item("Descricao").ToString
+        End If
+    End Sub
+
+    Private Sub cboAtributo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboAtributo.SelectedIndexChanged
+        Carrega_GradeItens()
+    End Sub
+
+    Private Sub cmdDetalhar_Click(sender As Object, e As EventArgs) Handles cmdGrade.Click
+        tab1.SelectedIndex = 5
+    End Sub
+
+    Private Sub cmdGrade2_Click(sender As Object, e As EventArgs) Handles cmdGrade2.Click
+        tab1.SelectedIndex = 5
+    End Sub
+
+    Private Sub cmdEcommerce_Click(sender As Object, e As EventArgs) Handles cmdEcommerce.Click
+        ' This button toggles between the e-commerce tab and the main tab.
+        If tab1.SelectedIndex = 6 Then
+            tab1.SelectedIndex = 0
+        Else
+            tab1.SelectedIndex = 6
+
+        End If
+    End Sub
+
+    Private Sub grdProd_KeyDown(sender As Object, e As KeyEventArgs) Handles grdProd.KeyDown
+        If e.KeyCode = Keys.Delete Then
+            ' The grid's new-row placeholder cannot be removed, so it is skipped.
+            If Not sender.CurrentRow.IsNewRow Then sender.Rows.Remove(sender.CurrentRow)
+        End If
+    End Sub
+End Class

@@ -1,0 +1,4 @@
+Partial Class f_Produtos_Edit
+    Inherits System.Windows.Forms.Form
+
+End Class

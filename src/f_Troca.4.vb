@@ -1,0 +1,159 @@
+Imports MySql.Data.MySqlClient
+
+Partial Public Class f_Troca
+    Inherits System.Windows.Forms.Form
+
+    Private Sub grdProd_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
+        Dim ColunaAtual As Integer = e.ColumnIndex.ToString * 1
+        Dim ColunaNome As String = grdProd.Columns(ColunaAtual).Name
+
+        If ColunaNome = "CodBarras" Then
+            ' A value ending in "*" is a quantity prefix rather than a code: the last character is
+            ' dropped and the rest goes to Quantidade, so "3*" gives 3 and a non-numeric prefix
+            ' gives 1. The code cell is cleared so the next scan lands in the same row, and totals
+            ' are not recalculated.
+            If InStr(grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString, "*") Then
+                Dim Quantidade As String = grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString
+                Quantidade = LeftPN(Quantidade, Len(Quantidade) - 1)
+                If Not IsNumeric(Quantidade) Then
+                    Quantidade = "1"
+                End If
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value() = Quantidade
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").Value() = ""
+                Exit Sub
+            Else
+                ' Procura_CodigoBarras may already have written a scale-derived quantity into this
+                ' row, so it must run before Procura_ProdutoGrd. An unmatched code yields "".
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").Value() = Procura_CodigoBarras(grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString)
+                Procura_ProdutoGrd()
+            End If
+        End If
+
+        If ColunaNome = "CodigoProduto" Then
+            Procura_ProdutoGrd()
+        End If
+
+        If ColunaNome = "ValorUnitario" Then
+            If Not IsNumeric(grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").FormattedValue.ToString()) Then
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").Value() = 0
+            End If
+
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").Value() = FormatCurrency(grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").FormattedValue)
+        End If
+
+        If ColunaNome = "Desconto" Then
+            If Not IsNumeric(grdProd.Rows(grdProd.CurrentRow.Index).Cells("Desconto").FormattedValue.ToString()) Then
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("Desconto").Value() = 0
+            End If
+
+            ' The discount is typed as a whole percentage, so 10 is stored as the percent text for
+            ' 0.10.
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("Desconto").Value() = FormatPercent(grdProd.Rows(grdProd.CurrentRow.Index).Cells("Desconto").FormattedValue / 100)
+        End If
+
+
+        If ColunaNome = "Quantidade" Or ColunaNome = "ValorUnitario" Or ColunaNome = "Desconto" Then
+            ' Mas o produto pode não  estar na base de dados, não será produtos sem código ?
+
+            If grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").FormattedValue = "" Then
+                ' A row with no description is dropped once its quantity, price or discount is
+                ' edited. The uncommitted new row is skipped because it cannot be removed. Errors
+                ' from removing the row or moving the current cell are ignored.
+                If Not grdProd.CurrentRow.IsNewRow Then
+                    Try
+                        grdProd.Rows.Remove(grdProd.CurrentRow)
+                        grdProd.CurrentCell = grdProd.Rows(grdProd.CurrentRow.Index + 1).Cells(1)
+                    Catch ex As Exception
+
+                    End Try
+                End If
+            End If
+        End If
+
+        Calcula_Total(True, True)
+
+    End Sub
+
+    Public Function Procura_CodigoBarras(varCodigoBarras) As String
+        Dim Resultado As String = ""
+        Dim SQL_Cod As String
+        Dim QuantidadeCodBarras As Double
+        Dim SQL_CodBarras As String
+
+        ' A blank code returns "" without querying.
+        If Trim(varCodigoBarras) = "" Then
+            Return Resultado
+        End If
+
+        QuantidadeCodBarras = 1
+        ' A 13-character code starting with "2" comes from a scale. Characters 8 to 12 divided by
+        ' 100 give a value, and the first 7 characters are the code to look up. For
+        ' "2123456001508" that is 1.50 and "2123456".
+        If LeftPN(varCodigoBarras, 1) = "2" And Len(varCodigoBarras) = 13 Then
+            ' É código alterado da balança
+            QuantidadeCodBarras = Mid(varCodigoBarras, 8, 5) * 1 / 100
+            varCodigoBarras = Mid(varCodigoBarras, 1, 7)
+        End If
+
+        ' When the code is not numeric, SQL_CodBarras stays Nothing and adds nothing to the query.
+        If IsNumeric(varCodigoBarras) Then
+            ' Existem dois tipos de busca de código de barras, um traz apenas o número e outro traz com letras nas suas extremidades
+            SQL_CodBarras = " or CodigoBarras like @CodBarrasFormatado "
+        End If
+        SQL_Cod = "Select codigoproduto, precovenda from produtos where CodigoBarras like @CodBarras " & SQL_CodBarras
+        Dim Adaptador As New MySqlDataAdapter(SQL_Cod, ADOCom)
+        ' Stored codes are delimited by "|", so this matches one whole entry among several.
+        Adaptador.SelectCommand.Parameters.AddWithValue("@CodBarras", "%|" & varCodigoBarras & "|%")
+        If IsNumeric(varCodigoBarras) Then
+            ' Numeric codes are also tried zero-padded to 13 digits, so "789123" becomes
+            ' "0000000789123".
+            Adaptador.SelectCommand.Parameters.AddWithValue("@CodBarrasFormatado", "%|" & Format(varCodigoBarras * 1, "0000000000000") & "|%")
+        End If
+        Dim TabelaP As New DataTable
+        Adaptador.Fill(TabelaP)
+
+        If TabelaP.Rows.Count > 0 Then
+            ' Only the first matching product is used.
+            Resultado = TabelaP.Rows(0)("codigoproduto").ToString
+            If QuantidadeCodBarras <> 1 Then
+                ' The embedded scale value is divided by the sale price, so 1.50 at 3.00 gives a
+                ' quantity of 0.5.
+                Dim Quantidade As Double = QuantidadeCodBarras / CDbl(TabelaP.Rows(0)("precovenda").ToString)
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value() = Quantidade
+            End If
+        End If
+
+        Return Resultado
+    End Function
+
+    Private Sub cmdPesqVendaDoc_Click(sender As System.Object, e As System.EventArgs) Handles cmdPesqVendaDoc.Click
+        Procura_Venda_Doc()
+    End Sub
+
+    Private Sub cmdFindProduto_Click(sender As System.Object, e As System.EventArgs) Handles cmdFindProduto.Click
+        f_Produtos_Find.Show()
+        f_Produtos_Find.picFaturar.Visible = True
+        f_Produtos_Find.varTela = "troca"
+        f_Produtos_Find.Select()
+    End Sub
+
+    Private Sub lblCliente_TextChanged(sender As System.Object, e As System.EventArgs) Handles lblCliente.TextChanged
+        ' Payments are cleared before the new customer's credit is loaded.
+        f_Pagamentos.Limpa_Pagamentos()
+        f_Pagamentos.Limpa_Zerando()
+        f_Pagamentos.Procura_Credito()
+    End Sub
+
+    Private Sub grdProdEnt_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProdEnt.CellContentClick
+
+    End Sub
+
+    Private Sub grdProdEnt_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles grdProdEnt.KeyDown
+        If (e.KeyCode = Keys.Delete) Then
+            If Not grdProd.CurrentRow.IsNewRow Then
+                grdProd.Rows.Remove(grdProd.CurrentRow)
+                Calcula_Total(True, True)
+            End If
+        End If
+    End Sub
+End Class

@@ -1,0 +1,378 @@
+Partial Public Class f_Vendas_Add
+    Inherits System.Windows.Forms.Form
+
+#Region "Atributos"
+
+    Structure tyClientes
+        Dim Nome As String
+        Dim NomeFantasia As String
+        Dim Telefone As String
+        Dim CPF As String
+        Dim ContribuinteICMS As String
+        Dim InscEst As String
+        Dim IM As String
+        Dim Endereco As String
+        Dim End_Numero As String
+        Dim End_Complemento As String
+        Dim End_Bairro As String
+        Dim End_Municipio As String
+        Dim Municipio_Cod As String
+        Dim End_UF As String
+        Dim End_CEP As String
+        Dim E_mail As String
+        Dim LimiteCredito As Double
+        Dim SubstitutoTrib As Boolean
+        Dim PaisOrigem As String
+        Dim DocEstrangeiro As String
+    End Structure
+
+    Public Structure tyOperacao
+        Dim Descricao As String
+        Dim CFOP_N As String
+        Dim CFOP_ST As String
+        Dim CFOP_PA_N As String
+        Dim CFOP_PA_ST As String
+        Dim TipoES As String
+        Dim TipoCxES As String
+        Dim TipoNF As String
+        Dim GeraCaixa As Boolean
+        Dim TipoCaixa As String
+        Dim CodPlanoContas As String
+        Dim MovEstoque As Boolean
+        Dim TributaNF As Boolean
+        Dim NFReferenciada As Boolean
+        Dim TipoPreco As String
+    End Structure
+
+#End Region
+    Private Sub cboHoraSaida_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboHoraSaida.SelectedIndexChanged
+        varTranspEditado = True
+    End Sub
+
+    Private Sub Label9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label9.Click
+        Dim Espaco As String
+        Espaco = Trim(Mid(txtObservacao.Text, 1, 500))
+        Espaco = Espaco.Replace(vbCr, "<br>")
+    End Sub
+
+    Private Sub cmdFindVendas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFindVendas.Click
+        ' Tab 3 is the lookup page, so this button toggles between it and tab 0.
+        If tab1.SelectedIndex = 3 Then
+            tab1.SelectedIndex = 0
+        Else
+            ' A running total above zero means a sale is in progress, and opening the lookup is
+            ' blocked until it is cancelled. A non-numeric total skips this check.
+            If IsNumeric(lblTotalFinal.Text) Then
+                If CDbl(lblTotalFinal.Text) * 1 > 0 Then
+                    MsgBox("Você precisa primeiramente cancelar a operação atual.", MsgBoxStyle.Information, "Aviso")
+                    Exit Sub
+                End If
+            End If
+
+            tab1.SelectedIndex = 3
+            txtNumeroOrc.Select()
+        End If
+    End Sub
+
+    Private Sub cmdFindOrc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFindOrc.Click
+        ' Saves "O" as the last lookup kind, while cmdPVenda saves "P".
+        Config_VeltaTia("VendaUltPesquisaOP", "O", True, True, "*", "")
+        ' The quote form is driven without being shown: its ID is set, it is loaded, Vender is
+        ' called, and then it is disposed.
+        f_Orcamento_Add.lblID.Text = txtNumeroOrc.Text
+        f_Orcamento_Add.Procura_Orcamento()
+        f_Orcamento_Add.Vender()
+        f_Orcamento_Add.Dispose()
+
+        tab1.SelectedIndex = 0
+    End Sub
+
+    Private Sub txtNumeroOrc_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNumeroOrc.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            tab1.SelectedIndex = 0
+        End If
+
+        ' Enter runs the same lookup as the button, and Escape goes back to tab 0.
+        If e.KeyCode = Keys.Enter Then
+            cmdFindOrc.PerformClick()
+        End If
+    End Sub
+
+    Private Sub cmdPVenda_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPVenda.Click
+        Config_VeltaTia("VendaUltPesquisaOP", "P", True, True, "*", "")
+        f_PVenda.lblID.Text = txtNumeroPV.Text
+        f_PVenda.Procura_Orcamento()
+        f_PVenda.Vender()
+        f_PVenda.Dispose()
+
+        tab1.SelectedIndex = 0
+    End Sub
+
+    Private Sub txtNumeroPV_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNumeroPV.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            tab1.SelectedIndex = 0
+        End If
+
+        If e.KeyCode = Keys.Enter Then
+            cmdPVenda.PerformClick()
+        End If
+    End Sub
+
+    Private Sub LblVersaoCO_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LblVersaoCO.MouseMove
+        ' Static keeps the grab point between MouseMove events.
+        Static OldX As Single
+        Static OldY As Single
+        ' While no button is down, the grab point is recorded. While a button is held, the form
+        ' moves by the offset from that point. e.X is relative to the label, which moves with the
+        ' form, so the offset stays measured from the same grab point.
+        If e.Button = System.Windows.Forms.MouseButtons.None Then  '' The mouse button isn't down
+            OldX = e.X
+            OldY = e.Y
+        Else
+            Me.Left = Me.Left + (e.X - OldX)
+            Me.Top = Me.Top + (e.Y - OldY)
+        End If
+    End Sub
+
+    Private Sub cmdNFCePN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNFCePN.Click
+        ' When the manual box is visible, the label already holds the typed number
+        ' (txtProxNFCe_KeyUp keeps it in sync), so it is saved as it is. Otherwise the number is
+        ' read from the database.
+        If txtProxNFCe.Visible = True Then
+            'Grava o proximo numero do documento
+            If varGSerieNFCe = "1" Then
+                ' Series "1" is keyed on the store code alone. Other series use the store code, a
+                ' dot and the series. Both branches below must use the same keys as these.
+                Call Config_VeltaTia("NFCe-ProximoNumero", LblProximaNFCe.Text, False, True, varVG_Empresa.CodigoLoja, "")
+            Else
+                Call Config_VeltaTia("NFCe-ProximoNumero", LblProximaNFCe.Text, False, True, varVG_Empresa.CodigoLoja & "." & varGSerieNFCe, "")
+            End If
+
+
+            txtProxNFCe.Visible = False
+            MsgBox("Numeração atualizada.", MsgBoxStyle.Information, "Aviso")
+        Else
+            'Verifica qual é o proximo numero
+            Dim Sql As String
+            ' The maximum is taken only within the current series, so each series keeps its own
+            ' sequence.
+            Sql = "Select max(NumeroNFCe) as NDoc from FiscalC Where SerieNFCe = @SerieNFCe;"
+            Dim adp As New MySql.Data.MySqlClient.MySqlDataAdapter(Sql, ADOCom)
+            adp.SelectCommand.Parameters.AddWithValue("@SerieNFCe", varGSerieNFCe)
+            Dim dtb As DataTable
+            dtb = New DataTable()
+            adp.Fill(dtb)
+            If dtb.Rows.Count > 0 Then
+                ' The next number is the highest stored number plus one, padded to six digits. For
+                ' example, a max of 41 gives "000042".
+                LblProximaNFCe.Text = Format((CDbl(dtb.Rows(0).Item("NDoc").ToString) * 1) + 1, "000000")
+
+                If varGSerieNFCe = "1" Then
+                    Call Config_VeltaTia("NFCe-ProximoNumero", LblProximaNFCe.Text, False, True, varVG_Empresa.CodigoLoja, "")
+                Else
+                    Call Config_VeltaTia("NFCe-ProximoNumero", LblProximaNFCe.Text, False, True, varVG_Empresa.CodigoLoja & "." & varGSerieNFCe, "")
+                End If
+
+                MsgBox("Numeração atualizada.", MsgBoxStyle.Information, "Aviso")
+            Else
+                MsgBox("Não foi possível verificar a numeração.", MsgBoxStyle.Critical, "Aviso")
+            End If
+        End If
+    End Sub
+
+    Private Sub cmdCancelaPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelaPath.Click
+        Call Config_VeltaTia("NFe-PatchSave", "", False, True, "*", "")
+        LblCaminhoNFe.Text = ""
+    End Sub
+
+    Private Sub PN_BotaoFlat1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PN_BotaoFlat1.Click
+        'Verifica qual é o proximo numero
+        Dim Sql As String
+        ' NF-e numbering takes the max over all of VendaC, with no series filter, and is saved
+        ' under the store code only.
+        Sql = "Select max(N_NFe) as NDoc from VendaC ;"
+        Dim adp As New MySql.Data.MySqlClient.MySqlDataAdapter(Sql, ADOCom)
+        Dim dtb As DataTable
+        dtb = New DataTable()
+        adp.Fill(dtb)
+        If dtb.Rows.Count > 0 Then
+            ' The number is padded to six digits the same way as NFC-e. For example, a max of 120
+            ' gives "000121".
+            LblProximaNFe.Text = Format((CDbl(dtb.Rows(0).Item("NDoc").ToString) * 1) + 1, "000000")
+
+            Call Config_VeltaTia("NFe-ProximoNumero", LblProximaNFe.Text, False, True, varVG_Empresa.CodigoLoja, "")
+            MsgBox("Numeração atualizada.", MsgBoxStyle.Information, "Aviso")
+        Else
+            MsgBox("Não foi possível verificar a numeração.", MsgBoxStyle.Critical, "Aviso")
+        End If
+    End Sub
+
+    Private Sub cboVendedor_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboVendedor.TextChanged
+        Try
+            ' This takes the seller text before the "◘" separator, trimmed. With no separator
+            ' InStr returns 0, Mid gets a length of -1 and throws, and the label keeps its
+            ' previous value.
+            lblVendedor.Text = Trim(Mid(cboVendedor.Text, 1, InStr(cboVendedor.Text, "◘") - 1))
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+    End Sub
+
+    Private Sub Me_Verifica_Internet()
+        If chkOffLine.Checked = False Then
+            If Verifica_Internet() Then
+                picInternet.Image = My.Resources._on
+                varInternetOn = True
+            Else
+                picInternet.Image = My.Resources.off
+                varInternetOn = False
+
+            End If
+        Else
+            picInternet.Image = My.Resources.off
+        End If
+    End Sub
+
+    Private Sub chkOffLine_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkOffLine.CheckedChanged
+        picOffLine.Visible = chkOffLine.Checked
+    End Sub
+
+
+    Private Sub cboReferente_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboReferente.SelectedIndexChanged
+        ' Item 3 means a referenced NF-e key, so the caption changes and the box is widened for
+        ' the full key.
+        If cboReferente.SelectedIndex = 3 Then
+            Label19.Text = "Chave da NF-e"
+            txtChaveRef.Width = 280
+        Else
+            Label19.Text = "Número Documento"
+            txtChaveRef.Width = 140
+        End If
+    End Sub
+
+    Private Sub txtChaveRef_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtChaveRef.TextChanged
+        ' Live validation runs only for an NF-e key. The text stays red while the key is invalid.
+        If cboReferente.SelectedIndex = 3 Then
+            If Verifica_ChaveNFe(txtChaveRef.Text) = True Then
+                txtChaveRef.ForeColor = txtObservacao.ForeColor
+            Else
+                txtChaveRef.ForeColor = Color.Firebrick
+            End If
+        Else
+            txtChaveRef.ForeColor = txtObservacao.ForeColor
+        End If
+    End Sub
+
+    Private Sub txtChaveRef_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtChaveRef.LostFocus
+        ' The caption is set together with the index in cboReferente_SelectedIndexChanged, so this
+        ' test matches index 3. A blank field is skipped so that leaving it empty shows no
+        ' message.
+        If Label19.Text = "Chave da NF-e" Then
+            If Trim(txtChaveRef.Text) <> "" Then
+                If Verifica_ChaveNFe(txtChaveRef.Text) = False Then
+                    MsgBox("Chave da NF-e inválida.", MsgBoxStyle.Critical, "Aviso")
+                End If
+            End If
+        End If
+    End Sub
+
+
+    Private Sub cboConector_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboConector.SelectedIndexChanged
+        ' This acts only on tab 2 of tabNFe and only with non-empty text. The version is the 9
+        ' characters starting at position 8 of the item text.
+        If tabNFe.SelectedIndex = 2 And sender.Text <> "" Then
+            Dim Versao As String
+            Versao = Mid(sender.Text, 8, 9)
+            Config_VeltaTia("VersaoInvoicy", Versao, True, True, "*", "")
+            LblConector.Text = "Con.v" & Versao & "-4.00"
+        End If
+    End Sub
+
+    Private Sub cboXML_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboXML.SelectedIndexChanged
+    End Sub
+
+    Private Sub LblConector_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LblConector.Click
+        tab1.SelectedIndex = 1
+        cmdConfig.PerformClick()
+    End Sub
+
+    Private Sub cboTabela_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTabela.SelectedIndexChanged
+        tab1.SelectedIndex = 0
+    End Sub
+
+    Private Sub txtDescP_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDescP.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            If IsNumeric(txtDescP.Text) Then
+                ' The discount goes to every row with a numeric quantity and unit price. Rows
+                ' flagged Promocao "1" have their discount cleared instead. Rows without both
+                ' numbers are left untouched.
+                For i = 0 To grdProd.RowCount - 1
+
+                    If IsNumeric(grdProd.Rows(i).Cells("Quantidade").FormattedValue.ToString) And IsNumeric(grdProd.Rows(i).Cells("ValorUnitario").FormattedValue.ToString) Then
+                        If grdProd.Rows(i).Cells("Promocao").Value <> "1" Then
+                            grdProd.Rows(i).Cells("Desconto").Value = txtDescP.Text
+                        Else
+                            grdProd.Rows(i).Cells("Desconto").Value = ""
+                        End If
+                    End If
+                Next
+                ' The total is recomputed once, after all rows are updated.
+                Calcula_Total(True, True)
+            End If
+        End If
+    End Sub
+
+    Private Sub LblProximaNFCe_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LblProximaNFCe.DoubleClick
+        ' A double-click reveals the manual entry box. The next click on cmdNFCePN then saves the
+        ' label value instead of querying the database.
+        txtProxNFCe.Visible = True
+    End Sub
+
+    Private Sub txtProxNFCe_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtProxNFCe.KeyUp
+        If IsNumeric(txtProxNFCe.Text) Then
+            ' The typed number is mirrored into the label as six digits, so "57" becomes "000057".
+            ' Non-numeric input leaves the last valid value in place.
+            LblProximaNFCe.Text = Format(CDbl(txtProxNFCe.Text) * 1, "000000")
+        End If
+    End Sub
+
+    Private Sub cboVendedor_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboVendedor.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            grdProd.Select()
+        End If
+    End Sub
+
+    Private Sub grdVolumes_EditingControlShowing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles grdVolumes.EditingControlShowing
+        Dim ColIndex As Integer, CName As String
+
+        ColIndex = Me.grdVolumes.CurrentCell.ColumnIndex
+        CName = Me.grdVolumes.Columns(ColIndex).Name
+
+        ' The DataGridView reuses its editing TextBox across cells. The handler is removed before
+        ' being added so that it never attaches twice, and it is removed for other columns so
+        ' their input is not filtered.
+        If CName = "PesoL" Or CName = "PesoB" Then
+            Dim tB As TextBox
+
+            tB = CType(e.Control, TextBox)
+            RemoveHandler tB.KeyPress, AddressOf txtEdit_Keypress
+            AddHandler tB.KeyPress, AddressOf txtEdit_Keypress
+        Else
+            ' For a column whose editing control is not a TextBox, CType throws, and there is no
+            ' handler to remove.
+            Try
+                ' remove handler
+                Dim tB As TextBox
+
+                tB = CType(e.Control, TextBox)
+                RemoveHandler tB.KeyPress, AddressOf txtEdit_Keypress
+            Catch ex As Exception
+
+            End Try
+        End If
+    End Sub
+
+End Class

@@ -1,0 +1,26 @@
+Public Class ml_Inicio
+    Private Sub btnFechar_MouseLeave(sender As Object, e As EventArgs) Handles btnFechar.MouseLeave
+        ' Late-bound call on Object; it works only while sender is an IconButton.
+        sender.IconColor = Color.White
+    End Sub
+    Private Sub btnFechar_MouseMove(sender As Object, e As MouseEventArgs) Handles btnFechar.MouseMove
+        sender.IconColor = Color.DarkOrange
+    End Sub
+    Private Sub btnFechar_Click(sender As Object, e As EventArgs) Handles btnFechar.Click
+        ' Hides the main window's menu panel instead of closing this form, and shows btnMenuH in
+        ' its place.
+        f_Principal2.pnlMenuLFixo.Visible = False
+        f_Principal2.btnMenuH.Visible = True
+    End Sub
+    Private Sub btnProdutos_Click(sender As Object, e As EventArgs) Handles btnProdutos.Click
+        Call FuncoesForm.openChildForm(f_Produtos)
+    End Sub
+
+    Private Sub btnClientes_Click(sender As Object, e As EventArgs) Handles btnClientes.Click
+        f_Clientes_Cad.Show()
+    End Sub
+
+    Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
+
+    End Sub
+End Class
