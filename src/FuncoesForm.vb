@@ -1261,6 +1261,64 @@ Module FuncoesForm
 
 
     ''' <summary>
+    ''' Efeitos de entrada e saída das telas. OpacyON esmaece a tela para dentro, Down a desce até o
+    ''' lugar e Left a traz pela esquerda; OpacyOff, Up e Rigth a tiram de vista e a fecham; Minimize a
+    ''' minimiza. Com varTipo "MR" (menu rápido) o Up não fecha: a tela sobe até ficar só uma faixa à
+    ''' vista no topo, e o Down a traz de volta. Os demais tipos ("D", "M", "C") fecham a tela.
+    ''' </summary>
+    Public Sub Efect_Form(ByVal varForm As Form, ByVal varEfeito As String, ByVal varTipo As String)
+        Const vPassos As Integer = 10
+        Dim vTop As Integer = varForm.Top
+        Dim vLeft As Integer = varForm.Left
+
+        Select Case varEfeito
+            Case "Minimize"
+                varForm.WindowState = FormWindowState.Minimized
+                Exit Sub
+            Case "Down"
+                If varTipo = "MR" Then vTop = 10
+        End Select
+
+        For I As Integer = 1 To vPassos
+            Select Case varEfeito
+                Case "OpacyON"
+                    varForm.Opacity = I / vPassos
+                Case "OpacyOff"
+                    varForm.Opacity = 1 - I / vPassos
+                Case "Down"
+                    varForm.Top = vTop - (vPassos - I) * 4
+                Case "Up"
+                    If varTipo = "MR" Then
+                        varForm.Top = vTop + CInt((6 - varForm.Height - vTop) * I / vPassos)
+                    Else
+                        varForm.Top = vTop - I * 4
+                        varForm.Opacity = 1 - I / vPassos
+                    End If
+                Case "Left"
+                    varForm.Left = vLeft - (vPassos - I) * 8
+                Case "Rigth"
+                    varForm.Left = vLeft + I * 8
+                    varForm.Opacity = 1 - I / vPassos
+                Case Else
+                    Exit For
+            End Select
+            If varForm.Visible Then varForm.Update()
+            Threading.Thread.Sleep(15)
+        Next
+
+        Select Case varEfeito
+            Case "OpacyOff", "Up", "Rigth"
+                If varEfeito = "Up" And varTipo = "MR" Then Exit Sub
+                varForm.Close()
+                ' Tela que segue aberta (ex.: cancelou o fechamento) volta opaca e no lugar
+                If varForm.IsDisposed Then Exit Sub
+                varForm.Opacity = 1
+                varForm.Top = vTop
+                varForm.Left = vLeft
+        End Select
+    End Sub
+
+    ''' <summary>
     ''' mHeight at 0 means the factors have not been computed yet.
     ''' </summary>
     Public Class CRatio

@@ -501,7 +501,7 @@ Partial Public Class cSPED
         Dim varRetornar As String = varCFOPs
 
         If IsNumeric(varCFOPs) = True Then
-            If cFormat.Left(varCFOPs, 1) * 1 < 4 Then
+            If LeftPN(varCFOPs, 1) * 1 < 4 Then
                 varRetornar = varCFOPs
                 Return varRetornar
             End If
@@ -910,7 +910,7 @@ Partial Public Class cSPED
                 varPDF.PDFText._Left = 329
                 varPDF.PDFText._FontSize = varFontSize
                 varPDF.PDFText._Alignment = PdfSharp.Drawing.Layout.XParagraphAlignment.Right
-                varPDF.Imprime_Texto(cFormat.Moeda(varTotalPrecendente))
+                varPDF.Imprime_Texto(FormatMoeda(varTotalPrecendente))
             End If
             varPDF._PosTop = varY
             varPDF.PDFText._Width = 260
@@ -995,7 +995,7 @@ Partial Public Class cSPED
                 varPDF.PDFText._Left = DeslocaLateralColuna
                 varPDF.PDFText._FontSize = varFontSize
                 varPDF.PDFText._Alignment = PdfSharp.Drawing.Layout.XParagraphAlignment.Right
-                varPDF.Imprime_Texto(cFormat.Moeda(cProdutos(X).Custo))
+                varPDF.Imprime_Texto(FormatMoeda(cProdutos(X).Custo))
                 DeslocaLateralColuna += 76
                 varPDF._PosTop = varY
                 varPDF.PDFText._Width = 64
@@ -1005,10 +1005,10 @@ Partial Public Class cSPED
                 Dim varTotal As Double = 0.0
                 ' The line total uses the currency-formatted cost, and page totals add the rounded
                 ' line totals, so they match the printed figures.
-                varTotal = cFormat.Moeda(cProdutos(X).Custo) * cProdutos(X).Estoque
-                varPDF.Imprime_Texto(cFormat.Moeda(varTotal))
+                varTotal = FormatMoeda(cProdutos(X).Custo) * cProdutos(X).Estoque
+                varPDF.Imprime_Texto(FormatMoeda(varTotal))
 
-                varTotalPag += cFormat.Moeda(varTotal)
+                varTotalPag += FormatMoeda(varTotal)
                 varY += varFonte.Height * varLinhas
 
                 varLinhaAtual += 1 * varLinhas
@@ -1023,7 +1023,7 @@ Partial Public Class cSPED
                         varPDF.PDFText._Left = 346
                         varPDF.PDFText._FontSize = varFontSize
                         varPDF.PDFText._Alignment = PdfSharp.Drawing.Layout.XParagraphAlignment.Right
-                        varPDF.Imprime_Texto(cFormat.Moeda(varTotalPag))
+                        varPDF.Imprime_Texto(FormatMoeda(varTotalPag))
                         varTotalPrecendente += varTotalPag
                         Continue Do
                     End If
@@ -1036,7 +1036,7 @@ Partial Public Class cSPED
                         varPDF.PDFText._Left = 346
                         varPDF.PDFText._FontSize = varFontSize
                         varPDF.PDFText._Alignment = PdfSharp.Drawing.Layout.XParagraphAlignment.Right
-                        varPDF.Imprime_Texto(cFormat.Moeda(varTotalPag))
+                        varPDF.Imprime_Texto(FormatMoeda(varTotalPag))
                         varTotalPrecendente += varTotalPag
                         Continue Do
                     End If
@@ -1191,12 +1191,12 @@ Partial Public Class cSPED
 
             ' Pipes in descriptions become "/" because "|" separates fields. The code is the
             ' internal code when present, else the SPD ID, as in C170 and H010.
-            varLinha &= Trim(cFormat.ASCII_Puro(cProdutos(X).Descricao.Replace("|", "/"))) & "|"
+            varLinha &= Trim(ASCII_Puro(cProdutos(X).Descricao.Replace("|", "/"))) & "|"
             varLinha &= "||"
             varLinha &= cProdutos(X).Unidade
             varLinha &= "|00|"
             varLinha &= cFormat.Somente_Numero(cProdutos(X).NCM)
-            varNCM = cFormat.Left(cProdutos(X).NCM, 2)
+            varNCM = LeftPN(cProdutos(X).NCM, 2)
             varAliq = ""
             ' The ICMS rate goes into 0200 only when C180/C185 output is on.
             If vGerarC180C185 = True Then
@@ -1268,7 +1268,7 @@ Partial Public Class cSPED
         ' Starts at 4 for E001, E100, E110 and E990. E116 adds 1, and each state adds its E200 and
         ' E210. Two states plus E116 give 4 + 1 + 4 = 9.
         Dim varE110 As Integer = 4
-        varLinha = "|E110|" & cFormat.Moeda(varEDebitoICMS).Replace(".", "") & "|0|0|0|" & cFormat.Moeda(varECreditoICMS).Replace(".", "") & "|0|0|0|0|" & cFormat.Moeda(varTotalDebitoGeral).Replace(".", "") & "|0|" & cFormat.Moeda(varTotalDebitoGeral).Replace(".", "") & "|" & cFormat.Moeda(varSaldoCredor).Replace(".", "") & "|0|"
+        varLinha = "|E110|" & FormatMoeda(varEDebitoICMS).Replace(".", "") & "|0|0|0|" & FormatMoeda(varECreditoICMS).Replace(".", "") & "|0|0|0|0|" & FormatMoeda(varTotalDebitoGeral).Replace(".", "") & "|0|" & FormatMoeda(varTotalDebitoGeral).Replace(".", "") & "|" & FormatMoeda(varSaldoCredor).Replace(".", "") & "|0|"
         varArqTXT.Write(varLinha & vbCrLf)
         varT0999 += 1
 
@@ -1329,18 +1329,18 @@ Partial Public Class cSPED
                 varLinha &= cC100sped(vIndexC100).ChaveDFe & "|"
                 varLinha &= cC100sped(vIndexC100).DataEmissao & "|"
                 varLinha &= cC100sped(vIndexC100).DataEntrada & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).ValorDocumento).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).ValorDocumento).Replace(".", "") & "|"
                 varLinha &= cC100sped(vIndexC100).TipoPagamento & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).ValorDesconto).Replace(".", "") & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).ValorAbatimento).Replace(".", "") & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).ValorMercacorias).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).ValorDesconto).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).ValorAbatimento).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).ValorMercacorias).Replace(".", "") & "|"
                 varLinha &= cC100sped(vIndexC100).TipoFrete & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).ValorFrete).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).ValorFrete).Replace(".", "") & "|"
                 varLinha &= "0|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).ValorDespesas).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).ValorDespesas).Replace(".", "") & "|"
 
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).BaseCalculo).Replace(".", "") & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).ValorICMS).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).BaseCalculo).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).ValorICMS).Replace(".", "") & "|"
                 varLinha &= "|"
                 varLinha &= "|"
                 varLinha &= "|"
@@ -1358,25 +1358,25 @@ Partial Public Class cSPED
                 varLinha &= cC100sped(vIndexC100).ChaveDFe & "|"
                 varLinha &= cC100sped(vIndexC100).DataEmissao & "|"
                 varLinha &= cC100sped(vIndexC100).DataEntrada & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).ValorDocumento).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).ValorDocumento).Replace(".", "") & "|"
                 varLinha &= cC100sped(vIndexC100).TipoPagamento & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).ValorDesconto).Replace(".", "") & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).ValorAbatimento).Replace(".", "") & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).ValorMercacorias).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).ValorDesconto).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).ValorAbatimento).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).ValorMercacorias).Replace(".", "") & "|"
                 varLinha &= cC100sped(vIndexC100).TipoFrete & "|"
                 varLinha &= cC100sped(vIndexC100).ValorFrete & "|"
                 varLinha &= "0|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).ValorDespesas).Replace(".", "") & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).BaseCalculo).Replace(".", "") & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).ValorICMS).Replace(".", "") & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).BaseST).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).ValorDespesas).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).BaseCalculo).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).ValorICMS).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).BaseST).Replace(".", "") & "|"
 
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).ValorST).Replace(".", "") & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).ValorIPI).Replace(".", "") & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).ValorPIS).Replace(".", "") & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).ValorCofins).Replace(".", "") & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).PISRetido).Replace(".", "") & "|"
-                varLinha &= cFormat.Moeda(cC100sped(vIndexC100).CofinsRetido).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).ValorST).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).ValorIPI).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).ValorPIS).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).ValorCofins).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).PISRetido).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cC100sped(vIndexC100).CofinsRetido).Replace(".", "") & "|"
             End If
             varArqTXT.Write(varLinha & vbCrLf)
             varT0999 += 1
@@ -1536,7 +1536,7 @@ Partial Public Class cSPED
                 varLinha &= cC170sped(X).CST & "|"
                 varLinha &= cC170sped(X).CFOP & "|" & "RS000|"
                 Dim varBaseUn As Double
-                varBaseUn = cFormat.Moeda(cC170sped(X).ValorTotal / cC170sped(X).Quantidade)
+                varBaseUn = FormatMoeda(cC170sped(X).ValorTotal / cC170sped(X).Quantidade)
                 varLinha &= cC170sped(X).Quantidade & "|"
                 varLinha &= cC170sped(X).Unidade & "|"
                 varLinha &= varBaseUn & "||||||||||"
@@ -1563,13 +1563,13 @@ Partial Public Class cSPED
             varLinha &= cC190sped(X).CST & "|"
             varLinha &= cC190sped(X).CFOP & "|"
             varLinha &= cC190sped(X).AliquotaICMS & "|"
-            varLinha &= cFormat.Moeda(cC190sped(X).ValorOperacao).Replace(".", "") & "|"
-            varLinha &= cFormat.Moeda(cC190sped(X).BaseCalculoNormal).Replace(".", "") & "|"
-            varLinha &= cFormat.Moeda(cC190sped(X).ValorICMSNormal).Replace(".", "") & "|"
-            varLinha &= cFormat.Moeda(cC190sped(X).BaseCalculoST).Replace(".", "") & "|"
-            varLinha &= cFormat.Moeda(cC190sped(X).ValorICMSST).Replace(".", "") & "|"
-            varLinha &= cFormat.Moeda(cC190sped(X).ValorNaoTributado).Replace(".", "") & "|"
-            varLinha &= cFormat.Moeda(cC190sped(X).ValorIPI).Replace(".", "") & "|"
+            varLinha &= FormatMoeda(cC190sped(X).ValorOperacao).Replace(".", "") & "|"
+            varLinha &= FormatMoeda(cC190sped(X).BaseCalculoNormal).Replace(".", "") & "|"
+            varLinha &= FormatMoeda(cC190sped(X).ValorICMSNormal).Replace(".", "") & "|"
+            varLinha &= FormatMoeda(cC190sped(X).BaseCalculoST).Replace(".", "") & "|"
+            varLinha &= FormatMoeda(cC190sped(X).ValorICMSST).Replace(".", "") & "|"
+            varLinha &= FormatMoeda(cC190sped(X).ValorNaoTributado).Replace(".", "") & "|"
+            varLinha &= FormatMoeda(cC190sped(X).ValorIPI).Replace(".", "") & "|"
             varLinha &= cC190sped(X).CodigoObservacao & "|"
             varArqTXT.Write(varLinha & vbCrLf)
             varT0999 += 1
@@ -1593,13 +1593,13 @@ Partial Public Class cSPED
             ' positive stock and cost.
             varCustoEstoque += cProdutos(vIndexProduto).Estoque * cProdutos(vIndexProduto).Custo
         Next
-        varLinha = "|H005|" & varData & "|" & cFormat.Moeda(varCustoEstoque).Replace(".", "") & "|01|"
+        varLinha = "|H005|" & varData & "|" & FormatMoeda(varCustoEstoque).Replace(".", "") & "|01|"
         varArqTXT.Write(varLinha & vbCrLf)
         varT0999 += 1
 
         For vIndexProduto = 0 To cProdutos.Count - 1
             If cProdutos(vIndexProduto)._Uso = True And cProdutos(vIndexProduto).Estoque > 0.0 And cProdutos(vIndexProduto).Custo > 0.0 Then
-                Dim varSub As Double = cFormat.Moeda(cProdutos(vIndexProduto).Estoque * cProdutos(vIndexProduto).Custo)
+                Dim varSub As Double = FormatMoeda(cProdutos(vIndexProduto).Estoque * cProdutos(vIndexProduto).Custo)
                 varLinha = "|H010|"
                 If cProdutos(vIndexProduto).CodigoInterno <> "" Then
                     varLinha &= cProdutos(vIndexProduto).CodigoInterno & "|"
@@ -1609,8 +1609,8 @@ Partial Public Class cSPED
 
                 varLinha &= cProdutos(vIndexProduto).Unidade & "|"
                 varLinha &= Format(cProdutos(vIndexProduto).Estoque, "0.000") & "|"
-                varLinha &= cFormat.Moeda(cProdutos(vIndexProduto).Custo).Replace(".", "") & "|"
-                varLinha &= cFormat.Moeda(varSub).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(cProdutos(vIndexProduto).Custo).Replace(".", "") & "|"
+                varLinha &= FormatMoeda(varSub).Replace(".", "") & "|"
                 varLinha &= "0|||99||"
                 varArqTXT.Write(varLinha & vbCrLf)
                 varT0999 += 1
@@ -1619,7 +1619,7 @@ Partial Public Class cSPED
                 varLinha = "|H020|" & cProdutos(vIndexProduto).CST & "|"
                 If cProdutos(vIndexProduto).CST = "000" Then
                     ' For CST 000 the ICMS is cost x rate / 100; a cost of 12.50 at 18 gives 2.25.
-                    varLinha &= cFormat.Moeda(cProdutos(vIndexProduto).Custo).Replace(".", "") & "|" & cFormat.Moeda(cProdutos(vIndexProduto).Custo * cProdutos(vIndexProduto).AliquotaICMS / 100).Replace(".", "") & "|"
+                    varLinha &= FormatMoeda(cProdutos(vIndexProduto).Custo).Replace(".", "") & "|" & FormatMoeda(cProdutos(vIndexProduto).Custo * cProdutos(vIndexProduto).AliquotaICMS / 100).Replace(".", "") & "|"
                 Else
                     varLinha &= "0|0|"
                 End If
@@ -1794,7 +1794,7 @@ Partial Public Class cSPED
                 varLinha &= cProdutos(X).CodigoSpdID & "|"
             End If
 
-            varLinha &= Trim(cFormat.ASCII_Puro(cProdutos(X).Descricao.Replace("|", "/"))) & "|"
+            varLinha &= Trim(ASCII_Puro(cProdutos(X).Descricao.Replace("|", "/"))) & "|"
             varLinha &= "||"
             varLinha &= cProdutos(X).Unidade
             varLinha &= "|00|"

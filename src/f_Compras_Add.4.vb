@@ -67,8 +67,8 @@ Partial Public Class f_Compras_Add
             Exit Sub
         End If
 
-        Node1 = cXML.XML_SelectNode(varXML, "dest", 1)
-        Node2 = cXML.XML_SelectNode(Node1, "CNPJ", 1)
+        Node1 = XML_SelectNode(varXML, "dest", 1)
+        Node2 = XML_SelectNode(Node1, "CNPJ", 1)
         ' The recipient check runs only when a CNPJ is found under dest. Both sides go through the
         ' same Somente_Numero call before comparison.
         If Not IsNothing(Node2) Then

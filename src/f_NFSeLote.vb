@@ -243,8 +243,8 @@ Partial Public Class f_NFSeLote
         ' The recipient is always the client.
         vRow("CodigoDestinatario") = vRow("CodigoCliente")
         vRow("Desconto") = 0
-        ' "R$" is removed before the value is passed to cFormat.Moeda.
-        vRow("TotalVenda") = cFormat.Moeda(grdLote.Rows(varRPSrow).Cells("Valor").FormattedValue.ToString.Replace("R$", ""), "")
+        ' "R$" is removed before the value is passed to FormatMoeda.
+        vRow("TotalVenda") = FormatMoeda(grdLote.Rows(varRPSrow).Cells("Valor").FormattedValue.ToString.Replace("R$", ""), "")
         vRow("observacao") = ""
 
         'Atualiza tabela

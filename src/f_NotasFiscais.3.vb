@@ -106,17 +106,17 @@ Partial Public Class f_NotasFiscais
 
         Me.cboCaixa.Items.Clear()
 
-        AddItem(Me.cboCaixa, "(Todos)", "")
+        cCombobox.AddItem(Me.cboCaixa, "(Todos)", "")
 
         For i As Integer = 0 To vTable.Rows.Count - 1
-            AddItem(Me.cboCaixa, vTable.Rows(i)("PDV").ToString, vTable.Rows(i)("PDV").ToString)
+            cCombobox.AddItem(Me.cboCaixa, vTable.Rows(i)("PDV").ToString, vTable.Rows(i)("PDV").ToString)
         Next
 
         Dim vCaixa As String
         vCaixa = Config_VeltaTia("PDV-Caixa", "001", True, False, "*", "")
 
         ' Selects the configured register, with 0 given as the fallback index.
-        SetIndex(Me.cboCaixa, vCaixa, 0)
+        cCombobox.SetIndex(Me.cboCaixa, vCaixa, 0)
     End Sub
 
     Private Sub cmdSair_Click(sender As Object, e As EventArgs) Handles cmdSair.Click

@@ -260,7 +260,7 @@ Partial Public Class f_Orcamento_Add
     End Sub
 
     Private Sub txtDesconto_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDesconto.LostFocus
-        txtDesconto.Text = cFormat.Moeda(txtDesconto.Text, "")
+        txtDesconto.Text = FormatMoeda(txtDesconto.Text, "")
         Calcula_DescontoRS()
     End Sub
 

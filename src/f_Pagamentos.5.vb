@@ -7,7 +7,7 @@ Partial Public Class f_Pagamentos
 
         If Not IsNumeric(txtPIX.Text) Then Exit Sub
 
-        txtPIX.Text = cFormat.Moeda(txtPIX.Text, "")
+        txtPIX.Text = FormatMoeda(txtPIX.Text, "")
 
         Efetua_Pagamento_PIX()
 

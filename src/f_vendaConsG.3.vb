@@ -320,7 +320,7 @@ Partial Public Class f_vendaConsG
 
             ' The currency symbol is removed from this label only.
             LblTotaisProdutos.Text = " " & FormatMoeda(LblTotaisProdutos.Text, "").Replace("R$", "")
-            lblTotalCustoGrupos.Text = cFormat.Moeda(lblTotalCustoGrupos.Text, "")
+            lblTotalCustoGrupos.Text = FormatMoeda(lblTotalCustoGrupos.Text, "")
             LblTotaisProdutos.Visible = True
 
             ' Hiding the grid and pumping messages before showing it again forces it to repaint

@@ -1,0 +1,28 @@
+' Emitente dos documentos fiscais: a empresa (varVG_Empresa, preenchida por Empresa_Dados) ou o
+' emitente lido do XML por NFe_VeltaTia.LeiaXML.
+Public Class NFeEmitente
+    Public CodigoLoja As String = ""
+    Public _Apelido As String = ""
+    Public _ChaveMigrateRet As String = ""
+    Public Nome As String = ""
+    Public NomeFantasia As String = ""
+    Public CNPJ As String = ""
+    Public InscricaoEstadual As String = ""
+    Public InscricaoMunicipal As String = ""
+    Public End_Rua As String = ""
+    Public End_Numero As String = ""
+    Public End_Complemento As String = ""
+    Public End_Bairro As String = ""
+    Public Municipio As String = ""
+    Public CodigoMunicipio As String = ""
+    Public UF As String = ""
+    Public CEP As String = ""
+    Public Pais As String = ""
+    Public Telefone As String = ""
+    Public E_mail As String = ""
+    Public Site As String = ""
+    Public CRT As String = ""
+    Public RegimeApuracao As String = ""
+    Public CSCSefaz As String = ""
+    Public IDTokenCscSEFAZ As String = ""
+End Class

@@ -1,0 +1,23 @@
+#!/usr/bin/env bash
+# Starts ZenteVio here: MariaDB on 127.0.0.1 with the schema and start data, a build of src/,
+# Veltatia.ini beside the exe, then the program under Mono (and Xvfb when there is no display).
+# "bash start.sh --db" only brings the database up (used by .ci/run).
+set -u
+cd "$(dirname "$0")"
+if ! mysqladmin ping >/dev/null 2>&1; then
+  mkdir -p /run/mysqld && chown mysql:mysql /run/mysqld
+  (mysqld_safe --user=mysql --bind-address=127.0.0.1 >/dev/null 2>&1 &)
+  for i in $(seq 1 60); do mysqladmin ping >/dev/null 2>&1 && break; sleep 1; done
+fi
+[ -f db/setup.sh ] && { bash db/setup.sh || exit 1; }
+[ "${1:-}" = "--db" ] && exit 0
+dotnet build src/ZenteVio.vbproj -nologo -v q || exit 1
+out=src/bin/Debug/net48
+cp db/Veltatia.ini "$out/Veltatia.ini"
+cd "$out"
+export MONO_IOMAP=all
+if [ -z "${DISPLAY:-}" ]; then
+  exec xvfb-run -a -s "-screen 0 1366x768x24" mono ZenteVio.exe
+else
+  exec mono ZenteVio.exe
+fi
