@@ -69,7 +69,7 @@ Partial Public Module Af_PDF
 
         Dim varTexto As String = "Measure String Measure String Measure String Measure String Measure String"
         Dim varFontOpt As New XPdfFontOptions(PdfFontEncoding.WinAnsi, PdfFontEmbedding.Always)
-        Dim fnt As XFont = New XFont("Arial", 16, XFontStyle.Regular, varFontOpt)
+        Dim fnt As XFont = New XFont("Arial", 16, XFontStyleEx.Regular, varFontOpt)
 
         Dim varFontHeight As Double = MeasureHeight(gfx, varTexto, fnt, "120")
         Dim varFontSize As Double = MeasureFont(gfx, varTexto, fnt, "40")
@@ -281,7 +281,7 @@ Partial Public Module Af_PDF
         Centro.Alignment = XStringAlignment.Center
 
         'define um font generico para não funcionar nenhum objeto
-        Dim varFonte As XFont = New XFont(varFont, varFontTam, XFontStyle.Regular, varFontOpt)
+        Dim varFonte As XFont = New XFont(varFont, varFontTam, XFontStyleEx.Regular, varFontOpt)
 
         'definirá a variavei quando começar o corpo
         Dim varCordenadaLinha As Int64 = 0
@@ -298,7 +298,7 @@ Partial Public Module Af_PDF
             varFontTam = 10
             varFontSt = "regular"
             varFontAlg = "left"
-            varFonte = New XFont(varFont, varFontTam, XFontStyle.Regular, varFontOpt)
+            varFonte = New XFont(varFont, varFontTam, XFontStyleEx.Regular, varFontOpt)
 
             If element.TagName = "DIV" Then
                 ' Any DIV ends the suppression of the last hidden "if" block, because the flag is
@@ -391,7 +391,7 @@ Partial Public Module Af_PDF
                     Dim varCordenadaLeft As Int64 = PDFGetStyle(element.Style, "left")
                     Dim varFont_TABS As Object = PDFGetStyle(element.Style, "font-size", False)
                     If varFont_TABS <> "" Then
-                        varFonte = New XFont(varFont, varFont_TABS, XFontStyle.Regular, varFontOpt)
+                        varFonte = New XFont(varFont, varFont_TABS, XFontStyleEx.Regular, varFontOpt)
                         varTabLineHeight = varFont_TABS + 2
                     End If
                     If varCordenadaTop >= 999000 Then
@@ -692,7 +692,7 @@ Partial Public Module Af_PDF
         Centro.Alignment = XStringAlignment.Center
 
         'define um font generico para não funcionar nenhum objeto
-        Dim varFonte As XFont = New XFont(varFont, varFontTam, XFontStyle.Regular, varFontOpt)
+        Dim varFonte As XFont = New XFont(varFont, varFontTam, XFontStyleEx.Regular, varFontOpt)
 
         'definirá a variavei quando começar o corpo
         Dim varCordenadaLinha As Int64 = 0
@@ -716,7 +716,7 @@ Partial Public Module Af_PDF
             varFontTam = 10
             varFontSt = "regular"
             varFontAlg = "left"
-            varFonte = New XFont(varFont, varFontTam, XFontStyle.Regular, varFontOpt)
+            varFonte = New XFont(varFont, varFontTam, XFontStyleEx.Regular, varFontOpt)
 
             If element.TagName = "DIV" Then
                 varDiv_Corpo_Visible = True
@@ -907,9 +907,9 @@ Partial Public Module Af_PDF
 
                     ' Any font-weight other than "bold", including none, gives regular.
                     If varFontSt = "bold" Then
-                        varFonte = New XFont(varFont, varFontTam, XFontStyle.Bold, varFontOpt)
+                        varFonte = New XFont(varFont, varFontTam, XFontStyleEx.Bold, varFontOpt)
                     Else
-                        varFonte = New XFont(varFont, varFontTam, XFontStyle.Regular, varFontOpt)
+                        varFonte = New XFont(varFont, varFontTam, XFontStyleEx.Regular, varFontOpt)
                     End If
 
                     If varTextoLabel <> "" Then
@@ -980,7 +980,7 @@ Partial Public Module Af_PDF
                         Catch ex As Exception
                         End Try
                         If IsNothing(varImg) = False Then
-                            gfx.DrawImage(varImg, varCordenadaLeft, varCordenada, varLargura, varAltura)
+                            gfx.DrawImage(XImagem(varImg), varCordenadaLeft, varCordenada, varLargura, varAltura)
                         End If
                         If IsNothing(varImg) = False Then
                             varImg.Dispose()
@@ -1059,7 +1059,7 @@ Partial Public Module Af_PDF
 
                     Dim varFont_TABS As Object = PDFGetStyle(element.Style, "font-size", False)
                     If varFont_TABS <> "" Then
-                        varFonte = New XFont(varFont, varFont_TABS, XFontStyle.Regular, varFontOpt)
+                        varFonte = New XFont(varFont, varFont_TABS, XFontStyleEx.Regular, varFontOpt)
                         ' font-size:8 gives 8-point cells and a 10-point line. TableColunas may
                         ' then replace the line height with line-height.
                         varTabLineHeight = varFont_TABS + 2
@@ -1389,7 +1389,7 @@ Partial Public Module Af_PDF
         Dim varFontSt As String = "regular"
         Dim varFontAlg As String = "left"   'padrão do pdfs
         Dim varFont2 As New PdfSharp.Drawing.Layout.XTextFormatter(Cgfx)
-        Dim varFonte As XFont = New XFont(varFont, varFontTam, XFontStyle.Regular, varFontOpt)
+        Dim varFonte As XFont = New XFont(varFont, varFontTam, XFontStyleEx.Regular, varFontOpt)
         Dim Centro As New XStringFormat
         Centro.Alignment = XStringAlignment.Center
 
@@ -1509,9 +1509,9 @@ Partial Public Module Af_PDF
                     varFontSt = PDFGetStyle(element.Style, "font-weight")
 
                     If varFontSt = "bold" Then
-                        varFonte = New XFont(varFont, varFontTam, XFontStyle.Bold, varFontOpt)
+                        varFonte = New XFont(varFont, varFontTam, XFontStyleEx.Bold, varFontOpt)
                     Else
-                        varFonte = New XFont(varFont, varFontTam, XFontStyle.Regular, varFontOpt)
+                        varFonte = New XFont(varFont, varFontTam, XFontStyleEx.Regular, varFontOpt)
                     End If
 
                     If varTextoLabel <> "" Then
@@ -1525,9 +1525,9 @@ Partial Public Module Af_PDF
                             Dim varFontSizeVar As Double = MeasureFont(Cgfx, varTextoLabel, varFonte, varRect.Width)
 
                             If varFontSt = "bold" Then
-                                varFonte = New XFont(varFont, varFontSizeVar, XFontStyle.Bold, varFontOpt)
+                                varFonte = New XFont(varFont, varFontSizeVar, XFontStyleEx.Bold, varFontOpt)
                             Else
-                                varFonte = New XFont(varFont, varFontSizeVar, XFontStyle.Regular, varFontOpt)
+                                varFonte = New XFont(varFont, varFontSizeVar, XFontStyleEx.Regular, varFontOpt)
                             End If
                         End If
                         Dim pen2 As New XPen(XColors.Blue, 0.1)
@@ -1576,7 +1576,7 @@ Partial Public Module Af_PDF
                         Catch ex As Exception
                         End Try
                         If IsNothing(varImg) = False Then
-                            Cgfx.DrawImage(varImg, varCordenadaLeft, varCordenadaTop, varLargura, varAltura)
+                            Cgfx.DrawImage(XImagem(varImg), varCordenadaLeft, varCordenadaTop, varLargura, varAltura)
                         End If
                         If IsNothing(varImg) = False Then
                             varImg.Dispose()
@@ -1586,7 +1586,7 @@ Partial Public Module Af_PDF
 
                     ' "#PNIcon" draws the embedded PNIConA resource, not the src file.
                     If element.Id = "#PNIcon" Then
-                        Cgfx.DrawImage(My.Resources.PNIConA, varCordenadaLeft, varCordenadaTop, varLargura, varAltura)
+                        Cgfx.DrawImage(XImagem(My.Resources.PNIConA), varCordenadaLeft, varCordenadaTop, varLargura, varAltura)
                     End If
                 End If
 
@@ -1620,7 +1620,7 @@ Partial Public Module Af_PDF
         Dim varFont2 As New PdfSharp.Drawing.Layout.XTextFormatter(Cgfx)
         Dim varLinhaHeight As Integer = 15
         Dim varLinhaHeightPadrao As String = "15"
-        Dim varFonte As XFont = New XFont(varFontArial, varFontTam, XFontStyle.Bold, varFontOpt)
+        Dim varFonte As XFont = New XFont(varFontArial, varFontTam, XFontStyleEx.Bold, varFontOpt)
         Dim Centro As New XStringFormat
         Dim varLarguraDefault As Int64 = 10
         Dim varLarguraAutoR As Int64 = 100
@@ -1677,9 +1677,9 @@ Partial Public Module Af_PDF
                         ' unless font-weight is "normal".
                         varLinhaHeight = varLinhaHeightPadrao + 2
                         If varFontWeig = "normal" Then
-                            varFonte = New XFont(varFontArial, varLinhaHeightPadrao, XFontStyle.Regular, varFontOpt)
+                            varFonte = New XFont(varFontArial, varLinhaHeightPadrao, XFontStyleEx.Regular, varFontOpt)
                         Else
-                            varFonte = New XFont(varFontArial, varLinhaHeightPadrao, XFontStyle.Bold, varFontOpt)
+                            varFonte = New XFont(varFontArial, varLinhaHeightPadrao, XFontStyleEx.Bold, varFontOpt)
                         End If
                     End If
 
@@ -1739,9 +1739,9 @@ Partial Public Module Af_PDF
                     If varTamFonteLinha <> "" Then
                         varLinhaHeight = varTamFonteLinha + 2
                         If varFontWeig = "normal" Then
-                            varFonte = New XFont(varFontArial, varTamFonteLinha, XFontStyle.Regular, varFontOpt)
+                            varFonte = New XFont(varFontArial, varTamFonteLinha, XFontStyleEx.Regular, varFontOpt)
                         Else
-                            varFonte = New XFont(varFontArial, varTamFonteLinha, XFontStyle.Bold, varFontOpt)
+                            varFonte = New XFont(varFontArial, varTamFonteLinha, XFontStyleEx.Bold, varFontOpt)
                         End If
 
                     Else
@@ -1752,9 +1752,9 @@ Partial Public Module Af_PDF
 
                         End If
                         If varFontWeig = "normal" Then
-                            varFonte = New XFont(varFontArial, varTamFonteLinha, XFontStyle.Regular, varFontOpt)
+                            varFonte = New XFont(varFontArial, varTamFonteLinha, XFontStyleEx.Regular, varFontOpt)
                         Else
-                            varFonte = New XFont(varFontArial, varTamFonteLinha, XFontStyle.Bold, varFontOpt)
+                            varFonte = New XFont(varFontArial, varTamFonteLinha, XFontStyleEx.Bold, varFontOpt)
                         End If
                     End If
 
@@ -2171,6 +2171,14 @@ Partial Public Module Af_PDF
         Next
 
         Return Nothing
+    End Function
+
+    ' O PDFsharp 6 (netstandard) não recebe System.Drawing.Image: a imagem passa por PNG em memória.
+    Public Function XImagem(ByVal varImagem As Image) As XImage
+        Dim varStream As New MemoryStream
+        varImagem.Save(varStream, System.Drawing.Imaging.ImageFormat.Png)
+        varStream.Position = 0
+        Return XImage.FromStream(varStream)
     End Function
 
 End Module

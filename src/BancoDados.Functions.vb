@@ -48,15 +48,22 @@ Partial Module BancoDados
     Public ADOComNet As New MySqlConnection
     Public ADOComBridge As New MySqlConnection
 
-    Public varServidorPNMySql As String = "203.0.113.10"
-    Public varServidorPNWeb As String = "203.0.113.10"
-    Public varServidorPNFTP As String = "203.0.113.10"
+    Public varServidorPNMySql As String = ServidorPN("203.0.113.10")
+    Public varServidorPNWeb As String = ServidorPN("203.0.113.10")
+    Public varServidorPNFTP As String = ServidorPN("203.0.113.10")
     Public varServidorFTPLoginU As String = "usuarioftp"
     Public varServidorFTPLoginS As String = "<FTP_PASSWORD>"
     Public varServidorPNWebTabModelo As String = "#modelo"
     Public varServidorPNWebLogin As String = "usuarioweb"
     Public varServidorPNWebSenha As String = "<WEB_PASSWORD>"
     Public varVeltaTiaLocal As Boolean = False
+
+    ' Servidor VeltaTia: a chave ServidorPN de Veltatia.ini [Gestor], quando preenchida, substitui o endereço fixo.
+    Public Function ServidorPN(ByVal varPadrao As String) As String
+        Dim varServidor As String = cConfig_Ini.ConfigGet(App_Path() & "\Veltatia.ini", "Gestor", "ServidorPN", "-")
+        If varServidor = "-" Then Return varPadrao
+        Return varServidor
+    End Function
 
     Public Sub ConectaBanco(Optional ByVal varTimeOut As Integer = 15)
 
@@ -143,7 +150,7 @@ Partial Module BancoDados
         ' they stay in effect for later calls.
         If varBancoDados = "si3revenda" Then
             varServidorPNWebTabModelo = "si3revenda"
-            varServidorPNMySql = "203.0.113.20"
+            varServidorPNMySql = ServidorPN("203.0.113.20")
             varServidorPNWebLogin = "si3revenda"
             varServidorPNWebSenha = "<SI3_PASSWORD>"
         End If
@@ -154,9 +161,9 @@ Partial Module BancoDados
                 If varBancoDados = "#modelo" Then
                     varBancoDados = "modelo"
                 End If
-                varServidorPNWeb = "www.exemplo-web.example"
+                varServidorPNWeb = ServidorPN("www.exemplo-web.example")
                 varServidorPNWebTabModelo = "gdmodelo"
-                varServidorPNMySql = "mysql.exemplo-db.example"
+                varServidorPNMySql = ServidorPN("mysql.exemplo-db.example")
                 varServidorPNWebLogin = "gdmodelo"
                 varServidorPNWebSenha = "<GDMODELO_PASSWORD>"
             End If

@@ -13,10 +13,10 @@ Module Downloads
 
         If BancoDados.varSistemaPadraoBD <> "interno" Then
             BancoDados.varServidorPNWebTabModelo = "modelo"
-            BancoDados.varServidorPNWeb = "www.softhouse.example"
+            BancoDados.varServidorPNWeb = BancoDados.ServidorPN("www.softhouse.example")
             BancoDados.varServidorPNWebTabModelo = "gdmodelo"
             BancoDados.varServidorPNMySql = "203.0.113.10"
-            BancoDados.varServidorPNMySql = "mysql.softhouse.example"
+            BancoDados.varServidorPNMySql = BancoDados.ServidorPN("mysql.softhouse.example")
             BancoDados.varServidorPNWebLogin = "<USER>"
             BancoDados.varServidorPNWebSenha = "<PASSWORD>"
         End If

@@ -1491,40 +1491,40 @@ Module Impressao
 
         'criar varrios tamanhos de fonte para o pdfsharp
         Dim font5 As New XFont("Nunito-Regular", 5)
-        Dim font5b As New XFont("Nunito-Bold", 5, XFontStyle.Bold)
-        Dim font5i As New XFont("Nunito-Italic", 5, XFontStyle.Italic)
+        Dim font5b As New XFont("Nunito-Bold", 5, XFontStyleEx.Bold)
+        Dim font5i As New XFont("Nunito-Italic", 5, XFontStyleEx.Italic)
 
         Dim font6 As New XFont("Nunito-Regular", 6)
-        Dim font6b As New XFont("Nunito-Bold", 6, XFontStyle.Bold)
-        Dim font6i As New XFont("Nunito-Italic", 6, XFontStyle.Italic)
+        Dim font6b As New XFont("Nunito-Bold", 6, XFontStyleEx.Bold)
+        Dim font6i As New XFont("Nunito-Italic", 6, XFontStyleEx.Italic)
 
         Dim font7 As New XFont("Nunito-Regular", 7)
-        Dim font7b As New XFont("Nunito-Bold", 7, XFontStyle.Bold)
-        Dim font7i As New XFont("Nunito-Italic", 7, XFontStyle.Italic)
+        Dim font7b As New XFont("Nunito-Bold", 7, XFontStyleEx.Bold)
+        Dim font7i As New XFont("Nunito-Italic", 7, XFontStyleEx.Italic)
 
         Dim font8 As New XFont("Nunito-Regular", 8)
-        Dim font8b As New XFont("Nunito-Bold", 8, XFontStyle.Bold)
-        Dim font8i As New XFont("Nunito-Italic", 8, XFontStyle.Italic)
+        Dim font8b As New XFont("Nunito-Bold", 8, XFontStyleEx.Bold)
+        Dim font8i As New XFont("Nunito-Italic", 8, XFontStyleEx.Italic)
 
         Dim font9 As New XFont("Nunito-Regular", 9)
-        Dim font9b As New XFont("Nunito-Bold", 9, XFontStyle.Bold)
-        Dim font9i As New XFont("Nunito-Italic", 9, XFontStyle.Italic)
+        Dim font9b As New XFont("Nunito-Bold", 9, XFontStyleEx.Bold)
+        Dim font9i As New XFont("Nunito-Italic", 9, XFontStyleEx.Italic)
 
         Dim font10 As New XFont("Nunito-Regular", 10)
-        Dim font10b As New XFont("Nunito-Bold", 10, XFontStyle.Bold)
-        Dim font10i As New XFont("Nunito-Italic", 10, XFontStyle.Italic)
+        Dim font10b As New XFont("Nunito-Bold", 10, XFontStyleEx.Bold)
+        Dim font10i As New XFont("Nunito-Italic", 10, XFontStyleEx.Italic)
 
         Dim font11 As New XFont("Nunito-Regular", 11)
-        Dim font11b As New XFont("Nunito-Bold", 11, XFontStyle.Bold)
-        Dim font11i As New XFont("Nunito-Italic", 11, XFontStyle.Italic)
+        Dim font11b As New XFont("Nunito-Bold", 11, XFontStyleEx.Bold)
+        Dim font11i As New XFont("Nunito-Italic", 11, XFontStyleEx.Italic)
 
         Dim font12 As New XFont("Nunito-Regular", 12)
-        Dim font12b As New XFont("Nunito-Bold", 12, XFontStyle.Bold)
-        Dim font12i As New XFont("Nunito-Italic", 12, XFontStyle.Italic)
+        Dim font12b As New XFont("Nunito-Bold", 12, XFontStyleEx.Bold)
+        Dim font12i As New XFont("Nunito-Italic", 12, XFontStyleEx.Italic)
 
         Dim font13 As New XFont("Nunito-Regular", 13)
-        Dim font13b As New XFont("Nunito-Bold", 13, XFontStyle.Bold)
-        Dim font13i As New XFont("Nunito-Italic", 13, XFontStyle.Italic)
+        Dim font13b As New XFont("Nunito-Bold", 13, XFontStyleEx.Bold)
+        Dim font13i As New XFont("Nunito-Italic", 13, XFontStyleEx.Italic)
 
         For Each NodeFilho As XElement In rootXmlDestino.Descendants
             If NodeFilho.Name.ToString = "TEXTO" Then
@@ -1609,16 +1609,16 @@ Module Impressao
 
                 'trata estilo e font
                 If varEstilo = "Bold" Then
-                    font = New XFont(varFonteFamilia, Convert.ToDouble(varTamanho), XFontStyle.Bold)
+                    font = New XFont(varFonteFamilia, Convert.ToDouble(varTamanho), XFontStyleEx.Bold)
                 ElseIf varEstilo = "Italic" Then
-                    font = New XFont(varFonteFamilia, Convert.ToDouble(varTamanho), XFontStyle.Italic)
+                    font = New XFont(varFonteFamilia, Convert.ToDouble(varTamanho), XFontStyleEx.Italic)
                 Else
-                    font = New XFont(varFonteFamilia, Convert.ToDouble(varTamanho), XFontStyle.Regular)
+                    font = New XFont(varFonteFamilia, Convert.ToDouble(varTamanho), XFontStyleEx.Regular)
                 End If
 
                 If varTipoModo = "Testes" Then
-                    pen = New Pen(Brushes.Black, 1)
-                    gfx.DrawRectangle(pen, rect)
+                    pen = New XPen(XColors.Black, 1)
+                    gfx.DrawRectangle(pen, New XRect(rect.X, rect.Y, rect.Width, rect.Height))
                 End If
 
                 'desenha conteudo do texto
@@ -1662,9 +1662,10 @@ Module Impressao
                 ' The image box uses the same 0.725 scale as text but is built as an integer
                 ' Rectangle, so scaled values are rounded to whole points. For example, width 150
                 ' gives 108.75, which becomes 109.
-                xRect = New Rectangle(Convert.ToDouble(varMargemEsquerda) * varFator, Convert.ToDouble(varMargemTopo) * varFator, Convert.ToDouble(varWidth) * varFator, Convert.ToDouble(varHeight) * varFator)
+                Dim rectImg As New Rectangle(Convert.ToDouble(varMargemEsquerda) * varFator, Convert.ToDouble(varMargemTopo) * varFator, Convert.ToDouble(varWidth) * varFator, Convert.ToDouble(varHeight) * varFator)
+                xRect = New XRect(rectImg.X, rectImg.Y, rectImg.Width, rectImg.Height)
                 If System.IO.File.Exists(varPathImagem) Then
-                    gfx.DrawImage(System.Drawing.Image.FromFile(varPathImagem), xRect)
+                    gfx.DrawImage(XImagem(System.Drawing.Image.FromFile(varPathImagem)), xRect)
                 End If
             End If
 
@@ -1677,7 +1678,7 @@ Module Impressao
                 Dim varCor As String = ""
                 Dim varCaneta As String = ""
 
-                pen = New Pen(Brushes.Black, 1)
+                pen = New XPen(XColors.Black, 1)
 
                 For Each NodeFilhoDtSql As XElement In NodeFilho.Descendants
                     If NodeFilhoDtSql.Name.ToString = "PosXI" Then
@@ -1707,7 +1708,7 @@ Module Impressao
                 Next
 
                 If (varCor <> "" And varCaneta <> "") Then
-                    pen = New Pen(Color.FromName(varCor), Convert.ToInt32(varCaneta))
+                    pen = New XPen(XColor.FromArgb(Color.FromName(varCor).ToArgb()), Convert.ToInt32(varCaneta))
                 End If
 
                 ' A custom pen built from Cor and Caneta applies here too. The coordinates are
@@ -1723,7 +1724,7 @@ Module Impressao
                 Dim varCor As String = ""
                 Dim varCaneta As String = ""
 
-                pen = New Pen(Brushes.Black, 1)
+                pen = New XPen(XColors.Black, 1)
 
                 For Each NodeFilhoDtSql As XElement In NodeFilho.Descendants
                     If NodeFilhoDtSql.Name.ToString = "PosXI" Then
@@ -1753,7 +1754,7 @@ Module Impressao
                 Next
 
                 If (varCor <> "" And varCaneta <> "") Then
-                    pen = New Pen(Color.FromName(varCor), Convert.ToInt32(varCaneta))
+                    pen = New XPen(XColor.FromArgb(Color.FromName(varCor).ToArgb()), Convert.ToInt32(varCaneta))
                 End If
 
                 ' XRect takes x, y, width and height. The PosXF and PosYF of a QUADRADO are

@@ -113,7 +113,7 @@ Partial Public Class f_Balancas_Cad
         vSQL = vSQL & vWPF & vW
         vSQL = vSQL & " order by contas_rp.situacao, contas_rp.vencimento "
 
-        varServidorPNMySql = "203.0.113.10"
+        varServidorPNMySql = ServidorPN("203.0.113.10")
         varServidorPNWebLogin = "<DB_USER>"
         varServidorPNWebSenha = "<DB_PASSWORD>"
 

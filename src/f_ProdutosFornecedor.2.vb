@@ -96,13 +96,13 @@ Partial Public Class f_ProdutosFornecedor
 
         Dim coluna As DataColumn
 
-        coluna = New DataColumn("PQtdVenda", Type.GetType("System.Double"))
+        coluna = New DataColumn("PQtdVenda", System.Type.GetType("System.Double"))
         dtPrincipalPai.Columns.Add(coluna)
 
-        coluna = New DataColumn("PMV", Type.GetType("System.Double"))
+        coluna = New DataColumn("PMV", System.Type.GetType("System.Double"))
         dtPrincipalPai.Columns.Add(coluna)
 
-        coluna = New DataColumn("TotalVendaRS", Type.GetType("System.Double"))
+        coluna = New DataColumn("TotalVendaRS", System.Type.GetType("System.Double"))
         dtPrincipalPai.Columns.Add(coluna)
 
         ' The explicit "is null" keeps sales with no SituacaoNF, which "<> '99'" alone would drop
@@ -177,16 +177,16 @@ Partial Public Class f_ProdutosFornecedor
 
         ' These columns are added after the rows exist, so every row starts with DBNull until a
         ' purchase is matched.
-        coluna = New DataColumn("DataCompra", Type.GetType("System.DateTime"))
+        coluna = New DataColumn("DataCompra", System.Type.GetType("System.DateTime"))
         dtPrincipalPai.Columns.Add(coluna)
 
-        coluna = New DataColumn("QuantidadeCompra", Type.GetType("System.Double"))
+        coluna = New DataColumn("QuantidadeCompra", System.Type.GetType("System.Double"))
         dtPrincipalPai.Columns.Add(coluna)
 
-        coluna = New DataColumn("NumeroNFe", Type.GetType("System.String"))
+        coluna = New DataColumn("NumeroNFe", System.Type.GetType("System.String"))
         dtPrincipalPai.Columns.Add(coluna)
 
-        coluna = New DataColumn("CodigoNF", Type.GetType("System.String"))
+        coluna = New DataColumn("CodigoNF", System.Type.GetType("System.String"))
         dtPrincipalPai.Columns.Add(coluna)
 
         LblStatus.Text = "Procurando compras... "

@@ -103,7 +103,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
 
         Friend Shared Function Informado(v As Object) As Boolean
-            Return v IsNot Nothing AndAlso Not TypeOf v Is Reflection.Missing
+            Return v IsNot Nothing AndAlso Not TypeOf v Is System.Reflection.Missing
         End Function
     End Class
 
@@ -181,6 +181,7 @@ Namespace Microsoft.Office.Interop.Excel
     Public Class Worksheet
         Friend ReadOnly XL As IXLWorksheet
         Friend Selecao As Range
+        Friend ReadOnly Titulos As New Dictionary(Of ClosedXML.Excel.Drawings.IXLPicture, String)
 
         Friend Sub New(Book As Workbook, ws As IXLWorksheet)
             Me.Book = Book
@@ -528,7 +529,8 @@ Namespace Microsoft.Office.Interop.Excel
 
     ''' <summary>
     ''' Imagens da planilha, numeradas a partir de 1 como no Excel. Tamanhos e posições em pontos.
-    ''' Title é o texto alternativo (descrição) da imagem no arquivo.
+    ''' Title é o nome da imagem no arquivo; um título dado depois vale até a planilha ser fechada
+    ''' (o nome de imagem no arquivo não pode repetir, o título pode).
     ''' </summary>
     Public Class Shapes
         Private ReadOnly mPlan As Worksheet
@@ -545,15 +547,15 @@ Namespace Microsoft.Office.Interop.Excel
 
         Default Public ReadOnly Property Item(Index As Object) As Shape
             Get
-                If TypeOf Index Is String Then Return New Shape(mPlan.XL.Pictures.Picture(CStr(Index)))
-                Return New Shape(mPlan.XL.Pictures.ElementAt(CInt(Index) - 1))
+                If TypeOf Index Is String Then Return New Shape(mPlan, mPlan.XL.Pictures.Picture(CStr(Index)))
+                Return New Shape(mPlan, mPlan.XL.Pictures.ElementAt(CInt(Index) - 1))
             End Get
         End Property
 
         Public Function AddPicture(Filename As String, LinkToFile As Object, SaveWithDocument As Object,
                                    Left As Single, Top As Single, Optional Width As Single = -1, Optional Height As Single = -1) As Shape
             Dim img = mPlan.XL.AddPicture(Filename)
-            Dim s As New Shape(img)
+            Dim s As New Shape(mPlan, img)
             s.Left = Left : s.Top = Top
             If Width > 0 Then s.Width = Width
             If Height > 0 Then s.Height = Height
@@ -562,9 +564,11 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     Public Class Shape
+        Private ReadOnly mPlan As Worksheet
         Private ReadOnly mImg As ClosedXML.Excel.Drawings.IXLPicture
 
-        Friend Sub New(img As ClosedXML.Excel.Drawings.IXLPicture)
+        Friend Sub New(ws As Worksheet, img As ClosedXML.Excel.Drawings.IXLPicture)
+            mPlan = ws
             mImg = img
         End Sub
 
@@ -578,10 +582,11 @@ Namespace Microsoft.Office.Interop.Excel
 
         Public Property Title As String
             Get
-                Return mImg.AltText
+                If mPlan.Titulos.ContainsKey(mImg) Then Return mPlan.Titulos(mImg)
+                Return mImg.Name
             End Get
             Set(v As String)
-                mImg.AltText = v
+                mPlan.Titulos(mImg) = v
             End Set
         End Property
 
@@ -622,6 +627,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Property
 
         Public Sub Delete()
+            mPlan.Titulos.Remove(mImg)
             mImg.Delete()
         End Sub
     End Class

@@ -1,0 +1,28 @@
+#!/usr/bin/env bash
+# Cria o banco veltatia e os logins padrão do programa (ConectaBanco e cBancoDados) num MariaDB
+# já em execução em 127.0.0.1, e carrega schema.sql e data.sql. Pode ser executado mais de uma vez.
+# O servidor precisa de lower_case_table_names=1 (o código escreve VendaC, Clientes, Empresas...).
+# MYSQL troca o cliente/administrador usado (padrão: mysql -u root, pelo socket local).
+set -euo pipefail
+cd "$(dirname "$0")"
+MYSQL=${MYSQL:-"mysql -u root"}
+
+if [ "$($MYSQL -N -e 'SELECT @@lower_case_table_names')" != "1" ]; then
+    echo "setup.sh: o MariaDB precisa ser iniciado com --lower-case-table-names=1" >&2
+    exit 1
+fi
+
+$MYSQL <<'SQL'
+SET GLOBAL sql_mode = 'NO_ENGINE_SUBSTITUTION';
+CREATE DATABASE IF NOT EXISTS veltatia CHARACTER SET utf8mb4;
+CREATE USER IF NOT EXISTS 'usuarioweb'@'localhost' IDENTIFIED BY '<DB_PASSWORD>';
+CREATE USER IF NOT EXISTS 'usuarioweb'@'127.0.0.1' IDENTIFIED BY '<DB_PASSWORD>';
+CREATE USER IF NOT EXISTS 'appdbuser'@'localhost' IDENTIFIED BY 'YOUR_DB_PASSWORD';
+CREATE USER IF NOT EXISTS 'appdbuser'@'127.0.0.1' IDENTIFIED BY 'YOUR_DB_PASSWORD';
+GRANT ALL PRIVILEGES ON veltatia.* TO 'usuarioweb'@'localhost', 'usuarioweb'@'127.0.0.1', 'appdbuser'@'localhost', 'appdbuser'@'127.0.0.1';
+FLUSH PRIVILEGES;
+SQL
+
+$MYSQL veltatia < schema.sql
+$MYSQL veltatia < data.sql
+echo "setup.sh: banco veltatia pronto"
