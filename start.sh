@@ -4,9 +4,12 @@
 # "bash start.sh --db" only brings the database up (used by .ci/run).
 set -u
 cd "$(dirname "$0")"
-if ! mysqladmin ping >/dev/null 2>&1; then
+# the code names its tables in mixed case (Contas_RP, Vendac …), so the server folds names to lower case
+if [ "$(mysql -N -e 'select @@lower_case_table_names' 2>/dev/null)" != "1" ]; then
+  mysqladmin shutdown >/dev/null 2>&1
+  for i in $(seq 1 30); do mysqladmin ping >/dev/null 2>&1 || break; sleep 1; done
   mkdir -p /run/mysqld && chown mysql:mysql /run/mysqld
-  (mysqld_safe --user=mysql --bind-address=127.0.0.1 >/dev/null 2>&1 &)
+  (mysqld_safe --user=mysql --bind-address=127.0.0.1 --lower-case-table-names=1 >/dev/null 2>&1 &)
   for i in $(seq 1 60); do mysqladmin ping >/dev/null 2>&1 && break; sleep 1; done
 fi
 [ -f db/setup.sh ] && { bash db/setup.sh || exit 1; }
