@@ -1081,7 +1081,7 @@ TemAviso:
 
 	Sub ExcelFindandReplacePicture(ByVal doc As Microsoft.Office.Interop.Excel.Worksheet, ByVal varTituloPicure As String, ByVal varPathPicture As String)
 
-		For i = 0 To doc.Shapes.Count - 1
+		For i = 1 To doc.Shapes.Count
 
 			If doc.Shapes(i).Title = varTituloPicure Then
 
@@ -1096,8 +1096,8 @@ TemAviso:
 				varHeight = doc.Shapes(i).Height
 
 				doc.Shapes.AddPicture(varPathPicture, Microsoft.Office.Core.MsoTriState.msoFalse, Microsoft.Office.Core.MsoTriState.msoTrue, varLeft, varTop, varWidth, varHeight)
-				doc.Shapes(doc.Shapes.Count - 1).Title = varTituloPicure
-				doc.Shapes.Item(i + 1).Delete()
+				doc.Shapes(doc.Shapes.Count).Title = varTituloPicure
+				doc.Shapes.Item(i).Delete()
 
 			End If
 

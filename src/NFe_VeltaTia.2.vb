@@ -65,13 +65,14 @@ Partial Public Class NFe_VeltaTia
         Dim vTextoL As Double = vL
         Dim vAlinha As XStringFormat = XStringFormats.TopCenter
         If Not vLogo Is Nothing Then
+            ' O logo cabe em 50 pontos de altura (e na largura do cupom), mantendo a proporcao.
+            Dim vEscala As Double = Math.Min(vL / vLogo.PixelWidth, 50 / vLogo.PixelHeight)
             If varCabecalho = TipoCabechalhoNFCe.LogoCenter Then
-                Dim vAltura As Double = 50
-                Dim vLargura As Double = vLogo.PixelWidth * vAltura / vLogo.PixelHeight
-                gfx.DrawImage(vLogo, vX + (vL - vLargura) / 2, vY, vLargura, vAltura)
-                vY += vAltura + 4
+                gfx.DrawImage(vLogo, vX + (vL - vLogo.PixelWidth * vEscala) / 2, vY, vLogo.PixelWidth * vEscala, vLogo.PixelHeight * vEscala)
+                vY += vLogo.PixelHeight * vEscala + 4
             Else
-                gfx.DrawImage(vLogo, vX, vY, 50, 50)
+                vEscala = Math.Min(50 / vLogo.PixelWidth, vEscala)
+                gfx.DrawImage(vLogo, vX, vY, vLogo.PixelWidth * vEscala, vLogo.PixelHeight * vEscala)
                 vTextoX = vX + 54
                 vTextoL = vL - 54
                 vAlinha = XStringFormats.TopLeft
@@ -119,7 +120,8 @@ Partial Public Class NFe_VeltaTia
         If NFeDestinatario.CPF = "" And NFeDestinatario.Nome = "" Then
             vY = Escreve(gfx, "CONSUMIDOR NÃO IDENTIFICADO", vFonteNegrito, vX, vY, vL, XStringFormats.TopCenter)
         Else
-            vY = Escreve(gfx, "CONSUMIDOR - CPF/CNPJ: " & NFeDestinatario.CPF, vFonteNegrito, vX, vY, vL, XStringFormats.TopCenter)
+            vY = Escreve(gfx, "CONSUMIDOR", vFonteNegrito, vX, vY, vL, XStringFormats.TopCenter)
+            If NFeDestinatario.CPF <> "" Then vY = Escreve(gfx, "CPF/CNPJ: " & NFeDestinatario.CPF, vFonteValor, vX, vY, vL, XStringFormats.TopCenter)
             If NFeDestinatario.Nome <> "" Then vY = Escreve(gfx, NFeDestinatario.Nome, vFonteValor, vX, vY, vL, XStringFormats.TopCenter)
             Dim vEndereco As String = Trim(NFeDestinatario.Logradouro & " " & NFeDestinatario.Numero & " " & NFeDestinatario.Bairro & " " & NFeDestinatario.Municipio)
             If vEndereco <> "" Then vY = Escreve(gfx, vEndereco, vFonteValor, vX, vY, vL, XStringFormats.TopCenter)

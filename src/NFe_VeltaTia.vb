@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Xml
 
 ' Documento fiscal (NF-e modelo 55 / NFC-e modelo 65): LeiaXML le o XML autorizado (layout

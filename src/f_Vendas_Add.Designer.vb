@@ -373,7 +373,7 @@ Partial Class f_Vendas_Add
         '
         Me.txtCliente.Location = New System.Drawing.Point(72, 67)
         Me.txtCliente.Name = "txtCliente"
-        Me.txtCliente.Size = New System.Drawing.Size(200, 23)
+        Me.txtCliente.Size = New System.Drawing.Size(180, 23)
         Me.txtCliente.TabIndex = 1
         '
         'cmdClientesFind
@@ -384,11 +384,11 @@ Partial Class f_Vendas_Add
         Me.cmdClientesFind.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdClientesFind.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdClientesFind.Image = My.Resources.Resources.procura
-        Me.cmdClientesFind.Location = New System.Drawing.Point(278, 67)
+        Me.cmdClientesFind.Location = New System.Drawing.Point(258, 67)
         Me.cmdClientesFind.Name = "cmdClientesFind"
         Me.cmdClientesFind.PN_ImageOff = My.Resources.Resources.procura
         Me.cmdClientesFind.PN_ImageOn = My.Resources.Resources.procura_P
-        Me.cmdClientesFind.Size = New System.Drawing.Size(40, 40)
+        Me.cmdClientesFind.Size = New System.Drawing.Size(26, 26)
         Me.cmdClientesFind.TabIndex = 2
         Me.cmdClientesFind.UseVisualStyleBackColor = False
         '
@@ -400,11 +400,11 @@ Partial Class f_Vendas_Add
         Me.cmdClientesAdd.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdClientesAdd.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdClientesAdd.Image = My.Resources.Resources.Add
-        Me.cmdClientesAdd.Location = New System.Drawing.Point(324, 67)
+        Me.cmdClientesAdd.Location = New System.Drawing.Point(290, 67)
         Me.cmdClientesAdd.Name = "cmdClientesAdd"
         Me.cmdClientesAdd.PN_ImageOff = My.Resources.Resources.Add
         Me.cmdClientesAdd.PN_ImageOn = My.Resources.Resources.Add_P
-        Me.cmdClientesAdd.Size = New System.Drawing.Size(40, 40)
+        Me.cmdClientesAdd.Size = New System.Drawing.Size(26, 26)
         Me.cmdClientesAdd.TabIndex = 3
         Me.cmdClientesAdd.UseVisualStyleBackColor = False
         '
@@ -414,9 +414,9 @@ Partial Class f_Vendas_Add
         Me.cmdAberto.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdAberto.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdAberto.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdAberto.Location = New System.Drawing.Point(370, 67)
+        Me.cmdAberto.Location = New System.Drawing.Point(322, 67)
         Me.cmdAberto.Name = "cmdAberto"
-        Me.cmdAberto.Size = New System.Drawing.Size(88, 30)
+        Me.cmdAberto.Size = New System.Drawing.Size(80, 26)
         Me.cmdAberto.TabIndex = 4
         Me.cmdAberto.Text = "Em aberto"
         Me.cmdAberto.UseVisualStyleBackColor = False
@@ -424,7 +424,7 @@ Partial Class f_Vendas_Add
         'lblCliente
         '
         Me.lblCliente.AutoSize = True
-        Me.lblCliente.Location = New System.Drawing.Point(464, 67)
+        Me.lblCliente.Location = New System.Drawing.Point(408, 67)
         Me.lblCliente.Name = "lblCliente"
         Me.lblCliente.Size = New System.Drawing.Size(20, 17)
         Me.lblCliente.TabIndex = 5
@@ -433,7 +433,7 @@ Partial Class f_Vendas_Add
         'LblIdCliente
         '
         Me.LblIdCliente.AutoSize = True
-        Me.LblIdCliente.Location = New System.Drawing.Point(490, 67)
+        Me.LblIdCliente.Location = New System.Drawing.Point(434, 67)
         Me.LblIdCliente.Name = "LblIdCliente"
         Me.LblIdCliente.Size = New System.Drawing.Size(20, 17)
         Me.LblIdCliente.TabIndex = 6
@@ -441,15 +441,15 @@ Partial Class f_Vendas_Add
         '
         'txtCPF
         '
-        Me.txtCPF.Location = New System.Drawing.Point(516, 67)
+        Me.txtCPF.Location = New System.Drawing.Point(460, 67)
         Me.txtCPF.Name = "txtCPF"
-        Me.txtCPF.Size = New System.Drawing.Size(120, 23)
+        Me.txtCPF.Size = New System.Drawing.Size(100, 23)
         Me.txtCPF.TabIndex = 7
         '
         'Label39
         '
         Me.Label39.AutoSize = True
-        Me.Label39.Location = New System.Drawing.Point(642, 67)
+        Me.Label39.Location = New System.Drawing.Point(566, 67)
         Me.Label39.Name = "Label39"
         Me.Label39.Size = New System.Drawing.Size(111, 17)
         Me.Label39.TabIndex = 8
@@ -457,26 +457,44 @@ Partial Class f_Vendas_Add
         '
         'txtInscEstadual
         '
-        Me.txtInscEstadual.Location = New System.Drawing.Point(8, 113)
+        Me.txtInscEstadual.Location = New System.Drawing.Point(683, 67)
         Me.txtInscEstadual.Name = "txtInscEstadual"
-        Me.txtInscEstadual.Size = New System.Drawing.Size(120, 23)
+        Me.txtInscEstadual.Size = New System.Drawing.Size(100, 23)
         Me.txtInscEstadual.TabIndex = 9
+        '
+        'LblCredSusp
+        '
+        Me.LblCredSusp.AutoSize = True
+        Me.LblCredSusp.Location = New System.Drawing.Point(789, 67)
+        Me.LblCredSusp.Name = "LblCredSusp"
+        Me.LblCredSusp.Size = New System.Drawing.Size(20, 17)
+        Me.LblCredSusp.TabIndex = 10
+        Me.LblCredSusp.Text = ""
+        '
+        'LblContasVencidas
+        '
+        Me.LblContasVencidas.AutoSize = True
+        Me.LblContasVencidas.Location = New System.Drawing.Point(815, 67)
+        Me.LblContasVencidas.Name = "LblContasVencidas"
+        Me.LblContasVencidas.Size = New System.Drawing.Size(20, 17)
+        Me.LblContasVencidas.TabIndex = 11
+        Me.LblContasVencidas.Text = ""
         '
         'Label14
         '
         Me.Label14.AutoSize = True
-        Me.Label14.Location = New System.Drawing.Point(8, 142)
+        Me.Label14.Location = New System.Drawing.Point(8, 99)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(66, 17)
-        Me.Label14.TabIndex = 10
+        Me.Label14.TabIndex = 12
         Me.Label14.Text = "Operação"
         '
         'txtOperacao
         '
-        Me.txtOperacao.Location = New System.Drawing.Point(80, 142)
+        Me.txtOperacao.Location = New System.Drawing.Point(80, 99)
         Me.txtOperacao.Name = "txtOperacao"
-        Me.txtOperacao.Size = New System.Drawing.Size(120, 23)
-        Me.txtOperacao.TabIndex = 11
+        Me.txtOperacao.Size = New System.Drawing.Size(60, 23)
+        Me.txtOperacao.TabIndex = 13
         '
         'cmdOperacaoFind
         '
@@ -486,39 +504,39 @@ Partial Class f_Vendas_Add
         Me.cmdOperacaoFind.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdOperacaoFind.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdOperacaoFind.Image = My.Resources.Resources.procura
-        Me.cmdOperacaoFind.Location = New System.Drawing.Point(206, 142)
+        Me.cmdOperacaoFind.Location = New System.Drawing.Point(146, 99)
         Me.cmdOperacaoFind.Name = "cmdOperacaoFind"
         Me.cmdOperacaoFind.PN_ImageOff = My.Resources.Resources.procura
         Me.cmdOperacaoFind.PN_ImageOn = My.Resources.Resources.procura_P
-        Me.cmdOperacaoFind.Size = New System.Drawing.Size(40, 40)
-        Me.cmdOperacaoFind.TabIndex = 12
+        Me.cmdOperacaoFind.Size = New System.Drawing.Size(26, 26)
+        Me.cmdOperacaoFind.TabIndex = 14
         Me.cmdOperacaoFind.UseVisualStyleBackColor = False
         '
         'lblOperacao
         '
         Me.lblOperacao.AutoSize = True
-        Me.lblOperacao.Location = New System.Drawing.Point(252, 142)
+        Me.lblOperacao.Location = New System.Drawing.Point(178, 99)
         Me.lblOperacao.Name = "lblOperacao"
         Me.lblOperacao.Size = New System.Drawing.Size(20, 17)
-        Me.lblOperacao.TabIndex = 13
+        Me.lblOperacao.TabIndex = 15
         Me.lblOperacao.Text = ""
         '
         'lblCodigoOperacao
         '
         Me.lblCodigoOperacao.AutoSize = True
-        Me.lblCodigoOperacao.Location = New System.Drawing.Point(278, 142)
+        Me.lblCodigoOperacao.Location = New System.Drawing.Point(204, 99)
         Me.lblCodigoOperacao.Name = "lblCodigoOperacao"
         Me.lblCodigoOperacao.Size = New System.Drawing.Size(20, 17)
-        Me.lblCodigoOperacao.TabIndex = 14
+        Me.lblCodigoOperacao.TabIndex = 16
         Me.lblCodigoOperacao.Text = ""
         '
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(304, 142)
+        Me.Label3.Location = New System.Drawing.Point(230, 99)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(20, 17)
-        Me.Label3.TabIndex = 15
+        Me.Label3.TabIndex = 17
         Me.Label3.Text = ""
         '
         'fraVendedor
@@ -527,133 +545,152 @@ Partial Class f_Vendas_Add
         Me.fraVendedor.Controls.Add(Me.cboVendedor)
         Me.fraVendedor.Controls.Add(Me.lblCodVendedor)
         Me.fraVendedor.Controls.Add(Me.lblVendedor)
-        Me.fraVendedor.Location = New System.Drawing.Point(330, 142)
+        Me.fraVendedor.Location = New System.Drawing.Point(256, 99)
         Me.fraVendedor.Name = "fraVendedor"
-        Me.fraVendedor.Size = New System.Drawing.Size(302, 39)
-        Me.fraVendedor.TabIndex = 16
+        Me.fraVendedor.Size = New System.Drawing.Size(289, 33)
+        Me.fraVendedor.TabIndex = 18
         Me.fraVendedor.Visible = False
         '
         'Label38
         '
         Me.Label38.AutoSize = True
-        Me.Label38.Location = New System.Drawing.Point(6, 6)
+        Me.Label38.Location = New System.Drawing.Point(3, 3)
         Me.Label38.Name = "Label38"
         Me.Label38.Size = New System.Drawing.Size(66, 17)
-        Me.Label38.TabIndex = 17
+        Me.Label38.TabIndex = 19
         Me.Label38.Text = "Vendedor"
         '
         'cboVendedor
         '
-        Me.cboVendedor.Location = New System.Drawing.Point(78, 6)
+        Me.cboVendedor.Location = New System.Drawing.Point(75, 3)
         Me.cboVendedor.Name = "cboVendedor"
-        Me.cboVendedor.Size = New System.Drawing.Size(160, 23)
-        Me.cboVendedor.TabIndex = 18
+        Me.cboVendedor.Size = New System.Drawing.Size(150, 23)
+        Me.cboVendedor.TabIndex = 20
         '
         'lblCodVendedor
         '
         Me.lblCodVendedor.AutoSize = True
-        Me.lblCodVendedor.Location = New System.Drawing.Point(244, 6)
+        Me.lblCodVendedor.Location = New System.Drawing.Point(231, 3)
         Me.lblCodVendedor.Name = "lblCodVendedor"
         Me.lblCodVendedor.Size = New System.Drawing.Size(20, 17)
-        Me.lblCodVendedor.TabIndex = 19
+        Me.lblCodVendedor.TabIndex = 21
         Me.lblCodVendedor.Text = ""
         '
         'lblVendedor
         '
         Me.lblVendedor.AutoSize = True
-        Me.lblVendedor.Location = New System.Drawing.Point(270, 6)
+        Me.lblVendedor.Location = New System.Drawing.Point(257, 3)
         Me.lblVendedor.Name = "lblVendedor"
         Me.lblVendedor.Size = New System.Drawing.Size(20, 17)
-        Me.lblVendedor.TabIndex = 20
+        Me.lblVendedor.TabIndex = 22
         Me.lblVendedor.Text = ""
+        '
+        'LblTabela
+        '
+        Me.LblTabela.AutoSize = True
+        Me.LblTabela.Location = New System.Drawing.Point(551, 99)
+        Me.LblTabela.Name = "LblTabela"
+        Me.LblTabela.Size = New System.Drawing.Size(51, 17)
+        Me.LblTabela.TabIndex = 23
+        Me.LblTabela.Text = "Tabela"
+        Me.LblTabela.Visible = False
+        '
+        'cboTabela
+        '
+        Me.cboTabela.Items.AddRange(New Object() {"Tabela 1", "Tabela 2"})
+        Me.cboTabela.Location = New System.Drawing.Point(608, 99)
+        Me.cboTabela.Name = "cboTabela"
+        Me.cboTabela.Size = New System.Drawing.Size(160, 23)
+        Me.cboTabela.TabIndex = 24
+        Me.cboTabela.Visible = False
         '
         'fraDep
         '
         Me.fraDep.Controls.Add(Me.Label41)
         Me.fraDep.Controls.Add(Me.cboDependente)
-        Me.fraDep.Location = New System.Drawing.Point(8, 188)
+        Me.fraDep.Location = New System.Drawing.Point(8, 138)
         Me.fraDep.Name = "fraDep"
-        Me.fraDep.Size = New System.Drawing.Size(265, 39)
-        Me.fraDep.TabIndex = 21
+        Me.fraDep.Size = New System.Drawing.Size(252, 33)
+        Me.fraDep.TabIndex = 25
         Me.fraDep.Visible = False
         '
         'Label41
         '
         Me.Label41.AutoSize = True
-        Me.Label41.Location = New System.Drawing.Point(6, 6)
+        Me.Label41.Location = New System.Drawing.Point(3, 3)
         Me.Label41.Name = "Label41"
         Me.Label41.Size = New System.Drawing.Size(81, 17)
-        Me.Label41.TabIndex = 22
+        Me.Label41.TabIndex = 26
         Me.Label41.Text = "Dependente"
         '
         'cboDependente
         '
-        Me.cboDependente.Location = New System.Drawing.Point(93, 6)
+        Me.cboDependente.Location = New System.Drawing.Point(90, 3)
         Me.cboDependente.Name = "cboDependente"
-        Me.cboDependente.Size = New System.Drawing.Size(160, 23)
-        Me.cboDependente.TabIndex = 23
+        Me.cboDependente.Size = New System.Drawing.Size(150, 23)
+        Me.cboDependente.TabIndex = 27
         '
         'fraEnd
         '
         Me.fraEnd.Controls.Add(Me.Label40)
         Me.fraEnd.Controls.Add(Me.cboEndereco)
-        Me.fraEnd.Location = New System.Drawing.Point(8, 233)
+        Me.fraEnd.Location = New System.Drawing.Point(266, 138)
         Me.fraEnd.Name = "fraEnd"
-        Me.fraEnd.Size = New System.Drawing.Size(332, 39)
-        Me.fraEnd.TabIndex = 24
+        Me.fraEnd.Size = New System.Drawing.Size(369, 33)
+        Me.fraEnd.TabIndex = 28
         Me.fraEnd.Visible = False
         '
         'Label40
         '
         Me.Label40.AutoSize = True
-        Me.Label40.Location = New System.Drawing.Point(6, 6)
+        Me.Label40.Location = New System.Drawing.Point(3, 3)
         Me.Label40.Name = "Label40"
         Me.Label40.Size = New System.Drawing.Size(148, 17)
-        Me.Label40.TabIndex = 25
+        Me.Label40.TabIndex = 29
         Me.Label40.Text = "Endereço de entrega"
         '
         'cboEndereco
         '
-        Me.cboEndereco.Location = New System.Drawing.Point(160, 6)
+        Me.cboEndereco.Location = New System.Drawing.Point(157, 3)
         Me.cboEndereco.Name = "cboEndereco"
-        Me.cboEndereco.Size = New System.Drawing.Size(160, 23)
-        Me.cboEndereco.TabIndex = 26
+        Me.cboEndereco.Size = New System.Drawing.Size(200, 23)
+        Me.cboEndereco.TabIndex = 30
         '
         'Panel2
         '
         Me.Panel2.Controls.Add(Me.lblEndereco)
         Me.Panel2.Controls.Add(Me.lblBairro)
         Me.Panel2.Controls.Add(Me.lblMunicipio)
-        Me.Panel2.Location = New System.Drawing.Point(346, 233)
+        Me.Panel2.Location = New System.Drawing.Point(641, 138)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(90, 33)
-        Me.Panel2.TabIndex = 27
+        Me.Panel2.Size = New System.Drawing.Size(87, 27)
+        Me.Panel2.TabIndex = 31
         '
         'lblEndereco
         '
         Me.lblEndereco.AutoSize = True
-        Me.lblEndereco.Location = New System.Drawing.Point(6, 6)
+        Me.lblEndereco.Location = New System.Drawing.Point(3, 3)
         Me.lblEndereco.Name = "lblEndereco"
         Me.lblEndereco.Size = New System.Drawing.Size(20, 17)
-        Me.lblEndereco.TabIndex = 28
+        Me.lblEndereco.TabIndex = 32
         Me.lblEndereco.Text = ""
         '
         'lblBairro
         '
         Me.lblBairro.AutoSize = True
-        Me.lblBairro.Location = New System.Drawing.Point(32, 6)
+        Me.lblBairro.Location = New System.Drawing.Point(29, 3)
         Me.lblBairro.Name = "lblBairro"
         Me.lblBairro.Size = New System.Drawing.Size(20, 17)
-        Me.lblBairro.TabIndex = 29
+        Me.lblBairro.TabIndex = 33
         Me.lblBairro.Text = ""
         '
         'lblMunicipio
         '
         Me.lblMunicipio.AutoSize = True
-        Me.lblMunicipio.Location = New System.Drawing.Point(58, 6)
+        Me.lblMunicipio.Location = New System.Drawing.Point(55, 3)
         Me.lblMunicipio.Name = "lblMunicipio"
         Me.lblMunicipio.Size = New System.Drawing.Size(20, 17)
-        Me.lblMunicipio.TabIndex = 30
+        Me.lblMunicipio.TabIndex = 34
         Me.lblMunicipio.Text = ""
         '
         'fraCC
@@ -662,27 +699,27 @@ Partial Class f_Vendas_Add
         Me.fraCC.Controls.Add(Me.txtCCusto)
         Me.fraCC.Controls.Add(Me.cmdCCFind)
         Me.fraCC.Controls.Add(Me.lblCentroCusto)
-        Me.fraCC.Location = New System.Drawing.Point(442, 233)
+        Me.fraCC.Location = New System.Drawing.Point(8, 177)
         Me.fraCC.Name = "fraCC"
-        Me.fraCC.Size = New System.Drawing.Size(350, 56)
-        Me.fraCC.TabIndex = 31
+        Me.fraCC.Size = New System.Drawing.Size(273, 36)
+        Me.fraCC.TabIndex = 35
         Me.fraCC.Visible = False
         '
         'LblTitCentroCusto
         '
         Me.LblTitCentroCusto.AutoSize = True
-        Me.LblTitCentroCusto.Location = New System.Drawing.Point(6, 6)
+        Me.LblTitCentroCusto.Location = New System.Drawing.Point(3, 3)
         Me.LblTitCentroCusto.Name = "LblTitCentroCusto"
         Me.LblTitCentroCusto.Size = New System.Drawing.Size(118, 17)
-        Me.LblTitCentroCusto.TabIndex = 32
+        Me.LblTitCentroCusto.TabIndex = 36
         Me.LblTitCentroCusto.Text = "Centro de custo"
         '
         'txtCCusto
         '
-        Me.txtCCusto.Location = New System.Drawing.Point(130, 6)
+        Me.txtCCusto.Location = New System.Drawing.Point(127, 3)
         Me.txtCCusto.Name = "txtCCusto"
-        Me.txtCCusto.Size = New System.Drawing.Size(120, 23)
-        Me.txtCCusto.TabIndex = 33
+        Me.txtCCusto.Size = New System.Drawing.Size(60, 23)
+        Me.txtCCusto.TabIndex = 37
         '
         'cmdCCFind
         '
@@ -692,77 +729,40 @@ Partial Class f_Vendas_Add
         Me.cmdCCFind.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdCCFind.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdCCFind.Image = My.Resources.Resources.procura
-        Me.cmdCCFind.Location = New System.Drawing.Point(256, 6)
+        Me.cmdCCFind.Location = New System.Drawing.Point(193, 3)
         Me.cmdCCFind.Name = "cmdCCFind"
         Me.cmdCCFind.PN_ImageOff = My.Resources.Resources.procura
         Me.cmdCCFind.PN_ImageOn = My.Resources.Resources.procura_P
-        Me.cmdCCFind.Size = New System.Drawing.Size(40, 40)
-        Me.cmdCCFind.TabIndex = 34
+        Me.cmdCCFind.Size = New System.Drawing.Size(26, 26)
+        Me.cmdCCFind.TabIndex = 38
         Me.cmdCCFind.UseVisualStyleBackColor = False
         '
         'lblCentroCusto
         '
         Me.lblCentroCusto.AutoSize = True
-        Me.lblCentroCusto.Location = New System.Drawing.Point(302, 6)
+        Me.lblCentroCusto.Location = New System.Drawing.Point(225, 3)
         Me.lblCentroCusto.Name = "lblCentroCusto"
         Me.lblCentroCusto.Size = New System.Drawing.Size(36, 17)
-        Me.lblCentroCusto.TabIndex = 35
+        Me.lblCentroCusto.TabIndex = 39
         Me.lblCentroCusto.Text = "0,00"
-        '
-        'LblTabela
-        '
-        Me.LblTabela.AutoSize = True
-        Me.LblTabela.Location = New System.Drawing.Point(798, 233)
-        Me.LblTabela.Name = "LblTabela"
-        Me.LblTabela.Size = New System.Drawing.Size(51, 17)
-        Me.LblTabela.TabIndex = 36
-        Me.LblTabela.Text = "Tabela"
-        Me.LblTabela.Visible = False
-        '
-        'cboTabela
-        '
-        Me.cboTabela.Items.AddRange(New Object() {"Tabela 1", "Tabela 2"})
-        Me.cboTabela.Location = New System.Drawing.Point(8, 295)
-        Me.cboTabela.Name = "cboTabela"
-        Me.cboTabela.Size = New System.Drawing.Size(160, 23)
-        Me.cboTabela.TabIndex = 37
-        Me.cboTabela.Visible = False
         '
         'lblCredDisponivel
         '
         Me.lblCredDisponivel.AutoSize = True
-        Me.lblCredDisponivel.Location = New System.Drawing.Point(174, 295)
+        Me.lblCredDisponivel.Location = New System.Drawing.Point(287, 177)
         Me.lblCredDisponivel.Name = "lblCredDisponivel"
         Me.lblCredDisponivel.Size = New System.Drawing.Size(36, 17)
-        Me.lblCredDisponivel.TabIndex = 38
+        Me.lblCredDisponivel.TabIndex = 40
         Me.lblCredDisponivel.Text = "0,00"
         '
         'lblCredUtilizado
         '
         Me.lblCredUtilizado.AutoSize = True
-        Me.lblCredUtilizado.Location = New System.Drawing.Point(216, 295)
+        Me.lblCredUtilizado.Location = New System.Drawing.Point(329, 177)
         Me.lblCredUtilizado.Name = "lblCredUtilizado"
         Me.lblCredUtilizado.Size = New System.Drawing.Size(36, 17)
-        Me.lblCredUtilizado.TabIndex = 39
+        Me.lblCredUtilizado.TabIndex = 41
         Me.lblCredUtilizado.Text = "0,00"
-        '
-        'LblCredSusp
-        '
-        Me.LblCredSusp.AutoSize = True
-        Me.LblCredSusp.Location = New System.Drawing.Point(258, 295)
-        Me.LblCredSusp.Name = "LblCredSusp"
-        Me.LblCredSusp.Size = New System.Drawing.Size(20, 17)
-        Me.LblCredSusp.TabIndex = 40
-        Me.LblCredSusp.Text = ""
-        '
-        'LblContasVencidas
-        '
-        Me.LblContasVencidas.AutoSize = True
-        Me.LblContasVencidas.Location = New System.Drawing.Point(284, 295)
-        Me.LblContasVencidas.Name = "LblContasVencidas"
-        Me.LblContasVencidas.Size = New System.Drawing.Size(20, 17)
-        Me.LblContasVencidas.TabIndex = 41
-        Me.LblContasVencidas.Text = ""
         '
         'tab1
         '
@@ -773,9 +773,9 @@ Partial Class f_Vendas_Add
         Me.tab1.Controls.Add(Me.TabPage8)
         Me.tab1.ItemSize = New System.Drawing.Size(1, 1)
         Me.tab1.SizeMode = System.Windows.Forms.TabSizeMode.Fixed
-        Me.tab1.Location = New System.Drawing.Point(8, 324)
+        Me.tab1.Location = New System.Drawing.Point(8, 219)
         Me.tab1.Name = "tab1"
-        Me.tab1.Size = New System.Drawing.Size(868, 300)
+        Me.tab1.Size = New System.Drawing.Size(868, 255)
         Me.tab1.TabIndex = 42
         '
         'TabPage3
@@ -783,10 +783,12 @@ Partial Class f_Vendas_Add
         Me.TabPage3.Controls.Add(Me.grdProd)
         Me.TabPage3.Controls.Add(Me.cmdProdutosFind)
         Me.TabPage3.Controls.Add(Me.cmdProdutosAdd)
-        Me.TabPage3.Controls.Add(Me.cmdTXT)
         Me.TabPage3.Controls.Add(Me.Label4)
         Me.TabPage3.Controls.Add(Me.txtDescP)
         Me.TabPage3.Controls.Add(Me.txtDesconto)
+        Me.TabPage3.Controls.Add(Me.Label8)
+        Me.TabPage3.Controls.Add(Me.lblTotalFinal)
+        Me.TabPage3.Controls.Add(Me.cmdPagamento)
         Me.TabPage3.Controls.Add(Me.Label5)
         Me.TabPage3.Controls.Add(Me.lblDescontoItens)
         Me.TabPage3.Controls.Add(Me.Label12)
@@ -795,6 +797,7 @@ Partial Class f_Vendas_Add
         Me.TabPage3.Controls.Add(Me.txtOutrasDespesas)
         Me.TabPage3.Controls.Add(Me.Label2)
         Me.TabPage3.Controls.Add(Me.lblTotalServicos)
+        Me.TabPage3.Controls.Add(Me.cmdTXT)
         Me.TabPage3.Controls.Add(Me.Label50)
         Me.TabPage3.Controls.Add(Me.lblFTotalBruto)
         Me.TabPage3.Controls.Add(Me.lblTotalPrazo)
@@ -806,14 +809,11 @@ Partial Class f_Vendas_Add
         Me.TabPage3.Controls.Add(Me.chkManter)
         Me.TabPage3.Controls.Add(Me.Label9)
         Me.TabPage3.Controls.Add(Me.txtObservacao)
-        Me.TabPage3.Controls.Add(Me.Label8)
-        Me.TabPage3.Controls.Add(Me.lblTotalFinal)
-        Me.TabPage3.Controls.Add(Me.cmdPagamento)
         Me.TabPage3.Controls.Add(Me.LblValorExtenso)
         Me.TabPage3.Controls.Add(Me.lblTribAproximado)
         Me.TabPage3.Controls.Add(Me.grdPgtos)
         Me.TabPage3.Name = "TabPage3"
-        Me.TabPage3.Size = New System.Drawing.Size(860, 358)
+        Me.TabPage3.Size = New System.Drawing.Size(860, 341)
         Me.TabPage3.TabIndex = 43
         Me.TabPage3.Text = "Venda"
         Me.TabPage3.AutoScroll = True
@@ -827,7 +827,7 @@ Partial Class f_Vendas_Add
         Me.grdProd.RowHeadersWidth = 25
         Me.grdProd.Location = New System.Drawing.Point(6, 6)
         Me.grdProd.Name = "grdProd"
-        Me.grdProd.Size = New System.Drawing.Size(852, 120)
+        Me.grdProd.Size = New System.Drawing.Size(852, 110)
         Me.grdProd.TabIndex = 44
         '
         'cmdProdutosFind
@@ -838,11 +838,11 @@ Partial Class f_Vendas_Add
         Me.cmdProdutosFind.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdProdutosFind.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdProdutosFind.Image = My.Resources.Resources.procura
-        Me.cmdProdutosFind.Location = New System.Drawing.Point(6, 132)
+        Me.cmdProdutosFind.Location = New System.Drawing.Point(6, 122)
         Me.cmdProdutosFind.Name = "cmdProdutosFind"
         Me.cmdProdutosFind.PN_ImageOff = My.Resources.Resources.procura
         Me.cmdProdutosFind.PN_ImageOn = My.Resources.Resources.procura_P
-        Me.cmdProdutosFind.Size = New System.Drawing.Size(40, 40)
+        Me.cmdProdutosFind.Size = New System.Drawing.Size(26, 26)
         Me.cmdProdutosFind.TabIndex = 45
         Me.cmdProdutosFind.UseVisualStyleBackColor = False
         '
@@ -854,251 +854,53 @@ Partial Class f_Vendas_Add
         Me.cmdProdutosAdd.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdProdutosAdd.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdProdutosAdd.Image = My.Resources.Resources.Add
-        Me.cmdProdutosAdd.Location = New System.Drawing.Point(52, 132)
+        Me.cmdProdutosAdd.Location = New System.Drawing.Point(38, 122)
         Me.cmdProdutosAdd.Name = "cmdProdutosAdd"
         Me.cmdProdutosAdd.PN_ImageOff = My.Resources.Resources.Add
         Me.cmdProdutosAdd.PN_ImageOn = My.Resources.Resources.Add_P
-        Me.cmdProdutosAdd.Size = New System.Drawing.Size(40, 40)
+        Me.cmdProdutosAdd.Size = New System.Drawing.Size(26, 26)
         Me.cmdProdutosAdd.TabIndex = 46
         Me.cmdProdutosAdd.UseVisualStyleBackColor = False
-        '
-        'cmdTXT
-        '
-        Me.cmdTXT.BackColor = System.Drawing.Color.Transparent
-        Me.cmdTXT.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
-        Me.cmdTXT.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
-        Me.cmdTXT.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdTXT.Location = New System.Drawing.Point(98, 132)
-        Me.cmdTXT.Name = "cmdTXT"
-        Me.cmdTXT.Size = New System.Drawing.Size(80, 30)
-        Me.cmdTXT.TabIndex = 47
-        Me.cmdTXT.Text = "Impostos"
-        Me.cmdTXT.UseVisualStyleBackColor = False
         '
         'Label4
         '
         Me.Label4.AutoSize = True
-        Me.Label4.Location = New System.Drawing.Point(184, 132)
+        Me.Label4.Location = New System.Drawing.Point(70, 122)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(118, 17)
-        Me.Label4.TabIndex = 48
+        Me.Label4.TabIndex = 47
         Me.Label4.Text = "Desconto (%/R$)"
         '
         'txtDescP
         '
-        Me.txtDescP.Location = New System.Drawing.Point(308, 132)
+        Me.txtDescP.Location = New System.Drawing.Point(194, 122)
         Me.txtDescP.Name = "txtDescP"
         Me.txtDescP.Size = New System.Drawing.Size(50, 23)
-        Me.txtDescP.TabIndex = 49
+        Me.txtDescP.TabIndex = 48
         '
         'txtDesconto
         '
-        Me.txtDesconto.Location = New System.Drawing.Point(364, 132)
+        Me.txtDesconto.Location = New System.Drawing.Point(250, 122)
         Me.txtDesconto.Name = "txtDesconto"
         Me.txtDesconto.Size = New System.Drawing.Size(80, 23)
-        Me.txtDesconto.TabIndex = 50
-        '
-        'Label5
-        '
-        Me.Label5.AutoSize = True
-        Me.Label5.Location = New System.Drawing.Point(450, 132)
-        Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(88, 17)
-        Me.Label5.TabIndex = 51
-        Me.Label5.Text = "Desc. itens"
-        '
-        'lblDescontoItens
-        '
-        Me.lblDescontoItens.AutoSize = True
-        Me.lblDescontoItens.Location = New System.Drawing.Point(544, 132)
-        Me.lblDescontoItens.Name = "lblDescontoItens"
-        Me.lblDescontoItens.Size = New System.Drawing.Size(36, 17)
-        Me.lblDescontoItens.TabIndex = 52
-        Me.lblDescontoItens.Text = "0,00"
-        '
-        'Label12
-        '
-        Me.Label12.AutoSize = True
-        Me.Label12.Location = New System.Drawing.Point(586, 132)
-        Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(73, 17)
-        Me.Label12.TabIndex = 53
-        Me.Label12.Text = "Acréscimo"
-        '
-        'lblAcrescimo
-        '
-        Me.lblAcrescimo.AutoSize = True
-        Me.lblAcrescimo.Location = New System.Drawing.Point(665, 132)
-        Me.lblAcrescimo.Name = "lblAcrescimo"
-        Me.lblAcrescimo.Size = New System.Drawing.Size(36, 17)
-        Me.lblAcrescimo.TabIndex = 54
-        Me.lblAcrescimo.Text = "0,00"
-        '
-        'Label37
-        '
-        Me.Label37.AutoSize = True
-        Me.Label37.Location = New System.Drawing.Point(707, 132)
-        Me.Label37.Name = "Label37"
-        Me.Label37.Size = New System.Drawing.Size(118, 17)
-        Me.Label37.TabIndex = 55
-        Me.Label37.Text = "Outras despesas"
-        '
-        'txtOutrasDespesas
-        '
-        Me.txtOutrasDespesas.Location = New System.Drawing.Point(6, 178)
-        Me.txtOutrasDespesas.Name = "txtOutrasDespesas"
-        Me.txtOutrasDespesas.Size = New System.Drawing.Size(120, 23)
-        Me.txtOutrasDespesas.TabIndex = 56
-        '
-        'Label2
-        '
-        Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(132, 178)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(66, 17)
-        Me.Label2.TabIndex = 57
-        Me.Label2.Text = "Serviços"
-        '
-        'lblTotalServicos
-        '
-        Me.lblTotalServicos.AutoSize = True
-        Me.lblTotalServicos.Location = New System.Drawing.Point(204, 178)
-        Me.lblTotalServicos.Name = "lblTotalServicos"
-        Me.lblTotalServicos.Size = New System.Drawing.Size(36, 17)
-        Me.lblTotalServicos.TabIndex = 58
-        Me.lblTotalServicos.Text = "0,00"
-        '
-        'Label50
-        '
-        Me.Label50.AutoSize = True
-        Me.Label50.Location = New System.Drawing.Point(6, 207)
-        Me.Label50.Name = "Label50"
-        Me.Label50.Size = New System.Drawing.Size(88, 17)
-        Me.Label50.TabIndex = 59
-        Me.Label50.Text = "Total bruto"
-        '
-        'lblFTotalBruto
-        '
-        Me.lblFTotalBruto.AutoSize = True
-        Me.lblFTotalBruto.Location = New System.Drawing.Point(100, 207)
-        Me.lblFTotalBruto.Name = "lblFTotalBruto"
-        Me.lblFTotalBruto.Size = New System.Drawing.Size(36, 17)
-        Me.lblFTotalBruto.TabIndex = 60
-        Me.lblFTotalBruto.Text = "0,00"
-        '
-        'lblTotalPrazo
-        '
-        Me.lblTotalPrazo.AutoSize = True
-        Me.lblTotalPrazo.Location = New System.Drawing.Point(142, 207)
-        Me.lblTotalPrazo.Name = "lblTotalPrazo"
-        Me.lblTotalPrazo.Size = New System.Drawing.Size(36, 17)
-        Me.lblTotalPrazo.TabIndex = 61
-        Me.lblTotalPrazo.Text = "0,00"
-        '
-        'LblTitCusto
-        '
-        Me.LblTitCusto.AutoSize = True
-        Me.LblTitCusto.Location = New System.Drawing.Point(184, 207)
-        Me.LblTitCusto.Name = "LblTitCusto"
-        Me.LblTitCusto.Size = New System.Drawing.Size(43, 17)
-        Me.LblTitCusto.TabIndex = 62
-        Me.LblTitCusto.Text = "Custo"
-        '
-        'lblTotCusto
-        '
-        Me.lblTotCusto.AutoSize = True
-        Me.lblTotCusto.Location = New System.Drawing.Point(233, 207)
-        Me.lblTotCusto.Name = "lblTotCusto"
-        Me.lblTotCusto.Size = New System.Drawing.Size(36, 17)
-        Me.lblTotCusto.TabIndex = 63
-        Me.lblTotCusto.Text = "0,00"
-        '
-        'Panel1
-        '
-        Me.Panel1.Controls.Add(Me.LblTitLucro)
-        Me.Panel1.Controls.Add(Me.lblLucro)
-        Me.Panel1.Location = New System.Drawing.Point(275, 207)
-        Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(103, 33)
-        Me.Panel1.TabIndex = 64
-        '
-        'LblTitLucro
-        '
-        Me.LblTitLucro.AutoSize = True
-        Me.LblTitLucro.Location = New System.Drawing.Point(6, 6)
-        Me.LblTitLucro.Name = "LblTitLucro"
-        Me.LblTitLucro.Size = New System.Drawing.Size(43, 17)
-        Me.LblTitLucro.TabIndex = 65
-        Me.LblTitLucro.Text = "Lucro"
-        '
-        'lblLucro
-        '
-        Me.lblLucro.AutoSize = True
-        Me.lblLucro.Location = New System.Drawing.Point(55, 6)
-        Me.lblLucro.Name = "lblLucro"
-        Me.lblLucro.Size = New System.Drawing.Size(36, 17)
-        Me.lblLucro.TabIndex = 66
-        Me.lblLucro.Text = "0,00"
-        '
-        'LblDescAuto
-        '
-        Me.LblDescAuto.AutoSize = True
-        Me.LblDescAuto.Location = New System.Drawing.Point(384, 207)
-        Me.LblDescAuto.Name = "LblDescAuto"
-        Me.LblDescAuto.Size = New System.Drawing.Size(20, 17)
-        Me.LblDescAuto.TabIndex = 67
-        Me.LblDescAuto.Text = ""
-        '
-        'lblValorContraVale
-        '
-        Me.lblValorContraVale.AutoSize = True
-        Me.lblValorContraVale.Location = New System.Drawing.Point(410, 207)
-        Me.lblValorContraVale.Name = "lblValorContraVale"
-        Me.lblValorContraVale.Size = New System.Drawing.Size(36, 17)
-        Me.lblValorContraVale.TabIndex = 68
-        Me.lblValorContraVale.Text = "0,00"
-        '
-        'chkManter
-        '
-        Me.chkManter.AutoSize = True
-        Me.chkManter.Location = New System.Drawing.Point(452, 207)
-        Me.chkManter.Name = "chkManter"
-        Me.chkManter.Size = New System.Drawing.Size(66, 21)
-        Me.chkManter.TabIndex = 69
-        Me.chkManter.Text = "Manter"
-        '
-        'Label9
-        '
-        Me.Label9.AutoSize = True
-        Me.Label9.Location = New System.Drawing.Point(6, 246)
-        Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(81, 17)
-        Me.Label9.TabIndex = 70
-        Me.Label9.Text = "Observação"
-        '
-        'txtObservacao
-        '
-        Me.txtObservacao.Location = New System.Drawing.Point(93, 246)
-        Me.txtObservacao.Name = "txtObservacao"
-        Me.txtObservacao.Size = New System.Drawing.Size(420, 40)
-        Me.txtObservacao.TabIndex = 71
+        Me.txtDesconto.TabIndex = 49
         '
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(519, 246)
+        Me.Label8.Location = New System.Drawing.Point(336, 122)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(43, 17)
-        Me.Label8.TabIndex = 72
+        Me.Label8.TabIndex = 50
         Me.Label8.Text = "Total"
         '
         'lblTotalFinal
         '
         Me.lblTotalFinal.AutoSize = True
-        Me.lblTotalFinal.Location = New System.Drawing.Point(568, 246)
+        Me.lblTotalFinal.Location = New System.Drawing.Point(385, 122)
         Me.lblTotalFinal.Name = "lblTotalFinal"
         Me.lblTotalFinal.Size = New System.Drawing.Size(150, 32)
-        Me.lblTotalFinal.TabIndex = 73
+        Me.lblTotalFinal.TabIndex = 51
         Me.lblTotalFinal.Text = "0,00"
         Me.lblTotalFinal.Font = New System.Drawing.Font("Segoe UI", 15.75!, System.Drawing.FontStyle.Bold)
         '
@@ -1108,17 +910,215 @@ Partial Class f_Vendas_Add
         Me.cmdPagamento.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdPagamento.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdPagamento.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdPagamento.Location = New System.Drawing.Point(724, 246)
+        Me.cmdPagamento.Location = New System.Drawing.Point(541, 122)
         Me.cmdPagamento.Name = "cmdPagamento"
         Me.cmdPagamento.Size = New System.Drawing.Size(88, 30)
-        Me.cmdPagamento.TabIndex = 74
+        Me.cmdPagamento.TabIndex = 52
         Me.cmdPagamento.Text = "Pagamento"
         Me.cmdPagamento.UseVisualStyleBackColor = False
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(6, 160)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(88, 17)
+        Me.Label5.TabIndex = 53
+        Me.Label5.Text = "Desc. itens"
+        '
+        'lblDescontoItens
+        '
+        Me.lblDescontoItens.AutoSize = True
+        Me.lblDescontoItens.Location = New System.Drawing.Point(100, 160)
+        Me.lblDescontoItens.Name = "lblDescontoItens"
+        Me.lblDescontoItens.Size = New System.Drawing.Size(36, 17)
+        Me.lblDescontoItens.TabIndex = 54
+        Me.lblDescontoItens.Text = "0,00"
+        '
+        'Label12
+        '
+        Me.Label12.AutoSize = True
+        Me.Label12.Location = New System.Drawing.Point(142, 160)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(73, 17)
+        Me.Label12.TabIndex = 55
+        Me.Label12.Text = "Acréscimo"
+        '
+        'lblAcrescimo
+        '
+        Me.lblAcrescimo.AutoSize = True
+        Me.lblAcrescimo.Location = New System.Drawing.Point(221, 160)
+        Me.lblAcrescimo.Name = "lblAcrescimo"
+        Me.lblAcrescimo.Size = New System.Drawing.Size(36, 17)
+        Me.lblAcrescimo.TabIndex = 56
+        Me.lblAcrescimo.Text = "0,00"
+        '
+        'Label37
+        '
+        Me.Label37.AutoSize = True
+        Me.Label37.Location = New System.Drawing.Point(263, 160)
+        Me.Label37.Name = "Label37"
+        Me.Label37.Size = New System.Drawing.Size(118, 17)
+        Me.Label37.TabIndex = 57
+        Me.Label37.Text = "Outras despesas"
+        '
+        'txtOutrasDespesas
+        '
+        Me.txtOutrasDespesas.Location = New System.Drawing.Point(387, 160)
+        Me.txtOutrasDespesas.Name = "txtOutrasDespesas"
+        Me.txtOutrasDespesas.Size = New System.Drawing.Size(120, 23)
+        Me.txtOutrasDespesas.TabIndex = 58
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(513, 160)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(66, 17)
+        Me.Label2.TabIndex = 59
+        Me.Label2.Text = "Serviços"
+        '
+        'lblTotalServicos
+        '
+        Me.lblTotalServicos.AutoSize = True
+        Me.lblTotalServicos.Location = New System.Drawing.Point(585, 160)
+        Me.lblTotalServicos.Name = "lblTotalServicos"
+        Me.lblTotalServicos.Size = New System.Drawing.Size(36, 17)
+        Me.lblTotalServicos.TabIndex = 60
+        Me.lblTotalServicos.Text = "0,00"
+        '
+        'cmdTXT
+        '
+        Me.cmdTXT.BackColor = System.Drawing.Color.Transparent
+        Me.cmdTXT.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
+        Me.cmdTXT.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
+        Me.cmdTXT.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdTXT.Location = New System.Drawing.Point(627, 160)
+        Me.cmdTXT.Name = "cmdTXT"
+        Me.cmdTXT.Size = New System.Drawing.Size(80, 30)
+        Me.cmdTXT.TabIndex = 61
+        Me.cmdTXT.Text = "Impostos"
+        Me.cmdTXT.UseVisualStyleBackColor = False
+        '
+        'Label50
+        '
+        Me.Label50.AutoSize = True
+        Me.Label50.Location = New System.Drawing.Point(6, 196)
+        Me.Label50.Name = "Label50"
+        Me.Label50.Size = New System.Drawing.Size(88, 17)
+        Me.Label50.TabIndex = 62
+        Me.Label50.Text = "Total bruto"
+        '
+        'lblFTotalBruto
+        '
+        Me.lblFTotalBruto.AutoSize = True
+        Me.lblFTotalBruto.Location = New System.Drawing.Point(100, 196)
+        Me.lblFTotalBruto.Name = "lblFTotalBruto"
+        Me.lblFTotalBruto.Size = New System.Drawing.Size(36, 17)
+        Me.lblFTotalBruto.TabIndex = 63
+        Me.lblFTotalBruto.Text = "0,00"
+        '
+        'lblTotalPrazo
+        '
+        Me.lblTotalPrazo.AutoSize = True
+        Me.lblTotalPrazo.Location = New System.Drawing.Point(142, 196)
+        Me.lblTotalPrazo.Name = "lblTotalPrazo"
+        Me.lblTotalPrazo.Size = New System.Drawing.Size(36, 17)
+        Me.lblTotalPrazo.TabIndex = 64
+        Me.lblTotalPrazo.Text = "0,00"
+        '
+        'LblTitCusto
+        '
+        Me.LblTitCusto.AutoSize = True
+        Me.LblTitCusto.Location = New System.Drawing.Point(184, 196)
+        Me.LblTitCusto.Name = "LblTitCusto"
+        Me.LblTitCusto.Size = New System.Drawing.Size(43, 17)
+        Me.LblTitCusto.TabIndex = 65
+        Me.LblTitCusto.Text = "Custo"
+        '
+        'lblTotCusto
+        '
+        Me.lblTotCusto.AutoSize = True
+        Me.lblTotCusto.Location = New System.Drawing.Point(233, 196)
+        Me.lblTotCusto.Name = "lblTotCusto"
+        Me.lblTotCusto.Size = New System.Drawing.Size(36, 17)
+        Me.lblTotCusto.TabIndex = 66
+        Me.lblTotCusto.Text = "0,00"
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.LblTitLucro)
+        Me.Panel1.Controls.Add(Me.lblLucro)
+        Me.Panel1.Location = New System.Drawing.Point(275, 196)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(100, 27)
+        Me.Panel1.TabIndex = 67
+        '
+        'LblTitLucro
+        '
+        Me.LblTitLucro.AutoSize = True
+        Me.LblTitLucro.Location = New System.Drawing.Point(3, 3)
+        Me.LblTitLucro.Name = "LblTitLucro"
+        Me.LblTitLucro.Size = New System.Drawing.Size(43, 17)
+        Me.LblTitLucro.TabIndex = 68
+        Me.LblTitLucro.Text = "Lucro"
+        '
+        'lblLucro
+        '
+        Me.lblLucro.AutoSize = True
+        Me.lblLucro.Location = New System.Drawing.Point(52, 3)
+        Me.lblLucro.Name = "lblLucro"
+        Me.lblLucro.Size = New System.Drawing.Size(36, 17)
+        Me.lblLucro.TabIndex = 69
+        Me.lblLucro.Text = "0,00"
+        '
+        'LblDescAuto
+        '
+        Me.LblDescAuto.AutoSize = True
+        Me.LblDescAuto.Location = New System.Drawing.Point(381, 196)
+        Me.LblDescAuto.Name = "LblDescAuto"
+        Me.LblDescAuto.Size = New System.Drawing.Size(20, 17)
+        Me.LblDescAuto.TabIndex = 70
+        Me.LblDescAuto.Text = ""
+        '
+        'lblValorContraVale
+        '
+        Me.lblValorContraVale.AutoSize = True
+        Me.lblValorContraVale.Location = New System.Drawing.Point(407, 196)
+        Me.lblValorContraVale.Name = "lblValorContraVale"
+        Me.lblValorContraVale.Size = New System.Drawing.Size(36, 17)
+        Me.lblValorContraVale.TabIndex = 71
+        Me.lblValorContraVale.Text = "0,00"
+        '
+        'chkManter
+        '
+        Me.chkManter.AutoSize = True
+        Me.chkManter.Location = New System.Drawing.Point(449, 196)
+        Me.chkManter.Name = "chkManter"
+        Me.chkManter.Size = New System.Drawing.Size(66, 21)
+        Me.chkManter.TabIndex = 72
+        Me.chkManter.Text = "Manter"
+        '
+        'Label9
+        '
+        Me.Label9.AutoSize = True
+        Me.Label9.Location = New System.Drawing.Point(6, 229)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(81, 17)
+        Me.Label9.TabIndex = 73
+        Me.Label9.Text = "Observação"
+        '
+        'txtObservacao
+        '
+        Me.txtObservacao.Location = New System.Drawing.Point(93, 229)
+        Me.txtObservacao.Name = "txtObservacao"
+        Me.txtObservacao.Size = New System.Drawing.Size(420, 40)
+        Me.txtObservacao.TabIndex = 74
         '
         'LblValorExtenso
         '
         Me.LblValorExtenso.AutoSize = True
-        Me.LblValorExtenso.Location = New System.Drawing.Point(6, 292)
+        Me.LblValorExtenso.Location = New System.Drawing.Point(519, 229)
         Me.LblValorExtenso.Name = "LblValorExtenso"
         Me.LblValorExtenso.Size = New System.Drawing.Size(20, 17)
         Me.LblValorExtenso.TabIndex = 75
@@ -1127,7 +1127,7 @@ Partial Class f_Vendas_Add
         'lblTribAproximado
         '
         Me.lblTribAproximado.AutoSize = True
-        Me.lblTribAproximado.Location = New System.Drawing.Point(32, 292)
+        Me.lblTribAproximado.Location = New System.Drawing.Point(545, 229)
         Me.lblTribAproximado.Name = "lblTribAproximado"
         Me.lblTribAproximado.Size = New System.Drawing.Size(20, 17)
         Me.lblTribAproximado.TabIndex = 76
@@ -1139,7 +1139,7 @@ Partial Class f_Vendas_Add
         Me.grdPgtos.BackgroundColor = System.Drawing.Color.White
         Me.grdPgtos.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.grdPgtos.RowHeadersWidth = 25
-        Me.grdPgtos.Location = New System.Drawing.Point(58, 292)
+        Me.grdPgtos.Location = New System.Drawing.Point(6, 275)
         Me.grdPgtos.Name = "grdPgtos"
         Me.grdPgtos.Size = New System.Drawing.Size(300, 60)
         Me.grdPgtos.TabIndex = 77
@@ -1300,7 +1300,7 @@ Partial Class f_Vendas_Add
         Me.cmdConfig.Name = "cmdConfig"
         Me.cmdConfig.PN_ImageOff = My.Resources.Resources.Config_b
         Me.cmdConfig.PN_ImageOn = My.Resources.Resources.Config_p
-        Me.cmdConfig.Size = New System.Drawing.Size(40, 40)
+        Me.cmdConfig.Size = New System.Drawing.Size(26, 26)
         Me.cmdConfig.TabIndex = 91
         Me.cmdConfig.UseVisualStyleBackColor = False
         '
@@ -1384,7 +1384,7 @@ Partial Class f_Vendas_Add
         Me.TabPage1.Controls.Add(Me.txtPesoBruto)
         Me.TabPage1.Controls.Add(Me.grdVolumes)
         Me.TabPage1.Name = "TabPage1"
-        Me.TabPage1.Size = New System.Drawing.Size(832, 283)
+        Me.TabPage1.Size = New System.Drawing.Size(832, 273)
         Me.TabPage1.TabIndex = 96
         Me.TabPage1.Text = "Transporte"
         Me.TabPage1.AutoScroll = True
@@ -1496,7 +1496,7 @@ Partial Class f_Vendas_Add
         Me.cmdFindTransp.Name = "cmdFindTransp"
         Me.cmdFindTransp.PN_ImageOff = My.Resources.Resources.procura
         Me.cmdFindTransp.PN_ImageOn = My.Resources.Resources.procura_P
-        Me.cmdFindTransp.Size = New System.Drawing.Size(40, 40)
+        Me.cmdFindTransp.Size = New System.Drawing.Size(26, 26)
         Me.cmdFindTransp.TabIndex = 108
         Me.cmdFindTransp.UseVisualStyleBackColor = False
         '
@@ -1506,7 +1506,7 @@ Partial Class f_Vendas_Add
         Me.cmdAddTransp.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdAddTransp.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdAddTransp.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdAddTransp.Location = New System.Drawing.Point(280, 64)
+        Me.cmdAddTransp.Location = New System.Drawing.Point(266, 64)
         Me.cmdAddTransp.Name = "cmdAddTransp"
         Me.cmdAddTransp.Size = New System.Drawing.Size(96, 30)
         Me.cmdAddTransp.TabIndex = 109
@@ -1516,7 +1516,7 @@ Partial Class f_Vendas_Add
         'Label13
         '
         Me.Label13.AutoSize = True
-        Me.Label13.Location = New System.Drawing.Point(382, 64)
+        Me.Label13.Location = New System.Drawing.Point(368, 64)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(111, 17)
         Me.Label13.TabIndex = 110
@@ -1524,7 +1524,7 @@ Partial Class f_Vendas_Add
         '
         'txtTransportadora
         '
-        Me.txtTransportadora.Location = New System.Drawing.Point(499, 64)
+        Me.txtTransportadora.Location = New System.Drawing.Point(485, 64)
         Me.txtTransportadora.Name = "txtTransportadora"
         Me.txtTransportadora.Size = New System.Drawing.Size(120, 23)
         Me.txtTransportadora.TabIndex = 111
@@ -1532,7 +1532,7 @@ Partial Class f_Vendas_Add
         'lblTransportadora
         '
         Me.lblTransportadora.AutoSize = True
-        Me.lblTransportadora.Location = New System.Drawing.Point(625, 64)
+        Me.lblTransportadora.Location = New System.Drawing.Point(611, 64)
         Me.lblTransportadora.Name = "lblTransportadora"
         Me.lblTransportadora.Size = New System.Drawing.Size(20, 17)
         Me.lblTransportadora.TabIndex = 112
@@ -1541,7 +1541,7 @@ Partial Class f_Vendas_Add
         'lblTranspEndereco
         '
         Me.lblTranspEndereco.AutoSize = True
-        Me.lblTranspEndereco.Location = New System.Drawing.Point(6, 110)
+        Me.lblTranspEndereco.Location = New System.Drawing.Point(6, 100)
         Me.lblTranspEndereco.Name = "lblTranspEndereco"
         Me.lblTranspEndereco.Size = New System.Drawing.Size(20, 17)
         Me.lblTranspEndereco.TabIndex = 113
@@ -1550,7 +1550,7 @@ Partial Class f_Vendas_Add
         'lblTranspMunicipio
         '
         Me.lblTranspMunicipio.AutoSize = True
-        Me.lblTranspMunicipio.Location = New System.Drawing.Point(32, 110)
+        Me.lblTranspMunicipio.Location = New System.Drawing.Point(32, 100)
         Me.lblTranspMunicipio.Name = "lblTranspMunicipio"
         Me.lblTranspMunicipio.Size = New System.Drawing.Size(20, 17)
         Me.lblTranspMunicipio.TabIndex = 114
@@ -1559,7 +1559,7 @@ Partial Class f_Vendas_Add
         'lblTranspUF
         '
         Me.lblTranspUF.AutoSize = True
-        Me.lblTranspUF.Location = New System.Drawing.Point(58, 110)
+        Me.lblTranspUF.Location = New System.Drawing.Point(58, 100)
         Me.lblTranspUF.Name = "lblTranspUF"
         Me.lblTranspUF.Size = New System.Drawing.Size(20, 17)
         Me.lblTranspUF.TabIndex = 115
@@ -1568,7 +1568,7 @@ Partial Class f_Vendas_Add
         'Label15
         '
         Me.Label15.AutoSize = True
-        Me.Label15.Location = New System.Drawing.Point(84, 110)
+        Me.Label15.Location = New System.Drawing.Point(84, 100)
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(43, 17)
         Me.Label15.TabIndex = 116
@@ -1576,7 +1576,7 @@ Partial Class f_Vendas_Add
         '
         'txtPlaca
         '
-        Me.txtPlaca.Location = New System.Drawing.Point(133, 110)
+        Me.txtPlaca.Location = New System.Drawing.Point(133, 100)
         Me.txtPlaca.Name = "txtPlaca"
         Me.txtPlaca.Size = New System.Drawing.Size(120, 23)
         Me.txtPlaca.TabIndex = 117
@@ -1584,7 +1584,7 @@ Partial Class f_Vendas_Add
         'Label27
         '
         Me.Label27.AutoSize = True
-        Me.Label27.Location = New System.Drawing.Point(259, 110)
+        Me.Label27.Location = New System.Drawing.Point(259, 100)
         Me.Label27.Name = "Label27"
         Me.Label27.Size = New System.Drawing.Size(36, 17)
         Me.Label27.TabIndex = 118
@@ -1592,7 +1592,7 @@ Partial Class f_Vendas_Add
         '
         'txtRNTC
         '
-        Me.txtRNTC.Location = New System.Drawing.Point(301, 110)
+        Me.txtRNTC.Location = New System.Drawing.Point(301, 100)
         Me.txtRNTC.Name = "txtRNTC"
         Me.txtRNTC.Size = New System.Drawing.Size(120, 23)
         Me.txtRNTC.TabIndex = 119
@@ -1600,7 +1600,7 @@ Partial Class f_Vendas_Add
         'Label26
         '
         Me.Label26.AutoSize = True
-        Me.Label26.Location = New System.Drawing.Point(427, 110)
+        Me.Label26.Location = New System.Drawing.Point(427, 100)
         Me.Label26.Name = "Label26"
         Me.Label26.Size = New System.Drawing.Size(58, 17)
         Me.Label26.TabIndex = 120
@@ -1608,7 +1608,7 @@ Partial Class f_Vendas_Add
         '
         'txtReboque
         '
-        Me.txtReboque.Location = New System.Drawing.Point(491, 110)
+        Me.txtReboque.Location = New System.Drawing.Point(491, 100)
         Me.txtReboque.Name = "txtReboque"
         Me.txtReboque.Size = New System.Drawing.Size(120, 23)
         Me.txtReboque.TabIndex = 121
@@ -1616,7 +1616,7 @@ Partial Class f_Vendas_Add
         'Label32
         '
         Me.Label32.AutoSize = True
-        Me.Label32.Location = New System.Drawing.Point(617, 110)
+        Me.Label32.Location = New System.Drawing.Point(617, 100)
         Me.Label32.Name = "Label32"
         Me.Label32.Size = New System.Drawing.Size(88, 17)
         Me.Label32.TabIndex = 122
@@ -1624,7 +1624,7 @@ Partial Class f_Vendas_Add
         '
         'txtFrete
         '
-        Me.txtFrete.Location = New System.Drawing.Point(6, 139)
+        Me.txtFrete.Location = New System.Drawing.Point(6, 129)
         Me.txtFrete.Name = "txtFrete"
         Me.txtFrete.Size = New System.Drawing.Size(120, 23)
         Me.txtFrete.TabIndex = 123
@@ -1632,7 +1632,7 @@ Partial Class f_Vendas_Add
         'Label28
         '
         Me.Label28.AutoSize = True
-        Me.Label28.Location = New System.Drawing.Point(6, 168)
+        Me.Label28.Location = New System.Drawing.Point(6, 158)
         Me.Label28.Name = "Label28"
         Me.Label28.Size = New System.Drawing.Size(58, 17)
         Me.Label28.TabIndex = 124
@@ -1640,7 +1640,7 @@ Partial Class f_Vendas_Add
         '
         'txtVolumes
         '
-        Me.txtVolumes.Location = New System.Drawing.Point(70, 168)
+        Me.txtVolumes.Location = New System.Drawing.Point(70, 158)
         Me.txtVolumes.Name = "txtVolumes"
         Me.txtVolumes.Size = New System.Drawing.Size(120, 23)
         Me.txtVolumes.TabIndex = 125
@@ -1648,7 +1648,7 @@ Partial Class f_Vendas_Add
         'Label29
         '
         Me.Label29.AutoSize = True
-        Me.Label29.Location = New System.Drawing.Point(196, 168)
+        Me.Label29.Location = New System.Drawing.Point(196, 158)
         Me.Label29.Name = "Label29"
         Me.Label29.Size = New System.Drawing.Size(58, 17)
         Me.Label29.TabIndex = 126
@@ -1656,7 +1656,7 @@ Partial Class f_Vendas_Add
         '
         'txtEspecie
         '
-        Me.txtEspecie.Location = New System.Drawing.Point(260, 168)
+        Me.txtEspecie.Location = New System.Drawing.Point(260, 158)
         Me.txtEspecie.Name = "txtEspecie"
         Me.txtEspecie.Size = New System.Drawing.Size(120, 23)
         Me.txtEspecie.TabIndex = 127
@@ -1664,7 +1664,7 @@ Partial Class f_Vendas_Add
         'Label30
         '
         Me.Label30.AutoSize = True
-        Me.Label30.Location = New System.Drawing.Point(386, 168)
+        Me.Label30.Location = New System.Drawing.Point(386, 158)
         Me.Label30.Name = "Label30"
         Me.Label30.Size = New System.Drawing.Size(96, 17)
         Me.Label30.TabIndex = 128
@@ -1672,7 +1672,7 @@ Partial Class f_Vendas_Add
         '
         'txtPesoLiquido
         '
-        Me.txtPesoLiquido.Location = New System.Drawing.Point(488, 168)
+        Me.txtPesoLiquido.Location = New System.Drawing.Point(488, 158)
         Me.txtPesoLiquido.Name = "txtPesoLiquido"
         Me.txtPesoLiquido.Size = New System.Drawing.Size(120, 23)
         Me.txtPesoLiquido.TabIndex = 129
@@ -1680,7 +1680,7 @@ Partial Class f_Vendas_Add
         'Label31
         '
         Me.Label31.AutoSize = True
-        Me.Label31.Location = New System.Drawing.Point(614, 168)
+        Me.Label31.Location = New System.Drawing.Point(614, 158)
         Me.Label31.Name = "Label31"
         Me.Label31.Size = New System.Drawing.Size(81, 17)
         Me.Label31.TabIndex = 130
@@ -1688,7 +1688,7 @@ Partial Class f_Vendas_Add
         '
         'txtPesoBruto
         '
-        Me.txtPesoBruto.Location = New System.Drawing.Point(701, 168)
+        Me.txtPesoBruto.Location = New System.Drawing.Point(701, 158)
         Me.txtPesoBruto.Name = "txtPesoBruto"
         Me.txtPesoBruto.Size = New System.Drawing.Size(120, 23)
         Me.txtPesoBruto.TabIndex = 131
@@ -1699,7 +1699,7 @@ Partial Class f_Vendas_Add
         Me.grdVolumes.BackgroundColor = System.Drawing.Color.White
         Me.grdVolumes.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.grdVolumes.RowHeadersWidth = 25
-        Me.grdVolumes.Location = New System.Drawing.Point(6, 197)
+        Me.grdVolumes.Location = New System.Drawing.Point(6, 187)
         Me.grdVolumes.Name = "grdVolumes"
         Me.grdVolumes.Size = New System.Drawing.Size(820, 80)
         Me.grdVolumes.TabIndex = 132
@@ -1755,7 +1755,7 @@ Partial Class f_Vendas_Add
         Me.TabPage6.Controls.Add(Me.lblICMSN)
         Me.TabPage6.Controls.Add(Me.cmdChaveAcesso)
         Me.TabPage6.Name = "TabPage6"
-        Me.TabPage6.Size = New System.Drawing.Size(832, 117)
+        Me.TabPage6.Size = New System.Drawing.Size(832, 107)
         Me.TabPage6.TabIndex = 136
         Me.TabPage6.Text = "Configurações"
         Me.TabPage6.AutoScroll = True
@@ -1791,7 +1791,7 @@ Partial Class f_Vendas_Add
         Me.cmdFindFolder.Name = "cmdFindFolder"
         Me.cmdFindFolder.PN_ImageOff = My.Resources.Resources.procura
         Me.cmdFindFolder.PN_ImageOn = My.Resources.Resources.procura_P
-        Me.cmdFindFolder.Size = New System.Drawing.Size(40, 40)
+        Me.cmdFindFolder.Size = New System.Drawing.Size(26, 26)
         Me.cmdFindFolder.TabIndex = 139
         Me.cmdFindFolder.UseVisualStyleBackColor = False
         '
@@ -1801,7 +1801,7 @@ Partial Class f_Vendas_Add
         Me.cmdCancelaPath.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdCancelaPath.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdCancelaPath.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdCancelaPath.Location = New System.Drawing.Point(195, 6)
+        Me.cmdCancelaPath.Location = New System.Drawing.Point(181, 6)
         Me.cmdCancelaPath.Name = "cmdCancelaPath"
         Me.cmdCancelaPath.Size = New System.Drawing.Size(64, 30)
         Me.cmdCancelaPath.TabIndex = 140
@@ -1811,7 +1811,7 @@ Partial Class f_Vendas_Add
         'Label36
         '
         Me.Label36.AutoSize = True
-        Me.Label36.Location = New System.Drawing.Point(6, 52)
+        Me.Label36.Location = New System.Drawing.Point(6, 42)
         Me.Label36.Name = "Label36"
         Me.Label36.Size = New System.Drawing.Size(118, 17)
         Me.Label36.TabIndex = 141
@@ -1819,7 +1819,7 @@ Partial Class f_Vendas_Add
         '
         'cboImpNFe
         '
-        Me.cboImpNFe.Location = New System.Drawing.Point(130, 52)
+        Me.cboImpNFe.Location = New System.Drawing.Point(130, 42)
         Me.cboImpNFe.Name = "cboImpNFe"
         Me.cboImpNFe.Size = New System.Drawing.Size(160, 23)
         Me.cboImpNFe.TabIndex = 142
@@ -1827,7 +1827,7 @@ Partial Class f_Vendas_Add
         'Label46
         '
         Me.Label46.AutoSize = True
-        Me.Label46.Location = New System.Drawing.Point(296, 52)
+        Me.Label46.Location = New System.Drawing.Point(296, 42)
         Me.Label46.Name = "Label46"
         Me.Label46.Size = New System.Drawing.Size(66, 17)
         Me.Label46.TabIndex = 143
@@ -1836,7 +1836,7 @@ Partial Class f_Vendas_Add
         'cboConector
         '
         Me.cboConector.Items.AddRange(New Object() {"Versão PN"})
-        Me.cboConector.Location = New System.Drawing.Point(368, 52)
+        Me.cboConector.Location = New System.Drawing.Point(368, 42)
         Me.cboConector.Name = "cboConector"
         Me.cboConector.Size = New System.Drawing.Size(160, 23)
         Me.cboConector.TabIndex = 144
@@ -1844,7 +1844,7 @@ Partial Class f_Vendas_Add
         'LblConector
         '
         Me.LblConector.AutoSize = True
-        Me.LblConector.Location = New System.Drawing.Point(534, 52)
+        Me.LblConector.Location = New System.Drawing.Point(534, 42)
         Me.LblConector.Name = "LblConector"
         Me.LblConector.Size = New System.Drawing.Size(20, 17)
         Me.LblConector.TabIndex = 145
@@ -1853,7 +1853,7 @@ Partial Class f_Vendas_Add
         'Label47
         '
         Me.Label47.AutoSize = True
-        Me.Label47.Location = New System.Drawing.Point(560, 52)
+        Me.Label47.Location = New System.Drawing.Point(560, 42)
         Me.Label47.Name = "Label47"
         Me.Label47.Size = New System.Drawing.Size(81, 17)
         Me.Label47.TabIndex = 146
@@ -1862,7 +1862,7 @@ Partial Class f_Vendas_Add
         'cboXML
         '
         Me.cboXML.Items.AddRange(New Object() {"4.00"})
-        Me.cboXML.Location = New System.Drawing.Point(647, 52)
+        Me.cboXML.Location = New System.Drawing.Point(647, 42)
         Me.cboXML.Name = "cboXML"
         Me.cboXML.Size = New System.Drawing.Size(160, 23)
         Me.cboXML.TabIndex = 147
@@ -1870,7 +1870,7 @@ Partial Class f_Vendas_Add
         'chkPDFCopia
         '
         Me.chkPDFCopia.AutoSize = True
-        Me.chkPDFCopia.Location = New System.Drawing.Point(6, 81)
+        Me.chkPDFCopia.Location = New System.Drawing.Point(6, 71)
         Me.chkPDFCopia.Name = "chkPDFCopia"
         Me.chkPDFCopia.Size = New System.Drawing.Size(108, 21)
         Me.chkPDFCopia.TabIndex = 148
@@ -1879,7 +1879,7 @@ Partial Class f_Vendas_Add
         'Label35
         '
         Me.Label35.AutoSize = True
-        Me.Label35.Location = New System.Drawing.Point(120, 81)
+        Me.Label35.Location = New System.Drawing.Point(120, 71)
         Me.Label35.Name = "Label35"
         Me.Label35.Size = New System.Drawing.Size(36, 17)
         Me.Label35.TabIndex = 149
@@ -1888,7 +1888,7 @@ Partial Class f_Vendas_Add
         'chkTributar
         '
         Me.chkTributar.AutoSize = True
-        Me.chkTributar.Location = New System.Drawing.Point(162, 81)
+        Me.chkTributar.Location = New System.Drawing.Point(162, 71)
         Me.chkTributar.Name = "chkTributar"
         Me.chkTributar.Size = New System.Drawing.Size(80, 21)
         Me.chkTributar.TabIndex = 150
@@ -1897,7 +1897,7 @@ Partial Class f_Vendas_Add
         'lblICMSN
         '
         Me.lblICMSN.AutoSize = True
-        Me.lblICMSN.Location = New System.Drawing.Point(248, 81)
+        Me.lblICMSN.Location = New System.Drawing.Point(248, 71)
         Me.lblICMSN.Name = "lblICMSN"
         Me.lblICMSN.Size = New System.Drawing.Size(20, 17)
         Me.lblICMSN.TabIndex = 151
@@ -1909,7 +1909,7 @@ Partial Class f_Vendas_Add
         Me.cmdChaveAcesso.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdChaveAcesso.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdChaveAcesso.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdChaveAcesso.Location = New System.Drawing.Point(274, 81)
+        Me.cmdChaveAcesso.Location = New System.Drawing.Point(274, 71)
         Me.cmdChaveAcesso.Name = "cmdChaveAcesso"
         Me.cmdChaveAcesso.Size = New System.Drawing.Size(136, 30)
         Me.cmdChaveAcesso.TabIndex = 152
@@ -2059,7 +2059,7 @@ Partial Class f_Vendas_Add
         Me.TabPage7.Controls.Add(Me.txtNumeroPV)
         Me.TabPage7.Controls.Add(Me.cmdPVenda)
         Me.TabPage7.Name = "TabPage7"
-        Me.TabPage7.Size = New System.Drawing.Size(860, 88)
+        Me.TabPage7.Size = New System.Drawing.Size(860, 74)
         Me.TabPage7.TabIndex = 166
         Me.TabPage7.Text = "Pesquisa"
         Me.TabPage7.AutoScroll = True
@@ -2093,14 +2093,14 @@ Partial Class f_Vendas_Add
         Me.cmdFindOrc.Name = "cmdFindOrc"
         Me.cmdFindOrc.PN_ImageOff = My.Resources.Resources.procura
         Me.cmdFindOrc.PN_ImageOn = My.Resources.Resources.procura_P
-        Me.cmdFindOrc.Size = New System.Drawing.Size(40, 40)
+        Me.cmdFindOrc.Size = New System.Drawing.Size(26, 26)
         Me.cmdFindOrc.TabIndex = 169
         Me.cmdFindOrc.UseVisualStyleBackColor = False
         '
         'Label44
         '
         Me.Label44.AutoSize = True
-        Me.Label44.Location = New System.Drawing.Point(6, 52)
+        Me.Label44.Location = New System.Drawing.Point(6, 38)
         Me.Label44.Name = "Label44"
         Me.Label44.Size = New System.Drawing.Size(73, 17)
         Me.Label44.TabIndex = 170
@@ -2108,7 +2108,7 @@ Partial Class f_Vendas_Add
         '
         'txtNumeroPV
         '
-        Me.txtNumeroPV.Location = New System.Drawing.Point(85, 52)
+        Me.txtNumeroPV.Location = New System.Drawing.Point(85, 38)
         Me.txtNumeroPV.Name = "txtNumeroPV"
         Me.txtNumeroPV.Size = New System.Drawing.Size(120, 23)
         Me.txtNumeroPV.TabIndex = 171
@@ -2119,7 +2119,7 @@ Partial Class f_Vendas_Add
         Me.cmdPVenda.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdPVenda.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdPVenda.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdPVenda.Location = New System.Drawing.Point(211, 52)
+        Me.cmdPVenda.Location = New System.Drawing.Point(211, 38)
         Me.cmdPVenda.Name = "cmdPVenda"
         Me.cmdPVenda.Size = New System.Drawing.Size(64, 30)
         Me.cmdPVenda.TabIndex = 172
@@ -2169,7 +2169,7 @@ Partial Class f_Vendas_Add
         'Label25
         '
         Me.Label25.AutoSize = True
-        Me.Label25.Location = New System.Drawing.Point(6, 6)
+        Me.Label25.Location = New System.Drawing.Point(3, 3)
         Me.Label25.Name = "Label25"
         Me.Label25.Size = New System.Drawing.Size(43, 17)
         Me.Label25.TabIndex = 177
@@ -2178,7 +2178,7 @@ Partial Class f_Vendas_Add
         'lblUsuario
         '
         Me.lblUsuario.AutoSize = True
-        Me.lblUsuario.Location = New System.Drawing.Point(55, 6)
+        Me.lblUsuario.Location = New System.Drawing.Point(52, 3)
         Me.lblUsuario.Name = "lblUsuario"
         Me.lblUsuario.Size = New System.Drawing.Size(20, 17)
         Me.lblUsuario.TabIndex = 178
@@ -2187,7 +2187,7 @@ Partial Class f_Vendas_Add
         'LblVersaoCO
         '
         Me.LblVersaoCO.AutoSize = True
-        Me.LblVersaoCO.Location = New System.Drawing.Point(81, 6)
+        Me.LblVersaoCO.Location = New System.Drawing.Point(78, 3)
         Me.LblVersaoCO.Name = "LblVersaoCO"
         Me.LblVersaoCO.Size = New System.Drawing.Size(20, 17)
         Me.LblVersaoCO.TabIndex = 179
@@ -2205,7 +2205,7 @@ Partial Class f_Vendas_Add
         'lblIDFiscalC
         '
         Me.lblIDFiscalC.AutoSize = True
-        Me.lblIDFiscalC.Location = New System.Drawing.Point(8, 630)
+        Me.lblIDFiscalC.Location = New System.Drawing.Point(8, 480)
         Me.lblIDFiscalC.Name = "lblIDFiscalC"
         Me.lblIDFiscalC.Size = New System.Drawing.Size(20, 17)
         Me.lblIDFiscalC.TabIndex = 181
@@ -2241,7 +2241,7 @@ Partial Class f_Vendas_Add
         Me.cmdGravar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdGravar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdGravar.Image = My.Resources.Resources.Save
-        Me.cmdGravar.Location = New System.Drawing.Point(6, 6)
+        Me.cmdGravar.Location = New System.Drawing.Point(3, 3)
         Me.cmdGravar.Name = "cmdGravar"
         Me.cmdGravar.PN_ImageOff = My.Resources.Resources.Save
         Me.cmdGravar.PN_ImageOn = My.Resources.Resources.Gravar_V
@@ -2257,7 +2257,7 @@ Partial Class f_Vendas_Add
         Me.cmdCancelar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdCancelar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdCancelar.Image = My.Resources.Resources.Cancelar
-        Me.cmdCancelar.Location = New System.Drawing.Point(52, 6)
+        Me.cmdCancelar.Location = New System.Drawing.Point(49, 3)
         Me.cmdCancelar.Name = "cmdCancelar"
         Me.cmdCancelar.PN_ImageOff = My.Resources.Resources.Cancelar
         Me.cmdCancelar.PN_ImageOn = My.Resources.Resources.cancel_p
@@ -2273,7 +2273,7 @@ Partial Class f_Vendas_Add
         Me.cmdImprimir.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdImprimir.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdImprimir.Image = My.Resources.Resources.Impressora_B
-        Me.cmdImprimir.Location = New System.Drawing.Point(98, 6)
+        Me.cmdImprimir.Location = New System.Drawing.Point(95, 3)
         Me.cmdImprimir.Name = "cmdImprimir"
         Me.cmdImprimir.PN_ImageOff = My.Resources.Resources.Impressora_B
         Me.cmdImprimir.PN_ImageOn = My.Resources.Resources.Impressora_P
@@ -2284,7 +2284,7 @@ Partial Class f_Vendas_Add
         'cboTipoNF
         '
         Me.cboTipoNF.Items.AddRange(New Object() {"Cupom Fiscal", "Nota Fiscal", "N.F. Serviços", "Talão Manual"})
-        Me.cboTipoNF.Location = New System.Drawing.Point(144, 6)
+        Me.cboTipoNF.Location = New System.Drawing.Point(141, 3)
         Me.cboTipoNF.Name = "cboTipoNF"
         Me.cboTipoNF.Size = New System.Drawing.Size(130, 23)
         Me.cboTipoNF.TabIndex = 186
@@ -2297,7 +2297,7 @@ Partial Class f_Vendas_Add
         Me.cmdNFeMais.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdNFeMais.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdNFeMais.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdNFeMais.Location = New System.Drawing.Point(280, 6)
+        Me.cmdNFeMais.Location = New System.Drawing.Point(277, 3)
         Me.cmdNFeMais.Name = "cmdNFeMais"
         Me.cmdNFeMais.Size = New System.Drawing.Size(88, 30)
         Me.cmdNFeMais.TabIndex = 187
@@ -2312,7 +2312,7 @@ Partial Class f_Vendas_Add
         Me.cmdFindVendas.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdFindVendas.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdFindVendas.Image = My.Resources.Resources.procura
-        Me.cmdFindVendas.Location = New System.Drawing.Point(374, 6)
+        Me.cmdFindVendas.Location = New System.Drawing.Point(371, 3)
         Me.cmdFindVendas.Name = "cmdFindVendas"
         Me.cmdFindVendas.PN_ImageOff = My.Resources.Resources.procura
         Me.cmdFindVendas.PN_ImageOn = My.Resources.Resources.procura_P
@@ -2325,7 +2325,7 @@ Partial Class f_Vendas_Add
         '
         Me.LblStatus.AutoSize = True
         Me.LblStatus.ForeColor = System.Drawing.Color.White
-        Me.LblStatus.Location = New System.Drawing.Point(420, 6)
+        Me.LblStatus.Location = New System.Drawing.Point(417, 3)
         Me.LblStatus.Name = "LblStatus"
         Me.LblStatus.Size = New System.Drawing.Size(20, 17)
         Me.LblStatus.TabIndex = 189
@@ -2335,7 +2335,7 @@ Partial Class f_Vendas_Add
         '
         Me.LblPreVenda.AutoSize = True
         Me.LblPreVenda.ForeColor = System.Drawing.Color.White
-        Me.LblPreVenda.Location = New System.Drawing.Point(446, 6)
+        Me.LblPreVenda.Location = New System.Drawing.Point(443, 3)
         Me.LblPreVenda.Name = "LblPreVenda"
         Me.LblPreVenda.Size = New System.Drawing.Size(20, 17)
         Me.LblPreVenda.TabIndex = 190
@@ -2345,7 +2345,7 @@ Partial Class f_Vendas_Add
         '
         Me.LblSituacaoNF.AutoSize = True
         Me.LblSituacaoNF.ForeColor = System.Drawing.Color.White
-        Me.LblSituacaoNF.Location = New System.Drawing.Point(472, 6)
+        Me.LblSituacaoNF.Location = New System.Drawing.Point(469, 3)
         Me.LblSituacaoNF.Name = "LblSituacaoNF"
         Me.LblSituacaoNF.Size = New System.Drawing.Size(20, 17)
         Me.LblSituacaoNF.TabIndex = 191
@@ -2355,7 +2355,7 @@ Partial Class f_Vendas_Add
         '
         Me.Label45.AutoSize = True
         Me.Label45.ForeColor = System.Drawing.Color.White
-        Me.Label45.Location = New System.Drawing.Point(498, 6)
+        Me.Label45.Location = New System.Drawing.Point(495, 3)
         Me.Label45.Name = "Label45"
         Me.Label45.Size = New System.Drawing.Size(21, 17)
         Me.Label45.TabIndex = 192
@@ -2365,7 +2365,7 @@ Partial Class f_Vendas_Add
         '
         Me.LblNumeroDoc.AutoSize = True
         Me.LblNumeroDoc.ForeColor = System.Drawing.Color.White
-        Me.LblNumeroDoc.Location = New System.Drawing.Point(525, 6)
+        Me.LblNumeroDoc.Location = New System.Drawing.Point(522, 3)
         Me.LblNumeroDoc.Name = "LblNumeroDoc"
         Me.LblNumeroDoc.Size = New System.Drawing.Size(20, 17)
         Me.LblNumeroDoc.TabIndex = 193
@@ -2375,7 +2375,7 @@ Partial Class f_Vendas_Add
         '
         Me.LblGravada.AutoSize = True
         Me.LblGravada.ForeColor = System.Drawing.Color.White
-        Me.LblGravada.Location = New System.Drawing.Point(551, 6)
+        Me.LblGravada.Location = New System.Drawing.Point(548, 3)
         Me.LblGravada.Name = "LblGravada"
         Me.LblGravada.Size = New System.Drawing.Size(20, 17)
         Me.LblGravada.TabIndex = 194
@@ -2383,7 +2383,7 @@ Partial Class f_Vendas_Add
         '
         'picAutorizada
         '
-        Me.picAutorizada.Location = New System.Drawing.Point(577, 6)
+        Me.picAutorizada.Location = New System.Drawing.Point(574, 3)
         Me.picAutorizada.Name = "picAutorizada"
         Me.picAutorizada.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picAutorizada.Size = New System.Drawing.Size(32, 32)
@@ -2440,7 +2440,7 @@ Partial Class f_Vendas_Add
         '
         Me.LblCaixa.AutoSize = True
         Me.LblCaixa.ForeColor = System.Drawing.Color.White
-        Me.LblCaixa.Location = New System.Drawing.Point(570, 21)
+        Me.LblCaixa.Location = New System.Drawing.Point(629, 21)
         Me.LblCaixa.Name = "LblCaixa"
         Me.LblCaixa.Size = New System.Drawing.Size(20, 17)
         Me.LblCaixa.TabIndex = 200
@@ -2448,7 +2448,7 @@ Partial Class f_Vendas_Add
         '
         'picInternet
         '
-        Me.picInternet.Location = New System.Drawing.Point(596, 13)
+        Me.picInternet.Location = New System.Drawing.Point(655, 13)
         Me.picInternet.Name = "picInternet"
         Me.picInternet.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picInternet.Size = New System.Drawing.Size(32, 32)
@@ -2457,7 +2457,7 @@ Partial Class f_Vendas_Add
         '
         'picOffLine
         '
-        Me.picOffLine.Location = New System.Drawing.Point(634, 13)
+        Me.picOffLine.Location = New System.Drawing.Point(693, 13)
         Me.picOffLine.Name = "picOffLine"
         Me.picOffLine.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picOffLine.Size = New System.Drawing.Size(32, 32)
@@ -2470,22 +2470,25 @@ Partial Class f_Vendas_Add
         Me.fraBtX.Controls.Add(Me.cmdTassociada)
         Me.fraBtX.Controls.Add(Me.cmdMinimizar)
         Me.fraBtX.Controls.Add(Me.cmdSair)
-        Me.fraBtX.Location = New System.Drawing.Point(672, 1)
+        Me.fraBtX.Location = New System.Drawing.Point(731, 4)
         Me.fraBtX.Name = "fraBtX"
-        Me.fraBtX.Size = New System.Drawing.Size(206, 56)
+        Me.fraBtX.Size = New System.Drawing.Size(147, 50)
         Me.fraBtX.TabIndex = 203
         '
         'cmdTassociada
         '
         Me.cmdTassociada.BackColor = System.Drawing.Color.Transparent
+        Me.cmdTassociada.FlatAppearance.BorderSize = 0
         Me.cmdTassociada.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdTassociada.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdTassociada.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdTassociada.Location = New System.Drawing.Point(6, 6)
+        Me.cmdTassociada.Image = My.Resources.Resources.TelasAssociadas_B
+        Me.cmdTassociada.Location = New System.Drawing.Point(3, 3)
         Me.cmdTassociada.Name = "cmdTassociada"
-        Me.cmdTassociada.Size = New System.Drawing.Size(96, 30)
+        Me.cmdTassociada.PN_ImageOff = My.Resources.Resources.TelasAssociadas_B
+        Me.cmdTassociada.PN_ImageOn = My.Resources.Resources.TelasAssociadas_P
+        Me.cmdTassociada.Size = New System.Drawing.Size(40, 40)
         Me.cmdTassociada.TabIndex = 204
-        Me.cmdTassociada.Text = "Tassociada"
         Me.cmdTassociada.UseVisualStyleBackColor = False
         '
         'cmdMinimizar
@@ -2496,7 +2499,7 @@ Partial Class f_Vendas_Add
         Me.cmdMinimizar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdMinimizar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdMinimizar.Image = My.Resources.Resources.Seta_Cima_B
-        Me.cmdMinimizar.Location = New System.Drawing.Point(108, 6)
+        Me.cmdMinimizar.Location = New System.Drawing.Point(49, 3)
         Me.cmdMinimizar.Name = "cmdMinimizar"
         Me.cmdMinimizar.PN_ImageOff = My.Resources.Resources.Seta_Cima_B
         Me.cmdMinimizar.PN_ImageOn = My.Resources.Resources.Seta_Cima_P
@@ -2512,7 +2515,7 @@ Partial Class f_Vendas_Add
         Me.cmdSair.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdSair.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdSair.Image = My.Resources.Resources.Fechar
-        Me.cmdSair.Location = New System.Drawing.Point(154, 6)
+        Me.cmdSair.Location = New System.Drawing.Point(95, 3)
         Me.cmdSair.Name = "cmdSair"
         Me.cmdSair.PN_ImageOff = My.Resources.Resources.Fechar
         Me.cmdSair.PN_ImageOn = My.Resources.Resources.Fechar_Verm
@@ -2708,11 +2711,13 @@ Partial Class f_Vendas_Add
         '
         Me.BaseICMSValor.HeaderText = "Base ICMS Valor"
         Me.BaseICMSValor.Name = "BaseICMSValor"
+        Me.BaseICMSValor.Visible = False
         '
         'ICMS
         '
         Me.ICMS.HeaderText = "ICMS"
         Me.ICMS.Name = "ICMS"
+        Me.ICMS.Visible = False
         '
         'ValorICMSN
         '
@@ -2753,6 +2758,7 @@ Partial Class f_Vendas_Add
         '
         Me.BaseST.HeaderText = "Base ST"
         Me.BaseST.Name = "BaseST"
+        Me.BaseST.Visible = False
         '
         'ICMSST
         '
@@ -2763,6 +2769,7 @@ Partial Class f_Vendas_Add
         '
         Me.ValorICMSST.HeaderText = "Valor ICMSST"
         Me.ValorICMSST.Name = "ValorICMSST"
+        Me.ValorICMSST.Visible = False
         '
         'PercIPI
         '
@@ -2773,6 +2780,7 @@ Partial Class f_Vendas_Add
         '
         Me.ValorIPI.HeaderText = "Valor IPI"
         Me.ValorIPI.Name = "ValorIPI"
+        Me.ValorIPI.Visible = False
         '
         'CST_PIS
         '
@@ -2810,6 +2818,8 @@ Partial Class f_Vendas_Add
         Me.Controls.Add(Me.txtCPF)
         Me.Controls.Add(Me.Label39)
         Me.Controls.Add(Me.txtInscEstadual)
+        Me.Controls.Add(Me.LblCredSusp)
+        Me.Controls.Add(Me.LblContasVencidas)
         Me.Controls.Add(Me.Label14)
         Me.Controls.Add(Me.txtOperacao)
         Me.Controls.Add(Me.cmdOperacaoFind)
@@ -2817,16 +2827,14 @@ Partial Class f_Vendas_Add
         Me.Controls.Add(Me.lblCodigoOperacao)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.fraVendedor)
+        Me.Controls.Add(Me.LblTabela)
+        Me.Controls.Add(Me.cboTabela)
         Me.Controls.Add(Me.fraDep)
         Me.Controls.Add(Me.fraEnd)
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.fraCC)
-        Me.Controls.Add(Me.LblTabela)
-        Me.Controls.Add(Me.cboTabela)
         Me.Controls.Add(Me.lblCredDisponivel)
         Me.Controls.Add(Me.lblCredUtilizado)
-        Me.Controls.Add(Me.LblCredSusp)
-        Me.Controls.Add(Me.LblContasVencidas)
         Me.Controls.Add(Me.tab1)
         Me.Controls.Add(Me.fraPDV)
         Me.Controls.Add(Me.picLogo)

@@ -19,6 +19,10 @@ Namespace Microsoft.Office
 
         ' Uma linha de texto por linha do documento, em A4, quebrando a página quando enche.
         Sub GravaTexto(Linhas As IEnumerable(Of String), Arquivo As String)
+            ' Sem fontes registradas (fora do Windows), usa as que o próprio PDFsharp traz.
+            If PdfSharp.Fonts.GlobalFontSettings.FontResolver Is Nothing AndAlso PdfSharp.Fonts.GlobalFontSettings.FallbackFontResolver Is Nothing Then
+                PdfSharp.Fonts.GlobalFontSettings.FallbackFontResolver = New PdfSharp.Snippets.Font.FailsafeFontResolver()
+            End If
             Using doc As New PdfDocument
                 Dim fonte As New XFont("Courier New", 9)
                 Dim g As XGraphics = Nothing

@@ -379,8 +379,11 @@ Namespace Microsoft.Office.Interop.Excel
                     If v Is Nothing Then
                         cel.Clear(XLClearOptions.Contents)
                     Else
-                        cel.Value = v
-                        If texto OrElse cel.Style.NumberFormat.Format = "@" Then cel.DataType = XLDataType.Text
+                        If texto OrElse (TypeOf v Is String AndAlso cel.Style.NumberFormat.Format = "@") Then
+                            cel.SetValue(CStr(v))
+                        Else
+                            cel.Value = v
+                        End If
                     End If
                 Next
             End Set
