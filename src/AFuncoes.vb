@@ -954,7 +954,7 @@ TemAviso:
 		For I = 1 To Len(txt.Text)
 			FiltroStr = Mid(txt.Text, I, 1)
 			' caso não seja um carácter permitido ele é retirado
-			If InStr(PermiteDigito, FiltroStr, CompareMethod.Binary) = 0 Then
+			If InStr(PermiteDigito, FiltroStr, Microsoft.VisualBasic.CompareMethod.Binary) = 0 Then
 				txt.Text = txt.Text.Replace(FiltroStr, "")
 			End If
 		Next I
@@ -2151,6 +2151,47 @@ TemAviso:
 		Else
 			Return False
 		End If
+
+	End Function
+
+	' Escreve por extenso, em maiúsculas, a parte inteira de X; zero dá "" (Numero_Extenso_Moeda
+	' junta reais e centavos e omite a parte que for zero).
+	Function Numero_Extenso(ByVal X As Double) As String
+
+		Dim varUnidades() As String = {"", "UM", "DOIS", "TRÊS", "QUATRO", "CINCO", "SEIS", "SETE", "OITO", "NOVE", "DEZ", "ONZE", "DOZE", "TREZE", "QUATORZE", "QUINZE", "DEZESSEIS", "DEZESSETE", "DEZOITO", "DEZENOVE"}
+		Dim varDezenas() As String = {"", "", "VINTE", "TRINTA", "QUARENTA", "CINQUENTA", "SESSENTA", "SETENTA", "OITENTA", "NOVENTA"}
+		Dim varCentenas() As String = {"", "CENTO", "DUZENTOS", "TREZENTOS", "QUATROCENTOS", "QUINHENTOS", "SEISCENTOS", "SETECENTOS", "OITOCENTOS", "NOVECENTOS"}
+		Dim varSingular() As String = {"", " MIL", " MILHÃO", " BILHÃO"}
+		Dim varPlural() As String = {"", " MIL", " MILHÕES", " BILHÕES"}
+		Dim varNumero As Long = Int(X)
+		Dim varTexto As String = ""
+		Dim varMenor As Integer = -1   ' único grupo já escrito (-1: nenhum ou mais de um), para o "E" de ligação
+
+		For varGrupo As Integer = 0 To 3
+			Dim varTrio As Integer = varNumero Mod 1000
+			varNumero = varNumero \ 1000
+			If varTrio = 0 Then Continue For
+
+			Dim varResto As Integer = varTrio Mod 100
+			Dim varParte As String = If(varTrio = 100, "CEM", varCentenas(varTrio \ 100))
+			Dim varDezena As String = If(varResto < 20, varUnidades(varResto), varDezenas(varResto \ 10) & If(varResto Mod 10 > 0, " E " & varUnidades(varResto Mod 10), ""))
+			If varDezena <> "" Then varParte = If(varParte = "", varDezena, varParte & " E " & varDezena)
+			If varGrupo = 1 And varTrio = 1 Then varParte = ""   ' "MIL", não "UM MIL"
+			varParte = Trim(varParte & If(varTrio = 1, varSingular(varGrupo), varPlural(varGrupo)))
+
+			If varTexto = "" Then
+				varTexto = varParte
+				varMenor = varTrio
+			ElseIf varMenor <> -1 And (varMenor < 100 Or varMenor Mod 100 = 0) Then
+				varTexto = varParte & " E " & varTexto
+				varMenor = -1
+			Else
+				varTexto = varParte & " " & varTexto
+				varMenor = -1
+			End If
+		Next
+
+		Return varTexto
 
 	End Function
 

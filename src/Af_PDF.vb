@@ -161,6 +161,17 @@ Partial Public Module Af_PDF
     End Function
 
     ''' <summary>
+    ''' Tamanho da fonte para o texto caber em uma linha de width pontos. A largura medida cresce
+    ''' na proporção do tamanho, por isso o tamanho é reduzido na mesma razão; texto que já cabe
+    ''' mantém o tamanho da fonte.
+    ''' </summary>
+    Public Function MeasureFont(ByVal gfx As XGraphics, ByVal text As String, ByVal font As XFont, ByVal width As Integer) As Double
+        Dim varLargura As Double = gfx.MeasureString(text, font).Width
+        If varLargura <= width Then Return font.Size
+        Return font.Size * width / varLargura
+    End Function
+
+    ''' <summary>
     ''' Reads one property from an inline style written "name:value;name:value". Style and name are
     ''' lowercased, so the value returns in lowercase, with "px" removed anywhere in it. Returns ""
     ''' when the style is empty or the property is absent. Example: ("top:120px; left:30px", "left")

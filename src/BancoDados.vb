@@ -214,7 +214,7 @@ tabVersoes:
                     Catch ex As Exception
 
                     End Try
-                    Dim varVersInstal As String = ConfigGet(App_Path() & "\Veltatia.ini", "Arquivos", varNomeArq, "0")
+                    Dim varVersInstal As String = cConfig_Ini.ConfigGet(App_Path() & "\Veltatia.ini", "Arquivos", varNomeArq, "0")
                     If varVersInstal <> varVersao Then
                         Dim varArqDown As String = App_Path() & "\Atualizacoes" & varNomeArqAs
                         If Web_Down("http://" & varServidorPNWeb & varNomeLocDown, varArqDown) Then
@@ -223,7 +223,7 @@ tabVersoes:
                             MsgBox("Não foi possível baixar arquivos. (" & varNomeLocDown & ")" & Chr(13) & Chr(10) & "Verifique sua intenet e reinicie o sistema.", MsgBoxStyle.Information, "Aviso")
                             Exit Sub
                         End If
-                        ConfigSet(App_Path() & "\VeltaTia.ini", "Arquivos", varNomeArq, varVersao)
+                        cConfig_Ini.ConfigSet(App_Path() & "\VeltaTia.ini", "Arquivos", varNomeArq, varVersao)
                     End If
                 Next
             Else
@@ -238,8 +238,8 @@ tabVersoes:
     Public Sub Baixar_Docs(ByVal varTipoDoc As String)
         Return
         If varVeltaTiaLocal = True Then
-            If ConfigGet(App_Path() & "\Veltatia.ini", "Gestor", "BaixarDocs", "0") = "0" Then Exit Sub
-            If ConfigGet(App_Path() & "\Veltatia.ini", "Gestor", "BaixarDocs", "0") = "SA" Then Exit Sub
+            If cConfig_Ini.ConfigGet(App_Path() & "\Veltatia.ini", "Gestor", "BaixarDocs", "0") = "0" Then Exit Sub
+            If cConfig_Ini.ConfigGet(App_Path() & "\Veltatia.ini", "Gestor", "BaixarDocs", "0") = "SA" Then Exit Sub
         End If
 
         f_Splash.LblStatus.Text = "Conectando ao servidor .... d1"

@@ -76,7 +76,7 @@ Module Exemplos
 
     End Sub
 
-    Private Sub ExcelTeste()
+    Friend Sub ExcelTeste()
 
         Dim APP As New Microsoft.Office.Interop.Excel.Application
         APP.Visible = False

@@ -283,9 +283,9 @@ Partial Public Class NFe_VeltaTia
         vDoc.Save(Conector.Path_DocumentoPDF)
     End Sub
 
-    ' Sem as fontes do Windows (Mono no Linux) o PDFsharp usa as fontes que traz consigo.
+    ' Sem as fontes do Windows (Mono no Linux) o PDFsharp usa as fontes da maquina (Af_Fontes).
     Private Sub Fonte_Reserva()
-        If PdfSharp.Fonts.GlobalFontSettings.FallbackFontResolver Is Nothing Then PdfSharp.Fonts.GlobalFontSettings.FallbackFontResolver = New PdfSharp.Snippets.Font.FailsafeFontResolver
+        Af_Fontes.Fontes_PDF()
     End Sub
 
     ' Caixa com titulo pequeno no alto e o valor abaixo (a direita quando vDireita).

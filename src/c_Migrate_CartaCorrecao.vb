@@ -98,7 +98,7 @@ Public Class c_Migrate_CartaCorrecao
         ' had before.
         Try
             'XML não pode ter quebras de linha senão dá problema na soma do HASH na hora de enviar
-            _varXmlDoc = System.Xml.Linq.XElement.Parse(_varXmlDoc).ToString(Xml.Linq.SaveOptions.DisableFormatting)
+            _varXmlDoc = System.Xml.Linq.XElement.Parse(_varXmlDoc).ToString(System.Xml.Linq.SaveOptions.DisableFormatting)
             _varXmlDoc = _varXmlDoc.Replace("\", "&quot;")
             _varXmlDoc = _varXmlDoc.Replace("&gt;", ">")
 

@@ -104,7 +104,7 @@ Public Class c_Migrate_Envio
     Private Function EnviarRequisicao() As Boolean
         Try
             'XML não pode ter quebras de linha senão dá problema na soma do HASH na hora de enviar
-            VarXmlDoc = System.Xml.Linq.XElement.Parse(VarXmlDoc).ToString(Xml.Linq.SaveOptions.DisableFormatting)
+            VarXmlDoc = System.Xml.Linq.XElement.Parse(VarXmlDoc).ToString(System.Xml.Linq.SaveOptions.DisableFormatting)
             VarXmlDoc = VarXmlDoc.Replace("\", "&quot;")
             VarXmlDoc = VarXmlDoc.Replace("&gt;", ">")
 

@@ -2122,7 +2122,7 @@ Partial Class f_CaixaDemonstrativo_Add
         'dtpAte
         '
         Me.dtpAte.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.dtpAte.Location = New System.Drawing.Point(120, 10)
+        Me.dtpAte.Location = New System.Drawing.Point(120, 28)
         Me.dtpAte.Name = "dtpAte"
         Me.dtpAte.Size = New System.Drawing.Size(100, 23)
         Me.dtpAte.TabIndex = 235

@@ -248,7 +248,7 @@ Partial Public Class f_Caixa_FD_Cad
     End Sub
 
     Private Sub Le_Cotacoes()
-        Dim db As New cBancoDados(Nothing)
+        Dim db As New cBancoDados(CType(Nothing, MySqlConnection))
         Dim rw As DataRow
 
         ' Only rates stamped after midnight today count, newest first; with none for today,
@@ -261,7 +261,7 @@ Partial Public Class f_Caixa_FD_Cad
     End Sub
 
     Private Sub Grava_Cotacoes()
-        Dim db As New cBancoDados(Nothing)
+        Dim db As New cBancoDados(CType(Nothing, MySqlConnection))
         Dim rw As DataRow
 
         ' Each currency is written as its own row stamped with the current time, which is what

@@ -1192,7 +1192,7 @@ Partial Class f_Compras_Add
         'TextBox4
         '
         Me.TextBox4.Font = New System.Drawing.Font("Segoe UI", 9.75!)
-        Me.TextBox4.Location = New System.Drawing.Point(470, 10)
+        Me.TextBox4.Location = New System.Drawing.Point(470, 28)
         Me.TextBox4.Name = "TextBox4"
         Me.TextBox4.Size = New System.Drawing.Size(110, 23)
         Me.TextBox4.TabIndex = 115

@@ -1,6 +1,8 @@
 Partial Public Class f_NFSeLote
     Inherits System.Windows.Forms.Form
 
+    Private bh, bi As Single
+
     ''' <summary>
     ''' While no button is pressed this records where the cursor sits in the title bar. While
     ''' dragging, the form moves by how far the cursor has moved from that point, so the title bar

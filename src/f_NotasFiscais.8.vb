@@ -234,7 +234,7 @@ REENVIAR:
 
         If varVeltaTiaLocal = True Then
             Af_html.ExpForm_to_HTML(Me)
-            Af_PDF.GeraPDF(Me, App_Path() & "\Relatorios\Modelo.html", ConfigGet(App_Path() & "\Veltatia.ini", "Gestor", "BaixarDocs", "0"))
+            Af_PDF.GeraPDF(Me, App_Path() & "\Relatorios\Modelo.html", cConfig_Ini.ConfigGet(App_Path() & "\Veltatia.ini", "Gestor", "BaixarDocs", "0"))
         End If
     End Sub
 

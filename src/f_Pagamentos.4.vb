@@ -571,4 +571,168 @@ Partial Public Class f_Pagamentos
 
 
     End Sub
+#Region " Pagamentos a Prazo e Cartão "
+
+    Private Sub txtParcelas_TextChanged(sender As Object, e As EventArgs) Handles txtParcelas.TextChanged
+        ' Mostra o valor aproximado de cada parcela a prazo.
+        If IsNumeric(txtParcelas.Text) And IsNumeric(lblValorPagar.Text) Then
+            If CDbl(txtParcelas.Text) > 0 Then lblVlrParcPrz.Text = FormatMoeda(CDbl(lblValorPagar.Text) / CDbl(txtParcelas.Text), "")
+        End If
+    End Sub
+
+    Private Sub txtCartaoParc_TextChanged(sender As Object, e As EventArgs) Handles txtCartaoParc.TextChanged
+        ' Mostra o valor de cada parcela do cartão.
+        If IsNumeric(txtCartaoParc.Text) And IsNumeric(txtCartaoValor.Text) Then
+            If CDbl(txtCartaoParc.Text) > 0 Then lblVlrParcCartao.Text = FormatMoeda(CDbl(txtCartaoValor.Text) / CDbl(txtCartaoParc.Text), "")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Gera as parcelas a prazo sobre o valor que falta pagar, com o acréscimo de faturamento
+    ''' configurado (CR-Acrescmio-Faturamento, em %), vencendo de mês em mês.
+    ''' </summary>
+    Public Sub Calcula_Parcelas()
+        If Not IsNumeric(txtParcelas.Text) Then txtParcelas.Text = "1"
+        Dim varParcelas As Integer = CInt(CDbl(txtParcelas.Text))
+        If varParcelas < 1 Then varParcelas = 1
+
+        ' O prazo anterior sai para apurar o valor que ainda falta pagar.
+        For i As Integer = grdPgtos.RowCount - 1 To 0 Step -1
+            If grdPgtos.Rows(i).Cells("Codigo").FormattedValue.ToString = "Prz" Then grdPgtos.Rows.RemoveAt(i)
+        Next
+        grdVencimentos.Rows.Clear()
+        lblAcrescimoTotal.Text = "0,00"
+        Calcula_Troco()
+        If Not IsNumeric(lblValorPagar.Text) Then Exit Sub
+
+        Dim varValor As Double = CDbl(lblValorPagar.Text)
+        Dim varAcrescimo As Double = 0
+        Dim varConfig As String = Config_VeltaTia("CR-Acrescmio-Faturamento", "0", False, False, "*", "")
+        If IsNumeric(varConfig) Then varAcrescimo = Math.Round(varValor * CDbl(varConfig) / 100, 2)
+        lblAcrescimoTotal.Text = FormatMoeda(varAcrescimo, "")
+
+        Dim varTotal As Double = varValor + varAcrescimo
+        Dim varParcela As Double = Math.Round(varTotal / varParcelas, 2)
+        For i As Integer = 1 To varParcelas
+            Dim varVencimento As Date = Date.Now.AddMonths(i)
+            ' A última parcela recebe a diferença do arredondamento.
+            If i = varParcelas Then varParcela = Math.Round(varTotal - Math.Round(varTotal / varParcelas, 2) * (varParcelas - 1), 2)
+            grdVencimentos.Rows.Add(i, DateDiff(DateInterval.Day, Date.Today, varVencimento.Date), Format(varVencimento, "dd/MM/yyyy"), FormatMoeda(varParcela, ""))
+        Next
+
+        Calcula_Total_Prazo()
+    End Sub
+
+    ''' <summary>
+    ''' Depois de alterado o valor da parcela varLinha, as parcelas seguintes repartem o que falta
+    ''' para o total a prazo.
+    ''' </summary>
+    Public Sub ReCalcula_Parcelas(varLinha As Integer)
+        Dim varTotal As Double = 0
+        For i As Integer = 0 To grdPgtos.RowCount - 1
+            If grdPgtos.Rows(i).Cells("Codigo").FormattedValue.ToString = "Prz" Then varTotal = CDbl(grdPgtos.Rows(i).Cells("Valor").FormattedValue.ToString)
+        Next
+        If varTotal = 0 Then Exit Sub
+
+        Dim varFixo As Double = 0
+        Dim varUltima As Integer = -1
+        For i As Integer = 0 To grdVencimentos.RowCount - 1
+            If Not grdVencimentos.Rows(i).IsNewRow Then
+                If i <= varLinha And IsNumeric(grdVencimentos.Rows(i).Cells("ValorPrazo").FormattedValue.ToString) Then varFixo += CDbl(grdVencimentos.Rows(i).Cells("ValorPrazo").FormattedValue.ToString)
+                varUltima = i
+            End If
+        Next
+        If varUltima <= varLinha Then Exit Sub
+
+        Dim varRestantes As Integer = varUltima - varLinha
+        Dim varParcela As Double = Math.Round((varTotal - varFixo) / varRestantes, 2)
+        For i As Integer = varLinha + 1 To varUltima
+            If i = varUltima Then varParcela = Math.Round(varTotal - varFixo - varParcela * (varRestantes - 1), 2)
+            grdVencimentos.Rows(i).Cells("ValorPrazo").Value = FormatMoeda(varParcela, "")
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Soma as parcelas a prazo e lança o total como um único pagamento "Prz". O valor original é o
+    ''' total sem o acréscimo de faturamento.
+    ''' </summary>
+    Public Sub Calcula_Total_Prazo()
+        Dim varTotal As Double = 0
+        For i As Integer = 0 To grdVencimentos.RowCount - 1
+            If IsNumeric(grdVencimentos.Rows(i).Cells("ValorPrazo").FormattedValue.ToString) Then varTotal += CDbl(grdVencimentos.Rows(i).Cells("ValorPrazo").FormattedValue.ToString)
+        Next
+        For i As Integer = grdPgtos.RowCount - 1 To 0 Step -1
+            If grdPgtos.Rows(i).Cells("Codigo").FormattedValue.ToString = "Prz" Then grdPgtos.Rows.RemoveAt(i)
+        Next
+        If varTotal > 0 Then
+            Dim varAcrescimo As Double = 0
+            If IsNumeric(lblAcrescimoTotal.Text) Then varAcrescimo = CDbl(lblAcrescimoTotal.Text)
+            grdPgtos.Rows.Add("Prz", "a Prazo", FormatMoeda(varTotal, ""), FormatMoeda(varTotal - varAcrescimo, ""))
+        End If
+        Calcula_Troco()
+    End Sub
+
+    ''' <summary>
+    ''' Lança o pagamento em cartão ("Crt." + código da bandeira) e as parcelas a receber da
+    ''' operadora em grdVencCartoes: débito no dia seguinte, crédito de 30 em 30 dias.
+    ''' </summary>
+    Public Sub Efetua_Pagamento_Cartao()
+        If lblValorPagar.Text = "" And Not varProcurandoVenda Then
+            MsgBox("O pagamento já foi finalizado.", vbOKOnly + vbInformation, "Aviso")
+            Exit Sub
+        End If
+        If Not IsNumeric(txtCartaoValor.Text) Then Exit Sub
+        Dim varValor As Double = CDbl(txtCartaoValor.Text)
+        If varValor <= 0 Then Exit Sub
+
+        ' O item da bandeira termina com "·" e o código; ao reabrir um pagamento só o código vem.
+        Dim varBandeira As String = Trim(cboBandeira.Text)
+        If InStr(varBandeira, "·") <> 0 Then varBandeira = Trim(Mid(varBandeira, InStr(varBandeira, "·") + 1))
+        Dim varCodigo As String = "Crt"
+        If varBandeira <> "" Then varCodigo &= "." & varBandeira
+
+        Dim varTipo As String = cboTipoCD.Text
+        If varTipo = "" Then varTipo = "Débito"
+        Dim varParcelas As Integer = 1
+        If varTipo = "Parcelado" And IsNumeric(txtCartaoParc.Text) Then varParcelas = Math.Max(1, CInt(CDbl(txtCartaoParc.Text)))
+        Dim varDescricao As String = "Cartão " & varTipo
+        If varTipo = "Parcelado" Then varDescricao = "Cartão Crédito " & varParcelas & "x"
+
+        grdPgtos.Rows.Add(varCodigo, varDescricao, FormatMoeda(varValor, ""), FormatMoeda(varValor, ""), LeftPN(varTipo, 1))
+
+        Dim varParcela As Double = Math.Round(varValor / varParcelas, 2)
+        For i As Integer = 1 To varParcelas
+            Dim varVencimento As Date = Date.Now.AddDays(30 * i)
+            If varTipo = "Débito" Then varVencimento = Date.Now.AddDays(1)
+            If i = varParcelas Then varParcela = Math.Round(varValor - Math.Round(varValor / varParcelas, 2) * (varParcelas - 1), 2)
+            grdVencCartoes.Rows.Add(varBandeira, varDescricao, Format(varVencimento, "dd/MM/yyyy"), FormatMoeda(varParcela, ""))
+        Next
+        lblVlrParcCartao.Text = FormatMoeda(Math.Round(varValor / varParcelas, 2), "")
+
+        Calcula_Troco()
+    End Sub
+
+    ''' <summary>
+    ''' Soma as contas a receber em aberto do cliente (lblCliente) em lblCredUtilizado e desconta do
+    ''' limite já posto em lblDisponivel.
+    ''' </summary>
+    Private Sub Procura_ContasCliente()
+        lblCredUtilizado.Text = "0,00"
+        If lblCliente.Text = "" Then Exit Sub
+        Dim varCom As String = "select sum(ValorParcela) as Total from contas_rp where codigoparticipante = @CodigoParticipante and TipoRP = 'R' and Situacao = '00'"
+        Dim varAD As New MySqlDataAdapter(varCom, ADOCom)
+        varAD.SelectCommand.Parameters.AddWithValue("@CodigoParticipante", lblCliente.Text)
+        Dim varDT As New DataTable
+        varAD.Fill(varDT)
+        Dim varUtilizado As Double = 0
+        If varDT.Rows.Count > 0 Then
+            If IsNumeric(varDT.Rows(0)("Total").ToString) Then varUtilizado = CDbl(varDT.Rows(0)("Total").ToString)
+        End If
+        lblCredUtilizado.Text = FormatMoeda(varUtilizado, "")
+        If IsNumeric(lblDisponivel.Text) Then lblDisponivel.Text = FormatMoeda(CDbl(lblDisponivel.Text) - varUtilizado, "")
+    End Sub
+
+#End Region
+
+
 End Class

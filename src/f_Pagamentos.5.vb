@@ -76,33 +76,4 @@ Partial Public Class f_Pagamentos
 
 #End Region
 
-    Private Sub cmdPagamentoC_Click(sender As Object, e As EventArgs) Handles cmdPagamentoC.Click
-
-        ' De onde esta sendo chamada a funcao, verifica se esta dando entrada de um pedido e se o cliente foi selecionado
-
-        If varTela = "vendas_add" Then
-
-            ' Pay on account needs a customer, so this form closes and focus returns to the sale's
-            ' customer field.
-            If f_Vendas_Add.lblCliente.Text = "" Then
-                MsgBox("Necessário selecionar cliente na tela de venda.", MsgBoxStyle.Information, "Aviso")
-                f_Vendas_Add.DesabilitaControles(True, True)
-                f_Vendas_Add.txtCliente.Select()
-                Close()
-                Exit Sub
-            End If
-
-            lblCliente.Text = f_Vendas_Add.txtCliente.Text
-            lblDisponivel.Text = f_Vendas_Add.varTyCliente.LimiteCredito
-
-            Call Procura_ContasCliente()
-
-            ' This pre-fills the full amount due.
-            txtChequeValor.Text = lblValorPagar.Text
-            txtChequeValor.SelectAll()
-
-        End If
-
-    End Sub
-
 End Class

@@ -173,7 +173,7 @@ Public Class f_Principal
                     ' Both values are times of day only, so the gap is counted within today.
                     ' Example: 09:10:00 against 09:42:30 is 32 minutes, which gives the red
                     ' warning.
-                    Select Case DateDiff(DateInterval.Minute, LblServidor.Text, Format(Date.Now, "HH:mm:ss"))
+                    Select Case DateDiff(DateInterval.Minute, CDate(LblServidor.Text), CDate(Format(Date.Now, "HH:mm:ss")))
                         Case Is >= 30 ' se tempo desatualizado maior que 30 min
                             LblServidor.ForeColor = Color.Yellow
                             LblServidor.BackColor = Color.Red
@@ -186,7 +186,7 @@ Public Class f_Principal
                     End Select
                     ' Once the shown time is more than 10 minutes old, the stored value is read
                     ' again. A value from another day becomes 00:00:00.
-                    If DateDiff(DateInterval.Minute, LblServidor.Text, Format(Date.Now, "HH:mm:ss")) > 10 Then
+                    If DateDiff(DateInterval.Minute, CDate(LblServidor.Text), CDate(Format(Date.Now, "HH:mm:ss"))) > 10 Then
                         Select Case CDate(Config_VeltaTia("Bridge-UltAtualizacao", CDate(Date.Now.AddHours(-1)), False, False, "*", "")).Day = (CDate(Date.Now)).Day
                             Case True
                                 LblServidor.Text = Format(CDate(Config_VeltaTia("Bridge-UltAtualizacao", CDate(Date.Now.AddHours(-1)), False, False, "*", "")), "HH:mm:ss")
@@ -329,7 +329,7 @@ Public Class f_Principal
                 End If
                 FO_ContasRP() 'verifica contas a receber e a pagar de alunos
         End Select
-        CorrecoesSistema()
+        CorrecoesVersao("")
         If IsNothing(Mostra_Foto("EmpresaLogo", varVG_Empresa.CodigoLoja, "RelatoriosA4")) = False Then
             Dim imagem1 As Bitmap = Mostra_Foto("EmpresaLogo", varVG_Empresa.CodigoLoja, "RelatoriosA4")
             Dim path As String = App_Path() & "\Relatorios\imagens\Rel-A4.jpg"

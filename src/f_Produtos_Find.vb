@@ -97,8 +97,7 @@ Public Class f_Produtos_Find
         End If
 
         If varTela = "etiquetas" Then
-            f_ProdutosInventarios.grdEtiquetas.CurrentCell = f_ProdutosInventarios.grdEtiquetas.Rows(f_ProdutosInventarios.grdEtiquetas.Rows.Count - 1).Cells("EtqCodigoProduto")
-            f_ProdutosInventarios.grdEtiquetas.CurrentCell.Value = lblCodigo.Text
+            Grade_Produto(f_ProdutosInventarios.grdEtiquetas, "EtqCodigoProduto")
             f_ProdutosInventarios.Procura_Produto_GrdEtq()
         End If
 
@@ -122,9 +121,9 @@ Public Class f_Produtos_Find
     End Sub
 
     ' Põe o código escolhido na última linha da grade e a deixa como linha atual.
-    Private Sub Grade_Produto(varGrade As DataGridView)
-        varGrade.CurrentCell = varGrade.Rows(varGrade.Rows.Count - 1).Cells("CodigoProduto")
-        varGrade.CurrentCell.Value = lblCodigo.Text
+    Private Sub Grade_Produto(varGrade As DataGridView, Optional varColuna As String = "CodigoProduto")
+        varGrade.CurrentCell = varGrade.Rows(varGrade.Rows.Count - 1).Cells(1)
+        varGrade.Rows(varGrade.Rows.Count - 1).Cells(varColuna).Value = lblCodigo.Text
     End Sub
 
     Private Function Tela_Aberta(varTipo As Type) As Boolean

@@ -78,7 +78,7 @@ Partial Public Class f_SPED2
 
                 ' In "cusco" mode the loop stops as soon as the "VendaAtividadeTerminal" value is
                 ' less than 300 seconds (five minutes) before the current time.
-                If DateDiff(DateInterval.Second, varDataAgenda, varDataAtual) < 300 Then
+                If DateDiff(DateInterval.Second, varDataAgenda, CDate(varDataAtual)) < 300 Then
                     Exit Do
                 End If
 

@@ -437,7 +437,7 @@ Public Class f_Terminal
         Dim strL_Sql As String = "Delete from terminais where WinCrypto = '" & LblWindowsCry.Text & "' and id <> '" & LblId.Text & "'"
         Dim cBDTX As cBancoDados
         Dim qtRegistro As Integer
-        cBDTX = New cBancoDados(Nothing)
+        cBDTX = New cBancoDados(CType(Nothing, MySqlConnection))
         qtRegistro = cBDTX.Comando_SQL(strL_Sql, False)
 
         strL_Sql = "Delete from terminais where N_Terminal = '" & LblTerminal.Text & "' and id <> '" & LblId.Text & "'"

@@ -9,6 +9,8 @@ Imports System.Media
 Partial Public Class f_VendaMetas
     Inherits System.Windows.Forms.Form
 
+    Private bd, be As Single
+
     Private Sub cmdMinimizar_Click(sender As Object, e As System.EventArgs) Handles cmdMinimizar.Click
     End Sub
 

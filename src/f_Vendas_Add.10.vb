@@ -482,7 +482,7 @@ Re_ImprimeFim:
     End Sub
 
     Private Sub cmdMinimizar_Click(sender As System.Object, e As System.EventArgs) Handles cmdMinimizar.Click
-
+        Efect_Form(Me, "Minimize", "D")
     End Sub
 
     Private ai As Single

@@ -24,6 +24,8 @@ Partial Public Class f_Vendas_Add
         Dim SubstitutoTrib As Boolean
         Dim PaisOrigem As String
         Dim DocEstrangeiro As String
+        ' Cliente vazio, valor inicial de varTyCliente.
+        Public Shared ReadOnly Nada As tyClientes
     End Structure
 
     Public Structure tyOperacao
@@ -42,6 +44,8 @@ Partial Public Class f_Vendas_Add
         Dim TributaNF As Boolean
         Dim NFReferenciada As Boolean
         Dim TipoPreco As String
+        ' Operação vazia, valor inicial de varTyOperacao.
+        Public Shared ReadOnly Nada As tyOperacao
     End Structure
 
 #End Region

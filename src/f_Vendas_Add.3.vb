@@ -32,7 +32,7 @@ Partial Public Class f_Vendas_Add
 
             If Config_VeltaTia("Caixa-CotacaoMoedas", "0", False, False, "*", "") = "1" Then
                 'Verifica se foi cadastrado preço do peso e do dólar no dia de hoje
-                Dim objDBG As New cBancoDados(Nothing)
+                Dim objDBG As New cBancoDados(CType(Nothing, MySqlConnection))
                 Dim drBanco As DataRow
                 ' This takes the newest Peso rate dated today or later. A non-numeric Valor closes
                 ' the form before any rate is stored.

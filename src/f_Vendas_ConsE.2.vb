@@ -1,7 +1,7 @@
 Partial Public Class f_Vendas_ConsE
     Inherits System.Windows.Forms.Form
 
-    Private Sub f_Vendas_ConsE_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub f_Vendas_ConsE_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Skin_Form(Me, 4)
         ' Shrinks the tab headers so pages are switched only from code, as in cmdCancelar_Click.
         tab1.ItemSize = New Size(1, 1)

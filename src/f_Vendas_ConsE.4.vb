@@ -202,24 +202,24 @@ Partial Public Class f_Vendas_ConsE
         End If
     End Sub
 
-    Private Sub cmdVendedores_Click(sender As Object, e As EventArgs)
+    Private Sub cmdVendedores_Click(sender As Object, e As EventArgs) Handles cmdVendedores.Click
         tab1.SelectedIndex = 7
         Processa_Vendas_Vendedor()
     End Sub
 
-    Private Sub cmdConfigProd_Click(sender As Object, e As EventArgs)
+    Private Sub cmdConfigProd_Click(sender As Object, e As EventArgs) Handles cmdConfigProd.Click
         ' The configuration tab (8) opens only after the access check passes.
         If Usuario_Acesso("Configuracoes", 1, varSNO.S, "") Then
             tab1.SelectedIndex = 8
         End If
     End Sub
 
-    Private Sub cmdConfirmaConfig_Click(sender As Object, e As EventArgs)
+    Private Sub cmdConfirmaConfig_Click(sender As Object, e As EventArgs) Handles cmdConfirmaConfig.Click
         Configura_ColunasProd()
         tab1.SelectedIndex = 3
     End Sub
 
-    Private Sub chkUCusto_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkUCusto_CheckedChanged(sender As Object, e As EventArgs) Handles chkUCusto.CheckedChanged
         ' Changes made while the checkbox is hidden are not saved.
         If sender.visible = True Then
             If sender.Checked = True Then
@@ -230,7 +230,7 @@ Partial Public Class f_Vendas_ConsE
         End If
     End Sub
 
-    Private Sub optTipoUC_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub optTipoUC_CheckedChanged(sender As Object, e As EventArgs) Handles optTipoUC.CheckedChanged
         If sender.visible = False Then Exit Sub
         ' Only the option being checked writes, so switching between UC and CM saves once.
         If sender.checked = True Then
@@ -238,7 +238,7 @@ Partial Public Class f_Vendas_ConsE
         End If
     End Sub
 
-    Private Sub optTipoCM_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub optTipoCM_CheckedChanged(sender As Object, e As EventArgs) Handles optTipoCM.CheckedChanged
         If sender.visible = False Then Exit Sub
         If sender.checked = True Then
             Config_VeltaTia("EstoqueCustoPadrao", "CM", False, True, "*", "")
@@ -297,7 +297,7 @@ Partial Public Class f_Vendas_ConsE
         End If
     End Sub
 
-    Private Sub cboPgtos_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboPgtos_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboPgtos.SelectedIndexChanged
         ' Any payment option other than "Todas" clears the seller, keeping the two filters
         ' exclusive.
         If cboPgtos.Text <> "Todas" Then
@@ -305,7 +305,7 @@ Partial Public Class f_Vendas_ConsE
         End If
     End Sub
 
-    Private Sub cmdFindForn_Click(sender As Object, e As EventArgs)
+    Private Sub cmdFindForn_Click(sender As Object, e As EventArgs) Handles cmdFindForn.Click
         f_FindGeral.LblTitulo.Text = "Pesquisa de fornecedores"
         f_FindGeral.varTabela = "Clientes"
         f_FindGeral.varCampoCodigo = "Codigo"
@@ -337,17 +337,17 @@ Partial Public Class f_Vendas_ConsE
         End If
     End Sub
 
-    Private Sub txtFornecedor_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtFornecedor_KeyDown(sender As Object, e As KeyEventArgs) Handles txtFornecedor.KeyDown
         If e.KeyCode = Keys.Enter Then
             Procura_Fornecedor()
         End If
     End Sub
 
-    Private Sub txtFornecedor_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txtFornecedor_LostFocus(sender As Object, e As EventArgs) Handles txtFornecedor.LostFocus
         Procura_Fornecedor()
     End Sub
 
-    Private Sub cmdCCFind_Click(sender As Object, e As EventArgs)
+    Private Sub cmdCCFind_Click(sender As Object, e As EventArgs) Handles cmdCCFind.Click
         f_FindGeral.LblTitulo.Text = "Pesquisa de Centros de Custo"
         f_FindGeral.varTabela = "centrocusto"
         f_FindGeral.varCampoCodigo = "Codigo"

@@ -3,6 +3,8 @@ Imports MySql.Data.MySqlClient
 Partial Public Class f_vendaConsG
     Inherits System.Windows.Forms.Form
 
+    Private w, z As Single
+
     Private Sub f_vendaConsG_Load(sender As Object, e As EventArgs)
 
         ' Trata visualização para Versão Prime

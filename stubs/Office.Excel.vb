@@ -341,8 +341,9 @@ Namespace Microsoft.Office.Interop.Excel
         ' As células cobertas (linhas e colunas inteiras até a última usada).
         Friend Function Faixa() As IXLRange
             Dim ws = Planilha.XL
-            Dim ultLinha = Math.Max(If(ws.LastRowUsed() Is Nothing, 1, ws.LastRowUsed().RowNumber), 1)
-            Dim ultColuna = Math.Max(If(ws.LastColumnUsed() Is Nothing, 1, ws.LastColumnUsed().ColumnNumber), 1)
+            If Tipo = TIPO_CELULAS AndAlso L2 > 0 AndAlso C2 > 0 Then Return ws.Range(L1, C1, L2, C2)
+            Dim ultLinha = If(ws.LastRowUsed() Is Nothing, 1, ws.LastRowUsed().RowNumber)
+            Dim ultColuna = If(ws.LastColumnUsed() Is Nothing, 1, ws.LastColumnUsed().ColumnNumber)
             Select Case Tipo
                 Case TIPO_LINHAS
                     Return ws.Range(Base(L1), 1, If(L2 = 0, ultLinha, L2), ultColuna)
@@ -360,6 +361,7 @@ Namespace Microsoft.Office.Interop.Excel
                 Case TIPO_COLUNAS
                     Return Planilha.XL.Columns(C1, C2).Style
                 Case Else
+                    If L1 = L2 AndAlso C1 = C2 Then Return Planilha.XL.Cell(L1, C1).Style
                     Return Planilha.XL.Range(L1, C1, L2, C2).Style
             End Select
         End Function

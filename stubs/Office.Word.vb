@@ -1,6 +1,7 @@
 ' Stand-in for Microsoft.Office.Interop.Word (Word is a host program, not served here).
 ' Only the members the program calls. Documents (.docx) are opened with DocumentFormat.OpenXml, so
-' Find/Replace really changes the text (body, headers and footers) and Undo really restores it.
+' Find/Replace really changes the text (body, headers and footers), Shapes adds, reads and removes
+' the body's pictures, and Undo really restores them.
 ' PrintOut has no engine here and does nothing; SaveAs2 as PDF writes the text as a plain PDF (no layout).
 Imports DocumentFormat.OpenXml.Packaging
 Imports W = DocumentFormat.OpenXml.Wordprocessing
@@ -115,6 +116,18 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
+        Public ReadOnly Property Shapes As Shapes
+            Get
+                Return New Shapes(Me)
+            End Get
+        End Property
+
+        ' Guarda o corpo antes de uma alteração, para Undo.
+        Friend Sub GuardaCorpo()
+            Dim corpo = Pacote.MainDocumentPart.Document
+            Desfazer.Push(New KeyValuePair(Of DocumentFormat.OpenXml.OpenXmlPartRootElement, String)(corpo, corpo.InnerXml))
+        End Sub
+
         Public Function Undo(Optional Times As Object = Nothing) As Boolean
             Dim n As Integer = If(Times Is Nothing OrElse TypeOf Times Is System.Reflection.Missing, 1, CInt(Times))
             If Desfazer.Count = 0 Then Return False
@@ -137,7 +150,7 @@ Namespace Microsoft.Office.Interop.Word
                            Optional SaveAsAOCELetter As Object = Nothing, Optional Encoding As Object = Nothing)
             Dim destino As String = If(FileName Is Nothing, mArquivo, CStr(FileName))
             If FileFormat IsNot Nothing AndAlso Not TypeOf FileFormat Is System.Reflection.Missing AndAlso CInt(FileFormat) = WdSaveFormat.wdFormatPDF Then
-                OfficePDF.GravaTexto(Pacote.MainDocumentPart.Document.Descendants(Of W.Paragraph)().Select(Function(p) p.InnerText), destino)
+                OfficePDF.GravaTexto(Pacote.MainDocumentPart.Document.Descendants(Of W.Paragraph)().Select(Function(p) String.Concat(p.Descendants(Of W.Text)().Select(Function(t) t.Text))), destino)
             Else
                 Grava(destino)
             End If
@@ -250,6 +263,153 @@ Namespace Microsoft.Office.Interop.Word
         Private Shared Function Informado(v As Object) As Boolean
             Return v IsNot Nothing AndAlso Not TypeOf v Is System.Reflection.Missing
         End Function
+    End Class
+
+    ''' <summary>
+    ''' Imagens do corpo do documento, numeradas a partir de 1. Posição e tamanho em pontos; Title é o
+    ''' título da imagem no arquivo (docPr).
+    ''' </summary>
+    Public Class Shapes
+        Private ReadOnly mDoc As Document
+        Private Const EMU_PONTO As Long = 12700
+
+        Friend Sub New(Doc As Document)
+            mDoc = Doc
+        End Sub
+
+        Private Function Desenhos() As List(Of W.Drawing)
+            Return mDoc.Pacote.MainDocumentPart.Document.Descendants(Of W.Drawing)().ToList()
+        End Function
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return Desenhos().Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(Index As Object) As Shape
+            Get
+                Return New Shape(mDoc, Desenhos()(CInt(Index) - 1))
+            End Get
+        End Property
+
+        ' Imagem flutuante na página, presa ao primeiro parágrafo do corpo; sem tamanho, o da própria imagem.
+        Public Function AddPicture(FileName As String, Optional LinkToFile As Object = Nothing, Optional SaveWithDocument As Object = Nothing,
+                                   Optional Left As Object = Nothing, Optional Top As Object = Nothing, Optional Width As Object = Nothing,
+                                   Optional Height As Object = Nothing, Optional Anchor As Object = Nothing) As Shape
+            Dim principal = mDoc.Pacote.MainDocumentPart
+            Dim tipo As ImagePartType
+            Select Case IO.Path.GetExtension(FileName).ToLower
+                Case ".png" : tipo = ImagePartType.Png
+                Case ".bmp" : tipo = ImagePartType.Bmp
+                Case ".gif" : tipo = ImagePartType.Gif
+                Case Else : tipo = ImagePartType.Jpeg
+            End Select
+            Dim parte = principal.AddImagePart(tipo)
+            Using fs = IO.File.OpenRead(FileName)
+                parte.FeedData(fs)
+            End Using
+            Dim largura As Double, altura As Double
+            Using img = Image.FromFile(FileName)
+                largura = If(Numero(Width) > 0, Numero(Width), img.Width * 0.75)
+                altura = If(Numero(Height) > 0, Numero(Height), img.Height * 0.75)
+            End Using
+            Dim id As UInteger = 1
+            For Each p In principal.Document.Descendants(Of DocumentFormat.OpenXml.Drawing.Wordprocessing.DocProperties)()
+                If p.Id IsNot Nothing AndAlso p.Id.Value >= id Then id = p.Id.Value + 1UI
+            Next
+            Dim cx = CLng(largura * EMU_PONTO), cy = CLng(altura * EMU_PONTO)
+            Dim xml = "<w:drawing xmlns:w=""http://schemas.openxmlformats.org/wordprocessingml/2006/main"" xmlns:wp=""http://schemas.openxmlformats.org/drawingml/2006/wordprocessingDrawing"" xmlns:a=""http://schemas.openxmlformats.org/drawingml/2006/main"" xmlns:pic=""http://schemas.openxmlformats.org/drawingml/2006/picture"" xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships"">" &
+                "<wp:anchor distT=""0"" distB=""0"" distL=""0"" distR=""0"" simplePos=""0"" relativeHeight=""" & id & """ behindDoc=""0"" locked=""0"" layoutInCell=""1"" allowOverlap=""1"">" &
+                "<wp:simplePos x=""0"" y=""0""/><wp:positionH relativeFrom=""page""><wp:posOffset>" & CLng(Math.Max(Numero(Left), 0) * EMU_PONTO) & "</wp:posOffset></wp:positionH>" &
+                "<wp:positionV relativeFrom=""page""><wp:posOffset>" & CLng(Math.Max(Numero(Top), 0) * EMU_PONTO) & "</wp:posOffset></wp:positionV>" &
+                "<wp:extent cx=""" & cx & """ cy=""" & cy & """/><wp:wrapNone/><wp:docPr id=""" & id & """ name=""Imagem " & id & """/>" &
+                "<a:graphic><a:graphicData uri=""http://schemas.openxmlformats.org/drawingml/2006/picture""><pic:pic>" &
+                "<pic:nvPicPr><pic:cNvPr id=""" & id & """ name=""Imagem " & id & """/><pic:cNvPicPr/></pic:nvPicPr>" &
+                "<pic:blipFill><a:blip r:embed=""" & principal.GetIdOfPart(parte) & """/><a:stretch><a:fillRect/></a:stretch></pic:blipFill>" &
+                "<pic:spPr><a:xfrm><a:off x=""0"" y=""0""/><a:ext cx=""" & cx & """ cy=""" & cy & """/></a:xfrm><a:prstGeom prst=""rect""><a:avLst/></a:prstGeom></pic:spPr>" &
+                "</pic:pic></a:graphicData></a:graphic></wp:anchor></w:drawing>"
+            mDoc.GuardaCorpo()
+            Dim desenho As New W.Drawing(xml)
+            Dim corpo = principal.Document.Body
+            Dim paragrafo = corpo.Descendants(Of W.Paragraph)().FirstOrDefault()
+            If paragrafo Is Nothing Then paragrafo = corpo.AppendChild(New W.Paragraph())
+            paragrafo.AppendChild(New W.Run(desenho))
+            Return New Shape(mDoc, desenho)
+        End Function
+
+        Private Shared Function Numero(v As Object) As Double
+            If v Is Nothing OrElse TypeOf v Is System.Reflection.Missing Then Return -1
+            Return CDbl(v)
+        End Function
+    End Class
+
+    Public Class Shape
+        Private ReadOnly mDoc As Document
+        Private ReadOnly mDesenho As W.Drawing
+        Private Const EMU_PONTO As Double = 12700
+
+        Friend Sub New(Doc As Document, Desenho As W.Drawing)
+            mDoc = Doc
+            mDesenho = Desenho
+        End Sub
+
+        Private Function Propriedades() As DocumentFormat.OpenXml.Drawing.Wordprocessing.DocProperties
+            Return mDesenho.Descendants(Of DocumentFormat.OpenXml.Drawing.Wordprocessing.DocProperties)().First()
+        End Function
+
+        Private Function Tamanho() As DocumentFormat.OpenXml.Drawing.Wordprocessing.Extent
+            Return mDesenho.Descendants(Of DocumentFormat.OpenXml.Drawing.Wordprocessing.Extent)().First()
+        End Function
+
+        ' Deslocamento da imagem flutuante (em linha: 0).
+        Private Function Deslocamento(Of T As DocumentFormat.OpenXml.OpenXmlElement)() As Single
+            Dim pos = mDesenho.Descendants(Of T)().FirstOrDefault()
+            If pos Is Nothing Then Return 0
+            Dim ofs = pos.Descendants(Of DocumentFormat.OpenXml.Drawing.Wordprocessing.PositionOffset)().FirstOrDefault()
+            If ofs Is Nothing Then Return 0
+            Return CSng(CLng(ofs.Text) / EMU_PONTO)
+        End Function
+
+        Public Property Title As String
+            Get
+                If Propriedades().Title Is Nothing Then Return ""
+                Return Propriedades().Title.Value
+            End Get
+            Set(v As String)
+                mDoc.GuardaCorpo()
+                Propriedades().Title = v
+            End Set
+        End Property
+
+        Public ReadOnly Property Left As Single
+            Get
+                Return Deslocamento(Of DocumentFormat.OpenXml.Drawing.Wordprocessing.HorizontalPosition)()
+            End Get
+        End Property
+
+        Public ReadOnly Property Top As Single
+            Get
+                Return Deslocamento(Of DocumentFormat.OpenXml.Drawing.Wordprocessing.VerticalPosition)()
+            End Get
+        End Property
+
+        Public ReadOnly Property Width As Single
+            Get
+                Return CSng(Tamanho().Cx.Value / EMU_PONTO)
+            End Get
+        End Property
+
+        Public ReadOnly Property Height As Single
+            Get
+                Return CSng(Tamanho().Cy.Value / EMU_PONTO)
+            End Get
+        End Property
+
+        Public Sub Delete()
+            mDoc.GuardaCorpo()
+            mDesenho.Remove()
+        End Sub
     End Class
 
 End Namespace
