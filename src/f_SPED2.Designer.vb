@@ -946,4 +946,1441 @@ Partial Class f_SPED2
         InitializeComponentPart4()
         InitializeComponentPart5()
     End Sub
+    '<designer2-init>
+    'NOTA: o procedimento a seguir é exigido pelo Windows Form Designer
+    'Pode ser modificado usando o Windows Form Designer.  
+    'Não o modifique usando o editor de códigos.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponentPart2()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle11 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle13 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle14 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle15 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle16 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle17 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle18 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle19 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle20 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle21 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle22 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle23 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle24 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle25 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle26 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle27 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle28 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        '
+        'chkBackUp
+        '
+        Me.chkBackUp.Font = New Font("Segoe UI", 9F, FontStyle.Regular, GraphicsUnit.Point, CByte(0))
+        Me.chkBackUp.ForeColor = Color.White
+        Me.chkBackUp.Location = New Point(75, 418)
+        Me.chkBackUp.Margin = New Padding(3, 2, 3, 2)
+        Me.chkBackUp.Name = "chkBackUp"
+        Me.chkBackUp.Size = New Size(229, 24)
+        Me.chkBackUp.TabIndex = 258
+        Me.chkBackUp.Text = "Fazer cópia do SPED (backup)"
+        Me.chkBackUp.UseVisualStyleBackColor = True
+        '
+        'cmdDataEstoque
+        '
+        Me.cmdDataEstoque.CalendarMonthBackground = Color.Transparent
+        Me.cmdDataEstoque.Checked = False
+        Me.cmdDataEstoque.Format = DateTimePickerFormat.Custom
+        Me.cmdDataEstoque.Location = New Point(289, 256)
+        Me.cmdDataEstoque.Margin = New Padding(4)
+        Me.cmdDataEstoque.Name = "cmdDataEstoque"
+        Me.cmdDataEstoque.Size = New Size(141, 22)
+        Me.cmdDataEstoque.TabIndex = 257
+        '
+        'chkEstoque
+        '
+        Me.chkEstoque.AutoSize = True
+        Me.chkEstoque.Checked = True
+        Me.chkEstoque.CheckState = CheckState.Checked
+        Me.chkEstoque.Font = New Font("Segoe UI", 9F, FontStyle.Regular, GraphicsUnit.Point, CByte(0))
+        Me.chkEstoque.ForeColor = Color.White
+        Me.chkEstoque.Location = New Point(115, 256)
+        Me.chkEstoque.Margin = New Padding(3, 2, 3, 2)
+        Me.chkEstoque.Name = "chkEstoque"
+        Me.chkEstoque.Size = New Size(156, 24)
+        Me.chkEstoque.TabIndex = 256
+        Me.chkEstoque.Text = "Incluir estoque de :"
+        Me.chkEstoque.UseVisualStyleBackColor = True
+        '
+        'fraImpostos
+        '
+        Me.fraImpostos.AutoScroll = True
+        Me.fraImpostos.BorderStyle = BorderStyle.FixedSingle
+        Me.fraImpostos.Controls.Add(Me.lblTotalEstoque)
+        Me.fraImpostos.Controls.Add(Me.lblICMSCredito)
+        Me.fraImpostos.Controls.Add(Me.lblICMSDebito)
+        Me.fraImpostos.Controls.Add(Me.cmdDataIni)
+        Me.fraImpostos.Controls.Add(Me.cmdDataFim)
+        Me.fraImpostos.Controls.Add(Me.LblBasePISt)
+        Me.fraImpostos.Controls.Add(Me.LblBasePISi)
+        Me.fraImpostos.Controls.Add(Me.LblBasePISCred)
+        Me.fraImpostos.ForeColor = Color.White
+        Me.fraImpostos.Location = New Point(227, 89)
+        Me.fraImpostos.Margin = New Padding(4)
+        Me.fraImpostos.Name = "fraImpostos"
+        Me.fraImpostos.Size = New Size(467, 98)
+        Me.fraImpostos.TabIndex = 255
+        Me.fraImpostos.Visible = False
+        '
+        'lblTotalEstoque
+        '
+        Me.lblTotalEstoque.AutoSize = True
+        Me.lblTotalEstoque.BackColor = Color.Transparent
+        Me.lblTotalEstoque.Font = New Font("Segoe UI", 10F)
+        Me.lblTotalEstoque.ForeColor = Color.White
+        Me.lblTotalEstoque.Location = New Point(195, 167)
+        Me.lblTotalEstoque.Margin = New Padding(4, 0, 4, 0)
+        Me.lblTotalEstoque.Name = "lblTotalEstoque"
+        Me.lblTotalEstoque.Size = New Size(41, 23)
+        Me.lblTotalEstoque.TabIndex = 255
+        Me.lblTotalEstoque.Text = "0,00"
+        Me.lblTotalEstoque.TextAlign = ContentAlignment.MiddleRight
+        '
+        'lblICMSCredito
+        '
+        Me.lblICMSCredito.AutoSize = True
+        Me.lblICMSCredito.BackColor = Color.Transparent
+        Me.lblICMSCredito.Font = New Font("Segoe UI", 10F)
+        Me.lblICMSCredito.ForeColor = Color.White
+        Me.lblICMSCredito.Location = New Point(115, 126)
+        Me.lblICMSCredito.Margin = New Padding(4, 0, 4, 0)
+        Me.lblICMSCredito.Name = "lblICMSCredito"
+        Me.lblICMSCredito.Size = New Size(41, 23)
+        Me.lblICMSCredito.TabIndex = 245
+        Me.lblICMSCredito.Text = "0,00"
+        Me.lblICMSCredito.TextAlign = ContentAlignment.MiddleRight
+        '
+        'lblICMSDebito
+        '
+        Me.lblICMSDebito.AutoSize = True
+        Me.lblICMSDebito.BackColor = Color.Transparent
+        Me.lblICMSDebito.Font = New Font("Segoe UI", 10F)
+        Me.lblICMSDebito.ForeColor = Color.White
+        Me.lblICMSDebito.Location = New Point(115, 149)
+        Me.lblICMSDebito.Margin = New Padding(4, 0, 4, 0)
+        Me.lblICMSDebito.Name = "lblICMSDebito"
+        Me.lblICMSDebito.Size = New Size(41, 23)
+        Me.lblICMSDebito.TabIndex = 246
+        Me.lblICMSDebito.Text = "0,00"
+        Me.lblICMSDebito.TextAlign = ContentAlignment.MiddleRight
+        '
+        'cmdDataIni
+        '
+        Me.cmdDataIni.CalendarMonthBackground = Color.Transparent
+        Me.cmdDataIni.Format = DateTimePickerFormat.Short
+        Me.cmdDataIni.Location = New Point(644, 20)
+        Me.cmdDataIni.Margin = New Padding(4)
+        Me.cmdDataIni.Name = "cmdDataIni"
+        Me.cmdDataIni.Size = New Size(125, 22)
+        Me.cmdDataIni.TabIndex = 252
+        '
+        'cmdDataFim
+        '
+        Me.cmdDataFim.CalendarMonthBackground = Color.Transparent
+        Me.cmdDataFim.Format = DateTimePickerFormat.Short
+        Me.cmdDataFim.Location = New Point(779, 20)
+        Me.cmdDataFim.Margin = New Padding(4)
+        Me.cmdDataFim.Name = "cmdDataFim"
+        Me.cmdDataFim.Size = New Size(125, 22)
+        Me.cmdDataFim.TabIndex = 253
+        '
+        'LblBasePISt
+        '
+        Me.LblBasePISt.AutoSize = True
+        Me.LblBasePISt.BackColor = Color.Transparent
+        Me.LblBasePISt.Font = New Font("Segoe UI", 10F)
+        Me.LblBasePISt.ForeColor = Color.White
+        Me.LblBasePISt.Location = New Point(267, 28)
+        Me.LblBasePISt.Margin = New Padding(4, 0, 4, 0)
+        Me.LblBasePISt.Name = "LblBasePISt"
+        Me.LblBasePISt.Size = New Size(41, 23)
+        Me.LblBasePISt.TabIndex = 249
+        Me.LblBasePISt.Text = "0,00"
+        Me.LblBasePISt.TextAlign = ContentAlignment.MiddleRight
+        '
+        'LblBasePISi
+        '
+        Me.LblBasePISi.AutoSize = True
+        Me.LblBasePISi.BackColor = Color.Transparent
+        Me.LblBasePISi.Font = New Font("Segoe UI", 10F)
+        Me.LblBasePISi.ForeColor = Color.White
+        Me.LblBasePISi.Location = New Point(267, 52)
+        Me.LblBasePISi.Margin = New Padding(4, 0, 4, 0)
+        Me.LblBasePISi.Name = "LblBasePISi"
+        Me.LblBasePISi.Size = New Size(41, 23)
+        Me.LblBasePISi.TabIndex = 250
+        Me.LblBasePISi.Text = "0,00"
+        Me.LblBasePISi.TextAlign = ContentAlignment.MiddleRight
+        '
+        'LblBasePISCred
+        '
+        Me.LblBasePISCred.AutoSize = True
+        Me.LblBasePISCred.BackColor = Color.Transparent
+        Me.LblBasePISCred.Font = New Font("Segoe UI", 10F)
+        Me.LblBasePISCred.ForeColor = Color.White
+        Me.LblBasePISCred.Location = New Point(163, 28)
+        Me.LblBasePISCred.Margin = New Padding(4, 0, 4, 0)
+        Me.LblBasePISCred.Name = "LblBasePISCred"
+        Me.LblBasePISCred.Size = New Size(41, 23)
+        Me.LblBasePISCred.TabIndex = 251
+        Me.LblBasePISCred.Text = "0,00"
+        Me.LblBasePISCred.TextAlign = ContentAlignment.MiddleRight
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = Color.Transparent
+        Me.Label1.Font = New Font("Segoe UI", 14F, FontStyle.Regular, GraphicsUnit.Point, CByte(0))
+        Me.Label1.ForeColor = Color.White
+        Me.Label1.Location = New Point(69, 221)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New Size(285, 32)
+        Me.Label1.TabIndex = 240
+        Me.Label1.Text = "Gerar arquivo SPED Fiscal"
+        '
+        'LblStatus
+        '
+        Me.LblStatus.BackColor = Color.Transparent
+        Me.LblStatus.Font = New Font("Segoe UI", 10F)
+        Me.LblStatus.ForeColor = Color.White
+        Me.LblStatus.Location = New Point(72, 497)
+        Me.LblStatus.Margin = New Padding(4, 0, 4, 0)
+        Me.LblStatus.Name = "LblStatus"
+        Me.LblStatus.Size = New Size(928, 23)
+        Me.LblStatus.TabIndex = 244
+        Me.LblStatus.Text = "-"
+        Me.LblStatus.TextAlign = ContentAlignment.MiddleLeft
+        '
+        'cmdSPED_PVA
+        '
+        Me.cmdSPED_PVA.BackColor = Color.Transparent
+        Me.cmdSPED_PVA.FlatAppearance.BorderSize = 0
+        Me.cmdSPED_PVA.FlatAppearance.MouseDownBackColor = Color.Transparent
+        Me.cmdSPED_PVA.FlatAppearance.MouseOverBackColor = Color.Transparent
+        Me.cmdSPED_PVA.FlatStyle = FlatStyle.Flat
+        Me.cmdSPED_PVA.Location = New Point(488, 219)
+        Me.cmdSPED_PVA.Margin = New Padding(4)
+        Me.cmdSPED_PVA.Name = "cmdSPED_PVA"
+        Me.cmdSPED_PVA.PN_ImageOff = My.Resources.Resources.Sped_b
+        Me.cmdSPED_PVA.PN_ImageOn = My.Resources.Resources.sped_p
+        Me.cmdSPED_PVA.Size = New Size(67, 44)
+        Me.cmdSPED_PVA.TabIndex = 239
+        Me.cmdSPED_PVA.UseVisualStyleBackColor = False
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.BackColor = Color.Transparent
+        Me.Label6.Font = New Font("Segoe UI", 14F, FontStyle.Regular, GraphicsUnit.Point, CByte(0))
+        Me.Label6.ForeColor = Color.White
+        Me.Label6.Location = New Point(69, 299)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New Size(375, 32)
+        Me.Label6.TabIndex = 238
+        Me.Label6.Text = "Gerar arquivo SPED Contribuições"
+        '
+        'LblProcessando
+        '
+        Me.LblProcessando.AutoSize = True
+        Me.LblProcessando.BackColor = Color.Transparent
+        Me.LblProcessando.Font = New Font("Segoe UI", 10F)
+        Me.LblProcessando.ForeColor = Color.White
+        Me.LblProcessando.Location = New Point(72, 473)
+        Me.LblProcessando.Margin = New Padding(4, 0, 4, 0)
+        Me.LblProcessando.Name = "LblProcessando"
+        Me.LblProcessando.Size = New Size(123, 23)
+        Me.LblProcessando.TabIndex = 206
+        Me.LblProcessando.Text = "Processando ..."
+        Me.LblProcessando.TextAlign = ContentAlignment.MiddleRight
+        Me.LblProcessando.Visible = False
+        '
+        'LblMes
+        '
+        Me.LblMes.AutoSize = True
+        Me.LblMes.BackColor = Color.Transparent
+        Me.LblMes.Font = New Font("Segoe UI", 9F, FontStyle.Regular, GraphicsUnit.Point, CByte(0))
+        Me.LblMes.ForeColor = Color.White
+        Me.LblMes.Location = New Point(71, 107)
+        Me.LblMes.Name = "LblMes"
+        Me.LblMes.Size = New Size(127, 20)
+        Me.LblMes.TabIndex = 237
+        Me.LblMes.Text = "Mês de referência"
+        '
+        'cmdMesAno
+        '
+        Me.cmdMesAno.CalendarMonthBackground = Color.Transparent
+        Me.cmdMesAno.Checked = False
+        Me.cmdMesAno.Format = DateTimePickerFormat.Custom
+        Me.cmdMesAno.Location = New Point(76, 125)
+        Me.cmdMesAno.Margin = New Padding(4)
+        Me.cmdMesAno.Name = "cmdMesAno"
+        Me.cmdMesAno.Size = New Size(141, 22)
+        Me.cmdMesAno.TabIndex = 236
+        '
+        'cmdSPED_PIS
+        '
+        Me.cmdSPED_PIS.BackColor = Color.Transparent
+        Me.cmdSPED_PIS.FlatAppearance.BorderSize = 0
+        Me.cmdSPED_PIS.FlatAppearance.MouseDownBackColor = Color.Transparent
+        Me.cmdSPED_PIS.FlatAppearance.MouseOverBackColor = Color.Transparent
+        Me.cmdSPED_PIS.FlatStyle = FlatStyle.Flat
+        Me.cmdSPED_PIS.Location = New Point(488, 285)
+        Me.cmdSPED_PIS.Margin = New Padding(4)
+        Me.cmdSPED_PIS.Name = "cmdSPED_PIS"
+        Me.cmdSPED_PIS.PN_ImageOff = My.Resources.Resources.Sped_b
+        Me.cmdSPED_PIS.PN_ImageOn = My.Resources.Resources.sped_p
+        Me.cmdSPED_PIS.Size = New Size(67, 44)
+        Me.cmdSPED_PIS.TabIndex = 237
+        Me.cmdSPED_PIS.UseVisualStyleBackColor = False
+        '
+        'TabPage4
+        '
+        Me.TabPage4.BackColor = Color.FromArgb(CByte(115), CByte(184), CByte(194))
+        Me.TabPage4.Controls.Add(Me.grdM105_M505)
+        Me.TabPage4.Controls.Add(Me.grdE210)
+        Me.TabPage4.Controls.Add(Me.grd200)
+        Me.TabPage4.Controls.Add(Me.grd190)
+        Me.TabPage4.Controls.Add(Me.grd150)
+        Me.TabPage4.Location = New Point(-1, -5)
+        Me.TabPage4.Margin = New Padding(4)
+        Me.TabPage4.Name = "TabPage4"
+        Me.TabPage4.Padding = New Padding(4)
+        Me.TabPage4.Size = New Size(1150, 465)
+        Me.TabPage4.TabIndex = 1
+        Me.TabPage4.Text = "150-200"
+        '
+        'grdM105_M505
+        '
+        Me.grdM105_M505.AllowUserToAddRows = False
+        Me.grdM105_M505.AllowUserToDeleteRows = False
+        Me.grdM105_M505.AllowUserToOrderColumns = True
+        Me.grdM105_M505.AllowUserToResizeRows = False
+        DataGridViewCellStyle27.BackColor = Color.FromArgb(CByte(185), CByte(222), CByte(214))
+        Me.grdM105_M505.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle27
+        Me.grdM105_M505.BackgroundColor = Color.FromArgb(CByte(77), CByte(165), CByte(175))
+        Me.grdM105_M505.BorderStyle = BorderStyle.None
+        DataGridViewCellStyle1.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle1.BackColor = Color.FromArgb(CByte(0), CByte(107), CByte(159))
+        DataGridViewCellStyle1.Font = New Font("Segoe UI", 9F, FontStyle.Regular, GraphicsUnit.Point, CByte(0))
+        DataGridViewCellStyle1.ForeColor = Color.White
+        DataGridViewCellStyle1.SelectionBackColor = SystemColors.Highlight
+        DataGridViewCellStyle1.SelectionForeColor = SystemColors.HighlightText
+        DataGridViewCellStyle1.WrapMode = DataGridViewTriState.True
+        Me.grdM105_M505.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.grdM105_M505.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.grdM105_M505.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn9, Me.DataGridViewCheckBoxColumn10, Me.M105_CST, Me.M105_Valor})
+        DataGridViewCellStyle2.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle2.BackColor = Color.FromArgb(CByte(240), CByte(245), CByte(240))
+        DataGridViewCellStyle2.Font = New Font("Segoe UI", 11.25F)
+        DataGridViewCellStyle2.ForeColor = Color.Black
+        DataGridViewCellStyle2.SelectionBackColor = Color.SkyBlue
+        DataGridViewCellStyle2.SelectionForeColor = Color.FromArgb(CByte(0), CByte(0), CByte(64))
+        DataGridViewCellStyle2.WrapMode = DataGridViewTriState.False
+        Me.grdM105_M505.DefaultCellStyle = DataGridViewCellStyle2
+        Me.grdM105_M505.EnableHeadersVisualStyles = False
+        Me.grdM105_M505.Location = New Point(791, 192)
+        Me.grdM105_M505.Margin = New Padding(4)
+        Me.grdM105_M505.MultiSelect = False
+        Me.grdM105_M505.Name = "grdM105_M505"
+        Me.grdM105_M505.RowHeadersVisible = False
+        Me.grdM105_M505.RowTemplate.Height = 24
+        Me.grdM105_M505.Size = New Size(331, 92)
+        Me.grdM105_M505.TabIndex = 212
+        '
+        'DataGridViewTextBoxColumn9
+        '
+        Me.DataGridViewTextBoxColumn9.DataPropertyName = "Id_Chave"
+        Me.DataGridViewTextBoxColumn9.HeaderText = "Id"
+        Me.DataGridViewTextBoxColumn9.Name = "DataGridViewTextBoxColumn9"
+        Me.DataGridViewTextBoxColumn9.Visible = False
+        '
+        'DataGridViewCheckBoxColumn10
+        '
+        Me.DataGridViewCheckBoxColumn10.HeaderText = "Sel."
+        Me.DataGridViewCheckBoxColumn10.Name = "DataGridViewCheckBoxColumn10"
+        Me.DataGridViewCheckBoxColumn10.Resizable = DataGridViewTriState.True
+        Me.DataGridViewCheckBoxColumn10.SortMode = DataGridViewColumnSortMode.Automatic
+        Me.DataGridViewCheckBoxColumn10.Width = 28
+        '
+        'M105_CST
+        '
+        Me.M105_CST.HeaderText = "M105_CST"
+        Me.M105_CST.Name = "M105_CST"
+        '
+        'M105_Valor
+        '
+        Me.M105_Valor.HeaderText = "M105_Valor"
+        Me.M105_Valor.Name = "M105_Valor"
+        '
+        'grdE210
+        '
+        Me.grdE210.AllowUserToAddRows = False
+        Me.grdE210.AllowUserToDeleteRows = False
+        Me.grdE210.AllowUserToOrderColumns = True
+        Me.grdE210.AllowUserToResizeRows = False
+        DataGridViewCellStyle3.BackColor = Color.FromArgb(CByte(185), CByte(222), CByte(214))
+        Me.grdE210.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle3
+        Me.grdE210.BackgroundColor = Color.FromArgb(CByte(77), CByte(165), CByte(175))
+        Me.grdE210.BorderStyle = BorderStyle.None
+        DataGridViewCellStyle4.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle4.BackColor = Color.FromArgb(CByte(0), CByte(107), CByte(159))
+        DataGridViewCellStyle4.Font = New Font("Segoe UI", 9F, FontStyle.Regular, GraphicsUnit.Point, CByte(0))
+        DataGridViewCellStyle4.ForeColor = Color.White
+        DataGridViewCellStyle4.SelectionBackColor = SystemColors.Highlight
+        DataGridViewCellStyle4.SelectionForeColor = SystemColors.HighlightText
+        DataGridViewCellStyle4.WrapMode = DataGridViewTriState.True
+        Me.grdE210.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle4
+        Me.grdE210.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.grdE210.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn3, Me.DataGridViewCheckBoxColumn8, Me.E210UF, Me.E210Valor})
+        DataGridViewCellStyle5.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle5.BackColor = Color.FromArgb(CByte(240), CByte(245), CByte(240))
+        DataGridViewCellStyle5.Font = New Font("Segoe UI", 11.25F)
+        DataGridViewCellStyle5.ForeColor = Color.Black
+        DataGridViewCellStyle5.SelectionBackColor = Color.SkyBlue
+        DataGridViewCellStyle5.SelectionForeColor = Color.FromArgb(CByte(0), CByte(0), CByte(64))
+        DataGridViewCellStyle5.WrapMode = DataGridViewTriState.False
+        Me.grdE210.DefaultCellStyle = DataGridViewCellStyle5
+        Me.grdE210.EnableHeadersVisualStyles = False
+        Me.grdE210.Location = New Point(385, 192)
+        Me.grdE210.Margin = New Padding(4)
+        Me.grdE210.MultiSelect = False
+        Me.grdE210.Name = "grdE210"
+        Me.grdE210.RowHeadersVisible = False
+        Me.grdE210.RowTemplate.Height = 24
+        Me.grdE210.Size = New Size(331, 92)
+        Me.grdE210.TabIndex = 211
+        '
+        'DataGridViewTextBoxColumn3
+        '
+        Me.DataGridViewTextBoxColumn3.DataPropertyName = "Id_Chave"
+        Me.DataGridViewTextBoxColumn3.HeaderText = "Id"
+        Me.DataGridViewTextBoxColumn3.Name = "DataGridViewTextBoxColumn3"
+        Me.DataGridViewTextBoxColumn3.Visible = False
+        '
+        'DataGridViewCheckBoxColumn8
+        '
+        Me.DataGridViewCheckBoxColumn8.HeaderText = "Sel."
+        Me.DataGridViewCheckBoxColumn8.Name = "DataGridViewCheckBoxColumn8"
+        Me.DataGridViewCheckBoxColumn8.Resizable = DataGridViewTriState.True
+        Me.DataGridViewCheckBoxColumn8.SortMode = DataGridViewColumnSortMode.Automatic
+        Me.DataGridViewCheckBoxColumn8.Width = 28
+        '
+        'E210UF
+        '
+        Me.E210UF.HeaderText = "E210UF"
+        Me.E210UF.Name = "E210UF"
+        '
+        'E210Valor
+        '
+        Me.E210Valor.HeaderText = "E210Valor"
+        Me.E210Valor.Name = "E210Valor"
+        '
+        'grd200
+        '
+        Me.grd200.AllowUserToAddRows = False
+        Me.grd200.AllowUserToDeleteRows = False
+        Me.grd200.AllowUserToOrderColumns = True
+        Me.grd200.AllowUserToResizeRows = False
+        DataGridViewCellStyle6.BackColor = Color.FromArgb(CByte(185), CByte(222), CByte(214))
+        Me.grd200.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle6
+        Me.grd200.BackgroundColor = Color.FromArgb(CByte(77), CByte(165), CByte(175))
+        Me.grd200.BorderStyle = BorderStyle.None
+        DataGridViewCellStyle7.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle7.BackColor = Color.FromArgb(CByte(0), CByte(107), CByte(159))
+        DataGridViewCellStyle7.Font = New Font("Segoe UI", 9F, FontStyle.Regular, GraphicsUnit.Point, CByte(0))
+        DataGridViewCellStyle7.ForeColor = Color.White
+        DataGridViewCellStyle7.SelectionBackColor = SystemColors.Highlight
+        DataGridViewCellStyle7.SelectionForeColor = SystemColors.HighlightText
+        DataGridViewCellStyle7.WrapMode = DataGridViewTriState.True
+        Me.grd200.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle7
+        Me.grd200.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.grd200.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn2, Me.chk200, Me.CodigoProduto, Me.Produto, Me.CodigoBarras, Me.CodigoAnt, Me.Unidade, Me.TipoItem, Me.NCM, Me.CodigoEx, Me.Genero, Me.CodServico, Me.AliquotaICMS})
+        DataGridViewCellStyle8.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle8.BackColor = Color.FromArgb(CByte(240), CByte(245), CByte(240))
+        DataGridViewCellStyle8.Font = New Font("Segoe UI", 11.25F)
+        DataGridViewCellStyle8.ForeColor = Color.Black
+        DataGridViewCellStyle8.SelectionBackColor = Color.SkyBlue
+        DataGridViewCellStyle8.SelectionForeColor = Color.FromArgb(CByte(0), CByte(0), CByte(64))
+        DataGridViewCellStyle8.WrapMode = DataGridViewTriState.False
+        Me.grd200.DefaultCellStyle = DataGridViewCellStyle8
+        Me.grd200.EnableHeadersVisualStyles = False
+        Me.grd200.Location = New Point(12, 292)
+        Me.grd200.Margin = New Padding(4)
+        Me.grd200.MultiSelect = False
+        Me.grd200.Name = "grd200"
+        Me.grd200.RowHeadersVisible = False
+        Me.grd200.RowTemplate.Height = 24
+        Me.grd200.Size = New Size(1109, 162)
+        Me.grd200.TabIndex = 210
+        '
+        'DataGridViewTextBoxColumn2
+        '
+        Me.DataGridViewTextBoxColumn2.DataPropertyName = "Id_Chave"
+        Me.DataGridViewTextBoxColumn2.HeaderText = "Id"
+        Me.DataGridViewTextBoxColumn2.Name = "DataGridViewTextBoxColumn2"
+        Me.DataGridViewTextBoxColumn2.Visible = False
+        '
+        'chk200
+        '
+        Me.chk200.HeaderText = "Sel."
+        Me.chk200.Name = "chk200"
+        Me.chk200.Resizable = DataGridViewTriState.True
+        Me.chk200.SortMode = DataGridViewColumnSortMode.Automatic
+        Me.chk200.Width = 28
+        '
+        'CodigoProduto
+        '
+        Me.CodigoProduto.HeaderText = "CodigoProduto"
+        Me.CodigoProduto.Name = "CodigoProduto"
+        '
+        'Produto
+        '
+        Me.Produto.HeaderText = "Produto"
+        Me.Produto.Name = "Produto"
+        '
+        'CodigoBarras
+        '
+        Me.CodigoBarras.HeaderText = "CodigoBarras"
+        Me.CodigoBarras.Name = "CodigoBarras"
+        '
+        'CodigoAnt
+        '
+        Me.CodigoAnt.HeaderText = "Cod. Anterior"
+        Me.CodigoAnt.Name = "CodigoAnt"
+        '
+        'Unidade
+        '
+        Me.Unidade.HeaderText = "Unidade"
+        Me.Unidade.Name = "Unidade"
+        '
+        'TipoItem
+        '
+        Me.TipoItem.HeaderText = "TipoItem"
+        Me.TipoItem.Name = "TipoItem"
+        '
+        'NCM
+        '
+        Me.NCM.HeaderText = "NCM"
+        Me.NCM.Name = "NCM"
+        '
+        'CodigoEx
+        '
+        Me.CodigoEx.HeaderText = "CodigoEx"
+        Me.CodigoEx.Name = "CodigoEx"
+        '
+        'Genero
+        '
+        Me.Genero.HeaderText = "Genero"
+        Me.Genero.Name = "Genero"
+        '
+        'CodServico
+        '
+        Me.CodServico.HeaderText = "CodServico"
+        Me.CodServico.Name = "CodServico"
+        '
+        'AliquotaICMS
+        '
+        Me.AliquotaICMS.HeaderText = "AliquotaICMS"
+        Me.AliquotaICMS.Name = "AliquotaICMS"
+        '
+        'grd190
+        '
+        Me.grd190.AllowUserToAddRows = False
+        Me.grd190.AllowUserToDeleteRows = False
+        Me.grd190.AllowUserToOrderColumns = True
+        Me.grd190.AllowUserToResizeRows = False
+        DataGridViewCellStyle9.BackColor = Color.FromArgb(CByte(185), CByte(222), CByte(214))
+        Me.grd190.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle9
+        Me.grd190.BackgroundColor = Color.FromArgb(CByte(77), CByte(165), CByte(175))
+        Me.grd190.BorderStyle = BorderStyle.None
+        DataGridViewCellStyle10.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle10.BackColor = Color.FromArgb(CByte(0), CByte(107), CByte(159))
+        DataGridViewCellStyle10.Font = New Font("Segoe UI", 9F, FontStyle.Regular, GraphicsUnit.Point, CByte(0))
+        DataGridViewCellStyle10.ForeColor = Color.White
+        DataGridViewCellStyle10.SelectionBackColor = SystemColors.Highlight
+        DataGridViewCellStyle10.SelectionForeColor = SystemColors.HighlightText
+        DataGridViewCellStyle10.WrapMode = DataGridViewTriState.True
+        Me.grd190.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle10
+        Me.grd190.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.grd190.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1, Me.chk190, Me.CodigoUnidade, Me.Descricao})
+        DataGridViewCellStyle11.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle11.BackColor = Color.FromArgb(CByte(240), CByte(245), CByte(240))
+        DataGridViewCellStyle11.Font = New Font("Segoe UI", 11.25F)
+        DataGridViewCellStyle11.ForeColor = Color.Black
+        DataGridViewCellStyle11.SelectionBackColor = Color.SkyBlue
+        DataGridViewCellStyle11.SelectionForeColor = Color.FromArgb(CByte(0), CByte(0), CByte(64))
+        DataGridViewCellStyle11.WrapMode = DataGridViewTriState.False
+        Me.grd190.DefaultCellStyle = DataGridViewCellStyle11
+        Me.grd190.EnableHeadersVisualStyles = False
+        Me.grd190.Location = New Point(12, 192)
+        Me.grd190.Margin = New Padding(4)
+        Me.grd190.MultiSelect = False
+        Me.grd190.Name = "grd190"
+        Me.grd190.RowHeadersVisible = False
+        Me.grd190.RowTemplate.Height = 24
+        Me.grd190.Size = New Size(331, 92)
+        Me.grd190.TabIndex = 209
+        '
+        'DataGridViewTextBoxColumn1
+        '
+        Me.DataGridViewTextBoxColumn1.DataPropertyName = "Id_Chave"
+        Me.DataGridViewTextBoxColumn1.HeaderText = "Id"
+        Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
+        Me.DataGridViewTextBoxColumn1.Visible = False
+        '
+        'chk190
+        '
+        Me.chk190.HeaderText = "Sel."
+        Me.chk190.Name = "chk190"
+        Me.chk190.Resizable = DataGridViewTriState.True
+        Me.chk190.SortMode = DataGridViewColumnSortMode.Automatic
+        Me.chk190.Width = 28
+        '
+        'CodigoUnidade
+        '
+        Me.CodigoUnidade.HeaderText = "Codigo"
+        Me.CodigoUnidade.Name = "CodigoUnidade"
+        '
+        'Descricao
+        '
+        Me.Descricao.HeaderText = "Descricao"
+        Me.Descricao.Name = "Descricao"
+        '
+        'grd150
+        '
+        Me.grd150.AllowUserToAddRows = False
+        Me.grd150.AllowUserToDeleteRows = False
+        Me.grd150.AllowUserToOrderColumns = True
+        Me.grd150.AllowUserToResizeRows = False
+        DataGridViewCellStyle12.BackColor = Color.FromArgb(CByte(185), CByte(222), CByte(214))
+        Me.grd150.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle12
+        Me.grd150.BackgroundColor = Color.FromArgb(CByte(77), CByte(165), CByte(175))
+        Me.grd150.BorderStyle = BorderStyle.None
+        DataGridViewCellStyle13.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle13.BackColor = Color.FromArgb(CByte(0), CByte(107), CByte(159))
+        DataGridViewCellStyle13.Font = New Font("Segoe UI", 9F, FontStyle.Regular, GraphicsUnit.Point, CByte(0))
+        DataGridViewCellStyle13.ForeColor = Color.White
+        DataGridViewCellStyle13.SelectionBackColor = SystemColors.Highlight
+        DataGridViewCellStyle13.SelectionForeColor = SystemColors.HighlightText
+        DataGridViewCellStyle13.WrapMode = DataGridViewTriState.True
+        Me.grd150.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle13
+        Me.grd150.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.grd150.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Id, Me.chk150, Me.Codigo, Me.Nome, Me.Pais, Me.CNPJ, Me.CPF, Me.InscricaoEstadual, Me.Municipio, Me.Suframa, Me.Endereco, Me.Numero, Me.Complemento, Me.Bairro})
+        DataGridViewCellStyle14.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle14.BackColor = Color.FromArgb(CByte(240), CByte(245), CByte(240))
+        DataGridViewCellStyle14.Font = New Font("Segoe UI", 11.25F)
+        DataGridViewCellStyle14.ForeColor = Color.Black
+        DataGridViewCellStyle14.SelectionBackColor = Color.SkyBlue
+        DataGridViewCellStyle14.SelectionForeColor = Color.FromArgb(CByte(0), CByte(0), CByte(64))
+        DataGridViewCellStyle14.WrapMode = DataGridViewTriState.False
+        Me.grd150.DefaultCellStyle = DataGridViewCellStyle14
+        Me.grd150.EnableHeadersVisualStyles = False
+        Me.grd150.Location = New Point(12, 18)
+        Me.grd150.Margin = New Padding(4)
+        Me.grd150.MultiSelect = False
+        Me.grd150.Name = "grd150"
+        Me.grd150.RowHeadersVisible = False
+        Me.grd150.RowTemplate.Height = 24
+        Me.grd150.Size = New Size(1109, 166)
+        Me.grd150.TabIndex = 208
+        '
+        'Id
+        '
+        Me.Id.DataPropertyName = "Id_Chave"
+        Me.Id.HeaderText = "Id"
+        Me.Id.Name = "Id"
+        Me.Id.Visible = False
+        '
+        'chk150
+        '
+        Me.chk150.HeaderText = "Sel."
+        Me.chk150.Name = "chk150"
+        Me.chk150.Resizable = DataGridViewTriState.True
+        Me.chk150.SortMode = DataGridViewColumnSortMode.Automatic
+        Me.chk150.Width = 28
+        '
+        'Codigo
+        '
+        Me.Codigo.HeaderText = "Codigo"
+        Me.Codigo.Name = "Codigo"
+        '
+        'Nome
+        '
+        Me.Nome.HeaderText = "Nome"
+        Me.Nome.Name = "Nome"
+        '
+        'Pais
+        '
+        Me.Pais.HeaderText = "Pais"
+        Me.Pais.Name = "Pais"
+        '
+        'CNPJ
+        '
+        Me.CNPJ.HeaderText = "CNPJ"
+        Me.CNPJ.Name = "CNPJ"
+        '
+        'CPF
+        '
+        Me.CPF.HeaderText = "CPF"
+        Me.CPF.Name = "CPF"
+        '
+        'InscricaoEstadual
+        '
+        Me.InscricaoEstadual.HeaderText = "InscricaoEstadual"
+        Me.InscricaoEstadual.Name = "InscricaoEstadual"
+        '
+        'Municipio
+        '
+        Me.Municipio.HeaderText = "CodMunicipio"
+        Me.Municipio.Name = "Municipio"
+        '
+        'Suframa
+        '
+        Me.Suframa.HeaderText = "Suframa"
+        Me.Suframa.Name = "Suframa"
+        '
+        'Endereco
+        '
+        Me.Endereco.HeaderText = "Endereco"
+        Me.Endereco.Name = "Endereco"
+        '
+        'Numero
+        '
+        Me.Numero.HeaderText = "Numero"
+        Me.Numero.Name = "Numero"
+        '
+        'Complemento
+        '
+        Me.Complemento.HeaderText = "Complemento"
+        Me.Complemento.Name = "Complemento"
+        '
+        'Bairro
+        '
+        Me.Bairro.HeaderText = "Bairro"
+        Me.Bairro.Name = "Bairro"
+        '
+        'tabBaixar
+        '
+        Me.tabBaixar.BackColor = Color.FromArgb(CByte(115), CByte(184), CByte(194))
+        Me.tabBaixar.Controls.Add(Me.grdC190E)
+        Me.tabBaixar.Controls.Add(Me.grdC170E)
+        Me.tabBaixar.Controls.Add(Me.grdC100E)
+        Me.tabBaixar.Location = New Point(-1, -5)
+        Me.tabBaixar.Margin = New Padding(4)
+        Me.tabBaixar.Name = "tabBaixar"
+        Me.tabBaixar.Padding = New Padding(4)
+        Me.tabBaixar.Size = New Size(1150, 465)
+        Me.tabBaixar.TabIndex = 2
+        Me.tabBaixar.Text = "N.F.Entradas"
+        '
+        'grdC190E
+        '
+        Me.grdC190E.AllowUserToAddRows = False
+        Me.grdC190E.AllowUserToDeleteRows = False
+        Me.grdC190E.AllowUserToOrderColumns = True
+        Me.grdC190E.AllowUserToResizeRows = False
+        DataGridViewCellStyle15.BackColor = Color.FromArgb(CByte(185), CByte(222), CByte(214))
+        Me.grdC190E.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle15
+        Me.grdC190E.BackgroundColor = Color.FromArgb(CByte(77), CByte(165), CByte(175))
+        Me.grdC190E.BorderStyle = BorderStyle.None
+        DataGridViewCellStyle16.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle16.BackColor = Color.SeaGreen
+        DataGridViewCellStyle16.Font = New Font("Segoe UI", 9F, FontStyle.Regular, GraphicsUnit.Point, CByte(0))
+        DataGridViewCellStyle16.ForeColor = Color.White
+        DataGridViewCellStyle16.SelectionBackColor = SystemColors.Highlight
+        DataGridViewCellStyle16.SelectionForeColor = SystemColors.HighlightText
+        DataGridViewCellStyle16.WrapMode = DataGridViewTriState.True
+        Me.grdC190E.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle16
+        Me.grdC190E.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.grdC190E.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn5, Me.DataGridViewCheckBoxColumn3, Me.EC190CST, Me.EC190CFOP, Me.EC190Aliquota, Me.EC190ValorOperacao, Me.EC190BaseICMSN, Me.EC190ValorICMSN, Me.EC190BaseICMSST, Me.EC190ValorICMSST, Me.EC190BaseICMSNT, Me.EC190ValorIPI, Me.EC190Observacao})
+        DataGridViewCellStyle17.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle17.BackColor = Color.FromArgb(CByte(240), CByte(245), CByte(240))
+        DataGridViewCellStyle17.Font = New Font("Segoe UI", 11.25F)
+        DataGridViewCellStyle17.ForeColor = Color.Black
+        DataGridViewCellStyle17.SelectionBackColor = Color.SkyBlue
+        DataGridViewCellStyle17.SelectionForeColor = Color.FromArgb(CByte(0), CByte(0), CByte(64))
+        DataGridViewCellStyle17.WrapMode = DataGridViewTriState.False
+        Me.grdC190E.DefaultCellStyle = DataGridViewCellStyle17
+        Me.grdC190E.EnableHeadersVisualStyles = False
+        Me.grdC190E.Location = New Point(8, 287)
+        Me.grdC190E.Margin = New Padding(4)
+        Me.grdC190E.MultiSelect = False
+        Me.grdC190E.Name = "grdC190E"
+        Me.grdC190E.RowHeadersVisible = False
+        Me.grdC190E.RowTemplate.Height = 24
+        Me.grdC190E.Size = New Size(1113, 116)
+        Me.grdC190E.TabIndex = 212
+        '
+        'DataGridViewTextBoxColumn5
+        '
+        Me.DataGridViewTextBoxColumn5.DataPropertyName = "Id_Chave"
+        Me.DataGridViewTextBoxColumn5.HeaderText = "Id"
+        Me.DataGridViewTextBoxColumn5.Name = "DataGridViewTextBoxColumn5"
+        Me.DataGridViewTextBoxColumn5.Visible = False
+        '
+        'DataGridViewCheckBoxColumn3
+        '
+        Me.DataGridViewCheckBoxColumn3.HeaderText = "Sel."
+        Me.DataGridViewCheckBoxColumn3.Name = "DataGridViewCheckBoxColumn3"
+        Me.DataGridViewCheckBoxColumn3.Resizable = DataGridViewTriState.True
+        Me.DataGridViewCheckBoxColumn3.SortMode = DataGridViewColumnSortMode.Automatic
+        Me.DataGridViewCheckBoxColumn3.Width = 28
+        '
+        'EC190CST
+        '
+        Me.EC190CST.HeaderText = "EC190CST"
+        Me.EC190CST.Name = "EC190CST"
+        '
+        'EC190CFOP
+        '
+        Me.EC190CFOP.HeaderText = "EC190CFOP"
+        Me.EC190CFOP.Name = "EC190CFOP"
+        '
+        'EC190Aliquota
+        '
+        Me.EC190Aliquota.HeaderText = "EC190Aliquota"
+        Me.EC190Aliquota.Name = "EC190Aliquota"
+        '
+        'EC190ValorOperacao
+        '
+        Me.EC190ValorOperacao.HeaderText = "EC190ValorOperacao"
+        Me.EC190ValorOperacao.Name = "EC190ValorOperacao"
+        '
+        'EC190BaseICMSN
+        '
+        Me.EC190BaseICMSN.HeaderText = "EC190BaseICMSN"
+        Me.EC190BaseICMSN.Name = "EC190BaseICMSN"
+        '
+        'EC190ValorICMSN
+        '
+        Me.EC190ValorICMSN.HeaderText = "EC190ValorICMSN"
+        Me.EC190ValorICMSN.Name = "EC190ValorICMSN"
+        '
+        'EC190BaseICMSST
+        '
+        Me.EC190BaseICMSST.HeaderText = "EC190BaseICMSST"
+        Me.EC190BaseICMSST.Name = "EC190BaseICMSST"
+        '
+        'EC190ValorICMSST
+        '
+        Me.EC190ValorICMSST.HeaderText = "EC190ValorICMSST"
+        Me.EC190ValorICMSST.Name = "EC190ValorICMSST"
+        '
+        'EC190BaseICMSNT
+        '
+        Me.EC190BaseICMSNT.HeaderText = "EC190BaseICMSNT"
+        Me.EC190BaseICMSNT.Name = "EC190BaseICMSNT"
+        '
+        'EC190ValorIPI
+        '
+        Me.EC190ValorIPI.HeaderText = "EC190ValorIPI"
+        Me.EC190ValorIPI.Name = "EC190ValorIPI"
+        '
+        'EC190Observacao
+        '
+        Me.EC190Observacao.HeaderText = "EC190Observacao"
+        Me.EC190Observacao.Name = "EC190Observacao"
+        '
+        'grdC170E
+        '
+        Me.grdC170E.AllowUserToAddRows = False
+        Me.grdC170E.AllowUserToDeleteRows = False
+        Me.grdC170E.AllowUserToOrderColumns = True
+        Me.grdC170E.AllowUserToResizeRows = False
+        DataGridViewCellStyle18.BackColor = Color.FromArgb(CByte(185), CByte(222), CByte(214))
+        Me.grdC170E.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle18
+        Me.grdC170E.BackgroundColor = Color.FromArgb(CByte(77), CByte(165), CByte(175))
+        Me.grdC170E.BorderStyle = BorderStyle.None
+        DataGridViewCellStyle19.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle19.BackColor = Color.SeaGreen
+        DataGridViewCellStyle19.Font = New Font("Segoe UI", 9F, FontStyle.Regular, GraphicsUnit.Point, CByte(0))
+        DataGridViewCellStyle19.ForeColor = Color.White
+        DataGridViewCellStyle19.SelectionBackColor = SystemColors.Highlight
+        DataGridViewCellStyle19.SelectionForeColor = SystemColors.HighlightText
+        DataGridViewCellStyle19.WrapMode = DataGridViewTriState.True
+        Me.grdC170E.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle19
+        Me.grdC170E.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.grdC170E.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn4, Me.DataGridViewCheckBoxColumn2, Me.ESequencial, Me.ECodProduto, Me.EDescricao, Me.EQuantidade, Me.EUnidade, Me.EpValorTotal, Me.EpValorDesconto, Me.EMovEstoque, Me.ECSTICMS, Me.ECFOP, Me.ECodNaturezaOperacao, Me.EpBaseICMSN, Me.EPercICMSN, Me.EpValorICMSN, Me.EpBaseICMSST, Me.EPercICMSST, Me.EpValorICMSST, Me.EPeriodoApuracao, Me.ECSTIPI, Me.EEnquadraIPI, Me.EBaseIPI, Me.EPercIPI, Me.EpValorIPI, Me.ECSTPIS, Me.EBasePIS, Me.EPercPIS, Me.EQtdPIS, Me.EPIS_RS, Me.EpValorPIS, Me.ECSTCofins, Me.EBaseCofins, Me.EPercCofins, Me.EQtdCofins, Me.ECofins_RS, Me.EpValorCofins, Me.EContaAnalitica})
+        DataGridViewCellStyle20.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle20.BackColor = Color.FromArgb(CByte(240), CByte(245), CByte(240))
+        DataGridViewCellStyle20.Font = New Font("Segoe UI", 11.25F)
+        DataGridViewCellStyle20.ForeColor = Color.Black
+        DataGridViewCellStyle20.SelectionBackColor = Color.SkyBlue
+        DataGridViewCellStyle20.SelectionForeColor = Color.FromArgb(CByte(0), CByte(0), CByte(64))
+        DataGridViewCellStyle20.WrapMode = DataGridViewTriState.False
+        Me.grdC170E.DefaultCellStyle = DataGridViewCellStyle20
+        Me.grdC170E.EnableHeadersVisualStyles = False
+        Me.grdC170E.Location = New Point(12, 161)
+        Me.grdC170E.Margin = New Padding(4)
+        Me.grdC170E.MultiSelect = False
+        Me.grdC170E.Name = "grdC170E"
+        Me.grdC170E.RowHeadersVisible = False
+        Me.grdC170E.RowTemplate.Height = 24
+        Me.grdC170E.Size = New Size(1109, 118)
+        Me.grdC170E.TabIndex = 211
+        '
+        'DataGridViewTextBoxColumn4
+        '
+        Me.DataGridViewTextBoxColumn4.DataPropertyName = "Id_Chave"
+        Me.DataGridViewTextBoxColumn4.HeaderText = "Id"
+        Me.DataGridViewTextBoxColumn4.Name = "DataGridViewTextBoxColumn4"
+        Me.DataGridViewTextBoxColumn4.Visible = False
+        '
+        'DataGridViewCheckBoxColumn2
+        '
+        Me.DataGridViewCheckBoxColumn2.HeaderText = "Sel."
+        Me.DataGridViewCheckBoxColumn2.Name = "DataGridViewCheckBoxColumn2"
+        Me.DataGridViewCheckBoxColumn2.Resizable = DataGridViewTriState.True
+        Me.DataGridViewCheckBoxColumn2.SortMode = DataGridViewColumnSortMode.Automatic
+        Me.DataGridViewCheckBoxColumn2.Width = 28
+        '
+        'ESequencial
+        '
+        Me.ESequencial.HeaderText = "ESequencial"
+        Me.ESequencial.Name = "ESequencial"
+        '
+        'ECodProduto
+        '
+        Me.ECodProduto.HeaderText = "ECodProduto"
+        Me.ECodProduto.Name = "ECodProduto"
+        '
+        'EDescricao
+        '
+        Me.EDescricao.HeaderText = "EDescricao"
+        Me.EDescricao.Name = "EDescricao"
+        '
+        'EQuantidade
+        '
+        Me.EQuantidade.HeaderText = "EQuantidade"
+        Me.EQuantidade.Name = "EQuantidade"
+        '
+        'EUnidade
+        '
+        Me.EUnidade.HeaderText = "EUnidade"
+        Me.EUnidade.Name = "EUnidade"
+        '
+        'EpValorTotal
+        '
+        Me.EpValorTotal.HeaderText = "EpValorTotal"
+        Me.EpValorTotal.Name = "EpValorTotal"
+        '
+        'EpValorDesconto
+        '
+        Me.EpValorDesconto.HeaderText = "EpValorDesconto"
+        Me.EpValorDesconto.Name = "EpValorDesconto"
+        '
+        'EMovEstoque
+        '
+        Me.EMovEstoque.HeaderText = "EMovEstoque"
+        Me.EMovEstoque.Name = "EMovEstoque"
+        '
+        'ECSTICMS
+        '
+        Me.ECSTICMS.HeaderText = "ECSTICMS"
+        Me.ECSTICMS.Name = "ECSTICMS"
+        '
+        'ECFOP
+        '
+        Me.ECFOP.HeaderText = "ECFOP"
+        Me.ECFOP.Name = "ECFOP"
+        '
+        'ECodNaturezaOperacao
+        '
+        Me.ECodNaturezaOperacao.HeaderText = "ECodNaturezaOperacao"
+        Me.ECodNaturezaOperacao.Name = "ECodNaturezaOperacao"
+        '
+        'EpBaseICMSN
+        '
+        Me.EpBaseICMSN.HeaderText = "EpBaseICMSN"
+        Me.EpBaseICMSN.Name = "EpBaseICMSN"
+        '
+        'EPercICMSN
+        '
+        Me.EPercICMSN.HeaderText = "EPercICMSN"
+        Me.EPercICMSN.Name = "EPercICMSN"
+        '
+        'EpValorICMSN
+        '
+        Me.EpValorICMSN.HeaderText = "EpValorICMSN"
+        Me.EpValorICMSN.Name = "EpValorICMSN"
+        '
+        'EpBaseICMSST
+        '
+        Me.EpBaseICMSST.HeaderText = "EpBaseICMSST"
+        Me.EpBaseICMSST.Name = "EpBaseICMSST"
+        '
+        'EPercICMSST
+        '
+        Me.EPercICMSST.HeaderText = "EPercICMSST"
+        Me.EPercICMSST.Name = "EPercICMSST"
+        '
+        'EpValorICMSST
+        '
+        Me.EpValorICMSST.HeaderText = "EpValorICMSST"
+        Me.EpValorICMSST.Name = "EpValorICMSST"
+        '
+        'EPeriodoApuracao
+        '
+        Me.EPeriodoApuracao.HeaderText = "EPeriodoApuracao"
+        Me.EPeriodoApuracao.Name = "EPeriodoApuracao"
+        '
+        'ECSTIPI
+        '
+        Me.ECSTIPI.HeaderText = "ECSTIPI"
+        Me.ECSTIPI.Name = "ECSTIPI"
+        '
+        'EEnquadraIPI
+        '
+        Me.EEnquadraIPI.HeaderText = "EEnquadraIPI"
+        Me.EEnquadraIPI.Name = "EEnquadraIPI"
+        '
+        'EBaseIPI
+        '
+        Me.EBaseIPI.HeaderText = "EBaseIPI"
+        Me.EBaseIPI.Name = "EBaseIPI"
+        '
+        'EPercIPI
+        '
+        Me.EPercIPI.HeaderText = "EPercIPI"
+        Me.EPercIPI.Name = "EPercIPI"
+        '
+        'EpValorIPI
+        '
+        Me.EpValorIPI.HeaderText = "EpValorIPI"
+        Me.EpValorIPI.Name = "EpValorIPI"
+        '
+        'ECSTPIS
+        '
+        Me.ECSTPIS.HeaderText = "ECSTPIS"
+        Me.ECSTPIS.Name = "ECSTPIS"
+        '
+        'EBasePIS
+        '
+        Me.EBasePIS.HeaderText = "EBasePIS"
+        Me.EBasePIS.Name = "EBasePIS"
+        '
+        'EPercPIS
+        '
+        Me.EPercPIS.HeaderText = "EPercPIS"
+        Me.EPercPIS.Name = "EPercPIS"
+        '
+        'EQtdPIS
+        '
+        Me.EQtdPIS.HeaderText = "EQtdPIS"
+        Me.EQtdPIS.Name = "EQtdPIS"
+        '
+        'EPIS_RS
+        '
+        Me.EPIS_RS.HeaderText = "EPIS_RS"
+        Me.EPIS_RS.Name = "EPIS_RS"
+        '
+        'EpValorPIS
+        '
+        Me.EpValorPIS.HeaderText = "EpValorPIS"
+        Me.EpValorPIS.Name = "EpValorPIS"
+        '
+        'ECSTCofins
+        '
+        Me.ECSTCofins.HeaderText = "ECSTCofins"
+        Me.ECSTCofins.Name = "ECSTCofins"
+        '
+        'EBaseCofins
+        '
+        Me.EBaseCofins.HeaderText = "EBaseCofins"
+        Me.EBaseCofins.Name = "EBaseCofins"
+        '
+        'EPercCofins
+        '
+        Me.EPercCofins.HeaderText = "EPercCofins"
+        Me.EPercCofins.Name = "EPercCofins"
+        '
+        'EQtdCofins
+        '
+        Me.EQtdCofins.HeaderText = "EQtdCofins"
+        Me.EQtdCofins.Name = "EQtdCofins"
+        '
+        'ECofins_RS
+        '
+        Me.ECofins_RS.HeaderText = "ECofins_RS"
+        Me.ECofins_RS.Name = "ECofins_RS"
+        '
+        'EpValorCofins
+        '
+        Me.EpValorCofins.HeaderText = "EpValorCofins"
+        Me.EpValorCofins.Name = "EpValorCofins"
+        '
+        'EContaAnalitica
+        '
+        Me.EContaAnalitica.HeaderText = "EContaAnalitica"
+        Me.EContaAnalitica.Name = "EContaAnalitica"
+        '
+        'grdC100E
+        '
+        Me.grdC100E.AllowUserToAddRows = False
+        Me.grdC100E.AllowUserToDeleteRows = False
+        Me.grdC100E.AllowUserToOrderColumns = True
+        Me.grdC100E.AllowUserToResizeRows = False
+        DataGridViewCellStyle21.BackColor = Color.FromArgb(CByte(185), CByte(222), CByte(214))
+        Me.grdC100E.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle21
+        Me.grdC100E.BackgroundColor = Color.FromArgb(CByte(77), CByte(165), CByte(175))
+        Me.grdC100E.BorderStyle = BorderStyle.None
+        DataGridViewCellStyle22.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle22.BackColor = Color.SeaGreen
+        DataGridViewCellStyle22.Font = New Font("Segoe UI", 9F, FontStyle.Regular, GraphicsUnit.Point, CByte(0))
+        DataGridViewCellStyle22.ForeColor = Color.White
+        DataGridViewCellStyle22.SelectionBackColor = SystemColors.Highlight
+        DataGridViewCellStyle22.SelectionForeColor = SystemColors.HighlightText
+        DataGridViewCellStyle22.WrapMode = DataGridViewTriState.True
+        Me.grdC100E.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle22
+        Me.grdC100E.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.grdC100E.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.EId_Chave, Me.DataGridViewCheckBoxColumn1, Me.EEmitente, Me.EParticipante, Me.ETipoNF, Me.ESituacao, Me.ESerie, Me.ENumero, Me.EChave, Me.EDataEmissao, Me.EDataEntrada, Me.EValorTotal, Me.EPagamento, Me.EDesconto, Me.EAbatimento, Me.EValorProdutos, Me.ETipoFrete, Me.EValorFrete, Me.EValorSeguro, Me.EValorDespesas, Me.EBaseICMSN, Me.EValorICMSN, Me.EBaseICMSST, Me.EValorICMSST, Me.EValorIPI, Me.EValorPIS, Me.EValorCofins, Me.EValorPISST, Me.EValorCofinsST})
+        DataGridViewCellStyle23.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle23.BackColor = Color.FromArgb(CByte(240), CByte(245), CByte(240))
+        DataGridViewCellStyle23.Font = New Font("Segoe UI", 11.25F)
+        DataGridViewCellStyle23.ForeColor = Color.Black
+        DataGridViewCellStyle23.SelectionBackColor = Color.SkyBlue
+        DataGridViewCellStyle23.SelectionForeColor = Color.FromArgb(CByte(0), CByte(0), CByte(64))
+        DataGridViewCellStyle23.WrapMode = DataGridViewTriState.False
+        Me.grdC100E.DefaultCellStyle = DataGridViewCellStyle23
+        Me.grdC100E.EnableHeadersVisualStyles = False
+        Me.grdC100E.Location = New Point(12, 27)
+        Me.grdC100E.Margin = New Padding(4)
+        Me.grdC100E.MultiSelect = False
+        Me.grdC100E.Name = "grdC100E"
+        Me.grdC100E.RowHeadersVisible = False
+        Me.grdC100E.RowTemplate.Height = 24
+        Me.grdC100E.Size = New Size(1109, 127)
+        Me.grdC100E.TabIndex = 210
+        '
+        'EId_Chave
+        '
+        Me.EId_Chave.HeaderText = "EId_Chave"
+        Me.EId_Chave.Name = "EId_Chave"
+        Me.EId_Chave.Visible = False
+        '
+        'DataGridViewCheckBoxColumn1
+        '
+        Me.DataGridViewCheckBoxColumn1.HeaderText = "Sel."
+        Me.DataGridViewCheckBoxColumn1.Name = "DataGridViewCheckBoxColumn1"
+        Me.DataGridViewCheckBoxColumn1.Resizable = DataGridViewTriState.True
+        Me.DataGridViewCheckBoxColumn1.SortMode = DataGridViewColumnSortMode.Automatic
+        Me.DataGridViewCheckBoxColumn1.Width = 28
+        '
+        'EEmitente
+        '
+        Me.EEmitente.HeaderText = "EEmitente"
+        Me.EEmitente.Name = "EEmitente"
+        '
+        'EParticipante
+        '
+        Me.EParticipante.HeaderText = "EParticipante"
+        Me.EParticipante.Name = "EParticipante"
+        '
+        'ETipoNF
+        '
+        Me.ETipoNF.HeaderText = "ETipoNF"
+        Me.ETipoNF.Name = "ETipoNF"
+        '
+        'ESituacao
+        '
+        Me.ESituacao.HeaderText = "ESituacao"
+        Me.ESituacao.Name = "ESituacao"
+        '
+        'ESerie
+        '
+        Me.ESerie.HeaderText = "ESerie"
+        Me.ESerie.Name = "ESerie"
+        '
+        'ENumero
+        '
+        Me.ENumero.HeaderText = "ENumero"
+        Me.ENumero.Name = "ENumero"
+        '
+        'EChave
+        '
+        Me.EChave.HeaderText = "EChave"
+        Me.EChave.Name = "EChave"
+        '
+        'EDataEmissao
+        '
+        Me.EDataEmissao.HeaderText = "EDataEmissao"
+        Me.EDataEmissao.Name = "EDataEmissao"
+        '
+        'EDataEntrada
+        '
+        Me.EDataEntrada.HeaderText = "EDataEntrada"
+        Me.EDataEntrada.Name = "EDataEntrada"
+        '
+        'EValorTotal
+        '
+        Me.EValorTotal.HeaderText = "EValorTotal"
+        Me.EValorTotal.Name = "EValorTotal"
+        '
+        'EPagamento
+        '
+        Me.EPagamento.HeaderText = "EPagamento"
+        Me.EPagamento.Name = "EPagamento"
+        '
+        'EDesconto
+        '
+        Me.EDesconto.HeaderText = "EDesconto"
+        Me.EDesconto.Name = "EDesconto"
+        '
+        'EAbatimento
+        '
+        Me.EAbatimento.HeaderText = "EAbatimento"
+        Me.EAbatimento.Name = "EAbatimento"
+        '
+        'EValorProdutos
+        '
+        Me.EValorProdutos.HeaderText = "EValorProdutos"
+        Me.EValorProdutos.Name = "EValorProdutos"
+        '
+        'ETipoFrete
+        '
+        Me.ETipoFrete.HeaderText = "ETipoFrete"
+        Me.ETipoFrete.Name = "ETipoFrete"
+        '
+        'EValorFrete
+        '
+        Me.EValorFrete.HeaderText = "EValorFrete"
+        Me.EValorFrete.Name = "EValorFrete"
+        '
+        'EValorSeguro
+        '
+        Me.EValorSeguro.HeaderText = "EValorSeguro"
+        Me.EValorSeguro.Name = "EValorSeguro"
+        '
+        'EValorDespesas
+        '
+        Me.EValorDespesas.HeaderText = "EValorDespesas"
+        Me.EValorDespesas.Name = "EValorDespesas"
+        '
+        'EBaseICMSN
+        '
+        Me.EBaseICMSN.HeaderText = "EBaseICMSN"
+        Me.EBaseICMSN.Name = "EBaseICMSN"
+        '
+        'EValorICMSN
+        '
+        Me.EValorICMSN.HeaderText = "EValorICMSN"
+        Me.EValorICMSN.Name = "EValorICMSN"
+        '
+        'EBaseICMSST
+        '
+        Me.EBaseICMSST.HeaderText = "EBaseICMSST"
+        Me.EBaseICMSST.Name = "EBaseICMSST"
+        '
+        'EValorICMSST
+        '
+        Me.EValorICMSST.HeaderText = "EValorICMSST"
+        Me.EValorICMSST.Name = "EValorICMSST"
+        '
+        'EValorIPI
+        '
+        Me.EValorIPI.HeaderText = "EValorIPI"
+        Me.EValorIPI.Name = "EValorIPI"
+        '
+        'EValorPIS
+        '
+        Me.EValorPIS.HeaderText = "EValorPIS"
+        Me.EValorPIS.Name = "EValorPIS"
+        '
+        'EValorCofins
+        '
+        Me.EValorCofins.HeaderText = "EValorCofins"
+        Me.EValorCofins.Name = "EValorCofins"
+        '
+        'EValorPISST
+        '
+        Me.EValorPISST.HeaderText = "EValorPISST"
+        Me.EValorPISST.Name = "EValorPISST"
+        '
+        'EValorCofinsST
+        '
+        Me.EValorCofinsST.HeaderText = "EValorCofinsST"
+        Me.EValorCofinsST.Name = "EValorCofinsST"
+        '
+        'TabPage1
+        '
+        Me.TabPage1.BackColor = Color.FromArgb(CByte(115), CByte(184), CByte(194))
+        Me.TabPage1.Controls.Add(Me.grdC175S)
+        Me.TabPage1.Controls.Add(Me.grdC190S)
+        Me.TabPage1.Controls.Add(Me.grdC170S)
+        Me.TabPage1.Controls.Add(Me.grdC100S)
+        Me.TabPage1.Location = New Point(-1, -5)
+        Me.TabPage1.Margin = New Padding(4)
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Padding = New Padding(4)
+        Me.TabPage1.Size = New Size(1150, 465)
+        Me.TabPage1.TabIndex = 3
+        Me.TabPage1.Text = "N.F. Emitidas"
+        '
+        'grdC175S
+        '
+        Me.grdC175S.AllowUserToAddRows = False
+        Me.grdC175S.AllowUserToDeleteRows = False
+        Me.grdC175S.AllowUserToOrderColumns = True
+        Me.grdC175S.AllowUserToResizeRows = False
+        DataGridViewCellStyle24.BackColor = Color.FromArgb(CByte(185), CByte(222), CByte(214))
+        Me.grdC175S.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle24
+        Me.grdC175S.BackgroundColor = Color.FromArgb(CByte(77), CByte(165), CByte(175))
+        Me.grdC175S.BorderStyle = BorderStyle.None
+        DataGridViewCellStyle25.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle25.BackColor = Color.IndianRed
+        DataGridViewCellStyle25.Font = New Font("Segoe UI", 9F, FontStyle.Regular, GraphicsUnit.Point, CByte(0))
+        DataGridViewCellStyle25.ForeColor = Color.White
+        DataGridViewCellStyle25.SelectionBackColor = SystemColors.Highlight
+        DataGridViewCellStyle25.SelectionForeColor = SystemColors.HighlightText
+        DataGridViewCellStyle25.WrapMode = DataGridViewTriState.True
+        Me.grdC175S.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle25
+        Me.grdC175S.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+        Me.grdC175S.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn8, Me.DataGridViewCheckBoxColumn9, Me.SC175CFOP, Me.SC175ValorOperacao, Me.DataGridViewTextBoxColumn13, Me.SC175CSTPIS, Me.SC175BasePIS, Me.SC175PercPIS, Me.DataGridViewTextBoxColumn15, Me.Column2, Me.SC175ValorPIS, Me.SC175CSTCofins, Me.SC175BaseCofins, Me.SC175PercCofins, Me.DataGridViewTextBoxColumn20, Me.Column3, Me.SC175ValorCofins, Me.SContaAnalitica175, Me.Column5})
+        DataGridViewCellStyle26.Alignment = DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle26.BackColor = Color.FromArgb(CByte(240), CByte(245), CByte(240))
+        DataGridViewCellStyle26.Font = New Font("Segoe UI", 11.25F)
+        DataGridViewCellStyle26.ForeColor = Color.Black
+        DataGridViewCellStyle26.SelectionBackColor = Color.SkyBlue
+        DataGridViewCellStyle26.SelectionForeColor = Color.FromArgb(CByte(0), CByte(0), CByte(64))
+        DataGridViewCellStyle26.WrapMode = DataGridViewTriState.False
+        Me.grdC175S.DefaultCellStyle = DataGridViewCellStyle26
+        Me.grdC175S.EnableHeadersVisualStyles = False
+        Me.grdC175S.Location = New Point(12, 384)
+        Me.grdC175S.Margin = New Padding(4)
+        Me.grdC175S.MultiSelect = False
+        Me.grdC175S.Name = "grdC175S"
+        Me.grdC175S.RowHeadersVisible = False
+        Me.grdC175S.RowTemplate.Height = 24
+        Me.grdC175S.Size = New Size(1113, 78)
+        Me.grdC175S.TabIndex = 216
+        '
+        'DataGridViewTextBoxColumn8
+        '
+        Me.DataGridViewTextBoxColumn8.DataPropertyName = "Id_Chave"
+        Me.DataGridViewTextBoxColumn8.HeaderText = "Id"
+        Me.DataGridViewTextBoxColumn8.Name = "DataGridViewTextBoxColumn8"
+        Me.DataGridViewTextBoxColumn8.Visible = False
+        '
+        'DataGridViewCheckBoxColumn9
+        '
+        Me.DataGridViewCheckBoxColumn9.HeaderText = "Sel."
+        Me.DataGridViewCheckBoxColumn9.Name = "DataGridViewCheckBoxColumn9"
+        Me.DataGridViewCheckBoxColumn9.Resizable = DataGridViewTriState.True
+        Me.DataGridViewCheckBoxColumn9.SortMode = DataGridViewColumnSortMode.Automatic
+        Me.DataGridViewCheckBoxColumn9.Width = 28
+        '
+        'SC175CFOP
+        '
+        Me.SC175CFOP.HeaderText = "SC175CFOP"
+        Me.SC175CFOP.Name = "SC175CFOP"
+        '
+        'SC175ValorOperacao
+        '
+        Me.SC175ValorOperacao.HeaderText = "SC175ValorOperacao"
+        Me.SC175ValorOperacao.Name = "SC175ValorOperacao"
+        '
+        'DataGridViewTextBoxColumn13
+        '
+        Me.DataGridViewTextBoxColumn13.HeaderText = "SC175Desconto"
+        Me.DataGridViewTextBoxColumn13.Name = "DataGridViewTextBoxColumn13"
+        '
+        'SC175CSTPIS
+        '
+        Me.SC175CSTPIS.HeaderText = "SC175CSTPIS"
+        Me.SC175CSTPIS.Name = "SC175CSTPIS"
+        '
+        'SC175BasePIS
+        '
+        Me.SC175BasePIS.HeaderText = "SC175BasePIS"
+        Me.SC175BasePIS.Name = "SC175BasePIS"
+        '
+        'SC175PercPIS
+        '
+        Me.SC175PercPIS.HeaderText = "SC175PercPIS"
+        Me.SC175PercPIS.Name = "SC175PercPIS"
+        '
+        'DataGridViewTextBoxColumn15
+        '
+        Me.DataGridViewTextBoxColumn15.HeaderText = "SC175ValorPIS_Isento"
+        Me.DataGridViewTextBoxColumn15.Name = "DataGridViewTextBoxColumn15"
+        '
+        'Column2
+        '
+        Me.Column2.HeaderText = "Column2"
+        Me.Column2.Name = "Column2"
+        '
+        'SC175ValorPIS
+        '
+        Me.SC175ValorPIS.HeaderText = "SC175ValorPIS"
+        Me.SC175ValorPIS.Name = "SC175ValorPIS"
+        '
+        'SC175CSTCofins
+        '
+        Me.SC175CSTCofins.HeaderText = "SC175CSTCofins"
+        Me.SC175CSTCofins.Name = "SC175CSTCofins"
+        '
+        'SC175BaseCofins
+        '
+        Me.SC175BaseCofins.HeaderText = "SC175BaseCofins"
+        Me.SC175BaseCofins.Name = "SC175BaseCofins"
+        '
+        'SC175PercCofins
+        '
+        Me.SC175PercCofins.HeaderText = "SC175PercCofins"
+        Me.SC175PercCofins.Name = "SC175PercCofins"
+        '
+        'DataGridViewTextBoxColumn20
+        '
+        Me.DataGridViewTextBoxColumn20.HeaderText = "SC175ValorCofins_Isento"
+        Me.DataGridViewTextBoxColumn20.Name = "DataGridViewTextBoxColumn20"
+        '
+        'Column3
+        '
+        Me.Column3.HeaderText = "Column3"
+        Me.Column3.Name = "Column3"
+        '
+        'SC175ValorCofins
+        '
+        Me.SC175ValorCofins.HeaderText = "SC175ValorCofins"
+        Me.SC175ValorCofins.Name = "SC175ValorCofins"
+        '
+        'SContaAnalitica175
+        '
+        Me.SContaAnalitica175.HeaderText = "SContaAnalitica175"
+        Me.SContaAnalitica175.Name = "SContaAnalitica175"
+        '
+        'Column5
+        '
+        Me.Column5.HeaderText = "Column5"
+        Me.Column5.Name = "Column5"
+        '
+        'grdC190S
+        '
+        Me.grdC190S.AllowUserToAddRows = False
+        Me.grdC190S.AllowUserToDeleteRows = False
+        Me.grdC190S.AllowUserToOrderColumns = True
+        Me.grdC190S.AllowUserToResizeRows = False
+        DataGridViewCellStyle28.BackColor = Color.FromArgb(CByte(185), CByte(222), CByte(214))
+        Me.grdC190S.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle28
+        Me.grdC190S.BackgroundColor = Color.FromArgb(CByte(77), CByte(165), CByte(175))
+        Me.grdC190S.BorderStyle = BorderStyle.None
+    End Sub
+    '</designer2-init>
 End Class

@@ -158,4 +158,192 @@ Partial Public Class f_VendasPI
         Dim TipoPreco As String
     End Structure
 
+#Region "Totais, conferência e gravação"
+
+    ' Ponto onde o mouse pegou LblVersaoCO para arrastar a tela.
+    Private ac As Single
+    Private ad As Single
+
+    Public Sub Calcula_Total(ByVal varRecalculaItens As Boolean, ByVal varRecalculaDesconto As Boolean)
+        f_Vendas_Add.Calcula_TotalGrade(grdProd, varRecalculaItens, varRecalculaDesconto, lblTotalFinal, lblDescontoItens, txtDesconto, lblTotalServicos, lblFTotalBruto, lblTotCusto, lblLucro, lblTribAproximado)
+    End Sub
+
+    ''' <summary>
+    ''' Confere a venda antes de gravar ("G") ou de emitir o documento fiscal ("NF"): produtos
+    ''' lançados, operação, pagamento finalizado (venda ainda não gravada) e, para NF-e, operação
+    ''' fiscal completa e cliente com CPF/CNPJ.
+    ''' </summary>
+    Private Function Confere_Dados(ByVal varTipo As String) As Boolean
+        Confere_Dados = False
+
+        Dim varItens As Integer = 0
+        For I As Integer = 0 To grdProd.RowCount - 1
+            If grdProd.Rows(I).Cells("CodigoProduto").FormattedValue.ToString <> "" And grdProd.Rows(I).Cells("Descricao").FormattedValue.ToString <> "" Then varItens += 1
+        Next
+        If varItens = 0 Then
+            MsgBox("Nenhum produto lançado.", MsgBoxStyle.Information, "Aviso")
+            Exit Function
+        End If
+
+        If lblCodigoOperacao.Text = "" Then
+            MsgBox("Operação não informada.", MsgBoxStyle.Information, "Aviso")
+            Exit Function
+        End If
+
+        ' O pagamento está finalizado quando a tela de pagamentos não tem mais valor a pagar.
+        If LblGravada.Visible = False And btnPagamento.Visible = True Then
+            If f_Pagamentos.Visible = False Or f_Pagamentos.lblValorPagar.Text <> "" Then
+                MsgBox("Pagamento não finalizado.", MsgBoxStyle.Information, "Aviso")
+                Exit Function
+            End If
+        End If
+
+        If varTipo = "NF" And cboTipoNF.SelectedIndex = 1 Then
+            If Confere_Operacao() = False Then Exit Function
+            If lblCliente.Text = "" Or Somente_Numero(txtCPF.Text) = "" Then
+                MsgBox("Para NF-e é necessário cliente com CPF/CNPJ.", MsgBoxStyle.Information, "Aviso")
+                Exit Function
+            End If
+        End If
+
+        Confere_Dados = True
+    End Function
+
+    ''' <summary>
+    ''' Grava a venda: cabeçalho em VendaC (lblID recebe o Id_Chave definitivo), itens em VendaI
+    ''' (Id_Referencia "VDC-" + Id_Chave) com o movimento de estoque "VDI-" + Id_Chave do item, e os
+    ''' pagamentos da tela f_Pagamentos no caixa (Caixa_Diario), nas contas a receber (a prazo) e nos
+    ''' recebíveis de cartão. Uma venda já gravada (LblGravada) não é gravada de novo.
+    ''' </summary>
+    Private Function Grava_Registro(ByVal varSituacaoNF As String) As Boolean
+        Grava_Registro = False
+        If LblGravada.Visible = True Then Return True
+
+        Dim varT As New Random
+        Dim varID As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
+        Dim varUsuario As String = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
+
+        Dim da As New MySql.Data.MySqlClient.MySqlDataAdapter("Select * from VendaC Where Id_Chave = 'NovoNovoNovo';", ADOCom)
+        Dim ds As New DataTable
+        Dim cb As New MySql.Data.MySqlClient.MySqlCommandBuilder(da)
+        da.Fill(ds)
+        Dim row As DataRow = ds.NewRow
+        ds.Rows.Add(row)
+
+        row("Id_Chave") = varID
+        row("Cabin_Loja") = varVG_Empresa.CodigoLoja
+        row("Cabin_Usu") = varUsuario
+        row("CodigoLoja") = varVG_Empresa.CodigoLoja
+        row("PDV") = LblCaixa.Text
+        row("Situacao") = "1"
+        If varSituacaoNF <> "" Then row("SituacaoNF") = varSituacaoNF
+        ' "Site Fazenda" e "Emissão 3ºs", como Procura_Venda os lê de volta.
+        If cboTipoNF.SelectedIndex = 4 Then row("SituacaoNF") = "FZ"
+        If cboTipoNF.SelectedIndex = 5 Then row("SituacaoNF") = "E3"
+        row("CodigoTipoVenda") = lblCodigoOperacao.Text
+        row("CodigoCliente") = txtCliente.Text
+        row("NomeCliente") = lblCliente.Text
+        row("Endereco") = varTyCliente.Endereco & ""
+        row("Numero") = varTyCliente.End_Numero & ""
+        row("Complemento") = varTyCliente.End_Complemento & ""
+        row("Bairro") = varTyCliente.End_Bairro & ""
+        row("UF") = varTyCliente.End_UF & ""
+        row("CEP") = varTyCliente.End_CEP & ""
+        row("CodigoVendedor") = lblCodVendedor.Text
+        row("CodigoCentroCusto") = txtCCusto.Text
+        row("Data") = Format(Date.Now, "yyyy-MM-dd")
+        row("DataOperacao") = Format(Date.Now, "yyyy-MM-dd")
+        row("DataHora") = Date.Now
+        row("DataIND") = Format(Date.Now, "yyyyMMdd")
+        row("HoraTXT") = Format(Date.Now, "HH:mm:ss")
+        row("Observacao") = txtObservacao.Text
+        If IsNumeric(txtDesconto.Text) Then row("Desconto") = CDbl(txtDesconto.Text)
+        row("TotalVenda") = CDbl(lblTotalFinal.Text)
+
+        cb.GetUpdateCommand()
+        da.Update(ds)
+        lblID.Text = BD_Id_Chave("VendaC", varID)
+        If lblID.Text = "" Then Exit Function
+
+        Dim varTipoES As String = varTyOperacao.TipoES
+        If varTipoES = "" Then varTipoES = "S"
+        Dim varItem As Integer = 0
+        For I As Integer = 0 To grdProd.Rows.Count - 1
+            If grdProd.Rows(I).Cells("CodigoProduto").FormattedValue.ToString <> "" And grdProd.Rows(I).Cells("Descricao").FormattedValue.ToString <> "" And IsNumeric(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString) And IsNumeric(grdProd.Rows(I).Cells("Total").FormattedValue.ToString) Then
+                varItem += 1
+                Dim daI As New MySql.Data.MySqlClient.MySqlDataAdapter("Select * from VendaI Where Id_Chave = 'NovoNovoNovo';", ADOCom)
+                Dim dsI As New DataTable
+                Dim cbI As New MySql.Data.MySqlClient.MySqlCommandBuilder(daI)
+                daI.Fill(dsI)
+                Dim rowI As DataRow = dsI.NewRow
+                dsI.Rows.Add(rowI)
+
+                Dim varIDI As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
+                Dim varQtd As Double = CDbl(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString)
+                Dim varUnitario As Double = 0
+                If IsNumeric(grdProd.Rows(I).Cells("ValorUnitario").FormattedValue.ToString) Then varUnitario = CDbl(grdProd.Rows(I).Cells("ValorUnitario").FormattedValue.ToString)
+                Dim varSubtotal As Double = CDbl(grdProd.Rows(I).Cells("Total").FormattedValue.ToString)
+                Dim varCusto As Double = 0
+                If IsNumeric(grdProd.Rows(I).Cells("UCusto").FormattedValue.ToString) Then varCusto = CDbl(grdProd.Rows(I).Cells("UCusto").FormattedValue.ToString)
+
+                rowI("Id_Chave") = varIDI
+                rowI("Cabin_Loja") = varVG_Empresa.CodigoLoja
+                rowI("Cabin_Usu") = varUsuario
+                rowI("Id_Referencia") = "VDC-" & lblID.Text
+                rowI("Item") = varItem
+                rowI("TipoES") = varTipoES
+                rowI("CodigoProduto") = grdProd.Rows(I).Cells("CodigoProduto").FormattedValue.ToString
+                rowI("Descricao") = grdProd.Rows(I).Cells("Descricao").FormattedValue.ToString
+                rowI("DescricaoComplemento") = grdProd.Rows(I).Cells("Complemento").FormattedValue.ToString
+                rowI("Unidade") = grdProd.Rows(I).Cells("Unidade").FormattedValue.ToString
+                rowI("Quantidade") = varQtd
+                rowI("ValorUnitario") = varUnitario
+                ' PDesconto guarda o percentual simples (10 = 10%), como Procura_Venda o lê.
+                Dim varPDesconto As String = Replace(grdProd.Rows(I).Cells("Desconto").FormattedValue.ToString, "%", "")
+                If IsNumeric(varPDesconto) Then
+                    If CDbl(varPDesconto) <> 0 Then rowI("PDesconto") = CDbl(varPDesconto)
+                End If
+                rowI("Desconto") = Math.Round(varQtd * varUnitario - varSubtotal, 2)
+                rowI("Subtotal") = varSubtotal
+                rowI("CFOP") = grdProd.Rows(I).Cells("CFOP").FormattedValue.ToString
+                rowI("CST") = grdProd.Rows(I).Cells("CST").FormattedValue.ToString
+                rowI("CST_PIS") = grdProd.Rows(I).Cells("CST_PIS").FormattedValue.ToString
+                rowI("GrupoFiscal") = grdProd.Rows(I).Cells("GrupoFiscal").FormattedValue.ToString
+                rowI("UCusto_NotaFiscalGeral") = varCusto
+
+                cbI.GetUpdateCommand()
+                daI.Update(dsI)
+                Dim varIDItem As String = BD_Id_Chave("VendaI", varIDI)
+
+                If varTyOperacao.MovEstoque Then
+                    Produtos_MovEstoque("VDI-" & varIDItem, Format(Date.Now, "yyyyMMdd"), varVG_Empresa.CodigoLoja, rowI("CodigoProduto").ToString, varQtd, varTipoES,
+                                        "Vendas", "Venda : " & lblID.Text & " - " & lblCliente.Text, varCusto)
+                End If
+            End If
+        Next
+
+        ' Pagamentos: cada linha da tela de pagamentos vai para o caixa; o prazo gera as contas a
+        ' receber e o cartão os recebíveis da operadora.
+        f_Pagamentos.lblDocumento.Text = "VDC-" & lblID.Text
+        For x As Integer = 0 To f_Pagamentos.grdPgtos.Rows.Count - 1
+            If f_Pagamentos.grdPgtos.Rows(x).Cells("Descricao").FormattedValue.ToString <> "" Then
+                Dim varTP As String = f_Pagamentos.grdPgtos.Rows(x).Cells("Codigo").FormattedValue.ToString
+                Dim varCD As String = f_Pagamentos.grdPgtos.Rows(x).Cells("CD").FormattedValue.ToString
+                Dim varValor As String = f_Pagamentos.grdPgtos.Rows(x).Cells("Valor").FormattedValue.ToString
+                Dim varDescricao As String = f_Pagamentos.grdPgtos.Rows(x).Cells("Descricao").FormattedValue.ToString
+                If varTP = "Din" Then varCD = ""
+                Caixa_Diario("VDC-" & lblID.Text, LblCaixa.Text, "E", varTP, varCD, lblCliente.Text, varValor, "", varDescricao, "", Date.MinValue, txtCCusto.Text)
+                If varTP = "Prz" Then BD_CReceber.Grava_ContaReceber("VDC-" & lblID.Text, txtCliente.Text, txtCPF.Text)
+            End If
+        Next
+        BD_CReceber.Grava_CartaoReceber("VDC-" & lblID.Text)
+
+        Grava_Log_M("Vendas", "Gravar", lblID.Text, lblTotalFinal.Text)
+        LblGravada.Visible = True
+        Grava_Registro = True
+    End Function
+
+#End Region
+
+
 End Class

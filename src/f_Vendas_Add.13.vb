@@ -379,4 +379,295 @@ Partial Public Class f_Vendas_Add
         End If
     End Sub
 
+#Region "Totais, conferência e gravação"
+
+    Public Sub Calcula_Total(ByVal varRecalculaItens As Boolean, ByVal varRecalculaDesconto As Boolean)
+        Calcula_TotalGrade(grdProd, varRecalculaItens, varRecalculaDesconto, lblTotalFinal, lblDescontoItens, txtDesconto, lblTotalServicos, lblFTotalBruto, lblTotCusto, lblLucro, lblTribAproximado)
+    End Sub
+
+    ''' <summary>
+    ''' Recalcula os totais de uma grade de produtos das telas de venda (venda, orçamento,
+    ''' pré-venda, condicional, troca). Com varRecalculaItens o Total de cada item é refeito
+    ''' (Quantidade x ValorUnitario menos o Desconto em %); sem ele o Total já na grade fica
+    ''' (Calcula_DescontoRS acerta o arredondamento num item). Com varRecalculaDesconto a soma dos
+    ''' descontos dos itens vai para lblDescontoItens e txtDesconto. Colunas e rótulos que a tela
+    ''' não tem são deixados de lado.
+    ''' </summary>
+    Friend Shared Sub Calcula_TotalGrade(grdProd As DataGridView, ByVal varRecalculaItens As Boolean, ByVal varRecalculaDesconto As Boolean,
+                                         lblTotalFinal As Label, lblDescontoItens As Label, txtDesconto As TextBox,
+                                         Optional lblTotalServicos As Label = Nothing, Optional lblFTotalBruto As Label = Nothing,
+                                         Optional lblTotCusto As Label = Nothing, Optional lblLucro As Label = Nothing, Optional lblTribAproximado As Label = Nothing)
+        Dim varBruto As Double = 0, varTotal As Double = 0, varServicos As Double = 0
+        Dim varAcrescimo As Double = 0, varCusto As Double = 0, varTributos As Double = 0
+
+        For I As Integer = 0 To grdProd.RowCount - 1
+            If IsNumeric(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString) And IsNumeric(grdProd.Rows(I).Cells("ValorUnitario").FormattedValue.ToString) Then
+                Dim varQtd As Double = CDbl(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString)
+                Dim varItemBruto As Double = Math.Round(varQtd * CDbl(grdProd.Rows(I).Cells("ValorUnitario").FormattedValue.ToString), 2)
+                If varRecalculaItens Or Not IsNumeric(grdProd.Rows(I).Cells("Total").FormattedValue.ToString) Then
+                    ' O desconto do item é um percentual, gravado com ou sem o sinal "%".
+                    Dim varDesconto As String = Replace(grdProd.Rows(I).Cells("Desconto").FormattedValue.ToString, "%", "")
+                    Dim varPerc As Double = 0
+                    If IsNumeric(varDesconto) Then varPerc = CDbl(varDesconto)
+                    grdProd.Rows(I).Cells("Total").Value = FormatMoeda(Math.Round(varItemBruto - varItemBruto * varPerc / 100, 2), "")
+                End If
+                Dim varItemTotal As Double = CDbl(grdProd.Rows(I).Cells("Total").FormattedValue.ToString)
+                varBruto += varItemBruto
+                varTotal += varItemTotal
+                If grdProd.Columns.Contains("TipoItem") Then
+                    If grdProd.Rows(I).Cells("TipoItem").FormattedValue.ToString = "09" Then varServicos += varItemTotal
+                End If
+                If grdProd.Columns.Contains("Acrescimo") Then
+                    If IsNumeric(grdProd.Rows(I).Cells("Acrescimo").FormattedValue.ToString) Then varAcrescimo += CDbl(grdProd.Rows(I).Cells("Acrescimo").FormattedValue.ToString)
+                End If
+                If grdProd.Columns.Contains("UCusto") Then
+                    If IsNumeric(grdProd.Rows(I).Cells("UCusto").FormattedValue.ToString) Then varCusto += varQtd * CDbl(grdProd.Rows(I).Cells("UCusto").FormattedValue.ToString)
+                End If
+                If grdProd.Columns.Contains("TributacaoMedia") Then
+                    If IsNumeric(grdProd.Rows(I).Cells("TributacaoMedia").FormattedValue.ToString) Then varTributos += varItemTotal * CDbl(grdProd.Rows(I).Cells("TributacaoMedia").FormattedValue.ToString) / 100
+                End If
+            End If
+        Next
+
+        If varRecalculaDesconto Then
+            lblDescontoItens.Text = FormatMoeda(Math.Round(varBruto - varTotal, 2), "")
+            If txtDesconto IsNot Nothing Then txtDesconto.Text = lblDescontoItens.Text
+        End If
+        lblTotalFinal.Text = FormatMoeda(Math.Round(varTotal + varAcrescimo, 2), "")
+        If lblFTotalBruto IsNot Nothing Then lblFTotalBruto.Text = FormatMoeda(varBruto, "")
+        If lblTotalServicos IsNot Nothing Then lblTotalServicos.Text = FormatMoeda(varServicos, "")
+        If lblTotCusto IsNot Nothing Then lblTotCusto.Text = FormatMoeda(Math.Round(varCusto, 2), "")
+        If lblLucro IsNot Nothing Then lblLucro.Text = FormatMoeda(Math.Round(varTotal - varCusto, 2), "")
+        If lblTribAproximado IsNot Nothing Then lblTribAproximado.Text = FormatMoeda(Math.Round(varTributos, 2), "")
+    End Sub
+
+    ''' <summary>
+    ''' Reparte o acréscimo (outras despesas, em lblAcrescimo) pelos itens, na proporção do Total
+    ''' de cada um; a diferença do arredondamento fica no maior item.
+    ''' </summary>
+    Public Sub Calcula_AcrescimoRS()
+        If Not IsNumeric(lblAcrescimo.Text) Then lblAcrescimo.Text = "0,00"
+        Dim varAcrescimo As Double = CDbl(lblAcrescimo.Text)
+        Dim varTotal As Double = 0, varX As Integer = -1, varXValor As Double = 0
+
+        For I As Integer = 0 To grdProd.RowCount - 1
+            grdProd.Rows(I).Cells("Acrescimo").Value = ""
+            If IsNumeric(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString) And IsNumeric(grdProd.Rows(I).Cells("Total").FormattedValue.ToString) Then
+                varTotal += CDbl(grdProd.Rows(I).Cells("Total").FormattedValue.ToString)
+                If CDbl(grdProd.Rows(I).Cells("Total").FormattedValue.ToString) > varXValor Then
+                    varX = I
+                    varXValor = CDbl(grdProd.Rows(I).Cells("Total").FormattedValue.ToString)
+                End If
+            End If
+        Next
+
+        If varTotal > 0 Then
+            Dim varRateado As Double = 0
+            For I As Integer = 0 To grdProd.RowCount - 1
+                If IsNumeric(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString) And IsNumeric(grdProd.Rows(I).Cells("Total").FormattedValue.ToString) Then
+                    Dim varItem As Double = Math.Round(varAcrescimo * CDbl(grdProd.Rows(I).Cells("Total").FormattedValue.ToString) / varTotal, 2)
+                    grdProd.Rows(I).Cells("Acrescimo").Value = FormatMoeda(varItem, "")
+                    varRateado += varItem
+                End If
+            Next
+            If varX >= 0 Then grdProd.Rows(varX).Cells("Acrescimo").Value = FormatMoeda(Math.Round(CDbl(grdProd.Rows(varX).Cells("Acrescimo").FormattedValue.ToString) + varAcrescimo - varRateado, 2), "")
+        End If
+
+        lblAcrescimo.Text = FormatMoeda(varAcrescimo, "")
+        Calcula_Total(False, False)
+    End Sub
+
+    ''' <summary>
+    ''' Confere a venda antes de gravar ("G") ou de emitir o documento fiscal ("NF"): produtos
+    ''' lançados, operação, pagamento finalizado (venda ainda não gravada) e, para NF-e, operação
+    ''' fiscal completa e cliente com CPF/CNPJ.
+    ''' </summary>
+    Private Function Confere_Dados(ByVal varTipo As String) As Boolean
+        Confere_Dados = False
+
+        Dim varItens As Integer = 0
+        For I As Integer = 0 To grdProd.RowCount - 1
+            If grdProd.Rows(I).Cells("CodigoProduto").FormattedValue.ToString <> "" And grdProd.Rows(I).Cells("Descricao").FormattedValue.ToString <> "" Then varItens += 1
+        Next
+        If varItens = 0 Then
+            MsgBox("Nenhum produto lançado.", MsgBoxStyle.Information, "Aviso")
+            Exit Function
+        End If
+
+        If lblCodigoOperacao.Text = "" Then
+            MsgBox("Operação não informada.", MsgBoxStyle.Information, "Aviso")
+            Exit Function
+        End If
+
+        ' O pagamento está finalizado quando a tela de pagamentos não tem mais valor a pagar.
+        If LblGravada.Visible = False And cmdPagamento.Visible = True Then
+            If f_Pagamentos.Visible = False Or f_Pagamentos.lblValorPagar.Text <> "" Then
+                MsgBox("Pagamento não finalizado.", MsgBoxStyle.Information, "Aviso")
+                Exit Function
+            End If
+        End If
+
+        If varTipo = "NF" And cboTipoNF.SelectedIndex = 1 Then
+            If Confere_Operacao() = False Then Exit Function
+            If lblCliente.Text = "" Or Somente_Numero(txtCPF.Text) = "" Then
+                MsgBox("Para NF-e é necessário cliente com CPF/CNPJ.", MsgBoxStyle.Information, "Aviso")
+                Exit Function
+            End If
+        End If
+
+        Confere_Dados = True
+    End Function
+
+    ''' <summary>
+    ''' Grava a venda: cabeçalho em VendaC (lblID recebe o Id_Chave definitivo), itens em VendaI
+    ''' (Id_Referencia "VDC-" + Id_Chave) com o movimento de estoque "VDI-" + Id_Chave do item, e os
+    ''' pagamentos da tela f_Pagamentos no caixa (Caixa_Diario), nas contas a receber (a prazo) e nos
+    ''' recebíveis de cartão. Uma venda já gravada (LblGravada) não é gravada de novo.
+    ''' </summary>
+    Private Function Grava_Registro(ByVal varSituacaoNF As String) As Boolean
+        Grava_Registro = False
+        If LblGravada.Visible = True Then Return True
+
+        Dim varT As New Random
+        Dim varID As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
+        Dim varUsuario As String = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
+
+        Dim da As New MySql.Data.MySqlClient.MySqlDataAdapter("Select * from VendaC Where Id_Chave = 'NovoNovoNovo';", ADOCom)
+        Dim ds As New DataTable
+        Dim cb As New MySql.Data.MySqlClient.MySqlCommandBuilder(da)
+        da.Fill(ds)
+        Dim row As DataRow = ds.NewRow
+        ds.Rows.Add(row)
+
+        row("Id_Chave") = varID
+        row("Cabin_Loja") = varVG_Empresa.CodigoLoja
+        row("Cabin_Usu") = varUsuario
+        row("CodigoLoja") = varVG_Empresa.CodigoLoja
+        row("PDV") = LblCaixa.Text
+        row("Situacao") = "1"
+        If varSituacaoNF <> "" Then row("SituacaoNF") = varSituacaoNF
+        ' "Site Fazenda" e "Emissão 3ºs", como Procura_Venda os lê de volta.
+        If cboTipoNF.SelectedIndex = 4 Then row("SituacaoNF") = "FZ"
+        If cboTipoNF.SelectedIndex = 5 Then row("SituacaoNF") = "E3"
+        row("CodigoTipoVenda") = lblCodigoOperacao.Text
+        row("CodigoCliente") = txtCliente.Text
+        row("NomeCliente") = lblCliente.Text
+        row("Endereco") = varTyCliente.Endereco & ""
+        row("Numero") = varTyCliente.End_Numero & ""
+        row("Complemento") = varTyCliente.End_Complemento & ""
+        row("Bairro") = varTyCliente.End_Bairro & ""
+        row("UF") = varTyCliente.End_UF & ""
+        row("CEP") = varTyCliente.End_CEP & ""
+        row("CodigoVendedor") = lblCodVendedor.Text
+        row("CodigoCentroCusto") = txtCCusto.Text
+        row("Data") = Format(Date.Now, "yyyy-MM-dd")
+        row("DataOperacao") = Format(Date.Now, "yyyy-MM-dd")
+        row("DataHora") = Date.Now
+        row("DataIND") = Format(Date.Now, "yyyyMMdd")
+        row("HoraTXT") = Format(Date.Now, "HH:mm:ss")
+        row("Observacao") = txtObservacao.Text
+        If IsNumeric(txtDesconto.Text) Then row("Desconto") = CDbl(txtDesconto.Text)
+        row("TotalVenda") = CDbl(lblTotalFinal.Text)
+
+        cb.GetUpdateCommand()
+        da.Update(ds)
+        lblID.Text = BD_Id_Chave("VendaC", varID)
+        If lblID.Text = "" Then Exit Function
+
+        Dim varTipoES As String = varTyOperacao.TipoES
+        If varTipoES = "" Then varTipoES = "S"
+        Dim varItem As Integer = 0
+        For I As Integer = 0 To grdProd.Rows.Count - 1
+            If grdProd.Rows(I).Cells("CodigoProduto").FormattedValue.ToString <> "" And grdProd.Rows(I).Cells("Descricao").FormattedValue.ToString <> "" And IsNumeric(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString) And IsNumeric(grdProd.Rows(I).Cells("Total").FormattedValue.ToString) Then
+                varItem += 1
+                Dim daI As New MySql.Data.MySqlClient.MySqlDataAdapter("Select * from VendaI Where Id_Chave = 'NovoNovoNovo';", ADOCom)
+                Dim dsI As New DataTable
+                Dim cbI As New MySql.Data.MySqlClient.MySqlCommandBuilder(daI)
+                daI.Fill(dsI)
+                Dim rowI As DataRow = dsI.NewRow
+                dsI.Rows.Add(rowI)
+
+                Dim varIDI As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
+                Dim varQtd As Double = CDbl(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString)
+                Dim varUnitario As Double = 0
+                If IsNumeric(grdProd.Rows(I).Cells("ValorUnitario").FormattedValue.ToString) Then varUnitario = CDbl(grdProd.Rows(I).Cells("ValorUnitario").FormattedValue.ToString)
+                Dim varSubtotal As Double = CDbl(grdProd.Rows(I).Cells("Total").FormattedValue.ToString)
+                Dim varCusto As Double = 0
+                If IsNumeric(grdProd.Rows(I).Cells("UCusto").FormattedValue.ToString) Then varCusto = CDbl(grdProd.Rows(I).Cells("UCusto").FormattedValue.ToString)
+
+                rowI("Id_Chave") = varIDI
+                rowI("Cabin_Loja") = varVG_Empresa.CodigoLoja
+                rowI("Cabin_Usu") = varUsuario
+                rowI("Id_Referencia") = "VDC-" & lblID.Text
+                rowI("Item") = varItem
+                rowI("TipoES") = varTipoES
+                rowI("CodigoProduto") = grdProd.Rows(I).Cells("CodigoProduto").FormattedValue.ToString
+                rowI("Descricao") = grdProd.Rows(I).Cells("Descricao").FormattedValue.ToString
+                rowI("DescricaoComplemento") = grdProd.Rows(I).Cells("Complemento").FormattedValue.ToString
+                rowI("Unidade") = grdProd.Rows(I).Cells("Unidade").FormattedValue.ToString
+                rowI("Quantidade") = varQtd
+                rowI("ValorUnitario") = varUnitario
+                ' PDesconto guarda o percentual simples (10 = 10%), como Procura_Venda o lê.
+                Dim varPDesconto As String = Replace(grdProd.Rows(I).Cells("Desconto").FormattedValue.ToString, "%", "")
+                If IsNumeric(varPDesconto) Then
+                    If CDbl(varPDesconto) <> 0 Then rowI("PDesconto") = CDbl(varPDesconto)
+                End If
+                rowI("Desconto") = Math.Round(varQtd * varUnitario - varSubtotal, 2)
+                rowI("Subtotal") = varSubtotal
+                rowI("CFOP") = grdProd.Rows(I).Cells("CFOP").FormattedValue.ToString
+                rowI("CST") = grdProd.Rows(I).Cells("CST").FormattedValue.ToString
+                rowI("CST_PIS") = grdProd.Rows(I).Cells("CST_PIS").FormattedValue.ToString
+                rowI("GrupoFiscal") = grdProd.Rows(I).Cells("GrupoFiscal").FormattedValue.ToString
+                rowI("UCusto_NotaFiscalGeral") = varCusto
+
+                cbI.GetUpdateCommand()
+                daI.Update(dsI)
+                Dim varIDItem As String = BD_Id_Chave("VendaI", varIDI)
+
+                If varTyOperacao.MovEstoque Then
+                    Produtos_MovEstoque("VDI-" & varIDItem, Format(Date.Now, "yyyyMMdd"), varVG_Empresa.CodigoLoja, rowI("CodigoProduto").ToString, varQtd, varTipoES,
+                                        "Vendas", "Venda : " & lblID.Text & " - " & lblCliente.Text, varCusto)
+                End If
+            End If
+        Next
+
+        ' Pagamentos: cada linha da tela de pagamentos vai para o caixa; o prazo gera as contas a
+        ' receber e o cartão os recebíveis da operadora.
+        f_Pagamentos.lblDocumento.Text = "VDC-" & lblID.Text
+        For x As Integer = 0 To f_Pagamentos.grdPgtos.Rows.Count - 1
+            If f_Pagamentos.grdPgtos.Rows(x).Cells("Descricao").FormattedValue.ToString <> "" Then
+                Dim varTP As String = f_Pagamentos.grdPgtos.Rows(x).Cells("Codigo").FormattedValue.ToString
+                Dim varCD As String = f_Pagamentos.grdPgtos.Rows(x).Cells("CD").FormattedValue.ToString
+                Dim varValor As String = f_Pagamentos.grdPgtos.Rows(x).Cells("Valor").FormattedValue.ToString
+                Dim varDescricao As String = f_Pagamentos.grdPgtos.Rows(x).Cells("Descricao").FormattedValue.ToString
+                If varTP = "Din" Then varCD = ""
+                Caixa_Diario("VDC-" & lblID.Text, LblCaixa.Text, "E", varTP, varCD, lblCliente.Text, varValor, "", varDescricao, "", Date.MinValue, txtCCusto.Text)
+                If varTP = "Prz" Then BD_CReceber.Grava_ContaReceber("VDC-" & lblID.Text, txtCliente.Text, txtCPF.Text)
+            End If
+        Next
+        BD_CReceber.Grava_CartaoReceber("VDC-" & lblID.Text)
+
+        Grava_Log_M("Vendas", "Gravar", lblID.Text, lblTotalFinal.Text)
+        LblGravada.Visible = True
+        Grava_Registro = True
+    End Function
+
+    ''' <summary>
+    ''' NFS-e: a venda fica com o RPS pendente (N_RPS com o número da venda e N_NFServico
+    ''' "Pendente"), para a NFS-e ser gerada pelo módulo de NFS-e.
+    ''' </summary>
+    Private Function Imprime_NFSe() As Boolean
+        varSEFAZ_TipoDoc = "NFSe"
+        If lblID.Text = "" Then Return False
+        Dim varCMD As New MySql.Data.MySqlClient.MySqlCommand("Update VendaC set N_RPS = @N_RPS, N_NFServico = 'Pendente' Where Id_Chave = @Id_Chave", ADOCom)
+        varCMD.Parameters.AddWithValue("@N_RPS", lblID.Text)
+        varCMD.Parameters.AddWithValue("@Id_Chave", lblID.Text)
+        varCMD.ExecuteNonQuery()
+        LblStatus.Text = "RPS pendente : " & lblID.Text
+        Return True
+    End Function
+
+#End Region
+
+
 End Class

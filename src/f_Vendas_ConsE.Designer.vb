@@ -296,17 +296,14 @@ Partial Class f_Vendas_ConsE
         Me.TabPage9.SuspendLayout()
         Me.barRodape.SuspendLayout()
         CType(Me.grdLote, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.Chart1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.grdG, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.grdPgto, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.Chart2, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picIcone, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.grdDet, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.grdPgtos, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.grdProd, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.grdProd2, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.grdVendedor, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.ChartVd, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'tab1
@@ -1381,7 +1378,6 @@ Partial Class f_Vendas_ConsE
         '
         'Chart1
         '
-        Me.Chart1.ChartAreas.Add(New System.Windows.Forms.DataVisualization.Charting.ChartArea("ChartArea1"))
         Me.Chart1.Location = New System.Drawing.Point(432, 6)
         Me.Chart1.Name = "Chart1"
         Me.Chart1.Size = New System.Drawing.Size(420, 310)
@@ -1433,7 +1429,6 @@ Partial Class f_Vendas_ConsE
         '
         'Chart2
         '
-        Me.Chart2.ChartAreas.Add(New System.Windows.Forms.DataVisualization.Charting.ChartArea("ChartArea1"))
         Me.Chart2.Location = New System.Drawing.Point(432, 6)
         Me.Chart2.Name = "Chart2"
         Me.Chart2.Size = New System.Drawing.Size(420, 310)
@@ -1485,7 +1480,6 @@ Partial Class f_Vendas_ConsE
         '
         'ChartVd
         '
-        Me.ChartVd.ChartAreas.Add(New System.Windows.Forms.DataVisualization.Charting.ChartArea("ChartArea1"))
         Me.ChartVd.Location = New System.Drawing.Point(432, 6)
         Me.ChartVd.Name = "ChartVd"
         Me.ChartVd.Size = New System.Drawing.Size(420, 310)
@@ -1577,6 +1571,8 @@ Partial Class f_Vendas_ConsE
         '
         Me.barTitulo.Controls.Add(Me.picIcone)
         Me.barTitulo.Controls.Add(Me.lblTitulo)
+        Me.barTitulo.Controls.Add(Me.cmdZeraNumeracao)
+        Me.barTitulo.Controls.Add(Me.cmdExcluir)
         Me.barTitulo.Controls.Add(Me.cmdMinimizar)
         Me.barTitulo.Controls.Add(Me.cmdSair)
         Me.barTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
@@ -1606,6 +1602,34 @@ Partial Class f_Vendas_ConsE
         Me.lblTitulo.TabIndex = 120
         Me.lblTitulo.Text = "Consulta de Vendas"
         '
+        'cmdZeraNumeracao
+        '
+        Me.cmdZeraNumeracao.BackColor = System.Drawing.Color.Transparent
+        Me.cmdZeraNumeracao.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
+        Me.cmdZeraNumeracao.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
+        Me.cmdZeraNumeracao.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdZeraNumeracao.Location = New System.Drawing.Point(440, 14)
+        Me.cmdZeraNumeracao.Name = "cmdZeraNumeracao"
+        Me.cmdZeraNumeracao.Size = New System.Drawing.Size(136, 30)
+        Me.cmdZeraNumeracao.TabIndex = 121
+        Me.cmdZeraNumeracao.Text = "Zerar numeração"
+        Me.cmdZeraNumeracao.UseVisualStyleBackColor = False
+        Me.cmdZeraNumeracao.Visible = False
+        '
+        'cmdExcluir
+        '
+        Me.cmdExcluir.BackColor = System.Drawing.Color.Transparent
+        Me.cmdExcluir.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
+        Me.cmdExcluir.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
+        Me.cmdExcluir.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdExcluir.Location = New System.Drawing.Point(582, 14)
+        Me.cmdExcluir.Name = "cmdExcluir"
+        Me.cmdExcluir.Size = New System.Drawing.Size(72, 30)
+        Me.cmdExcluir.TabIndex = 122
+        Me.cmdExcluir.Text = "Excluir"
+        Me.cmdExcluir.UseVisualStyleBackColor = False
+        Me.cmdExcluir.Visible = False
+        '
         'cmdMinimizar
         '
         Me.cmdMinimizar.BackColor = System.Drawing.Color.Transparent
@@ -1619,7 +1643,7 @@ Partial Class f_Vendas_ConsE
         Me.cmdMinimizar.PN_ImageOff = My.Resources.Resources.Seta_Cima_B
         Me.cmdMinimizar.PN_ImageOn = My.Resources.Resources.Seta_Cima_P
         Me.cmdMinimizar.Size = New System.Drawing.Size(40, 40)
-        Me.cmdMinimizar.TabIndex = 121
+        Me.cmdMinimizar.TabIndex = 123
         Me.cmdMinimizar.UseVisualStyleBackColor = False
         '
         'cmdSair
@@ -1635,29 +1659,27 @@ Partial Class f_Vendas_ConsE
         Me.cmdSair.PN_ImageOff = My.Resources.Resources.Fechar
         Me.cmdSair.PN_ImageOn = My.Resources.Resources.Fechar_Verm
         Me.cmdSair.Size = New System.Drawing.Size(40, 40)
-        Me.cmdSair.TabIndex = 122
+        Me.cmdSair.TabIndex = 124
         Me.cmdSair.UseVisualStyleBackColor = False
         '
         'barRodape
         '
         Me.barRodape.Controls.Add(Me.cmdAbrir)
         Me.barRodape.Controls.Add(Me.cmdAnular)
-        Me.barRodape.Controls.Add(Me.cmdImprimir)
         Me.barRodape.Controls.Add(Me.cmdFiltros)
         Me.barRodape.Controls.Add(Me.cmdProdutos)
         Me.barRodape.Controls.Add(Me.cmdNotasLote)
         Me.barRodape.Controls.Add(Me.cmdGrupos)
         Me.barRodape.Controls.Add(Me.cmdVendedores)
-        Me.barRodape.Controls.Add(Me.cmdZeraNumeracao)
-        Me.barRodape.Controls.Add(Me.cmdExcluir)
         Me.barRodape.Controls.Add(Me.cmdCancelar)
+        Me.barRodape.Controls.Add(Me.cmdImprimir)
         Me.barRodape.Controls.Add(Me.LblProcessando)
         Me.barRodape.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
         Me.barRodape.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.barRodape.Location = New System.Drawing.Point(0, 453)
         Me.barRodape.Name = "barRodape"
         Me.barRodape.Size = New System.Drawing.Size(884, 52)
-        Me.barRodape.TabIndex = 123
+        Me.barRodape.TabIndex = 125
         '
         'cmdAbrir
         '
@@ -1668,7 +1690,7 @@ Partial Class f_Vendas_ConsE
         Me.cmdAbrir.Location = New System.Drawing.Point(3, 3)
         Me.cmdAbrir.Name = "cmdAbrir"
         Me.cmdAbrir.Size = New System.Drawing.Size(60, 30)
-        Me.cmdAbrir.TabIndex = 124
+        Me.cmdAbrir.TabIndex = 126
         Me.cmdAbrir.Text = "Abrir"
         Me.cmdAbrir.UseVisualStyleBackColor = False
         '
@@ -1681,26 +1703,9 @@ Partial Class f_Vendas_ConsE
         Me.cmdAnular.Location = New System.Drawing.Point(69, 3)
         Me.cmdAnular.Name = "cmdAnular"
         Me.cmdAnular.Size = New System.Drawing.Size(64, 30)
-        Me.cmdAnular.TabIndex = 125
+        Me.cmdAnular.TabIndex = 127
         Me.cmdAnular.Text = "Anular"
         Me.cmdAnular.UseVisualStyleBackColor = False
-        '
-        'cmdImprimir
-        '
-        Me.cmdImprimir.BackColor = System.Drawing.Color.Transparent
-        Me.cmdImprimir.FlatAppearance.BorderSize = 0
-        Me.cmdImprimir.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
-        Me.cmdImprimir.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
-        Me.cmdImprimir.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdImprimir.Image = My.Resources.Resources.Impressora_B
-        Me.cmdImprimir.Location = New System.Drawing.Point(139, 3)
-        Me.cmdImprimir.Name = "cmdImprimir"
-        Me.cmdImprimir.PN_ImageOff = My.Resources.Resources.Impressora_B
-        Me.cmdImprimir.PN_ImageOn = My.Resources.Resources.Impressora_P
-        Me.cmdImprimir.Size = New System.Drawing.Size(40, 40)
-        Me.cmdImprimir.TabIndex = 126
-        Me.cmdImprimir.UseVisualStyleBackColor = False
-        Me.cmdImprimir.Visible = False
         '
         'cmdFiltros
         '
@@ -1708,10 +1713,10 @@ Partial Class f_Vendas_ConsE
         Me.cmdFiltros.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdFiltros.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdFiltros.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdFiltros.Location = New System.Drawing.Point(185, 3)
+        Me.cmdFiltros.Location = New System.Drawing.Point(139, 3)
         Me.cmdFiltros.Name = "cmdFiltros"
         Me.cmdFiltros.Size = New System.Drawing.Size(72, 30)
-        Me.cmdFiltros.TabIndex = 127
+        Me.cmdFiltros.TabIndex = 128
         Me.cmdFiltros.Text = "Filtros"
         Me.cmdFiltros.UseVisualStyleBackColor = False
         '
@@ -1721,10 +1726,10 @@ Partial Class f_Vendas_ConsE
         Me.cmdProdutos.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdProdutos.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdProdutos.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdProdutos.Location = New System.Drawing.Point(263, 3)
+        Me.cmdProdutos.Location = New System.Drawing.Point(217, 3)
         Me.cmdProdutos.Name = "cmdProdutos"
         Me.cmdProdutos.Size = New System.Drawing.Size(80, 30)
-        Me.cmdProdutos.TabIndex = 128
+        Me.cmdProdutos.TabIndex = 129
         Me.cmdProdutos.Text = "Produtos"
         Me.cmdProdutos.UseVisualStyleBackColor = False
         '
@@ -1734,10 +1739,10 @@ Partial Class f_Vendas_ConsE
         Me.cmdNotasLote.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdNotasLote.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdNotasLote.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdNotasLote.Location = New System.Drawing.Point(349, 3)
+        Me.cmdNotasLote.Location = New System.Drawing.Point(303, 3)
         Me.cmdNotasLote.Name = "cmdNotasLote"
         Me.cmdNotasLote.Size = New System.Drawing.Size(112, 30)
-        Me.cmdNotasLote.TabIndex = 129
+        Me.cmdNotasLote.TabIndex = 130
         Me.cmdNotasLote.Text = "NF-e em lote"
         Me.cmdNotasLote.UseVisualStyleBackColor = False
         '
@@ -1747,10 +1752,10 @@ Partial Class f_Vendas_ConsE
         Me.cmdGrupos.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdGrupos.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdGrupos.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdGrupos.Location = New System.Drawing.Point(467, 3)
+        Me.cmdGrupos.Location = New System.Drawing.Point(421, 3)
         Me.cmdGrupos.Name = "cmdGrupos"
         Me.cmdGrupos.Size = New System.Drawing.Size(64, 30)
-        Me.cmdGrupos.TabIndex = 130
+        Me.cmdGrupos.TabIndex = 131
         Me.cmdGrupos.Text = "Grupos"
         Me.cmdGrupos.UseVisualStyleBackColor = False
         '
@@ -1760,40 +1765,12 @@ Partial Class f_Vendas_ConsE
         Me.cmdVendedores.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdVendedores.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdVendedores.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdVendedores.Location = New System.Drawing.Point(537, 3)
+        Me.cmdVendedores.Location = New System.Drawing.Point(491, 3)
         Me.cmdVendedores.Name = "cmdVendedores"
         Me.cmdVendedores.Size = New System.Drawing.Size(96, 30)
-        Me.cmdVendedores.TabIndex = 131
+        Me.cmdVendedores.TabIndex = 132
         Me.cmdVendedores.Text = "Vendedores"
         Me.cmdVendedores.UseVisualStyleBackColor = False
-        '
-        'cmdZeraNumeracao
-        '
-        Me.cmdZeraNumeracao.BackColor = System.Drawing.Color.Transparent
-        Me.cmdZeraNumeracao.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
-        Me.cmdZeraNumeracao.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
-        Me.cmdZeraNumeracao.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdZeraNumeracao.Location = New System.Drawing.Point(639, 3)
-        Me.cmdZeraNumeracao.Name = "cmdZeraNumeracao"
-        Me.cmdZeraNumeracao.Size = New System.Drawing.Size(136, 30)
-        Me.cmdZeraNumeracao.TabIndex = 132
-        Me.cmdZeraNumeracao.Text = "Zerar numeração"
-        Me.cmdZeraNumeracao.UseVisualStyleBackColor = False
-        Me.cmdZeraNumeracao.Visible = False
-        '
-        'cmdExcluir
-        '
-        Me.cmdExcluir.BackColor = System.Drawing.Color.Transparent
-        Me.cmdExcluir.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
-        Me.cmdExcluir.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
-        Me.cmdExcluir.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdExcluir.Location = New System.Drawing.Point(781, 3)
-        Me.cmdExcluir.Name = "cmdExcluir"
-        Me.cmdExcluir.Size = New System.Drawing.Size(72, 30)
-        Me.cmdExcluir.TabIndex = 133
-        Me.cmdExcluir.Text = "Excluir"
-        Me.cmdExcluir.UseVisualStyleBackColor = False
-        Me.cmdExcluir.Visible = False
         '
         'cmdCancelar
         '
@@ -1801,18 +1778,35 @@ Partial Class f_Vendas_ConsE
         Me.cmdCancelar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdCancelar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdCancelar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdCancelar.Location = New System.Drawing.Point(3, 49)
+        Me.cmdCancelar.Location = New System.Drawing.Point(593, 3)
         Me.cmdCancelar.Name = "cmdCancelar"
         Me.cmdCancelar.Size = New System.Drawing.Size(64, 30)
-        Me.cmdCancelar.TabIndex = 134
+        Me.cmdCancelar.TabIndex = 133
         Me.cmdCancelar.Text = "Voltar"
         Me.cmdCancelar.UseVisualStyleBackColor = False
+        '
+        'cmdImprimir
+        '
+        Me.cmdImprimir.BackColor = System.Drawing.Color.Transparent
+        Me.cmdImprimir.FlatAppearance.BorderSize = 0
+        Me.cmdImprimir.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
+        Me.cmdImprimir.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
+        Me.cmdImprimir.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdImprimir.Image = My.Resources.Resources.Impressora_B
+        Me.cmdImprimir.Location = New System.Drawing.Point(663, 3)
+        Me.cmdImprimir.Name = "cmdImprimir"
+        Me.cmdImprimir.PN_ImageOff = My.Resources.Resources.Impressora_B
+        Me.cmdImprimir.PN_ImageOn = My.Resources.Resources.Impressora_P
+        Me.cmdImprimir.Size = New System.Drawing.Size(40, 40)
+        Me.cmdImprimir.TabIndex = 134
+        Me.cmdImprimir.UseVisualStyleBackColor = False
+        Me.cmdImprimir.Visible = False
         '
         'LblProcessando
         '
         Me.LblProcessando.AutoSize = True
         Me.LblProcessando.ForeColor = System.Drawing.Color.White
-        Me.LblProcessando.Location = New System.Drawing.Point(73, 49)
+        Me.LblProcessando.Location = New System.Drawing.Point(709, 3)
         Me.LblProcessando.Name = "LblProcessando"
         Me.LblProcessando.Size = New System.Drawing.Size(111, 17)
         Me.LblProcessando.TabIndex = 135
@@ -2202,17 +2196,14 @@ Partial Class f_Vendas_ConsE
         Me.barTitulo.ResumeLayout(False)
         Me.barTitulo.PerformLayout()
         CType(Me.grdLote, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.Chart1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.grdG, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.grdPgto, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.Chart2, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picIcone, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.grdDet, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.grdPgtos, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.grdProd, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.grdProd2, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.grdVendedor, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.ChartVd, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

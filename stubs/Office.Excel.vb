@@ -93,7 +93,11 @@ Namespace Microsoft.Office.Interop.Excel
                             linha += 1
                             For c = 0 To leitor.FieldCount - 1
                                 Dim v = leitor.GetValue(c)
-                                If v IsNot Nothing Then ws.Cell(linha, c + 1).Value = v
+                                If TypeOf v Is String Then
+                                    ws.Cell(linha, c + 1).SetValue(CStr(v))
+                                ElseIf v IsNot Nothing Then
+                                    ws.Cell(linha, c + 1).Value = v
+                                End If
                             Next
                         End While
                     Loop While leitor.NextResult()
