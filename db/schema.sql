@@ -802,6 +802,7 @@ CREATE TABLE IF NOT EXISTS `orcamentoc` (
   `NomeCliente` varchar(150) DEFAULT NULL,
   `Observacao` text DEFAULT NULL,
   `Situacao` varchar(60) DEFAULT NULL,
+  `TotalVenda` decimal(15,2) DEFAULT NULL,
   PRIMARY KEY (`Id`),
   KEY `Id_Chave` (`Id_Chave`)
 ) ENGINE=MyISAM DEFAULT CHARSET=utf8mb4;
@@ -1449,6 +1450,7 @@ CREATE TABLE IF NOT EXISTS `pvendac` LIKE `vendac`;
 CREATE TABLE IF NOT EXISTS `pvendai` LIKE `vendai`;
 ALTER TABLE `pvendai` ADD COLUMN IF NOT EXISTS `Situacao` varchar(60) DEFAULT NULL;
 CREATE TABLE IF NOT EXISTS `orcamentopgtos` LIKE `pagamentos`;
+ALTER TABLE `orcamentopgtos` MODIFY `Parcelas` varchar(250) DEFAULT NULL;
 
 -- Estoque disponível: estoque da loja menos as pré-vendas em aberto (pvendai.Situacao = '1').
 CREATE OR REPLACE VIEW `produtos_estdisponivel` AS

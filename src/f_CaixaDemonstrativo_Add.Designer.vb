@@ -576,7 +576,7 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.tab1.Location = New System.Drawing.Point(10, 158)
         Me.tab1.Name = "tab1"
         Me.tab1.SelectedIndex = 0
-        Me.tab1.Size = New System.Drawing.Size(964, 440)
+        Me.tab1.Size = New System.Drawing.Size(964, 412)
         Me.tab1.TabIndex = 39
         Me.tab1.ItemSize = New System.Drawing.Size(1, 1)
         Me.tab1.SizeMode = System.Windows.Forms.TabSizeMode.Fixed
@@ -590,7 +590,7 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.TabPage3.Location = New System.Drawing.Point(4, 22)
         Me.TabPage3.Name = "TabPage3"
         Me.TabPage3.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage3.Size = New System.Drawing.Size(956, 432)
+        Me.TabPage3.Size = New System.Drawing.Size(956, 404)
         Me.TabPage3.UseVisualStyleBackColor = False
         Me.TabPage3.TabIndex = 40
         '
@@ -867,7 +867,7 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.TabPage4.Location = New System.Drawing.Point(4, 22)
         Me.TabPage4.Name = "TabPage4"
         Me.TabPage4.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage4.Size = New System.Drawing.Size(956, 432)
+        Me.TabPage4.Size = New System.Drawing.Size(956, 404)
         Me.TabPage4.UseVisualStyleBackColor = False
         Me.TabPage4.TabIndex = 67
         '
@@ -1115,7 +1115,7 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage1.Size = New System.Drawing.Size(956, 432)
+        Me.TabPage1.Size = New System.Drawing.Size(956, 404)
         Me.TabPage1.UseVisualStyleBackColor = False
         Me.TabPage1.TabIndex = 106
         '
@@ -1243,7 +1243,7 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Name = "TabPage2"
         Me.TabPage2.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage2.Size = New System.Drawing.Size(956, 432)
+        Me.TabPage2.Size = New System.Drawing.Size(956, 404)
         Me.TabPage2.UseVisualStyleBackColor = False
         Me.TabPage2.TabIndex = 118
         '
@@ -1461,7 +1461,7 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.TabPage5.Location = New System.Drawing.Point(4, 22)
         Me.TabPage5.Name = "TabPage5"
         Me.TabPage5.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage5.Size = New System.Drawing.Size(956, 432)
+        Me.TabPage5.Size = New System.Drawing.Size(956, 404)
         Me.TabPage5.UseVisualStyleBackColor = False
         Me.TabPage5.TabIndex = 152
         '
@@ -1627,7 +1627,7 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.TabPage6.Location = New System.Drawing.Point(4, 22)
         Me.TabPage6.Name = "TabPage6"
         Me.TabPage6.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage6.Size = New System.Drawing.Size(956, 432)
+        Me.TabPage6.Size = New System.Drawing.Size(956, 404)
         Me.TabPage6.UseVisualStyleBackColor = False
         Me.TabPage6.TabIndex = 177
         '
@@ -1936,7 +1936,7 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.TabPage7.Location = New System.Drawing.Point(4, 22)
         Me.TabPage7.Name = "TabPage7"
         Me.TabPage7.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage7.Size = New System.Drawing.Size(956, 432)
+        Me.TabPage7.Size = New System.Drawing.Size(956, 404)
         Me.TabPage7.UseVisualStyleBackColor = False
         Me.TabPage7.TabIndex = 215
         '
@@ -1995,7 +1995,7 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.grdFechamentos.Location = New System.Drawing.Point(10, 80)
         Me.grdFechamentos.Name = "grdFechamentos"
         Me.grdFechamentos.RowHeadersWidth = 25
-        Me.grdFechamentos.Size = New System.Drawing.Size(250, 300)
+        Me.grdFechamentos.Size = New System.Drawing.Size(250, 290)
         Me.grdFechamentos.TabIndex = 224
         Me.grdFechamentos.AllowUserToAddRows = False
         Me.grdFechamentos.ReadOnly = True
@@ -2030,7 +2030,7 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.grdPgtos.Location = New System.Drawing.Point(270, 80)
         Me.grdPgtos.Name = "grdPgtos"
         Me.grdPgtos.RowHeadersWidth = 25
-        Me.grdPgtos.Size = New System.Drawing.Size(330, 300)
+        Me.grdPgtos.Size = New System.Drawing.Size(330, 290)
         Me.grdPgtos.TabIndex = 227
         Me.grdPgtos.AllowUserToAddRows = False
         Me.grdPgtos.ReadOnly = True
@@ -2054,7 +2054,7 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.grdFechContas.Location = New System.Drawing.Point(610, 80)
         Me.grdFechContas.Name = "grdFechContas"
         Me.grdFechContas.RowHeadersWidth = 25
-        Me.grdFechContas.Size = New System.Drawing.Size(330, 300)
+        Me.grdFechContas.Size = New System.Drawing.Size(330, 290)
         Me.grdFechContas.TabIndex = 228
         Me.grdFechContas.AllowUserToAddRows = False
         '
@@ -2095,7 +2095,7 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.TabPage10.Location = New System.Drawing.Point(4, 22)
         Me.TabPage10.Name = "TabPage10"
         Me.TabPage10.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage10.Size = New System.Drawing.Size(956, 432)
+        Me.TabPage10.Size = New System.Drawing.Size(956, 404)
         Me.TabPage10.UseVisualStyleBackColor = False
         Me.TabPage10.TabIndex = 229
         '
@@ -2189,7 +2189,7 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.cmdGravar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdGravar.Font = New System.Drawing.Font("Segoe UI", 9.75!)
         Me.cmdGravar.ForeColor = System.Drawing.Color.White
-        Me.cmdGravar.Location = New System.Drawing.Point(10, 604)
+        Me.cmdGravar.Location = New System.Drawing.Point(10, 578)
         Me.cmdGravar.Name = "cmdGravar"
         Me.cmdGravar.Size = New System.Drawing.Size(90, 30)
         Me.cmdGravar.Text = "Gravar"
@@ -2204,7 +2204,7 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.cmdCancelar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdCancelar.Font = New System.Drawing.Font("Segoe UI", 9.75!)
         Me.cmdCancelar.ForeColor = System.Drawing.Color.White
-        Me.cmdCancelar.Location = New System.Drawing.Point(110, 604)
+        Me.cmdCancelar.Location = New System.Drawing.Point(110, 578)
         Me.cmdCancelar.Name = "cmdCancelar"
         Me.cmdCancelar.Size = New System.Drawing.Size(90, 30)
         Me.cmdCancelar.Text = "Cancelar"
@@ -2219,7 +2219,7 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.cmdExcluir.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdExcluir.Font = New System.Drawing.Font("Segoe UI", 9.75!)
         Me.cmdExcluir.ForeColor = System.Drawing.Color.White
-        Me.cmdExcluir.Location = New System.Drawing.Point(210, 604)
+        Me.cmdExcluir.Location = New System.Drawing.Point(210, 578)
         Me.cmdExcluir.Name = "cmdExcluir"
         Me.cmdExcluir.Size = New System.Drawing.Size(90, 30)
         Me.cmdExcluir.Text = "Excluir"
@@ -2235,7 +2235,7 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.cmdImprimir.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdImprimir.Font = New System.Drawing.Font("Segoe UI", 9.75!)
         Me.cmdImprimir.ForeColor = System.Drawing.Color.White
-        Me.cmdImprimir.Location = New System.Drawing.Point(310, 604)
+        Me.cmdImprimir.Location = New System.Drawing.Point(310, 578)
         Me.cmdImprimir.Name = "cmdImprimir"
         Me.cmdImprimir.Size = New System.Drawing.Size(90, 30)
         Me.cmdImprimir.Text = "Imprimir"
@@ -2247,7 +2247,7 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.LblStatus.BackColor = System.Drawing.Color.FromArgb(CType(CType(77, Byte), Integer), CType(CType(165, Byte), Integer), CType(CType(175, Byte), Integer))
         Me.LblStatus.Font = New System.Drawing.Font("Segoe UI", 9.0!)
         Me.LblStatus.ForeColor = System.Drawing.Color.Black
-        Me.LblStatus.Location = New System.Drawing.Point(420, 609)
+        Me.LblStatus.Location = New System.Drawing.Point(420, 583)
         Me.LblStatus.Name = "LblStatus"
         Me.LblStatus.Size = New System.Drawing.Size(110, 20)
         Me.LblStatus.Text = ""

@@ -579,7 +579,7 @@ Partial Class f_ContasR_Mensais
         Me.tab1.Location = New System.Drawing.Point(10, 240)
         Me.tab1.Name = "tab1"
         Me.tab1.SelectedIndex = 0
-        Me.tab1.Size = New System.Drawing.Size(964, 380)
+        Me.tab1.Size = New System.Drawing.Size(964, 370)
         Me.tab1.TabIndex = 64
         Me.tab1.ItemSize = New System.Drawing.Size(1, 1)
         Me.tab1.SizeMode = System.Windows.Forms.TabSizeMode.Fixed
@@ -596,7 +596,7 @@ Partial Class f_ContasR_Mensais
         Me.TabPage3.Location = New System.Drawing.Point(4, 22)
         Me.TabPage3.Name = "TabPage3"
         Me.TabPage3.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage3.Size = New System.Drawing.Size(956, 372)
+        Me.TabPage3.Size = New System.Drawing.Size(956, 362)
         Me.TabPage3.UseVisualStyleBackColor = False
         Me.TabPage3.TabIndex = 65
         '
@@ -665,7 +665,7 @@ Partial Class f_ContasR_Mensais
         Me.grdGMensal.Location = New System.Drawing.Point(10, 78)
         Me.grdGMensal.Name = "grdGMensal"
         Me.grdGMensal.RowHeadersWidth = 25
-        Me.grdGMensal.Size = New System.Drawing.Size(940, 285)
+        Me.grdGMensal.Size = New System.Drawing.Size(940, 278)
         Me.grdGMensal.TabIndex = 76
         Me.grdGMensal.AllowUserToAddRows = False
         '
@@ -743,7 +743,7 @@ Partial Class f_ContasR_Mensais
         Me.TabPage4.Location = New System.Drawing.Point(4, 22)
         Me.TabPage4.Name = "TabPage4"
         Me.TabPage4.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage4.Size = New System.Drawing.Size(956, 372)
+        Me.TabPage4.Size = New System.Drawing.Size(956, 362)
         Me.TabPage4.UseVisualStyleBackColor = False
         Me.TabPage4.TabIndex = 77
         '
@@ -916,7 +916,7 @@ Partial Class f_ContasR_Mensais
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage1.Size = New System.Drawing.Size(956, 372)
+        Me.TabPage1.Size = New System.Drawing.Size(956, 362)
         Me.TabPage1.UseVisualStyleBackColor = False
         Me.TabPage1.TabIndex = 102
         '

@@ -163,8 +163,8 @@ Public Class f_MenuConsultas
     End Sub
 
     Private Sub cmdDRE_Click(sender As Object, e As EventArgs) Handles cmdDRE.Click
-        f_DRE2.Show()
-        f_DRE2.Select()
+        f_DRE.Show()
+        f_DRE.Select()
 
     End Sub
 

@@ -607,4 +607,236 @@ Partial Public Class f_Orcamento_Add
 
     End Sub
 
+#Region "Totais, gravação e eventos da tela"
+
+    Public Sub Calcula_Total(ByVal varRecalculaItens As Boolean, ByVal varRecalculaDesconto As Boolean)
+        f_Vendas_Add.Calcula_TotalGrade(grdProd, varRecalculaItens, varRecalculaDesconto, lblTotalFinal, lblDescontoItens, txtDesconto, lblTotalServicos, lblFTotalBruto)
+    End Sub
+
+    ''' <summary>
+    ''' Grava o orçamento com a situação varSituacao: cabeçalho em OrcamentoC (lblID recebe o
+    ''' Id_Chave), itens em OrcamentoI ("VDC-" + Id_Chave) e, com a tela de pagamentos aberta, a
+    ''' simulação de pagamento em orcamentopgtos ("ORC-" + Id_Chave), como Procura_Orcamento e
+    ''' f_Pagamentos.Procura_Pgtos os leem. Um orçamento já gravado é regravado por inteiro.
+    ''' </summary>
+    Private Function Grava_Registro(ByVal varSituacao As String) As Boolean
+        Grava_Registro = False
+
+        Dim varItens As Integer = 0
+        For I As Integer = 0 To grdProd.RowCount - 1
+            If grdProd.Rows(I).Cells("CodigoProduto").FormattedValue.ToString <> "" And grdProd.Rows(I).Cells("Descricao").FormattedValue.ToString <> "" Then varItens += 1
+        Next
+        If varItens = 0 Then
+            MsgBox("Nenhum produto lançado.", MsgBoxStyle.Information, "Aviso")
+            Exit Function
+        End If
+
+        Dim varT As New Random
+        Dim varUsuario As String = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
+        Dim varID As String = ""
+
+        Dim da As New MySqlDataAdapter("Select * from OrcamentoC Where Id_Chave = @Id_Chave;", ADOCom)
+        da.SelectCommand.Parameters.AddWithValue("@Id_Chave", lblID.Text)
+        Dim ds As New DataTable
+        Dim cb As New MySqlCommandBuilder(da)
+        da.Fill(ds)
+        Dim row As DataRow
+        If lblID.Text <> "" And ds.Rows.Count > 0 Then
+            row = ds.Rows(0)
+        Else
+            row = ds.NewRow
+            ds.Rows.Add(row)
+            varID = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
+            row("Id_Chave") = varID
+            row("Cabin_Loja") = varVG_Empresa.CodigoLoja
+            row("Cabin_Usu") = varUsuario
+            row("Data") = Format(Date.Now, "yyyy-MM-dd")
+            row("HoraTXT") = Format(Date.Now, "HH:mm:ss")
+        End If
+        row("CodigoCliente") = txtCliente.Text
+        row("NomeCliente") = lblCliente.Text
+        If txtNome.Text <> "" Then row("NomeCliente") = txtNome.Text
+        row("CodigoVendedor") = lblCodVendedor.Text
+        row("DataLimite") = Format(cmdDataValidade.Value, "yyyy-MM-dd")
+        row("Observacao") = txtObservacao.Text
+        If IsNumeric(txtDesconto.Text) Then row("Desconto") = CDbl(txtDesconto.Text)
+        row("TotalVenda") = CDbl(lblTotalFinal.Text)
+        row("Situacao") = varSituacao
+        cb.GetUpdateCommand()
+        da.Update(ds)
+        If varID <> "" Then lblID.Text = BD_Id_Chave("OrcamentoC", varID)
+        If lblID.Text = "" Then Exit Function
+
+        ' Itens e pagamentos anteriores do orçamento saem antes de gravar os da tela.
+        Dim varDel As New MySqlCommand("Delete from OrcamentoI Where Id_Referencia = @Id_Referencia", ADOCom)
+        varDel.Parameters.AddWithValue("@Id_Referencia", "VDC-" & lblID.Text)
+        varDel.ExecuteNonQuery()
+
+        Dim varItem As Integer = 0
+        For I As Integer = 0 To grdProd.RowCount - 1
+            If grdProd.Rows(I).Cells("CodigoProduto").FormattedValue.ToString <> "" And grdProd.Rows(I).Cells("Descricao").FormattedValue.ToString <> "" Then
+                varItem += 1
+                Dim daI As New MySqlDataAdapter("Select * from OrcamentoI Where Id_Chave = 'NovoNovoNovo';", ADOCom)
+                Dim dsI As New DataTable
+                Dim cbI As New MySqlCommandBuilder(daI)
+                daI.Fill(dsI)
+                Dim rowI As DataRow = dsI.NewRow
+                dsI.Rows.Add(rowI)
+                Dim varIDI As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
+                rowI("Id_Chave") = varIDI
+                rowI("Cabin_Loja") = varVG_Empresa.CodigoLoja
+                rowI("Cabin_Usu") = varUsuario
+                rowI("Id_Referencia") = "VDC-" & lblID.Text
+                rowI("Item") = varItem
+                rowI("CodigoProduto") = grdProd.Rows(I).Cells("CodigoProduto").FormattedValue.ToString
+                rowI("DescricaoComplemento") = grdProd.Rows(I).Cells("Complemento").FormattedValue.ToString
+                If IsNumeric(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString) Then rowI("Quantidade") = CDbl(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString)
+                If IsNumeric(grdProd.Rows(I).Cells("ValorUnitario").FormattedValue.ToString) Then rowI("ValorUnitario") = CDbl(grdProd.Rows(I).Cells("ValorUnitario").FormattedValue.ToString)
+                rowI("Tabela") = grdProd.Rows(I).Cells("Promocao").FormattedValue.ToString
+                ' PDesconto guarda o percentual simples (10 = 10%).
+                Dim varPDesconto As String = Replace(grdProd.Rows(I).Cells("Desconto").FormattedValue.ToString, "%", "")
+                If IsNumeric(varPDesconto) Then
+                    If CDbl(varPDesconto) <> 0 Then rowI("PDesconto") = CDbl(varPDesconto)
+                End If
+                cbI.GetUpdateCommand()
+                daI.Update(dsI)
+                BD_Id_Chave("OrcamentoI", varIDI)
+            End If
+        Next
+
+        If f_Pagamentos.Visible = True Then Grava_Pgtos("ORC-" & lblID.Text)
+
+        Grava_Log_M("Orcamentos", "Gravar", lblID.Text, lblTotalFinal.Text)
+        Grava_Registro = True
+    End Function
+
+    ''' <summary>
+    ''' Grava a simulação de pagamento da tela f_Pagamentos em orcamentopgtos com varIdReferencia
+    ''' ("ORC-" + Id_Chave do orçamento ou da pré-venda), trocando a anterior.
+    ''' </summary>
+    Friend Shared Sub Grava_Pgtos(ByVal varIdReferencia As String)
+        Dim varT As New Random
+        Dim varUsuario As String = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
+        Dim varDel As New MySqlCommand("Delete from orcamentopgtos Where Id_Referencia = @Id_Referencia", ADOCom)
+        varDel.Parameters.AddWithValue("@Id_Referencia", varIdReferencia)
+        varDel.ExecuteNonQuery()
+        For x As Integer = 0 To f_Pagamentos.grdPgtos.Rows.Count - 1
+            Dim varDescricao As String = f_Pagamentos.grdPgtos.Rows(x).Cells("Descricao").FormattedValue.ToString
+            If varDescricao <> "" And varDescricao <> "Troco" And IsNumeric(f_Pagamentos.grdPgtos.Rows(x).Cells("Valor").FormattedValue.ToString) Then
+                Dim daP As New MySqlDataAdapter("Select * from orcamentopgtos Where Id_Chave = 'NovoNovoNovo';", ADOCom)
+                Dim dsP As New DataTable
+                Dim cbP As New MySqlCommandBuilder(daP)
+                daP.Fill(dsP)
+                Dim rowP As DataRow = dsP.NewRow
+                dsP.Rows.Add(rowP)
+                Dim varIDP As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
+                rowP("Id_Chave") = varIDP
+                rowP("Cabin_Loja") = varVG_Empresa.CodigoLoja
+                rowP("Cabin_Usu") = varUsuario
+                rowP("Id_Referencia") = varIdReferencia
+                rowP("CodigoLoja") = varVG_Empresa.CodigoLoja
+                rowP("CodigoPagamento") = f_Pagamentos.grdPgtos.Rows(x).Cells("Codigo").FormattedValue.ToString
+                rowP("DescricaoPagamento") = varDescricao
+                rowP("tipocd") = f_Pagamentos.grdPgtos.Rows(x).Cells("CD").FormattedValue.ToString
+                rowP("Valor") = CDbl(f_Pagamentos.grdPgtos.Rows(x).Cells("Valor").FormattedValue.ToString)
+                If IsNumeric(f_Pagamentos.lblJuros.Text) Then rowP("Juros") = CDbl(f_Pagamentos.lblJuros.Text)
+                ' A prazo: vencimentos e valores em pares "data|valor|", como Procura_Pgtos os lê.
+                If rowP("CodigoPagamento").ToString = "Prz" Then
+                    Dim varParcelas As String = ""
+                    For v As Integer = 0 To f_Pagamentos.grdVencimentos.Rows.Count - 1
+                        If f_Pagamentos.grdVencimentos.Rows(v).Cells("Vencimento").FormattedValue.ToString <> "" Then
+                            varParcelas &= f_Pagamentos.grdVencimentos.Rows(v).Cells("Vencimento").FormattedValue.ToString & "|" & f_Pagamentos.grdVencimentos.Rows(v).Cells("ValorPrazo").FormattedValue.ToString & "|"
+                        End If
+                    Next
+                    rowP("Parcelas") = varParcelas
+                End If
+                cbP.GetUpdateCommand()
+                daP.Update(dsP)
+                BD_Id_Chave("orcamentopgtos", varIDP)
+            End If
+        Next
+    End Sub
+
+    Private Sub cmdGravar_Click(sender As Object, e As EventArgs) Handles cmdGravar.Click
+        ' A tela é limpa só depois de gravar; com falha os dados continuam na tela.
+        cmdGravar.Enabled = False
+        If Grava_Registro("Aberto") Then cmdCancelar.PerformClick()
+        cmdGravar.Enabled = True
+    End Sub
+
+    Private Sub cmdClientesAdd_Click(sender As Object, e As EventArgs) Handles cmdClientesAdd.Click
+        f_Clientes_Cad.Show()
+        f_Clientes_Cad.Select()
+    End Sub
+
+    Private Sub cmdProdutosAdd_Click(sender As Object, e As EventArgs) Handles cmdProdutosAdd.Click
+        f_Produtos.Show()
+        f_Produtos.Select()
+    End Sub
+
+    Private Sub cmdMinimizar_Click(sender As Object, e As EventArgs) Handles cmdMinimizar.Click
+        Efect_Form(Me, "Minimize", "D")
+    End Sub
+
+    Private Sub barTitulo_MouseDown(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseDown
+        drag = True
+        mousex = System.Windows.Forms.Cursor.Position.X - Me.Left
+        mousey = System.Windows.Forms.Cursor.Position.Y - Me.Top
+    End Sub
+
+    Private Sub barTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseMove
+        If drag Then
+            Me.Top = System.Windows.Forms.Cursor.Position.Y - mousey
+            Me.Left = System.Windows.Forms.Cursor.Position.X - mousex
+        End If
+    End Sub
+
+    Private Sub barTitulo_MouseUp(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseUp
+        drag = False
+    End Sub
+
+    Private Sub grdProd_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles grdProd.EditingControlShowing
+        Dim varNomeCol As String = grdProd.Columns(grdProd.CurrentCell.ColumnIndex).Name
+        Dim txt As TextBox = TryCast(e.Control, TextBox)
+        If txt Is Nothing Then Exit Sub
+
+        ' A grade usa sempre a mesma caixa de edição, por isso o evento sai antes de entrar.
+        RemoveHandler txt.KeyPress, AddressOf txtEdit_Keypress
+        If varNomeCol = "Quantidade" Or varNomeCol = "ValorUnitario" Or varNomeCol = "Desconto" Then
+            AddHandler txt.KeyPress, AddressOf txtEdit_Keypress
+        End If
+
+        RemoveHandler txt.KeyPress, AddressOf txtEventosKey_Keypress
+        RemoveHandler txt.KeyDown, AddressOf grdProd_KeyDown
+        If varNomeCol = "CodigoProduto" Or varNomeCol = "CodBarras" Then
+            AddHandler txt.KeyPress, AddressOf txtEventosKey_Keypress
+            AddHandler txt.KeyDown, AddressOf grdProd_KeyDown
+        End If
+    End Sub
+
+    Private Sub txtEdit_Keypress(sender As Object, e As KeyPressEventArgs)
+        ' Só números, backspace, "." e ","; o "." vira ",".
+        If IsNumeric(e.KeyChar.ToString) Or e.KeyChar = Chr(8) Or e.KeyChar = "." Or e.KeyChar = "," Then
+            If e.KeyChar = "." Then e.KeyChar = ","
+            e.Handled = False
+        Else
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub txtEventosKey_Keypress(sender As Object, e As KeyPressEventArgs)
+        ' "3*" num código passa a ser a quantidade da linha (texto não numérico dá 1).
+        If e.KeyChar.ToString = "*" Then
+            Dim varText As String = sender.text
+            If Not IsNumeric(varText) Then varText = "1"
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = varText
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").Value = ""
+            sender.text = ""
+            e.Handled = True
+        End If
+    End Sub
+
+#End Region
+
+
 End Class

@@ -255,4 +255,459 @@ Partial Public Class f_PVenda
 
 #End Region
 
+#Region "Totais, consulta, gravação e eventos da tela"
+
+    Public Sub Calcula_Total(ByVal varRecalculaItens As Boolean, ByVal varRecalculaDesconto As Boolean)
+        f_Vendas_Add.Calcula_TotalGrade(grdProd, varRecalculaItens, varRecalculaDesconto, lblTotalFinal, lblDescontoItens, txtDesconto, lblTotalServicos)
+        ' Valor unitário já com o desconto do item.
+        For I As Integer = 0 To grdProd.RowCount - 1
+            If IsNumeric(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString) And IsNumeric(grdProd.Rows(I).Cells("Total").FormattedValue.ToString) Then
+                If CDbl(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString) <> 0 Then grdProd.Rows(I).Cells("ValorUnitDescontado").Value = FormatMoeda(CDbl(grdProd.Rows(I).Cells("Total").FormattedValue.ToString) / CDbl(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString), "")
+            End If
+        Next
+    End Sub
+
+    Private Sub Foca_grdProdutos()
+        Try
+            grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells("CodigoProduto")
+            grdProd.Select()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Lista as pré-vendas em grdDet com os filtros da tela; sem chkFechados as faturadas
+    ''' (Situacao "9") ficam de fora. A coluna Id traz o Id_Chave, que cmdExcluir e
+    ''' Procura_Orcamento usam.
+    ''' </summary>
+    Private Sub Processa_Orcamentos()
+        LblProcessando.Visible = True
+        Application.DoEvents()
+
+        Dim Filtro As String = " Where pvendac.Id <> '' "
+        If txtCliente.Text <> "" Then Filtro &= " and pvendac.CodigoCliente = @CodigoCliente "
+        If txtObservacaoCons.Text <> "" Then Filtro &= " and pvendac.Observacao like @Observacao "
+        If cmdDataIni.Checked = True Then Filtro &= " and pvendac.Data >= @DataIni "
+        If cmdDataFim.Checked = True Then Filtro &= " and pvendac.Data <= @DataFim "
+        If chkFechados.Checked = False Then Filtro &= " and (pvendac.Situacao <> '9' or pvendac.Situacao is null) "
+        If fraVendedor.Visible = True And cboVendedor.Text <> "" Then Filtro &= " and pvendac.CodigoVendedor = @CodigoVendedor "
+        Filtro &= " Order by pvendac.Data, pvendac.HoraTXT "
+
+        Dim Msql As String = "Select pvendac.Id_Chave as Id, pvendac.Numero, pvendac.Data, pvendac.HoraTXT, pvendac.CodigoCliente, pvendac.NomeCliente, pvendac.TotalVenda, pvendac.CodigoVendedor, pvendac.Situacao, pvendac.Observacao, usuarios.nome as Vendedor, Clientes.nome as cliente from pvendac left join Clientes on clientes.codigo = pvendac.codigocliente left join usuarios on usuarios.codigo = pvendac.codigovendedor " & Filtro
+        Dim rsADO As New MySqlDataAdapter(Msql, ADOCom)
+        rsADO.SelectCommand.Parameters.AddWithValue("@CodigoCliente", txtCliente.Text)
+        rsADO.SelectCommand.Parameters.AddWithValue("@Observacao", "%" & txtObservacaoCons.Text & "%")
+        rsADO.SelectCommand.Parameters.AddWithValue("@DataIni", Format(cmdDataIni.Value, "yyyy-MM-dd"))
+        rsADO.SelectCommand.Parameters.AddWithValue("@DataFim", Format(cmdDataFim.Value, "yyyy-MM-dd"))
+        rsADO.SelectCommand.Parameters.AddWithValue("@CodigoVendedor", lblCodVendedor.Text)
+        grdDet.AutoGenerateColumns = False
+        Dim ADOrs As New DataTable
+        rsADO.Fill(ADOrs)
+        grdDet.DataSource = ADOrs
+        grdDet.Refresh()
+
+        Dim varTotal As Double = 0
+        For c As Integer = 0 To grdDet.Rows.Count - 1
+            If IsNumeric(grdDet.Rows(c).Cells("TotalVenda").FormattedValue.ToString) Then varTotal += CDbl(grdDet.Rows(c).Cells("TotalVenda").FormattedValue.ToString)
+        Next
+        LblTotalOrc.Text = FormatCurrency(varTotal)
+
+        LblProcessando.Visible = False
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Abre a pré-venda de lblID (Id_Chave, ou o Id quando não tem ponto): cabeçalho, itens
+    ''' ("VDC-" + Id_Chave) e pagamentos ("ORC-" + Id_Chave) na tela de pagamentos.
+    ''' </summary>
+    Public Function Procura_Orcamento()
+        Dim varIdChave As String = lblID.Text
+        cmdCancelar.PerformClick()
+        lblID.Text = varIdChave
+
+        Dim msql As String = "Select * from pvendac where Id_Chave = @Id;"
+        If InStr(lblID.Text, ".") = 0 Then msql = "Select * from pvendac where Id = @Id;"
+        Dim rsADO As New MySqlDataAdapter(msql, ADOCom)
+        rsADO.SelectCommand.Parameters.AddWithValue("@Id", lblID.Text)
+        Dim ADOrs As New DataTable
+        rsADO.Fill(ADOrs)
+        If ADOrs.Rows.Count = 0 Then
+            lblID.Text = ""
+            Exit Function
+        End If
+
+        lblID.Text = ADOrs.Rows(0).Item("Id_Chave").ToString
+        lblSituacao.Text = ADOrs.Rows(0).Item("Situacao").ToString
+        txtCliente.Text = ADOrs.Rows(0).Item("CodigoCliente").ToString
+        Procura_Cliente()
+        If ADOrs.Rows(0).Item("NomeCliente").ToString <> "" Then txtNome.Text = ADOrs.Rows(0).Item("NomeCliente").ToString
+        If ADOrs.Rows(0).Item("CodigoVendedor").ToString <> "" Then
+            Dim rsADO1 As New MySqlDataAdapter("Select * from usuarios Where Codigo = @Codigo", ADOCom)
+            rsADO1.SelectCommand.Parameters.AddWithValue("@Codigo", ADOrs.Rows(0).Item("CodigoVendedor").ToString)
+            Dim ADOrs1 As New DataTable
+            rsADO1.Fill(ADOrs1)
+            If ADOrs1.Rows.Count > 0 Then Procura_Vendedor(ADOrs1.Rows(0).Item("Nome").ToString)
+        End If
+        txtObservacao.Text = ADOrs.Rows(0).Item("Observacao").ToString
+
+        Dim rsADO2 As New MySqlDataAdapter("Select * from pvendai where Id_Referencia = @Id_Referencia Order by Item;", ADOCom)
+        rsADO2.SelectCommand.Parameters.AddWithValue("@Id_Referencia", "VDC-" & lblID.Text)
+        Dim ADOrs2 As New DataTable
+        rsADO2.Fill(ADOrs2)
+
+        grdProd.CurrentCell = grdProd.Rows(0).Cells(1)
+        For c As Integer = 0 To ADOrs2.Rows.Count - 1
+            grdProd.Rows(grdProd.Rows.Count - 1).Cells("CodigoProduto").Value = ADOrs2.Rows(c).Item("CodigoProduto").ToString
+            Procura_Produto()
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("Complemento").Value = ADOrs2.Rows(c).Item("DescricaoComplemento").ToString
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = ADOrs2.Rows(c).Item("Quantidade").ToString
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").Value = FormatMoeda(ADOrs2.Rows(c).Item("ValorUnitario").ToString, "")
+            If ADOrs2.Rows(c).Item("PDesconto").ToString <> "" Then
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("Desconto").Value = FormatPercent(CDbl(ADOrs2.Rows(c).Item("PDesconto").ToString) / 100)
+            End If
+            grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1)
+        Next
+        Calcula_Total(True, True)
+
+        If IsNumeric(ADOrs.Rows(0).Item("Desconto").ToString) Then
+            If CDbl(ADOrs.Rows(0).Item("Desconto").ToString) > 0 Then
+                txtDesconto.Text = Format(CDbl(ADOrs.Rows(0).Item("Desconto").ToString), "0.00")
+                Calcula_DescontoRS()
+            End If
+        End If
+
+        LblEditada.Visible = True
+        cmdDuplicar.Visible = True
+        cmdVender.Visible = True
+
+        f_Pagamentos.Show()
+        f_Pagamentos.Select()
+        f_Pagamentos.Procura_Pgtos("ORC-" & lblID.Text)
+    End Function
+
+    ''' <summary>
+    ''' Grava a pré-venda em aberto (Situacao "1"): cabeçalho em pvendac (lblID recebe o Id_Chave),
+    ''' itens em pvendai ("VDC-" + Id_Chave), que o estoque disponível desconta, e a simulação de
+    ''' pagamento em orcamentopgtos ("ORC-" + Id_Chave). Uma pré-venda aberta é regravada por inteiro.
+    ''' </summary>
+    Private Function Grava_Registro() As Boolean
+        Grava_Registro = False
+
+        If lblSituacao.Text = "9" Then
+            MsgBox("Esta pré-venda já foi faturada.", MsgBoxStyle.Critical, "Aviso")
+            Exit Function
+        End If
+
+        Dim varItens As Integer = 0
+        For I As Integer = 0 To grdProd.RowCount - 1
+            If grdProd.Rows(I).Cells("CodigoProduto").FormattedValue.ToString <> "" And grdProd.Rows(I).Cells("Descricao").FormattedValue.ToString <> "" Then varItens += 1
+        Next
+        If varItens = 0 Then
+            MsgBox("Nenhum produto lançado.", MsgBoxStyle.Information, "Aviso")
+            Exit Function
+        End If
+
+        Dim varT As New Random
+        Dim varUsuario As String = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
+        Dim varID As String = ""
+
+        Dim da As New MySqlDataAdapter("Select * from pvendac Where Id_Chave = @Id_Chave;", ADOCom)
+        da.SelectCommand.Parameters.AddWithValue("@Id_Chave", lblID.Text)
+        Dim ds As New DataTable
+        Dim cb As New MySqlCommandBuilder(da)
+        da.Fill(ds)
+        Dim row As DataRow
+        If lblID.Text <> "" And ds.Rows.Count > 0 Then
+            row = ds.Rows(0)
+        Else
+            row = ds.NewRow
+            ds.Rows.Add(row)
+            varID = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
+            row("Id_Chave") = varID
+            row("Cabin_Loja") = varVG_Empresa.CodigoLoja
+            row("Cabin_Usu") = varUsuario
+            row("CodigoLoja") = varVG_Empresa.CodigoLoja
+            row("Data") = Format(Date.Now, "yyyy-MM-dd")
+            row("DataOperacao") = Format(Date.Now, "yyyy-MM-dd")
+            row("DataIND") = Format(Date.Now, "yyyyMMdd")
+            row("HoraTXT") = Format(Date.Now, "HH:mm:ss")
+        End If
+        row("Situacao") = "1"
+        row("CodigoCliente") = txtCliente.Text
+        row("NomeCliente") = txtNome.Text
+        row("CodigoVendedor") = lblCodVendedor.Text
+        row("Observacao") = txtObservacao.Text
+        If IsNumeric(txtDesconto.Text) Then row("Desconto") = CDbl(txtDesconto.Text)
+        row("TotalVenda") = CDbl(lblTotalFinal.Text)
+        cb.GetUpdateCommand()
+        da.Update(ds)
+        If varID <> "" Then lblID.Text = BD_Id_Chave("pvendac", varID)
+        If lblID.Text = "" Then Exit Function
+
+        Dim varDel As New MySqlCommand("Delete from pvendai Where Id_Referencia = @Id_Referencia", ADOCom)
+        varDel.Parameters.AddWithValue("@Id_Referencia", "VDC-" & lblID.Text)
+        varDel.ExecuteNonQuery()
+
+        Dim varItem As Integer = 0
+        For I As Integer = 0 To grdProd.RowCount - 1
+            If grdProd.Rows(I).Cells("CodigoProduto").FormattedValue.ToString <> "" And grdProd.Rows(I).Cells("Descricao").FormattedValue.ToString <> "" Then
+                varItem += 1
+                Dim daI As New MySqlDataAdapter("Select * from pvendai Where Id_Chave = 'NovoNovoNovo';", ADOCom)
+                Dim dsI As New DataTable
+                Dim cbI As New MySqlCommandBuilder(daI)
+                daI.Fill(dsI)
+                Dim rowI As DataRow = dsI.NewRow
+                dsI.Rows.Add(rowI)
+                Dim varIDI As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
+                rowI("Id_Chave") = varIDI
+                rowI("Cabin_Loja") = varVG_Empresa.CodigoLoja
+                rowI("Cabin_Usu") = varUsuario
+                rowI("Id_Referencia") = "VDC-" & lblID.Text
+                rowI("Item") = varItem
+                rowI("Situacao") = "1"
+                rowI("TipoES") = "S"
+                rowI("CodigoProduto") = grdProd.Rows(I).Cells("CodigoProduto").FormattedValue.ToString
+                rowI("Descricao") = grdProd.Rows(I).Cells("Descricao").FormattedValue.ToString
+                rowI("DescricaoComplemento") = grdProd.Rows(I).Cells("Complemento").FormattedValue.ToString
+                rowI("Unidade") = grdProd.Rows(I).Cells("Unidade").FormattedValue.ToString
+                If IsNumeric(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString) Then rowI("Quantidade") = CDbl(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString)
+                If IsNumeric(grdProd.Rows(I).Cells("ValorUnitario").FormattedValue.ToString) Then rowI("ValorUnitario") = CDbl(grdProd.Rows(I).Cells("ValorUnitario").FormattedValue.ToString)
+                If IsNumeric(grdProd.Rows(I).Cells("Total").FormattedValue.ToString) Then rowI("Subtotal") = CDbl(grdProd.Rows(I).Cells("Total").FormattedValue.ToString)
+                Dim varPDesconto As String = Replace(grdProd.Rows(I).Cells("Desconto").FormattedValue.ToString, "%", "")
+                If IsNumeric(varPDesconto) Then
+                    If CDbl(varPDesconto) <> 0 Then rowI("PDesconto") = CDbl(varPDesconto)
+                End If
+                rowI("GrupoFiscal") = grdProd.Rows(I).Cells("GrupoFiscal").FormattedValue.ToString
+                rowI("CST") = grdProd.Rows(I).Cells("CST").FormattedValue.ToString
+                cbI.GetUpdateCommand()
+                daI.Update(dsI)
+                BD_Id_Chave("pvendai", varIDI)
+            End If
+        Next
+
+        If f_Pagamentos.Visible = True Then f_Orcamento_Add.Grava_Pgtos("ORC-" & lblID.Text)
+
+        Grava_Log_M("PreVenda", "Gravar", lblID.Text, lblTotalFinal.Text)
+        Grava_Registro = True
+    End Function
+
+    Private Sub cmdGravar_Click(sender As Object, e As EventArgs) Handles cmdGravar.Click
+        cmdGravar.Enabled = False
+        If Grava_Registro() Then cmdCancelar.PerformClick()
+        cmdGravar.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Grava e imprime a pré-venda no modelo de impressão de pedido; sem modelo só grava.
+    ''' </summary>
+    Private Sub cmdImprimir_Click(sender As Object, e As EventArgs) Handles cmdImprimir.Click
+        cmdImprimir.Enabled = False
+        If Grava_Registro() Then
+            Dim varArq As String = App_Path() & "\Relatorios\Orcamento\PDF2-Orcamento48.html"
+            If System.IO.File.Exists(varArq) Then
+                Dim varPDF As New Veltatia_PDF_Form
+                varPDF.GeraPDF(Me, varArq)
+                PDF_Print2(varArq, Config_VeltaTia("NFCe-ImpressoraPadrao", "", True, False, "*", ""))
+            End If
+            cmdCancelar.PerformClick()
+        End If
+        cmdImprimir.Enabled = True
+    End Sub
+
+    Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+        LimpaForm(Me, True, True, True, True)
+        f_Pagamentos.Limpa_Zerando()
+        varTyCliente = New tyClientes
+        lblSituacao.Text = ""
+        txtDesconto.Text = "0,00"
+        lblTotalFinal.Text = "0,00"
+        grdProd.Enabled = True
+        LblEditada.Visible = False
+        cmdDuplicar.Visible = False
+        cmdEditar.Visible = False
+        tab1.SelectedIndex = 0
+        cmdGravar.Enabled = True
+        Foca_grdProdutos()
+    End Sub
+
+    Private Sub cmdConsulta_Click(sender As Object, e As EventArgs) Handles cmdConsulta.Click
+        If tab1.SelectedIndex = 0 Then
+            tab1.SelectedIndex = 1
+            cmdEditar.Visible = True
+            cmdImprimir.Visible = False
+            cmdImprimirA4.Visible = False
+            Processa_Orcamentos()
+        Else
+            tab1.SelectedIndex = 0
+            cmdEditar.Visible = False
+            cmdImprimir.Visible = True
+            cmdImprimirA4.Visible = True
+            cmdVender.Visible = True
+        End If
+    End Sub
+
+    Private Sub cmdEditar_Click(sender As Object, e As EventArgs) Handles cmdEditar.Click
+        If grdDet.Rows.Count = 0 Or grdDet.CurrentRow Is Nothing Then Exit Sub
+        If grdDet.Rows(grdDet.CurrentRow.Index).Cells("Id").FormattedValue = "" Then Exit Sub
+        lblID.Text = grdDet.Rows(grdDet.CurrentRow.Index).Cells("Id").FormattedValue
+        Procura_Orcamento()
+        tab1.SelectedIndex = 0
+        cmdEditar.Visible = False
+        cmdImprimir.Visible = True
+        cmdImprimirA4.Visible = True
+    End Sub
+
+    Private Sub cmdDuplicar_Click(sender As Object, e As EventArgs) Handles cmdDuplicar.Click
+        If MsgBox("Você deseja duplicar esta pré-venda para alterações ?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Confirmação") = MsgBoxResult.No Then Exit Sub
+        lblID.Text = ""
+        lblSituacao.Text = ""
+        LblEditada.Visible = False
+        cmdDuplicar.Visible = False
+        Foca_grdProdutos()
+    End Sub
+
+    Private Sub cmdVender_Click(sender As Object, e As EventArgs) Handles cmdVender.Click
+        If tab1.SelectedIndex = 1 Then cmdEditar.PerformClick()
+        If Grava_Registro() Then Vender()
+    End Sub
+
+    Private Sub cmdClientesAdd_Click(sender As Object, e As EventArgs) Handles cmdClientesAdd.Click
+        f_Clientes_Cad.Show()
+        f_Clientes_Cad.Select()
+    End Sub
+
+    Private Sub cmdProdutosAdd_Click(sender As Object, e As EventArgs) Handles cmdProdutosAdd.Click
+        f_Produtos.Show()
+        f_Produtos.Select()
+    End Sub
+
+    Private Sub cmdMinimizar_Click(sender As Object, e As EventArgs) Handles cmdMinimizar.Click
+        Efect_Form(Me, "Minimize", "D")
+    End Sub
+
+    Private Sub barTitulo_MouseDown(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseDown
+        drag = True
+        mousex = System.Windows.Forms.Cursor.Position.X - Me.Left
+        mousey = System.Windows.Forms.Cursor.Position.Y - Me.Top
+    End Sub
+
+    Private Sub barTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseMove
+        If drag Then
+            Me.Top = System.Windows.Forms.Cursor.Position.Y - mousey
+            Me.Left = System.Windows.Forms.Cursor.Position.X - mousex
+        End If
+    End Sub
+
+    Private Sub barTitulo_MouseUp(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseUp
+        drag = False
+    End Sub
+
+    Private Sub txtCliente_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCliente.KeyPress
+        If e.KeyChar = Chr(Keys.Return) Then
+            Procura_Cliente()
+            txtCliente.SelectAll()
+        End If
+    End Sub
+
+    Private Sub txtCliente_LostFocus(sender As Object, e As EventArgs) Handles txtCliente.LostFocus
+        Procura_Cliente()
+    End Sub
+
+    Private Sub txtDesconto_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDesconto.KeyPress
+        If e.KeyChar = Chr(Keys.Return) Then
+            If Not IsNumeric(txtDesconto.Text) Then txtDesconto.Text = "0,00"
+            Calcula_DescontoRS()
+            txtDesconto.SelectAll()
+        End If
+    End Sub
+
+    Private Sub txtDesconto_LostFocus(sender As Object, e As EventArgs) Handles txtDesconto.LostFocus
+        Calcula_DescontoRS()
+    End Sub
+
+    Private Sub txtDesconto_TextChanged(sender As Object, e As EventArgs) Handles txtDesconto.TextChanged
+        TextBoxMoeda(sender)
+    End Sub
+
+    Private Sub grdProd_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
+        Dim varNome As String = grdProd.Columns(e.ColumnIndex).Name
+
+        If varNome = "CodBarras" Then
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").Value = Procura_CodigoBarras(grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").FormattedValue.ToString)
+            Procura_Produto()
+        End If
+        If varNome = "CodigoProduto" Then Procura_Produto()
+        If varNome = "ValorUnitario" Then
+            If Not IsNumeric(grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").FormattedValue.ToString) Then grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").Value = 0
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").Value = FormatMoeda(grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").FormattedValue.ToString, "")
+        End If
+        If varNome = "Desconto" Then
+            If Not IsNumeric(grdProd.Rows(grdProd.CurrentRow.Index).Cells("Desconto").FormattedValue.ToString) Then grdProd.Rows(grdProd.CurrentRow.Index).Cells("Desconto").Value = 0
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("Desconto").Value = FormatPercent(grdProd.Rows(grdProd.CurrentRow.Index).Cells("Desconto").FormattedValue / 100)
+        End If
+        ' Linha sem produto (sem descrição) sai ao editar quantidade, preço ou desconto.
+        If varNome = "Quantidade" Or varNome = "ValorUnitario" Or varNome = "Desconto" Then
+            If grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").FormattedValue = "" And Not grdProd.CurrentRow.IsNewRow Then
+                grdProd.Rows.Remove(grdProd.CurrentRow)
+            End If
+        End If
+        Calcula_Total(True, True)
+    End Sub
+
+    Private Sub grdProd_KeyDown(sender As Object, e As KeyEventArgs) Handles grdProd.KeyDown
+        If e.KeyCode = Keys.Delete Then
+            If Not grdProd.CurrentRow.IsNewRow Then
+                grdProd.Rows.Remove(grdProd.CurrentRow)
+                Calcula_Total(True, True)
+            End If
+        End If
+    End Sub
+
+    Private Sub grdProd_SelectionChanged(sender As Object, e As EventArgs) Handles grdProd.SelectionChanged
+        ' As linhas são preenchidas em ordem: linha anterior sem descrição recebe o cursor.
+        Try
+            If grdProd.CurrentRow.Index > 0 Then
+                If grdProd.Rows(grdProd.CurrentRow.Index - 1).Cells("Descricao").FormattedValue.ToString = "" Then
+                    grdProd.CurrentCell = grdProd.Rows(grdProd.CurrentRow.Index - 1).Cells(2)
+                    grdProd.BeginEdit(True)
+                End If
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub grdProd_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdProd.CellDoubleClick
+        Select Case grdProd.Columns(grdProd.CurrentCell.ColumnIndex).Name
+            Case "CodigoProduto"
+                Config_VeltaTia("VendaTipoCodigoPadrao", "CodigoProduto", True, True, varVG_Empresa.CodigoLoja, "")
+            Case "CodBarras"
+                Config_VeltaTia("VendaTipoCodigoPadrao", "CodigoBarras", True, True, varVG_Empresa.CodigoLoja, "")
+        End Select
+    End Sub
+
+    Private Sub grdProd_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles grdProd.EditingControlShowing
+        Dim varNomeCol As String = grdProd.Columns(grdProd.CurrentCell.ColumnIndex).Name
+        Dim txt As TextBox = TryCast(e.Control, TextBox)
+        If txt Is Nothing Then Exit Sub
+
+        ' A grade usa sempre a mesma caixa de edição, por isso o evento sai antes de entrar.
+        RemoveHandler txt.KeyPress, AddressOf txtEdit_Keypress
+        If varNomeCol = "Quantidade" Or varNomeCol = "ValorUnitario" Or varNomeCol = "Desconto" Then
+            AddHandler txt.KeyPress, AddressOf txtEdit_Keypress
+        End If
+    End Sub
+
+    Private Sub txtEdit_Keypress(sender As Object, e As KeyPressEventArgs)
+        ' Só números, backspace, "." e ","; o "." vira ",".
+        If IsNumeric(e.KeyChar.ToString) Or e.KeyChar = Chr(8) Or e.KeyChar = "." Or e.KeyChar = "," Then
+            If e.KeyChar = "." Then e.KeyChar = ","
+            e.Handled = False
+        Else
+            e.Handled = True
+        End If
+    End Sub
+
+#End Region
+
+
 End Class

@@ -146,7 +146,7 @@ Public Class f_Principal2
     End Sub
 
     Private Sub btnMEstoque_Click(sender As Object, e As EventArgs) Handles btnMEstoque.Click
-        openChildForm(f_ComprasI)
+        openChildForm(f_Compras_Add)
 
     End Sub
 End Class

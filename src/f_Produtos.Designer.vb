@@ -2166,7 +2166,7 @@ Partial Class f_Produtos
         Me.cmdNew.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdNew.Font = New System.Drawing.Font("Segoe UI", 9.75!)
         Me.cmdNew.ForeColor = System.Drawing.Color.White
-        Me.cmdNew.Location = New System.Drawing.Point(10, 455)
+        Me.cmdNew.Location = New System.Drawing.Point(10, 450)
         Me.cmdNew.Name = "cmdNew"
         Me.cmdNew.Size = New System.Drawing.Size(90, 30)
         Me.cmdNew.Text = "Novo"
@@ -2181,7 +2181,7 @@ Partial Class f_Produtos
         Me.cmdGravar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdGravar.Font = New System.Drawing.Font("Segoe UI", 9.75!)
         Me.cmdGravar.ForeColor = System.Drawing.Color.White
-        Me.cmdGravar.Location = New System.Drawing.Point(110, 455)
+        Me.cmdGravar.Location = New System.Drawing.Point(110, 450)
         Me.cmdGravar.Name = "cmdGravar"
         Me.cmdGravar.Size = New System.Drawing.Size(90, 30)
         Me.cmdGravar.Text = "Gravar"
@@ -2196,7 +2196,7 @@ Partial Class f_Produtos
         Me.cmdCancelar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdCancelar.Font = New System.Drawing.Font("Segoe UI", 9.75!)
         Me.cmdCancelar.ForeColor = System.Drawing.Color.White
-        Me.cmdCancelar.Location = New System.Drawing.Point(210, 455)
+        Me.cmdCancelar.Location = New System.Drawing.Point(210, 450)
         Me.cmdCancelar.Name = "cmdCancelar"
         Me.cmdCancelar.Size = New System.Drawing.Size(90, 30)
         Me.cmdCancelar.Text = "Cancelar"
@@ -2211,7 +2211,7 @@ Partial Class f_Produtos
         Me.cmdExcluir.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdExcluir.Font = New System.Drawing.Font("Segoe UI", 9.75!)
         Me.cmdExcluir.ForeColor = System.Drawing.Color.White
-        Me.cmdExcluir.Location = New System.Drawing.Point(310, 455)
+        Me.cmdExcluir.Location = New System.Drawing.Point(310, 450)
         Me.cmdExcluir.Name = "cmdExcluir"
         Me.cmdExcluir.Size = New System.Drawing.Size(90, 30)
         Me.cmdExcluir.Text = "Excluir"
@@ -2226,7 +2226,7 @@ Partial Class f_Produtos
         Me.cmdPromocao.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdPromocao.Font = New System.Drawing.Font("Segoe UI", 9.75!)
         Me.cmdPromocao.ForeColor = System.Drawing.Color.White
-        Me.cmdPromocao.Location = New System.Drawing.Point(520, 455)
+        Me.cmdPromocao.Location = New System.Drawing.Point(520, 450)
         Me.cmdPromocao.Name = "cmdPromocao"
         Me.cmdPromocao.Size = New System.Drawing.Size(90, 30)
         Me.cmdPromocao.Text = "Promoção"
@@ -2241,7 +2241,7 @@ Partial Class f_Produtos
         Me.cmdEcommerce.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdEcommerce.Font = New System.Drawing.Font("Segoe UI", 9.75!)
         Me.cmdEcommerce.ForeColor = System.Drawing.Color.White
-        Me.cmdEcommerce.Location = New System.Drawing.Point(630, 455)
+        Me.cmdEcommerce.Location = New System.Drawing.Point(630, 450)
         Me.cmdEcommerce.Name = "cmdEcommerce"
         Me.cmdEcommerce.Size = New System.Drawing.Size(96, 30)
         Me.cmdEcommerce.Text = "E-commerce"
@@ -2256,7 +2256,7 @@ Partial Class f_Produtos
         Me.cmdEtiquetas.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdEtiquetas.Font = New System.Drawing.Font("Segoe UI", 9.75!)
         Me.cmdEtiquetas.ForeColor = System.Drawing.Color.White
-        Me.cmdEtiquetas.Location = New System.Drawing.Point(750, 455)
+        Me.cmdEtiquetas.Location = New System.Drawing.Point(750, 450)
         Me.cmdEtiquetas.Name = "cmdEtiquetas"
         Me.cmdEtiquetas.Size = New System.Drawing.Size(90, 30)
         Me.cmdEtiquetas.Text = "Etiquetas"

@@ -455,7 +455,7 @@ Partial Class f_Produtos_Edit
         Me.tabSug.Controls.Add(Me.TabPage4)
         Me.tabSug.Controls.Add(Me.TabPage5)
         Me.tabSug.Controls.Add(Me.TabPage6)
-        Me.tabSug.Location = New System.Drawing.Point(10, 106)
+        Me.tabSug.Location = New System.Drawing.Point(10, 114)
         Me.tabSug.Name = "tabSug"
         Me.tabSug.SelectedIndex = 0
         Me.tabSug.Size = New System.Drawing.Size(964, 150)
@@ -1165,10 +1165,10 @@ Partial Class f_Produtos_Edit
         Me.tab1.Controls.Add(Me.TabPage3)
         Me.tab1.Controls.Add(Me.TabPage12)
         Me.tab1.Controls.Add(Me.TabPage13)
-        Me.tab1.Location = New System.Drawing.Point(10, 260)
+        Me.tab1.Location = New System.Drawing.Point(10, 268)
         Me.tab1.Name = "tab1"
         Me.tab1.SelectedIndex = 0
-        Me.tab1.Size = New System.Drawing.Size(964, 318)
+        Me.tab1.Size = New System.Drawing.Size(964, 310)
         Me.tab1.TabIndex = 121
         Me.tab1.ItemSize = New System.Drawing.Size(1, 1)
         Me.tab1.SizeMode = System.Windows.Forms.TabSizeMode.Fixed
@@ -1180,7 +1180,7 @@ Partial Class f_Produtos_Edit
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage1.Size = New System.Drawing.Size(956, 310)
+        Me.TabPage1.Size = New System.Drawing.Size(956, 302)
         Me.TabPage1.UseVisualStyleBackColor = False
         Me.TabPage1.TabIndex = 122
         '
@@ -1192,7 +1192,7 @@ Partial Class f_Produtos_Edit
         Me.grdSugestao.Location = New System.Drawing.Point(10, 10)
         Me.grdSugestao.Name = "grdSugestao"
         Me.grdSugestao.RowHeadersWidth = 25
-        Me.grdSugestao.Size = New System.Drawing.Size(944, 295)
+        Me.grdSugestao.Size = New System.Drawing.Size(944, 288)
         Me.grdSugestao.TabIndex = 123
         Me.grdSugestao.AllowUserToAddRows = False
         '
@@ -1296,7 +1296,7 @@ Partial Class f_Produtos_Edit
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Name = "TabPage2"
         Me.TabPage2.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage2.Size = New System.Drawing.Size(956, 310)
+        Me.TabPage2.Size = New System.Drawing.Size(956, 302)
         Me.TabPage2.UseVisualStyleBackColor = False
         Me.TabPage2.TabIndex = 124
         '
@@ -1308,7 +1308,7 @@ Partial Class f_Produtos_Edit
         Me.grdProdG.Location = New System.Drawing.Point(10, 10)
         Me.grdProdG.Name = "grdProdG"
         Me.grdProdG.RowHeadersWidth = 25
-        Me.grdProdG.Size = New System.Drawing.Size(944, 295)
+        Me.grdProdG.Size = New System.Drawing.Size(944, 288)
         Me.grdProdG.TabIndex = 125
         Me.grdProdG.AllowUserToAddRows = False
         '
@@ -1374,7 +1374,7 @@ Partial Class f_Produtos_Edit
         Me.TabPage3.Location = New System.Drawing.Point(4, 22)
         Me.TabPage3.Name = "TabPage3"
         Me.TabPage3.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage3.Size = New System.Drawing.Size(956, 310)
+        Me.TabPage3.Size = New System.Drawing.Size(956, 302)
         Me.TabPage3.UseVisualStyleBackColor = False
         Me.TabPage3.TabIndex = 126
         '
@@ -1410,7 +1410,7 @@ Partial Class f_Produtos_Edit
         Me.grdPromocao.Location = New System.Drawing.Point(10, 33)
         Me.grdPromocao.Name = "grdPromocao"
         Me.grdPromocao.RowHeadersWidth = 25
-        Me.grdPromocao.Size = New System.Drawing.Size(944, 270)
+        Me.grdPromocao.Size = New System.Drawing.Size(944, 262)
         Me.grdPromocao.TabIndex = 131
         Me.grdPromocao.AllowUserToAddRows = False
         '
@@ -1457,7 +1457,7 @@ Partial Class f_Produtos_Edit
         Me.TabPage12.Location = New System.Drawing.Point(4, 22)
         Me.TabPage12.Name = "TabPage12"
         Me.TabPage12.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage12.Size = New System.Drawing.Size(956, 310)
+        Me.TabPage12.Size = New System.Drawing.Size(956, 302)
         Me.TabPage12.UseVisualStyleBackColor = False
         Me.TabPage12.TabIndex = 132
         '
@@ -1469,7 +1469,7 @@ Partial Class f_Produtos_Edit
         Me.grdProdTrib.Location = New System.Drawing.Point(10, 10)
         Me.grdProdTrib.Name = "grdProdTrib"
         Me.grdProdTrib.RowHeadersWidth = 25
-        Me.grdProdTrib.Size = New System.Drawing.Size(944, 295)
+        Me.grdProdTrib.Size = New System.Drawing.Size(944, 288)
         Me.grdProdTrib.TabIndex = 133
         Me.grdProdTrib.AllowUserToAddRows = False
         '
@@ -1557,7 +1557,7 @@ Partial Class f_Produtos_Edit
         Me.TabPage13.Location = New System.Drawing.Point(4, 22)
         Me.TabPage13.Name = "TabPage13"
         Me.TabPage13.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage13.Size = New System.Drawing.Size(956, 310)
+        Me.TabPage13.Size = New System.Drawing.Size(956, 302)
         Me.TabPage13.UseVisualStyleBackColor = False
         Me.TabPage13.TabIndex = 134
         '

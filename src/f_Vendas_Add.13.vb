@@ -631,6 +631,22 @@ Partial Public Class f_Vendas_Add
             End If
         Next
 
+        ' Orçamento ou pré-venda que esta venda fatura (Vender de f_Orcamento_Add põe o número em
+        ' txtNumeroOrc e o de f_PVenda em LblPreVenda).
+        If txtNumeroOrc.Text <> "" Then
+            Dim varCmdOrc As New MySql.Data.MySqlClient.MySqlCommand("Update OrcamentoC set Situacao = 'Faturado' Where Id_Chave = @Id_Chave", ADOCom)
+            varCmdOrc.Parameters.AddWithValue("@Id_Chave", txtNumeroOrc.Text)
+            varCmdOrc.ExecuteNonQuery()
+        End If
+        If LblPreVenda.Visible And LblPreVenda.Text <> "" Then
+            Dim varCmdPV As New MySql.Data.MySqlClient.MySqlCommand("Update pvendac set Situacao = '9' Where Id_Chave = @Id_Chave", ADOCom)
+            varCmdPV.Parameters.AddWithValue("@Id_Chave", LblPreVenda.Text)
+            varCmdPV.ExecuteNonQuery()
+            varCmdPV = New MySql.Data.MySqlClient.MySqlCommand("Update pvendai set Situacao = '9' Where Id_Referencia = @Id_Referencia", ADOCom)
+            varCmdPV.Parameters.AddWithValue("@Id_Referencia", "VDC-" & LblPreVenda.Text)
+            varCmdPV.ExecuteNonQuery()
+        End If
+
         ' Pagamentos: cada linha da tela de pagamentos vai para o caixa; o prazo gera as contas a
         ' receber e o cartão os recebíveis da operadora.
         f_Pagamentos.lblDocumento.Text = "VDC-" & lblID.Text
