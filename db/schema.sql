@@ -828,6 +828,32 @@ CREATE TABLE IF NOT EXISTS `orcamentoi` (
   KEY `Id_Chave` (`Id_Chave`)
 ) ENGINE=MyISAM DEFAULT CHARSET=utf8mb4;
 
+-- Ordem de serviço (f_Servico, módulo OrdemServico).
+CREATE TABLE IF NOT EXISTS `ordemservico` (
+  `Id` int(11) NOT NULL AUTO_INCREMENT,
+  `cabin_data` datetime DEFAULT current_timestamp(),
+  `Cabin_Loja` varchar(6) DEFAULT NULL,
+  `Cabin_Usu` varchar(80) DEFAULT NULL,
+  `cabup_data` varchar(20) DEFAULT NULL,
+  `Id_Chave` varchar(30) DEFAULT NULL,
+  `keydate` timestamp NULL DEFAULT current_timestamp() ON UPDATE current_timestamp(),
+  `Status_Rede` varchar(5) DEFAULT NULL,
+  `Codigo` varchar(60) DEFAULT NULL,
+  `CodigoLoja` varchar(60) DEFAULT NULL,
+  `CodigoCliente` varchar(60) DEFAULT NULL,
+  `DataEntrada` date DEFAULT NULL,
+  `DataPrevisao` date DEFAULT NULL,
+  `DataEntrega` date DEFAULT NULL,
+  `Equipamento` varchar(150) DEFAULT NULL,
+  `Defeito` text DEFAULT NULL,
+  `ServicoExecutado` text DEFAULT NULL,
+  `Observacao` text DEFAULT NULL,
+  `Situacao` varchar(60) DEFAULT NULL,
+  `Valor` decimal(15,2) DEFAULT NULL,
+  PRIMARY KEY (`Id`),
+  KEY `Id_Chave` (`Id_Chave`)
+) ENGINE=MyISAM DEFAULT CHARSET=utf8mb4;
+
 CREATE TABLE IF NOT EXISTS `pagamentos` (
   `Id` int(11) NOT NULL AUTO_INCREMENT,
   `cabin_data` datetime DEFAULT current_timestamp(),

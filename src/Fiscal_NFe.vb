@@ -58,7 +58,7 @@ Partial Module Fiscal_NFe
         xmlTW.Formatting = Formatting.Indented
         xmlTW.WriteStartElement("Consultar")
         xmlTW.WriteElementString("ChaveParceiro", "YOUR_PARTNER_KEY")
-        Dim varChaveAcesso As String = Config_VeltaTia("NFe-ChaveAcesso", , , , varVG_Empresa.CodigoLoja)
+        Dim varChaveAcesso As String = Config_VeltaTia("NFe-ChaveAcesso", "", , , varVG_Empresa.CodigoLoja)
         ' Local mode overwrites the shared company record, not a copy, so the placeholder CNPJ,
         ' state registration and CRT stay in place for every later request in the session.
         If varVeltaTiaLocal = True Then
@@ -264,7 +264,7 @@ Partial Module Fiscal_NFe
         xmlTW.Formatting = Formatting.Indented
         xmlTW.WriteStartElement("Consultar")
         xmlTW.WriteElementString("ChaveParceiro", "YOUR_PARTNER_KEY")
-        Dim varChaveAcesso As String = Config_VeltaTia("NFe-ChaveAcesso", , , , varVG_Empresa.CodigoLoja)
+        Dim varChaveAcesso As String = Config_VeltaTia("NFe-ChaveAcesso", "", , , varVG_Empresa.CodigoLoja)
         If varVeltaTiaLocal = True Then
             varChaveAcesso = "YOUR_LOCAL_ACCESS_KEY"
             varVG_Empresa.CNPJ = "00.000.000/0001-00"
@@ -342,7 +342,7 @@ Partial Module Fiscal_NFe
         xmlTW.Formatting = Formatting.Indented
         xmlTW.WriteStartElement("Consultar")
         xmlTW.WriteElementString("ChaveParceiro", "YOUR_PARTNER_KEY")
-        Dim varChaveAcesso As String = Config_VeltaTia("NFe-ChaveAcesso", , , , varVG_Empresa.CodigoLoja)
+        Dim varChaveAcesso As String = Config_VeltaTia("NFe-ChaveAcesso", "", , , varVG_Empresa.CodigoLoja)
         Dim varModoTeste As String = f_Sobre.LblModo.Text
         ' Test mode depends only on this label's text, which the NFe lookup sets to "Producao".
         If f_Sobre.LblModo.Text = "Testes" Then
@@ -401,7 +401,7 @@ Partial Module Fiscal_NFe
         xmlTW.WriteElementString("ModeloDocumento", "NFe")
         xmlTW.WriteElementString("Versao", "3.10")
         xmlTW.WriteElementString("ChaveParceiro", "YOUR_PARTNER_KEY")
-        Dim varChaveAcesso As String = Config_VeltaTia("NFe-ChaveAcesso", , , , varVG_Empresa.CodigoLoja)
+        Dim varChaveAcesso As String = Config_VeltaTia("NFe-ChaveAcesso", "", , , varVG_Empresa.CodigoLoja)
         If f_Sobre.LblModo.Text = "Testes" Then
         End If
 
@@ -471,7 +471,7 @@ Partial Module Fiscal_NFe
         xmlTW.WriteElementString("ModeloDocumento", "NFe")
         xmlTW.WriteElementString("Versao", "4.00")
         xmlTW.WriteElementString("ChaveParceiro", "YOUR_PARTNER_KEY")
-        Dim varChaveAcesso As String = Config_VeltaTia("NFe-ChaveAcesso", , , , varVG_Empresa.CodigoLoja)
+        Dim varChaveAcesso As String = Config_VeltaTia("NFe-ChaveAcesso", "", , , varVG_Empresa.CodigoLoja)
         If f_Sobre.LblModo.Text = "Testes" Then
         End If
         If varVeltaTiaLocal = True Then

@@ -352,4 +352,174 @@ Partial Public Class f_Condicional_Add
         System.Diagnostics.Process.Start(varOrigem.Replace(".html", ".pdf"))
     End Sub
 
+#Region "Totais, produtos, gravação e impressão"
+
+    ''' <summary>
+    ''' A quantidade vendida de cada item é a entregue menos a devolvida; depois os totais são
+    ''' refeitos como nas outras telas de venda.
+    ''' </summary>
+    Public Sub Calcula_Total(ByVal varRecalculaItens As Boolean, ByVal varRecalculaDesconto As Boolean)
+        For I As Integer = 0 To grdProd.RowCount - 1
+            If IsNumeric(grdProd.Rows(I).Cells("Entregue").FormattedValue.ToString) Then
+                Dim varDevolvido As Double = 0
+                If IsNumeric(grdProd.Rows(I).Cells("Devolvido").FormattedValue.ToString) Then varDevolvido = CDbl(grdProd.Rows(I).Cells("Devolvido").FormattedValue.ToString)
+                grdProd.Rows(I).Cells("Quantidade").Value = CDbl(grdProd.Rows(I).Cells("Entregue").FormattedValue.ToString) - varDevolvido
+            End If
+        Next
+        f_Vendas_Add.Calcula_TotalGrade(grdProd, varRecalculaItens, varRecalculaDesconto, lblTotalFinal, lblDescontoItens, txtDesconto)
+    End Sub
+
+    ''' <summary>
+    ''' Preenche a linha atual com o produto de CodigoProduto (descrição, unidade, preço de venda e
+    ''' estoque da loja). A quantidade entregue vem da quantidade digitada ("3*") ou é 1.
+    ''' </summary>
+    Public Sub Procura_Produto()
+        Dim varProd As String = grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").FormattedValue.ToString
+        Dim varCodBarras As String = grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").FormattedValue.ToString
+        Dim varEntregue As String = grdProd.Rows(grdProd.CurrentRow.Index).Cells("Entregue").FormattedValue.ToString
+        If Not IsNumeric(varEntregue) Then varEntregue = grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").FormattedValue.ToString
+        If Not IsNumeric(varEntregue) Then varEntregue = "1"
+
+        For i As Integer = 0 To grdProd.Columns.Count - 1
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells(i).Value = ""
+        Next
+        grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").Value = varCodBarras
+
+        If IsNumeric(varProd) Then varProd = Format(varProd * 1, "000000")
+        If varProd = "" Then
+            Calcula_Total(True, True)
+            Exit Sub
+        End If
+
+        ' Na última linha entra uma nova para o próximo item.
+        If grdProd.CurrentRow.Index = grdProd.Rows.Count - 1 Then
+            grdProd.Rows.Add()
+            grdProd.CurrentCell = grdProd.Rows(grdProd.CurrentRow.Index - 1).Cells(1)
+        End If
+        grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").Value = varProd
+
+        Dim varDa As New MySqlDataAdapter("Select * from produtos Where CodigoProduto = @CodigoProduto;", ADOCom)
+        varDa.SelectCommand.Parameters.AddWithValue("@CodigoProduto", varProd)
+        Dim varDt As New DataTable
+        varDa.Fill(varDt)
+        If varDt.Rows.Count > 0 Then
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").Value = varDt.Rows(0).Item("Descricao").ToString
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("Unidade").Value = varDt.Rows(0).Item("Unidade").ToString
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").Value = "0,00"
+            If IsNumeric(varDt.Rows(0).Item("PrecoVenda").ToString) Then grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").Value = FormatMoeda(varDt.Rows(0).Item("PrecoVenda").ToString, "")
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("Estoque").Value = "0"
+            If varDt.Columns.Contains("EstQuantidade_" & varVG_Empresa.CodigoLoja) Then
+                If IsNumeric(varDt.Rows(0).Item("EstQuantidade_" & varVG_Empresa.CodigoLoja).ToString) Then grdProd.Rows(grdProd.CurrentRow.Index).Cells("Estoque").Value = varDt.Rows(0).Item("EstQuantidade_" & varVG_Empresa.CodigoLoja).ToString
+            End If
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("Entregue").Value = varEntregue
+            Calcula_Total(True, True)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Grava a condicional "Em Aberto": cabeçalho em CondicionalC (lblID recebe o Id_Chave) e itens
+    ''' em CondicionalI ("CDC-" + Id_Chave), como Procura_Venda os lê. Uma condicional já gravada é
+    ''' regravada por inteiro.
+    ''' </summary>
+    Private Function Grava_Registro() As Boolean
+        Grava_Registro = False
+
+        If txtCliente.Text = "" Or lblCliente.Text = "" Then
+            MsgBox("Necessário selecionar o cliente.", MsgBoxStyle.Information, "Aviso")
+            Exit Function
+        End If
+        Dim varItens As Integer = 0
+        For I As Integer = 0 To grdProd.RowCount - 1
+            If grdProd.Rows(I).Cells("CodigoProduto").FormattedValue.ToString <> "" And grdProd.Rows(I).Cells("Descricao").FormattedValue.ToString <> "" Then varItens += 1
+        Next
+        If varItens = 0 Then
+            MsgBox("Nenhum produto lançado.", MsgBoxStyle.Information, "Aviso")
+            Exit Function
+        End If
+
+        Dim varT As New Random
+        Dim varUsuario As String = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
+        Dim varID As String = ""
+
+        Dim da As New MySqlDataAdapter("Select * from CondicionalC Where Id_Chave = @Id_Chave;", ADOCom)
+        da.SelectCommand.Parameters.AddWithValue("@Id_Chave", lblID.Text)
+        Dim ds As New DataTable
+        Dim cb As New MySqlCommandBuilder(da)
+        da.Fill(ds)
+        Dim row As DataRow
+        If lblID.Text <> "" And ds.Rows.Count > 0 Then
+            row = ds.Rows(0)
+        Else
+            row = ds.NewRow
+            ds.Rows.Add(row)
+            varID = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
+            row("Id_Chave") = varID
+            row("Cabin_Loja") = varVG_Empresa.CodigoLoja
+            row("Cabin_Usu") = varUsuario
+            row("Situacao") = "Em Aberto"
+        End If
+        row("CodigoCliente") = txtCliente.Text
+        row("CodigoVendedor") = lblCodVendedor.Text
+        row("CodigoCentroCusto") = txtCCusto.Text
+        row("Observacao") = txtObservacao.Text
+        row("DataLimite") = DBNull.Value
+        If cmdDataPrev.Checked Then row("DataLimite") = Format(cmdDataPrev.Value, "yyyy-MM-dd")
+        cb.GetUpdateCommand()
+        da.Update(ds)
+        If varID <> "" Then lblID.Text = BD_Id_Chave("CondicionalC", varID)
+        If lblID.Text = "" Then Exit Function
+
+        Dim varDel As New MySqlCommand("Delete from CondicionalI Where Id_Referencia = @Id_Referencia", ADOCom)
+        varDel.Parameters.AddWithValue("@Id_Referencia", "CDC-" & lblID.Text)
+        varDel.ExecuteNonQuery()
+
+        Dim varItem As Integer = 0
+        For I As Integer = 0 To grdProd.RowCount - 1
+            If grdProd.Rows(I).Cells("CodigoProduto").FormattedValue.ToString <> "" And grdProd.Rows(I).Cells("Descricao").FormattedValue.ToString <> "" Then
+                varItem += 1
+                Dim daI As New MySqlDataAdapter("Select * from CondicionalI Where Id_Chave = 'NovoNovoNovo';", ADOCom)
+                Dim dsI As New DataTable
+                Dim cbI As New MySqlCommandBuilder(daI)
+                daI.Fill(dsI)
+                Dim rowI As DataRow = dsI.NewRow
+                dsI.Rows.Add(rowI)
+                Dim varIDI As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
+                rowI("Id_Chave") = varIDI
+                rowI("Cabin_Loja") = varVG_Empresa.CodigoLoja
+                rowI("Cabin_Usu") = varUsuario
+                rowI("Id_Referencia") = "CDC-" & lblID.Text
+                rowI("Item") = varItem
+                rowI("CodigoProduto") = grdProd.Rows(I).Cells("CodigoProduto").FormattedValue.ToString
+                rowI("Entregue") = grdProd.Rows(I).Cells("Entregue").FormattedValue.ToString
+                rowI("Devolvido") = grdProd.Rows(I).Cells("Devolvido").FormattedValue.ToString
+                If IsNumeric(grdProd.Rows(I).Cells("ValorUnitario").FormattedValue.ToString) Then rowI("ValorUnitario") = CDbl(grdProd.Rows(I).Cells("ValorUnitario").FormattedValue.ToString)
+                Dim varPDesconto As String = Replace(grdProd.Rows(I).Cells("Desconto").FormattedValue.ToString, "%", "")
+                If IsNumeric(varPDesconto) Then rowI("PDesconto") = varPDesconto
+                cbI.GetUpdateCommand()
+                daI.Update(dsI)
+                BD_Id_Chave("CondicionalI", varIDI)
+            End If
+        Next
+
+        Grava_Log_M("Condicional", "Gravar", lblID.Text, lblTotalFinal.Text)
+        Grava_Registro = True
+    End Function
+
+    ''' <summary>
+    ''' Imprime o comprovante da condicional pelo modelo PDF2-Condicional.html.
+    ''' </summary>
+    Private Sub Imprime_Doc_Condicional()
+        Dim varArquivo As String = App_Path() & "\Relatorios\Condicional\PDF2-Condicional.html"
+        If Not System.IO.File.Exists(varArquivo) Then
+            MsgBox("Falta arquivo : " & varArquivo, MsgBoxStyle.Information, "Aviso")
+            Exit Sub
+        End If
+        Dim varPDF As New Veltatia_PDF_Form
+        varPDF.GeraPDF(Me, varArquivo)
+        PDF_Print2(varArquivo, Config_VeltaTia("NFCe-ImpressoraPadrao", "", True, False, "*", ""))
+    End Sub
+
+#End Region
+
+
 End Class
