@@ -2203,7 +2203,7 @@ TemAviso:
 		Dim centavos As String
 
 		y = Int(X)                                      ' Parte interia (Reais).
-		z = Int(((X - Int(X)) * 100) + 0.0000000001#)   ' Parte decimal (Centavos).
+		z = Int(((X - Int(X)) * 100) + 0.0001#)         ' Parte decimal (Centavos).
 
 		reais = ""
 		centavos = ""

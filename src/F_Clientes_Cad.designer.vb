@@ -495,7 +495,7 @@ Partial Class f_Clientes_Cad
         Me.TabPage1.Controls.Add(Me.Label50)
         Me.TabPage1.Controls.Add(Me.txtObservacao)
         Me.TabPage1.Name = "TabPage1"
-        Me.TabPage1.Size = New System.Drawing.Size(860, 455)
+        Me.TabPage1.Size = New System.Drawing.Size(860, 451)
         Me.TabPage1.TabIndex = 15
         Me.TabPage1.Text = "Dados"
         Me.TabPage1.AutoScroll = True
@@ -509,7 +509,7 @@ Partial Class f_Clientes_Cad
         Me.tabDoc.SizeMode = System.Windows.Forms.TabSizeMode.Fixed
         Me.tabDoc.Location = New System.Drawing.Point(6, 6)
         Me.tabDoc.Name = "tabDoc"
-        Me.tabDoc.Size = New System.Drawing.Size(640, 64)
+        Me.tabDoc.Size = New System.Drawing.Size(660, 60)
         Me.tabDoc.TabIndex = 16
         '
         'TabPage7
@@ -521,7 +521,7 @@ Partial Class f_Clientes_Cad
         Me.TabPage7.Controls.Add(Me.Label15)
         Me.TabPage7.Controls.Add(Me.txtIdentidade)
         Me.TabPage7.Name = "TabPage7"
-        Me.TabPage7.Size = New System.Drawing.Size(632, 64)
+        Me.TabPage7.Size = New System.Drawing.Size(652, 35)
         Me.TabPage7.TabIndex = 17
         Me.TabPage7.Text = "Brasileiro"
         Me.TabPage7.AutoScroll = True
@@ -556,13 +556,13 @@ Partial Class f_Clientes_Cad
         '
         Me.txtInscEstadual.Location = New System.Drawing.Point(321, 6)
         Me.txtInscEstadual.Name = "txtInscEstadual"
-        Me.txtInscEstadual.Size = New System.Drawing.Size(120, 23)
+        Me.txtInscEstadual.Size = New System.Drawing.Size(100, 23)
         Me.txtInscEstadual.TabIndex = 21
         '
         'Label15
         '
         Me.Label15.AutoSize = True
-        Me.Label15.Location = New System.Drawing.Point(447, 6)
+        Me.Label15.Location = New System.Drawing.Point(427, 6)
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(81, 17)
         Me.Label15.TabIndex = 22
@@ -570,9 +570,9 @@ Partial Class f_Clientes_Cad
         '
         'txtIdentidade
         '
-        Me.txtIdentidade.Location = New System.Drawing.Point(6, 35)
+        Me.txtIdentidade.Location = New System.Drawing.Point(514, 6)
         Me.txtIdentidade.Name = "txtIdentidade"
-        Me.txtIdentidade.Size = New System.Drawing.Size(120, 23)
+        Me.txtIdentidade.Size = New System.Drawing.Size(100, 23)
         Me.txtIdentidade.TabIndex = 23
         '
         'TabPage8
@@ -584,7 +584,7 @@ Partial Class f_Clientes_Cad
         Me.TabPage8.Controls.Add(Me.Label54)
         Me.TabPage8.Controls.Add(Me.txtDocEstrangeiro)
         Me.TabPage8.Name = "TabPage8"
-        Me.TabPage8.Size = New System.Drawing.Size(632, 35)
+        Me.TabPage8.Size = New System.Drawing.Size(652, 35)
         Me.TabPage8.TabIndex = 24
         Me.TabPage8.Text = "Estrangeiro"
         Me.TabPage8.AutoScroll = True
@@ -644,7 +644,7 @@ Partial Class f_Clientes_Cad
         Me.cmdEstrangeiro.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdEstrangeiro.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdEstrangeiro.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdEstrangeiro.Location = New System.Drawing.Point(652, 6)
+        Me.cmdEstrangeiro.Location = New System.Drawing.Point(672, 6)
         Me.cmdEstrangeiro.Name = "cmdEstrangeiro"
         Me.cmdEstrangeiro.Size = New System.Drawing.Size(104, 30)
         Me.cmdEstrangeiro.TabIndex = 31
@@ -654,7 +654,7 @@ Partial Class f_Clientes_Cad
         'Label16
         '
         Me.Label16.AutoSize = True
-        Me.Label16.Location = New System.Drawing.Point(762, 6)
+        Me.Label16.Location = New System.Drawing.Point(6, 72)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(81, 17)
         Me.Label16.TabIndex = 32
@@ -662,7 +662,7 @@ Partial Class f_Clientes_Cad
         '
         'txtDataNascimento
         '
-        Me.txtDataNascimento.Location = New System.Drawing.Point(6, 76)
+        Me.txtDataNascimento.Location = New System.Drawing.Point(93, 72)
         Me.txtDataNascimento.Name = "txtDataNascimento"
         Me.txtDataNascimento.Size = New System.Drawing.Size(80, 23)
         Me.txtDataNascimento.TabIndex = 33
@@ -671,7 +671,7 @@ Partial Class f_Clientes_Cad
         'Label17
         '
         Me.Label17.AutoSize = True
-        Me.Label17.Location = New System.Drawing.Point(92, 76)
+        Me.Label17.Location = New System.Drawing.Point(179, 72)
         Me.Label17.Name = "Label17"
         Me.Label17.Size = New System.Drawing.Size(36, 17)
         Me.Label17.TabIndex = 34
@@ -680,7 +680,7 @@ Partial Class f_Clientes_Cad
         'cboSexo
         '
         Me.cboSexo.Items.AddRange(New Object() {"Masculino", "Feminino"})
-        Me.cboSexo.Location = New System.Drawing.Point(134, 76)
+        Me.cboSexo.Location = New System.Drawing.Point(221, 72)
         Me.cboSexo.Name = "cboSexo"
         Me.cboSexo.Size = New System.Drawing.Size(160, 23)
         Me.cboSexo.TabIndex = 35
@@ -689,7 +689,7 @@ Partial Class f_Clientes_Cad
         'Label13
         '
         Me.Label13.AutoSize = True
-        Me.Label13.Location = New System.Drawing.Point(6, 105)
+        Me.Label13.Location = New System.Drawing.Point(6, 101)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(51, 17)
         Me.Label13.TabIndex = 36
@@ -697,7 +697,7 @@ Partial Class f_Clientes_Cad
         '
         'txtEmail
         '
-        Me.txtEmail.Location = New System.Drawing.Point(63, 105)
+        Me.txtEmail.Location = New System.Drawing.Point(63, 101)
         Me.txtEmail.Name = "txtEmail"
         Me.txtEmail.Size = New System.Drawing.Size(250, 23)
         Me.txtEmail.TabIndex = 37
@@ -705,7 +705,7 @@ Partial Class f_Clientes_Cad
         'chkSubstitutoTrib
         '
         Me.chkSubstitutoTrib.AutoSize = True
-        Me.chkSubstitutoTrib.Location = New System.Drawing.Point(319, 105)
+        Me.chkSubstitutoTrib.Location = New System.Drawing.Point(319, 101)
         Me.chkSubstitutoTrib.Name = "chkSubstitutoTrib"
         Me.chkSubstitutoTrib.Size = New System.Drawing.Size(171, 21)
         Me.chkSubstitutoTrib.TabIndex = 38
@@ -714,7 +714,7 @@ Partial Class f_Clientes_Cad
         'chkContribuinteICMS
         '
         Me.chkContribuinteICMS.AutoSize = True
-        Me.chkContribuinteICMS.Location = New System.Drawing.Point(496, 105)
+        Me.chkContribuinteICMS.Location = New System.Drawing.Point(496, 101)
         Me.chkContribuinteICMS.Name = "chkContribuinteICMS"
         Me.chkContribuinteICMS.Size = New System.Drawing.Size(143, 21)
         Me.chkContribuinteICMS.TabIndex = 39
@@ -728,7 +728,7 @@ Partial Class f_Clientes_Cad
         Me.fraEnds.Controls.Add(Me.LblEnd1)
         Me.fraEnds.Controls.Add(Me.LblEnd2)
         Me.fraEnds.Controls.Add(Me.LblEnd3)
-        Me.fraEnds.Location = New System.Drawing.Point(6, 134)
+        Me.fraEnds.Location = New System.Drawing.Point(6, 130)
         Me.fraEnds.Name = "fraEnds"
         Me.fraEnds.Size = New System.Drawing.Size(183, 36)
         Me.fraEnds.TabIndex = 40
@@ -806,9 +806,9 @@ Partial Class f_Clientes_Cad
         Me.tabEnd.Controls.Add(Me.TabPage6)
         Me.tabEnd.ItemSize = New System.Drawing.Size(1, 1)
         Me.tabEnd.SizeMode = System.Windows.Forms.TabSizeMode.Fixed
-        Me.tabEnd.Location = New System.Drawing.Point(6, 176)
+        Me.tabEnd.Location = New System.Drawing.Point(6, 172)
         Me.tabEnd.Name = "tabEnd"
-        Me.tabEnd.Size = New System.Drawing.Size(840, 78)
+        Me.tabEnd.Size = New System.Drawing.Size(820, 78)
         Me.tabEnd.TabIndex = 47
         '
         'TabPage4
@@ -829,7 +829,7 @@ Partial Class f_Clientes_Cad
         Me.TabPage4.Controls.Add(Me.cboMunicipio)
         Me.TabPage4.Controls.Add(Me.Label12)
         Me.TabPage4.Name = "TabPage4"
-        Me.TabPage4.Size = New System.Drawing.Size(832, 64)
+        Me.TabPage4.Size = New System.Drawing.Size(812, 64)
         Me.TabPage4.TabIndex = 48
         Me.TabPage4.Text = "Endereço 1"
         Me.TabPage4.AutoScroll = True
@@ -974,7 +974,7 @@ Partial Class f_Clientes_Cad
         Me.TabPage5.Controls.Add(Me.Label42)
         Me.TabPage5.Controls.Add(Me.cboMunicipio2)
         Me.TabPage5.Name = "TabPage5"
-        Me.TabPage5.Size = New System.Drawing.Size(832, 64)
+        Me.TabPage5.Size = New System.Drawing.Size(812, 64)
         Me.TabPage5.TabIndex = 64
         Me.TabPage5.Text = "Endereço 2"
         Me.TabPage5.AutoScroll = True
@@ -1110,7 +1110,7 @@ Partial Class f_Clientes_Cad
         Me.TabPage6.Controls.Add(Me.Label48)
         Me.TabPage6.Controls.Add(Me.cboMunicipio3)
         Me.TabPage6.Name = "TabPage6"
-        Me.TabPage6.Size = New System.Drawing.Size(832, 64)
+        Me.TabPage6.Size = New System.Drawing.Size(812, 64)
         Me.TabPage6.TabIndex = 79
         Me.TabPage6.Text = "Endereço 3"
         Me.TabPage6.AutoScroll = True
@@ -1235,7 +1235,7 @@ Partial Class f_Clientes_Cad
         Me.grdTelefone.BackgroundColor = System.Drawing.Color.White
         Me.grdTelefone.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.grdTelefone.RowHeadersWidth = 25
-        Me.grdTelefone.Location = New System.Drawing.Point(6, 260)
+        Me.grdTelefone.Location = New System.Drawing.Point(6, 256)
         Me.grdTelefone.Name = "grdTelefone"
         Me.grdTelefone.Size = New System.Drawing.Size(400, 70)
         Me.grdTelefone.TabIndex = 94
@@ -1243,7 +1243,7 @@ Partial Class f_Clientes_Cad
         'Label55
         '
         Me.Label55.AutoSize = True
-        Me.Label55.Location = New System.Drawing.Point(6, 336)
+        Me.Label55.Location = New System.Drawing.Point(6, 332)
         Me.Label55.Name = "Label55"
         Me.Label55.Size = New System.Drawing.Size(133, 17)
         Me.Label55.TabIndex = 95
@@ -1251,7 +1251,7 @@ Partial Class f_Clientes_Cad
         '
         'txtLimite
         '
-        Me.txtLimite.Location = New System.Drawing.Point(145, 336)
+        Me.txtLimite.Location = New System.Drawing.Point(145, 332)
         Me.txtLimite.Name = "txtLimite"
         Me.txtLimite.Size = New System.Drawing.Size(80, 23)
         Me.txtLimite.TabIndex = 96
@@ -1259,7 +1259,7 @@ Partial Class f_Clientes_Cad
         'chkBloquearCredito
         '
         Me.chkBloquearCredito.AutoSize = True
-        Me.chkBloquearCredito.Location = New System.Drawing.Point(231, 336)
+        Me.chkBloquearCredito.Location = New System.Drawing.Point(231, 332)
         Me.chkBloquearCredito.Name = "chkBloquearCredito"
         Me.chkBloquearCredito.Size = New System.Drawing.Size(136, 21)
         Me.chkBloquearCredito.TabIndex = 97
@@ -1268,7 +1268,7 @@ Partial Class f_Clientes_Cad
         'Label57
         '
         Me.Label57.AutoSize = True
-        Me.Label57.Location = New System.Drawing.Point(373, 336)
+        Me.Label57.Location = New System.Drawing.Point(373, 332)
         Me.Label57.Name = "Label57"
         Me.Label57.Size = New System.Drawing.Size(81, 17)
         Me.Label57.TabIndex = 98
@@ -1277,7 +1277,7 @@ Partial Class f_Clientes_Cad
         'lblDisponivel
         '
         Me.lblDisponivel.AutoSize = True
-        Me.lblDisponivel.Location = New System.Drawing.Point(460, 336)
+        Me.lblDisponivel.Location = New System.Drawing.Point(460, 332)
         Me.lblDisponivel.Name = "lblDisponivel"
         Me.lblDisponivel.Size = New System.Drawing.Size(36, 17)
         Me.lblDisponivel.TabIndex = 99
@@ -1286,7 +1286,7 @@ Partial Class f_Clientes_Cad
         'Label51
         '
         Me.Label51.AutoSize = True
-        Me.Label51.Location = New System.Drawing.Point(502, 336)
+        Me.Label51.Location = New System.Drawing.Point(502, 332)
         Me.Label51.Name = "Label51"
         Me.Label51.Size = New System.Drawing.Size(73, 17)
         Me.Label51.TabIndex = 100
@@ -1295,7 +1295,7 @@ Partial Class f_Clientes_Cad
         'lblCredUtilizado
         '
         Me.lblCredUtilizado.AutoSize = True
-        Me.lblCredUtilizado.Location = New System.Drawing.Point(581, 336)
+        Me.lblCredUtilizado.Location = New System.Drawing.Point(581, 332)
         Me.lblCredUtilizado.Name = "lblCredUtilizado"
         Me.lblCredUtilizado.Size = New System.Drawing.Size(36, 17)
         Me.lblCredUtilizado.TabIndex = 101
@@ -1304,7 +1304,7 @@ Partial Class f_Clientes_Cad
         'chkSPC
         '
         Me.chkSPC.AutoSize = True
-        Me.chkSPC.Location = New System.Drawing.Point(6, 365)
+        Me.chkSPC.Location = New System.Drawing.Point(6, 361)
         Me.chkSPC.Name = "chkSPC"
         Me.chkSPC.Size = New System.Drawing.Size(45, 21)
         Me.chkSPC.TabIndex = 102
@@ -1313,7 +1313,7 @@ Partial Class f_Clientes_Cad
         'LblSPCInc
         '
         Me.LblSPCInc.AutoSize = True
-        Me.LblSPCInc.Location = New System.Drawing.Point(57, 365)
+        Me.LblSPCInc.Location = New System.Drawing.Point(57, 361)
         Me.LblSPCInc.Name = "LblSPCInc"
         Me.LblSPCInc.Size = New System.Drawing.Size(66, 17)
         Me.LblSPCInc.TabIndex = 103
@@ -1322,7 +1322,7 @@ Partial Class f_Clientes_Cad
         'dtpDataSPCInc
         '
         Me.dtpDataSPCInc.Format = System.Windows.Forms.DateTimePickerFormat.Short
-        Me.dtpDataSPCInc.Location = New System.Drawing.Point(129, 365)
+        Me.dtpDataSPCInc.Location = New System.Drawing.Point(129, 361)
         Me.dtpDataSPCInc.Name = "dtpDataSPCInc"
         Me.dtpDataSPCInc.Size = New System.Drawing.Size(100, 23)
         Me.dtpDataSPCInc.TabIndex = 104
@@ -1330,7 +1330,7 @@ Partial Class f_Clientes_Cad
         'lblSPC
         '
         Me.lblSPC.AutoSize = True
-        Me.lblSPC.Location = New System.Drawing.Point(235, 365)
+        Me.lblSPC.Location = New System.Drawing.Point(235, 361)
         Me.lblSPC.Name = "lblSPC"
         Me.lblSPC.Size = New System.Drawing.Size(28, 17)
         Me.lblSPC.TabIndex = 105
@@ -1340,7 +1340,7 @@ Partial Class f_Clientes_Cad
         'Label59
         '
         Me.Label59.AutoSize = True
-        Me.Label59.Location = New System.Drawing.Point(269, 365)
+        Me.Label59.Location = New System.Drawing.Point(269, 361)
         Me.Label59.Name = "Label59"
         Me.Label59.Size = New System.Drawing.Size(43, 17)
         Me.Label59.TabIndex = 106
@@ -1348,7 +1348,7 @@ Partial Class f_Clientes_Cad
         '
         'txtGrupoInterno
         '
-        Me.txtGrupoInterno.Location = New System.Drawing.Point(318, 365)
+        Me.txtGrupoInterno.Location = New System.Drawing.Point(318, 361)
         Me.txtGrupoInterno.Name = "txtGrupoInterno"
         Me.txtGrupoInterno.Size = New System.Drawing.Size(120, 23)
         Me.txtGrupoInterno.TabIndex = 107
@@ -1361,7 +1361,7 @@ Partial Class f_Clientes_Cad
         Me.cmdGrupoFind.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdGrupoFind.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdGrupoFind.Image = My.Resources.Resources.procura
-        Me.cmdGrupoFind.Location = New System.Drawing.Point(444, 365)
+        Me.cmdGrupoFind.Location = New System.Drawing.Point(444, 361)
         Me.cmdGrupoFind.Name = "cmdGrupoFind"
         Me.cmdGrupoFind.PN_ImageOff = My.Resources.Resources.procura
         Me.cmdGrupoFind.PN_ImageOn = My.Resources.Resources.procura_P
@@ -1377,7 +1377,7 @@ Partial Class f_Clientes_Cad
         Me.cmdGrupoPAdd.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdGrupoPAdd.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdGrupoPAdd.Image = My.Resources.Resources.Add
-        Me.cmdGrupoPAdd.Location = New System.Drawing.Point(476, 365)
+        Me.cmdGrupoPAdd.Location = New System.Drawing.Point(476, 361)
         Me.cmdGrupoPAdd.Name = "cmdGrupoPAdd"
         Me.cmdGrupoPAdd.PN_ImageOff = My.Resources.Resources.Add
         Me.cmdGrupoPAdd.PN_ImageOn = My.Resources.Resources.Add_P
@@ -1388,7 +1388,7 @@ Partial Class f_Clientes_Cad
         'lblGrupo
         '
         Me.lblGrupo.AutoSize = True
-        Me.lblGrupo.Location = New System.Drawing.Point(508, 365)
+        Me.lblGrupo.Location = New System.Drawing.Point(508, 361)
         Me.lblGrupo.Name = "lblGrupo"
         Me.lblGrupo.Size = New System.Drawing.Size(20, 17)
         Me.lblGrupo.TabIndex = 110
@@ -1397,7 +1397,7 @@ Partial Class f_Clientes_Cad
         'Label61
         '
         Me.Label61.AutoSize = True
-        Me.Label61.Location = New System.Drawing.Point(6, 397)
+        Me.Label61.Location = New System.Drawing.Point(6, 393)
         Me.Label61.Name = "Label61"
         Me.Label61.Size = New System.Drawing.Size(133, 17)
         Me.Label61.TabIndex = 111
@@ -1405,7 +1405,7 @@ Partial Class f_Clientes_Cad
         '
         'txtDescEspecial
         '
-        Me.txtDescEspecial.Location = New System.Drawing.Point(145, 397)
+        Me.txtDescEspecial.Location = New System.Drawing.Point(145, 393)
         Me.txtDescEspecial.Name = "txtDescEspecial"
         Me.txtDescEspecial.Size = New System.Drawing.Size(50, 23)
         Me.txtDescEspecial.TabIndex = 112
@@ -1413,7 +1413,7 @@ Partial Class f_Clientes_Cad
         'Label62
         '
         Me.Label62.AutoSize = True
-        Me.Label62.Location = New System.Drawing.Point(201, 397)
+        Me.Label62.Location = New System.Drawing.Point(201, 393)
         Me.Label62.Name = "Label62"
         Me.Label62.Size = New System.Drawing.Size(20, 17)
         Me.Label62.TabIndex = 113
@@ -1422,7 +1422,7 @@ Partial Class f_Clientes_Cad
         'chkPrecoCusto
         '
         Me.chkPrecoCusto.AutoSize = True
-        Me.chkPrecoCusto.Location = New System.Drawing.Point(227, 397)
+        Me.chkPrecoCusto.Location = New System.Drawing.Point(227, 393)
         Me.chkPrecoCusto.Name = "chkPrecoCusto"
         Me.chkPrecoCusto.Size = New System.Drawing.Size(122, 21)
         Me.chkPrecoCusto.TabIndex = 114
@@ -1431,7 +1431,7 @@ Partial Class f_Clientes_Cad
         'Label60
         '
         Me.Label60.AutoSize = True
-        Me.Label60.Location = New System.Drawing.Point(355, 397)
+        Me.Label60.Location = New System.Drawing.Point(355, 393)
         Me.Label60.Name = "Label60"
         Me.Label60.Size = New System.Drawing.Size(20, 17)
         Me.Label60.TabIndex = 115
@@ -1440,7 +1440,7 @@ Partial Class f_Clientes_Cad
         'Label50
         '
         Me.Label50.AutoSize = True
-        Me.Label50.Location = New System.Drawing.Point(6, 426)
+        Me.Label50.Location = New System.Drawing.Point(6, 422)
         Me.Label50.Name = "Label50"
         Me.Label50.Size = New System.Drawing.Size(81, 17)
         Me.Label50.TabIndex = 116
@@ -1448,7 +1448,7 @@ Partial Class f_Clientes_Cad
         '
         'txtObservacao
         '
-        Me.txtObservacao.Location = New System.Drawing.Point(93, 426)
+        Me.txtObservacao.Location = New System.Drawing.Point(93, 422)
         Me.txtObservacao.Name = "txtObservacao"
         Me.txtObservacao.Size = New System.Drawing.Size(600, 23)
         Me.txtObservacao.TabIndex = 117
@@ -2208,8 +2208,7 @@ Partial Class f_Clientes_Cad
         '
         'f_Clientes_Cad
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(184, Byte), Integer), CType(CType(194, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(884, 505)
         Me.Controls.Add(Me.Label2)

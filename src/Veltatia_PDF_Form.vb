@@ -115,8 +115,8 @@ Public Class Veltatia_PDF_Form
     Private Sub Nova_Pagina()
         If varGfx IsNot Nothing Then varGfx.Dispose()
         Dim varPagina As PdfPage = varDoc.AddPage
-        varPagina.Width = XUnit.FromPoint(varLargura)
-        varPagina.Height = XUnit.FromPoint(varAltura)
+        varPagina.Width = PdfSharp.Drawing.XUnit.FromPoint(varLargura)
+        varPagina.Height = PdfSharp.Drawing.XUnit.FromPoint(varAltura)
         varGfx = XGraphics.FromPdfPage(varPagina)
         varY = varMargem
     End Sub

@@ -600,6 +600,21 @@ Partial Public Class cSPED
         Return varRetornar
     End Function
 
+    ''' <summary>
+    ''' Soma o ICMS ST dos documentos de entrada (TipoES "0") no E210 da UF do emitente, um E200/E210
+    ''' por UF; Grava_E escreve a soma como crédito do período e saldo a transportar.
+    ''' </summary>
+    Private Sub AddE210(varC100 As cC100)
+        If varC100.TipoES <> "0" Or varC100.ValorST <= 0 Then Exit Sub
+        For Each varE210 As cE210 In cE210sped
+            If varE210.SiglaUF = varC100._UFEmitente Then
+                varE210.SaldoST += varC100.ValorST
+                Exit Sub
+            End If
+        Next
+        cE210sped.Add(New cE210 With {.SiglaUF = varC100._UFEmitente, .SaldoST = varC100.ValorST})
+    End Sub
+
     Private Sub AddC190(varId As String, varC170 As cC170)
         ' Desonerated ICMS is cleared before summing, so its subtraction in the operation value
         ' contributes zero.

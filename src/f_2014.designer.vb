@@ -64,7 +64,6 @@ Partial Class f_2014
     Friend WithEvents PN_BotaoFlat16 As PN_BotaoFlat
     Friend WithEvents PN_BotaoFlat17 As PN_BotaoFlat
     Friend WithEvents lblVencimentoIND As System.Windows.Forms.Label
-    '<designer2-init>
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -195,6 +194,48 @@ Partial Class f_2014
         Me.TabPage8.SuspendLayout()
         Me.TabPage9.SuspendLayout()
         Me.SuspendLayout()
+        '
+        'barTitulo
+        '
+        Me.barTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
+        Me.barTitulo.Controls.Add(Me.Label1)
+        Me.barTitulo.Controls.Add(Me.cmdSair)
+        Me.barTitulo.Dock = System.Windows.Forms.DockStyle.Top
+        Me.barTitulo.Location = New System.Drawing.Point(0, 0)
+        Me.barTitulo.Name = "barTitulo"
+        Me.barTitulo.Size = New System.Drawing.Size(884, 59)
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 27.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.Color.White
+        Me.Label1.Location = New System.Drawing.Point(70, 5)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(432, 50)
+        Me.Label1.Text = "Ferramentas de Conversão"
+        '
+        'cmdSair
+        '
+        Me.cmdSair.BackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatAppearance.BorderSize = 0
+        Me.cmdSair.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdSair.Location = New System.Drawing.Point(835, 5)
+        Me.cmdSair.Name = "cmdSair"
+        Me.cmdSair.PN_ImageOff = My.Resources.Resources.Fechar
+        Me.cmdSair.PN_ImageOn = My.Resources.Resources.Fechar_Verm
+        Me.cmdSair.Size = New System.Drawing.Size(43, 43)
+        Me.cmdSair.UseVisualStyleBackColor = False
+        '
+        'barRodape
+        '
+        Me.barRodape.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
+        Me.barRodape.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.barRodape.Location = New System.Drawing.Point(0, 538)
+        Me.barRodape.Name = "barRodape"
+        Me.barRodape.Size = New System.Drawing.Size(884, 22)
         '
         'cmdProdutos
         '
@@ -1550,56 +1591,12 @@ Partial Class f_2014
         Me.LblStatus.Text = ""
         Me.LblStatus.TabIndex = 183
         '
-        'barTitulo
-        '
-        Me.barTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
-        Me.barTitulo.Controls.Add(Me.Label1)
-        Me.barTitulo.Controls.Add(Me.cmdSair)
-        Me.barTitulo.Dock = System.Windows.Forms.DockStyle.Top
-        Me.barTitulo.Location = New System.Drawing.Point(0, 0)
-        Me.barTitulo.Name = "barTitulo"
-        Me.barTitulo.Size = New System.Drawing.Size(884, 59)
-        '
-        'Label1
-        '
-        Me.Label1.AutoSize = True
-        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 27.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.ForeColor = System.Drawing.Color.White
-        Me.Label1.Location = New System.Drawing.Point(70, 5)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(432, 50)
-        Me.Label1.Text = "Ferramentas de Conversão"
-        '
-        'cmdSair
-        '
-        Me.cmdSair.BackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatAppearance.BorderSize = 0
-        Me.cmdSair.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdSair.Location = New System.Drawing.Point(835, 5)
-        Me.cmdSair.Name = "cmdSair"
-        Me.cmdSair.PN_ImageOff = My.Resources.Resources.Fechar
-        Me.cmdSair.PN_ImageOn = My.Resources.Resources.Fechar_Verm
-        Me.cmdSair.Size = New System.Drawing.Size(43, 43)
-        Me.cmdSair.UseVisualStyleBackColor = False
-        '
-        'barRodape
-        '
-        Me.barRodape.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
-        Me.barRodape.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.barRodape.Location = New System.Drawing.Point(0, 538)
-        Me.barRodape.Name = "barRodape"
-        Me.barRodape.Size = New System.Drawing.Size(884, 22)
-        '
         'f_2014
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(184, Byte), Integer), CType(CType(194, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(884, 560)
-        Me.Controls.Add(Me.barRodape)
-        Me.Controls.Add(Me.barTitulo)
         Me.Controls.Add(Me.LblStatus)
         Me.Controls.Add(Me.tab1)
         Me.Controls.Add(Me.PN_BotaoFlat8)
@@ -1607,6 +1604,8 @@ Partial Class f_2014
         Me.Controls.Add(Me.PN_BotaoFlat1)
         Me.Controls.Add(Me.cmdClientes)
         Me.Controls.Add(Me.cmdProdutos)
+        Me.Controls.Add(Me.barRodape)
+        Me.Controls.Add(Me.barTitulo)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.KeyPreview = True
         Me.Name = "f_2014"
@@ -1638,5 +1637,4 @@ Partial Class f_2014
         Me.PerformLayout()
 
     End Sub
-    '</designer2-init>
 End Class

@@ -65,7 +65,6 @@ Partial Class f_CaixaDemonstrativo_Add
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents cmdConfirmaTransf As ZenteVio.PN_BotaoFlat
     Friend WithEvents txtComplemento As System.Windows.Forms.TextBox
-    '<designer2-init>
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -304,6 +303,74 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.TabPage10.SuspendLayout()
         CType(Me.grdCentroCusto, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
+        '
+        'barTitulo
+        '
+        Me.barTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
+        Me.barTitulo.Controls.Add(Me.lblTitulo)
+        Me.barTitulo.Controls.Add(Me.cmdSair)
+        Me.barTitulo.Controls.Add(Me.cmdMinimizar)
+        Me.barTitulo.Controls.Add(Me.picIcone)
+        Me.barTitulo.Dock = System.Windows.Forms.DockStyle.Top
+        Me.barTitulo.Location = New System.Drawing.Point(0, 0)
+        Me.barTitulo.Name = "barTitulo"
+        Me.barTitulo.Size = New System.Drawing.Size(984, 59)
+        '
+        'lblTitulo
+        '
+        Me.lblTitulo.AutoSize = True
+        Me.lblTitulo.Font = New System.Drawing.Font("Segoe UI", 27.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTitulo.ForeColor = System.Drawing.Color.White
+        Me.lblTitulo.Location = New System.Drawing.Point(70, 5)
+        Me.lblTitulo.Name = "lblTitulo"
+        Me.lblTitulo.Size = New System.Drawing.Size(396, 50)
+        Me.lblTitulo.Text = "Demonstrativo de Caixa"
+        '
+        'cmdSair
+        '
+        Me.cmdSair.BackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatAppearance.BorderSize = 0
+        Me.cmdSair.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdSair.Location = New System.Drawing.Point(935, 5)
+        Me.cmdSair.Name = "cmdSair"
+        Me.cmdSair.PN_ImageOff = My.Resources.Resources.Fechar
+        Me.cmdSair.PN_ImageOn = My.Resources.Resources.Fechar_Verm
+        Me.cmdSair.Size = New System.Drawing.Size(43, 43)
+        Me.cmdSair.UseVisualStyleBackColor = False
+        '
+        'cmdMinimizar
+        '
+        Me.cmdMinimizar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdMinimizar.BackColor = System.Drawing.Color.Transparent
+        Me.cmdMinimizar.FlatAppearance.BorderSize = 0
+        Me.cmdMinimizar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
+        Me.cmdMinimizar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
+        Me.cmdMinimizar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdMinimizar.Location = New System.Drawing.Point(884, 5)
+        Me.cmdMinimizar.Name = "cmdMinimizar"
+        Me.cmdMinimizar.PN_ImageOff = My.Resources.Resources.Seta_Cima_B
+        Me.cmdMinimizar.PN_ImageOn = My.Resources.Resources.Seta_Cima_P
+        Me.cmdMinimizar.Size = New System.Drawing.Size(43, 43)
+        Me.cmdMinimizar.UseVisualStyleBackColor = False
+        '
+        'picIcone
+        '
+        Me.picIcone.Image = My.Resources.Resources.Caixa
+        Me.picIcone.Location = New System.Drawing.Point(12, 12)
+        Me.picIcone.Name = "picIcone"
+        Me.picIcone.Size = New System.Drawing.Size(43, 40)
+        Me.picIcone.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.picIcone.TabStop = False
+        '
+        'barRodape
+        '
+        Me.barRodape.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
+        Me.barRodape.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.barRodape.Location = New System.Drawing.Point(0, 618)
+        Me.barRodape.Name = "barRodape"
+        Me.barRodape.Size = New System.Drawing.Size(984, 22)
         '
         'Label3
         '
@@ -2253,74 +2320,6 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.LblStatus.Text = ""
         Me.LblStatus.TabIndex = 248
         '
-        'barRodape
-        '
-        Me.barRodape.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
-        Me.barRodape.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.barRodape.Location = New System.Drawing.Point(0, 618)
-        Me.barRodape.Name = "barRodape"
-        Me.barRodape.Size = New System.Drawing.Size(984, 22)
-        '
-        'barTitulo
-        '
-        Me.barTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
-        Me.barTitulo.Controls.Add(Me.lblTitulo)
-        Me.barTitulo.Controls.Add(Me.cmdSair)
-        Me.barTitulo.Controls.Add(Me.cmdMinimizar)
-        Me.barTitulo.Controls.Add(Me.picIcone)
-        Me.barTitulo.Dock = System.Windows.Forms.DockStyle.Top
-        Me.barTitulo.Location = New System.Drawing.Point(0, 0)
-        Me.barTitulo.Name = "barTitulo"
-        Me.barTitulo.Size = New System.Drawing.Size(984, 59)
-        '
-        'lblTitulo
-        '
-        Me.lblTitulo.AutoSize = True
-        Me.lblTitulo.Font = New System.Drawing.Font("Segoe UI", 27.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblTitulo.ForeColor = System.Drawing.Color.White
-        Me.lblTitulo.Location = New System.Drawing.Point(70, 5)
-        Me.lblTitulo.Name = "lblTitulo"
-        Me.lblTitulo.Size = New System.Drawing.Size(396, 50)
-        Me.lblTitulo.Text = "Demonstrativo de Caixa"
-        '
-        'cmdSair
-        '
-        Me.cmdSair.BackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatAppearance.BorderSize = 0
-        Me.cmdSair.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdSair.Location = New System.Drawing.Point(935, 5)
-        Me.cmdSair.Name = "cmdSair"
-        Me.cmdSair.PN_ImageOff = My.Resources.Resources.Fechar
-        Me.cmdSair.PN_ImageOn = My.Resources.Resources.Fechar_Verm
-        Me.cmdSair.Size = New System.Drawing.Size(43, 43)
-        Me.cmdSair.UseVisualStyleBackColor = False
-        '
-        'cmdMinimizar
-        '
-        Me.cmdMinimizar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdMinimizar.BackColor = System.Drawing.Color.Transparent
-        Me.cmdMinimizar.FlatAppearance.BorderSize = 0
-        Me.cmdMinimizar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
-        Me.cmdMinimizar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
-        Me.cmdMinimizar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdMinimizar.Location = New System.Drawing.Point(884, 5)
-        Me.cmdMinimizar.Name = "cmdMinimizar"
-        Me.cmdMinimizar.PN_ImageOff = My.Resources.Resources.Seta_Cima_B
-        Me.cmdMinimizar.PN_ImageOn = My.Resources.Resources.Seta_Cima_P
-        Me.cmdMinimizar.Size = New System.Drawing.Size(43, 43)
-        Me.cmdMinimizar.UseVisualStyleBackColor = False
-        '
-        'picIcone
-        '
-        Me.picIcone.Image = My.Resources.Resources.Caixa
-        Me.picIcone.Location = New System.Drawing.Point(12, 12)
-        Me.picIcone.Name = "picIcone"
-        Me.picIcone.Size = New System.Drawing.Size(43, 40)
-        Me.picIcone.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
-        Me.picIcone.TabStop = False
-        '
         'ofd1
         '
         Me.ofd1.FileName = ""
@@ -2335,8 +2334,6 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(184, Byte), Integer), CType(CType(194, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(984, 640)
-        Me.Controls.Add(Me.barTitulo)
-        Me.Controls.Add(Me.barRodape)
         Me.Controls.Add(Me.LblStatus)
         Me.Controls.Add(Me.cmdImprimir)
         Me.Controls.Add(Me.cmdExcluir)
@@ -2360,6 +2357,8 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.Controls.Add(Me.cmdCaixaFind)
         Me.Controls.Add(Me.lblCaixaCod)
         Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.barRodape)
+        Me.Controls.Add(Me.barTitulo)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.KeyPreview = True
         Me.Name = "f_CaixaDemonstrativo_Add"
@@ -2413,5 +2412,4 @@ Partial Class f_CaixaDemonstrativo_Add
         Me.PerformLayout()
 
     End Sub
-    '</designer2-init>
 End Class

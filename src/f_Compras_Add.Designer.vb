@@ -66,7 +66,6 @@ Partial Class f_Compras_Add
     Friend WithEvents lblFrete As System.Windows.Forms.Label
     Friend WithEvents Label21 As System.Windows.Forms.Label
     Friend WithEvents lblTotIPI As System.Windows.Forms.Label
-    '<designer2-init>
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -256,6 +255,85 @@ Partial Class f_Compras_Add
         Me.TabPage2.SuspendLayout()
         CType(Me.grdVencimentos, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
+        '
+        'barTitulo
+        '
+        Me.barTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
+        Me.barTitulo.Controls.Add(Me.lblTitulo)
+        Me.barTitulo.Controls.Add(Me.cmdSair)
+        Me.barTitulo.Controls.Add(Me.picIcone)
+        Me.barTitulo.Controls.Add(Me.cmdMinimizar)
+        Me.barTitulo.Controls.Add(Me.lblID)
+        Me.barTitulo.Dock = System.Windows.Forms.DockStyle.Top
+        Me.barTitulo.Location = New System.Drawing.Point(0, 0)
+        Me.barTitulo.Name = "barTitulo"
+        Me.barTitulo.Size = New System.Drawing.Size(984, 59)
+        '
+        'lblTitulo
+        '
+        Me.lblTitulo.AutoSize = True
+        Me.lblTitulo.Font = New System.Drawing.Font("Segoe UI", 27.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTitulo.ForeColor = System.Drawing.Color.White
+        Me.lblTitulo.Location = New System.Drawing.Point(70, 5)
+        Me.lblTitulo.Name = "lblTitulo"
+        Me.lblTitulo.Size = New System.Drawing.Size(468, 50)
+        Me.lblTitulo.Text = "Entrada de Notas (Compras)"
+        '
+        'cmdSair
+        '
+        Me.cmdSair.BackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatAppearance.BorderSize = 0
+        Me.cmdSair.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdSair.Location = New System.Drawing.Point(935, 5)
+        Me.cmdSair.Name = "cmdSair"
+        Me.cmdSair.PN_ImageOff = My.Resources.Resources.Fechar
+        Me.cmdSair.PN_ImageOn = My.Resources.Resources.Fechar_Verm
+        Me.cmdSair.Size = New System.Drawing.Size(43, 43)
+        Me.cmdSair.UseVisualStyleBackColor = False
+        '
+        'picIcone
+        '
+        Me.picIcone.Image = My.Resources.Resources.produto
+        Me.picIcone.Location = New System.Drawing.Point(12, 12)
+        Me.picIcone.Name = "picIcone"
+        Me.picIcone.Size = New System.Drawing.Size(43, 40)
+        Me.picIcone.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.picIcone.TabStop = False
+        '
+        'cmdMinimizar
+        '
+        Me.cmdMinimizar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdMinimizar.BackColor = System.Drawing.Color.Transparent
+        Me.cmdMinimizar.FlatAppearance.BorderSize = 0
+        Me.cmdMinimizar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
+        Me.cmdMinimizar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
+        Me.cmdMinimizar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdMinimizar.Location = New System.Drawing.Point(884, 5)
+        Me.cmdMinimizar.Name = "cmdMinimizar"
+        Me.cmdMinimizar.PN_ImageOff = My.Resources.Resources.Seta_Cima_B
+        Me.cmdMinimizar.PN_ImageOn = My.Resources.Resources.Seta_Cima_P
+        Me.cmdMinimizar.Size = New System.Drawing.Size(43, 43)
+        Me.cmdMinimizar.UseVisualStyleBackColor = False
+        '
+        'lblID
+        '
+        Me.lblID.BackColor = System.Drawing.Color.FromArgb(CType(CType(150, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(185, Byte), Integer))
+        Me.lblID.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblID.Location = New System.Drawing.Point(714, 30)
+        Me.lblID.Name = "lblID"
+        Me.lblID.Size = New System.Drawing.Size(38, 20)
+        Me.lblID.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblID.Visible = False
+        '
+        'barRodape
+        '
+        Me.barRodape.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
+        Me.barRodape.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.barRodape.Location = New System.Drawing.Point(0, 618)
+        Me.barRodape.Name = "barRodape"
+        Me.barRodape.Size = New System.Drawing.Size(984, 22)
         '
         'Label7
         '
@@ -1750,85 +1828,6 @@ Partial Class f_Compras_Add
         Me.lblTotalFinal.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Bold)
         Me.lblTotalFinal.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'barRodape
-        '
-        Me.barRodape.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
-        Me.barRodape.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.barRodape.Location = New System.Drawing.Point(0, 618)
-        Me.barRodape.Name = "barRodape"
-        Me.barRodape.Size = New System.Drawing.Size(984, 22)
-        '
-        'barTitulo
-        '
-        Me.barTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
-        Me.barTitulo.Controls.Add(Me.lblTitulo)
-        Me.barTitulo.Controls.Add(Me.cmdSair)
-        Me.barTitulo.Controls.Add(Me.picIcone)
-        Me.barTitulo.Controls.Add(Me.cmdMinimizar)
-        Me.barTitulo.Controls.Add(Me.lblID)
-        Me.barTitulo.Dock = System.Windows.Forms.DockStyle.Top
-        Me.barTitulo.Location = New System.Drawing.Point(0, 0)
-        Me.barTitulo.Name = "barTitulo"
-        Me.barTitulo.Size = New System.Drawing.Size(984, 59)
-        '
-        'lblTitulo
-        '
-        Me.lblTitulo.AutoSize = True
-        Me.lblTitulo.Font = New System.Drawing.Font("Segoe UI", 27.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblTitulo.ForeColor = System.Drawing.Color.White
-        Me.lblTitulo.Location = New System.Drawing.Point(70, 5)
-        Me.lblTitulo.Name = "lblTitulo"
-        Me.lblTitulo.Size = New System.Drawing.Size(468, 50)
-        Me.lblTitulo.Text = "Entrada de Notas (Compras)"
-        '
-        'cmdSair
-        '
-        Me.cmdSair.BackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatAppearance.BorderSize = 0
-        Me.cmdSair.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdSair.Location = New System.Drawing.Point(935, 5)
-        Me.cmdSair.Name = "cmdSair"
-        Me.cmdSair.PN_ImageOff = My.Resources.Resources.Fechar
-        Me.cmdSair.PN_ImageOn = My.Resources.Resources.Fechar_Verm
-        Me.cmdSair.Size = New System.Drawing.Size(43, 43)
-        Me.cmdSair.UseVisualStyleBackColor = False
-        '
-        'picIcone
-        '
-        Me.picIcone.Image = My.Resources.Resources.produto
-        Me.picIcone.Location = New System.Drawing.Point(12, 12)
-        Me.picIcone.Name = "picIcone"
-        Me.picIcone.Size = New System.Drawing.Size(43, 40)
-        Me.picIcone.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
-        Me.picIcone.TabStop = False
-        '
-        'cmdMinimizar
-        '
-        Me.cmdMinimizar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdMinimizar.BackColor = System.Drawing.Color.Transparent
-        Me.cmdMinimizar.FlatAppearance.BorderSize = 0
-        Me.cmdMinimizar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
-        Me.cmdMinimizar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
-        Me.cmdMinimizar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdMinimizar.Location = New System.Drawing.Point(884, 5)
-        Me.cmdMinimizar.Name = "cmdMinimizar"
-        Me.cmdMinimizar.PN_ImageOff = My.Resources.Resources.Seta_Cima_B
-        Me.cmdMinimizar.PN_ImageOn = My.Resources.Resources.Seta_Cima_P
-        Me.cmdMinimizar.Size = New System.Drawing.Size(43, 43)
-        Me.cmdMinimizar.UseVisualStyleBackColor = False
-        '
-        'lblID
-        '
-        Me.lblID.BackColor = System.Drawing.Color.FromArgb(CType(CType(150, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(185, Byte), Integer))
-        Me.lblID.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lblID.Location = New System.Drawing.Point(714, 30)
-        Me.lblID.Name = "lblID"
-        Me.lblID.Size = New System.Drawing.Size(38, 20)
-        Me.lblID.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.lblID.Visible = False
-        '
         'ofd1
         '
         Me.ofd1.FileName = ""
@@ -1840,8 +1839,6 @@ Partial Class f_Compras_Add
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(184, Byte), Integer), CType(CType(194, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(984, 640)
-        Me.Controls.Add(Me.barTitulo)
-        Me.Controls.Add(Me.barRodape)
         Me.Controls.Add(Me.lblTotalFinal)
         Me.Controls.Add(Me.Label8)
         Me.Controls.Add(Me.LblStatus)
@@ -1872,6 +1869,8 @@ Partial Class f_Compras_Add
         Me.Controls.Add(Me.cmdClientesFind)
         Me.Controls.Add(Me.txtCliente)
         Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.barRodape)
+        Me.Controls.Add(Me.barTitulo)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.KeyPreview = True
         Me.Name = "f_Compras_Add"
@@ -1900,5 +1899,4 @@ Partial Class f_Compras_Add
         Me.PerformLayout()
 
     End Sub
-    '</designer2-init>
 End Class

@@ -1417,8 +1417,7 @@ Partial Class f_Condicional_Add
         '
         'f_Condicional_Add
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(184, Byte), Integer), CType(CType(194, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(884, 505)
         Me.Controls.Add(Me.Label7)

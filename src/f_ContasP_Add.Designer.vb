@@ -57,7 +57,6 @@ Partial Class f_ContasP_Add
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents txtValor As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    '<designer2-init>
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -223,6 +222,85 @@ Partial Class f_ContasP_Add
         Me.fraPC.SuspendLayout()
         Me.fraPC2.SuspendLayout()
         Me.SuspendLayout()
+        '
+        'barTitulo
+        '
+        Me.barTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
+        Me.barTitulo.Controls.Add(Me.lblTitulo)
+        Me.barTitulo.Controls.Add(Me.cmdSair)
+        Me.barTitulo.Controls.Add(Me.lblID)
+        Me.barTitulo.Controls.Add(Me.cmdMinimizar)
+        Me.barTitulo.Controls.Add(Me.picIcone)
+        Me.barTitulo.Dock = System.Windows.Forms.DockStyle.Top
+        Me.barTitulo.Location = New System.Drawing.Point(0, 0)
+        Me.barTitulo.Name = "barTitulo"
+        Me.barTitulo.Size = New System.Drawing.Size(884, 59)
+        '
+        'lblTitulo
+        '
+        Me.lblTitulo.AutoSize = True
+        Me.lblTitulo.Font = New System.Drawing.Font("Segoe UI", 27.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTitulo.ForeColor = System.Drawing.Color.White
+        Me.lblTitulo.Location = New System.Drawing.Point(70, 5)
+        Me.lblTitulo.Name = "lblTitulo"
+        Me.lblTitulo.Size = New System.Drawing.Size(252, 50)
+        Me.lblTitulo.Text = "Contas a Pagar"
+        '
+        'cmdSair
+        '
+        Me.cmdSair.BackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatAppearance.BorderSize = 0
+        Me.cmdSair.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdSair.Location = New System.Drawing.Point(835, 5)
+        Me.cmdSair.Name = "cmdSair"
+        Me.cmdSair.PN_ImageOff = My.Resources.Resources.Fechar
+        Me.cmdSair.PN_ImageOn = My.Resources.Resources.Fechar_Verm
+        Me.cmdSair.Size = New System.Drawing.Size(43, 43)
+        Me.cmdSair.UseVisualStyleBackColor = False
+        '
+        'lblID
+        '
+        Me.lblID.BackColor = System.Drawing.Color.FromArgb(CType(CType(150, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(185, Byte), Integer))
+        Me.lblID.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblID.Location = New System.Drawing.Point(614, 30)
+        Me.lblID.Name = "lblID"
+        Me.lblID.Size = New System.Drawing.Size(38, 20)
+        Me.lblID.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblID.Visible = False
+        '
+        'cmdMinimizar
+        '
+        Me.cmdMinimizar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdMinimizar.BackColor = System.Drawing.Color.Transparent
+        Me.cmdMinimizar.FlatAppearance.BorderSize = 0
+        Me.cmdMinimizar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
+        Me.cmdMinimizar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
+        Me.cmdMinimizar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdMinimizar.Location = New System.Drawing.Point(784, 5)
+        Me.cmdMinimizar.Name = "cmdMinimizar"
+        Me.cmdMinimizar.PN_ImageOff = My.Resources.Resources.Seta_Cima_B
+        Me.cmdMinimizar.PN_ImageOn = My.Resources.Resources.Seta_Cima_P
+        Me.cmdMinimizar.Size = New System.Drawing.Size(43, 43)
+        Me.cmdMinimizar.UseVisualStyleBackColor = False
+        '
+        'picIcone
+        '
+        Me.picIcone.Image = My.Resources.Resources.Pagar_B
+        Me.picIcone.Location = New System.Drawing.Point(12, 12)
+        Me.picIcone.Name = "picIcone"
+        Me.picIcone.Size = New System.Drawing.Size(43, 40)
+        Me.picIcone.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.picIcone.TabStop = False
+        '
+        'barRodape
+        '
+        Me.barRodape.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
+        Me.barRodape.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.barRodape.Location = New System.Drawing.Point(0, 558)
+        Me.barRodape.Name = "barRodape"
+        Me.barRodape.Size = New System.Drawing.Size(884, 22)
         '
         'Label1
         '
@@ -422,6 +500,7 @@ Partial Class f_ContasP_Add
         Me.cmdDate.TabIndex = 30
         Me.cmdDate.Visible = False
         Me.cmdDate.ShowCheckBox = True
+        Me.cmdDate.Checked = False
         '
         'cmdDataFim
         '
@@ -432,6 +511,7 @@ Partial Class f_ContasP_Add
         Me.cmdDataFim.TabIndex = 32
         Me.cmdDataFim.Visible = False
         Me.cmdDataFim.ShowCheckBox = True
+        Me.cmdDataFim.Checked = False
         '
         'tab1
         '
@@ -1495,85 +1575,6 @@ Partial Class f_ContasP_Add
         Me.LblProcessando.TabIndex = 148
         Me.LblProcessando.Visible = False
         '
-        'barRodape
-        '
-        Me.barRodape.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
-        Me.barRodape.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.barRodape.Location = New System.Drawing.Point(0, 558)
-        Me.barRodape.Name = "barRodape"
-        Me.barRodape.Size = New System.Drawing.Size(884, 22)
-        '
-        'barTitulo
-        '
-        Me.barTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
-        Me.barTitulo.Controls.Add(Me.lblTitulo)
-        Me.barTitulo.Controls.Add(Me.cmdSair)
-        Me.barTitulo.Controls.Add(Me.lblID)
-        Me.barTitulo.Controls.Add(Me.cmdMinimizar)
-        Me.barTitulo.Controls.Add(Me.picIcone)
-        Me.barTitulo.Dock = System.Windows.Forms.DockStyle.Top
-        Me.barTitulo.Location = New System.Drawing.Point(0, 0)
-        Me.barTitulo.Name = "barTitulo"
-        Me.barTitulo.Size = New System.Drawing.Size(884, 59)
-        '
-        'lblTitulo
-        '
-        Me.lblTitulo.AutoSize = True
-        Me.lblTitulo.Font = New System.Drawing.Font("Segoe UI", 27.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblTitulo.ForeColor = System.Drawing.Color.White
-        Me.lblTitulo.Location = New System.Drawing.Point(70, 5)
-        Me.lblTitulo.Name = "lblTitulo"
-        Me.lblTitulo.Size = New System.Drawing.Size(252, 50)
-        Me.lblTitulo.Text = "Contas a Pagar"
-        '
-        'cmdSair
-        '
-        Me.cmdSair.BackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatAppearance.BorderSize = 0
-        Me.cmdSair.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdSair.Location = New System.Drawing.Point(835, 5)
-        Me.cmdSair.Name = "cmdSair"
-        Me.cmdSair.PN_ImageOff = My.Resources.Resources.Fechar
-        Me.cmdSair.PN_ImageOn = My.Resources.Resources.Fechar_Verm
-        Me.cmdSair.Size = New System.Drawing.Size(43, 43)
-        Me.cmdSair.UseVisualStyleBackColor = False
-        '
-        'lblID
-        '
-        Me.lblID.BackColor = System.Drawing.Color.FromArgb(CType(CType(150, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(185, Byte), Integer))
-        Me.lblID.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lblID.Location = New System.Drawing.Point(614, 30)
-        Me.lblID.Name = "lblID"
-        Me.lblID.Size = New System.Drawing.Size(38, 20)
-        Me.lblID.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.lblID.Visible = False
-        '
-        'cmdMinimizar
-        '
-        Me.cmdMinimizar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdMinimizar.BackColor = System.Drawing.Color.Transparent
-        Me.cmdMinimizar.FlatAppearance.BorderSize = 0
-        Me.cmdMinimizar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
-        Me.cmdMinimizar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
-        Me.cmdMinimizar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdMinimizar.Location = New System.Drawing.Point(784, 5)
-        Me.cmdMinimizar.Name = "cmdMinimizar"
-        Me.cmdMinimizar.PN_ImageOff = My.Resources.Resources.Seta_Cima_B
-        Me.cmdMinimizar.PN_ImageOn = My.Resources.Resources.Seta_Cima_P
-        Me.cmdMinimizar.Size = New System.Drawing.Size(43, 43)
-        Me.cmdMinimizar.UseVisualStyleBackColor = False
-        '
-        'picIcone
-        '
-        Me.picIcone.Image = My.Resources.Resources.Pagar_B
-        Me.picIcone.Location = New System.Drawing.Point(12, 12)
-        Me.picIcone.Name = "picIcone"
-        Me.picIcone.Size = New System.Drawing.Size(43, 40)
-        Me.picIcone.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
-        Me.picIcone.TabStop = False
-        '
         'Label5
         '
         Me.Label5.AutoSize = True
@@ -1593,8 +1594,6 @@ Partial Class f_ContasP_Add
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(184, Byte), Integer), CType(CType(194, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(884, 580)
         Me.Controls.Add(Me.Label5)
-        Me.Controls.Add(Me.barTitulo)
-        Me.Controls.Add(Me.barRodape)
         Me.Controls.Add(Me.LblProcessando)
         Me.Controls.Add(Me.cmdDesfazerPago)
         Me.Controls.Add(Me.cmdExcluir)
@@ -1615,6 +1614,8 @@ Partial Class f_ContasP_Add
         Me.Controls.Add(Me.cmdClientesFind)
         Me.Controls.Add(Me.txtCliente)
         Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.barRodape)
+        Me.Controls.Add(Me.barTitulo)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.KeyPreview = True
         Me.Name = "f_ContasP_Add"
@@ -1649,5 +1650,4 @@ Partial Class f_ContasP_Add
         Me.PerformLayout()
 
     End Sub
-    '</designer2-init>
 End Class

@@ -64,7 +64,6 @@ Partial Class f_ContasP_ConsE
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents Label10 As System.Windows.Forms.Label
 
-    '<designer2-init>
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -183,6 +182,74 @@ Partial Class f_ContasP_ConsE
         Me.TabPage2.SuspendLayout()
         Me.TabPage5.SuspendLayout()
         Me.SuspendLayout()
+        '
+        'barTitulo
+        '
+        Me.barTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
+        Me.barTitulo.Controls.Add(Me.lblTitulo)
+        Me.barTitulo.Controls.Add(Me.cmdSair)
+        Me.barTitulo.Controls.Add(Me.cmdMinimizar)
+        Me.barTitulo.Controls.Add(Me.picIcone)
+        Me.barTitulo.Dock = System.Windows.Forms.DockStyle.Top
+        Me.barTitulo.Location = New System.Drawing.Point(0, 0)
+        Me.barTitulo.Name = "barTitulo"
+        Me.barTitulo.Size = New System.Drawing.Size(984, 59)
+        '
+        'lblTitulo
+        '
+        Me.lblTitulo.AutoSize = True
+        Me.lblTitulo.Font = New System.Drawing.Font("Segoe UI", 27.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTitulo.ForeColor = System.Drawing.Color.White
+        Me.lblTitulo.Location = New System.Drawing.Point(70, 5)
+        Me.lblTitulo.Name = "lblTitulo"
+        Me.lblTitulo.Size = New System.Drawing.Size(324, 50)
+        Me.lblTitulo.Text = "Consulta de Contas"
+        '
+        'cmdSair
+        '
+        Me.cmdSair.BackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatAppearance.BorderSize = 0
+        Me.cmdSair.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdSair.Location = New System.Drawing.Point(935, 5)
+        Me.cmdSair.Name = "cmdSair"
+        Me.cmdSair.PN_ImageOff = My.Resources.Resources.Fechar
+        Me.cmdSair.PN_ImageOn = My.Resources.Resources.Fechar_Verm
+        Me.cmdSair.Size = New System.Drawing.Size(43, 43)
+        Me.cmdSair.UseVisualStyleBackColor = False
+        '
+        'cmdMinimizar
+        '
+        Me.cmdMinimizar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdMinimizar.BackColor = System.Drawing.Color.Transparent
+        Me.cmdMinimizar.FlatAppearance.BorderSize = 0
+        Me.cmdMinimizar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
+        Me.cmdMinimizar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
+        Me.cmdMinimizar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdMinimizar.Location = New System.Drawing.Point(884, 5)
+        Me.cmdMinimizar.Name = "cmdMinimizar"
+        Me.cmdMinimizar.PN_ImageOff = My.Resources.Resources.Seta_Cima_B
+        Me.cmdMinimizar.PN_ImageOn = My.Resources.Resources.Seta_Cima_P
+        Me.cmdMinimizar.Size = New System.Drawing.Size(43, 43)
+        Me.cmdMinimizar.UseVisualStyleBackColor = False
+        '
+        'picIcone
+        '
+        Me.picIcone.Image = My.Resources.Resources.Calendario
+        Me.picIcone.Location = New System.Drawing.Point(12, 12)
+        Me.picIcone.Name = "picIcone"
+        Me.picIcone.Size = New System.Drawing.Size(43, 40)
+        Me.picIcone.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.picIcone.TabStop = False
+        '
+        'barRodape
+        '
+        Me.barRodape.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
+        Me.barRodape.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.barRodape.Location = New System.Drawing.Point(0, 618)
+        Me.barRodape.Name = "barRodape"
+        Me.barRodape.Size = New System.Drawing.Size(984, 22)
         '
         'cmdMesAno
         '
@@ -1090,7 +1157,6 @@ Partial Class f_ContasP_ConsE
         Me.Chart1.TabIndex = 118
         Me.Chart1.ChartAreas.Add(New System.Windows.Forms.DataVisualization.Charting.ChartArea("ChartArea1"))
         Me.Chart1.Legends.Add(New System.Windows.Forms.DataVisualization.Charting.Legend("Legend1"))
-        Me.Chart1.Series.Add(New System.Windows.Forms.DataVisualization.Charting.Series("Series1"))
         '
         'Label2
         '
@@ -1195,82 +1261,12 @@ Partial Class f_ContasP_ConsE
         Me.LblTotPago.Text = "0,00"
         Me.LblTotPago.TabIndex = 136
         '
-        'barTitulo
-        '
-        Me.barTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
-        Me.barTitulo.Controls.Add(Me.lblTitulo)
-        Me.barTitulo.Controls.Add(Me.cmdSair)
-        Me.barTitulo.Controls.Add(Me.cmdMinimizar)
-        Me.barTitulo.Controls.Add(Me.picIcone)
-        Me.barTitulo.Dock = System.Windows.Forms.DockStyle.Top
-        Me.barTitulo.Location = New System.Drawing.Point(0, 0)
-        Me.barTitulo.Name = "barTitulo"
-        Me.barTitulo.Size = New System.Drawing.Size(984, 59)
-        '
-        'lblTitulo
-        '
-        Me.lblTitulo.AutoSize = True
-        Me.lblTitulo.Font = New System.Drawing.Font("Segoe UI", 27.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblTitulo.ForeColor = System.Drawing.Color.White
-        Me.lblTitulo.Location = New System.Drawing.Point(70, 5)
-        Me.lblTitulo.Name = "lblTitulo"
-        Me.lblTitulo.Size = New System.Drawing.Size(324, 50)
-        Me.lblTitulo.Text = "Consulta de Contas"
-        '
-        'cmdSair
-        '
-        Me.cmdSair.BackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatAppearance.BorderSize = 0
-        Me.cmdSair.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdSair.Location = New System.Drawing.Point(935, 5)
-        Me.cmdSair.Name = "cmdSair"
-        Me.cmdSair.PN_ImageOff = My.Resources.Resources.Fechar
-        Me.cmdSair.PN_ImageOn = My.Resources.Resources.Fechar_Verm
-        Me.cmdSair.Size = New System.Drawing.Size(43, 43)
-        Me.cmdSair.UseVisualStyleBackColor = False
-        '
-        'cmdMinimizar
-        '
-        Me.cmdMinimizar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdMinimizar.BackColor = System.Drawing.Color.Transparent
-        Me.cmdMinimizar.FlatAppearance.BorderSize = 0
-        Me.cmdMinimizar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
-        Me.cmdMinimizar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
-        Me.cmdMinimizar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdMinimizar.Location = New System.Drawing.Point(884, 5)
-        Me.cmdMinimizar.Name = "cmdMinimizar"
-        Me.cmdMinimizar.PN_ImageOff = My.Resources.Resources.Seta_Cima_B
-        Me.cmdMinimizar.PN_ImageOn = My.Resources.Resources.Seta_Cima_P
-        Me.cmdMinimizar.Size = New System.Drawing.Size(43, 43)
-        Me.cmdMinimizar.UseVisualStyleBackColor = False
-        '
-        'picIcone
-        '
-        Me.picIcone.Image = My.Resources.Resources.Calendario
-        Me.picIcone.Location = New System.Drawing.Point(12, 12)
-        Me.picIcone.Name = "picIcone"
-        Me.picIcone.Size = New System.Drawing.Size(43, 40)
-        Me.picIcone.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
-        Me.picIcone.TabStop = False
-        '
-        'barRodape
-        '
-        Me.barRodape.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
-        Me.barRodape.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.barRodape.Location = New System.Drawing.Point(0, 618)
-        Me.barRodape.Name = "barRodape"
-        Me.barRodape.Size = New System.Drawing.Size(984, 22)
-        '
         'f_ContasP_ConsE
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(184, Byte), Integer), CType(CType(194, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(984, 640)
-        Me.Controls.Add(Me.barRodape)
-        Me.Controls.Add(Me.barTitulo)
         Me.Controls.Add(Me.LblTotPago)
         Me.Controls.Add(Me.Label20)
         Me.Controls.Add(Me.LblTotJuros)
@@ -1293,6 +1289,8 @@ Partial Class f_ContasP_ConsE
         Me.Controls.Add(Me.txtDia)
         Me.Controls.Add(Me.txtMes)
         Me.Controls.Add(Me.cmdMesAno)
+        Me.Controls.Add(Me.barRodape)
+        Me.Controls.Add(Me.barTitulo)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.KeyPreview = True
         Me.Name = "f_ContasP_ConsE"
@@ -1321,5 +1319,4 @@ Partial Class f_ContasP_ConsE
         Me.PerformLayout()
 
     End Sub
-    '</designer2-init>
 End Class

@@ -57,7 +57,6 @@ Partial Class f_ContasR_Add
     Friend WithEvents LblTitPlanoContas As System.Windows.Forms.Label
     Friend WithEvents cmdPCFind As PN_BotaoFlat
     Friend WithEvents LblTitCentroCusto As System.Windows.Forms.Label
-    '<designer2-init>
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -206,6 +205,85 @@ Partial Class f_ContasR_Add
         Me.fraPC.SuspendLayout()
         Me.tab1.SuspendLayout()
         Me.SuspendLayout()
+        '
+        'barTitulo
+        '
+        Me.barTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
+        Me.barTitulo.Controls.Add(Me.lblTitulo)
+        Me.barTitulo.Controls.Add(Me.cmdSair)
+        Me.barTitulo.Controls.Add(Me.lblID)
+        Me.barTitulo.Controls.Add(Me.cmdMinimizar)
+        Me.barTitulo.Controls.Add(Me.picIcone)
+        Me.barTitulo.Dock = System.Windows.Forms.DockStyle.Top
+        Me.barTitulo.Location = New System.Drawing.Point(0, 0)
+        Me.barTitulo.Name = "barTitulo"
+        Me.barTitulo.Size = New System.Drawing.Size(884, 59)
+        '
+        'lblTitulo
+        '
+        Me.lblTitulo.AutoSize = True
+        Me.lblTitulo.Font = New System.Drawing.Font("Segoe UI", 27.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTitulo.ForeColor = System.Drawing.Color.White
+        Me.lblTitulo.Location = New System.Drawing.Point(70, 5)
+        Me.lblTitulo.Name = "lblTitulo"
+        Me.lblTitulo.Size = New System.Drawing.Size(288, 50)
+        Me.lblTitulo.Text = "Contas a Receber"
+        '
+        'cmdSair
+        '
+        Me.cmdSair.BackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatAppearance.BorderSize = 0
+        Me.cmdSair.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdSair.Location = New System.Drawing.Point(835, 5)
+        Me.cmdSair.Name = "cmdSair"
+        Me.cmdSair.PN_ImageOff = My.Resources.Resources.Fechar
+        Me.cmdSair.PN_ImageOn = My.Resources.Resources.Fechar_Verm
+        Me.cmdSair.Size = New System.Drawing.Size(43, 43)
+        Me.cmdSair.UseVisualStyleBackColor = False
+        '
+        'lblID
+        '
+        Me.lblID.BackColor = System.Drawing.Color.FromArgb(CType(CType(150, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(185, Byte), Integer))
+        Me.lblID.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblID.Location = New System.Drawing.Point(614, 30)
+        Me.lblID.Name = "lblID"
+        Me.lblID.Size = New System.Drawing.Size(38, 20)
+        Me.lblID.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblID.Visible = False
+        '
+        'cmdMinimizar
+        '
+        Me.cmdMinimizar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdMinimizar.BackColor = System.Drawing.Color.Transparent
+        Me.cmdMinimizar.FlatAppearance.BorderSize = 0
+        Me.cmdMinimizar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
+        Me.cmdMinimizar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
+        Me.cmdMinimizar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdMinimizar.Location = New System.Drawing.Point(784, 5)
+        Me.cmdMinimizar.Name = "cmdMinimizar"
+        Me.cmdMinimizar.PN_ImageOff = My.Resources.Resources.Seta_Cima_B
+        Me.cmdMinimizar.PN_ImageOn = My.Resources.Resources.Seta_Cima_P
+        Me.cmdMinimizar.Size = New System.Drawing.Size(43, 43)
+        Me.cmdMinimizar.UseVisualStyleBackColor = False
+        '
+        'picIcone
+        '
+        Me.picIcone.Image = My.Resources.Resources.Faturamento
+        Me.picIcone.Location = New System.Drawing.Point(12, 12)
+        Me.picIcone.Name = "picIcone"
+        Me.picIcone.Size = New System.Drawing.Size(43, 40)
+        Me.picIcone.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.picIcone.TabStop = False
+        '
+        'barRodape
+        '
+        Me.barRodape.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
+        Me.barRodape.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.barRodape.Location = New System.Drawing.Point(0, 558)
+        Me.barRodape.Name = "barRodape"
+        Me.barRodape.Size = New System.Drawing.Size(884, 22)
         '
         'Label1
         '
@@ -388,6 +466,7 @@ Partial Class f_ContasR_Add
         Me.cmdDate.Size = New System.Drawing.Size(110, 23)
         Me.cmdDate.TabIndex = 28
         Me.cmdDate.ShowCheckBox = True
+        Me.cmdDate.Checked = False
         '
         'cmdDataFim
         '
@@ -397,6 +476,7 @@ Partial Class f_ContasR_Add
         Me.cmdDataFim.Size = New System.Drawing.Size(110, 23)
         Me.cmdDataFim.TabIndex = 30
         Me.cmdDataFim.ShowCheckBox = True
+        Me.cmdDataFim.Checked = False
         '
         'tab1
         '
@@ -1394,85 +1474,6 @@ Partial Class f_ContasR_Add
         Me.LblValorExtenso.TabIndex = 132
         Me.LblValorExtenso.Visible = False
         '
-        'barRodape
-        '
-        Me.barRodape.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
-        Me.barRodape.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.barRodape.Location = New System.Drawing.Point(0, 558)
-        Me.barRodape.Name = "barRodape"
-        Me.barRodape.Size = New System.Drawing.Size(884, 22)
-        '
-        'barTitulo
-        '
-        Me.barTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
-        Me.barTitulo.Controls.Add(Me.lblTitulo)
-        Me.barTitulo.Controls.Add(Me.cmdSair)
-        Me.barTitulo.Controls.Add(Me.lblID)
-        Me.barTitulo.Controls.Add(Me.cmdMinimizar)
-        Me.barTitulo.Controls.Add(Me.picIcone)
-        Me.barTitulo.Dock = System.Windows.Forms.DockStyle.Top
-        Me.barTitulo.Location = New System.Drawing.Point(0, 0)
-        Me.barTitulo.Name = "barTitulo"
-        Me.barTitulo.Size = New System.Drawing.Size(884, 59)
-        '
-        'lblTitulo
-        '
-        Me.lblTitulo.AutoSize = True
-        Me.lblTitulo.Font = New System.Drawing.Font("Segoe UI", 27.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblTitulo.ForeColor = System.Drawing.Color.White
-        Me.lblTitulo.Location = New System.Drawing.Point(70, 5)
-        Me.lblTitulo.Name = "lblTitulo"
-        Me.lblTitulo.Size = New System.Drawing.Size(288, 50)
-        Me.lblTitulo.Text = "Contas a Receber"
-        '
-        'cmdSair
-        '
-        Me.cmdSair.BackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatAppearance.BorderSize = 0
-        Me.cmdSair.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdSair.Location = New System.Drawing.Point(835, 5)
-        Me.cmdSair.Name = "cmdSair"
-        Me.cmdSair.PN_ImageOff = My.Resources.Resources.Fechar
-        Me.cmdSair.PN_ImageOn = My.Resources.Resources.Fechar_Verm
-        Me.cmdSair.Size = New System.Drawing.Size(43, 43)
-        Me.cmdSair.UseVisualStyleBackColor = False
-        '
-        'lblID
-        '
-        Me.lblID.BackColor = System.Drawing.Color.FromArgb(CType(CType(150, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(185, Byte), Integer))
-        Me.lblID.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.lblID.Location = New System.Drawing.Point(614, 30)
-        Me.lblID.Name = "lblID"
-        Me.lblID.Size = New System.Drawing.Size(38, 20)
-        Me.lblID.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.lblID.Visible = False
-        '
-        'cmdMinimizar
-        '
-        Me.cmdMinimizar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdMinimizar.BackColor = System.Drawing.Color.Transparent
-        Me.cmdMinimizar.FlatAppearance.BorderSize = 0
-        Me.cmdMinimizar.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
-        Me.cmdMinimizar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
-        Me.cmdMinimizar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdMinimizar.Location = New System.Drawing.Point(784, 5)
-        Me.cmdMinimizar.Name = "cmdMinimizar"
-        Me.cmdMinimizar.PN_ImageOff = My.Resources.Resources.Seta_Cima_B
-        Me.cmdMinimizar.PN_ImageOn = My.Resources.Resources.Seta_Cima_P
-        Me.cmdMinimizar.Size = New System.Drawing.Size(43, 43)
-        Me.cmdMinimizar.UseVisualStyleBackColor = False
-        '
-        'picIcone
-        '
-        Me.picIcone.Image = My.Resources.Resources.Faturamento
-        Me.picIcone.Location = New System.Drawing.Point(12, 12)
-        Me.picIcone.Name = "picIcone"
-        Me.picIcone.Size = New System.Drawing.Size(43, 40)
-        Me.picIcone.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
-        Me.picIcone.TabStop = False
-        '
         'ToolTip1
         '
         '
@@ -1482,8 +1483,6 @@ Partial Class f_ContasR_Add
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(184, Byte), Integer), CType(CType(194, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(884, 580)
-        Me.Controls.Add(Me.barTitulo)
-        Me.Controls.Add(Me.barRodape)
         Me.Controls.Add(Me.LblValorExtenso)
         Me.Controls.Add(Me.lblDuplicata)
         Me.Controls.Add(Me.lblCEP)
@@ -1510,6 +1509,8 @@ Partial Class f_ContasR_Add
         Me.Controls.Add(Me.cmdClientesFind)
         Me.Controls.Add(Me.txtCliente)
         Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.barRodape)
+        Me.Controls.Add(Me.barTitulo)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.KeyPreview = True
         Me.Name = "f_ContasR_Add"
@@ -1540,5 +1541,4 @@ Partial Class f_ContasR_Add
         Me.PerformLayout()
 
     End Sub
-    '</designer2-init>
 End Class

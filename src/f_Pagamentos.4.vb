@@ -597,12 +597,16 @@ Partial Public Class f_Pagamentos
         If varParcelas < 1 Then varParcelas = 1
 
         ' O prazo anterior sai para apurar o valor que ainda falta pagar.
+        Dim varRemoveu As Boolean = False
         For i As Integer = grdPgtos.RowCount - 1 To 0 Step -1
-            If grdPgtos.Rows(i).Cells("Codigo").FormattedValue.ToString = "Prz" Then grdPgtos.Rows.RemoveAt(i)
+            If grdPgtos.Rows(i).Cells("Codigo").FormattedValue.ToString = "Prz" Then
+                grdPgtos.Rows.RemoveAt(i)
+                varRemoveu = True
+            End If
         Next
         grdVencimentos.Rows.Clear()
         lblAcrescimoTotal.Text = "0,00"
-        Calcula_Troco()
+        If varRemoveu Then Calcula_Troco()
         If Not IsNumeric(lblValorPagar.Text) Then Exit Sub
 
         Dim varValor As Double = CDbl(lblValorPagar.Text)
@@ -611,16 +615,25 @@ Partial Public Class f_Pagamentos
         If IsNumeric(varConfig) Then varAcrescimo = Math.Round(varValor * CDbl(varConfig) / 100, 2)
         lblAcrescimoTotal.Text = FormatMoeda(varAcrescimo, "")
 
-        Dim varTotal As Double = varValor + varAcrescimo
+        Gera_Parcelas(grdVencimentos, varValor + varAcrescimo, varParcelas)
+
+        Calcula_Total_Prazo()
+    End Sub
+
+    ''' <summary>
+    ''' Enche a grade de vencimentos (Parcela, Prazo em dias, Vencimento, ValorPrazo) com
+    ''' varParcelas parcelas iguais de varTotal, uma por mês a partir de hoje; a última recebe a
+    ''' diferença do arredondamento.
+    ''' </summary>
+    Friend Shared Sub Gera_Parcelas(grdVencimentos As DataGridView, ByVal varTotal As Double, ByVal varParcelas As Integer)
+        grdVencimentos.Rows.Clear()
+        If varParcelas < 1 Then varParcelas = 1
         Dim varParcela As Double = Math.Round(varTotal / varParcelas, 2)
         For i As Integer = 1 To varParcelas
             Dim varVencimento As Date = Date.Now.AddMonths(i)
-            ' A última parcela recebe a diferença do arredondamento.
             If i = varParcelas Then varParcela = Math.Round(varTotal - Math.Round(varTotal / varParcelas, 2) * (varParcelas - 1), 2)
             grdVencimentos.Rows.Add(i, DateDiff(DateInterval.Day, Date.Today, varVencimento.Date), Format(varVencimento, "dd/MM/yyyy"), FormatMoeda(varParcela, ""))
         Next
-
-        Calcula_Total_Prazo()
     End Sub
 
     ''' <summary>

@@ -442,7 +442,7 @@ Partial Class f_Pagamentos
         Me.tabPgto.SizeMode = System.Windows.Forms.TabSizeMode.Fixed
         Me.tabPgto.Location = New System.Drawing.Point(8, 191)
         Me.tabPgto.Name = "tabPgto"
-        Me.tabPgto.Size = New System.Drawing.Size(604, 297)
+        Me.tabPgto.Size = New System.Drawing.Size(604, 262)
         Me.tabPgto.TabIndex = 18
         '
         'TabPage1
@@ -451,9 +451,10 @@ Partial Class f_Pagamentos
         Me.TabPage1.Controls.Add(Me.txtDinheiro)
         Me.TabPage1.Controls.Add(Me.cmdConfirma)
         Me.TabPage1.Name = "TabPage1"
-        Me.TabPage1.Size = New System.Drawing.Size(596, 52)
+        Me.TabPage1.Size = New System.Drawing.Size(596, 38)
         Me.TabPage1.TabIndex = 19
         Me.TabPage1.Text = "Dinheiro"
+        Me.TabPage1.AutoScroll = True
         Me.TabPage1.UseVisualStyleBackColor = True
         '
         'Label13
@@ -484,7 +485,7 @@ Partial Class f_Pagamentos
         Me.cmdConfirma.Name = "cmdConfirma"
         Me.cmdConfirma.PN_ImageOff = My.Resources.Resources.Check_B
         Me.cmdConfirma.PN_ImageOn = My.Resources.Resources.Check_P
-        Me.cmdConfirma.Size = New System.Drawing.Size(40, 40)
+        Me.cmdConfirma.Size = New System.Drawing.Size(26, 26)
         Me.cmdConfirma.TabIndex = 22
         Me.cmdConfirma.UseVisualStyleBackColor = False
         '
@@ -505,6 +506,7 @@ Partial Class f_Pagamentos
         Me.TabPage2.Size = New System.Drawing.Size(596, 109)
         Me.TabPage2.TabIndex = 23
         Me.TabPage2.Text = "Cartão"
+        Me.TabPage2.AutoScroll = True
         Me.TabPage2.UseVisualStyleBackColor = True
         '
         'Label6
@@ -609,7 +611,7 @@ Partial Class f_Pagamentos
         'LblTitPlanoContas
         '
         Me.LblTitPlanoContas.AutoSize = True
-        Me.LblTitPlanoContas.Location = New System.Drawing.Point(6, 6)
+        Me.LblTitPlanoContas.Location = New System.Drawing.Point(3, 3)
         Me.LblTitPlanoContas.Name = "LblTitPlanoContas"
         Me.LblTitPlanoContas.Size = New System.Drawing.Size(73, 17)
         Me.LblTitPlanoContas.TabIndex = 35
@@ -617,7 +619,7 @@ Partial Class f_Pagamentos
         '
         'txtCJuros
         '
-        Me.txtCJuros.Location = New System.Drawing.Point(85, 6)
+        Me.txtCJuros.Location = New System.Drawing.Point(82, 3)
         Me.txtCJuros.Name = "txtCJuros"
         Me.txtCJuros.Size = New System.Drawing.Size(120, 23)
         Me.txtCJuros.TabIndex = 36
@@ -632,6 +634,7 @@ Partial Class f_Pagamentos
         Me.TabPage3.Size = New System.Drawing.Size(596, 35)
         Me.TabPage3.TabIndex = 37
         Me.TabPage3.Text = "Cheque"
+        Me.TabPage3.AutoScroll = True
         Me.TabPage3.UseVisualStyleBackColor = True
         '
         'Label14
@@ -680,9 +683,10 @@ Partial Class f_Pagamentos
         Me.TabPage4.Controls.Add(Me.Label55)
         Me.TabPage4.Controls.Add(Me.txtObservacao)
         Me.TabPage4.Name = "TabPage4"
-        Me.TabPage4.Size = New System.Drawing.Size(596, 263)
+        Me.TabPage4.Size = New System.Drawing.Size(596, 228)
         Me.TabPage4.TabIndex = 42
         Me.TabPage4.Text = "a Prazo"
+        Me.TabPage4.AutoScroll = True
         Me.TabPage4.UseVisualStyleBackColor = True
         '
         'Label16
@@ -735,7 +739,7 @@ Partial Class f_Pagamentos
         Me.grdVencimentos.RowHeadersWidth = 25
         Me.grdVencimentos.Location = New System.Drawing.Point(6, 35)
         Me.grdVencimentos.Name = "grdVencimentos"
-        Me.grdVencimentos.Size = New System.Drawing.Size(580, 110)
+        Me.grdVencimentos.Size = New System.Drawing.Size(580, 90)
         Me.grdVencimentos.TabIndex = 48
         Me.grdVencimentos.AllowUserToAddRows = False
         '
@@ -745,9 +749,9 @@ Partial Class f_Pagamentos
         Me.grdVencCartoes.BackgroundColor = System.Drawing.Color.White
         Me.grdVencCartoes.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.grdVencCartoes.RowHeadersWidth = 25
-        Me.grdVencCartoes.Location = New System.Drawing.Point(6, 151)
+        Me.grdVencCartoes.Location = New System.Drawing.Point(6, 131)
         Me.grdVencCartoes.Name = "grdVencCartoes"
-        Me.grdVencCartoes.Size = New System.Drawing.Size(580, 60)
+        Me.grdVencCartoes.Size = New System.Drawing.Size(580, 45)
         Me.grdVencCartoes.TabIndex = 49
         Me.grdVencCartoes.AllowUserToAddRows = False
         Me.grdVencCartoes.ReadOnly = True
@@ -755,7 +759,7 @@ Partial Class f_Pagamentos
         'Label55
         '
         Me.Label55.AutoSize = True
-        Me.Label55.Location = New System.Drawing.Point(6, 217)
+        Me.Label55.Location = New System.Drawing.Point(6, 182)
         Me.Label55.Name = "Label55"
         Me.Label55.Size = New System.Drawing.Size(81, 17)
         Me.Label55.TabIndex = 50
@@ -763,7 +767,7 @@ Partial Class f_Pagamentos
         '
         'txtObservacao
         '
-        Me.txtObservacao.Location = New System.Drawing.Point(93, 217)
+        Me.txtObservacao.Location = New System.Drawing.Point(93, 182)
         Me.txtObservacao.Name = "txtObservacao"
         Me.txtObservacao.Size = New System.Drawing.Size(440, 40)
         Me.txtObservacao.TabIndex = 51
@@ -778,6 +782,7 @@ Partial Class f_Pagamentos
         Me.TabPage5.Size = New System.Drawing.Size(596, 42)
         Me.TabPage5.TabIndex = 52
         Me.TabPage5.Text = "Config. Dinheiro"
+        Me.TabPage5.AutoScroll = True
         Me.TabPage5.UseVisualStyleBackColor = True
         '
         'Label17
@@ -834,6 +839,7 @@ Partial Class f_Pagamentos
         Me.TabPage6.Size = New System.Drawing.Size(596, 71)
         Me.TabPage6.TabIndex = 57
         Me.TabPage6.Text = "Config. Prazo"
+        Me.TabPage6.AutoScroll = True
         Me.TabPage6.UseVisualStyleBackColor = True
         '
         'Label18
@@ -909,6 +915,7 @@ Partial Class f_Pagamentos
         Me.Creditos.Size = New System.Drawing.Size(596, 65)
         Me.Creditos.TabIndex = 64
         Me.Creditos.Text = "Créditos"
+        Me.Creditos.AutoScroll = True
         Me.Creditos.UseVisualStyleBackColor = True
         '
         'Label20
@@ -1004,6 +1011,7 @@ Partial Class f_Pagamentos
         Me.TabPage7.Size = New System.Drawing.Size(596, 42)
         Me.TabPage7.TabIndex = 74
         Me.TabPage7.Text = "Vale Crédito"
+        Me.TabPage7.AutoScroll = True
         Me.TabPage7.UseVisualStyleBackColor = True
         '
         'Label24
@@ -1053,6 +1061,7 @@ Partial Class f_Pagamentos
         Me.TabPage8.Size = New System.Drawing.Size(596, 71)
         Me.TabPage8.TabIndex = 79
         Me.TabPage8.Text = "Convênio"
+        Me.TabPage8.AutoScroll = True
         Me.TabPage8.UseVisualStyleBackColor = True
         '
         'cboConvenio
@@ -1101,6 +1110,7 @@ Partial Class f_Pagamentos
         Me.TabPage9.Size = New System.Drawing.Size(596, 198)
         Me.TabPage9.TabIndex = 84
         Me.TabPage9.Text = "PIX"
+        Me.TabPage9.AutoScroll = True
         Me.TabPage9.UseVisualStyleBackColor = True
         '
         'txtPIX
@@ -1151,9 +1161,9 @@ Partial Class f_Pagamentos
         Me.grdPgtos.BackgroundColor = System.Drawing.Color.White
         Me.grdPgtos.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.grdPgtos.RowHeadersWidth = 25
-        Me.grdPgtos.Location = New System.Drawing.Point(8, 494)
+        Me.grdPgtos.Location = New System.Drawing.Point(8, 459)
         Me.grdPgtos.Name = "grdPgtos"
-        Me.grdPgtos.Size = New System.Drawing.Size(596, 110)
+        Me.grdPgtos.Size = New System.Drawing.Size(596, 100)
         Me.grdPgtos.TabIndex = 89
         Me.grdPgtos.AllowUserToAddRows = False
         Me.grdPgtos.ReadOnly = True
@@ -1161,7 +1171,7 @@ Partial Class f_Pagamentos
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(8, 610)
+        Me.Label3.Location = New System.Drawing.Point(8, 565)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(43, 17)
         Me.Label3.TabIndex = 90
@@ -1170,7 +1180,7 @@ Partial Class f_Pagamentos
         'lblValorTotal
         '
         Me.lblValorTotal.AutoSize = True
-        Me.lblValorTotal.Location = New System.Drawing.Point(57, 610)
+        Me.lblValorTotal.Location = New System.Drawing.Point(57, 565)
         Me.lblValorTotal.Name = "lblValorTotal"
         Me.lblValorTotal.Size = New System.Drawing.Size(36, 17)
         Me.lblValorTotal.TabIndex = 91
@@ -1179,7 +1189,7 @@ Partial Class f_Pagamentos
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.Location = New System.Drawing.Point(99, 610)
+        Me.Label5.Location = New System.Drawing.Point(99, 565)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(36, 17)
         Me.Label5.TabIndex = 92
@@ -1188,7 +1198,7 @@ Partial Class f_Pagamentos
         'LblValorPago
         '
         Me.LblValorPago.AutoSize = True
-        Me.LblValorPago.Location = New System.Drawing.Point(141, 610)
+        Me.LblValorPago.Location = New System.Drawing.Point(141, 565)
         Me.LblValorPago.Name = "LblValorPago"
         Me.LblValorPago.Size = New System.Drawing.Size(36, 17)
         Me.LblValorPago.TabIndex = 93
@@ -1197,7 +1207,7 @@ Partial Class f_Pagamentos
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(183, 610)
+        Me.Label2.Location = New System.Drawing.Point(183, 565)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(43, 17)
         Me.Label2.TabIndex = 94
@@ -1206,7 +1216,7 @@ Partial Class f_Pagamentos
         'lblTroco
         '
         Me.lblTroco.AutoSize = True
-        Me.lblTroco.Location = New System.Drawing.Point(232, 610)
+        Me.lblTroco.Location = New System.Drawing.Point(232, 565)
         Me.lblTroco.Name = "lblTroco"
         Me.lblTroco.Size = New System.Drawing.Size(36, 17)
         Me.lblTroco.TabIndex = 95
@@ -1215,7 +1225,7 @@ Partial Class f_Pagamentos
         'Label4
         '
         Me.Label4.AutoSize = True
-        Me.Label4.Location = New System.Drawing.Point(8, 633)
+        Me.Label4.Location = New System.Drawing.Point(8, 588)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(43, 17)
         Me.Label4.TabIndex = 96
@@ -1224,7 +1234,7 @@ Partial Class f_Pagamentos
         'lblJuros
         '
         Me.lblJuros.AutoSize = True
-        Me.lblJuros.Location = New System.Drawing.Point(57, 633)
+        Me.lblJuros.Location = New System.Drawing.Point(57, 588)
         Me.lblJuros.Name = "lblJuros"
         Me.lblJuros.Size = New System.Drawing.Size(36, 17)
         Me.lblJuros.TabIndex = 97
@@ -1233,7 +1243,7 @@ Partial Class f_Pagamentos
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(99, 633)
+        Me.Label10.Location = New System.Drawing.Point(99, 588)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(73, 17)
         Me.Label10.TabIndex = 98
@@ -1242,7 +1252,7 @@ Partial Class f_Pagamentos
         'lblAcrescimoTotal
         '
         Me.lblAcrescimoTotal.AutoSize = True
-        Me.lblAcrescimoTotal.Location = New System.Drawing.Point(178, 633)
+        Me.lblAcrescimoTotal.Location = New System.Drawing.Point(178, 588)
         Me.lblAcrescimoTotal.Name = "lblAcrescimoTotal"
         Me.lblAcrescimoTotal.Size = New System.Drawing.Size(36, 17)
         Me.lblAcrescimoTotal.TabIndex = 99
@@ -1309,7 +1319,7 @@ Partial Class f_Pagamentos
         Me.barRodape.Controls.Add(Me.LblComando)
         Me.barRodape.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
         Me.barRodape.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.barRodape.Location = New System.Drawing.Point(0, 658)
+        Me.barRodape.Location = New System.Drawing.Point(0, 613)
         Me.barRodape.Name = "barRodape"
         Me.barRodape.Size = New System.Drawing.Size(620, 52)
         Me.barRodape.TabIndex = 104
@@ -1322,7 +1332,7 @@ Partial Class f_Pagamentos
         Me.cmdCancelar.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdCancelar.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdCancelar.Image = My.Resources.Resources.Cancelar
-        Me.cmdCancelar.Location = New System.Drawing.Point(6, 6)
+        Me.cmdCancelar.Location = New System.Drawing.Point(3, 3)
         Me.cmdCancelar.Name = "cmdCancelar"
         Me.cmdCancelar.PN_ImageOff = My.Resources.Resources.Cancelar
         Me.cmdCancelar.PN_ImageOn = My.Resources.Resources.cancel_p
@@ -1334,7 +1344,7 @@ Partial Class f_Pagamentos
         '
         Me.LblComando.AutoSize = True
         Me.LblComando.ForeColor = System.Drawing.Color.White
-        Me.LblComando.Location = New System.Drawing.Point(52, 6)
+        Me.LblComando.Location = New System.Drawing.Point(49, 3)
         Me.LblComando.Name = "LblComando"
         Me.LblComando.Size = New System.Drawing.Size(28, 17)
         Me.LblComando.TabIndex = 106
@@ -1362,37 +1372,37 @@ Partial Class f_Pagamentos
         '
         'ValorPrazo
         '
-        Me.ValorPrazo.HeaderText = "Valor Prazo"
+        Me.ValorPrazo.HeaderText = "Valor"
         Me.ValorPrazo.Name = "ValorPrazo"
         '
         'crtCodigo
         '
-        Me.crtCodigo.HeaderText = "crt Codigo"
+        Me.crtCodigo.HeaderText = "Código"
         Me.crtCodigo.Name = "crtCodigo"
         '
         'DataGridViewTextBoxColumn2
         '
-        Me.DataGridViewTextBoxColumn2.HeaderText = "Data Grid View Text Box Column 2"
+        Me.DataGridViewTextBoxColumn2.HeaderText = "Parcela"
         Me.DataGridViewTextBoxColumn2.Name = "DataGridViewTextBoxColumn2"
         '
         'CrtVencimento
         '
-        Me.CrtVencimento.HeaderText = "Crt Vencimento"
+        Me.CrtVencimento.HeaderText = "Vencimento"
         Me.CrtVencimento.Name = "CrtVencimento"
         '
         'CrtValorPrazo
         '
-        Me.CrtValorPrazo.HeaderText = "Crt Valor Prazo"
+        Me.CrtValorPrazo.HeaderText = "Valor"
         Me.CrtValorPrazo.Name = "CrtValorPrazo"
         '
         'Codigo
         '
-        Me.Codigo.HeaderText = "Codigo"
+        Me.Codigo.HeaderText = "Código"
         Me.Codigo.Name = "Codigo"
         '
         'Descricao
         '
-        Me.Descricao.HeaderText = "Descricao"
+        Me.Descricao.HeaderText = "Descrição"
         Me.Descricao.Name = "Descricao"
         '
         'Valor
@@ -1402,7 +1412,7 @@ Partial Class f_Pagamentos
         '
         'ValorOriginal
         '
-        Me.ValorOriginal.HeaderText = "Valor Original"
+        Me.ValorOriginal.HeaderText = "Valor original"
         Me.ValorOriginal.Name = "ValorOriginal"
         '
         'CD
@@ -1412,10 +1422,9 @@ Partial Class f_Pagamentos
         '
         'f_Pagamentos
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(184, Byte), Integer), CType(CType(194, Byte), Integer))
-        Me.ClientSize = New System.Drawing.Size(620, 710)
+        Me.ClientSize = New System.Drawing.Size(620, 665)
         Me.Controls.Add(Me.Label8)
         Me.Controls.Add(Me.lblValorPagar)
         Me.Controls.Add(Me.cboMoedas)

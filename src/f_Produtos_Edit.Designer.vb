@@ -151,7 +151,6 @@ Partial Class f_Produtos_Edit
     Friend WithEvents tPISDescricao As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents CSTICMS As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ICMS As System.Windows.Forms.DataGridViewTextBoxColumn
-    '<designer2-init>
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -322,6 +321,60 @@ Partial Class f_Produtos_Edit
         CType(Me.grdProdTrib, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabPage13.SuspendLayout()
         Me.SuspendLayout()
+        '
+        'barTitulo
+        '
+        Me.barTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
+        Me.barTitulo.Controls.Add(Me.imgIcon)
+        Me.barTitulo.Controls.Add(Me.Label1)
+        Me.barTitulo.Controls.Add(Me.cmdSair)
+        Me.barTitulo.Dock = System.Windows.Forms.DockStyle.Top
+        Me.barTitulo.Location = New System.Drawing.Point(0, 0)
+        Me.barTitulo.Name = "barTitulo"
+        Me.barTitulo.Size = New System.Drawing.Size(984, 59)
+        '
+        'imgIcon
+        '
+        Me.imgIcon.BackColor = System.Drawing.Color.Transparent
+        Me.imgIcon.FlatAppearance.BorderSize = 0
+        Me.imgIcon.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.imgIcon.Image = My.Resources.Resources.produto
+        Me.imgIcon.Location = New System.Drawing.Point(12, 8)
+        Me.imgIcon.Name = "imgIcon"
+        Me.imgIcon.Size = New System.Drawing.Size(45, 45)
+        Me.imgIcon.UseVisualStyleBackColor = False
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 27.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.Color.White
+        Me.Label1.Location = New System.Drawing.Point(70, 5)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(324, 50)
+        Me.Label1.Text = "Edição de Produtos"
+        '
+        'cmdSair
+        '
+        Me.cmdSair.BackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatAppearance.BorderSize = 0
+        Me.cmdSair.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
+        Me.cmdSair.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdSair.Location = New System.Drawing.Point(935, 5)
+        Me.cmdSair.Name = "cmdSair"
+        Me.cmdSair.PN_ImageOff = My.Resources.Resources.Fechar
+        Me.cmdSair.PN_ImageOn = My.Resources.Resources.Fechar_Verm
+        Me.cmdSair.Size = New System.Drawing.Size(43, 43)
+        Me.cmdSair.UseVisualStyleBackColor = False
+        '
+        'barRodape
+        '
+        Me.barRodape.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
+        Me.barRodape.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.barRodape.Location = New System.Drawing.Point(0, 618)
+        Me.barRodape.Name = "barRodape"
+        Me.barRodape.Size = New System.Drawing.Size(984, 22)
         '
         'cmdSugestao
         '
@@ -503,6 +556,7 @@ Partial Class f_Produtos_Edit
         Me.cmdDataIni.Size = New System.Drawing.Size(100, 23)
         Me.cmdDataIni.TabIndex = 23
         Me.cmdDataIni.ShowCheckBox = True
+        Me.cmdDataIni.Checked = False
         '
         'cmdDataFim
         '
@@ -512,6 +566,7 @@ Partial Class f_Produtos_Edit
         Me.cmdDataFim.Size = New System.Drawing.Size(100, 23)
         Me.cmdDataFim.TabIndex = 25
         Me.cmdDataFim.ShowCheckBox = True
+        Me.cmdDataFim.Checked = False
         '
         'chkSugMenor
         '
@@ -771,6 +826,7 @@ Partial Class f_Produtos_Edit
         Me.cmdDataAltIni.Size = New System.Drawing.Size(100, 23)
         Me.cmdDataAltIni.TabIndex = 63
         Me.cmdDataAltIni.ShowCheckBox = True
+        Me.cmdDataAltIni.Checked = False
         '
         'cmdDataAltFim
         '
@@ -780,6 +836,7 @@ Partial Class f_Produtos_Edit
         Me.cmdDataAltFim.Size = New System.Drawing.Size(100, 23)
         Me.cmdDataAltFim.TabIndex = 65
         Me.cmdDataAltFim.ShowCheckBox = True
+        Me.cmdDataAltFim.Checked = False
         '
         'TabPage6
         '
@@ -1705,60 +1762,6 @@ Partial Class f_Produtos_Edit
         Me.LblStatus.Text = ""
         Me.LblStatus.TabIndex = 158
         '
-        'barTitulo
-        '
-        Me.barTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
-        Me.barTitulo.Controls.Add(Me.imgIcon)
-        Me.barTitulo.Controls.Add(Me.Label1)
-        Me.barTitulo.Controls.Add(Me.cmdSair)
-        Me.barTitulo.Dock = System.Windows.Forms.DockStyle.Top
-        Me.barTitulo.Location = New System.Drawing.Point(0, 0)
-        Me.barTitulo.Name = "barTitulo"
-        Me.barTitulo.Size = New System.Drawing.Size(984, 59)
-        '
-        'imgIcon
-        '
-        Me.imgIcon.BackColor = System.Drawing.Color.Transparent
-        Me.imgIcon.FlatAppearance.BorderSize = 0
-        Me.imgIcon.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.imgIcon.Image = My.Resources.Resources.produto
-        Me.imgIcon.Location = New System.Drawing.Point(12, 8)
-        Me.imgIcon.Name = "imgIcon"
-        Me.imgIcon.Size = New System.Drawing.Size(45, 45)
-        Me.imgIcon.UseVisualStyleBackColor = False
-        '
-        'Label1
-        '
-        Me.Label1.AutoSize = True
-        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 27.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.ForeColor = System.Drawing.Color.White
-        Me.Label1.Location = New System.Drawing.Point(70, 5)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(324, 50)
-        Me.Label1.Text = "Edição de Produtos"
-        '
-        'cmdSair
-        '
-        Me.cmdSair.BackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatAppearance.BorderSize = 0
-        Me.cmdSair.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
-        Me.cmdSair.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdSair.Location = New System.Drawing.Point(935, 5)
-        Me.cmdSair.Name = "cmdSair"
-        Me.cmdSair.PN_ImageOff = My.Resources.Resources.Fechar
-        Me.cmdSair.PN_ImageOn = My.Resources.Resources.Fechar_Verm
-        Me.cmdSair.Size = New System.Drawing.Size(43, 43)
-        Me.cmdSair.UseVisualStyleBackColor = False
-        '
-        'barRodape
-        '
-        Me.barRodape.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
-        Me.barRodape.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.barRodape.Location = New System.Drawing.Point(0, 618)
-        Me.barRodape.Name = "barRodape"
-        Me.barRodape.Size = New System.Drawing.Size(984, 22)
-        '
         'Timer1
         '
         '
@@ -1768,8 +1771,6 @@ Partial Class f_Produtos_Edit
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(115, Byte), Integer), CType(CType(184, Byte), Integer), CType(CType(194, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(984, 640)
-        Me.Controls.Add(Me.barRodape)
-        Me.Controls.Add(Me.barTitulo)
         Me.Controls.Add(Me.LblStatus)
         Me.Controls.Add(Me.LblProcessando)
         Me.Controls.Add(Me.PN_BotaoFlat1)
@@ -1787,6 +1788,8 @@ Partial Class f_Produtos_Edit
         Me.Controls.Add(Me.cmdGrupos)
         Me.Controls.Add(Me.cmdConsultaP)
         Me.Controls.Add(Me.cmdSugestao)
+        Me.Controls.Add(Me.barRodape)
+        Me.Controls.Add(Me.barTitulo)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.KeyPreview = True
         Me.Name = "f_Produtos_Edit"
@@ -1833,5 +1836,4 @@ Partial Class f_Produtos_Edit
         Me.PerformLayout()
 
     End Sub
-    '</designer2-init>
 End Class

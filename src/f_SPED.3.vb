@@ -122,7 +122,7 @@ Partial Public Class f_SPED
     End Sub
 
 
-    Private Sub Pesquisa_0200()
+    Friend Sub Pesquisa_0200()
 
         ' PESQUISA E PREENCHE O GRID DOS PRODUTOS
 
@@ -279,7 +279,7 @@ Partial Public Class f_SPED
 
     End Sub
 
-    Private Function ConfereUnidade(varUnidade As String) As String
+    Friend Function ConfereUnidade(varUnidade As String) As String
 
         ' Confere se esta preenchida
         If Trim(varUnidade) = "" Then varUnidade = "UN"
@@ -327,7 +327,7 @@ Partial Public Class f_SPED
     End Sub
 
 
-    Private Sub Check_0200(varCodProduto As String)
+    Friend Sub Check_0200(varCodProduto As String)
 
         ' Vai marcar o produto no 0200
         Dim varLinha As Integer
@@ -348,7 +348,7 @@ Partial Public Class f_SPED
     ''' Fills grdC100E and grdNFeEnt with the month's incoming invoices, marks their suppliers in
     ''' grd150, then loads each invoice's items.
     ''' </summary>
-    Private Sub Pesquisa_C100E()
+    Friend Sub Pesquisa_C100E()
         ' Pesquisa NFes de entrada
 
         LblStatus.Text = "Pesquisando compras ... "

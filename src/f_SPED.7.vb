@@ -43,6 +43,60 @@ Partial Public Class f_SPED
         Next
     End Sub
 
+    ''' <summary>
+    ''' Grava as linhas C190 da nota de entrada atual (grdC190E, preenchida por Pesquisa_C190EBD);
+    ''' a contagem de varTC190 já é feita na pesquisa.
+    ''' </summary>
+    Private Sub Grava_C190E()
+        For i As Integer = 0 To grdC190E.Rows.Count - 1
+            varLinha = "|C190|"
+            For a = 2 To grdC190E.Rows(0).Cells.Count - 1
+                varLinha += grdC190E.Rows(i).Cells(a).FormattedValue & "|"
+            Next
+
+            varArqTXT.Write(varLinha + vbNewLine)
+            varT0999 += 1
+            LblStatus.Text = "Gravando ... " & varLinha
+            Application.DoEvents()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Grava um C100 por documento de saída (grdC100S, com o indicador de operação da coluna TipoES)
+    ''' seguido das suas linhas, que Pesquisa_C170S carrega: C170 das NF-e e C175 das NFC-e no arquivo
+    ''' PIS/Cofins, C190 no arquivo PVA, como contadas em Grava_C990.
+    ''' </summary>
+    Private Sub Grava_C100S_NFCe()
+        For varI1 As Integer = 0 To grdC100S.Rows.Count - 1
+            grdC100S.CurrentCell = grdC100S.Rows(varI1).Cells(1)
+            Pesquisa_C170S()
+            varLinha = "|C100|" & grdC100S.Rows(varI1).Cells("TipoES").FormattedValue & "|"
+
+            For varI2 = 2 To grdC100S.Rows(0).Cells.Count - 1
+                varLinha += grdC100S.Rows(varI1).Cells(varI2).FormattedValue & "|"
+            Next
+
+            varArqTXT.Write(varLinha + vbNewLine)
+            varT0999 += 1
+            LblStatus.Text = "Gravando ... " & varLinha
+            Application.DoEvents()
+
+            Dim varModelo As String = grdC100S.Rows(varI1).Cells("STipoNF").FormattedValue
+            If varSPED = "PC" And varModelo = "55" Then
+                For i As Integer = 0 To grdC170S.Rows.Count - 1
+                    varLinha = "|C170|"
+                    For a = 2 To grdC170S.Rows(0).Cells.Count - 1
+                        varLinha += grdC170S.Rows(i).Cells(a).FormattedValue & "|"
+                    Next
+                    varArqTXT.Write(varLinha + vbNewLine)
+                    varT0999 += 1
+                Next
+            End If
+            If varSPED = "PC" And varModelo = "65" Then Grava_C175S()
+            If varSPED = "PVA" Then Grava_C190S()
+        Next
+    End Sub
+
     Private Sub Grava_C990()
 
         ' Block C count: 1, plus the C100 entry and exit rows, plus the C170 lines, then either

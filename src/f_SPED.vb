@@ -94,5 +94,12 @@ Partial Public Class f_SPED
     ''' whereas String.IsNullOrEmpty or Is Nothing tell the two cases apart more explicitly.
     ''' </summary>
     Private varTipoES_NFS As String
+    ''' <summary>
+    ''' Totais de base e ICMS das NF-e de saída e a opção do campo final do 0200 (marcada), que a
+    ''' pesquisa de NF-e e Grava_0200 usam e que esta tela não mostra.
+    ''' </summary>
+    Friend LblTotBaseNFeS As New System.Windows.Forms.Label
+    Friend LblTotICMSNFeS As New System.Windows.Forms.Label
+    Friend chkInc0200 As New System.Windows.Forms.CheckBox With {.Checked = True}
 
 End Class

@@ -505,7 +505,7 @@ Partial Public Class f_SPED2
     End Sub
 
     Private Sub PN_BotaoFlat19_Click(sender As Object, e As EventArgs) Handles PN_BotaoFlat19.Click
-        Pesquisa_C100E()
+        f_SPED.Pesquisa_C100E()
     End Sub
 
     Private Sub PN_BotaoFlat3_Click(sender As Object, e As EventArgs) Handles PN_BotaoFlat3.Click

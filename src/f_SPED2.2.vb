@@ -109,4 +109,13 @@ Partial Public Class f_SPED2
         If varVeltaTiaLocal = True Then Call Pasta_VeltaTia()
     End Sub
 
+    ''' <summary>
+    ''' No modo interno VeltaTia a pasta dos documentos é a da empresa no mês escolhido, dentro da
+    ''' pasta configurada (NFe-PatchSave), no mesmo arranjo de CopiaVeltaTia:
+    ''' &lt;pasta&gt;\yyyy-MM\&lt;empresa-CNPJ&gt;; as rotinas acrescentam o mês e o tipo do documento.
+    ''' </summary>
+    Private Sub Pasta_VeltaTia()
+        LblCaminhoNFe.Text = Config_VeltaTia("NFe-PatchSave", "", False, False, "*", "") & "\" & Format(cmdMesAno.Value, "yyyy-MM") & "\" & ASCII_Puro(varVG_Empresa.NomeFantasia) & "-" & Somente_Numero(varVG_Empresa.CNPJ)
+    End Sub
+
 End Class

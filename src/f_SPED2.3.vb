@@ -53,7 +53,7 @@ Partial Public Class f_SPED2
             grdC170E.Rows(Pd).Cells("ESequencial").Value = tbProd.Rows(Pd)("Item").ToString
             grdC170E.Rows(Pd).Cells("ECodProduto").Value = tbProd.Rows(Pd)("CodigoProduto").ToString
             grdC170E.Rows(Pd).Cells("EQuantidade").Value = tbProd.Rows(Pd)("Quantidade").ToString
-            grdC170E.Rows(Pd).Cells("EUnidade").Value = "C" & ConfereUnidade(tbProd.Rows(Pd)("Unidade").ToString)
+            grdC170E.Rows(Pd).Cells("EUnidade").Value = "C" & f_SPED.ConfereUnidade(tbProd.Rows(Pd)("Unidade").ToString)
             grdC170E.Rows(Pd).Cells("EpValorTotal").Value = tbProd.Rows(Pd)("Subtotal").ToString
             grdC170E.Rows(Pd).Cells("EpValorDesconto").Value = tbProd.Rows(Pd)("ValorDesconto").ToString
             grdC170E.Rows(Pd).Cells("EMovEstoque").Value = "0"
@@ -148,7 +148,7 @@ Partial Public Class f_SPED2
             ' cells.
             If IsNumeric(grdC170E.Rows(Pd).Cells("EpValorPIS").FormattedValue.ToString) Then varPIS += grdC170E.Rows(Pd).Cells("EpValorPIS").FormattedValue.ToString * 1
             If IsNumeric(grdC170E.Rows(Pd).Cells("EpValorCofins").FormattedValue.ToString) Then varCOFINS += grdC170E.Rows(Pd).Cells("EpValorCofins").FormattedValue.ToString * 1
-            Call Check_0200(tbProd.Rows(Pd)("CodigoProduto").ToString)
+            Call f_SPED.Check_0200(tbProd.Rows(Pd)("CodigoProduto").ToString)
 
 
             grdC170E.Rows(Pd).Cells("EContaAnalitica").Value = "01.01"

@@ -367,7 +367,7 @@ ProxReg:
             ' Each row is made current before Pesquisa_C170S runs, so the selection moves through
             ' every row.
             grdC100S.CurrentCell = grdC100S.Rows(x).Cells(1)
-            Pesquisa_C170S()
+            f_SPED.Pesquisa_C170S()
         Next
 
 SairNFCe:

@@ -182,7 +182,7 @@ Partial Public Class f_SPED2
 
     Private Sub Label10_Click(sender As Object, e As EventArgs) Handles Label10.Click
 
-        Pesquisa_C100E()
+        f_SPED.Pesquisa_C100E()
 
 
     End Sub
@@ -200,7 +200,7 @@ Partial Public Class f_SPED2
         '----------------------------------------------------
         If Config_VeltaTia("SPD-PC-TribCadProd", "0", False, False, "*", "") = "0" Then '0 = Consulta notas
 
-            Pesquisa_C100E()
+            f_SPED.Pesquisa_C100E()
             '---------------------------------------------------- 
             For i = 0 To grdC100E.Rows.Count - 1 '
                 ' Invoice i is made current before its items are searched.
@@ -257,8 +257,8 @@ Partial Public Class f_SPED2
 
         Else
 
-            Pesquisa_0200()
-            Pesquisa_C100E()
+            f_SPED.Pesquisa_0200()
+            f_SPED.Pesquisa_C100E()
 
             ' This mode clears earlier errors first, while mode "0" adds to what is already
             ' listed.

@@ -946,7 +946,6 @@ Partial Class f_SPED2
         InitializeComponentPart4()
         InitializeComponentPart5()
     End Sub
-    '<designer2-init>
     'NOTA: o procedimento a seguir é exigido pelo Windows Form Designer
     'Pode ser modificado usando o Windows Form Designer.  
     'Não o modifique usando o editor de códigos.
@@ -2382,5 +2381,4 @@ Partial Class f_SPED2
         Me.grdC190S.BackgroundColor = Color.FromArgb(CByte(77), CByte(165), CByte(175))
         Me.grdC190S.BorderStyle = BorderStyle.None
     End Sub
-    '</designer2-init>
 End Class

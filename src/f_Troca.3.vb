@@ -245,7 +245,7 @@ Partial Public Class f_Troca
     ''' Builds the return document on the sales form from the rows being returned. It adds the
     ''' credit as a payment and issues the document.
     ''' </summary>
-    Private Sub Envia_Estorno()
+    Private Sub Envia_Estorno() Handles cmdImprimirEstorno.Click
         Try
             ' The sales form is disposed and recreated so nothing is left from an earlier use.
             ' Show then Hide makes its Load run without leaving it on screen.
@@ -344,7 +344,7 @@ Partial Public Class f_Troca
     ''' Passes the new sale's items and any used credit to the sales form. Any remainder is paid in
     ''' cash and the NFC-e is issued.
     ''' </summary>
-    Private Sub Envia_Venda()
+    Private Sub Envia_Venda() Handles cmdImprimirVenda.Click
         Try
             f_Vendas_Add.Dispose()
         Catch ex As Exception

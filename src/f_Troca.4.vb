@@ -156,4 +156,71 @@ Partial Public Class f_Troca
             End If
         End If
     End Sub
+#Region "Totais e produtos da nova venda"
+
+    ' Ponto onde o mouse pegou a barra de título para arrastar a tela.
+    Private at As Single
+    Private au As Single
+
+    Public Sub Calcula_Total(ByVal varRecalculaItens As Boolean, ByVal varRecalculaDesconto As Boolean)
+        f_Vendas_Add.Calcula_TotalGrade(grdProd, varRecalculaItens, varRecalculaDesconto, lblTotalFinal, lblDescontoItens, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' Preenche a linha atual da grade da nova venda com o produto de CodigoProduto (descrição,
+    ''' unidade, preço de venda, estoque da loja e dados fiscais do grupo).
+    ''' </summary>
+    Public Sub Procura_ProdutoGrd()
+        Dim varProd As String = grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").FormattedValue.ToString
+        Dim varCodBarras As String = grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").FormattedValue.ToString
+        Dim varQuantidade As String = grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").FormattedValue.ToString
+
+        For i As Integer = 0 To grdProd.Columns.Count - 1
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells(i).Value = ""
+        Next
+        grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").Value = varCodBarras
+        grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = varQuantidade
+
+        If IsNumeric(varProd) Then varProd = Format(varProd * 1, "000000")
+        If varProd = "" Then
+            Calcula_Total(True, True)
+            Exit Sub
+        End If
+
+        ' Na última linha entra uma nova para o próximo item.
+        If grdProd.CurrentRow.Index = grdProd.Rows.Count - 1 Then
+            grdProd.Rows.Add()
+            grdProd.CurrentCell = grdProd.Rows(grdProd.CurrentRow.Index - 1).Cells(1)
+        End If
+        grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").Value = varProd
+
+        Dim varSQL As String = "Select produtos.*, grupo_fiscal.ICMS_Base as ICMS_BaseGF, grupo_fiscal.ICMS_Aliquota as ICMS_AliquotaGF, grupo_fiscal.tipoitem as TipoItemGF, grupo_fiscal.NCM as NCM_GF, concat(grupo_fiscal.icms_o, grupo_fiscal.icms_st) as CST_ICMS from produtos left join grupo_fiscal on produtos.grupof = grupo_fiscal.codigo Where CodigoProduto = @CodigoProduto;"
+        Dim varDa As New MySqlDataAdapter(varSQL, ADOCom)
+        varDa.SelectCommand.Parameters.AddWithValue("@CodigoProduto", varProd)
+        Dim varDt As New DataTable
+        varDa.Fill(varDt)
+        If varDt.Rows.Count > 0 Then
+            If Not IsNumeric(varQuantidade) Then grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = "1"
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").Value = varDt.Rows(0).Item("Descricao").ToString
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("Unidade").Value = varDt.Rows(0).Item("Unidade").ToString
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").Value = "0,00"
+            If IsNumeric(varDt.Rows(0).Item("PrecoVenda").ToString) Then grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").Value = FormatMoeda(varDt.Rows(0).Item("PrecoVenda").ToString, "")
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("Estoque").Value = "0"
+            If varDt.Columns.Contains("EstQuantidade_" & varVG_Empresa.CodigoLoja) Then
+                If IsNumeric(varDt.Rows(0).Item("EstQuantidade_" & varVG_Empresa.CodigoLoja).ToString) Then grdProd.Rows(grdProd.CurrentRow.Index).Cells("Estoque").Value = varDt.Rows(0).Item("EstQuantidade_" & varVG_Empresa.CodigoLoja).ToString
+            End If
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("GrupoFiscal").Value = varDt.Rows(0).Item("GrupoF").ToString
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("TipoItem").Value = varDt.Rows(0).Item("TipoItemGF").ToString
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("CST").Value = varDt.Rows(0).Item("CST_ICMS").ToString
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("BaseICMS").Value = varDt.Rows(0).Item("ICMS_BaseGF").ToString
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("ICMS").Value = varDt.Rows(0).Item("ICMS_AliquotaGF").ToString
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("NCM").Value = varDt.Rows(0).Item("NCM_GF").ToString
+            If varDt.Rows(0).Item("NCM_SH").ToString <> "" Then grdProd.Rows(grdProd.CurrentRow.Index).Cells("NCM").Value = varDt.Rows(0).Item("NCM_SH").ToString
+            Calcula_Total(True, True)
+        End If
+    End Sub
+
+#End Region
+
+
 End Class

@@ -37,6 +37,15 @@ Public Class m_VendaPrazo
         Me.Hide()
     End Sub
 
+    ''' <summary>
+    ''' Reparte o total da venda (lblTotalVenda) nas parcelas de txtParcelas, de mês em mês.
+    ''' </summary>
+    Private Sub Calcula_Parcelas()
+        If Not IsNumeric(txtParcelas.Text) Then txtParcelas.Text = "1"
+        If Not IsNumeric(lblTotalVenda.Text) Then Exit Sub
+        f_Pagamentos.Gera_Parcelas(grdVencimentos, CDbl(lblTotalVenda.Text), CInt(CDbl(txtParcelas.Text)))
+    End Sub
+
 #End Region
 
 #Region "Controle de Mouse"

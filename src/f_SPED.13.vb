@@ -1,7 +1,7 @@
 Imports MySql.Data.MySqlClient
 Imports System.Data.Common
 
-Partial Public Class f_SPED2
+Partial Public Class f_SPED
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
@@ -54,8 +54,8 @@ Partial Public Class f_SPED2
             ' Invoices with participant 999999 are only listed as errors. They are left out of
             ' grdC100S, the grids and every total.
             If varTab1.Rows(varI1).Item("CodigoCliente").ToString = "999999" Then
-                grdErros.Visible = True
-                grdErros.Rows.Add("", "- Erro no cadastro do participante da NF-e emitida : " & varTab1.Rows(varI1).Item("N_NFe").ToString)
+                LblErros.Visible = True
+                lstErros.Items.Add("- Erro no cadastro do participante da NF-e emitida : " & varTab1.Rows(varI1).Item("N_NFe").ToString)
                 GoTo Proximo_
 
             End If

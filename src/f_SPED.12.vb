@@ -5,14 +5,14 @@ Imports System.Linq
 Imports System.Security.Cryptography
 Imports MySql.Data.MySqlClient
 
-Partial Public Class f_SPED2
+Partial Public Class f_SPED
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Loads the item lines of the invoice selected in grdC100S, so CurrentRow must not be Nothing.
     ''' Each grid row index matches the DataTable index only because the grid is cleared first.
     ''' </summary>
-    Private Sub Pesquisa_C170S()
+    Friend Sub Pesquisa_C170S()
 
         LblStatus.Text = "Pesquisando produtos ... "
         ' DoEvents lets the label repaint during the search. It also lets other queued UI events
@@ -258,11 +258,10 @@ Partial Public Class f_SPED2
             grdC190S.Rows(i).Cells("SC190CST").Value = dt_Produtos.Rows(i).Item("CST").ToString
             grdC190S.Rows(i).Cells("SC190CFOP").Value = dt_Produtos.Rows(i).Item("CFOP").ToString
             If dt_Produtos.Rows(i).Item("CFOP").ToString = "" Then
-                grdErros.Visible = True
+                LblErros.Visible = True
                 ' An empty CFOP is logged here and later replaced by "5405" below. The error row
                 ' stays even after the value is filled.
-                grdErros.Rows.Add("", "- Erro na CFOP da NF-e de saída : " + grdC100S.Rows(grdC100S.CurrentRow.Index).Cells("SNumero").FormattedValue.ToString, "Baixar/importar esta NF-e.")
-                grdErros.Rows(grdErros.Rows.Count - 1).Cells("errErro").Style.ForeColor = Color.Firebrick
+                lstErros.Items.Add("- Erro na CFOP da NF-e de saída : " + grdC100S.Rows(grdC100S.CurrentRow.Index).Cells("SNumero").FormattedValue.ToString & " - Baixar/importar esta NF-e.")
             End If
             grdC190S.Rows(i).Cells("SC190Aliquota").Value = "0"
             If dt_Produtos.Rows(i).Item("Tributacao").ToString <> "" Then
@@ -304,10 +303,9 @@ Partial Public Class f_SPED2
             ' below -0.01, every later row adds another error line for the same invoice.
             varSpValorTotal -= dt_Produtos.Rows(i).Item("ValorOperacao").ToString
             If varSpValorTotal < -0.01 Then
-                grdErros.Visible = True
-                grdErros.Rows.Add("", "- Erro diferença no somatório dos ítens x totaliador : " + grdC100S.Rows(grdC100S.CurrentRow.Index).Cells("SNumero").FormattedValue.ToString + "." + _
-                                  grdC100S.Rows(grdC100S.CurrentRow.Index).Cells("SSerie").FormattedValue.ToString, "")
-                grdErros.Rows(grdErros.Rows.Count - 1).Cells("errErro").Style.ForeColor = Color.Firebrick
+                LblErros.Visible = True
+                lstErros.Items.Add("- Erro diferença no somatório dos ítens x totaliador : " + grdC100S.Rows(grdC100S.CurrentRow.Index).Cells("SNumero").FormattedValue.ToString + "." + _
+                                  grdC100S.Rows(grdC100S.CurrentRow.Index).Cells("SSerie").FormattedValue.ToString)
             End If
 
             ' This runs after the base rule above, so the base was already set using the original
