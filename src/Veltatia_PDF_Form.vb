@@ -7,7 +7,7 @@ Imports PdfSharp.Pdf
 
 ''' <summary>
 ''' PDF dos relatorios "PDF2-*.html". GeraPDF preenche o modelo HTML (ids no formato lido por
-''' Af_PDF.GeraPDF: "&amp;Controle.Text", "&amp;Grade.Coluna", "#Empresa.Nome", "#Data", "text"...)
+''' Af_PDF.GeraPDF: "&amp;Controle.Text", "&amp;Grade.Coluna", "#Empresa.RazaoSocial", "#Data", "text"...)
 ''' com a tela e grava o PDF ao lado do modelo, com ".pdf" no lugar de ".html". O HTML e lido pelo
 ''' HtmlAgilityPack, sem navegador, e a pagina sai em texto simples: os LABEL de mesmo "top" numa
 ''' linha, cada um no seu "left"; cada TABLE traz as linhas da DataGridView de mesmo id (colunas
@@ -85,7 +85,7 @@ Public Class Veltatia_PDF_Form
                 If varTexto = "" Then Continue For
                 Dim varFonte As XFont = Fonte(varStyle, 10)
                 Dim varTop As String = PDFGetStyle(varStyle, "top", False)
-                If varTopLinha Is Nothing OrElse varTop <> varTopLinha Then
+                If varTopLinha Is Nothing OrElse varTop = "" OrElse varTop <> varTopLinha Then
                     varY += varAlturaLinha
                     varAlturaLinha = 0
                     varTopLinha = varTop
