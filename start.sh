@@ -18,7 +18,7 @@ dotnet build src/ZenteVio.vbproj -nologo -v q || exit 1
 out=src/bin/Debug/net48
 cp db/Veltatia.ini "$out/Veltatia.ini"
 cd "$out"
-export MONO_IOMAP=all
+export MONO_IOMAP=all LANG=pt_BR.UTF-8
 if [ -z "${DISPLAY:-}" ]; then
   exec xvfb-run -a -s "-screen 0 1366x768x24" mono ZenteVio.exe
 else

@@ -215,14 +215,13 @@ Partial Public Class f_NotasFiscais
         Dim varSituacaoNF As String = "00"
         If InStr(LCase(varArquivoXML), "cancel") Then varSituacaoNF = "02"
 
-        Dim comando As New MySqlCommand("Update VendaC set N_NFServico = @NFServico, NProtocoloSEFAZ = @Codigo, SituacaoNF = @SituacaoNF, CodigoRetornoSefaz = '100', DataRetornoSefaz = @Data Where N_RPS = @RPS", ADOCom)
+        Dim comando As New MySqlCommand("Update VendaC set N_NFServico = @NFServico, NProtocoloSEFAZ = @Codigo, SituacaoNF = @SituacaoNF, Situacao = if(@SituacaoNF = '02', '2', Situacao), CodigoRetornoSefaz = '100', DataRetornoSefaz = @Data Where N_RPS = @RPS", ADOCom)
         comando.Parameters.AddWithValue("@NFServico", nodeNumero.InnerText)
         comando.Parameters.AddWithValue("@Codigo", If(IsNothing(nodeCodigo), "", nodeCodigo.InnerText))
         comando.Parameters.AddWithValue("@SituacaoNF", varSituacaoNF)
         comando.Parameters.AddWithValue("@Data", Date.Now)
         comando.Parameters.AddWithValue("@RPS", Format(nodeRPS.InnerText * 1, "000000"))
         comando.ExecuteNonQuery()
-        If varSituacaoNF = "02" Then Comando_SQL("Update VendaC set Situacao = '2' Where N_RPS = '" & Texto_SQL(Format(nodeRPS.InnerText * 1, "000000")) & "'", False)
     End Sub
 
     '##########################################################################################################################################
