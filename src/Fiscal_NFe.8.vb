@@ -58,8 +58,8 @@ Partial Module Fiscal_NFe
                         varConteudo = File.ReadAllText(varNFe.FullName)
                         Exit For
                     Catch ex As Exception
-                        AFuncoes.TempoMilisec(1000, False)
                         Application.DoEvents()
+                        Threading.Thread.Sleep(1000)
                     End Try
                 Next
                 varArquivoRetorno = varNFe.FullName
@@ -125,7 +125,7 @@ Partial Module Fiscal_NFe
                 Return True
             Next
 
-            AFuncoes.TempoMilisec(500, True)
+            Threading.Thread.Sleep(300)
         Loop
 
     End Function
@@ -180,7 +180,7 @@ Partial Module Fiscal_NFe
         '-- cliente, operação, itens e pagamentos ---------------------------------------------
         Dim varCliente As DataRow = Nothing
         Dim dtCli As New DataTable
-        Dim daCli As New MySqlDataAdapter("Select Clientes.*, nfe_municipios.codigo as CodigoMunicipio from Clientes Left join nfe_municipios on concat(nfe_municipios.siglauf, nfe_municipios.nome) = concat(clientes.uf, clientes.municipio)  Where clientes.Codigo = @Codigo;", BancoDados.ADOCom)
+        Dim daCli As New MySqlDataAdapter("Select Clientes.*, nfe_municipios.codigo as CodigoMunicipioNFe from Clientes Left join nfe_municipios on concat(nfe_municipios.siglauf, nfe_municipios.nome) = concat(clientes.uf, clientes.municipio)  Where clientes.Codigo = @Codigo;", BancoDados.ADOCom)
         daCli.SelectCommand.Parameters.AddWithValue("@Codigo", varVenda("CodigoCliente").ToString)
         daCli.Fill(dtCli)
         If dtCli.Rows.Count > 0 And varVenda("CodigoCliente").ToString <> "" Then varCliente = dtCli.Rows(0)
@@ -201,7 +201,7 @@ Partial Module Fiscal_NFe
         End If
 
         Dim dtItens As New DataTable
-        Dim daItens As New MySqlDataAdapter("Select VendaI.*, produtos.NCM_SH, produtos.CEST, produtos.ICMS_O, produtos.ICMS_Aliquota, produtos.CodigoBarras from VendaI Left join produtos on produtos.CodigoProduto = VendaI.CodigoProduto Where VendaI.Id_Referencia = @Ref Order by VendaI.Item", BancoDados.ADOCom)
+        Dim daItens As New MySqlDataAdapter("Select VendaI.*, produtos.NCM_SH, produtos.CEST, produtos.ICMS_O, produtos.ICMS_Aliquota, produtos.CodigoBarras, grupo_fiscal.NCM as NCM_GF from VendaI Left join produtos on produtos.CodigoProduto = VendaI.CodigoProduto Left join grupo_fiscal on grupo_fiscal.Codigo = VendaI.GrupoFiscal Where VendaI.Id_Referencia = @Ref Order by VendaI.Item", BancoDados.ADOCom)
         daItens.SelectCommand.Parameters.AddWithValue("@Ref", "VDC-" & varIdChave)
         daItens.Fill(dtItens)
         If dtItens.Rows.Count = 0 Then
@@ -225,7 +225,7 @@ Partial Module Fiscal_NFe
 
         '-- chave de acesso ---------------------------------------------------------------------
         Dim varCUF As String = LeftPN(Somente_Numero(varVG_Empresa.CodigoMunicipio), 2)
-        Dim varNumeroNF As String = Format(CDbl(Somente_Numero(varNumero)), "0")
+        Dim varNumeroNF As String = Format(Val(Somente_Numero(varNumero)), "0")
         Dim varChave As String = ""
         If varCUF.Length = 2 Then
             varChave = DFe_Gera_Chave(varCUF, Format(Date.Now, "yyMM"), Format(CDbl("0" & Somente_Numero(varVG_Empresa.CNPJ)), "00000000000000"), varModelo, varSerie, varNumeroNF, "1", varCodigoNF)
@@ -313,7 +313,7 @@ Partial Module Fiscal_NFe
                     xmlTW.WriteElementString("nro", varCliente("Numero").ToString)
                     If varCliente("Complemento").ToString <> "" Then xmlTW.WriteElementString("xCpl", ASCII_Puro(varCliente("Complemento").ToString))
                     xmlTW.WriteElementString("xBairro", ASCII_Puro(varCliente("Bairro").ToString))
-                    If varCliente("CodigoMunicipio").ToString <> "" Then xmlTW.WriteElementString("cMun", DesCripto(Mid(varCliente("CodigoMunicipio").ToString, 5, 10)))
+                    If varCliente("CodigoMunicipioNFe").ToString <> "" Then xmlTW.WriteElementString("cMun", DesCripto(Mid(varCliente("CodigoMunicipioNFe").ToString, 5, 10)))
                     xmlTW.WriteElementString("xMun", ASCII_Puro(varCliente("Municipio").ToString))
                     xmlTW.WriteElementString("UF", varDestUF)
                     xmlTW.WriteElementString("CEP", Somente_Numero(varCliente("CEP").ToString))
@@ -336,6 +336,16 @@ Partial Module Fiscal_NFe
         '-- itens -------------------------------------------------------------------------------
         Dim varSimples As Boolean = (varVG_Empresa.CRT = "1" Or varVG_Empresa.CRT = "2")
         Dim tProd, tDesc, tBC, tICMS, tPIS, tCOFINS As Double
+        ' A discount given on the whole sale (TotalVenda below the items) is spread over the items,
+        ' since the layout carries discounts per item.
+        Dim varLiquido As Double = 0
+        For Each varI As DataRow In dtItens.Rows
+            varLiquido += Math.Round(Val(varI("Quantidade").ToString.Replace(",", ".")) * Val(varI("ValorUnitario").ToString.Replace(",", ".")), 2) - Math.Max(0, Val(varI("Desconto").ToString.Replace(",", ".")))
+        Next
+        Dim varRateio As Double = 0
+        If Val(varVenda("TotalVenda").ToString.Replace(",", ".")) > 0 Then varRateio = Math.Round(varLiquido - Val(varVenda("TotalVenda").ToString.Replace(",", ".")), 2)
+        If varRateio < 0 Then varRateio = 0
+        Dim varRateado As Double = 0
         Dim varItem As Integer = 0
         For Each varI As DataRow In dtItens.Rows
             varItem += 1
@@ -344,12 +354,19 @@ Partial Module Fiscal_NFe
             Dim vProd As Double = Math.Round(vQtd * vUnit, 2)
             Dim vDesc As Double = Val(varI("Desconto").ToString.Replace(",", "."))
             If vDesc < 0 Then vDesc = 0
+            If varRateio > 0 Then
+                Dim vParte As Double = Math.Round(varRateio * (vProd - vDesc) / varLiquido, 2)
+                If varItem = dtItens.Rows.Count Then vParte = Math.Round(varRateio - varRateado, 2)
+                varRateado += vParte
+                vDesc = Math.Round(vDesc + vParte, 2)
+            End If
             Dim vBC As Double = Val(varI("BaseCalculoICMS").ToString.Replace(",", "."))
             Dim vICMS As Double = Val(varI("ValorICMS").ToString.Replace(",", "."))
             tProd += vProd : tDesc += vDesc
 
             ' A sale screen that corrected an item's NCM (return 778) has the newer value in its grid.
             Dim varNCM As String = varI("NCM_SH").ToString
+            If varNCM = "" Then varNCM = varI("NCM_GF").ToString
             If Not varTelaGrid Is Nothing Then
                 Try
                     If varTelaGrid.Rows(varItem - 1).Cells("NCM").FormattedValue.ToString <> "" Then varNCM = varTelaGrid.Rows(varItem - 1).Cells("NCM").FormattedValue.ToString
@@ -461,20 +478,21 @@ Partial Module Fiscal_NFe
         xmlTW.WriteElementString("modFrete", "9")
         xmlTW.WriteEndElement()
 
-        ' pagamentos: Din = dinheiro, Chq = cheque, Prz = crediário; cartões pelo tipo C/D.
+        ' pagamentos: Din = dinheiro, Chq = cheque, Prz/Cre = crediário, Pix, Crt.* = cartão (tipo C/D/P);
+        ' o troco fica gravado negativo e sai em vTroco.
         xmlTW.WriteStartElement("pag")
         Dim varPago As Double = 0
         For Each varP As DataRow In dtPgtos.Rows
-            Dim vPag As Double = Math.Abs(Val(varP("Valor").ToString.Replace(",", ".")))
-            If vPag = 0 Then Continue For
+            Dim vPag As Double = Val(varP("Valor").ToString.Replace(",", "."))
+            If vPag <= 0 Then Continue For
             Dim varTPag As String = "99"
             Select Case varP("CodigoPagamento").ToString
                 Case "Din" : varTPag = "01"
                 Case "Chq" : varTPag = "02"
-                Case "Prz" : varTPag = "05"
+                Case "Prz", "Cre" : varTPag = "05"
+                Case "Pix" : varTPag = "17"
                 Case Else
-                    If UCase(varP("tipocd").ToString) = "C" Then varTPag = "03"
-                    If UCase(varP("tipocd").ToString) = "D" Then varTPag = "04"
+                    If LeftPN(varP("CodigoPagamento").ToString, 3) = "Crt" Then varTPag = IIf(UCase(varP("tipocd").ToString) = "D", "04", "03")
             End Select
             xmlTW.WriteStartElement("detPag")
             xmlTW.WriteElementString("tPag", varTPag)
@@ -719,7 +737,7 @@ Partial Module Fiscal_NFe
         If Not File.Exists(varOrigem) Then Return False
         Dim varDestino As String = varPasta & "\" & Format(varData, "yyyy-MM") & "\" & varTipo & "\"
         Try
-            AFuncoes.MKDirSub(varDestino)
+            Directory.CreateDirectory(varDestino)
             File.Copy(varOrigem, varDestino & varNomeDestino, True)
         Catch ex As Exception
             AFuncoes.GravaLogTXT(AFuncoes.App_Path() & "\Nfe-Log.TXT", CStr(Date.Now) & " - Erro - Copia XML : " & varOrigem & " -> " & varDestino & varNomeDestino & " : " & ex.Message)

@@ -196,4 +196,77 @@ Partial Public Class f_Caixa_FD_Cad
     Private Sub txtDolar_LostFocus(sender As Object, e As EventArgs) Handles txtDolar.LostFocus
         txtDolar.Text = FormatMoeda(txtDolar.Text, "") 'Atribui a moeda padrão do Windows a um valor 99.900,00 no formato R$99.900,00 ou US$99.900,00 etc.
     End Sub
+    Private Sub cmdAbrir_Click(sender As Object, e As EventArgs) Handles cmdAbrir.Click
+        If lblCaixaDestino.Text = "" Then MsgBox("Selecione o caixa origem do valor de abertura.", MsgBoxStyle.Information, "Aviso") : Exit Sub
+        If InStr(lblCaixaDestino.Text, "PDV - Atendimento") Then MsgBox("O caixa de origem não pode ser um PDV - Atendimento.", MsgBoxStyle.Information, "Aviso") : Exit Sub
+        If Not IsNumeric(txtAbertura.Text) Then txtAbertura.Text = "0"
+        Dim varValor As Double = CDbl(txtAbertura.Text)
+
+        sender.Enabled = False
+
+        ' A abertura inicia a sequência seguinte à da última abertura deste caixa.
+        Dim ADODBa As New MySqlDataAdapter("Select * from pagamentos Where OrigemPagamento = 'Abertura' and Caixa = @Caixa Order by SequenciaCaixa Desc, Id Desc limit 1;", ADOCom)
+        ADODBa.SelectCommand.Parameters.AddWithValue("@Caixa", lblCaixaCod.Text)
+        Dim RSa As New DataTable
+        Dim ADODBa_cb As New MySqlCommandBuilder(ADODBa)
+        ADODBa.Fill(RSa)
+        Dim varSeq As Integer = 1
+        If RSa.Rows.Count > 0 Then
+            If IsNumeric(RSa.Rows(0)("SequenciaCaixa").ToString) Then varSeq = CInt(RSa.Rows(0)("SequenciaCaixa")) + 1
+        End If
+        Dim vRWa As DataRow = RSa.NewRow
+        RSa.Rows.Add(vRWa)
+        Dim rdm As New Random
+        Dim varID_Chave As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & rdm.Next(0, 999)
+        vRWa.Item("Id_Chave") = varID_Chave
+        vRWa.Item("Cabin_Loja") = varVG_Empresa.CodigoLoja
+        vRWa.Item("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
+        vRWa.Item("Id_Referencia") = ""
+        vRWa.Item("CodigoLoja") = varVG_Empresa.CodigoLoja
+        vRWa.Item("Caixa") = lblCaixaCod.Text
+        vRWa.Item("TipoES") = "E"
+        vRWa.Item("OrigemPagamento") = "Abertura"
+        vRWa.Item("DataIND") = Format(cmdDate.Value, "yyyyMMdd")
+        vRWa.Item("SequenciaCaixa") = varSeq
+        vRWa.Item("HoraTXT") = Format(TimeOfDay, "HH:mm:ss")
+        vRWa.Item("CodigoPagamento") = "Din"
+        vRWa.Item("DescricaoPagamento") = "Dinheiro"
+        vRWa.Item("Complemento") = "* Abertura *"
+        vRWa.Item("Valor") = varValor
+        ADODBa_cb.GetUpdateCommand()
+        ADODBa.Update(RSa)
+        BD_Id_Chave("pagamentos", varID_Chave)
+
+        ' O troco inicial sai do caixa origem.
+        If varValor > 0 Then
+            BancoDados.Caixa_Demonstrativo("FD", Date.Now, lblCodCaixaDest.Text, "S", "", "", "",
+                                           "Abertura do Caixa : " + lblCaixaDescricao.Text, varValor * -1, "TS", "", "")
+        End If
+
+        sender.Enabled = True
+        Processa_Caixa()
+    End Sub
+
+    ''' <summary>
+    ''' Fechamento do dia: grava a diferença entre o valor contado e o esperado como Quebra
+    ''' (negativa) ou Sobra, em dinheiro, no caixa do dia.
+    ''' </summary>
+    Private Sub cmdQuebra_Click(sender As Object, e As EventArgs) Handles cmdQuebra.Click
+        If Not IsNumeric(lblDiferenca.Text) Then
+            MsgBox("Informe o valor contado.", MsgBoxStyle.Information, "Aviso")
+            txtValorContado.Select() : Exit Sub
+        End If
+        Dim varDiferenca As Double = CDbl(lblDiferenca.Text)
+        Dim varOrigem As String = IIf(varDiferenca < 0, "Quebra", "Sobra")
+        BancoDados.Caixa_Diario("", lblCaixaCod.Text, IIf(varDiferenca < 0, "S", "E"), "Din", "",
+                                Trim(varOrigem & " " & txtObsQuebra.Text), Format(varDiferenca, "0.00"), "",
+                                "Dinheiro", varOrigem, cmdDate.Value, "")
+        Grava_Log_M("Caixa", varOrigem, lblCaixaCod.Text, varOrigem & " de caixa : " & Format(varDiferenca, "0.00") & " " & txtObsQuebra.Text)
+        txtValorContado.Text = "" : txtObsQuebra.Text = ""
+        Processa_Caixa()
+    End Sub
+
+    Private Sub cmdCotacao_Click(sender As Object, e As EventArgs) Handles cmdCotacao.Click
+        Grava_Cotacoes()
+    End Sub
 End Class

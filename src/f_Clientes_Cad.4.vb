@@ -172,10 +172,10 @@ Partial Public Class f_Clientes_Cad
         '--- Limpa telefones vazios...                            ---
         Dim varStr As String = ""
         ' Each non-empty row adds "number·type··", for example "123·Cel··456·Res··". Only these
-        ' main phones go through Format_Telefone.
+        ' main phones go through Formata_Telefone.
         For i As Integer = 0 To Me.grdTelefone.Rows.Count - 1
             If Me.grdTelefone.Rows(i).Cells("Telefone").FormattedValue & Me.grdTelefone.Rows(i).Cells("Tipo").FormattedValue <> "" Then
-                varStr += Format_Telefone(Me.grdTelefone.Rows(i).Cells("Telefone").FormattedValue) & "·" & Me.grdTelefone.Rows(i).Cells("Tipo").FormattedValue & "··"
+                varStr += Formata_Telefone(Me.grdTelefone.Rows(i).Cells("Telefone").FormattedValue) & "·" & Me.grdTelefone.Rows(i).Cells("Tipo").FormattedValue & "··"
             End If
         Next
         NovoRegistro("Telefone") = varStr

@@ -456,9 +456,264 @@ Partial Public Class f_Clientes_Cad
 
         If varNomeCol = "Telefone" Then
             ' Only the Telefone column is reformatted. Edits in other columns are left as typed.
-            sender.Rows(sender.CurrentRow.Index).Cells("Telefone").Value = Format_Telefone(sender.Rows(sender.CurrentRow.Index).Cells("Telefone").FormattedValue)
+            sender.Rows(sender.CurrentRow.Index).Cells("Telefone").Value = Formata_Telefone(sender.Rows(sender.CurrentRow.Index).Cells("Telefone").FormattedValue)
         End If
 
 
+    End Sub
+
+    ''' <summary>
+    ''' Quem chama põe em txtCPF o código do cliente (ou o CPF/CNPJ) e a ficha é lida por um ou
+    ''' pelo outro. LblID guarda o código do registro lido, que Grava_Registro usa para atualizar.
+    ''' </summary>
+    Public Sub Procura_Registro()
+        Dim varProcura As String = txtCPF.Text
+        Limpa_Tela()
+        If Trim(varProcura) = "" Then Exit Sub
+        Dim varCodigo As String = varProcura
+        If IsNumeric(varCodigo) Then varCodigo = Format(varCodigo * 1, "000000")
+
+        Dim DaS As New MySqlDataAdapter("Select * from clientes Where Codigo = @Codigo or CPF = @CPF limit 1;", ADOCom)
+        DaS.SelectCommand.Parameters.AddWithValue("@Codigo", varCodigo)
+        DaS.SelectCommand.Parameters.AddWithValue("@CPF", varProcura)
+        Dim DsS As New DataTable
+        DaS.Fill(DsS)
+        If DsS.Rows.Count = 0 Then
+            txtCPF.Text = varProcura
+            Exit Sub
+        End If
+        Dim varReg As DataRow = DsS.Rows(0)
+
+        LblID.Text = varReg("Codigo").ToString
+        txtCodigo.Text = varReg("Codigo").ToString
+        If varReg("Tipo_FJ").ToString = "J" Then optJuridico.Checked = True Else optFisico.Checked = True
+        chkAtivo.Checked = (varReg("Ativo").ToString <> "0")
+        lblTipoCF.Text = varReg("TipoCF").ToString
+        txtNome.Text = varReg("Nome").ToString
+        cboSexo.SelectedIndex = cboSexo.FindString(varReg("Sexo").ToString)
+        If IsDate(varReg("DataNascimento").ToString) Then txtDataNascimento.Text = Format(CDate(varReg("DataNascimento")), "dd/MM/yyyy")
+        txtNomeFantasia.Text = varReg("NomeFantasia").ToString
+
+        ' A UF vem antes do município: a troca de UF recarrega a lista de municípios.
+        txtCEP.Text = varReg("CEP").ToString
+        txtEndereco.Text = varReg("Endereco").ToString
+        txtNumero.Text = varReg("Numero").ToString
+        txtBairro.Text = varReg("Bairro").ToString
+        txtComplemento.Text = varReg("Complemento").ToString
+        cboUF.Text = varReg("UF").ToString
+        cboMunicipio.Text = varReg("Municipio").ToString
+        txtCEP2.Text = varReg("CEP2").ToString
+        txtEndereco2.Text = varReg("Endereco2").ToString
+        txtNumero2.Text = varReg("Numero2").ToString
+        txtBairro2.Text = varReg("Bairro2").ToString
+        txtComplemento2.Text = varReg("Complemento2").ToString
+        cboUF2.Text = varReg("UF2").ToString
+        cboMunicipio2.Text = varReg("Municipio2").ToString
+        txtCEP3.Text = varReg("CEP3").ToString
+        txtEndereco3.Text = varReg("Endereco3").ToString
+        txtNumero3.Text = varReg("Numero3").ToString
+        txtBairro3.Text = varReg("Bairro3").ToString
+        txtComplemento3.Text = varReg("Complemento3").ToString
+        cboUF3.Text = varReg("UF3").ToString
+        cboMunicipio3.Text = varReg("Municipio3").ToString
+
+        txtCPF.Text = varReg("CPF").ToString
+        txtIdentidade.Text = varReg("CarteiraIdentidade").ToString
+        txtInscEstadual.Text = varReg("InscricaoEstadual").ToString
+        chkSubstitutoTrib.CheckState = Val(varReg("SubstitutoTributario").ToString)
+        chkContribuinteICMS.CheckState = Val(varReg("ContribuinteICMS").ToString)
+        txtGrupoInterno.Text = varReg("Grupo").ToString
+        Procura_Grupo()
+        ' Documento estrangeiro: a ficha abre na aba de estrangeiro quando há país de origem.
+        If varReg("PaisOrigem").ToString <> "" Then
+            tabDoc.SelectedIndex = 1
+            cboPais.Text = varReg("PaisOrigem").ToString
+            txtTipoDoc.Text = varReg("TipoDocOutros").ToString
+            txtDocEstrangeiro.Text = varReg("DocumentoOutros").ToString
+        End If
+        chkPrecoCusto.Checked = (varReg("TabelaEspecial").ToString = "PCusto")
+        txtObservacao.Text = varReg("Observacao").ToString
+        txtEmail.Text = varReg("E_mail").ToString
+
+        ' Telefones gravados como "número·tipo··número·tipo··".
+        Carrega_Telefones(grdTelefone, "Telefone", "Tipo", varReg("Telefone").ToString)
+        Carrega_Telefones(grdTelefoneLT, "TelefoneLT", "TipoLT", varReg("TelefoneProfissional").ToString)
+
+        txtProfissao.Text = varReg("Profissao").ToString
+        If IsDate(varReg("DataAdmissao").ToString) Then txtDataAdmissao.Text = Format(CDate(varReg("DataAdmissao")), "dd/MM/yyyy")
+        txtRendaP.Text = varReg("Renda").ToString
+        txtRendaO.Text = varReg("OutraRenda").ToString
+        txtOrigemOutraRenda.Text = varReg("OrigemOutraRenda").ToString
+        txtLimite.Text = FormatMoeda(varReg("LimiteCredito").ToString, "")
+        chkBloquearCredito.Checked = (varReg("BloquearCredito").ToString = "1")
+        txtLocalTrabalho.Text = varReg("LocalTrabalho").ToString
+        txtTCEP.Text = varReg("CEPLT").ToString
+        txtTEndereco.Text = varReg("EnderecoLT").ToString
+        txtTNumero.Text = varReg("NumeroLT").ToString
+        txtTComplemento.Text = varReg("ComplementoLT").ToString
+        txtTBairro.Text = varReg("BairroLT").ToString
+        cboTUF.Text = varReg("UFLT").ToString
+        cboTMunicpio.Text = varReg("MunicipioLT").ToString
+
+        ' lblSPC visível é o estado gravado, que Grava_Registro compara com chkSPC.
+        chkSPC.Checked = (varReg("EstaSPC").ToString = "1")
+        lblSPC.Visible = chkSPC.Checked
+        If IsDate(varReg("SPCEntrada").ToString) Then dtpDataSPCInc.Value = CDate(varReg("SPCEntrada"))
+
+        Procura_Relacionamento()
+        Calcula_Limite()
+    End Sub
+
+    Private Sub Carrega_Telefones(varGrid As DataGridView, varColTelefone As String, varColTipo As String, varTelefones As String)
+        varGrid.Rows.Clear()
+        For Each varTel As String In Split(varTelefones, "··")
+            If varTel = "" Then Continue For
+            Dim varPartes() As String = Split(varTel, "·")
+            Dim varLinha As Integer = varGrid.Rows.Add()
+            varGrid.Rows(varLinha).Cells(varColTelefone).Value = varPartes(0)
+            If varPartes.Length > 1 Then varGrid.Rows(varLinha).Cells(varColTipo).Value = varPartes(1)
+        Next
+    End Sub
+
+    Private Sub Limpa_Tela()
+        LimpaForm(Me, True, True, True, True)
+        LblID.Text = ""
+        LblStatus.Text = ""
+        txtCodigo.BackColor = Color.White
+        chkAtivo.Checked = True
+        optFisico.Checked = True
+        chkSubstitutoTrib.Checked = False
+        chkContribuinteICMS.Checked = False
+        chkPrecoCusto.Checked = False
+        chkBloquearCredito.Checked = False
+        chkSPC.Checked = False
+        lblSPC.Visible = False
+        lblCredUtilizado.Text = "0,00"
+        lblDisponivel.Text = "0,00"
+        tab1.SelectedIndex = 0
+        tabEnd.SelectedIndex = 0
+        tabDoc.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>
+    ''' Crédito utilizado (contas a receber em aberto do cliente) e o que resta do limite.
+    ''' </summary>
+    Private Sub Calcula_Limite()
+        Dim varUtilizado As Double = 0
+        If LblID.Text <> "" Then
+            Dim DaS As New MySqlDataAdapter("select sum(ValorParcela) as Total from contas_rp where codigoparticipante = @CodigoParticipante and TipoRP = 'R' and Situacao = '00'", ADOCom)
+            DaS.SelectCommand.Parameters.AddWithValue("@CodigoParticipante", LblID.Text)
+            Dim DsS As New DataTable
+            DaS.Fill(DsS)
+            If DsS.Rows.Count > 0 Then
+                If IsNumeric(DsS.Rows(0)("Total").ToString) Then varUtilizado = CDbl(DsS.Rows(0)("Total").ToString)
+            End If
+        End If
+        Dim varLimite As Double = 0
+        If IsNumeric(txtLimite.Text) Then varLimite = CDbl(txtLimite.Text)
+        lblCredUtilizado.Text = FormatMoeda(varUtilizado, "")
+        lblDisponivel.Text = FormatMoeda(varLimite - varUtilizado, "")
+    End Sub
+
+    ''' <summary>
+    ''' UFs das quatro combos de endereço; os municípios vêm com a UF escolhida.
+    ''' </summary>
+    Private Sub CarregaUFs()
+        Dim varUFs() As String = {"AC", "AL", "AM", "AP", "BA", "CE", "DF", "ES", "GO", "MA", "MG", "MS", "MT", "PA", "PB", "PE", "PI", "PR", "RJ", "RN", "RO", "RR", "RS", "SC", "SE", "SP", "TO"}
+        For Each varCombo As ComboBox In New ComboBox() {cboUF, cboUF2, cboUF3, cboTUF}
+            varCombo.Items.Clear()
+            varCombo.Items.AddRange(varUFs)
+        Next
+    End Sub
+
+    Private Sub cboUF_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboUF.SelectedIndexChanged
+        ' Itens com o código do município, lido por cCombobox.GetValue ao gravar.
+        Dim DaS As New MySqlDataAdapter("SELECT Nome, Codigo FROM nfe_municipios Where SiglaUF = @SiglaUF Order by Nome", ADOCom)
+        DaS.SelectCommand.Parameters.AddWithValue("@SiglaUF", cboUF.Text)
+        Dim DsS As New DataTable
+        DaS.Fill(DsS)
+        cboMunicipio.Items.Clear()
+        For nn As Integer = 0 To DsS.Rows.Count - 1
+            If DsS.Rows(nn).Item("Nome").ToString <> "" Then
+                cCombobox.AddItem(cboMunicipio, DsS.Rows(nn).Item("Nome").ToString, DsS.Rows(nn).Item("Codigo").ToString)
+            End If
+        Next
+    End Sub
+
+    Private Sub cboTUF_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboTUF.SelectedIndexChanged
+        Dim DaS As New MySqlDataAdapter("SELECT Nome FROM nfe_municipios Where SiglaUF = @SiglaUF Order by Nome", ADOCom)
+        DaS.SelectCommand.Parameters.AddWithValue("@SiglaUF", cboTUF.Text)
+        Dim DsS As New DataTable
+        DaS.Fill(DsS)
+        cboTMunicpio.Items.Clear()
+        For nn As Integer = 0 To DsS.Rows.Count - 1
+            If DsS.Rows(nn).Item("Nome").ToString <> "" Then cboTMunicpio.Items.Add(DsS.Rows(nn).Item("Nome").ToString)
+        Next
+    End Sub
+
+    Private Sub cmdEnd1_Click(sender As Object, e As EventArgs) Handles cmdEnd1.Click
+        tabEnd.SelectedIndex = 0
+    End Sub
+
+    Private Sub cmdEnd2_Click(sender As Object, e As EventArgs) Handles cmdEnd2.Click
+        tabEnd.SelectedIndex = 1
+    End Sub
+
+    Private Sub cmdEnd3_Click(sender As Object, e As EventArgs) Handles cmdEnd3.Click
+        tabEnd.SelectedIndex = 2
+    End Sub
+
+    Private Sub txtRendaP_TextChanged(sender As Object, e As EventArgs) Handles txtRendaP.TextChanged, txtRendaO.TextChanged
+        Dim varTextBox As TextBox = sender
+        TextBoxMoeda(varTextBox)
+    End Sub
+
+    Private Sub cmdNew_Click(sender As Object, e As EventArgs) Handles cmdNew.Click
+        ' "Novo" em amarelo: Grava_Registro insere e toma o próximo código ao gravar.
+        Limpa_Tela()
+        txtCodigo.Text = "Novo"
+        txtCodigo.BackColor = Color.LightGoldenrodYellow
+        txtNome.Select()
+    End Sub
+
+    Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+        Limpa_Tela()
+    End Sub
+
+    Private Sub cmdFind_Click(sender As Object, e As EventArgs) Handles cmdFind.Click
+        f_Clientes_Find.Show()
+        f_Clientes_Find.varTela = ""
+        f_Clientes_Find.Select()
+    End Sub
+
+    Private Sub cmdTassociada_Click(sender As Object, e As EventArgs) Handles cmdTassociada.Click
+        f_Clientes_Mais.Show()
+        f_Clientes_Mais.Select()
+    End Sub
+
+    Private Sub cmdSair_Click(sender As Object, e As EventArgs) Handles cmdSair.Click
+        Efect_Form(Me, "OpacyOff", "D")
+    End Sub
+
+    Private Sub cmdMinimizar_Click(sender As Object, e As EventArgs) Handles cmdMinimizar.Click
+        Efect_Form(Me, "Minimize", "D")
+    End Sub
+
+    '------------------------------  MOVER FORM
+    Private Sub barTitulo_MouseDown(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseDown
+        drag = True
+        mousex = Windows.Forms.Cursor.Position.X - Me.Left
+        mousey = Windows.Forms.Cursor.Position.Y - Me.Top
+    End Sub
+
+    Private Sub barTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseMove
+        If drag Then
+            Me.Top = Windows.Forms.Cursor.Position.Y - mousey
+            Me.Left = Windows.Forms.Cursor.Position.X - mousex
+        End If
+    End Sub
+
+    Private Sub barTitulo_MouseUp(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseUp
+        drag = False
     End Sub
 End Class

@@ -574,7 +574,7 @@ Partial Public Class f_Compras_Add
 
     End Sub
 
-    Private Sub chkDifEstatual_CheckedChanged(sender As Object, e As System.EventArgs)
+    Private Sub chkDifEstatual_CheckedChanged(sender As Object, e As System.EventArgs) Handles chkDifEstatual.CheckedChanged
 
         ' Unchecking clears every line's difference and recalculates totals. Checking recomputes
         ' it.
@@ -592,7 +592,7 @@ Partial Public Class f_Compras_Add
         End If
     End Sub
 
-    Private Sub btnMeuXML_Click(sender As Object, e As System.EventArgs)
+    Private Sub btnMeuXML_Click(sender As Object, e As System.EventArgs) Handles btnMeuXML.Click
         Process.Start("www.MeuXML.com")
     End Sub
 

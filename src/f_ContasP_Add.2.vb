@@ -5,7 +5,7 @@ Partial Public Class f_ContasP_Add
 #End Region
 
 #Region " Ativação "
-    Private Sub f_ContasP_Add_Ativated(sender As Object, e As EventArgs)
+    Private Sub f_ContasP_Add_Ativated(sender As Object, e As EventArgs) Handles Me.Activated
         If varShow = True Or Me.Height <> 505 Then
             Efect_Form(Me, "OpacyON", "D")
             varShow = False
@@ -15,7 +15,7 @@ Partial Public Class f_ContasP_Add
 #End Region
 
 #Region " Start / Inicialização "
-    Private Sub f_ContasP_Add_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub f_ContasP_Add_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         ' Enter moves focus to the next control instead of being typed. Esc acts as Cancelar.
         If e.KeyChar = vbCr Then
             Dim WinControl As Control = DirectCast(sender, Control)
@@ -26,7 +26,7 @@ Partial Public Class f_ContasP_Add
             cmdCancelar.PerformClick()
         End If
     End Sub
-    Private Sub f_ContasP_Add_Load(sender As Object, e As EventArgs)
+    Private Sub f_ContasP_Add_Load(sender As Object, e As EventArgs) Handles Me.Load
         If Usuario_Acesso("ContasPagar", 1, varSNO.S, "") = False Then MyBase.Dispose()
         Skin_Form(Me, 8)
 

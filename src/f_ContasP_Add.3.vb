@@ -474,4 +474,108 @@ Partial Public Class f_ContasP_Add
             System.IO.File.WriteAllText(Arquivo, html, System.Text.Encoding.UTF8)
         End If
     End Sub
+#Region " Gravação / Baixa "
+    ''' <summary>
+    ''' Grava as parcelas de grdVencimentos como contas a pagar (Contas_RP, TipoRP P). varIDConta
+    ''' fica com a chave da última parcela gravada.
+    ''' </summary>
+    Private Function Grava_Registro() As Boolean
+        If lblCliente.Text = "" Then
+            MsgBox("É necessário selecionar o fornecedor.", MsgBoxStyle.Information, "Aviso")
+            txtCliente.Select()
+            Return False
+        End If
+
+        Dim varQtde As Integer = 0
+        For x As Integer = 0 To grdVencimentos.RowCount - 1
+            Dim Linha As DataGridViewRow = grdVencimentos.Rows(x)
+            If Not IsDate(Linha.Cells("Vencimento").FormattedValue.ToString) Or Not IsNumeric(Linha.Cells("Valor").FormattedValue.ToString) Then Continue For
+
+            Dim ADO_Novo As New MySqlDataAdapter("Select * from Contas_RP Where Id_Chave = 'NovoNovoNovo';", ADOCom)
+            Dim CB_Novo As New MySqlCommandBuilder(ADO_Novo)
+            Dim dtNovo As New DataTable
+            ADO_Novo.Fill(dtNovo)
+            Dim rw As DataRow = dtNovo.NewRow()
+            dtNovo.Rows.Add(rw)
+
+            Dim rnd As New Random
+            varIDConta = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & rnd.Next(0, 999)
+
+            rw("Id_Chave") = varIDConta
+            rw("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
+            rw("Empresa") = IIf(Linha.Cells("CodigoLoja").FormattedValue.ToString <> "", Linha.Cells("CodigoLoja").FormattedValue.ToString, varVG_Empresa.CodigoLoja)
+            rw("CodigoParticipante") = txtCliente.Text
+            rw("CPFCNPJ") = txtCPF.Text
+            rw("DataFaturaIND") = Format(Date.Now, "yyyyMMdd")
+            rw("DataFaturamento") = Date.Now
+            ' "C - Conta" ou "O - Orçamento": grava a letra.
+            rw("TipoOC") = IIf(cboTipoOC.Text <> "", Mid(cboTipoOC.Text, 1, 1), "C")
+            rw("TipoRP") = "P"
+            rw("TipoCobranca") = cboTipo.Text
+            rw("NumeroDocumento") = IIf(Linha.Cells("Documento").FormattedValue.ToString <> "", Linha.Cells("Documento").FormattedValue.ToString, txtDocumento.Text)
+            rw("Parcela") = IIf(Linha.Cells("Parcela").FormattedValue.ToString <> "", Linha.Cells("Parcela").FormattedValue.ToString, x + 1)
+            If lblPlanoContas.Text <> "" Then rw("CPlanoContas") = txtPContas.Text
+            If lblCentroCusto.Text <> "" Then rw("CCentroCusto") = txtCCusto.Text
+            rw("Vencimento") = CDate(Linha.Cells("Vencimento").FormattedValue.ToString)
+            rw("Situacao") = "00"
+            rw("ValorParcela") = CDbl(Linha.Cells("Valor").FormattedValue.ToString)
+            rw("Observacao") = Linha.Cells("Observacao").FormattedValue.ToString
+
+            CB_Novo.GetUpdateCommand()
+            ADO_Novo.Update(dtNovo)
+            Call BD_Id_Chave("Contas_RP", varIDConta)
+            varQtde += 1
+        Next
+
+        If varQtde = 0 Then
+            MsgBox("Informe o vencimento e o valor das parcelas.", MsgBoxStyle.Information, "Aviso")
+            Return False
+        End If
+        Grava_Log_M("CP", "Inclusao", "", "Inc. conta (CP) : " & Mid(lblCliente.Text, 1, 15) & " " & lblValorTotal.Text)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Baixa as contas marcadas em grdAbertas: Situacao 90, lançamento "CPg-" no demonstrativo do
+    ''' caixa e, se o caixa escolhido for PDV, saída no caixa diário (Grava_CaixaFD).
+    ''' </summary>
+    Private Sub cmdBaixar_Click() Handles cmdBaixar.Click
+        If lblCaixaDescricao.Text = "" Then
+            MsgBox("É necessário selecionar o caixa que efetuou o pagamento.", MsgBoxStyle.Information, "Aviso")
+            Exit Sub
+        End If
+
+        cmdBaixar.Enabled = False
+        Dim varBaixou As Boolean = False
+        For i As Integer = 0 To grdAbertas.RowCount - 1
+            If Not CBool(grdAbertas.Rows(i).Cells("Baixar").FormattedValue.ToString) Then Continue For
+            Dim key As String = grdAbertas.Rows(i).Cells("Id_Chave").FormattedValue.ToString
+            Dim Valor_Pagar As Double = CDbl(grdAbertas.Rows(i).Cells("ValorParcela").FormattedValue.ToString)
+            If grdAbertas.Rows(i).Cells("Desconto").FormattedValue.ToString <> "" Then Valor_Pagar -= CDbl(grdAbertas.Rows(i).Cells("Desconto").FormattedValue.ToString)
+            If grdAbertas.Rows(i).Cells("Acrescimo").FormattedValue.ToString <> "" Then Valor_Pagar += CDbl(grdAbertas.Rows(i).Cells("Acrescimo").FormattedValue.ToString)
+
+            Dim Cmd_Baixar As New MySqlCommand("Update Contas_RP set Caixa = @Caixa, Situacao = '90', DataPagamento = @DataPagamento, ValorRecebido = @ValorRecebido Where Id_Chave = @Id_Chave", ADOCom)
+            Cmd_Baixar.Parameters.AddWithValue("@Caixa", lblCaixaCod.Text)
+            Cmd_Baixar.Parameters.AddWithValue("@DataPagamento", cmdDataPgto.Value.Date)
+            Cmd_Baixar.Parameters.AddWithValue("@ValorRecebido", Valor_Pagar)
+            Cmd_Baixar.Parameters.AddWithValue("@Id_Chave", key)
+            Cmd_Baixar.ExecuteNonQuery()
+
+            Dim Fornecedor As String = grdAbertas.Rows(i).Cells("Fornecedor").FormattedValue.ToString
+            Caixa_Demonstrativo("CPg-" & key, cmdDataPgto.Value, lblCaixaCod.Text, "S", grdAbertas.Rows(i).Cells("CodigoParticipante").FormattedValue.ToString, Fornecedor,
+                                grdAbertas.Rows(i).Cells("DocumentoAB").FormattedValue.ToString, "Pgto de conta a pagar", Valor_Pagar,
+                                grdAbertas.Rows(i).Cells("CodPlanoContas").FormattedValue.ToString, grdAbertas.Rows(i).Cells("CodCentroCusto").FormattedValue.ToString, "")
+            If lblCodCaixaPDV.Text <> "" Then Grava_CaixaFD(Valor_Pagar, key, Fornecedor)
+            Grava_Log_M("CP", "Baixa", key, "Baixa conta (CP) : " & Mid(Fornecedor, 1, 15) & " R$ " & Format(Valor_Pagar, "0.00"))
+            varBaixou = True
+        Next
+
+        If varBaixou Then
+            Processa_ContasAberto("")
+            Processa_ContasPagas()
+        End If
+        cmdBaixar.Enabled = True
+    End Sub
+#End Region
+
 End Class

@@ -339,7 +339,7 @@ Partial Public Class f_ContasR_Add
 
     End Sub
 
-    Private Sub cmdDataFim_ValueChanged(sender As Object, e As EventArgs) Handles cmdDataFim.ValueChanged
+    Private Sub cmdDataFim_ValueChanged(sender As Object, e As EventArgs) Handles cmdDataFim.ValueChanged, cmdDate.ValueChanged
         If tab1.SelectedIndex = 1 Then
             Processa_ContasAberto()
         End If

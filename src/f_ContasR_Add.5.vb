@@ -460,7 +460,7 @@ Partial Public Class f_ContasR_Add
         If varVeltaTiaLocal = True Then
             Af_html.ExpForm_to_HTML(Me)
 
-            GeraPDF(Me, App_Path() & "\Relatorios\Modelo.html", CBool(ConfigGet(App_Path() & "\Veltatia.ini", "Gestor", "BaixarDocs", "0")))
+            GeraPDF(Me, App_Path() & "\Relatorios\Modelo.html", CBool(cConfig_Ini.ConfigGet(App_Path() & "\Veltatia.ini", "Gestor", "BaixarDocs", "0")))
 
         End If
     End Sub

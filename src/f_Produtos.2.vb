@@ -1,7 +1,7 @@
 Partial Public Class f_Produtos
     Inherits System.Windows.Forms.Form
 
-    Private Sub f_Produtos_Activated(sender As Object, e As EventArgs)
+    Private Sub f_Produtos_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         If varShow = True Or Me.Height <> 505 Then
             Efect_Form(Me, "OpacyON", "D")
             ' Clearing varShow means later activations skip the fade unless the height check
@@ -10,7 +10,7 @@ Partial Public Class f_Produtos
         End If
     End Sub
 
-    Private Sub f_Produtos_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub f_Produtos_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         ' Enter acts like Tab, except in txtObservacao, where Enter is left unhandled. Marking it
         ' handled stops the default key processing.
         If e.KeyChar = Chr(13) And Me.ActiveControl.Name <> "txtObservacao" Then
@@ -25,7 +25,7 @@ Partial Public Class f_Produtos
         End If
     End Sub
 
-    Private Sub f_Produtos_Cad_Load(sender As Object, e As EventArgs)
+    Private Sub f_Produtos_Cad_Load(sender As Object, e As EventArgs) Handles Me.Load
         If Usuario_Acesso("CadastroProdutos", 1, varSNO.S, "") = False Then
             Me.Dispose()
         End If

@@ -347,14 +347,14 @@ Partial Public Class f_Produtos
     ''' <summary>
     ''' Only numeric text is reformatted as currency when the box loses focus.
     ''' </summary>
-    Private Sub txtPromocao_LostFocus(sender As Object, e As EventArgs) Handles txtPromocao.LostFocus
+    Private Sub txtPromocao_LostFocus(sender As Object, e As EventArgs) Handles txtPromocao.LostFocus, txtPrecoVenda.LostFocus
 
         If IsNumeric(sender.Text) Then
             sender.Text = FormatMoeda(sender.Text, "")
         End If
     End Sub
 
-    Private Sub txtPromocao_TextChanged(sender As Object, e As EventArgs) Handles txtPromocao.TextChanged
+    Private Sub txtPromocao_TextChanged(sender As Object, e As EventArgs) Handles txtPromocao.TextChanged, txtPrecoVenda.TextChanged
 
         Dim varTextBox As TextBox
         varTextBox = sender
@@ -363,7 +363,7 @@ Partial Public Class f_Produtos
         sender = varTextBox
     End Sub
 
-    Private Sub cmdCusto_Click(sender As Object, e As EventArgs)
+    Private Sub cmdCusto_Click(sender As Object, e As EventArgs) Handles cmdCusto.Click
 
     End Sub
 
@@ -574,5 +574,292 @@ Partial Public Class f_Produtos
             ' The grid's new-row placeholder cannot be removed, so it is skipped.
             If Not sender.CurrentRow.IsNewRow Then sender.Rows.Remove(sender.CurrentRow)
         End If
+    End Sub
+
+    Public Sub Procura_Registro()
+        ' O código digitado é guardado antes de limpar a tela; códigos numéricos têm seis dígitos.
+        Dim varCodigo As String = txtCodigo.Text
+        Limpa_Tela()
+        If IsNumeric(varCodigo) Then varCodigo = Format(varCodigo * 1, "000000")
+        txtCodigo.Text = varCodigo
+        If varCodigo = "" Then Exit Sub
+
+        Dim varDAdapter As New MySqlDataAdapter("Select * from produtos Where CodigoProduto = @CodigoProduto;", ADOCom)
+        varDAdapter.SelectCommand.Parameters.AddWithValue("@CodigoProduto", varCodigo)
+        Dim varDTable As New DataTable()
+        varDAdapter.Fill(varDTable)
+        If varDTable.Rows.Count = 0 Then Exit Sub
+        Dim varDRow As DataRow = varDTable.Rows(0)
+
+        ' lblID guarda o código do registro lido: Grava_Registro atualiza por ele.
+        lblID.Text = varDRow("CodigoProduto").ToString
+        chkAtivo.Checked = (Val(varDRow("Ativo").ToString) <> 0)
+        txtDescricao.Text = varDRow("Descricao").ToString
+        txtReferencia.Text = varDRow("UReferencia").ToString
+        cboUnidade.Text = varDRow("Unidade").ToString
+        txtPrecoVenda.Text = FormatMoeda(varDRow("PrecoVenda").ToString, "")
+        If IsNumeric(varDRow("PrecoVenda").ToString) Then varPrecoAnterior = varDRow("PrecoVenda")
+
+        ' Os códigos de barras são gravados como "|A||B|".
+        For Each varBarras As String In varDRow("CodigoBarras").ToString.Split("|"c)
+            If varBarras <> "" Then grdCodigoBarras.Rows.Add(varBarras)
+        Next
+
+        txtGrupoInterno.Text = varDRow("Grupo").ToString
+        Procura_GrupoInt()
+        txtFabricante.Text = varDRow("GrupoM").ToString
+        Procura_Fabricante()
+        txtMargem.Text = varDRow("Margem").ToString
+        txtComissao.Text = varDRow("Comissao").ToString
+        txtGrupoFiscal.Text = varDRow("GrupoF").ToString
+        Procura_GrupoF()
+        txtNCM.Text = varDRow("NCM_SH").ToString
+        Procura_NCM()
+        txtCEST.Text = varDRow("CEST").ToString
+
+        cboTipoItem.SelectedIndex = cboTipoItem.FindString(varDRow("TipoItem").ToString & " - ")
+        cboOrigem.SelectedIndex = cboOrigem.FindString(varDRow("ICMS_O").ToString & " - ")
+        cboST.SelectedIndex = cboST.FindString(varDRow("ICMS_ST").ToString & " - ")
+        cboPIS_S.SelectedIndex = cboPIS_S.FindString(varDRow("CST_PISs").ToString & " - ")
+        txtICMSBase.Text = varDRow("ICMS_Base").ToString
+        txtICMSPerc.Text = varDRow("ICMS_Aliquota").ToString
+        txtMVA.Text = varDRow("MVA").ToString
+        txtCNAE.Text = varDRow("CNAE").ToString
+        txtCodigoServico.Text = varDRow("CodigoServico").ToString
+
+        ' Subproduto (TipoItem 05) traz seus componentes; grade (11) volta a grade, o atributo e o item.
+        If varDRow("TipoItem").ToString = "05" Then
+            chkDiscriminarItens.Checked = (Val(varDRow("DiscriminarItens").ToString) <> 0)
+            Procura_Subprodutos()
+            cmdEstSubproduto.Visible = True
+        End If
+        Dim varGrade() As String = varDRow("CodigoGrade").ToString.Split("."c)
+        If varDRow("TipoItem").ToString = "11" And varGrade.Length = 3 Then
+            Procura_Grade("◘" & varGrade(0))
+            For n = 0 To cboAtributo.Items.Count - 1
+                If cboAtributo.Items(n).ToString.EndsWith("◘" & varGrade(1)) Then cboAtributo.SelectedIndex = n
+            Next
+            cboItem.Text = varGrade(2)
+            cmdGrade.Visible = True
+        End If
+
+        ' Promoção: a data final só vem marcada quando gravada.
+        txtPromocao.Text = FormatMoeda(varDRow("PrecoPromocao").ToString, "")
+        If IsDate(varDRow("DataEntradaPromocao").ToString) Then cmdDataINI.Value = varDRow("DataEntradaPromocao")
+        cmdDataFim.Checked = IsDate(varDRow("DataFimPromocao").ToString)
+        If cmdDataFim.Checked Then cmdDataFim.Value = varDRow("DataFimPromocao")
+
+        optWebPVendaSC.Checked = (varDRow("WebPrecoVenda").ToString = "-1")
+        optWebVenda.Checked = Not optWebPVendaSC.Checked
+        chkNaWeb.Checked = (varDRow("NaWeb").ToString = "1")
+        txtL.Text = varDRow("DimensaoL").ToString
+        txtA.Text = varDRow("DimensaoA").ToString
+        txtP.Text = varDRow("DimensaoP").ToString
+        txtPeso.Text = varDRow("PesoBruto").ToString
+        txtObservacao.Text = varDRow("Observacao").ToString
+
+        ' Estoque, mínimo e custos são colunas por loja ou gerais do cadastro.
+        Dim varColEstoque As String = "EstQuantidade_" & varVG_Empresa.CodigoLoja
+        If varDTable.Columns.Contains(varColEstoque) Then lblEstoque.Text = varDRow(varColEstoque).ToString
+        If varDTable.Columns.Contains("EstMinimo_" & varVG_Empresa.CodigoLoja) Then txtMinimo.Text = varDRow("EstMinimo_" & varVG_Empresa.CodigoLoja).ToString
+        lblCusto.Text = FormatMoeda(varDRow("UCusto_NotaFiscalGeral").ToString, "")
+        lblCustoMed.Text = FormatMoeda(varDRow("MCusto_NotaFiscalGeral").ToString, "")
+        If Config_VeltaTia("EstoqueCustoPadrao", "UC", False, False, "*", "") <> "UC" Then lblCusto.Text = lblCustoMed.Text
+
+        If grdEstoque.Visible Then
+            Dim varEmpresas As New DataTable()
+            Dim varEAdapter As New MySqlDataAdapter("Select Codigo, NomeFantasia from empresas Where Endereco <> '' Order by Codigo;", ADOCom)
+            varEAdapter.Fill(varEmpresas)
+            For Each varEmpresa As DataRow In varEmpresas.Rows
+                If varDTable.Columns.Contains("EstQuantidade_" & varEmpresa("Codigo").ToString) Then
+                    grdEstoque.Rows.Add(varEmpresa("NomeFantasia").ToString, varDRow("EstQuantidade_" & varEmpresa("Codigo").ToString).ToString)
+                End If
+            Next
+        End If
+
+        picFoto.Image = Mostra_Foto("Produtos", lblID.Text, "Foto")
+    End Sub
+
+    Private Sub Limpa_Tela()
+        LimpaForm(Me, True, True, True, True)
+        lblID.Text = ""
+        txtCodigo.BackColor = Color.White
+        varPrecoAnterior = 0
+        chkAtivo.Checked = True
+        chkDiscriminarItens.Checked = False
+        chkNaWeb.Checked = False
+        cmdDataFim.Checked = False
+        picFoto.Image = Nothing
+        grdEstoque.Rows.Clear()
+    End Sub
+
+    Public Sub Procura_NCM()
+        lblNCM.Text = ""
+        If txtNCM.Text = "" Then Exit Sub
+        txtNCM.Text = PNFormataNCM(txtNCM.Text)
+        Dim varDAdapter As New MySqlDataAdapter("Select * from produtos_ncm Where Codigo = @Codigo;", ADOCom)
+        varDAdapter.SelectCommand.Parameters.AddWithValue("@Codigo", txtNCM.Text)
+        Dim varDTable As New DataTable()
+        varDAdapter.Fill(varDTable)
+        If varDTable.Rows.Count > 0 Then lblNCM.Text = varDTable.Rows(0)("Descricao").ToString
+    End Sub
+
+    Public Sub Procura_GrupoF()
+        lblGrupoFiscal.Text = ""
+        If txtGrupoFiscal.Text = "" Then Exit Sub
+        ' Códigos numéricos têm três dígitos: "7" vira "007".
+        If IsNumeric(txtGrupoFiscal.Text) Then txtGrupoFiscal.Text = Format(txtGrupoFiscal.Text * 1, "000")
+        Dim varDAdapter As New MySqlDataAdapter("Select * from grupo_fiscal Where Codigo = @Codigo;", ADOCom)
+        varDAdapter.SelectCommand.Parameters.AddWithValue("@Codigo", txtGrupoFiscal.Text)
+        Dim varDTable As New DataTable()
+        varDAdapter.Fill(varDTable)
+        If varDTable.Rows.Count > 0 Then lblGrupoFiscal.Text = varDTable.Rows(0)("Descricao").ToString
+    End Sub
+
+    Public Sub Procura_GrupoInt()
+        lblGrupo.Text = ""
+        If txtGrupoInterno.Text = "" Then Exit Sub
+        txtGrupoInterno.Text = PNFormataSubGrupo(txtGrupoInterno.Text)
+        Dim varDAdapter As New MySqlDataAdapter("Select * from produtos_grupos Where Codigo = @Codigo;", ADOCom)
+        varDAdapter.SelectCommand.Parameters.AddWithValue("@Codigo", txtGrupoInterno.Text)
+        Dim varDTable As New DataTable()
+        varDAdapter.Fill(varDTable)
+        If varDTable.Rows.Count > 0 Then lblGrupo.Text = varDTable.Rows(0)("Descricao").ToString
+    End Sub
+
+    Private Sub txtCodigo_LostFocus(sender As Object, e As EventArgs) Handles txtCodigo.LostFocus
+        ' Código amarelo é de um produto novo (cmdNew): não há registro a procurar.
+        If txtCodigo.BackColor <> Color.LightGoldenrodYellow Then Procura_Registro()
+    End Sub
+
+    Private Sub txtGrupoInterno_LostFocus(sender As Object, e As EventArgs) Handles txtGrupoInterno.LostFocus
+        Procura_GrupoInt()
+    End Sub
+
+    Private Sub txtGrupoFiscal_LostFocus(sender As Object, e As EventArgs) Handles txtGrupoFiscal.LostFocus
+        Procura_GrupoF()
+    End Sub
+
+    Private Sub txtNCM_LostFocus(sender As Object, e As EventArgs) Handles txtNCM.LostFocus
+        Procura_NCM()
+    End Sub
+
+    Private Sub cmdNew_Click(sender As Object, e As EventArgs) Handles cmdNew.Click
+        ' O código mostrado é o próximo livre; Grava_Registro toma o definitivo ao gravar (caixa amarela).
+        Limpa_Tela()
+        txtCodigo.Text = Format(Proximo_Codigo("produtos", "codigoproduto", "", False) * 1, "000000")
+        txtCodigo.BackColor = Color.LightGoldenrodYellow
+        cmdEstSubproduto.Visible = False
+        cmdGrade.Visible = False
+        tab1.SelectedIndex = 0
+        txtDescricao.Select()
+    End Sub
+
+    Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+        Limpa_Tela()
+        cmdEstSubproduto.Visible = False
+        cmdGrade.Visible = False
+        tab1.SelectedIndex = 0
+        txtCodigo.Select()
+    End Sub
+
+    Private Sub cmdFind_Click(sender As Object, e As EventArgs) Handles cmdFind.Click
+        f_FindGeral.LblTitulo.Text = "Pesquisa de produtos"
+        f_FindGeral.varTabela = "produtos"
+        f_FindGeral.varCampoCodigo = "CodigoProduto"
+        f_FindGeral.varCampoDescricao = "Descricao"
+        f_FindGeral.ShowDialog()
+        If f_FindGeral.lblCodigo.Text <> "" Then
+            txtCodigo.Text = f_FindGeral.lblCodigo.Text
+            Procura_Registro()
+        End If
+        f_FindGeral.Dispose()
+    End Sub
+
+    Private Sub cmdGrupoFind_Click(sender As Object, e As EventArgs) Handles cmdGrupoFind.Click
+        f_GrupoProdutos_Find.Show()
+        f_GrupoProdutos_Find.varTela = "produtos_cad"
+        f_GrupoProdutos_Find.Select()
+    End Sub
+
+    Private Sub cmdGrupoPAdd_Click(sender As Object, e As EventArgs) Handles cmdGrupoPAdd.Click
+        f_GrupoProdutos_Cad.Show()
+        f_GrupoProdutos_Cad.Select()
+    End Sub
+
+    Private Sub cmdFindGF_Click(sender As Object, e As EventArgs) Handles cmdFindGF.Click
+        f_GrupoFiscal_Find.Show()
+        f_GrupoFiscal_Find.varTela = "produtos_cad"
+        f_GrupoFiscal_Find.Select()
+    End Sub
+
+    Private Sub cmdGrupoFAdd_Click(sender As Object, e As EventArgs) Handles cmdGrupoFAdd.Click
+        f_GrupoFiscal_Cad.Show()
+        f_GrupoFiscal_Cad.Select()
+    End Sub
+
+    Private Sub cmdNCMFind_Click(sender As Object, e As EventArgs) Handles cmdNCMFind.Click
+        f_Produtos_NCM_Find.Show()
+        f_Produtos_NCM_Find.varTela = "produtos_cad"
+        f_Produtos_NCM_Find.Select()
+    End Sub
+
+    Private Sub cmdGrupos_Click(sender As Object, e As EventArgs) Handles cmdGrupos.Click
+        tab1.SelectedIndex = 1
+    End Sub
+
+    Private Sub cmdFindEstoque_Click(sender As Object, e As EventArgs) Handles cmdFindEstoque.Click
+        ' Mostra a movimentação de estoque do produto no inventário.
+        f_ProdutosInventarios.Show()
+        f_ProdutosInventarios.Select()
+        f_ProdutosInventarios.txtProduto.Text = txtCodigo.Text
+        f_ProdutosInventarios.Procura_Produto()
+    End Sub
+
+    Private Sub cmdEtiquetas_Click(sender As Object, e As EventArgs) Handles cmdEtiquetas.Click
+        If lblID.Text = "" Then Exit Sub
+        f_ProdutosInventarios.Show()
+        f_ProdutosInventarios.Select()
+        f_ProdutosInventarios.tab1.SelectedIndex = 5
+        Dim varLinha As Integer = f_ProdutosInventarios.grdEtiquetas.Rows.Add()
+        f_ProdutosInventarios.grdEtiquetas.CurrentCell = f_ProdutosInventarios.grdEtiquetas.Rows(varLinha).Cells("EtqCodigoProduto")
+        f_ProdutosInventarios.grdEtiquetas.Rows(varLinha).Cells("EtqCodigoProduto").Value = lblID.Text
+        f_ProdutosInventarios.Procura_Produto_GrdEtq()
+    End Sub
+
+    Private Sub cmdFoto_Click(sender As Object, e As EventArgs) Handles cmdFoto.Click
+        If lblID.Text = "" Then Exit Sub
+        Dim varArquivo As New OpenFileDialog
+        varArquivo.Filter = "Imagens|*.jpg;*.jpeg;*.png;*.bmp;*.gif"
+        If varArquivo.ShowDialog() <> DialogResult.OK Then Exit Sub
+        picFoto.Image = Image.FromFile(varArquivo.FileName)
+        Grava_Foto("Produtos", lblID.Text, "Foto", picFoto.Image)
+    End Sub
+
+    Private Sub cmdTassociada_Click(sender As Object, e As EventArgs) Handles cmdTassociada.Click
+        f_Produtos_Mais.Show()
+        f_Produtos_Mais.Select()
+    End Sub
+
+    Private Sub cmdMinimizar_Click(sender As Object, e As EventArgs) Handles cmdMinimizar.Click
+        Efect_Form(Me, "Minimize", "D")
+    End Sub
+
+    '------------------------------  MOVER FORM
+    Private Sub barTitulo_MouseDown(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseDown
+        drag = True
+        mousex = Windows.Forms.Cursor.Position.X - Me.Left
+        mousey = Windows.Forms.Cursor.Position.Y - Me.Top
+    End Sub
+
+    Private Sub barTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseMove
+        If drag Then
+            Me.Top = Windows.Forms.Cursor.Position.Y - mousey
+            Me.Left = Windows.Forms.Cursor.Position.X - mousex
+        End If
+    End Sub
+
+    Private Sub barTitulo_MouseUp(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseUp
+        drag = False
     End Sub
 End Class
