@@ -535,12 +535,14 @@ Partial Module Fiscal_NFe
 
     Private Function Procura_VendaDFe(ByVal varNFCe As Boolean, ByVal varNumero As String, ByVal varSerie As String, ByRef varCPF As String, ByRef varGrid As DataGridView) As DataRow
         Dim varIdChave As String = ""
-        For Each frm As Form In My.Application.OpenForms
+        ' Only sale screens already made are looked at (m_ fields), so none is created here.
+        For Each frm As Form In New Form() {My.Forms.m_f_Vendas_Add, My.Forms.m_f_VendasPI}
+            If frm Is Nothing OrElse frm.IsDisposed Then Continue For
             Dim vID As String = "", vNum As String = "", vProx As String = "", vCPF As String = "", vGrid As DataGridView = Nothing
             If TypeOf frm Is f_Vendas_Add Then
                 Dim f As f_Vendas_Add = DirectCast(frm, f_Vendas_Add)
                 vID = f.lblID.Text : vNum = f.LblNumeroDoc.Text : vProx = f.LblProximaNFCe.Text : vCPF = f.txtCPF.Text : vGrid = f.grdProd
-            ElseIf TypeOf frm Is f_VendasPI Then
+            Else
                 Dim f As f_VendasPI = DirectCast(frm, f_VendasPI)
                 vID = f.lblID.Text : vNum = f.LblNumeroDoc.Text : vProx = f.LblProximaNFCe.Text : vCPF = f.txtCPF.Text : vGrid = f.grdProd
             End If
