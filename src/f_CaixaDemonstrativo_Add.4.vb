@@ -287,6 +287,9 @@ Partial Public Class f_CaixaDemonstrativo_Add
 
             grdPgtos.Rows(vRowN).Cells(vColN).Value = vValor * 1
         Next
+        ' PgtoTotal fica sempre como última coluna, depois das colunas de caixa acrescentadas acima.
+        If Find_Col(grdPgtos, "PgtoTotal", "Total") <> -1 Then grdPgtos.Columns.Remove("PgtoTotal")
+        Find_Col(grdPgtos, "PgtoTotal", "Total", True)
 
         grdPgtos.Refresh()
 
