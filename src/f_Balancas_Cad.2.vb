@@ -485,7 +485,7 @@ Partial Public Class f_Balancas_Cad
 
     End Sub
 
-    Private Sub cmdKWVendas_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdKWVendas_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdKWVendas.Click
 
         ' The range must span 0 to 31 days, and a start date after the end date is rejected.
         Dim varDatasinterval As Integer = Int(DateDiff(DateInterval.Day, cmdDataIni.Value, cmdDataFim.Value))
@@ -555,11 +555,155 @@ Partial Public Class f_Balancas_Cad
 
     End Sub
 
-    Private Sub cmdSite_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdSite_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdSite.Click
 
         Processa_XML("C:\KW\kw1.xml")
         Processa_XML("C:\KW\kw2.xml")
 
     End Sub
 
+    ''' <summary>
+    ''' Grava como venda (VendaC / VendaI, "VDC-" + Id_Chave) a NFC-e do KW carregada por
+    ''' Processa_XML, com a saída do estoque de cada item e, no crédito loja (lblValorPrazo), a
+    ''' conta a receber do cliente achado pelo CPF/CNPJ. Uma chave já gravada não é gravada de novo.
+    ''' </summary>
+    Private Sub Grava_Venda()
+        If lblTotalFinal.Text = "" Or txtNotaFiscal.Text = "" Or grdProd.Rows.Count = 0 Then Exit Sub
+        Dim varChave As String = Somente_Numero(LblChaveNFe.Text)
+
+        Dim daC As New MySqlDataAdapter("Select Id from vendac Where N_ChaveNFCe = @Chave;", ADOCom)
+        daC.SelectCommand.Parameters.AddWithValue("@Chave", varChave)
+        Dim dtC As New DataTable
+        daC.Fill(dtC)
+        If dtC.Rows.Count > 0 Then Exit Sub
+
+        ' Cliente pelos dígitos do CPF/CNPJ do destinatário.
+        Dim varCodCliente As String = ""
+        Dim varNomeCliente As String = ""
+        If Somente_Numero(txtCPF.Text) <> "" Then
+            Dim daCli As New MySqlDataAdapter("Select Codigo, Nome from clientes Where replace(replace(replace(replace(replace(CPF, '.', ''), ',', ''), '/', ''), '-', ''), ' ', '') = @CPF limit 1;", ADOCom)
+            daCli.SelectCommand.Parameters.AddWithValue("@CPF", Somente_Numero(txtCPF.Text))
+            Dim dtCli As New DataTable
+            daCli.Fill(dtCli)
+            If dtCli.Rows.Count > 0 Then
+                varCodCliente = dtCli.Rows(0)("Codigo").ToString
+                varNomeCliente = dtCli.Rows(0)("Nome").ToString
+            End If
+        End If
+
+        Dim varT As New Random
+        Dim varID As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
+        Dim da As New MySqlDataAdapter("Select * from vendac Where Id_Chave = 'NovoNovoNovo';", ADOCom)
+        Dim ds As New DataTable
+        Dim cb As New MySqlCommandBuilder(da)
+        da.Fill(ds)
+        Dim row As DataRow = ds.NewRow
+        ds.Rows.Add(row)
+        row("Id_Chave") = varID
+        row("Cabin_Loja") = varVG_Empresa.CodigoLoja
+        row("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
+        row("CodigoLoja") = varVG_Empresa.CodigoLoja
+        row("PDV") = "KW"
+        row("Situacao") = "1"
+        row("N_ChaveNFCe") = varChave
+        row("N_CupomFiscal") = txtNotaFiscal.Text
+        row("NumeroSerie") = txtNumeroSerie.Text
+        row("CodigoCliente") = varCodCliente
+        row("NomeCliente") = varNomeCliente
+        row("Data") = Format(cmdDataXML.Value, "yyyy-MM-dd")
+        row("DataOperacao") = Format(cmdDataXML.Value, "yyyy-MM-dd")
+        row("DataHora") = cmdDataXML.Value
+        row("DataIND") = Format(cmdDataXML.Value, "yyyyMMdd")
+        row("HoraTXT") = Format(cmdDataXML.Value, "HH:mm:ss")
+        If IsNumeric(lblTotBaseICMSN.Text) Then row("BaseCalculoICMS") = CDbl(lblTotBaseICMSN.Text)
+        If IsNumeric(lblTotICMSN.Text) Then row("ValorICMS") = CDbl(lblTotICMSN.Text)
+        row("TotalVenda") = CDbl(lblTotalFinal.Text)
+        cb.GetUpdateCommand()
+        da.Update(ds)
+        Dim varIDVenda As String = BD_Id_Chave("VendaC", varID)
+
+        For I As Integer = 0 To grdProd.Rows.Count - 1
+            Dim varLinha As DataGridViewRow = grdProd.Rows(I)
+            If varLinha.Cells("CodigoProduto").FormattedValue.ToString = "" Or Not IsNumeric(varLinha.Cells("Quantidade").FormattedValue) Then Continue For
+            Dim daI As New MySqlDataAdapter("Select * from vendai Where Id_Chave = 'NovoNovoNovo';", ADOCom)
+            Dim dsI As New DataTable
+            Dim cbI As New MySqlCommandBuilder(daI)
+            daI.Fill(dsI)
+            Dim rowI As DataRow = dsI.NewRow
+            dsI.Rows.Add(rowI)
+            Dim varIDI As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
+            Dim varQtd As Double = CDbl(varLinha.Cells("Quantidade").FormattedValue)
+            rowI("Id_Chave") = varIDI
+            rowI("Cabin_Loja") = varVG_Empresa.CodigoLoja
+            rowI("Id_Referencia") = "VDC-" & varIDVenda
+            rowI("Item") = I + 1
+            rowI("TipoES") = "S"
+            rowI("CodigoProduto") = varLinha.Cells("CodigoProduto").FormattedValue.ToString
+            rowI("Descricao") = varLinha.Cells("Descricao").FormattedValue.ToString
+            rowI("Unidade") = varLinha.Cells("Unidade").FormattedValue.ToString
+            rowI("Quantidade") = varQtd
+            If IsNumeric(varLinha.Cells("ValorUnitario").FormattedValue) Then rowI("ValorUnitario") = CDbl(varLinha.Cells("ValorUnitario").FormattedValue)
+            If IsNumeric(varLinha.Cells("Desconto").FormattedValue) Then rowI("Desconto") = CDbl(varLinha.Cells("Desconto").FormattedValue)
+            If IsNumeric(varLinha.Cells("Total").FormattedValue) Then rowI("Subtotal") = CDbl(varLinha.Cells("Total").FormattedValue)
+            rowI("CFOP") = varLinha.Cells("CFOP").FormattedValue.ToString
+            rowI("CST") = varLinha.Cells("CST_ICMS").FormattedValue.ToString
+            rowI("CST_PIS") = varLinha.Cells("CST_PIS").FormattedValue.ToString
+            If IsNumeric(varLinha.Cells("BaseICMSNormal").FormattedValue) Then rowI("BaseCalculoICMS") = CDbl(varLinha.Cells("BaseICMSNormal").FormattedValue)
+            If IsNumeric(varLinha.Cells("ValorICMSNormal").FormattedValue) Then rowI("ValorICMS") = CDbl(varLinha.Cells("ValorICMSNormal").FormattedValue)
+            If IsNumeric(varLinha.Cells("ValorPIS").FormattedValue) Then rowI("ValorPIS") = CDbl(varLinha.Cells("ValorPIS").FormattedValue)
+            If IsNumeric(varLinha.Cells("ValorCofins").FormattedValue) Then rowI("ValorCofins") = CDbl(varLinha.Cells("ValorCofins").FormattedValue)
+            cbI.GetUpdateCommand()
+            daI.Update(dsI)
+            Dim varIDItem As String = BD_Id_Chave("VendaI", varIDI)
+            Produtos_MovEstoque("VDI-" & varIDItem, Format(cmdDataXML.Value, "yyyyMMdd"), varVG_Empresa.CodigoLoja, rowI("CodigoProduto").ToString, varQtd, "S",
+                                "Vendas", "Venda KW : " & txtNotaFiscal.Text & " - " & varNomeCliente, 0)
+        Next
+
+        ' Crédito loja (tPag 05) vira conta a receber do cliente.
+        If IsNumeric(lblValorPrazo.Text) And varCodCliente <> "" Then
+            If CDbl(lblValorPrazo.Text) > 0 Then Grava_ContaReceberTV("VDC-" & varIDVenda, varCodCliente)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Arquivos para o KW na pasta KW-PathD (LblCaminhoKW): clientes e produtos, cada um num XML
+    ''' com uma linha por registro.
+    ''' </summary>
+    Private Sub Gera_KW_Cli()
+        Dim da As New MySqlDataAdapter("Select Codigo, Nome, NomeFantasia, CPF, InscricaoEstadual, Endereco, Numero, Complemento, Bairro, Municipio, UF, CEP, Telefone, E_mail from clientes Where Ativo <> '0' Order by Codigo;", ADOCom)
+        Dim dt As New DataTable("Clientes")
+        da.Fill(dt)
+        Directory.CreateDirectory(LblCaminhoKW.Text)
+        dt.WriteXml(Path.Combine(LblCaminhoKW.Text, "Clientes.xml"))
+    End Sub
+
+    Private Sub Gera_KW_Prod()
+        Dim da As New MySqlDataAdapter("Select CodigoProduto, CodigoBarras, Descricao, Unidade, PrecoVenda, NCM_SH, Grupo from produtos Where Ativo <> '0' Order by CodigoProduto;", ADOCom)
+        Dim dt As New DataTable("Produtos")
+        da.Fill(dt)
+        Directory.CreateDirectory(LblCaminhoKW.Text)
+        dt.WriteXml(Path.Combine(LblCaminhoKW.Text, "Produtos.xml"))
+    End Sub
+
+    Private Sub cmdSair_Click(sender As Object, e As EventArgs) Handles cmdSair.Click
+        Efect_Form(Me, "OpacyOff", "D")
+    End Sub
+
+    '------------------------------  MOVER FORM
+    Private Sub barTitulo_MouseDown(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseDown
+        drag = True
+        mousex = Windows.Forms.Cursor.Position.X - Me.Left
+        mousey = Windows.Forms.Cursor.Position.Y - Me.Top
+    End Sub
+
+    Private Sub barTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseMove
+        If drag Then
+            Me.Top = Windows.Forms.Cursor.Position.Y - mousey
+            Me.Left = Windows.Forms.Cursor.Position.X - mousex
+        End If
+    End Sub
+
+    Private Sub barTitulo_MouseUp(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseUp
+        drag = False
+    End Sub
 End Class

@@ -5,7 +5,7 @@ Partial Public Class f_Balancas_Cad
     Inherits System.Windows.Forms.Form
 
 #Region "Geração do Arquivo Balança"
-    Private Sub PN_BotaoFlat1_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PN_BotaoFlat1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PN_BotaoFlat1.Click
 
         ' The folder comes from the "Patch-Gertec" setting, defaulting to C:\Gertec; an existing
         ' PRICETAB.txt is overwritten.
@@ -149,7 +149,7 @@ Partial Public Class f_Balancas_Cad
 
     End Sub
 
-    Private Sub grdVendas_CellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub grdVendas_CellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles grdVendas.CellContentClick
         Dim vUrl As String
         Dim colnum As Integer = sender.CurrentCell.ColumnIndex
         Dim colname As String = sender.Columns(colnum).Name
@@ -160,7 +160,7 @@ Partial Public Class f_Balancas_Cad
         End If
     End Sub
 
-    Private Sub grdVendas_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs)
+    Private Sub grdVendas_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles grdVendas.CellFormatting
         Dim vCRM As String
 
         Try

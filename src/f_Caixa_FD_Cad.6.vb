@@ -205,7 +205,7 @@ Partial Public Class f_Caixa_FD_Cad
         sender.Enabled = False
 
         ' A abertura inicia a sequência seguinte à da última abertura deste caixa.
-        Dim ADODBa As New MySqlDataAdapter("Select * from pagamentos Where OrigemPagamento = 'Abertura' and Caixa = @Caixa Order by SequenciaCaixa Desc, Id Desc limit 1;", ADOCom)
+        Dim ADODBa As New MySqlDataAdapter("Select * from pagamentos Where OrigemPagamento = 'Abertura' and Caixa = @Caixa Order by Id Desc limit 1;", ADOCom)
         ADODBa.SelectCommand.Parameters.AddWithValue("@Caixa", lblCaixaCod.Text)
         Dim RSa As New DataTable
         Dim ADODBa_cb As New MySqlCommandBuilder(ADODBa)

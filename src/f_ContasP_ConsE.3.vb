@@ -372,7 +372,7 @@ Partial Public Class f_ContasP_ConsE
         LblProcessando.Visible = False
     End Sub
 
-    Private Sub cmdFindForn_Click(sender As Object, e As EventArgs)
+    Private Sub cmdFindForn_Click(sender As Object, e As EventArgs) Handles cmdFindForn.Click
 
         f_FindGeral.LblTitulo.Text = "Pesquisa de fornecedores"
         f_FindGeral.varTabela = "Clientes"
@@ -488,5 +488,149 @@ Partial Public Class f_ContasP_ConsE
 
     Private Sub txtPContas_LostFocus(sender As Object, e As EventArgs) Handles txtPContas.LostFocus
         Procura_PConta()
+    End Sub
+    Private Sub f_ContasP_ConsE_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If varShow = True Then
+            Efect_Form(Me, "OpacyON", "D")
+            varShow = False
+            Grava_Log_US("Pagar", Me.Name, "Abrir", "")
+        End If
+    End Sub
+
+    Private Sub f_ContasP_ConsE_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
+        ' Enter passa para o próximo campo.
+        If e.KeyChar = vbCr Then
+            Dim WinControl As Control = DirectCast(sender, Control)
+            WinControl.SelectNextControl(Me.ActiveControl, True, True, True, True)
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub f_ContasP_ConsE_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ' varTipoRP vem de quem abriu a tela: "R" receber, "P" pagar.
+        If varTipoRP = "" Then varTipoRP = "P"
+        If varTipoRP = "R" Then
+            Skin_Form(Me, 7)
+            lblTitulo.Text = "Contas a Receber"
+        Else
+            Skin_Form(Me, 8)
+            lblTitulo.Text = "Contas a Pagar"
+        End If
+        tab1.ItemSize = New Size(1, 1)
+        tabFiltro.ItemSize = New Size(1, 1)
+        Carrega_Cartoes()
+        cmdFind_Click(cmdFind, EventArgs.Empty)
+    End Sub
+
+    Private Sub cmdSair_Click(sender As Object, e As EventArgs) Handles cmdSair.Click
+        Efect_Form(Me, "OpacyOff", "D")
+    End Sub
+
+    Private Sub cmdMinimizar_Click(sender As Object, e As EventArgs) Handles cmdMinimizar.Click
+        Efect_Form(Me, "Minimize", "D")
+    End Sub
+
+    Private Sub barTitulo_MouseDown(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseDown
+        drag = True : mousex = System.Windows.Forms.Cursor.Position.X - Me.Left : mousey = System.Windows.Forms.Cursor.Position.Y - Me.Top
+    End Sub
+
+    Private Sub barTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseMove
+        If drag Then
+            Me.Top = System.Windows.Forms.Cursor.Position.Y - mousey : Me.Left = System.Windows.Forms.Cursor.Position.X - mousex
+        End If
+    End Sub
+
+    Private Sub barTitulo_MouseUp(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseUp
+        drag = False
+    End Sub
+
+    Private Sub cmdAberto_Click(sender As Object, e As EventArgs) Handles cmdAberto.Click
+        tab1.SelectedIndex = 1
+        Processa_ContasListagem()
+    End Sub
+
+    Private Sub cmdDetalhar_Click(sender As Object, e As EventArgs) Handles cmdDetalhar.Click
+        f_ContasP_ConsD.varTipoRP = varTipoRP
+        f_ContasP_ConsD.Show()
+        f_ContasP_ConsD.Select()
+        f_ContasP_ConsD.cmdMesAno.Value = cmdMesAno.Value
+    End Sub
+
+    ''' <summary>
+    ''' Totais por dia de vencimento do mês de cmdMesAno, com os mesmos critérios do detalhamento
+    ''' (f_ContasP_ConsD.Processa_ContasAberto).
+    ''' </summary>
+    Private Function Totais_Vencimento(varIni As Date, varFim As Date) As DataTable
+        Dim SQL As String = "Select Vencimento, sum(ValorParcela) as Total from Contas_RP Where TipoRP = @TipoRP and Vencimento >= @DataIni and Vencimento <= @DataFim " &
+                            " and CodigoParticipante not like 'Crt%' and Contas_RP.situacao <> '80' Group by Vencimento"
+        Dim DA As New MySql.Data.MySqlClient.MySqlDataAdapter(SQL, ADOCom)
+        DA.SelectCommand.Parameters.AddWithValue("@TipoRP", varTipoRP)
+        DA.SelectCommand.Parameters.AddWithValue("@DataIni", varIni)
+        DA.SelectCommand.Parameters.AddWithValue("@DataFim", varFim)
+        Dim DT As New DataTable
+        DA.Fill(DT)
+        Return DT
+    End Function
+
+    ''' <summary>
+    ''' Calendário do mês: para cada semana uma linha de dias (altura 24) e, abaixo, a linha de
+    ''' valores; a coluna 7 traz o total da semana. Dias de outro mês aparecem como "dd-MM".
+    ''' </summary>
+    Private Sub cmdFind_Click(sender As Object, e As EventArgs) Handles cmdFind.Click
+        tab1.SelectedIndex = 0
+        LblProcessando.Visible = True : Application.DoEvents()
+
+        Dim vIni As Date = CDate("01/" & Format(cmdMesAno.Value, "MM/yyyy"))
+        Dim vFim As Date = UltimoDia(vIni)
+        Dim vPrimeiro As Date = vIni.AddDays(1 - Weekday(vIni))
+        Dim vUltimo As Date = vFim.AddDays(7 - Weekday(vFim))
+        txtMes.Text = Format(vIni, "MMMM/yyyy")
+
+        Dim DT As DataTable = Totais_Vencimento(vPrimeiro, vUltimo)
+
+        grdCalendar.Rows.Clear()
+        grdCalendar.Columns.Clear()
+        For Each Titulo As String In {"Dom", "Seg", "Ter", "Qua", "Qui", "Sex", "Sáb", "Semana"}
+            grdCalendar.Columns.Add(Titulo, Titulo)
+        Next
+
+        Dim vDia As Date = vPrimeiro
+        Do While vDia <= vUltimo
+            Dim LinDia As Integer = grdCalendar.Rows.Add()
+            Dim LinValor As Integer = grdCalendar.Rows.Add()
+            grdCalendar.Rows(LinDia).Height = 24
+            grdCalendar.Rows(LinValor).Height = 30
+            Dim vTotSemana As Double = 0
+            For c As Integer = 0 To 6
+                If vDia.Month = vIni.Month Then
+                    grdCalendar.Rows(LinDia).Cells(c).Value = vDia.Day.ToString
+                Else
+                    grdCalendar.Rows(LinDia).Cells(c).Value = Format(vDia, "dd-MM")
+                    grdCalendar.Rows(LinDia).Cells(c).Style.ForeColor = Color.DimGray
+                End If
+                For Each rw As DataRow In DT.Rows
+                    If CDate(rw("Vencimento")).Date = vDia Then
+                        grdCalendar.Rows(LinValor).Cells(c).Value = FormatMoeda(rw("Total").ToString, "")
+                        vTotSemana += CDbl(rw("Total"))
+                        ' Vencidos em vermelho.
+                        If vDia < Date.Now.Date Then grdCalendar.Rows(LinValor).Cells(c).Style.ForeColor = Color.Firebrick
+                    End If
+                Next
+                vDia = vDia.AddDays(1)
+            Next
+            grdCalendar.Rows(LinValor).Cells(7).Value = FormatMoeda(vTotSemana, "")
+        Loop
+        LblProcessando.Visible = False
+    End Sub
+
+    Private Sub cmdGrafico_Click(sender As Object, e As EventArgs) Handles cmdGrafico.Click
+        tab1.SelectedIndex = 2
+        Dim vIni As Date = CDate("01/" & Format(cmdMesAno.Value, "MM/yyyy"))
+        Dim DT As DataTable = Totais_Vencimento(vIni, UltimoDia(vIni))
+        Chart1.Series.Clear()
+        Chart1.Series.Add("Vencimentos")
+        For Each rw As DataRow In DT.Rows
+            Chart1.Series("Vencimentos").Points.Add(New System.Windows.Forms.DataVisualization.Charting.DataPoint(CDate(rw("Vencimento")).Day, CDbl(rw("Total"))))
+        Next
     End Sub
 End Class

@@ -215,7 +215,7 @@ Partial Public Class f_ContasP_ConsE
     ''' The two card options exclude each other. Checking one clears the other, but unchecking never
     ''' sets the other, so both may end up clear.
     ''' </summary>
-    Private Sub chkCartoes_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkCartoes_CheckedChanged(sender As Object, e As EventArgs) Handles chkCartoes.CheckedChanged
         ' Runs on every change and needs cboBandeira to hold at least one item.
         cboBandeira.SelectedIndex = 0
         cboBandeira.Enabled = chkCartoes.Checked
@@ -224,7 +224,7 @@ Partial Public Class f_ContasP_ConsE
         End If
     End Sub
 
-    Private Sub chkIgnorarCartoes_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkIgnorarCartoes_CheckedChanged(sender As Object, e As EventArgs) Handles chkIgnorarCartoes.CheckedChanged
         If chkIgnorarCartoes.Checked Then
             chkCartoes.Checked = Not chkIgnorarCartoes.Checked
         End If

@@ -206,4 +206,216 @@ Partial Public Class f_ContasR_Mensais
         Incluir_Cliente_ASAAS()
     End Sub
 
+    Private Sub f_ContasR_Mensais_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If varShow = True Then
+            Efect_Form(Me, "OpacyON", "D")
+            varShow = False
+            Grava_Log_US("Mensalidades", Me.Name, "Abrir", "")
+        End If
+    End Sub
+
+    Private Sub f_ContasR_Mensais_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Skin_Form(Me, 7)
+        tab1.ItemSize = New Size(1, 1)
+        cmdMesAnoINI.Value = Date.Now : cmdMesAnoFIM.Value = Date.Now
+        cmdPesquisa_Click(cmdPesquisa, EventArgs.Empty)
+    End Sub
+
+    Private Sub cmdSair_Click(sender As Object, e As EventArgs) Handles cmdSair.Click
+        Efect_Form(Me, "OpacyOff", "D")
+    End Sub
+
+    Private Sub cmdMinimizar_Click(sender As Object, e As EventArgs) Handles cmdMinimizar.Click
+        Efect_Form(Me, "Minimize", "D")
+    End Sub
+
+    Private Sub barTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseMove
+        ' Sem botão pressionado guarda o ponto de apoio; com botão, move o form.
+        Static varMouseX As Integer
+        Static varMouseY As Integer
+        If e.Button = MouseButtons.None Then
+            varMouseX = e.X
+            varMouseY = e.Y
+        Else
+            Me.Left = Me.Left + (e.X - varMouseX)
+            Me.Top = Me.Top + (e.Y - varMouseY)
+        End If
+    End Sub
+
+    Private Sub cmdClientesFind_Click(sender As Object, e As EventArgs) Handles cmdClientesFind.Click
+        f_Clientes_Find.Show()
+        f_Clientes_Find.varTela = "contasmensais"
+        f_Clientes_Find.Select()
+    End Sub
+
+    Private Sub cmdClientesAdd_Click(sender As Object, e As EventArgs) Handles cmdClientesAdd.Click
+        f_Clientes_Cad.Show()
+        f_Clientes_Cad.Select()
+    End Sub
+
+    Private Sub txtCliente_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCliente.KeyPress
+        If e.KeyChar = Chr(13) Then Procura_Cliente() : txtCliente.SelectAll()
+    End Sub
+
+    Private Sub txtCliente_LostFocus(sender As Object, e As EventArgs) Handles txtCliente.LostFocus
+        Procura_Cliente()
+    End Sub
+
+    Public Sub Procura_Cliente()
+        lblCliente.Text = ""
+        If txtCliente.Text = "" Then Exit Sub
+        ' Código numérico com 6 dígitos, ex.: "42" vira "000042".
+        If IsNumeric(txtCliente.Text) Then txtCliente.Text = Format(CDbl(txtCliente.Text) * 1, "000000")
+        Dim ADODB As New MySqlDataAdapter("Select * from Clientes Where Codigo = @Codigo;", BancoDados.ADOCom)
+        ADODB.SelectCommand.Parameters.AddWithValue("@Codigo", txtCliente.Text)
+        Dim Dt As New DataTable
+        ADODB.Fill(Dt)
+        If Dt.Rows.Count > 0 Then
+            lblCliente.Text = Dt.Rows(0)("Nome").ToString
+            ' Na aba de inclusão o cliente escolhido vai para a nova mensalidade.
+            If tab1.SelectedIndex = 2 Then
+                txtClienteInc.Text = txtCliente.Text
+                lblClienteInc.Text = Dt.Rows(0)("Nome").ToString
+                lblNomeFantasia.Text = Dt.Rows(0)("NomeFantasia").ToString
+                txtCPF.Text = Dt.Rows(0)("CPF").ToString
+                txtEmail.Text = Dt.Rows(0)("E_mail").ToString
+            End If
+        End If
+    End Sub
+
+    Private Sub cmdPCFind_Click(sender As Object, e As EventArgs) Handles cmdPCFind.Click
+        f_Caixa_PC_Find.varTela = "ContaReceberMensal"
+        f_Caixa_PC_Find.lblGrupoContas.Text = "004"
+        f_Caixa_PC_Find.Show()
+        f_Caixa_PC_Find.Select()
+    End Sub
+
+    Public Sub Procura_PConta()
+        lblPlanoContas.Text = ""
+        If txtPContas.Text = "" Then Exit Sub
+        txtPContas.Text = AFuncoes.PNFormataSubGrupo(txtPContas.Text)
+        ' Plano de despesas (003) não serve para contas a receber.
+        If AFuncoes.LeftPN(txtPContas.Text, 3) = "003" Then
+            MsgBox("Este plano de contas não é compatível com contas a receber.", vbInformation, "Aviso")
+            Exit Sub
+        End If
+        Dim ADODB As New MySqlDataAdapter("Select * from caixa_planocontas Where Codigo = @Codigo;", BancoDados.ADOCom)
+        ADODB.SelectCommand.Parameters.AddWithValue("@Codigo", txtPContas.Text)
+        Dim Dt As New DataTable
+        ADODB.Fill(Dt)
+        If Dt.Rows.Count > 0 Then lblPlanoContas.Text = Dt.Rows(0)("Descricao").ToString
+    End Sub
+
+    Private Sub cmdCCFind_Click(sender As Object, e As EventArgs) Handles cmdCCFind.Click
+        f_Caixa_CC_Find.Show()
+        f_Caixa_CC_Find.varTela = "ContaReceberMensal"
+        f_Caixa_CC_Find.Select()
+    End Sub
+
+    Private Sub cboUF_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboUF.SelectedIndexChanged
+        ' Municípios dos clientes da UF escolhida.
+        cboMunicipio.Items.Clear()
+        cboMunicipio.Text = ""
+        Dim ADODB As New MySqlDataAdapter("Select distinct Municipio from Clientes Where UF = @UF and Municipio <> '' Order by Municipio;", BancoDados.ADOCom)
+        ADODB.SelectCommand.Parameters.AddWithValue("@UF", cboUF.Text)
+        Dim Dt As New DataTable
+        ADODB.Fill(Dt)
+        For Each rw As DataRow In Dt.Rows
+            cboMunicipio.Items.Add(rw("Municipio").ToString)
+        Next
+    End Sub
+
+    Private Sub cboMunicipio_LostFocus(sender As Object, e As EventArgs) Handles cboMunicipio.LostFocus
+        cmdPesquisa.PerformClick()
+    End Sub
+
+    Private Sub chkTodas_CheckedChanged(sender As Object, e As EventArgs) Handles chkTodas.CheckedChanged
+        For X As Integer = 0 To grdGMensal.Rows.Count - 1
+            grdGMensal.Rows(X).Cells("Seleciona").Value = chkTodas.Checked
+        Next
+        Calcula_Selecionadas()
+    End Sub
+
+    ''' <summary>
+    ''' Gera em Contas_RP uma conta a receber por mensalidade marcada e por mês da competência
+    ''' (cmdMesAnoINI até cmdMesAnoFIM). Id_Referencia "MRP-" + id da mensalidade + yyyyMM impede
+    ''' gerar duas vezes: as já existentes contam como encontradas (e pagas, se baixadas).
+    ''' </summary>
+    Private Sub cmdGerar_Click(sender As Object, e As EventArgs) Handles cmdGerar.Click
+        If cmdMesAnoFIM.Value < cmdMesAnoINI.Value Then
+            MsgBox("Competência final anterior à inicial.", MsgBoxStyle.Information, "Aviso")
+            Exit Sub
+        End If
+        Dim Resposta As MsgBoxResult = MsgBox("Confirma a geração das contas das mensalidades marcadas ?", vbDefaultButton2 + vbQuestion + MsgBoxStyle.YesNo, "Confirmação")
+        If Resposta = MsgBoxResult.No Then Exit Sub
+
+        cmdGerar.Enabled = False
+        LblProcessando.Visible = True : Application.DoEvents()
+        Dim Encontradas, Geradas, Pagas As Integer
+
+        For X As Integer = 0 To grdGMensal.Rows.Count - 1
+            If Not CBool(grdGMensal.Rows(X).Cells("Seleciona").FormattedValue.ToString) Then Continue For
+            Dim IdMensal As String = grdGMensal.Rows(X).Cells("Id").FormattedValue.ToString
+            If IdMensal = "" Then Continue For
+
+            Dim ADOM As New MySqlDataAdapter("Select * from contas_mensalrp Where id = @id;", BancoDados.ADOCom)
+            ADOM.SelectCommand.Parameters.AddWithValue("@id", IdMensal)
+            Dim DtM As New DataTable
+            ADOM.Fill(DtM)
+            If DtM.Rows.Count = 0 Then Continue For
+            Dim Mensal As DataRow = DtM.Rows(0)
+
+            Dim Competencia As Date = CDate(Format(cmdMesAnoINI.Value, "yyyy-MM") & "-01")
+            Do While Competencia <= cmdMesAnoFIM.Value
+                Dim Referencia As String = "MRP-" & IdMensal & "-" & Format(Competencia, "yyyyMM")
+                Dim ADODB As New MySqlDataAdapter("Select * from Contas_RP Where Id_Referencia = @Id_Referencia;", BancoDados.ADOCom)
+                ADODB.SelectCommand.Parameters.AddWithValue("@Id_Referencia", Referencia)
+                Dim Dt As New DataTable
+                Dim DtCommandBuilder As New MySqlCommandBuilder(ADODB)
+                ADODB.Fill(Dt)
+
+                If Dt.Rows.Count > 0 Then
+                    Encontradas += 1
+                    If Dt.Rows(0)("Situacao").ToString >= "50" Then Pagas += 1
+                Else
+                    Dim Dia As Integer = 1
+                    If IsNumeric(Mensal("VencimentoDia").ToString) Then Dia = Math.Min(Math.Max(CInt(Mensal("VencimentoDia")), 1), 28)
+                    Dim valRandomCod As New Random
+                    Dim Id_Chave As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & valRandomCod.Next(0, 999)
+                    Dim Row As DataRow = Dt.NewRow
+                    Dt.Rows.Add(Row)
+                    Row("Id_Chave") = Id_Chave
+                    Row("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
+                    Row("Id_Referencia") = Referencia
+                    Row("Empresa") = BancoDados.varVG_Empresa.CodigoLoja
+                    Row("CodigoParticipante") = Mensal("CodigoParticipante").ToString
+                    Row("CPFCNPJ") = grdGMensal.Rows(X).Cells("CPF").FormattedValue.ToString
+                    Row("DataFaturaIND") = Format(Date.Now, "yyyyMMdd")
+                    Row("DataFaturamento") = Date.Now
+                    Row("TipoOC") = "C"
+                    Row("TipoRP") = "R"
+                    Row("TipoCobranca") = Mensal("TipoDocumento").ToString
+                    Row("NumeroDocumento") = Format(Competencia, "MM/yyyy")
+                    Row("Parcela") = "1"
+                    Row("CPlanoContas") = Mensal("CPlanoContas").ToString
+                    Row("CCentroCusto") = Mensal("CCentroCusto").ToString
+                    Row("GerarNFSe") = Mensal("GerarNFSe").ToString
+                    Row("Vencimento") = New Date(Competencia.Year, Competencia.Month, Dia)
+                    Row("Situacao") = "00"
+                    Row("ValorParcela") = Mensal("ValorIndividual")
+                    Row("Observacao") = "Mensalidade " & Format(Competencia, "MM/yyyy")
+                    DtCommandBuilder.GetUpdateCommand()
+                    ADODB.Update(Dt)
+                    BancoDados.BD_Id_Chave("Contas_RP", Id_Chave)
+                    Geradas += 1
+                End If
+                Competencia = Competencia.AddMonths(1)
+            Loop
+        Next
+
+        lblEncontradas.Text = Encontradas : lblGeradas.Text = Geradas : lblPagas.Text = Pagas
+        BancoDados.Grava_Log_M("Mensalidades", "Geracao", "", "Geradas " & Geradas & " contas de " & Format(cmdMesAnoINI.Value, "MM/yyyy") & " a " & Format(cmdMesAnoFIM.Value, "MM/yyyy"))
+        LblProcessando.Visible = False
+        cmdGerar.Enabled = True
+    End Sub
 End Class

@@ -10,7 +10,7 @@ Partial Public Class f_ProdutosInventarios
     ''' Fills the label template slot by slot and prints one page each time qtdeColunas labels are
     ''' filled. Any leftover labels are printed as a last, partly filled page.
     ''' </summary>
-    Private Sub ImprimeEtiquetaHTML()
+    Private Sub ImprimeEtiquetaHTML(Optional ByVal varWK As Boolean = False)
         ' fEtq is the untouched template. fEtq2 is the working copy that is filled, printed and
         ' deleted.
         Dim fEtq As String = App_Path() & "\docs\Etiquetas\Modelo.html"
@@ -119,7 +119,7 @@ Partial Public Class f_ProdutosInventarios
                             MsgBox("Erro : " & ex1.Message)
                         End Try
 
-                        f_Relatorio.lblWkit.Text = "0"
+                        f_Relatorio.lblWkit.Text = If(varWK, "Wkit", "0")
                         f_Relatorio.varPaginado = False
                         f_Relatorio.varArquivo = fEtq2
                         f_Relatorio.Show()
@@ -163,7 +163,7 @@ Partial Public Class f_ProdutosInventarios
                 MsgBox("Erro : " & ex1.Message)
             End Try
 
-            f_Relatorio.lblWkit.Text = "0"
+            f_Relatorio.lblWkit.Text = If(varWK, "Wkit", "0")
             f_Relatorio.varPaginado = False
             f_Relatorio.varArquivo = fEtq2
             f_Relatorio.Show()

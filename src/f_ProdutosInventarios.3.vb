@@ -110,7 +110,7 @@ Partial Public Class f_ProdutosInventarios
             ' detect a hand-edited cost, then updates the cost and writes a log entry.
             grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells("CustoOriginal").Value = grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells("Custo").FormattedValue
 
-            grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells("Venda").Value = Moeda(DTxSql.Rows(0).Item("PrecoVenda").ToString, "")
+            grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells("Venda").Value = FormatMoeda(DTxSql.Rows(0).Item("PrecoVenda").ToString, "")
 
             If DTxSql.Rows(0).Item("PrecoPromocao").ToString <> "" Then
                 grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells("PPromocao").Value = CDbl(DTxSql.Rows(0).Item("PrecoPromocao").ToString) * 1

@@ -32,7 +32,7 @@ Partial Public Class f_ProdutosInventarios
 
         If cboEtiqueta.Text = "Html - Argox" Then
             grdEtiquetas.Enabled = False
-            Imprime_EtiquetaHTML_WK()
+            ImprimeEtiquetaHTML(True)
             grdEtiquetas.Enabled = True
             Exit Sub
         End If

@@ -351,4 +351,37 @@ Public Class f_Produtos_CalcPV
         Calcula_Margem_PeloPVenda()
 
     End Sub
+
+    ' Soma dos percentuais sobre o preço de venda, fora a margem (os mesmos de CalculaCustoOp).
+    Private Function Percentuais_Venda() As Double
+        Percentuais_Venda = 0
+        For Each varTexto As String In {txtComissao.Text, txtICMSVenda.Text, txtCartao.Text, txtDesconto.Text, txtDespesa.Text}
+            If IsNumeric(varTexto) Then Percentuais_Venda += CDbl(varTexto)
+        Next
+        If varVG_Empresa.RegimeApuracao = "LP" And chkPIS.Checked Then Percentuais_Venda += 3.65
+    End Function
+
+    ''' <summary>
+    ''' Margem % a partir do lucro em R$ (txtMargemRS): o preço é (custo + lucro) / (1 - p/100),
+    ''' com p a soma dos demais percentuais, e a margem é o lucro sobre esse preço.
+    ''' </summary>
+    Private Sub Calcula_Margem_PeloLucro()
+        If Not IsNumeric(txtMargemRS.Text) Or Not IsNumeric(lblCustoNF.Text) Then Exit Sub
+        Dim varP As Double = Percentuais_Venda()
+        If varP >= 100 Then Exit Sub
+        Dim varPreco As Double = (CDbl(lblCustoNF.Text) + CDbl(txtMargemRS.Text)) / (1 - varP / 100)
+        If varPreco <= 0 Then Exit Sub
+        txtMargemPerc.Text = Format(CDbl(txtMargemRS.Text) / varPreco * 100, "0.000")
+    End Sub
+
+    ''' <summary>
+    ''' Margem % a partir do preço de venda digitado: o que sobra do preço depois do custo e dos
+    ''' demais percentuais.
+    ''' </summary>
+    Private Sub Calcula_Margem_PeloPVenda()
+        If Not IsNumeric(txtPrecoVenda.Text) Or Not IsNumeric(lblCustoNF.Text) Then Exit Sub
+        Dim varPreco As Double = CDbl(txtPrecoVenda.Text)
+        If varPreco <= 0 Then Exit Sub
+        txtMargemPerc.Text = Format(100 - Percentuais_Venda() - CDbl(lblCustoNF.Text) / varPreco * 100, "0.000")
+    End Sub
 End Class
