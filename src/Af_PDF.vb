@@ -237,9 +237,9 @@ Partial Public Module Af_PDF
 
 
         'navegador que será usado para ler o conteudo do html
-        Dim varHtmlReader As New WebBrowser
-        ' Navigate(String.Empty) gives the WebBrowser a blank document so that Write can load the
-        ' template. The control is used to parse the HTML and walk Document.All in document order.
+        Dim varHtmlReader As New Af_HtmlLeitor
+        ' Navigate(String.Empty) gives the reader a blank document so that Write can load the
+        ' template. The reader (Af_HtmlLeitor) is used to parse the HTML and walk Document.All in document order.
         varHtmlReader.Navigate(String.Empty)
         varHtmlReader.Document.Write(varHtmlModelo)
 
@@ -300,9 +300,9 @@ Partial Public Module Af_PDF
 
         Dim varDiv_Corpo As Boolean = False
         Dim varDiv_Corpo_Visible As Boolean = True
-        Dim varDiv_Corpo_IF As HtmlElement
+        Dim varDiv_Corpo_IF As Af_HtmlElemento
         'loop no corpo design html á procura de divs
-        For Each element As HtmlElement In varHtmlReader.Document.All
+        For Each element As Af_HtmlElemento In varHtmlReader.Document.All
 
             ' Every element starts from Arial 10 regular; a TABLE's font-size applies only while
             ' that table is processed.
@@ -633,7 +633,7 @@ Partial Public Module Af_PDF
 
 
         'navegador que será usado para ler o conteudo do html
-        Dim varHtmlReader As New WebBrowser
+        Dim varHtmlReader As New Af_HtmlLeitor
         varHtmlReader.Navigate(String.Empty)
         varHtmlReader.Document.Write(varHtmlModelo)
 
@@ -720,9 +720,9 @@ Partial Public Module Af_PDF
         Dim varDiv_Corpo As Boolean = False
         Dim varDiv_Corpo_Visible As Boolean = True
 
-        Dim varDiv_Corpo_IF As HtmlElement
+        Dim varDiv_Corpo_IF As Af_HtmlElemento
         'loop no corpo design html á procura de divs
-        For Each element As HtmlElement In varHtmlReader.Document.All
+        For Each element As Af_HtmlElemento In varHtmlReader.Document.All
 
             varFontTam = 10
             varFontSt = "regular"
@@ -1393,7 +1393,7 @@ Partial Public Module Af_PDF
     ''' Cgfx, using absolute coordinates. It is called for the first page and for each table
     ''' continuation page; varPagina and varPaginas feed "#Pagina" and "#Paginas".
     ''' </summary>
-    Private Sub Imprime_Cabecalho(ByRef Cgfx As XGraphics, ByRef Cwb As WebBrowser, ByRef varForm As Form, ByVal varPagina As Integer, ByVal varPaginas As Integer)
+    Private Sub Imprime_Cabecalho(ByRef Cgfx As XGraphics, ByRef Cwb As Af_HtmlLeitor, ByRef varForm As Form, ByVal varPagina As Integer, ByVal varPaginas As Integer)
         Dim varFont As String = "Arial"
         Dim varFontOpt As New XPdfFontOptions(PdfFontEncoding.WinAnsi, PdfFontEmbedding.Always)
         Dim varFontTam As Int64 = 10
@@ -1406,7 +1406,7 @@ Partial Public Module Af_PDF
 
         Dim varIniCabecalho As Boolean = False
 
-        For Each element As HtmlElement In Cwb.Document.All
+        For Each element As Af_HtmlElemento In Cwb.Document.All
             If element.TagName = "DIV" Then
                 Select Case element.Id
                     Case "cabecalho"
@@ -1652,12 +1652,12 @@ Partial Public Module Af_PDF
 
 
         'navegador que será usado para ler o conteudo do html
-        Dim varHtmlReader As New WebBrowser
+        Dim varHtmlReader As New Af_HtmlLeitor
         varHtmlReader.Navigate(String.Empty)
         varHtmlReader.Document.Write(varHtmlModelo)
 
         'loop no corpo design html á procura de divs
-        For Each element As HtmlElement In varHtmlReader.Document.All
+        For Each element As Af_HtmlElemento In varHtmlReader.Document.All
             If element.TagName = "TABLE" Then
 
                 If element.Id = varTableID Then

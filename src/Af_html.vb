@@ -24,7 +24,7 @@ Module Af_html
     ''' </summary>
     Dim varListagem As Boolean = False
 
-    Dim wbSet As New WebBrowser
+    Dim wbSet As New Af_HtmlLeitor
 
     ''' <summary>
     ''' Kept between calls, so a template without "#MargensTBLR" leaves the previous margins in
@@ -59,7 +59,7 @@ Module Af_html
     ''' recurses into those that have an id.
     ''' </summary>
     Public Function HTML_Tag_Set_Style(ByVal varHtmlString As String, ByVal varTagId As String, ByVal varAddStyle As String) As String
-        Dim WKBrow As New WebBrowser
+        Dim WKBrow As New Af_HtmlLeitor
         WKBrow.DocumentText = varHtmlString
         WKBrow.Document.OpenNew(True)
 
@@ -74,7 +74,7 @@ Module Af_html
         End Try
 
         Dim varHtlmHead As String = ""
-        For Each elm As HtmlElement In WKBrow.Document.All
+        For Each elm As Af_HtmlElemento In WKBrow.Document.All
             Select Case elm.TagName.ToLower
                 Case "head" : varHtlmHead = CStr(elm.OuterHtml)
             End Select
@@ -114,7 +114,7 @@ Module Af_html
     End Function
 
     Public Function HTML_GetValue(ByVal varHtmlString As String, ByVal varTagId As String)
-        Dim WKBrow As New WebBrowser
+        Dim WKBrow As New Af_HtmlLeitor
         WKBrow.DocumentText = varHtmlString
         WKBrow.Document.OpenNew(True)
 

@@ -107,6 +107,7 @@ Partial Module BancoDados
 
         Dim varTempo As Integer
         Dim varHoraServidor As String
+        Charset_Utf8mb3()
         Try
             ADOCom = New MySqlConnection(ConexaoString)
             ADOCom.Open()
@@ -118,6 +119,13 @@ Partial Module BancoDados
 
         End Try
 
+    End Sub
+
+    ' O MariaDB (10.6 em diante) chama o utf8 das colunas de SHOW e information_schema de "utf8mb3",
+    ' nome que o MySql.Data 6.9 não conhece: passa a valer o mesmo conjunto de caracteres do "utf8".
+    Public Sub Charset_Utf8mb3()
+        Dim varMapa As Collections.IDictionary = GetType(MySqlConnection).Assembly.GetType("MySql.Data.MySqlClient.CharSetMap").GetField("mapping", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        If Not varMapa.Contains("utf8mb3") Then varMapa("utf8mb3") = varMapa("utf8")
     End Sub
 
     Public Function ConectaBancoWeb() As Object

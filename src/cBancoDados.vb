@@ -89,6 +89,7 @@ Public Class cBancoDados
             '------------------------------------------------------------------------------------------------------------
             ' Abertura de Conexao Global
             '------------------------------------------------------------------------------------------------------------
+            BancoDados.Charset_Utf8mb3()
             vADOComLoc = New MySqlConnection(tpConexao)
             vADOComLoc.Open()
             vRetornoLoc = True

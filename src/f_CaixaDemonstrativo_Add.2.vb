@@ -28,8 +28,6 @@ Partial Public Class f_CaixaDemonstrativo_Add
 
     Private Sub f_CaixaDemonstrativo_Add_Load(sender As Object, e As EventArgs) Handles Me.Load
         Skin_Form(Me, 6)
-        ' Abas sem cabeçalho: a troca é feita pelos botões laterais.
-        tab1.ItemSize = New Size(1, 1)
         cmdDataIni.Value = CDate("01/" & Format(Date.Now, "MM/yyyy"))
         cmdDataFim.Value = UltimoDia(Date.Now)
         lblCaixaCod.Text = Config_VeltaTia("DC-CaixaAdmPadrao", "010", False, False, "*", "")

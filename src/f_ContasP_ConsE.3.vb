@@ -516,8 +516,6 @@ Partial Public Class f_ContasP_ConsE
             Skin_Form(Me, 8)
             lblTitulo.Text = "Contas a Pagar"
         End If
-        tab1.ItemSize = New Size(1, 1)
-        tabFiltro.ItemSize = New Size(1, 1)
         Carrega_Cartoes()
         cmdFind_Click(cmdFind, EventArgs.Empty)
     End Sub

@@ -83,10 +83,7 @@ Partial Public Class f_ContasR_Add
 
     Private Sub f_ContasR_Add_Load(sender As Object, e As EventArgs) Handles Me.Load
         If Usuario_Acesso("ContasReceber", 1, varSNO.S, "") = False Then MyBase.Dispose()
-        Skin_Form(Me, 8)
-
-        ' Abas sem cabeçalho: a troca é feita por cmdNew, cmdAberto e cmdHistorico.
-        tab1.ItemSize = New Size(1, 1)
+        Skin_Form(Me, 7)
 
         f_ContasR_Mais.Show() : f_ContasR_Mais.Select()
 
@@ -96,7 +93,8 @@ Partial Public Class f_ContasR_Add
             grdAbertas.Columns.Item("CentroCusto").Visible = True
         End If
 
-        cmdNew.PerformClick()
+        ' Direto: PerformClick não age enquanto o form ainda não está visível.
+        cmdNew_Click(cmdNew, EventArgs.Empty)
     End Sub
 #End Region
 

@@ -216,7 +216,6 @@ Partial Public Class f_ContasR_Mensais
 
     Private Sub f_ContasR_Mensais_Load(sender As Object, e As EventArgs) Handles Me.Load
         Skin_Form(Me, 7)
-        tab1.ItemSize = New Size(1, 1)
         cmdMesAnoINI.Value = Date.Now : cmdMesAnoFIM.Value = Date.Now
         cmdPesquisa_Click(cmdPesquisa, EventArgs.Empty)
     End Sub
