@@ -346,7 +346,7 @@ Module FuncoesForm
                 If IsNothing(Grid.DataSource) Then
                     Grid.Rows.Clear()
                 Else
-                    Grid.DataSource = DBNull.Value
+                    Grid.DataSource = Nothing
                     Grid.Refresh()
                 End If
             End If
@@ -418,7 +418,7 @@ Module FuncoesForm
                         End Try
 
                     Else
-                        Grid.DataSource = DBNull.Value
+                        Grid.DataSource = Nothing
                         Grid.Refresh()
                     End If
                 End If
@@ -484,7 +484,7 @@ Module FuncoesForm
                 If IsNothing(Grid.DataSource) Then
                     Grid.Rows.Clear()
                 Else
-                    Grid.DataSource = DBNull.Value
+                    Grid.DataSource = Nothing
                     Grid.Refresh()
                 End If
             End If
@@ -548,7 +548,7 @@ Module FuncoesForm
                 If IsNothing(Grid.DataSource) Then
                     Grid.Rows.Clear()
                 Else
-                    Grid.DataSource = DBNull.Value
+                    Grid.DataSource = Nothing
                     Grid.Refresh()
                 End If
             End If

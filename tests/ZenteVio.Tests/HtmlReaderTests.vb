@@ -1,0 +1,83 @@
+Imports System.Windows.Forms
+Imports PdfSharp.Pdf.Content.Objects
+
+' Leitura dos modelos HTML sem o WebBrowser (Af_HtmlLeitor): PDF dos relatorios pelo modelo
+' (Af_PDF.GeraPDF) e preenchimento dos modelos de cupom/DANFE (Af_html).
+Public Class HtmlReaderTests
+
+    Private Const Estilo As String = "left:20px; width:300px; height:15px; font-size:10px; font-weight:normal; text-align:left"
+
+    ' Textos das paginas do PDF (as strings dos operadores de texto).
+    Private Function Textos(ByVal varArquivo As String) As String
+        Dim varTexto As New System.Text.StringBuilder
+        For Each varPagina As PdfSharp.Pdf.PdfPage In PdfSharp.Pdf.IO.PdfReader.Open(varArquivo, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages
+            Junta(PdfSharp.Pdf.Content.ContentReader.ReadContent(varPagina), varTexto)
+        Next
+        Return varTexto.ToString
+    End Function
+
+    Private Sub Junta(ByVal varObjeto As CObject, ByVal varTexto As System.Text.StringBuilder)
+        If TypeOf varObjeto Is CString Then varTexto.Append(CType(varObjeto, CString).Value).Append(" ")
+        If TypeOf varObjeto Is COperator Then Junta(CType(varObjeto, COperator).Operands, varTexto)
+        If TypeOf varObjeto Is CSequence Then
+            For Each varItem As CObject In CType(varObjeto, CSequence)
+                Junta(varItem, varTexto)
+            Next
+        End If
+    End Sub
+
+    <Fact>
+    Public Sub GeraPDF_imprime_cabecalho_e_linhas_da_grade()
+        Af_Fontes.Fontes_PDF()
+        Dim varPasta As String = Path.Combine(Path.GetTempPath(), "zv-html-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(varPasta)
+        Dim varModelo As String = Path.Combine(varPasta, "Teste.html")
+        File.WriteAllText(varModelo, "<html><head><title>Teste</title></head><body><label id='#paginaH'>842</label>" &
+            "<div id='cabecalho'><label id='&amp;txtCliente' style='top:40px; " & Estilo & "'></label></div>" &
+            "<div id='corpo'><table id='grdProd' style='top:80px; left:20px; font-size:9px'>" &
+            "<tr><td style='width:200px'>desc</td><td style='width:80px'>qtd</td></tr><tr><th>Descri&ccedil;&atilde;o</th><th>Qtde</th></tr></table>" &
+            "<div id='if'>&amp;txtVazio.Text=1<label id='text' style='top:999030px; " & Estilo & "'>Escondido</label></div>" &
+            "<div id='fim'><label id='text' style='top:999030px; " & Estilo & "'>Mostrado</label></div></div></body></html>",
+            System.Text.Encoding.Default)
+        Using varTela As New Form
+            Dim varGrade As New DataGridView With {.Name = "grdProd", .AllowUserToAddRows = False}
+            varGrade.Columns.Add("desc", "Descrição")
+            varGrade.Columns.Add("qtd", "Qtde")
+            varGrade.Rows.Add("Parafuso", "2")
+            varGrade.Rows.Add("Porca", "10")
+            varTela.Controls.Add(varGrade)
+            varTela.Controls.Add(New TextBox With {.Name = "txtCliente", .Text = "Maria"})
+            varTela.Controls.Add(New TextBox With {.Name = "txtVazio"})
+
+            Af_PDF.GeraPDF(varTela, varModelo, False)
+        End Using
+
+        Dim varTexto As String = Textos(Path.Combine(varPasta, "teste.PDF"))
+        For Each varEsperado In {"Maria", "Descrição", "Qtde", "Parafuso", "Porca", "10", "Mostrado"}
+            Assert.Contains(varEsperado, varTexto)
+        Next
+        ' o bloco "if" de um controle vazio nao sai
+        Assert.DoesNotContain("Escondido", varTexto)
+    End Sub
+
+    <Fact>
+    Public Sub HTMLSetValue_grava_o_texto_no_elemento_do_id()
+        Dim varHtml As String = "<!DOCTYPE html><html><body><div><span id='#Total'>0,00</span></div><p id='#Obs'></p></body></html>"
+
+        varHtml = Af_html.HTMLSetValue(varHtml, "#Total", "12,50")
+        varHtml = Af_html.HTMLSetValue(varHtml, "#Obs", "A & B" & vbCrLf & "<b>C</b>")
+
+        Assert.Equal("<html><body><div><span id='#Total'>12,50</span></div><p id='#Obs'>A &amp; B<br><b>C</b></p></body></html>", varHtml)
+        Assert.Equal("12,50", Af_html.HTML_GetValue(varHtml, "#Total"))
+        Assert.Equal("", Af_html.HTML_GetValue(varHtml, "#Nada"))
+    End Sub
+
+    <Fact>
+    Public Sub HTML_Tag_Set_Style_acrescenta_o_estilo_ao_elemento()
+        Dim varHtml As String = "<html><head><title>Cupom</title></head><body><div id='bloco'><p id='#OutrosValores' style='top:1px'>x</p></div></body></html>"
+
+        Assert.Equal("<head><title>Cupom</title></head><body><div id='bloco'><p id='#OutrosValores' style='top:1px;display:none;'>x</p></div></body>",
+                     Af_html.HTML_Tag_Set_Style(varHtml, "#OutrosValores", "display:none;"))
+    End Sub
+
+End Class
