@@ -12,3 +12,8 @@ VALUES (1, '001', 'ADMINISTRADOR', 'admin', '001', '1', '00000001.1', '000001');
 -- Chave lida por Estoque_ConfereInventario (inventário automático do fim do mês).
 INSERT IGNORE INTO `configpn` (`Id`, `Codigo`, `Valor`, `CodigoLoja`, `Modulo`, `Descricao`)
 VALUES (1, '9998-UltimoDiaInventario', '', '000001', 'Estoque', 'Último dia de inventário automático');
+
+-- Operação padrão das telas de venda (VendaOperacaoPadrao = "001"): venda de mercadoria, saída que
+-- movimenta o estoque e gera caixa; CFOP dentro do estado e (I) para fora dele, com ST e produção própria (PP).
+INSERT IGNORE INTO `operacoes` (`Id`, `Codigo`, `Descricao`, `NaturezaOperacao`, `TipoES`, `TipoCxES`, `TipoNF`, `GeraCaixa`, `MovEstoque`, `TipoPreco`, `TipoCaixa`, `CodigoPlanoContas`, `TributarNFe`, `ExigeNFReferenciada`, `CodigoCFOP`, `CodigoCFOPST`, `CodigoCFOPPP`, `CodigoCFOPSTPP`, `CodigoICFOP`, `CodigoICFOPST`, `CodigoICFOPPP`, `CodigoICFOPSTPP`, `Id_Chave`, `Cabin_Loja`)
+VALUES (1, '001', 'VENDA', 'VENDA DE MERCADORIA', 'S', 'E', '1', '1', '1', 'Venda', '', '004.01', '1', '0', '5102', '5405', '5101', '5401', '6102', '6404', '6101', '6401', '00000001.1', '000001');

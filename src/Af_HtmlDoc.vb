@@ -43,7 +43,8 @@ Public Class Af_HtmlDoc
             varTexto &= CStr(varParte)
         Next
         varHtml = New HtmlAgilityPack.HtmlDocument
-        varHtml.LoadHtml(varTexto)
+        ' Os marcadores "<#Grade>", "</#Grade>" e "<#pagina>" dos modelos ficam texto, como no navegador.
+        varHtml.LoadHtml(varTexto.Replace("<#", "&lt;#").Replace("</#", "&lt;/#"))
     End Sub
 
     Public Sub Close() Implements IHTMLDocument2.close

@@ -1369,10 +1369,10 @@ Partial Public Module Af_PDF
         Next
 
         'grava o arquivo
-        Dim varArq_Final As String = varPathOrigem.ToLower
-        ' The output path is the template path in lowercase with every "html" replaced. Example:
-        ' "...\Relatorios\Vendas.html" becomes "...\relatorios\vendas.PDF".
-        varArq_Final = varArq_Final.Replace("html", "PDF")
+        Dim varArq_Final As String = varPathOrigem
+        ' The output path is the template path with every "html" (any case) replaced, in the same
+        ' folder the callers print from. Example: "...\Relatorios\Vendas.html" becomes "...\Relatorios\Vendas.PDF".
+        varArq_Final = System.Text.RegularExpressions.Regex.Replace(varArq_Final, "html", "PDF", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
 
         document.Save(varArq_Final)
         If varVisualizar Then
@@ -1647,6 +1647,7 @@ Partial Public Module Af_PDF
                 varColunasMultiLine(varc0, varc1) = False
             Next
         Next
+        varColunaAgrupador = ""
 
         Dim varHtmlModelo As String = System.IO.File.ReadAllText(varPathOrigem, System.Text.Encoding.Default)
 

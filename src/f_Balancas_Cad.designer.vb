@@ -480,7 +480,7 @@ Partial Class f_Balancas_Cad
         '
         'cmdDataIni
         '
-        Me.cmdDataIni.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataIni.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataIni.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataIni.Location = New System.Drawing.Point(99, 223)
         Me.cmdDataIni.Name = "cmdDataIni"
@@ -489,7 +489,7 @@ Partial Class f_Balancas_Cad
         '
         'cmdDataFim
         '
-        Me.cmdDataFim.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataFim.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataFim.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataFim.Location = New System.Drawing.Point(99, 247)
         Me.cmdDataFim.Name = "cmdDataFim"
@@ -672,7 +672,7 @@ Partial Class f_Balancas_Cad
         '
         'cmdDataXML
         '
-        Me.cmdDataXML.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataXML.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataXML.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataXML.Location = New System.Drawing.Point(42, 298)
         Me.cmdDataXML.Name = "cmdDataXML"

@@ -558,7 +558,7 @@ Partial Class f_Caixa_CC_Cad
         '
         'cmdDataINI
         '
-        Me.cmdDataINI.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataINI.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataINI.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataINI.Location = New System.Drawing.Point(625, 94)
         Me.cmdDataINI.Name = "cmdDataINI"

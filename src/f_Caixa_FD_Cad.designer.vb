@@ -346,7 +346,7 @@ Partial Class f_Caixa_FD_Cad
         '
         'cmdDate
         '
-        Me.cmdDate.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDate.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDate.Location = New System.Drawing.Point(458, 101)
         Me.cmdDate.Name = "cmdDate"
@@ -1216,7 +1216,7 @@ Partial Class f_Caixa_FD_Cad
         '
         'cmdDataFim
         '
-        Me.cmdDataFim.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataFim.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataFim.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataFim.Location = New System.Drawing.Point(490, 22)
         Me.cmdDataFim.Name = "cmdDataFim"
@@ -1225,7 +1225,7 @@ Partial Class f_Caixa_FD_Cad
         '
         'cmdDataIni
         '
-        Me.cmdDataIni.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataIni.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataIni.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataIni.Location = New System.Drawing.Point(389, 22)
         Me.cmdDataIni.Name = "cmdDataIni"

@@ -74,7 +74,7 @@ Partial Class f_Clientes_Contato
         '
         'cmdMesAno
         '
-        Me.cmdMesAno.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdMesAno.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdMesAno.Checked = False
         Me.cmdMesAno.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.cmdMesAno.Location = New System.Drawing.Point(304, 80)

@@ -195,7 +195,7 @@ Partial Class f_ContasP_ConsD
         '
         'cmdMesAno
         '
-        Me.cmdMesAno.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdMesAno.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdMesAno.Checked = False
         Me.cmdMesAno.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.cmdMesAno.Location = New System.Drawing.Point(397, 20)

@@ -985,7 +985,7 @@ Partial Class f_NotasFiscais
         '
         'cmdDataFim
         '
-        Me.cmdDataFim.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataFim.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataFim.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataFim.Location = New System.Drawing.Point(691, 57)
         Me.cmdDataFim.Name = "cmdDataFim"
@@ -1033,7 +1033,7 @@ Partial Class f_NotasFiscais
         '
         'cmdDataIni
         '
-        Me.cmdDataIni.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataIni.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataIni.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataIni.Location = New System.Drawing.Point(691, 31)
         Me.cmdDataIni.Name = "cmdDataIni"
@@ -1340,7 +1340,7 @@ Partial Class f_NotasFiscais
         '
         'cmdDtSped
         '
-        Me.cmdDtSped.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDtSped.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDtSped.Checked = False
         Me.cmdDtSped.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.cmdDtSped.Location = New System.Drawing.Point(377, 113)
@@ -1562,7 +1562,7 @@ Partial Class f_NotasFiscais
         '
         'cmdMesAno
         '
-        Me.cmdMesAno.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdMesAno.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdMesAno.Checked = False
         Me.cmdMesAno.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.cmdMesAno.Location = New System.Drawing.Point(6, 23)
@@ -1729,7 +1729,7 @@ Partial Class f_NotasFiscais
         '
         'cmdDataIC
         '
-        Me.cmdDataIC.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataIC.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataIC.Checked = False
         Me.cmdDataIC.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.cmdDataIC.Location = New System.Drawing.Point(446, 64)
@@ -2099,7 +2099,7 @@ Partial Class f_NotasFiscais
         '
         'cmdDataZFim
         '
-        Me.cmdDataZFim.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataZFim.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataZFim.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataZFim.Location = New System.Drawing.Point(602, 209)
         Me.cmdDataZFim.Name = "cmdDataZFim"
@@ -2166,7 +2166,7 @@ Partial Class f_NotasFiscais
         '
         'cmdDataZ
         '
-        Me.cmdDataZ.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataZ.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataZ.Checked = False
         Me.cmdDataZ.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.cmdDataZ.Location = New System.Drawing.Point(602, 109)
@@ -2497,7 +2497,7 @@ Partial Class f_NotasFiscais
         '
         'cmdContDataFIM
         '
-        Me.cmdContDataFIM.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdContDataFIM.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdContDataFIM.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdContDataFIM.Location = New System.Drawing.Point(458, 81)
         Me.cmdContDataFIM.Name = "cmdContDataFIM"
@@ -2520,7 +2520,7 @@ Partial Class f_NotasFiscais
         '
         'cmdContDataINI
         '
-        Me.cmdContDataINI.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdContDataINI.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdContDataINI.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdContDataINI.Location = New System.Drawing.Point(458, 55)
         Me.cmdContDataINI.Name = "cmdContDataINI"
@@ -2989,7 +2989,7 @@ Partial Class f_NotasFiscais
         '
         'cmdDataPC
         '
-        Me.cmdDataPC.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataPC.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataPC.Checked = False
         Me.cmdDataPC.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.cmdDataPC.Location = New System.Drawing.Point(649, 71)

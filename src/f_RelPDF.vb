@@ -193,6 +193,8 @@ Public Class f_RelPDF
     End Sub
 
     Private Sub vsPagina_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles vsPagina.ValueChanged
+        ' No Mono o ajuste de Minimum no InitializeComponent já dispara este evento, antes de haver arquivo.
+        If IsNothing(varArquivo) Then Exit Sub
         LblPagina.Text = vsPagina.Value
         Dim TargetA As String = varArquivo
         ' Format pads the page to three digits, e.g. page 7 gives -P007.

@@ -164,6 +164,8 @@ Public Class f_Relatorio
     End Sub
 
     Private Sub vsPagina_ValueChanged(sender As Object, e As System.EventArgs) Handles vsPagina.ValueChanged
+        ' No Mono o ajuste de Minimum no InitializeComponent já dispara este evento, antes de haver arquivo.
+        If IsNothing(varArquivo) Then Exit Sub
         Dim varArquivoLocal As String
         LblPagina.Text = vsPagina.Value
 

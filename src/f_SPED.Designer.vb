@@ -959,7 +959,7 @@ Partial Class f_SPED
         ' 
         ' cmdDataEstoque
         ' 
-        cmdDataEstoque.CalendarMonthBackground = Color.Transparent
+        cmdDataEstoque.CalendarMonthBackground = SystemColors.Window
         cmdDataEstoque.Checked = False
         cmdDataEstoque.Format = DateTimePickerFormat.Custom
         cmdDataEstoque.Location = New Point(277, 174)
@@ -1210,7 +1210,7 @@ Partial Class f_SPED
         ' 
         ' cmdMesAno
         ' 
-        cmdMesAno.CalendarMonthBackground = Color.Transparent
+        cmdMesAno.CalendarMonthBackground = SystemColors.Window
         cmdMesAno.Checked = False
         cmdMesAno.Format = DateTimePickerFormat.Custom
         cmdMesAno.Location = New Point(64, 43)
@@ -3168,7 +3168,7 @@ Partial Class f_SPED
         ' 
         ' cmdDataIC
         ' 
-        cmdDataIC.CalendarMonthBackground = Color.Transparent
+        cmdDataIC.CalendarMonthBackground = SystemColors.Window
         cmdDataIC.Checked = False
         cmdDataIC.Format = DateTimePickerFormat.Custom
         cmdDataIC.Location = New Point(819, 228)
@@ -3323,7 +3323,7 @@ Partial Class f_SPED
         ' 
         ' cmdDataFim
         ' 
-        cmdDataFim.CalendarMonthBackground = Color.Transparent
+        cmdDataFim.CalendarMonthBackground = SystemColors.Window
         cmdDataFim.Format = DateTimePickerFormat.Short
         cmdDataFim.Location = New Point(779, 20)
         cmdDataFim.Margin = New Padding(4)
@@ -3374,7 +3374,7 @@ Partial Class f_SPED
         ' 
         ' cmdDataIni
         ' 
-        cmdDataIni.CalendarMonthBackground = Color.Transparent
+        cmdDataIni.CalendarMonthBackground = SystemColors.Window
         cmdDataIni.Format = DateTimePickerFormat.Short
         cmdDataIni.Location = New Point(644, 20)
         cmdDataIni.Margin = New Padding(4)

@@ -758,7 +758,7 @@ Partial Class f_SPED2
         '
         'cmdDataIC
         '
-        Me.cmdDataIC.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataIC.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataIC.Checked = False
         Me.cmdDataIC.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.cmdDataIC.Location = New System.Drawing.Point(819, 228)

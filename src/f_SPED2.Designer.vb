@@ -994,7 +994,7 @@ Partial Class f_SPED2
         '
         'cmdDataEstoque
         '
-        Me.cmdDataEstoque.CalendarMonthBackground = Color.Transparent
+        Me.cmdDataEstoque.CalendarMonthBackground = SystemColors.Window
         Me.cmdDataEstoque.Checked = False
         Me.cmdDataEstoque.Format = DateTimePickerFormat.Custom
         Me.cmdDataEstoque.Location = New Point(289, 256)
@@ -1082,7 +1082,7 @@ Partial Class f_SPED2
         '
         'cmdDataIni
         '
-        Me.cmdDataIni.CalendarMonthBackground = Color.Transparent
+        Me.cmdDataIni.CalendarMonthBackground = SystemColors.Window
         Me.cmdDataIni.Format = DateTimePickerFormat.Short
         Me.cmdDataIni.Location = New Point(644, 20)
         Me.cmdDataIni.Margin = New Padding(4)
@@ -1092,7 +1092,7 @@ Partial Class f_SPED2
         '
         'cmdDataFim
         '
-        Me.cmdDataFim.CalendarMonthBackground = Color.Transparent
+        Me.cmdDataFim.CalendarMonthBackground = SystemColors.Window
         Me.cmdDataFim.Format = DateTimePickerFormat.Short
         Me.cmdDataFim.Location = New Point(779, 20)
         Me.cmdDataFim.Margin = New Padding(4)
@@ -1224,7 +1224,7 @@ Partial Class f_SPED2
         '
         'cmdMesAno
         '
-        Me.cmdMesAno.CalendarMonthBackground = Color.Transparent
+        Me.cmdMesAno.CalendarMonthBackground = SystemColors.Window
         Me.cmdMesAno.Checked = False
         Me.cmdMesAno.Format = DateTimePickerFormat.Custom
         Me.cmdMesAno.Location = New Point(76, 125)

@@ -1068,7 +1068,7 @@ Partial Class f_VendaMetas
         '
         'cmdMesAno
         '
-        Me.cmdMesAno.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdMesAno.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdMesAno.Checked = False
         Me.cmdMesAno.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdMesAno.Format = System.Windows.Forms.DateTimePickerFormat.Custom
@@ -1382,7 +1382,7 @@ Partial Class f_VendaMetas
         '
         'cmdDataFim
         '
-        Me.cmdDataFim.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataFim.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataFim.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataFim.Location = New System.Drawing.Point(406, 78)
         Me.cmdDataFim.Name = "cmdDataFim"
@@ -1391,7 +1391,7 @@ Partial Class f_VendaMetas
         '
         'cmdDataIni
         '
-        Me.cmdDataIni.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataIni.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataIni.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataIni.Location = New System.Drawing.Point(406, 53)
         Me.cmdDataIni.Name = "cmdDataIni"
@@ -1537,7 +1537,7 @@ Partial Class f_VendaMetas
         '
         'cmdDataFIMVd
         '
-        Me.cmdDataFIMVd.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataFIMVd.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataFIMVd.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataFIMVd.Location = New System.Drawing.Point(327, 44)
         Me.cmdDataFIMVd.Name = "cmdDataFIMVd"
@@ -1547,7 +1547,7 @@ Partial Class f_VendaMetas
         '
         'cmdDataINIVd
         '
-        Me.cmdDataINIVd.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataINIVd.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataINIVd.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataINIVd.Location = New System.Drawing.Point(327, 19)
         Me.cmdDataINIVd.Name = "cmdDataINIVd"
@@ -2202,7 +2202,7 @@ Partial Class f_VendaMetas
         '
         'cmdAnoMesV
         '
-        Me.cmdAnoMesV.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdAnoMesV.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdAnoMesV.Checked = False
         Me.cmdAnoMesV.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdAnoMesV.Format = System.Windows.Forms.DateTimePickerFormat.Custom
@@ -2597,7 +2597,7 @@ Partial Class f_VendaMetas
         '
         'DateTimePicker1
         '
-        Me.DateTimePicker1.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.DateTimePicker1.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.DateTimePicker1.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.DateTimePicker1.Location = New System.Drawing.Point(700, 76)
         Me.DateTimePicker1.Name = "DateTimePicker1"
@@ -2607,7 +2607,7 @@ Partial Class f_VendaMetas
         '
         'DateTimePicker2
         '
-        Me.DateTimePicker2.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.DateTimePicker2.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.DateTimePicker2.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.DateTimePicker2.Location = New System.Drawing.Point(700, 51)
         Me.DateTimePicker2.Name = "DateTimePicker2"

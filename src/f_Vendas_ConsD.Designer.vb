@@ -159,7 +159,7 @@ Partial Class f_Vendas_ConsD
         '
         'cmdDate
         '
-        Me.cmdDate.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDate.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDate.Location = New System.Drawing.Point(308, 72)
         Me.cmdDate.Name = "cmdDate"

@@ -557,7 +557,7 @@ Partial Class f_vendaConsCli
         '
         'cmdDataFim
         '
-        Me.cmdDataFim.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataFim.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataFim.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataFim.Location = New System.Drawing.Point(976, 412)
         Me.cmdDataFim.Name = "cmdDataFim"
@@ -568,7 +568,7 @@ Partial Class f_vendaConsCli
         '
         'cmdDataIni
         '
-        Me.cmdDataIni.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataIni.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataIni.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataIni.Location = New System.Drawing.Point(976, 387)
         Me.cmdDataIni.Name = "cmdDataIni"

@@ -589,7 +589,7 @@ Partial Class f_vendaConsG
         '
         'cmdDataFim
         '
-        Me.cmdDataFim.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataFim.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataFim.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataFim.Location = New System.Drawing.Point(988, 76)
         Me.cmdDataFim.Name = "cmdDataFim"
@@ -598,7 +598,7 @@ Partial Class f_vendaConsG
         '
         'cmdDataIni
         '
-        Me.cmdDataIni.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataIni.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataIni.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataIni.Location = New System.Drawing.Point(988, 51)
         Me.cmdDataIni.Name = "cmdDataIni"
@@ -1664,7 +1664,7 @@ Partial Class f_vendaConsG
         '
         'dtpDataate
         '
-        Me.dtpDataate.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.dtpDataate.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.dtpDataate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.dtpDataate.Location = New System.Drawing.Point(85, 72)
         Me.dtpDataate.Name = "dtpDataate"
@@ -1673,7 +1673,7 @@ Partial Class f_vendaConsG
         '
         'dtpDatade
         '
-        Me.dtpDatade.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.dtpDatade.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.dtpDatade.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.dtpDatade.Location = New System.Drawing.Point(85, 46)
         Me.dtpDatade.Name = "dtpDatade"
@@ -1895,7 +1895,7 @@ Partial Class f_vendaConsG
         '
         'cmdDataFimV
         '
-        Me.cmdDataFimV.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataFimV.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataFimV.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataFimV.Location = New System.Drawing.Point(38, 79)
         Me.cmdDataFimV.Name = "cmdDataFimV"
@@ -1904,7 +1904,7 @@ Partial Class f_vendaConsG
         '
         'cmdDataIniV
         '
-        Me.cmdDataIniV.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.cmdDataIniV.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.cmdDataIniV.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.cmdDataIniV.Location = New System.Drawing.Point(38, 53)
         Me.cmdDataIniV.Name = "cmdDataIniV"

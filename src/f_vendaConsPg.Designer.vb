@@ -767,7 +767,7 @@ Partial Class f_vendaConsPg
         '
         'dtpResumos
         '
-        Me.dtpResumos.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.dtpResumos.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.dtpResumos.CustomFormat = "MMMM/yyyy"
         Me.dtpResumos.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpResumos.Location = New System.Drawing.Point(98, 42)
@@ -924,7 +924,7 @@ Partial Class f_vendaConsPg
         '
         'dtpDetalhes
         '
-        Me.dtpDetalhes.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.dtpDetalhes.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.dtpDetalhes.CustomFormat = "MMMM/yyyy"
         Me.dtpDetalhes.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpDetalhes.Location = New System.Drawing.Point(35, 47)

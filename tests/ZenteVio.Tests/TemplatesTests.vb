@@ -1,0 +1,199 @@
+Imports System.Globalization
+Imports System.Threading
+Imports System.Windows.Forms
+Imports PdfSharp.Pdf.Content.Objects
+
+' Modelos de src/Relatorios pelas rotinas e telas que os leem: cupom NFC-e (Imprime_NFCe_HTML),
+' comprovante de caixa e duplicata (Form_to_HTML), recibo, totais por cliente e carnê (Af_PDF.GeraPDF) e
+' orçamento de cupom (Veltatia_PDF_Form).
+Public Class TemplatesTests
+
+    Private Function Modelo(ByVal varRelativo As String) As String
+        Return AFuncoes.App_Path() & "\Relatorios\" & varRelativo
+    End Function
+
+    Private Function Saida(ByVal varNome As String) As String
+        Dim varPasta As String = Path.Combine(Path.GetTempPath(), "zv-modelos-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(varPasta)
+        Return Path.Combine(varPasta, varNome)
+    End Function
+
+    ' Textos das paginas do PDF (as strings dos operadores de texto).
+    Private Function TextoPDF(ByVal varArquivo As String) As String
+        Dim varTexto As New System.Text.StringBuilder
+        For Each varPagina As PdfSharp.Pdf.PdfPage In PdfSharp.Pdf.IO.PdfReader.Open(varArquivo, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages
+            Junta(PdfSharp.Pdf.Content.ContentReader.ReadContent(varPagina), varTexto)
+        Next
+        Return varTexto.ToString
+    End Function
+
+    Private Sub Junta(ByVal varObjeto As CObject, ByVal varTexto As System.Text.StringBuilder)
+        If TypeOf varObjeto Is CString Then varTexto.Append(CType(varObjeto, CString).Value).Append(" ")
+        If TypeOf varObjeto Is COperator Then Junta(CType(varObjeto, COperator).Operands, varTexto)
+        If TypeOf varObjeto Is CSequence Then
+            For Each varItem As CObject In CType(varObjeto, CSequence)
+                Junta(varItem, varTexto)
+            Next
+        End If
+    End Sub
+
+    ' Af_PDF.GeraPDF grava o PDF no caminho do modelo em minúsculas, com "PDF" no lugar de "html".
+    Private Function PDFdoModelo(ByVal varModelo As String) As String
+        Return varModelo.ToLower.Replace("html", "PDF")
+    End Function
+
+    Private Sub Inicia()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
+        Inicia_Programa()
+        Af_Fontes.Fontes_PDF()
+    End Sub
+
+    <Fact>
+    Public Sub NFCe_html_traz_itens_e_pagamentos_do_XML_e_esconde_o_desconto_zerado()
+        Inicia()
+        Dim varXML As String = Saida("NFCe.xml")
+        File.WriteAllText(varXML, "<nfeProc xmlns='http://www.portalfiscal.inf.br/nfe'><NFe><infNFe Id='NFe43261211222333000181650010000001231123456780' versao='4.00'>" &
+            "<ide><cUF>43</cUF><cNF>12345678</cNF><natOp>Venda</natOp><indPag>0</indPag><mod>65</mod><serie>1</serie><nNF>123</nNF><dhEmi>2026-12-14T10:20:30-03:00</dhEmi></ide>" &
+            "<det nItem='1'><prod><cProd>000101</cProd><xProd>Arroz 5kg</xProd><NCM>10063021</NCM><CFOP>5102</CFOP><uCom>UN</uCom><qCom>2.0000</qCom><vUnCom>25.00</vUnCom><vProd>50.00</vProd></prod></det>" &
+            "<total><ICMSTot><vProd>50.00</vProd><vDesc>0.00</vDesc><vNF>50.00</vNF></ICMSTot></total>" &
+            "<pag><tPag>01</tPag><vPag>50.00</vPag></pag></infNFe></NFe></nfeProc>")
+        Global.ZenteVio.My.MyProject.Forms.f_Pagamentos.lblTroco.Text = "0,00"
+        Global.ZenteVio.My.MyProject.Forms.f_Pagamentos.lblDisponivel.Text = ""
+
+        Fiscal_NFe.Imprime_NFCe_HTML(varXML, False)
+
+        Dim varHtml As String = File.ReadAllText(Modelo("Fiscal\Rel-NFCe.html"), System.Text.Encoding.Default)
+        Assert.Equal("000123", Af_html.HTML_GetValue(varHtml, "#NFCe"))
+        Assert.Contains("<td align='left' colspan=3>Arroz 5kg</td>", varHtml)
+        Assert.Contains("<tr><td align='left'>Dinheiro</td><td align='right'>50,00</td></tr>", varHtml)
+        Assert.DoesNotContain("(#produtos)", varHtml)
+        Assert.Matches("#OutrosValores['""][^>]*display:none", varHtml)
+    End Sub
+
+    <Fact>
+    Public Sub Comprovante_de_retirada_leva_os_dados_da_tela()
+        Inicia()
+        Dim varArquivo As String = Saida("Rel-ComprovanteRetirada.html")
+        Using varTela As New f_Caixa_FD_Cad
+            varTela.LblTipoES.Text = "Retirada de caixa - Transferência"
+            varTela.txtValor.Text = "150,00"
+            varTela.txtMotivo.Text = "Pagamento de frete"
+
+            Af_html.Form_to_HTML(varTela, Modelo("Caixa\ComprovanteRetirada.html"), varArquivo, "", "")
+        End Using
+
+        Dim varHtml As String = File.ReadAllText(varArquivo, System.Text.Encoding.Default)
+        Assert.Equal("150,00", Af_html.HTML_GetValue(varHtml, "#txtValor"))
+        Assert.Equal("Pagamento de frete", Af_html.HTML_GetValue(varHtml, "#txtMotivo"))
+        Assert.Equal("Retirada de caixa - Transferência", Af_html.HTML_GetValue(varHtml, "#LblTipoES"))
+        Assert.Equal(varVG_Empresa.NomeFantasia, Af_html.HTML_GetValue(varHtml, "#Empresa.NomeFantasia"))
+    End Sub
+
+    ' Duplicata em modo listagem: as parcelas de grdVencimentos vão para a página -P001.
+    <Fact>
+    Public Sub Duplicata_lista_as_parcelas_na_primeira_pagina()
+        Inicia()
+        Dim varArquivo As String = Saida("RelDuplicata.html")
+        Using varTela As New f_ContasR_Add
+            varTela.lblCliente.Text = "Maria da Silva"
+            varTela.grdVencimentos.Rows.Add({"", "1", "", "", "10/01/2027", "100,00"})
+            varTela.grdVencimentos.Rows.Add({"", "2", "", "", "10/02/2027", "120,00"})
+
+            Af_html.Form_to_HTML(varTela, Modelo("ContasReceber\Duplicata.html"), varArquivo, "", "")
+        End Using
+
+        Dim varPagina As String = File.ReadAllText(varArquivo.Replace(".html", "-P001.html"), System.Text.Encoding.Default)
+        For Each varEsperado In {"10/01/2027", "100,00", "10/02/2027", "120,00"}
+            Assert.Contains(varEsperado, varPagina)
+        Next
+        Assert.Equal("Maria da Silva", Af_html.HTML_GetValue(varPagina, "#lblCliente"))
+    End Sub
+
+    ' O recibo traz só as parcelas marcadas em Baixar (coluna "sel" do modelo).
+    <Fact>
+    Public Sub Recibo_traz_so_as_parcelas_marcadas()
+        Inicia()
+        Dim varArquivo As String = Saida("PDF-Recibo.html")
+        File.Copy(Modelo("ContasReceber\PDF-Recibo.html"), varArquivo)
+        Using varTela As New f_ContasR_Add
+            varTela.lblCliente.Text = "Maria da Silva"
+            varTela.lblTotalPagar.Text = "R$ 100,00"
+            For Each varParcela In {"DOC-01", "DOC-02"}
+                Dim varLinha As Integer = varTela.grdAbertas.Rows.Add()
+                varTela.grdAbertas.Rows(varLinha).Cells("DocumentoAB").Value = varParcela
+                varTela.grdAbertas.Rows(varLinha).Cells("ValorParcela").Value = "100,00"
+                varTela.grdAbertas.Rows(varLinha).Cells("Baixar").Value = (varParcela = "DOC-01")
+            Next
+
+            Af_PDF.GeraPDF(varTela, varArquivo, False)
+        End Using
+
+        Dim varTexto As String = TextoPDF(PDFdoModelo(varArquivo))
+        Assert.Contains("Maria da Silva", varTexto)
+        Assert.Contains("DOC-01", varTexto)
+        Assert.DoesNotContain("DOC-02", varTexto)
+    End Sub
+
+    ' Contas por cliente: subtotal a cada cliente e total geral (linhas 3 e 4 da TABLE do modelo).
+    <Fact>
+    Public Sub Contas_por_cliente_somam_cada_cliente()
+        Inicia()
+        Dim varArquivo As String = Saida("PDF-TotCli.html")
+        File.Copy(Modelo("ContasReceber\PDF-TotCli.html"), varArquivo)
+        Using varTela As New f_ContasP_ConsE
+            For Each varConta In {({"Ana", "10,00"}), ({"Ana", "5,50"}), ({"Bruno", "7,00"})}
+                Dim varLinha As Integer = varTela.grdPagas.Rows.Add()
+                varTela.grdPagas.Rows(varLinha).Cells("Participante").Value = varConta(0)
+                varTela.grdPagas.Rows(varLinha).Cells("ValorParcela").Value = varConta(1)
+            Next
+
+            Af_PDF.GeraPDF(varTela, varArquivo, False)
+        End Using
+
+        Dim varTexto As String = TextoPDF(PDFdoModelo(varArquivo))
+        Assert.Contains("TOTAL : 15,50", varTexto)
+        Assert.Contains("TOTAL : 7,00", varTexto)
+        Assert.Contains("TOTAL GERAL : 22,50", varTexto)
+    End Sub
+
+    ' O carnê depois dos totais por cliente: a coluna que agrupava aquele relatório não passa para este.
+    <Fact>
+    Public Sub Carne_depois_dos_totais_por_cliente_lista_as_parcelas()
+        Contas_por_cliente_somam_cada_cliente()
+        Dim varArquivo As String = Saida("PDF-Carne.html")
+        File.Copy(Modelo("ContasReceber\PDF-Carne.html"), varArquivo)
+        Using varTela As New f_ContasR_Add
+            varTela.lblCliente.Text = "Maria da Silva"
+            varTela.grdVencimentos.Rows.Add({"", "1/2", "DOC-77", "", "10/01/2027", "100,00"})
+
+            Af_PDF.GeraPDF(varTela, varArquivo, False)
+        End Using
+
+        Dim varTexto As String = TextoPDF(PDFdoModelo(varArquivo))
+        For Each varEsperado In {"Maria da Silva", "DOC-77", "10/01/2027", "100,00"}
+            Assert.Contains(varEsperado, varTexto)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Orcamento_de_cupom_traz_os_itens_e_o_total()
+        Inicia()
+        Dim varArquivo As String = Saida("PDF2-Orcamento48.html")
+        File.Copy(Modelo("Orcamento\PDF2-Orcamento48.html"), varArquivo)
+        Using varTela As New f_Orcamento_Add
+            varTela.lblCliente.Text = "Maria da Silva"
+            varTela.lblTotalFinal.Text = "50,00"
+            Dim varLinha As Integer = varTela.grdProd.Rows.Add()
+            varTela.grdProd.Rows(varLinha).Cells("Descricao").Value = "Arroz 5kg"
+            varTela.grdProd.Rows(varLinha).Cells("Total").Value = "50,00"
+
+            Assert.True(New Veltatia_PDF_Form().GeraPDF(varTela, varArquivo))
+        End Using
+
+        Dim varTexto As String = TextoPDF(Path.ChangeExtension(varArquivo, ".pdf"))
+        For Each varEsperado In {"Maria da Silva", "Arroz 5kg", "50,00", "TOTAL R$"}
+            Assert.Contains(varEsperado, varTexto)
+        Next
+    End Sub
+
+End Class
