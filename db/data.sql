@@ -17,3 +17,8 @@ VALUES (1, '9998-UltimoDiaInventario', '', '000001', 'Estoque', 'Último dia de 
 -- movimenta o estoque e gera caixa; CFOP dentro do estado e (I) para fora dele, com ST e produção própria (PP).
 INSERT IGNORE INTO `operacoes` (`Id`, `Codigo`, `Descricao`, `NaturezaOperacao`, `TipoES`, `TipoCxES`, `TipoNF`, `GeraCaixa`, `MovEstoque`, `TipoPreco`, `TipoCaixa`, `CodigoPlanoContas`, `TributarNFe`, `ExigeNFReferenciada`, `CodigoCFOP`, `CodigoCFOPST`, `CodigoCFOPPP`, `CodigoCFOPSTPP`, `CodigoICFOP`, `CodigoICFOPST`, `CodigoICFOPPP`, `CodigoICFOPSTPP`, `Id_Chave`, `Cabin_Loja`)
 VALUES (1, '001', 'VENDA', 'VENDA DE MERCADORIA', 'S', 'E', '1', '1', '1', 'Venda', '', '004.01', '1', '0', '5102', '5405', '5101', '5401', '6102', '6404', '6101', '6401', '00000001.1', '000001');
+
+-- Formas de pagamento fixas (as descrições que Processa_Caixa dá a cada código); Caixa_Diario lê a descrição daqui.
+INSERT IGNORE INTO `pagamentos_formas` (`Id`, `CodigoPagamento`, `Descricao`)
+VALUES (1, 'Din', 'Dinheiro'), (2, 'Chq', 'Cheque'), (3, 'Chq.P', 'Cheque a Prazo'), (4, 'Prz', 'a Prazo'), (5, 'Pix', 'PIX'),
+       (6, 'VCred', 'Vale Crédito'), (7, 'ContraVale', 'Contra-vale'), (8, 'Outros', 'Outros'), (9, 'EstVd', 'Estornos de Venda (mercadorias)');

@@ -959,7 +959,7 @@ TemAviso:
 			End If
 		Next I
 
-		txt.Text = Replace(txt.Text, ".", ",")
+		txt.Text = txt.Text.Replace(".", ",") ' Replace() do VB devolve Nothing para "", e no Mono isso dispara TextChanged de novo
 
 		If ContaCaracteres(txt.Text, ",") > 1 Then
 			txt.Text = ReplaceFirst(txt.Text, ",", "")

@@ -35,16 +35,24 @@ Public Class Af_HtmlDoc
     Implements IHTMLDocument2
 
     Private varTexto As String = ""
-    Private varHtml As New HtmlAgilityPack.HtmlDocument
+    Private varHtmlLido As HtmlAgilityPack.HtmlDocument
 
-    ''' <summary>Acrescenta o texto ao documento, que e lido de novo na hora (como o write do navegador).</summary>
+    ''' <summary>O documento do texto escrito ate agora, lido de novo no primeiro uso depois de cada Write.</summary>
+    Private Function varHtml() As HtmlAgilityPack.HtmlDocument
+        If varHtmlLido Is Nothing Then
+            varHtmlLido = New HtmlAgilityPack.HtmlDocument
+            ' Os marcadores "<#Grade>", "</#Grade>" e "<#pagina>" dos modelos ficam texto, como no navegador.
+            varHtmlLido.LoadHtml(varTexto.Replace("<#", "&lt;#").Replace("</#", "&lt;/#"))
+        End If
+        Return varHtmlLido
+    End Function
+
+    ''' <summary>Acrescenta o texto ao documento (como o write do navegador).</summary>
     Public Sub Write(ParamArray psarray() As Object) Implements IHTMLDocument2.write
         For Each varParte In psarray
             varTexto &= CStr(varParte)
         Next
-        varHtml = New HtmlAgilityPack.HtmlDocument
-        ' Os marcadores "<#Grade>", "</#Grade>" e "<#pagina>" dos modelos ficam texto, como no navegador.
-        varHtml.LoadHtml(varTexto.Replace("<#", "&lt;#").Replace("</#", "&lt;/#"))
+        varHtmlLido = Nothing
     End Sub
 
     Public Sub Close() Implements IHTMLDocument2.close
@@ -52,7 +60,7 @@ Public Class Af_HtmlDoc
 
     Public Function OpenNew(ByVal replaceInHistory As Boolean) As Af_HtmlDoc
         varTexto = ""
-        varHtml = New HtmlAgilityPack.HtmlDocument
+        varHtmlLido = Nothing
         Return Me
     End Function
 

@@ -99,8 +99,8 @@ Partial Public Class f_Clientes_Cad
         ' characters.
         Dim id_Chave As String = Format(Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Now.Millisecond & rndX.Next(0, 999)
         Dim NovoRegistro As DataRow
-        ' Cabin_Usu and Id_Chave are set only on insert, so an edit keeps the creating user and
-        ' key.
+        ' Cabin_Usu, Id_Chave and the typed code are set only on insert, so an edit keeps the
+        ' creating user and key.
         If myTable.Rows.Count > 0 Then
             NovoRegistro = myTable.Rows(0)
         Else
@@ -108,13 +108,14 @@ Partial Public Class f_Clientes_Cad
             myTable.Rows.Add(NovoRegistro)
             NovoRegistro("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
             NovoRegistro("Id_Chave") = id_Chave : varInsert = True
+            NovoRegistro("Codigo") = txtCodigo.Text
         End If
         If Me.optFisico.Checked Then
             NovoRegistro("Tipo_FJ") = "F"
         Else : NovoRegistro("Tipo_FJ") = "J" : End If
         ' The code is taken at save time only while the field is yellow. It is padded to six
         ' digits, so "42" becomes "000042", and the "* 1" step needs a numeric result. When the
-        ' field is not yellow, Codigo is never written, so an edit keeps the stored code.
+        ' field is not yellow, an edit keeps the stored code.
         If txtCodigo.BackColor = Color.LightGoldenrodYellow Then txtCodigo.Text = Proximo_Codigo("clientes", "codigo", "", False) : txtCodigo.Text = Format(txtCodigo.Text * 1, "000000") : NovoRegistro("Codigo") = txtCodigo.Text
         If chkAtivo.Checked Then NovoRegistro("Ativo") = 1 Else NovoRegistro("Ativo") = 0
         NovoRegistro("TipoCF") = lblTipoCF.Text

@@ -516,6 +516,7 @@ Partial Public Class f_ContasP_Add
             rw("Parcela") = IIf(Linha.Cells("Parcela").FormattedValue.ToString <> "", Linha.Cells("Parcela").FormattedValue.ToString, x + 1)
             If lblPlanoContas.Text <> "" Then rw("CPlanoContas") = txtPContas.Text
             If lblCentroCusto.Text <> "" Then rw("CCentroCusto") = txtCCusto.Text
+            If lblIDRef.Text <> "" Then rw("Id_Referencia") = lblIDRef.Text ' compra que gerou a conta (f_Compras_Add)
             rw("Vencimento") = CDate(Linha.Cells("Vencimento").FormattedValue.ToString)
             rw("Situacao") = "00"
             rw("ValorParcela") = CDbl(Linha.Cells("Valor").FormattedValue.ToString)

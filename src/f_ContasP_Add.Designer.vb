@@ -810,7 +810,7 @@ Partial Class f_ContasP_Add
         '
         Me.grdVencimentos.AllowUserToResizeRows = False
         Me.grdVencimentos.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.grdVencimentos.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Parcela, Me.Documento, Me.Prazo, Me.Vencimento, Me.Valor, Me.Observacao, Me.CodigoLoja, Me.Id})
+        Me.grdVencimentos.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Parcela, Me.Documento, Me.Prazo, Me.Vencimento, Me.Valor, Me.Observacao, Me.CodigoLoja})
         Me.grdVencimentos.Location = New System.Drawing.Point(10, 10)
         Me.grdVencimentos.Name = "grdVencimentos"
         Me.grdVencimentos.RowHeadersWidth = 25

@@ -61,6 +61,7 @@ Partial Public Class f_Produtos
 
             linha("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
             linha("Id_Chave") = Id_Chave
+            linha("CodigoProduto") = txtCodigo.Text
             NovoRegistro = True
         End If
 

@@ -20,6 +20,11 @@ Public Class FinanceJobsTests
         Consulta("insert into caixas (CodigoCaixa, CodigoLoja, Descricao, TipoCaixa) select @p0, @p1, @p2, @p3 from dual where not exists (select 1 from caixas where CodigoCaixa = @p0)", "721", varVG_Empresa.CodigoLoja, "CAIXA TESTE 721", "Geral")
     End Sub
 
+    ' Chama o tratador (Private) de um botão que a tela deixa escondido por configuração.
+    Private Sub Handler(ByVal varTela As Form, ByVal varNome As String)
+        varTela.GetType.GetMethod(varNome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(varTela, {varTela, EventArgs.Empty})
+    End Sub
+
     ' Job 21: inclui a conta, baixa com entrada no caixa, desfaz e exclui.
     <Fact>
     Public Sub Contas_receber_inclui_baixa_desfaz_e_exclui()
@@ -123,6 +128,169 @@ Public Class FinanceJobsTests
             varTela.grdAbertas.Rows(1).Cells("Baixar").Value = True
             varTela.cmdExcluir.PerformClick()
             Assert.Equal(1, Consulta("select * from contas_rp where CodigoParticipante = @p0", "700020").Rows.Count)
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' Job 23: abre o caixa com troco vindo do caixa administrativo, retira, repõe e fecha com a contagem.
+    <Fact>
+    Public Sub Caixa_abre_retira_repoe_e_fecha_com_a_contagem()
+        Entra()
+        Consulta("insert into caixas (CodigoCaixa, CodigoLoja, Descricao, TipoCaixa) select @p0, @p1, @p2, @p3 from dual where not exists (select 1 from caixas where CodigoCaixa = @p0)", "723", varVG_Empresa.CodigoLoja, "CAIXA PDV 723", "PDV - Atendimento")
+        Consulta("delete from pagamentos where Caixa = @p0", "723")
+        Consulta("delete from caixa_demonstrativo where CodigoCaixa = @p0", "721")
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_Caixa_FD_Cad = Telas.f_Caixa_FD_Cad
+            varTela.Show()
+            Application.DoEvents()
+            varTela.lblCaixaCod.Text = "723"
+            varTela.Procura_Caixa()
+            varTela.lblCodCaixaDest.Text = "721"
+            varTela.Procura_CaixaDest()
+            Assert.Equal("-", varTela.LblSituacao.Text)
+
+            varTela.txtAbertura.Text = "100,00"
+            varTela.cmdAbrir.PerformClick()
+            Assert.Equal("Aberto", varTela.LblSituacao.Text)
+            Assert.Equal(100.0, CDbl(Consulta("select sum(Valor) from pagamentos where Caixa = @p0 and OrigemPagamento = 'Abertura'", "723").Rows(0)(0)))
+
+            varTela.cmdRetirada.PerformClick()
+            varTela.txtValor.Text = "30,00"
+            varTela.txtMotivo.Text = "SANGRIA 7"
+            varTela.cmdConfirma.PerformClick()
+            varTela.cmdEntrar.PerformClick()
+            varTela.txtValor.Text = "5,00"
+            varTela.cmdConfirma.PerformClick()
+            Console.WriteLine(String.Join("|", r.Textos))
+            Assert.Equal(75.0, CDbl(Consulta("select sum(Valor) from pagamentos where Caixa = @p0", "723").Rows(0)(0)))
+            ' o caixa administrativo deu o troco e recebeu a sangria, e repôs os 5,00
+            Assert.Equal(-75.0, CDbl(Consulta("select sum(Valor) from caixa_demonstrativo where CodigoCaixa = @p0", "721").Rows(0)(0)))
+            Assert.Equal(75.0, CDbl(varTela.LblTotalDia.Text))
+
+            varTela.cmdTransferencias.PerformClick()
+            Application.DoEvents()
+            varTela.txtValorContado.Text = "70,00"
+            Assert.Equal(-5.0, CDbl(varTela.lblDiferenca.Text))
+            varTela.cmdQuebra.PerformClick()
+            Dim varQuebra As DataTable = Consulta("select * from pagamentos where Caixa = @p0 and OrigemPagamento = 'Quebra'", "723")
+            Assert.Equal(1, varQuebra.Rows.Count)
+            Assert.Equal(-5.0, CDbl(varQuebra.Rows(0)("Valor")))
+
+            ' cotações do dia (o painel só aparece com Caixa-CotacaoMoedas = 1)
+            varTela.txtPeso.Text = "0,2500"
+            varTela.txtDolar.Text = "5,40"
+            Handler(varTela, "cmdCotacao_Click")
+            Assert.Contains("Cotações atualizadas.", r.Textos)
+            Assert.Equal(5.4, CDbl(Consulta("select Valor from cotacoes where Moeda = 'Dolar' order by Id desc limit 1").Rows(0)(0)))
+            Assert.Equal(0.25, CDbl(Consulta("select Valor from cotacoes where Moeda = 'Peso' order by Id desc limit 1").Rows(0)(0)))
+
+            varTela.cmdImprimir.PerformClick()
+            Assert.True(File.Exists(Path.Combine(AFuncoes.App_Path, "Relatorios", "Caixa", "PDF2-FD-Resumo.pdf")))
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' Job 24: aporte, retirada e transferência no demonstrativo do caixa administrativo; a transferência é excluída com as duas pernas.
+    <Fact>
+    Public Sub Demonstrativo_lanca_aporte_retirada_e_transferencia()
+        Entra()
+        Consulta("insert into caixas (CodigoCaixa, CodigoLoja, Descricao, TipoCaixa) select @p0, @p1, @p2, @p3 from dual where not exists (select 1 from caixas where CodigoCaixa = @p0)", "724", varVG_Empresa.CodigoLoja, "BANCO TESTE 724", "Administrativo")
+        Consulta("delete from caixa_demonstrativo where CodigoCaixa = @p0 or CodigoCaixa = @p1", "721", "724")
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_CaixaDemonstrativo_Add = Telas.f_CaixaDemonstrativo_Add
+            varTela.Show()
+            Application.DoEvents()
+            varTela.lblCaixaCod.Text = "724"
+            varTela.Procura_Caixa()
+
+            varTela.cmdMovES.PerformClick()
+            Application.DoEvents()
+            varTela.txtValor.Text = "200,00"
+            varTela.txtMotivoAp.Text = "APORTE 7"
+            varTela.cmdConfirma.PerformClick()
+            varTela.cmdMovES.PerformClick()
+            Application.DoEvents()
+            varTela.txtValorRet.Text = "50,00"
+            varTela.txtMotivoRet.Text = "RETIRADA 7"
+            varTela.cmdConfirmaRet.PerformClick()
+            Assert.Equal(150.0, CDbl(varTela.LblSaldoCx.Text))
+            Assert.Equal(150.0, CDbl(varTela.LblTotRes.Text))
+
+            varTela.cmdTransferencias.PerformClick()
+            Application.DoEvents()
+            varTela.lblCodCaixaOrig.Text = "724"
+            varTela.Procura_CaixaOrigem()
+            varTela.lblCodCaixaDest.Text = "721"
+            varTela.Procura_CaixaDest()
+            varTela.txtValorTransf.Text = "40,00"
+            varTela.cmdConfirmaTransf.PerformClick()
+            Console.WriteLine(String.Join("|", r.Textos))
+            Assert.Equal(40.0, CDbl(Consulta("select sum(Valor) from caixa_demonstrativo where CodigoCaixa = @p0", "721").Rows(0)(0)))
+            varTela.cmdTransferencias.PerformClick()
+            varTela.cmdRecalcular.PerformClick()
+            Assert.Equal(110.0, CDbl(varTela.LblSaldoCx.Text))
+            Assert.Equal(-40.0, CDbl(varTela.LblTotPat.Text))
+
+            ' a saída da transferência: exclui as duas pernas
+            Dim varLinha As DataGridViewRow = varTela.grdDCaixa.Rows.Cast(Of DataGridViewRow).First(Function(l) l.Cells("CodPC").FormattedValue.ToString = "LS")
+            varTela.grdDCaixa.CurrentCell = varLinha.Cells("CodPC")
+            Handler(varTela, "cmdExcluir_Click")
+            Assert.Equal(0, Consulta("select * from caixa_demonstrativo where CodigoCaixa = @p0", "721").Rows.Count)
+            Assert.Equal(150.0, CDbl(varTela.LblSaldoCx.Text))
+
+            varTela.cmdImprimir.PerformClick()
+            Assert.True(File.Exists(Path.Combine(AFuncoes.App_Path, "Relatorios", "Caixa", "Rel-DemonstrativoCaixa.html")))
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' Job 16: inclui a mensalidade do cliente e gera as contas a receber de três competências, sem repetir na segunda vez.
+    <Fact>
+    Public Sub Mensalidades_geram_as_contas_a_receber_uma_vez_por_mes()
+        Entra()
+        Consulta("insert into clientes (Codigo, Nome, CPF) select @p0, @p1, @p2 from dual where not exists (select 1 from clientes where Codigo = @p0)", "700016", "CLIENTE MENSAL 7", "700.000.000-16")
+        Consulta("insert into caixa_planocontas (Codigo, Descricao) select @p0, @p1 from dual where not exists (select 1 from caixa_planocontas where Codigo = @p0)", "004.70", "MENSALIDADES TESTE 7")
+        Consulta("delete from contas_mensalrp where CodigoParticipante = @p0", "700016")
+        Consulta("delete from contas_rp where CodigoParticipante = @p0", "700016")
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_ContasR_Mensais = Telas.f_ContasR_Mensais
+            varTela.Show()
+            Application.DoEvents()
+            varTela.cmdProdutosAdd.PerformClick()
+            varTela.txtCliente.Text = "700016"
+            varTela.Procura_Cliente()
+            Assert.Equal("CLIENTE MENSAL 7", varTela.lblClienteInc.Text)
+            varTela.txtVencDia.Text = "10"
+            varTela.txtValorInc.Text = "99,90"
+            varTela.txtPContas.Text = "4.70"
+            varTela.Procura_PConta()
+            varTela.cmdGravar.PerformClick()
+            Dim varMensal As DataTable = Consulta("select * from contas_mensalrp where CodigoParticipante = @p0", "700016")
+            Assert.Equal(1, varMensal.Rows.Count)
+            Assert.Equal("004.70", varMensal.Rows(0)("CPlanoContas"))
+
+            varTela.cmdPesquisa.PerformClick()
+            Dim varLinha As DataGridViewRow = varTela.grdGMensal.Rows.Cast(Of DataGridViewRow).First(Function(l) l.Cells("CodigoCliente").FormattedValue.ToString = "700016")
+            varLinha.Cells("Seleciona").Value = True
+            varTela.cmdMesAnoINI.Value = New Date(2031, 1, 15)
+            varTela.cmdMesAnoFIM.Value = New Date(2031, 3, 15)
+            varTela.cmdGerar.PerformClick()
+            Console.WriteLine(String.Join("|", r.Textos))
+            Dim varContas As DataTable = Consulta("select * from contas_rp where CodigoParticipante = @p0 order by Vencimento", "700016")
+            Assert.Equal(3, varContas.Rows.Count)
+            Assert.Equal(New Date(2031, 1, 10), CDate(varContas.Rows(0)("Vencimento")))
+            Assert.Equal(99.9, CDbl(varContas.Rows(2)("ValorParcela")))
+            Assert.Equal("004.70", varContas.Rows(2)("CPlanoContas"))
+
+            varTela.cmdGerar.PerformClick()
+            Assert.Equal(3, Consulta("select * from contas_rp where CodigoParticipante = @p0", "700016").Rows.Count)
+            Assert.Equal("3", varTela.lblEncontradas.Text)
+            Assert.Equal("0", varTela.lblGeradas.Text)
+
+            varLinha = varTela.grdGMensal.Rows.Cast(Of DataGridViewRow).First(Function(l) l.Cells("CodigoCliente").FormattedValue.ToString = "700016")
+            varLinha.Cells("Seleciona").Value = True
+            varTela.cmdExcluir.PerformClick()
+            Assert.Equal(0, Consulta("select * from contas_mensalrp where CodigoParticipante = @p0", "700016").Rows.Count)
             varTela.Close()
         End Using
     End Sub

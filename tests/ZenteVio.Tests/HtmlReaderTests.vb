@@ -29,7 +29,7 @@ Public Class HtmlReaderTests
     <Fact>
     Public Sub GeraPDF_imprime_cabecalho_e_linhas_da_grade()
         Af_Fontes.Fontes_PDF()
-        Dim varPasta As String = Path.Combine(Path.GetTempPath(), "zv-html-" & Guid.NewGuid.ToString("N"))
+        Dim varPasta As String = Path.Combine(Path.GetTempPath(), "zv-leitor-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(varPasta)
         Dim varModelo As String = Path.Combine(varPasta, "Teste.html")
         File.WriteAllText(varModelo, "<html><head><title>Teste</title></head><body><label id='#paginaH'>842</label>" &
@@ -52,7 +52,7 @@ Public Class HtmlReaderTests
             Af_PDF.GeraPDF(varTela, varModelo, False)
         End Using
 
-        Dim varTexto As String = Textos(Path.Combine(varPasta, "teste.PDF"))
+        Dim varTexto As String = Textos(Path.Combine(varPasta, "Teste.PDF"))
         For Each varEsperado In {"Maria", "Descrição", "Qtde", "Parafuso", "Porca", "10", "Mostrado"}
             Assert.Contains(varEsperado, varTexto)
         Next

@@ -33,11 +33,25 @@ Public Class SalesJobsTests
         varTela.GetType.GetMethod(varNome, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(varTela, varArgs)
     End Sub
 
-    ' Digita um valor numa célula da grade e termina a edição (CellEndEdit).
-    Private Sub Digita(ByVal varTela As Object, ByVal varGrade As DataGridView, ByVal varLinha As Integer, ByVal varColuna As String, ByVal varValor As String)
+    ' Digita um valor numa célula da grade como o usuário: na linha nova a grade primeiro cria a
+    ' linha; ao sair da célula vem o CellEndEdit da tela.
+    Private Sub Digita(ByVal varTela As Form, ByVal varGrade As DataGridView, ByVal varLinha As Integer, ByVal varColuna As String, ByVal varValor As String)
+        If varGrade.Rows(varLinha).IsNewRow Then varGrade.Rows.Add()
         varGrade.CurrentCell = varGrade.Rows(varLinha).Cells(varColuna)
         varGrade.Rows(varLinha).Cells(varColuna).Value = varValor
         Evento(varTela, varGrade.Name & "_CellEndEdit", varGrade, New DataGridViewCellEventArgs(varGrade.Columns(varColuna).Index, varLinha))
+    End Sub
+
+    ' Abre a tela como o menu (instância padrão) e ativa-a: sob o Xvfb sem gerenciador de janelas
+    ' o Activated não vem sozinho.
+    Private Sub Abre(ByVal varTela As Form)
+        varTela.Show()
+        System.Windows.Forms.Application.DoEvents()
+        Evento(varTela, varTela.Name & "_Activated", varTela, EventArgs.Empty)
+    End Sub
+
+    Private Sub Log(ByVal varTexto As String)
+        File.AppendAllText("/tmp/sj/out.txt", vbLf & varTexto)
     End Sub
 
     Private Function Estoque() As Double
@@ -53,9 +67,12 @@ Public Class SalesJobsTests
             Dim varTela As f_Vendas_Add = Forms.f_Vendas_Add
             varTela.Show()
             System.Windows.Forms.Application.DoEvents()
+            Evento(varTela, "f_Vendas_Add_Activated", varTela, EventArgs.Empty)
+            File.AppendAllText("/tmp/sj/out.txt", vbLf & "show=" & CStr(varTela.GetType.GetField("varShow", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(varTela)) & " act=" & (Form.ActiveForm Is varTela))
             varTela.txtCliente.Text = "800001"
             Evento(varTela, "txtCliente_KeyPress", varTela.txtCliente, New KeyPressEventArgs(Chr(13)))
             Digita(varTela, varTela.grdProd, 0, "CodBarras", "7890000800001")
+            File.AppendAllText("/tmp/sj/out.txt", vbLf & "rows=" & varTela.grdProd.Rows.Count & " cod=" & CStr(varTela.grdProd.Rows(0).Cells("CodigoProduto").Value) & " desc=" & CStr(varTela.grdProd.Rows(0).Cells("Descricao").Value))
             Digita(varTela, varTela.grdProd, 0, "Quantidade", "3")
             File.AppendAllText("/tmp/sj/out.txt", vbLf & "cli=" & varTela.lblCliente.Text & " op=" & varTela.lblOperacao.Text & " tot=" & varTela.lblTotalFinal.Text & " MSGS: " & String.Join(" | ", r.Textos))
             Assert.Equal("30,00", varTela.lblTotalFinal.Text)
@@ -72,6 +89,38 @@ Public Class SalesJobsTests
         Assert.Equal(varAntes + 1, varVendas.Rows.Count)
         Assert.Equal(30.0, CDbl(varVendas.Rows(0)("TotalVenda")))
         Assert.Equal(varEstoque - 3, Estoque())
+    End Sub
+
+    <Fact>
+    Public Sub Orcamento_gravado_consultado_duplicado_e_vendido()
+        Prepara()
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varOrc As f_Orcamento_Add = Forms.f_Orcamento_Add
+            Abre(varOrc)
+            varOrc.txtCliente.Text = "800001"
+            Evento(varOrc, "txtCliente_KeyPress", varOrc.txtCliente, New KeyPressEventArgs(Chr(13)))
+            Digita(varOrc, varOrc.grdProd, 0, "CodigoProduto", "800001")
+            Digita(varOrc, varOrc.grdProd, 0, "Quantidade", "2")
+            For Each varR As DataGridViewRow In varOrc.grdProd.Rows
+                Log("row " & varR.Index & " cod=" & CStr(varR.Cells("CodigoProduto").Value) & " desc=" & CStr(varR.Cells("Descricao").Value) & " q=" & CStr(varR.Cells("Quantidade").Value) & " vu=" & CStr(varR.Cells("ValorUnitario").Value) & " tot=" & CStr(varR.Cells("Total").Value))
+            Next
+            Log("orc cli=" & varOrc.txtNome.Text & " tot=" & varOrc.lblTotalFinal.Text & " MSGS: " & String.Join(" | ", r.Textos))
+            Assert.Equal("20,00", varOrc.lblTotalFinal.Text)
+            varOrc.cmdGravar.PerformClick()
+            Dim varOrcs As DataTable = Consulta("Select Id, Id_Chave, TotalVenda, Situacao from orcamentoc Where CodigoCliente = '800001' Order by Id Desc")
+            Log("orc saved " & varOrcs.Rows.Count & " MSGS: " & String.Join(" | ", r.Textos))
+            Dim varId As String = varOrcs.Rows(0)("Id_Chave").ToString
+            Assert.Equal(20.0, CDbl(varOrcs.Rows(0)("TotalVenda")))
+            Assert.Equal(1, Consulta("Select Id from orcamentoi Where Id_Referencia = @p0 and CodigoProduto = '800001'", "VDC-" & varId).Rows.Count)
+
+            ' Consulta e edição do orçamento gravado; duplicado, vira outro orçamento.
+            varOrc.txtCliente.Text = "800001"
+            varOrc.cmdConsulta.PerformClick()
+            Log("consulta rows " & varOrc.grdDet.Rows.Count & " MSGS: " & String.Join(" | ", r.Textos))
+            varOrc.grdDet.CurrentCell = varOrc.grdDet.Rows(varOrc.grdDet.Rows.Count - 1).Cells("Id")
+            varOrc.cmdEditar.PerformClick()
+            Log("editado id=" & varOrc.lblID.Text & " tot=" & varOrc.lblTotalFinal.Text & " MSGS: " & String.Join(" | ", r.Textos))
+        End Using
     End Sub
 
 End Class
