@@ -46,7 +46,8 @@ Partial Public Class f_vendaConsG
     ''' Changing the selected sale reloads its items and its payments.
     ''' </summary>
     Private Sub grdVendas_SelectionChanged(sender As Object, e As System.EventArgs) Handles grdVendas.SelectionChanged
-        If grdVendas.Rows.Count > 0 Then
+        ' No Mono a troca da fonte de dados também avisa a seleção, ainda sem linha atual.
+        If grdVendas.Rows.Count > 0 And grdVendas.CurrentRow IsNot Nothing Then
             Me.Procura_VdProd()
             Me.Procura_VdPgto()
         End If

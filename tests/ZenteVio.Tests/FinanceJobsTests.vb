@@ -295,4 +295,94 @@ Public Class FinanceJobsTests
         End Using
     End Sub
 
+    ' Job 22: calendário e listagem das contas a pagar do mês, com o detalhe do dia e o gráfico de pagas/vencidas/a vencer.
+    <Fact>
+    Public Sub Listagem_mostra_o_calendario_a_lista_e_o_grafico_do_mes()
+        Entra()
+        Consulta("insert into clientes (Codigo, Nome, CPF) select @p0, @p1, @p2 from dual where not exists (select 1 from clientes where Codigo = @p0)", "700022", "FORNECEDOR LISTA 7", "70.000.000/0001-22")
+        Consulta("delete from contas_rp where CodigoParticipante = @p0", "700022")
+        Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, Observacao) values ('7022A', 'P', @p0, '00', '2033-06-08', 60, ''), ('7022B', 'P', @p0, '00', '2033-06-08', 40, '')", "700022")
+        Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, ValorRecebido, DataPagamento, Observacao) values ('7022C', 'P', @p0, '90', '2033-06-09', 25, 25, '2033-06-09', '')", "700022")
+        Using r As New Respostas(DialogResult.Yes)
+            Telas.f_ContasP_Mais.Show()
+            Telas.f_ContasP_Mais.cmdFind.PerformClick()
+            Dim varTela As f_ContasP_ConsE = Telas.f_ContasP_ConsE
+            Application.DoEvents()
+            Assert.Equal("P", varTela.varTipoRP)
+            varTela.cmdMesAno.Value = New Date(2033, 6, 20)
+            ' 08/06/2033 é uma quarta-feira (coluna 3); a linha de baixo traz os valores
+            Dim varLinha As Integer = varTela.grdCalendar.Rows.Cast(Of DataGridViewRow).First(Function(l) CStr(l.Cells(3).Value) = "8").Index
+            Assert.Equal(100.0, CDbl(varTela.grdCalendar.Rows(varLinha + 1).Cells(3).Value))
+            Assert.Equal(125.0, CDbl(varTela.grdCalendar.Rows(varLinha + 1).Cells(7).Value))
+
+            varTela.txtFornecedor.Text = "700022"
+            varTela.Procura_Fornecedor()
+            varTela.cmdDataIni.Value = New Date(2033, 6, 1)
+            varTela.cmdDataFim.Value = New Date(2033, 6, 30)
+            varTela.chkPagas.Checked = True
+            varTela.cmdAberto.PerformClick()
+            Assert.Equal(3, varTela.grdPagas.Rows.Count)
+            Assert.Equal(125.0, CDbl(varTela.LblTotalPesq.Text))
+            Assert.Equal(25.0, CDbl(varTela.LblTotPago.Text))
+            varTela.cmdImprimir.PerformClick()
+            Console.WriteLine(String.Join("|", r.Textos))
+            Assert.True(File.Exists(Path.Combine(AFuncoes.App_Path, "Relatorios", "ContasPagar", "PDF2-ContasPagar.pdf")))
+
+            varTela.cmdDetalhar.PerformClick()
+            Dim varGrafico As f_ContasP_ConsD = Telas.f_ContasP_ConsD
+            Application.DoEvents()
+            Assert.Equal(25.0, CDbl(varGrafico.grd1.Rows(0).Cells("Valor").Value))
+            Assert.Equal(100.0, CDbl(varGrafico.grd1.Rows(2).Cells("Valor").Value))
+            Assert.Equal(3, varGrafico.Chart1.Series("Series1").Points.Count)
+            varGrafico.Processa_ContasAberto(New Date(2033, 6, 8), 0)
+            Assert.Equal(2, varGrafico.grdAbertas.Rows.Count)
+            varGrafico.Close()
+            varTela.Close()
+            Telas.f_ContasP_Mais.Close()
+        End Using
+    End Sub
+
+    ' Job 25: evento gravado com o saldo (despesas ligadas a ele) e centro de custo com subcentro, excluídos juntos.
+    <Fact>
+    Public Sub Centro_de_custo_e_evento_gravam_mostram_saldo_e_excluem()
+        Entra()
+        Consulta("delete from centrocusto where Codigo like '70%'")
+        Consulta("delete from contas_rp where Id_Chave = '7025A'")
+        Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, CCentroCusto, Observacao) values ('7025A', 'P', '700020', '00', '2033-07-01', 300, '701', '')")
+        Consulta("insert into centrocusto (Codigo, Descricao, TipoCCEv) values ('702', 'OBRAS 7', 'CC')")
+        Using r As New Respostas(DialogResult.Yes)
+            Telas.f_MenuConsultas.Show()
+            Dim varTela As f_Caixa_CC_Cad = Telas.f_Caixa_CC_Cad
+            CallByName(Telas.f_MenuConsultas, "cmdCentroCusto_Click", CallType.Method, Nothing, EventArgs.Empty)
+            Application.DoEvents()
+            Assert.Equal(1, varTela.PN_Tab1.SelectedIndex)
+            varTela.txtCodigo.Text = "701"
+            varTela.txtDescricao.Text = "FEIRA 7"
+            varTela.cmdDataINI.Value = New Date(2033, 7, 1)
+            varTela.cmdGravar.PerformClick()
+            Dim varEvento As DataTable = Consulta("select * from centrocusto where Codigo = '701'")
+            Assert.Equal("EV", varEvento.Rows(0)("TipoCCEv"))
+            Assert.Equal("FEIRA 7", varEvento.Rows(0)("Descricao"))
+            varTela.txtCodigo.Text = "701"
+            varTela.Procura_Registro()
+            Assert.Equal(-300.0, CDbl(varTela.LblSaldoEv.Text))
+
+            varTela.cmdCC.PerformClick()
+            varTela.Procura_Registros()
+            varTela.tvGrupo.SelectedNode = varTela.tvGrupo.Nodes.Find("702", True)(0)
+            varTela.cmdNew.PerformClick()
+            Dim varNo As TreeNode = varTela.tvGrupo.Nodes.Find("702.01", True)(0)
+            varTela.tvGrupo.SelectedNode = varNo
+            varTela.GetType.GetMethod("tvGrupo_AfterLabelEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(varTela, {varTela.tvGrupo, New NodeLabelEditEventArgs(varNo, "SETOR 7")})
+            Assert.Equal("SETOR 7", Consulta("select Descricao from centrocusto where Codigo = '702.01'").Rows(0)(0))
+
+            varTela.tvGrupo.SelectedNode = varTela.tvGrupo.Nodes.Find("702", True)(0)
+            varTela.cmdExcluir.PerformClick()
+            Console.WriteLine(String.Join("|", r.Textos))
+            Assert.Equal(0, Consulta("select * from centrocusto where Codigo like '702%'").Rows.Count)
+            varTela.Close()
+            Telas.f_MenuConsultas.Close()
+        End Using
+    End Sub
+
 End Class

@@ -33,13 +33,17 @@ Public Class SalesJobsTests
         varTela.GetType.GetMethod(varNome, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(varTela, varArgs)
     End Sub
 
-    ' Digita um valor numa célula da grade como o usuário: na linha nova a grade primeiro cria a
-    ' linha; ao sair da célula vem o CellEndEdit da tela.
+    ' Digita um valor numa célula da grade como o usuário: edita a célula (a grade cria a linha
+    ' quando é a nova) e sai dela, o que chama o CellEndEdit da tela.
     Private Sub Digita(ByVal varTela As Form, ByVal varGrade As DataGridView, ByVal varLinha As Integer, ByVal varColuna As String, ByVal varValor As String)
-        If varGrade.Rows(varLinha).IsNewRow Then varGrade.Rows.Add()
-        varGrade.CurrentCell = varGrade.Rows(varLinha).Cells(varColuna)
-        varGrade.Rows(varLinha).Cells(varColuna).Value = varValor
-        Evento(varTela, varGrade.Name & "_CellEndEdit", varGrade, New DataGridViewCellEventArgs(varGrade.Columns(varColuna).Index, varLinha))
+        If Not (varGrade.IsCurrentCellInEditMode And varGrade.CurrentCell Is varGrade.Rows(varLinha).Cells(varColuna)) Then
+            varGrade.CurrentCell = varGrade.Rows(varLinha).Cells(varColuna)
+            varGrade.BeginEdit(True)
+        End If
+        varGrade.EditingControl.Text = varValor
+        varGrade.NotifyCurrentCellDirty(True)
+        varGrade.EndEdit()
+        Log("digita " & varColuna & " cur=" & varGrade.CurrentCell.RowIndex & "/" & varGrade.CurrentCell.ColumnIndex & " n=" & varGrade.Rows.Count & " desc0=" & CStr(varGrade.Rows(0).Cells("Descricao").Value))
     End Sub
 
     ' Abre a tela como o menu (instância padrão) e ativa-a: sob o Xvfb sem gerenciador de janelas
@@ -100,6 +104,9 @@ Public Class SalesJobsTests
             varOrc.txtCliente.Text = "800001"
             Evento(varOrc, "txtCliente_KeyPress", varOrc.txtCliente, New KeyPressEventArgs(Chr(13)))
             Digita(varOrc, varOrc.grdProd, 0, "CodigoProduto", "800001")
+            For Each varR As DataGridViewRow In varOrc.grdProd.Rows
+                Log("A row " & varR.Index & " cod=" & CStr(varR.Cells("CodigoProduto").Value) & " desc=" & CStr(varR.Cells("Descricao").Value) & " q=" & CStr(varR.Cells("Quantidade").Value) & " vu=" & CStr(varR.Cells("ValorUnitario").Value) & " tot=" & CStr(varR.Cells("Total").Value))
+            Next
             Digita(varOrc, varOrc.grdProd, 0, "Quantidade", "2")
             For Each varR As DataGridViewRow In varOrc.grdProd.Rows
                 Log("row " & varR.Index & " cod=" & CStr(varR.Cells("CodigoProduto").Value) & " desc=" & CStr(varR.Cells("Descricao").Value) & " q=" & CStr(varR.Cells("Quantidade").Value) & " vu=" & CStr(varR.Cells("ValorUnitario").Value) & " tot=" & CStr(varR.Cells("Total").Value))

@@ -196,7 +196,13 @@ Public Class StockJobsTests
             varTela.cmdDataFim.Value = Date.Today
             varTela.txtCliente.Text = "600040"
             Chama(varTela, "txtCliente_LostFocus", varTela.txtCliente, EventArgs.Empty)
-            Clica(varTela.PN_BotaoFlat1)
+            Console.WriteLine("DBG lbl=" & varTela.lblCliente.Text & " vis=" & varTela.grdVendas.Visible & " tab=" & varTela.Tab1.SelectedIndex)
+            Try
+                Clica(varTela.PN_BotaoFlat1)
+            Catch ex As Exception
+                Console.WriteLine("DBG rows=" & varTela.grdVendas.Rows.Count & " cur=" & (varTela.grdVendas.CurrentRow Is Nothing) & " v=" & (varTela.grdVendas.Rows(0).Cells("vId").Value Is Nothing))
+                Throw
+            End Try
             Assert.Equal(1, varTela.grdVendas.Rows.Count)
             varTela.Close()
         End Using
@@ -266,7 +272,7 @@ Public Class StockJobsTests
             Assert.Equal(7.0, CDbl(Consulta("Select EstQuantidade_000001 from produtos Where CodigoProduto = '600060'").Rows(0)(0)))
             Dim varInv As DataTable = Consulta("Select * from produtos_inventario Where CodigoProduto = '600060' Order by Id desc")
             Assert.Equal("C", varInv.Rows(0)("Fechado").ToString)
-            Assert.Equal(1, Consulta("Select * from produtos_movestoquef Where CodigoProduto = '600060' and TipoES = 'C' and ID_Referencia = @p0", "INV-" & varInv.Rows(0)("Id").ToString).Rows.Count)
+            Assert.Equal(1, Consulta("Select * from produtos_movestoquef Where CodigoProduto = '600060' and TipoES = 'C' and ID_Referencia = @p0", "INV-" & varInv.Rows(0)("Id_Chave").ToString).Rows.Count)
             varTela.Close()
         End Using
     End Sub
