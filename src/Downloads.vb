@@ -193,7 +193,8 @@ Module Downloads
             Next
         Else
             Dim varFile As New FileInfo(varArquivoDestino)
-            Dim varSize As Long = varFile.Length
+            ' Um destino que não pôde ser criado (no Mono, um caminho com letra de unidade) conta como vazio.
+            Dim varSize As Long = If(varFile.Exists, varFile.Length, 0)
             If varSize = 0 Then
                 varDownCompleto = False
                 varArquivo = ""
