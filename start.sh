@@ -18,6 +18,10 @@ dotnet build src/ZenteVio.vbproj -nologo -v q || exit 1
 out=src/bin/Debug/net48
 cp db/Veltatia.ini "$out/Veltatia.ini"
 cd "$out"
+# The folders a Windows install has on C:. Mono maps no drive letter: "C:\PNXML\x" is "C:/PNXML/x" under the
+# working folder, and the code writes both "C:\" and "c:\".
+mkdir -p C:/PNXML C:/SPED C:/VeltaTia/Sistema C:/VeltaTia/Conector/Entrada C:/VeltaTia/Conector/Saida C:/VeltaTia/Conector/Logs
+[ -e c: ] || ln -s C: c:
 export MONO_IOMAP=all LANG=pt_BR.UTF-8
 if [ -z "${DISPLAY:-}" ]; then
   exec xvfb-run -a -s "-screen 0 1366x768x24" mono ZenteVio.exe

@@ -22,3 +22,19 @@ VALUES (1, '001', 'VENDA', 'VENDA DE MERCADORIA', 'S', 'E', '1', '1', '1', 'Vend
 INSERT IGNORE INTO `pagamentos_formas` (`Id`, `CodigoPagamento`, `Descricao`)
 VALUES (1, 'Din', 'Dinheiro'), (2, 'Chq', 'Cheque'), (3, 'Chq.P', 'Cheque a Prazo'), (4, 'Prz', 'a Prazo'), (5, 'Pix', 'PIX'),
        (6, 'VCred', 'Vale Crédito'), (7, 'ContraVale', 'Contra-vale'), (8, 'Outros', 'Outros'), (9, 'EstVd', 'Estornos de Venda (mercadorias)');
+
+-- Funções que Usuario_Acesso confere (f_Usuarios_Cad mostra uma linha por função); ValorPadrao 4 libera tudo até o administrador restringir.
+INSERT IGNORE INTO `usuarios_funcoes` (`Id`, `CodigoFuncao`, `Descricao`, `ValorPadrao`) VALUES
+(1, 'CadastroClientes', 'Cadastro de clientes', 4), (2, 'CreditoClientes', 'Crédito de clientes', 4),
+(3, 'CadastroProdutos', 'Cadastro de produtos', 4), (4, 'ProdCustos', 'Custos dos produtos', 4),
+(5, 'LancarVendas', 'Lançar vendas', 4), (6, 'VendaEdicao', 'Edição de venda', 4),
+(7, 'VendaValorItem', 'Valor do item na venda', 4), (8, 'VendaCusto', 'Custo na venda', 4),
+(9, 'CO-CancelamentoVenda', 'Cancelamento de venda', 4), (10, 'CO-CancelamentoItemVenda', 'Cancelamento de item da venda', 4),
+(11, 'ConsultaVendas', 'Consulta de vendas', 4), (12, 'ConsultaVendasDetalhamento', 'Detalhamento da consulta de vendas', 4),
+(13, 'Orcamento', 'Orçamento', 4), (14, 'PreVenda', 'Pré-venda', 4), (15, 'Condicional', 'Condicional', 4),
+(16, 'ContasPagar', 'Contas a pagar', 4), (17, 'CPDesfazer', 'Desfazer baixa de contas a pagar', 4),
+(18, 'ContasReceber', 'Contas a receber', 4), (19, 'CaixasSaldos', 'Saldos dos caixas', 4),
+(20, 'CaixaCotacoes', 'Cotações do caixa', 4), (21, 'CaixaFechamentoDiario', 'Fechamento diário do caixa', 4),
+(22, 'CaixaPDVTotais', 'Totais do caixa PDV', 4), (23, 'CaixaQuebra', 'Quebra de caixa', 4),
+(24, 'CancelDocFiscal', 'Cancelamento de documento fiscal', 4), (25, 'ConsultaDocFiscais', 'Consulta de documentos fiscais', 4),
+(26, 'OperacoesFiscaisNFe', 'Operações fiscais NF-e', 4), (27, 'SPED', 'SPED', 4), (28, 'Configuracoes', 'Configurações', 4);

@@ -191,10 +191,13 @@ Module Downloads
                 Exit For
 1:
             Next
+        ElseIf Not File.Exists(varArquivoDestino) Then
+            ' O destino não pôde ser criado (no Mono, um caminho com letra de unidade, C:\...): não baixou.
+            varDownCompleto = False
+            varArquivo = ""
         Else
             Dim varFile As New FileInfo(varArquivoDestino)
-            ' Um destino que não pôde ser criado (no Mono, um caminho com letra de unidade) conta como vazio.
-            Dim varSize As Long = If(varFile.Exists, varFile.Length, 0)
+            Dim varSize As Long = varFile.Length
             If varSize = 0 Then
                 varDownCompleto = False
                 varArquivo = ""

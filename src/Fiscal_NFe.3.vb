@@ -97,17 +97,17 @@ DoNovoItem:
             noeXML = xmlToApplication.SelectSingleNode("nfe:NFe/nfe:infNFe/nfe:ide", namespaceManager)
         End If
 
-        ' The ide fields are read by child position (2, 5, 6, 7), so this depends on the element
-        ' order in the XML.
+        ' The ide fields are read by child position (2, 4, 5, 6 in layout 4.00, which has no
+        ' indPag), so this depends on the element order in the XML.
         Dim varNaturezaOperacao As String = noeXML.ChildNodes(2).InnerText  'Natureza da Operacao
-        Dim varSerie As String = noeXML.ChildNodes(5).InnerText  'Serie
-        Dim varNumeroNFe As String = noeXML.ChildNodes(6).InnerText  'NumeroNota
+        Dim varSerie As String = noeXML.ChildNodes(4).InnerText  'Serie
+        Dim varNumeroNFe As String = noeXML.ChildNodes(5).InnerText  'NumeroNota
         ' Pads the invoice number to nine digits, e.g. 123 becomes 000000123.
         varNumeroNFe = Format(CDbl(varNumeroNFe) * 1, "000000000")
         oSheet.Cells(3, 54) = " " & varNumeroNFe
         oSheet.Cells(13, 29) = " " & varNumeroNFe
         oSheet.Cells(17, 2) = " " & varNaturezaOperacao
-        Dim varDataEmissao As String = LeftPN(noeXML.ChildNodes(7).InnerText, 10) 'Data de Emissão
+        Dim varDataEmissao As String = LeftPN(noeXML.ChildNodes(6).InnerText, 10) 'Data de Emissão
         oSheet.Cells(22, 50) = " " & varDataEmissao
 
         ' dhSaiEnt is optional. When it is absent, the template cell stays as it is.

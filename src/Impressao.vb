@@ -32,9 +32,9 @@ Module Impressao
         End If
 
         If varArquivoPDF = "" Then
-            ' The whole path is lowercased and every ".xml" in it is replaced. For example,
-            ' "C:\Rel\Ponto.XML" becomes "c:\rel\ponto.pdf".
-            varArquivoPDF = varArquivoOrigem.ToLower.Replace(".xml", ".pdf")
+            ' Same path with the extension changed, e.g. "C:\Rel\Ponto.XML" becomes "C:\Rel\Ponto.pdf"
+            ' (the folders keep their case: on Mono the file system tells case apart).
+            varArquivoPDF = System.IO.Path.ChangeExtension(varArquivoOrigem, ".pdf")
         End If
 
         ' Modes: 0 prints only, 1 saves a PDF only, and 2 prints and saves a PDF.

@@ -1,7 +1,7 @@
 Partial Public Class f_2014
     Inherits System.Windows.Forms.Form
 
-    Private Sub f_2014_Activated(sender As Object, e As EventArgs)
+    Private Sub f_2014_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' Fades in only when varShow is True or the height is not 505; clearing varShow stops
         ' later activations at that height from fading again.
         If varShow = True Or Me.Height <> 505 Then
@@ -10,7 +10,7 @@ Partial Public Class f_2014
         End If
     End Sub
 
-    Private Sub f_2014_Load(sender As Object, e As EventArgs)
+    Private Sub f_2014_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Skin_Form(Me, 0)
         ' A 1x1 item size keeps the tab headers from being usable, so pages change only through
         ' the buttons that set SelectedIndex.

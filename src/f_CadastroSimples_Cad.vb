@@ -36,7 +36,7 @@ Public Class f_CadastroSimples_Cad
         Else
             ' The table name is joined into the SQL text because it cannot be a parameter, so
             ' LblTabela.Text must hold it before any lookup or save.
-            Dim sSqlx As String = "Select * from " & LblTabela.Text & " Where Id = @Id;"
+            Dim sSqlx As String = "Select * from " & LblTabela.Text & " Where Codigo = @Id;"
             Dim ADOConsult As New MySql.Data.MySqlClient.MySqlDataAdapter(sSqlx, BancoDados.ADOCom)
             ADOConsult.SelectCommand.Parameters.AddWithValue("@Id", txtCodigo.Text)
             Dim ADODataSet As New DataTable

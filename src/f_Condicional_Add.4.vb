@@ -48,7 +48,9 @@ Partial Public Class f_Condicional_Add
         grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1)
         grdProd.BeginEdit(True) : grdProd.Refresh()
         For varCont = 0 To varDt2.Rows.Count - 1
-            grdProd.Rows(grdProd.Rows.Count - 1).Cells("CodigoProduto").Value = varDt2.Rows(varCont).Item("CodigoProduto").ToString
+            ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes.
+            If grdProd.Rows(grdProd.Rows.Count - 1).IsNewRow Then grdProd.Rows.Add() : grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 2).Cells(1)
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").Value = varDt2.Rows(varCont).Item("CodigoProduto").ToString
             Procura_Produto()
             ' The stored discount is copied only when it is numeric.
             If IsNumeric(varDt2.Rows(varCont).Item("PDesconto").ToString) Then grdProd.Rows(varCont).Cells("Desconto").Value = varDt2.Rows(varCont).Item("PDesconto").ToString
@@ -312,6 +314,8 @@ Partial Public Class f_Condicional_Add
     End Sub
 
     Private Sub Limpa_Tela()
+        ' Sem isto o Mono, com a linha nova em edição ao limpar a grade, não a deixa ser a célula atual.
+        grdProd.CancelEdit()
         LimpaForm(Me, True, True, True, True)
     End Sub
 

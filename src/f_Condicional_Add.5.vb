@@ -231,6 +231,8 @@ Partial Public Class f_Condicional_Add
                     ' varLinha counts only the copied rows, so skipped rows leave no gaps in the
                     ' sale grid. The code is set and looked up before quantity, discount and total
                     ' are written.
+                    ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes.
+                    If f_Vendas_Add.grdProd.Rows(varLinha).IsNewRow Then f_Vendas_Add.grdProd.Rows.Add() : f_Vendas_Add.grdProd.CurrentCell = f_Vendas_Add.grdProd.Rows(varLinha).Cells(1)
                     f_Vendas_Add.grdProd.Rows(varLinha).Cells("CodigoProduto").Value = grdProd.Rows(i).Cells("CodigoProduto").FormattedValue.ToString
                     f_Vendas_Add.Procura_Produto()
                     f_Vendas_Add.grdProd.Rows(varLinha).Cells("Quantidade").Value = grdProd.Rows(i).Cells("Quantidade").FormattedValue.ToString

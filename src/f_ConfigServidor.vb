@@ -29,12 +29,12 @@ Public Class f_ConfigServidor
         'se txtIPServidor.text <> ""
         If txtIPServidor.Text <> "" Then
             'assume
-            Call cConfig_Ini.ConfigSet("VeltaTia.ini", "Gestor", "IPServidor", txtIPServidor.Text)
+            Call cConfig_Ini.ConfigSet(AFuncoes.App_Path & "\Veltatia.ini", "Gestor", "IPServidor", txtIPServidor.Text)
         End If
 
         If txtBD.Text <> "" Then   'BDCliente
             'assume
-            Call cConfig_Ini.ConfigSet("VeltaTia.ini", "Gestor", "BDCliente", txtBD.Text)
+            Call cConfig_Ini.ConfigSet(AFuncoes.App_Path & "\Veltatia.ini", "Gestor", "BDCliente", txtBD.Text)
 
         End If
 
@@ -43,12 +43,12 @@ Public Class f_ConfigServidor
         If txtLogin.Text <> "(default)" Then
             If txtLogin.Text <> "" Then
                 'BDLogin
-                cConfig_Ini.ConfigSet("VeltaTia.ini", "Gestor", "BDLogin", AFuncoes.Cripto(txtLogin.Text))
+                cConfig_Ini.ConfigSet(AFuncoes.App_Path & "\Veltatia.ini", "Gestor", "BDLogin", AFuncoes.Cripto(txtLogin.Text))
             End If
             If txtSenha.Text <> "" Then
 
                 'BDSenha
-                cConfig_Ini.ConfigSet("VeltaTia.ini", "Gestor", "BDSenha", AFuncoes.Cripto(txtSenha.Text))
+                cConfig_Ini.ConfigSet(AFuncoes.App_Path & "\Veltatia.ini", "Gestor", "BDSenha", AFuncoes.Cripto(txtSenha.Text))
 
             End If
 

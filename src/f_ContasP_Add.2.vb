@@ -112,7 +112,8 @@ Partial Public Class f_ContasP_Add
             ' A cash payment replaces any typed installments with one installment: today's date,
             ' the full value and the observation.
             grdVencimentos.Rows.Clear()
-            ' This relies on row 0 existing after Clear, which is the grid's new-row entry.
+            ' Row 0 is a real row: in Mono values set on the grid's new-row entry are not kept.
+            grdVencimentos.Rows.Add()
             grdVencimentos.Rows.Item(0).Cells("Vencimento").Value = Format(DateTime.Now, "dd/MM/yyyy")
             grdVencimentos.Rows.Item(0).Cells("Valor").Value = txtValor.Text
             grdVencimentos.Rows.Item(0).Cells("Observacao").Value = txtObservacao.Text

@@ -524,7 +524,7 @@ Partial Public Class f_ContasP_Add
 
             CB_Novo.GetUpdateCommand()
             ADO_Novo.Update(dtNovo)
-            Call BD_Id_Chave("Contas_RP", varIDConta)
+            varIDConta = BD_Id_Chave("Contas_RP", varIDConta)
             varQtde += 1
         Next
 

@@ -71,8 +71,9 @@ retorna:
         Confirma_Codigo()
     End Sub
     Public Sub Confirma_Codigo()
-        ' Hiding keeps the chosen code and description in the labels for the caller.
-        Me.Hide()
+        ' Hiding keeps the chosen code and description in the labels for the caller. The dialog
+        ' result hides it and ends ShowDialog (Hide alone leaves Mono's modal state behind).
+        Me.DialogResult = DialogResult.OK
     End Sub
     Private Sub grd1_SelectionChanged(sender As Object, e As EventArgs) Handles grd1.SelectionChanged
         ' CurrentRow is Nothing when the grid is empty.

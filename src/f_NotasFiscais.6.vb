@@ -407,7 +407,8 @@ ContinuaLoop:
         ' Only .xml files directly in the folder are read, not subfolders.
         For Each chamada In varSubXMLaProcessado.GetFiles("*.xml")
 
-            Processa_XML(chamada.FullName)
+            ' Sem pasta configurada, Processa_XML lê o nome do arquivo dentro de Arquivos\XML.
+            Processa_XML(If(varPastaXML <> "", chamada.FullName, chamada.Name))
 
         Next
 

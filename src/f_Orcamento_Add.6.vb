@@ -263,7 +263,9 @@ Partial Public Class f_Orcamento_Add
         grdProd.BeginEdit(True)
 
         For c = 0 To ADOrs2.Rows.Count - 1
-            grdProd.Rows(grdProd.Rows.Count - 1).Cells("CodigoProduto").Value = ADOrs2.Rows(c).Item("CodigoProduto").ToString
+            ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes.
+            If grdProd.Rows(grdProd.Rows.Count - 1).IsNewRow Then grdProd.Rows.Add() : grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 2).Cells(1)
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").Value = ADOrs2.Rows(c).Item("CodigoProduto").ToString
             Call Procura_Produto()
 
             If ADOrs2.Rows(c).Item("DescricaoComplemento").ToString <> "" Then

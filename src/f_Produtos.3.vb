@@ -83,8 +83,8 @@ Partial Public Class f_Produtos
                 varCodigoBarras = varCodigoBarras & "|" & grdCodigoBarras.Rows(n).Cells("CodigoBarras").FormattedValue.ToString & "|"
             End If
         Next
-        ' CInt of True is -1 in VB, so Ativo is stored as -1 or 0.
-        linha("Ativo") = CInt(Me.chkAtivo.Checked)
+        ' Ativo is stored as 1 or 0, the values the product lists filter on.
+        linha("Ativo") = Me.chkAtivo.Checked * -1
         linha("DiscriminarItens") = 0
         linha("CodigoBarras") = varCodigoBarras
         linha("Descricao") = Me.txtDescricao.Text

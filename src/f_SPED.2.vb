@@ -25,14 +25,14 @@ Partial Class f_SPED
     Private Sub barTitulo_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles barTitulo.MouseUp
         Me.drag = False
     End Sub
-    Private Sub f_SPED_Activated(sender As Object, e As System.EventArgs)
+    Private Sub f_SPED_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         If Me.varShow = True Or Me.Height <> 505 Then
             Call FuncoesForm.Efect_Form(Me, "OpacyON", "D")
 
             Me.varShow = False
         End If
     End Sub
-    Private Sub f_SPED_Load(sender As Object, e As System.EventArgs)
+    Private Sub f_SPED_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         If AFuncoes.Usuario_Acesso("SPED", 1, AFuncoes.varSNO.S, "") = False Then
             Me.Dispose()
         End If
@@ -288,11 +288,13 @@ Partial Class f_SPED
         ' The name carries month and year, so March 2016 writes SPED-PVA-001-032016.TXT. Each
         ' month keeps its own file.
         Me.path = "C:\color\SPED-PVA-001-" & Format(Me.cmdMesAno.Value.Month, "00") & Me.cmdMesAno.Value.Year & ".TXT"
+        AFuncoes.MKDirSub("C:\color")
         Me.varArqTXT = File.CreateText(path)
 
         Call Grava_0000_PVA()
         Call Grava_0150()
         Call Grava_0190()
+        Call Grava_0200()
         Call Grava_B()
         Call Grava_C100E()
         Call Grava_C100S_NFCe()

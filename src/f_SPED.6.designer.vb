@@ -21,6 +21,8 @@ Partial Class f_SPED
     Friend WithEvents NFeSData As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn24 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents NFeSValorTotal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NFeSBase As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NFeSICMS As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents NFeECliente As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn14 As System.Windows.Forms.DataGridViewTextBoxColumn

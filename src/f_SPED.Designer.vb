@@ -425,6 +425,8 @@ Partial Class f_SPED
         NFeSData = New System.Windows.Forms.DataGridViewTextBoxColumn()
         DataGridViewTextBoxColumn24 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         NFeSValorTotal = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        NFeSBase = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        NFeSICMS = New System.Windows.Forms.DataGridViewTextBoxColumn()
         grdNFeE = New System.Windows.Forms.DataGridView()
         DataGridViewTextBoxColumn11 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         NFeECliente = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -2350,7 +2352,7 @@ Partial Class f_SPED
         ' Column4
         ' 
         Column4.HeaderText = "Column4"
-        Column4.Name = "Column4"
+        Column4.Name = "SContaAnalitica175"
         ' 
         ' Column5
         ' 
@@ -3686,7 +3688,7 @@ Partial Class f_SPED
         DataGridViewCellStyle47.WrapMode = DataGridViewTriState.True
         grdNFeS.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle47
         grdNFeS.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
-        grdNFeS.Columns.AddRange(New DataGridViewColumn() {DataGridViewTextBoxColumn10, NFeSCliente, DataGridViewTextBoxColumn16, DataGridViewTextBoxColumn18, NFeSNumero, DataGridViewTextBoxColumn22, NFeSData, DataGridViewTextBoxColumn24, NFeSValorTotal})
+        grdNFeS.Columns.AddRange(New DataGridViewColumn() {DataGridViewTextBoxColumn10, NFeSCliente, DataGridViewTextBoxColumn16, DataGridViewTextBoxColumn18, NFeSNumero, DataGridViewTextBoxColumn22, NFeSData, DataGridViewTextBoxColumn24, NFeSValorTotal, NFeSBase, NFeSICMS})
         DataGridViewCellStyle48.Alignment = DataGridViewContentAlignment.MiddleLeft
         DataGridViewCellStyle48.BackColor = Color.FromArgb(CByte(240), CByte(245), CByte(240))
         DataGridViewCellStyle48.Font = New Font("Segoe UI", 11.25F)
@@ -3755,6 +3757,10 @@ Partial Class f_SPED
         ' 
         NFeSValorTotal.HeaderText = "Valor N.F."
         NFeSValorTotal.Name = "NFeSValorTotal"
+        NFeSBase.HeaderText = "Base"
+        NFeSBase.Name = "NFeSBase"
+        NFeSICMS.HeaderText = "ICMS"
+        NFeSICMS.Name = "NFeSICMS"
         ' 
         ' grdNFeE
         ' 

@@ -120,7 +120,7 @@ Partial Class f_Terminal
         '
         Me.LblIP.AutoSize = True
         Me.LblIP.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblIP.ForeColor = System.Drawing.Color.Transparent
+        Me.LblIP.ForeColor = System.Drawing.Color.White
         Me.LblIP.Location = New System.Drawing.Point(936, 197)
         Me.LblIP.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.LblIP.Name = "LblIP"
@@ -132,7 +132,7 @@ Partial Class f_Terminal
         '
         Me.LblNomeComputador.AutoSize = True
         Me.LblNomeComputador.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblNomeComputador.ForeColor = System.Drawing.Color.Transparent
+        Me.LblNomeComputador.ForeColor = System.Drawing.Color.White
         Me.LblNomeComputador.Location = New System.Drawing.Point(936, 239)
         Me.LblNomeComputador.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.LblNomeComputador.Name = "LblNomeComputador"
@@ -144,7 +144,7 @@ Partial Class f_Terminal
         '
         Me.Label2.AutoSize = True
         Me.Label2.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label2.ForeColor = System.Drawing.Color.Transparent
+        Me.Label2.ForeColor = System.Drawing.Color.White
         Me.Label2.Location = New System.Drawing.Point(692, 239)
         Me.Label2.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label2.Name = "Label2"
@@ -156,7 +156,7 @@ Partial Class f_Terminal
         '
         Me.Label3.AutoSize = True
         Me.Label3.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label3.ForeColor = System.Drawing.Color.Transparent
+        Me.Label3.ForeColor = System.Drawing.Color.White
         Me.Label3.Location = New System.Drawing.Point(807, 197)
         Me.Label3.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label3.Name = "Label3"
@@ -168,7 +168,7 @@ Partial Class f_Terminal
         '
         Me.Label6.AutoSize = True
         Me.Label6.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label6.ForeColor = System.Drawing.Color.Transparent
+        Me.Label6.ForeColor = System.Drawing.Color.White
         Me.Label6.Location = New System.Drawing.Point(48, 129)
         Me.Label6.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label6.Name = "Label6"
@@ -180,7 +180,7 @@ Partial Class f_Terminal
         '
         Me.LblTerminal.AutoSize = True
         Me.LblTerminal.Font = New System.Drawing.Font("Segoe UI", 20.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblTerminal.ForeColor = System.Drawing.Color.Transparent
+        Me.LblTerminal.ForeColor = System.Drawing.Color.White
         Me.LblTerminal.ImageAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.LblTerminal.Location = New System.Drawing.Point(277, 113)
         Me.LblTerminal.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
@@ -193,7 +193,7 @@ Partial Class f_Terminal
         '
         Me.Label8.AutoSize = True
         Me.Label8.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label8.ForeColor = System.Drawing.Color.Transparent
+        Me.Label8.ForeColor = System.Drawing.Color.White
         Me.Label8.Location = New System.Drawing.Point(12, 555)
         Me.Label8.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label8.Name = "Label8"
@@ -205,7 +205,7 @@ Partial Class f_Terminal
         '
         Me.LblChave.AutoSize = True
         Me.LblChave.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblChave.ForeColor = System.Drawing.Color.Transparent
+        Me.LblChave.ForeColor = System.Drawing.Color.White
         Me.LblChave.Location = New System.Drawing.Point(249, 555)
         Me.LblChave.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.LblChave.Name = "LblChave"
@@ -240,7 +240,7 @@ Partial Class f_Terminal
         '
         Me.Label17.AutoSize = True
         Me.Label17.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label17.ForeColor = System.Drawing.Color.Transparent
+        Me.Label17.ForeColor = System.Drawing.Color.White
         Me.Label17.Location = New System.Drawing.Point(453, 102)
         Me.Label17.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label17.Name = "Label17"
@@ -252,7 +252,7 @@ Partial Class f_Terminal
         '
         Me.LblWindowsCry.AutoSize = True
         Me.LblWindowsCry.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblWindowsCry.ForeColor = System.Drawing.Color.Transparent
+        Me.LblWindowsCry.ForeColor = System.Drawing.Color.White
         Me.LblWindowsCry.Location = New System.Drawing.Point(540, 102)
         Me.LblWindowsCry.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.LblWindowsCry.Name = "LblWindowsCry"
@@ -264,7 +264,7 @@ Partial Class f_Terminal
         '
         Me.Label12.AutoSize = True
         Me.Label12.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label12.ForeColor = System.Drawing.Color.Transparent
+        Me.Label12.ForeColor = System.Drawing.Color.White
         Me.Label12.Location = New System.Drawing.Point(453, 62)
         Me.Label12.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label12.Name = "Label12"
@@ -276,7 +276,7 @@ Partial Class f_Terminal
         '
         Me.LblWindowsNS.AutoSize = True
         Me.LblWindowsNS.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblWindowsNS.ForeColor = System.Drawing.Color.Transparent
+        Me.LblWindowsNS.ForeColor = System.Drawing.Color.White
         Me.LblWindowsNS.Location = New System.Drawing.Point(540, 62)
         Me.LblWindowsNS.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.LblWindowsNS.Name = "LblWindowsNS"
@@ -288,7 +288,7 @@ Partial Class f_Terminal
         '
         Me.Label5.AutoSize = True
         Me.Label5.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label5.ForeColor = System.Drawing.Color.Transparent
+        Me.Label5.ForeColor = System.Drawing.Color.White
         Me.Label5.Location = New System.Drawing.Point(453, 22)
         Me.Label5.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label5.Name = "Label5"
@@ -300,7 +300,7 @@ Partial Class f_Terminal
         '
         Me.LblHDTotal.AutoSize = True
         Me.LblHDTotal.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblHDTotal.ForeColor = System.Drawing.Color.Transparent
+        Me.LblHDTotal.ForeColor = System.Drawing.Color.White
         Me.LblHDTotal.Location = New System.Drawing.Point(540, 22)
         Me.LblHDTotal.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.LblHDTotal.Name = "LblHDTotal"
@@ -312,7 +312,7 @@ Partial Class f_Terminal
         '
         Me.Label11.AutoSize = True
         Me.Label11.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label11.ForeColor = System.Drawing.Color.Transparent
+        Me.Label11.ForeColor = System.Drawing.Color.White
         Me.Label11.Location = New System.Drawing.Point(37, 102)
         Me.Label11.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label11.Name = "Label11"
@@ -324,7 +324,7 @@ Partial Class f_Terminal
         '
         Me.LblIdHD.AutoSize = True
         Me.LblIdHD.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblIdHD.ForeColor = System.Drawing.Color.Transparent
+        Me.LblIdHD.ForeColor = System.Drawing.Color.White
         Me.LblIdHD.Location = New System.Drawing.Point(124, 102)
         Me.LblIdHD.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.LblIdHD.Name = "LblIdHD"
@@ -336,7 +336,7 @@ Partial Class f_Terminal
         '
         Me.Label9.AutoSize = True
         Me.Label9.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label9.ForeColor = System.Drawing.Color.Transparent
+        Me.Label9.ForeColor = System.Drawing.Color.White
         Me.Label9.Location = New System.Drawing.Point(37, 60)
         Me.Label9.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label9.Name = "Label9"
@@ -348,7 +348,7 @@ Partial Class f_Terminal
         '
         Me.LblIdPlacaMae.AutoSize = True
         Me.LblIdPlacaMae.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblIdPlacaMae.ForeColor = System.Drawing.Color.Transparent
+        Me.LblIdPlacaMae.ForeColor = System.Drawing.Color.White
         Me.LblIdPlacaMae.Location = New System.Drawing.Point(124, 60)
         Me.LblIdPlacaMae.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.LblIdPlacaMae.Name = "LblIdPlacaMae"
@@ -360,7 +360,7 @@ Partial Class f_Terminal
         '
         Me.Label4.AutoSize = True
         Me.Label4.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label4.ForeColor = System.Drawing.Color.Transparent
+        Me.Label4.ForeColor = System.Drawing.Color.White
         Me.Label4.Location = New System.Drawing.Point(37, 22)
         Me.Label4.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label4.Name = "Label4"
@@ -372,7 +372,7 @@ Partial Class f_Terminal
         '
         Me.LblIdComputador.AutoSize = True
         Me.LblIdComputador.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblIdComputador.ForeColor = System.Drawing.Color.Transparent
+        Me.LblIdComputador.ForeColor = System.Drawing.Color.White
         Me.LblIdComputador.Location = New System.Drawing.Point(124, 22)
         Me.LblIdComputador.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.LblIdComputador.Name = "LblIdComputador"
@@ -384,7 +384,7 @@ Partial Class f_Terminal
         '
         Me.Label10.AutoSize = True
         Me.Label10.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label10.ForeColor = System.Drawing.Color.Transparent
+        Me.Label10.ForeColor = System.Drawing.Color.White
         Me.Label10.Location = New System.Drawing.Point(48, 197)
         Me.Label10.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label10.Name = "Label10"
@@ -396,7 +396,7 @@ Partial Class f_Terminal
         '
         Me.LblTipoLib.AutoSize = True
         Me.LblTipoLib.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblTipoLib.ForeColor = System.Drawing.Color.Transparent
+        Me.LblTipoLib.ForeColor = System.Drawing.Color.White
         Me.LblTipoLib.Location = New System.Drawing.Point(209, 197)
         Me.LblTipoLib.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.LblTipoLib.Name = "LblTipoLib"
@@ -408,7 +408,7 @@ Partial Class f_Terminal
         '
         Me.Label14.AutoSize = True
         Me.Label14.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label14.ForeColor = System.Drawing.Color.Transparent
+        Me.Label14.ForeColor = System.Drawing.Color.White
         Me.Label14.Location = New System.Drawing.Point(48, 239)
         Me.Label14.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label14.Name = "Label14"
@@ -420,7 +420,7 @@ Partial Class f_Terminal
         '
         Me.Label15.AutoSize = True
         Me.Label15.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label15.ForeColor = System.Drawing.Color.Transparent
+        Me.Label15.ForeColor = System.Drawing.Color.White
         Me.Label15.Location = New System.Drawing.Point(184, 239)
         Me.Label15.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label15.Name = "Label15"
@@ -432,7 +432,7 @@ Partial Class f_Terminal
         '
         Me.Label16.AutoSize = True
         Me.Label16.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label16.ForeColor = System.Drawing.Color.Transparent
+        Me.Label16.ForeColor = System.Drawing.Color.White
         Me.Label16.Location = New System.Drawing.Point(48, 284)
         Me.Label16.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label16.Name = "Label16"
@@ -443,7 +443,7 @@ Partial Class f_Terminal
         'LblObservacaoLib
         '
         Me.LblObservacaoLib.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblObservacaoLib.ForeColor = System.Drawing.Color.Transparent
+        Me.LblObservacaoLib.ForeColor = System.Drawing.Color.White
         Me.LblObservacaoLib.Location = New System.Drawing.Point(75, 310)
         Me.LblObservacaoLib.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.LblObservacaoLib.Name = "LblObservacaoLib"
@@ -455,7 +455,7 @@ Partial Class f_Terminal
         '
         Me.Label7.AutoSize = True
         Me.Label7.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label7.ForeColor = System.Drawing.Color.Transparent
+        Me.Label7.ForeColor = System.Drawing.Color.White
         Me.Label7.Location = New System.Drawing.Point(763, 284)
         Me.Label7.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label7.Name = "Label7"
@@ -467,7 +467,7 @@ Partial Class f_Terminal
         '
         Me.LblNomeRede.AutoSize = True
         Me.LblNomeRede.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblNomeRede.ForeColor = System.Drawing.Color.Transparent
+        Me.LblNomeRede.ForeColor = System.Drawing.Color.White
         Me.LblNomeRede.Location = New System.Drawing.Point(936, 284)
         Me.LblNomeRede.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.LblNomeRede.Name = "LblNomeRede"
@@ -479,7 +479,7 @@ Partial Class f_Terminal
         '
         Me.Label13.AutoSize = True
         Me.Label13.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label13.ForeColor = System.Drawing.Color.Transparent
+        Me.Label13.ForeColor = System.Drawing.Color.White
         Me.Label13.Location = New System.Drawing.Point(804, 326)
         Me.Label13.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label13.Name = "Label13"
@@ -491,7 +491,7 @@ Partial Class f_Terminal
         '
         Me.LblCheckOut.AutoSize = True
         Me.LblCheckOut.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblCheckOut.ForeColor = System.Drawing.Color.Transparent
+        Me.LblCheckOut.ForeColor = System.Drawing.Color.White
         Me.LblCheckOut.Location = New System.Drawing.Point(936, 326)
         Me.LblCheckOut.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.LblCheckOut.Name = "LblCheckOut"
@@ -503,7 +503,7 @@ Partial Class f_Terminal
         '
         Me.LblASCII.AutoSize = True
         Me.LblASCII.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblASCII.ForeColor = System.Drawing.Color.Transparent
+        Me.LblASCII.ForeColor = System.Drawing.Color.White
         Me.LblASCII.Location = New System.Drawing.Point(936, 352)
         Me.LblASCII.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.LblASCII.Name = "LblASCII"
@@ -515,7 +515,7 @@ Partial Class f_Terminal
         '
         Me.LblId.AutoSize = True
         Me.LblId.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblId.ForeColor = System.Drawing.Color.Transparent
+        Me.LblId.ForeColor = System.Drawing.Color.White
         Me.LblId.ImageAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.LblId.Location = New System.Drawing.Point(397, 129)
         Me.LblId.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)

@@ -309,7 +309,6 @@ Partial Public Class f_VendasPI
                 rowI("CST") = grdProd.Rows(I).Cells("CST").FormattedValue.ToString
                 rowI("CST_PIS") = grdProd.Rows(I).Cells("CST_PIS").FormattedValue.ToString
                 rowI("GrupoFiscal") = grdProd.Rows(I).Cells("GrupoFiscal").FormattedValue.ToString
-                rowI("UCusto_NotaFiscalGeral") = varCusto
 
                 cbI.GetUpdateCommand()
                 daI.Update(dsI)

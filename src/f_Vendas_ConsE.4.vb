@@ -266,7 +266,7 @@ Partial Public Class f_Vendas_ConsE
         Dim varSql As String
         ' Resets the sale's fiscal numbering to 000001, sets the key to "Contigencia" and clears
         ' the series. The Id is escaped and quoted.
-        varSql = "UPDATE vendac SET N_CupomFiscal = '000001', N_ChaveNFCe = 'Contigencia', NumeroSerie = '' WHERE Id= '" & MySqlHelper.EscapeString(varIdVenda) & "';"
+        varSql = "UPDATE vendac SET N_CupomFiscal = '000001', N_ChaveNFCe = 'Contigencia', NumeroSerie = '' WHERE Id_Chave = '" & MySqlHelper.EscapeString(varIdVenda) & "';"
         Call Comando_SQL(varSql, False)
         ' The exact statement is appended to Exclusoes.TXT after it runs.
         Call GravaLogTXT("Exclusoes.TXT", varSql)
@@ -284,7 +284,7 @@ Partial Public Class f_Vendas_ConsE
         Dim varSql As String
         ' The sale row is updated, not deleted. Situacao and SituacaoNF are set to these codes,
         ' and the statement is logged like the reset.
-        varSql = "UPDATE vendac SET Situacao = '4', SituacaoNF = '99' WHERE Id= '" & MySqlHelper.EscapeString(varIdVenda) & "';"
+        varSql = "UPDATE vendac SET Situacao = '4', SituacaoNF = '99' WHERE Id_Chave = '" & MySqlHelper.EscapeString(varIdVenda) & "';"
         Call Comando_SQL(varSql, False)
         Call GravaLogTXT("Exclusoes.TXT", varSql)
     End Sub

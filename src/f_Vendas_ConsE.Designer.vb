@@ -2048,7 +2048,7 @@ Partial Class f_Vendas_ConsE
         '
         'Id
         '
-        Me.Id.DataPropertyName = "Id"
+        Me.Id.DataPropertyName = "Id_Chave"
         Me.Id.HeaderText = "ID"
         Me.Id.Name = "Id"
         '

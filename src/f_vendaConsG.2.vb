@@ -299,8 +299,6 @@ Partial Public Class f_vendaConsG
         ' only when there is at least one row.
         If grdVendas.Rows.Count > 0 Then
 
-            ' O Mono não põe a linha atual ao ligar a grade; a primeira linha passa a ser a atual.
-            If grdVendas.CurrentRow Is Nothing Then grdVendas.CurrentCell = grdVendas.Rows(0).Cells(grdVendas.Columns.GetFirstColumn(DataGridViewElementStates.Visible).Index)
             Procura_VdProd()
             Procura_VdPgto()
 

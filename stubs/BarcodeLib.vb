@@ -43,7 +43,10 @@ Namespace BarcodeLib
 
         Public Sub SaveImage(Filename As String, FileType As SaveTypes)
             Dim formatos = {ImageFormat.Jpeg, ImageFormat.Bmp, ImageFormat.Png, ImageFormat.Gif}
-            mImagem.Save(Filename, formatos(FileType))
+            ' Por um FileStream: no Mono o caminho com "\" passa pelo MONO_IOMAP (a libgdiplus não o traduz).
+            Using fs = IO.File.Create(Filename)
+                mImagem.Save(fs, formatos(FileType))
+            End Using
         End Sub
     End Class
 

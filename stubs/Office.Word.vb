@@ -310,7 +310,7 @@ Namespace Microsoft.Office.Interop.Word
                 parte.FeedData(fs)
             End Using
             Dim largura As Double, altura As Double
-            Using img = Image.FromFile(FileName)
+            Using fs = IO.File.OpenRead(FileName), img = Image.FromStream(fs)
                 largura = If(Numero(Width) > 0, Numero(Width), img.Width * 0.75)
                 altura = If(Numero(Height) > 0, Numero(Height), img.Height * 0.75)
             End Using

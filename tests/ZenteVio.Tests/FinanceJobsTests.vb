@@ -238,8 +238,30 @@ Public Class FinanceJobsTests
             Assert.Equal(0, Consulta("select * from caixa_demonstrativo where CodigoCaixa = @p0", "721").Rows.Count)
             Assert.Equal(150.0, CDbl(varTela.LblSaldoCx.Text))
 
+            ' resumo do mês por grupo do plano de contas
+            varTela.cmdGrupos.PerformClick()
+            varTela.tvGrupo.Nodes.Find("004", True)(0).Checked = True
+            varTela.tvGrupo.Nodes.Find("003", True)(0).Checked = True
+            varTela.cmdAtualizaResumo.PerformClick()
+            Assert.Equal(200.0, CDbl(varTela.grdpG.Rows(0).Cells("gValor").Value))
+            Assert.Equal("Receitas", varTela.grdpG.Rows(0).Cells("Grupo").Value)
+            Assert.Equal(-50.0, CDbl(varTela.grdpG.Rows(1).Cells("gValor").Value))
+            varTela.cmdGrupos.PerformClick()
+
             varTela.cmdImprimir.PerformClick()
             Assert.True(File.Exists(Path.Combine(AFuncoes.App_Path, "Relatorios", "Caixa", "Rel-DemonstrativoCaixa.html")))
+
+            ' fechamento diário: o dinheiro do dia (venda e quebra) vai ao caixa administrativo pelo plano de contas
+            Consulta("delete from pagamentos where DataIND = '20190507'")
+            Consulta("insert into pagamentos (CodigoLoja, Caixa, DataIND, CodigoPagamento, OrigemPagamento, Valor) values (@p0, '723', '20190507', 'Din', 'Venda', 150), (@p0, '723', '20190507', 'Din', 'Quebra', -5)", varVG_Empresa.CodigoLoja)
+            varTela.cmdFechDiario.PerformClick()
+            varTela.cmdDataFt.Value = New Date(2019, 5, 7)
+            Dim varFechamento As DataTable = Consulta("select CodigoHistorico, sum(Valor) from caixa_demonstrativo where Id_Referencia like 'FCD-%' and Data = '2019-05-07' group by CodigoHistorico order by CodigoHistorico")
+            Assert.Equal(2, varFechamento.Rows.Count)
+            Assert.Equal("003.05.08", varFechamento.Rows(0)(0))
+            Assert.Equal(-5.0, CDbl(varFechamento.Rows(0)(1)))
+            Assert.Equal("004.01", varFechamento.Rows(1)(0))
+            Assert.Equal(150.0, CDbl(varFechamento.Rows(1)(1)))
             varTela.Close()
         End Using
     End Sub
@@ -353,7 +375,7 @@ Public Class FinanceJobsTests
         Using r As New Respostas(DialogResult.Yes)
             Telas.f_MenuConsultas.Show()
             Dim varTela As f_Caixa_CC_Cad = Telas.f_Caixa_CC_Cad
-            CallByName(Telas.f_MenuConsultas, "cmdCentroCusto_Click", CallType.Method, Nothing, EventArgs.Empty)
+            Handler(Telas.f_MenuConsultas, "cmdCentroCusto_Click")
             Application.DoEvents()
             Assert.Equal(1, varTela.PN_Tab1.SelectedIndex)
             varTela.txtCodigo.Text = "701"
@@ -382,6 +404,142 @@ Public Class FinanceJobsTests
             Assert.Equal(0, Consulta("select * from centrocusto where Codigo like '702%'").Rows.Count)
             varTela.Close()
             Telas.f_MenuConsultas.Close()
+        End Using
+    End Sub
+
+    ' Job 26: DRE das despesas por plano de contas, mês a mês, com o gráfico gravado em Rel-GrafCP.html.
+    <Fact>
+    Public Sub DRE_soma_as_despesas_do_plano_por_mes()
+        Entra()
+        Consulta("insert into caixa_planocontas (Codigo, Descricao) select @p0, @p1 from dual where not exists (select 1 from caixa_planocontas where Codigo = @p0)", "003.70", "DESPESAS TESTE 7")
+        Consulta("delete from contas_rp where Id_Chave like '7026%'")
+        Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, CPlanoContas, Observacao) values ('7026A', 'P', '700020', '00', '2016-02-10', 100, '003.70', ''), ('7026B', 'P', '700020', '90', '2016-02-20', 23, '003.70', '')")
+        Using r As New Respostas(DialogResult.Yes)
+            Telas.f_MenuConsultas.Show()
+            Handler(Telas.f_MenuConsultas, "cmdDRE_Click")
+            Dim varTela As f_DRE = Telas.f_DRE
+            Application.DoEvents()
+            varTela.tvGrupo.SelectedNode = varTela.tvGrupo.Nodes.Find("003.70", True)(0)
+            Assert.Equal("003.70", varTela.lblCodigo.Text)
+            varTela.tvGrupo.SelectedNode = varTela.tvGrupo.Nodes.Find("003", True)(0)
+            Handler(varTela, "picIcone_Click")
+            Console.WriteLine(String.Join("|", r.Textos))
+            Dim varFev As DataGridViewRow = varTela.grdDREs.Rows(1)
+            Assert.Equal("02/2016", varFev.Cells(0).Value)
+            Assert.Equal(123.0, CDbl(varFev.Cells("DESPESASTESTE7").Value))
+            Assert.Equal(0.0, CDbl(varTela.grdDREs.Rows(0).Cells("DESPESASTESTE7").Value))
+            Assert.Contains("DESPESAS TESTE 7", File.ReadAllText(Path.Combine(AFuncoes.App_Path, "Relatorios", "ContasPagar", "Rel-GrafCP.html")))
+            varTela.Close()
+            Telas.f_MenuConsultas.Close()
+        End Using
+    End Sub
+
+    ' Fluxo de caixa (f_Caixa_Mais): contas em aberto a receber e a pagar por dia, com o saldo acumulado.
+    <Fact>
+    Public Sub Fluxo_de_caixa_acumula_receber_menos_pagar_por_dia()
+        Entra()
+        Consulta("delete from contas_rp where Id_Chave like '7027%'")
+        Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, Observacao) values ('7027A', 'R', '700021', '00', '2034-03-05', 700, ''), ('7027B', 'P', '700020', '00', '2034-03-10', 300, ''), ('7027C', 'P', '700020', '90', '2034-03-10', 50, '')")
+        Using r As New Respostas(DialogResult.Yes)
+            Telas.f_Caixa_Mais.Show()
+            Telas.f_Caixa_Mais.cmdFluxoCaixa.PerformClick()
+            Dim varTela As f_CaixaFluxo = Telas.f_CaixaFluxo
+            Application.DoEvents()
+            varTela.cmdDataIni.Value = New Date(2034, 3, 1)
+            varTela.cmdDataFim.Value = New Date(2034, 3, 31)
+            varTela.cmdProcurar.PerformClick()
+            Assert.Equal(2, varTela.grdFluxo.Rows.Count)
+            Assert.Equal(-300.0, CDbl(varTela.grdFluxo.Rows(1).Cells(3).Value))
+            Assert.Equal(400.0, CDbl(varTela.grdFluxo.Rows(1).Cells("fSaldoAcum").Value))
+            Assert.Equal(400.0, CDbl(varTela.LblSaldo.Text))
+            varTela.Close()
+            Telas.f_Caixa_Mais.Close()
+        End Using
+    End Sub
+
+    ' Regras da baixa a receber: o aviso de licença B3 bloqueia a baixa; vencida além da tolerância,
+    ' a conta recebe juros ao mês proporcionais aos dias e a multa configurados em f_ContasR_Mais.
+    <Fact>
+    Public Sub Contas_receber_baixa_bloqueada_por_B3_e_com_juros_e_multa_quando_vencida()
+        Entra()
+        Consulta("delete from contas_rp where CodigoParticipante = @p0", "700021")
+        Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, Observacao) values ('7021J', 'R', @p0, '00', @p1, 100, '')", "700021", Date.Today.AddDays(-10))
+        Try
+            Using r As New Respostas(DialogResult.No)
+                Telas.f_ContasR_Mais.Show()
+                Telas.f_ContasR_Mais.cmdConfig.PerformClick()
+                Application.DoEvents()
+                Telas.f_ContasR_Mais.txtJuros.Text = "3"
+                Telas.f_ContasR_Mais.txtMulta.Text = "2"
+                Telas.f_ContasR_Mais.txtDiasT.Text = "5"
+                Telas.f_ContasR_Mais.txtAcrescimo.Text = "0"
+                Telas.f_ContasR_Mais.cmdGravar.PerformClick()
+                Assert.Contains("Configuração gravada.", r.Textos)
+
+                Dim varTela As New f_ContasR_Add
+                varTela.Show()
+                Application.DoEvents()
+                varTela.txtCliente.Text = "700021"
+                varTela.Procura_Cliente()
+                varTela.cmdAberto.PerformClick()
+                ' 10 dias a 3% ao mês = 1,00; multa de 2% = 2,00
+                Assert.Equal(3.0, CDbl(varTela.grdAbertas.Rows(0).Cells("Acrescimo").Value))
+                varTela.grdAbertas.Rows(0).Cells("Baixar").Value = True
+                varTela.lblCaixaCod.Text = "721"
+                varTela.Procura_Caixa()
+
+                varVG_RegistroTAviso = "B3"
+                varTela.cmdBaixar.PerformClick()
+                Assert.Contains(varVGAvisoB, r.Textos)
+                Assert.Equal("00", Consulta("select Situacao from contas_rp where Id_Chave = '7021J'").Rows(0)(0))
+
+                varVG_RegistroTAviso = "N"
+                varTela.cmdBaixar.PerformClick()
+                Dim varConta As DataTable = Consulta("select * from contas_rp where Id_Chave = '7021J'")
+                Assert.Equal("90", varConta.Rows(0)("Situacao"))
+                Assert.Equal(103.0, CDbl(varConta.Rows(0)("ValorRecebido")))
+                varTela.Close()
+            End Using
+        Finally
+            varVG_RegistroTAviso = "N"
+            For Each varChave As String In {"CR-Juros-Mes", "CR-Multa-D", "CR-Tolerancia-D"}
+                Config_VeltaTia(varChave, "0", False, True, "*", "")
+            Next
+        End Try
+    End Sub
+
+    ' Regras da conta a pagar: sem plano de contas (edição gold) nada é gravado; "A Vista (pago)" grava e já baixa no caixa.
+    <Fact>
+    Public Sub Contas_pagar_exige_plano_de_contas_e_a_vista_ja_sai_paga()
+        Entra()
+        Consulta("delete from contas_rp where CodigoParticipante = @p0", "700020")
+        Consulta("insert into clientes (Codigo, Nome, CPF) select @p0, @p1, @p2 from dual where not exists (select 1 from clientes where Codigo = @p0)", "700020", "FORNECEDOR FINANCEIRO 7", "70.000.000/0001-20")
+        Consulta("insert into caixa_planocontas (Codigo, Descricao) select @p0, @p1 from dual where not exists (select 1 from caixa_planocontas where Codigo = @p0)", "003.70", "DESPESAS TESTE 7")
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As New f_ContasP_Add
+            varTela.Show()
+            Application.DoEvents()
+            varTela.txtCliente.Text = "700020"
+            varTela.Procura_Cliente()
+            varTela.grdVencimentos.Rows.Add("1", "", "", "10/02/2030", "80,00")
+            varTela.cmdGravar.PerformClick()
+            Assert.Contains("É necessário selecionar o plano de contas.", r.Textos)
+            Assert.Equal(0, Consulta("select * from contas_rp where CodigoParticipante = @p0", "700020").Rows.Count)
+            Telas.f_Caixa_PC_Find.Close()
+
+            varTela.txtPContas.Text = "3.70"
+            varTela.Procura_PConta()
+            varTela.cboTipo.SelectedIndex = 0
+            varTela.txtValor.Text = "45,50"
+            varTela.lblCaixaCod.Text = "721"
+            varTela.Procura_Caixa()
+            varTela.cmdGravar.PerformClick()
+            Dim varConta As DataTable = Consulta("select * from contas_rp where CodigoParticipante = @p0", "700020")
+            Assert.Equal(1, varConta.Rows.Count)
+            Assert.Equal("90", varConta.Rows(0)("Situacao"))
+            Assert.Equal(45.5, CDbl(varConta.Rows(0)("ValorRecebido")))
+            Assert.Equal(-45.5, CDbl(Consulta("select Valor from caixa_demonstrativo where Id_Referencia = @p0", "CPg-" & varConta.Rows(0)("Id_Chave").ToString).Rows(0)(0)))
+            varTela.Close()
         End Using
     End Sub
 

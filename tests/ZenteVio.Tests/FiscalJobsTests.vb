@@ -17,18 +17,44 @@ Public Class FiscalJobsTests
         Forms.f_Principal.lblUsuarioNome.Text = "ADMINISTRADOR"
     End Sub
 
-    ' Chama um tratador privado da tela, como o evento faria.
-    Private Sub Evento(ByVal varTela As Object, ByVal varNome As String, ParamArray varArgs() As Object)
-        If varArgs.Length = 0 Then varArgs = {varTela, EventArgs.Empty}
-        varTela.GetType.GetMethod(varNome, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(varTela, varArgs)
+    ' Chama um tratador (ou rotina) privado da tela, como o evento faria.
+    Private Sub Evento(ByVal varTela As Object, ByVal varNome As String, Optional ByVal varArgs() As Object = Nothing)
+        Dim varMetodo As MethodInfo = varTela.GetType.GetMethod(varNome, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
+        If varArgs Is Nothing And varMetodo.GetParameters.Length = 2 Then varArgs = {varTela, EventArgs.Empty}
+        varMetodo.Invoke(varTela, varArgs)
     End Sub
 
     ' Abre a tela como o menu e ativa-a (sob o Xvfb sem gerenciador de janelas o Activated não vem).
     Private Sub Abre(ByVal varTela As Form)
         varTela.Show()
-        Application.DoEvents()
-        Evento(varTela, varTela.Name & "_Activated")
+        System.Windows.Forms.Application.DoEvents()
+        GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(varTela, {EventArgs.Empty})
     End Sub
+
+    ' NF-e de compra (fornecedor 55.000.000/0001-91 para a empresa), autorizada, com um item.
+    Private Const XMLCompra As String = "<nfeProc xmlns='http://www.portalfiscal.inf.br/nfe' versao='4.00'><NFe><infNFe versao='4.00' Id='NFe35210455000000000191550010005000351500000359'>" &
+        "<ide><cUF>35</cUF><cNF>50000035</cNF><natOp>Venda</natOp><mod>55</mod><serie>1</serie><nNF>500035</nNF><dhEmi>2021-04-05T08:00:00-03:00</dhEmi><tpNF>1</tpNF><cMunFG>3550308</cMunFG></ide>" &
+        "<emit><CNPJ>55000000000191</CNPJ><xNome>FORNECEDOR FISCAL 5</xNome><enderEmit><xLgr>RUA DO FORNECEDOR</xLgr><nro>55</nro><xBairro>CENTRO</xBairro><cMun>3550308</cMun><xMun>SAO PAULO</xMun><UF>SP</UF></enderEmit><IE>111111111111</IE><CRT>3</CRT></emit>" &
+        "<dest><CNPJ>11222333000181</CNPJ><xNome>EMPRESA TESTE LTDA</xNome></dest>" &
+        "<det nItem='1'><prod><cProd>F5-01</cProd><cEAN>SEM GTIN</cEAN><xProd>MERCADORIA FISCAL 5</xProd><NCM>61091000</NCM><CFOP>5102</CFOP><uCom>UN</uCom><qCom>10.0000</qCom><vUnCom>5.00</vUnCom><vProd>50.00</vProd></prod>" &
+        "<imposto><ICMS><ICMS00><orig>0</orig><CST>00</CST><modBC>3</modBC><vBC>50.00</vBC><pICMS>18.00</pICMS><vICMS>9.00</vICMS></ICMS00></ICMS></imposto></det>" &
+        "<total><ICMSTot><vBC>50.00</vBC><vICMS>9.00</vICMS><vST>0.00</vST><vProd>50.00</vProd><vDesc>0.00</vDesc><vNF>50.00</vNF></ICMSTot></total></infNFe></NFe>" &
+        "<protNFe versao='4.00'><infProt><chNFe>35210455000000000191550010005000351500000359</chNFe><nProt>135210000050035</nProt><cStat>100</cStat></infProt></protNFe></nfeProc>"
+
+    ' NFC-e 500001 autorizada, como o conector a guarda.
+    Private Const XMLNFCe As String = "<nfeProc xmlns='http://www.portalfiscal.inf.br/nfe' versao='4.00'><NFe><infNFe versao='4.00' Id='NFe35261211222333000181650010005000011500000018'>" &
+        "<ide><cUF>35</cUF><cNF>50000001</cNF><natOp>Venda</natOp><mod>65</mod><serie>1</serie><nNF>500001</nNF><dhEmi>2026-12-14T10:00:00-03:00</dhEmi><tpNF>1</tpNF></ide>" &
+        "<total><ICMSTot><vBC>0.00</vBC><vICMS>0.00</vICMS><vProd>25.50</vProd><vDesc>0.00</vDesc><vNF>25.50</vNF></ICMSTot></total></infNFe></NFe>" &
+        "<protNFe versao='4.00'><infProt><nProt>135260000050001</nProt></infProt></protNFe></nfeProc>"
+
+    ' NF-e (leiaute com indPag: o número é o 7º filho de ide) autorizada, com dois itens.
+    Private Const XMLNFe As String = "<nfeProc xmlns='http://www.portalfiscal.inf.br/nfe' versao='3.10'><NFe><infNFe versao='3.10' Id='NFe35261211222333000181550010005000021500000025'>" &
+        "<ide><cUF>35</cUF><cNF>50000002</cNF><natOp>Venda</natOp><indPag>0</indPag><mod>55</mod><serie>1</serie><nNF>500002</nNF><dhEmi>2026-12-10T09:15:00-03:00</dhEmi><tpNF>1</tpNF></ide>" &
+        "<dest><CPF>52998224725</CPF><xNome>CONSUMIDOR FISCAL 5</xNome></dest>" &
+        "<det nItem='1'><prod><cProd>500101</cProd><xProd>PRODUTO FISCAL 5A</xProd><CFOP>5102</CFOP><uCom>UN</uCom><qCom>3.0000</qCom><vUnCom>33.33</vUnCom><vProd>100.00</vProd><vDesc>10.00</vDesc></prod><imposto><ICMS><ICMSSN102><orig>0</orig><CSOSN>102</CSOSN></ICMSSN102></ICMS></imposto></det>" &
+        "<det nItem='2'><prod><cProd>500102</cProd><xProd>PRODUTO FISCAL 5B</xProd><CFOP>5405</CFOP><uCom>UN</uCom><qCom>1.0000</qCom><vUnCom>20.00</vUnCom><vProd>20.00</vProd></prod><imposto><ICMS><ICMS60><orig>0</orig><CST>60</CST></ICMS60></ICMS></imposto></det>" &
+        "<total><ICMSTot><vBC>0.00</vBC><vICMS>0.00</vICMS><vProd>120.00</vProd><vDesc>10.00</vDesc><vNF>110.00</vNF></ICMSTot></total></infNFe></NFe>" &
+        "<protNFe versao='3.10'><infProt><nProt>135260000050002</nProt></infProt></protNFe></nfeProc>"
 
     Private Function Pasta() As String
         Dim varPasta As String = Path.Combine(Path.GetTempPath(), "Fiscal5-" & Guid.NewGuid().ToString("N"))
@@ -42,8 +68,9 @@ Public Class FiscalJobsTests
     Public Sub Notas_fiscais_lista_importa_XML_resume_e_configura()
         Entra()
         Dim varHoje As String = Format(Date.Today, "yyyyMMdd")
+        Consulta("delete from vendai where Id_Referencia in (select concat('VDC-', Id_Chave) from vendac where N_NFe = @p0)", "500002")
         Consulta("delete from vendac where N_CupomFiscal = @p0 or N_NFe = @p1", "500001", "500002")
-        Consulta("insert into vendac (Id_Chave, CodigoLoja, N_CupomFiscal, NumeroSerie, PDV, DataIND, HoraTXT, Data, Situacao, SituacaoNF, CodigoRetornoSefaz, TotalVenda, CodigoTipoVenda) values (@p0, @p1, '500001', '1', '001', @p2, '10:00:00', curdate(), '1', '00', '100', 25.5, '001')", "5FJ33A", varVG_Empresa.CodigoLoja, varHoje)
+        Consulta("insert into vendac (Id_Chave, CodigoLoja, N_CupomFiscal, NumeroSerie, PDV, DataIND, HoraTXT, Data, Situacao, SituacaoNF, CodigoRetornoSefaz, TotalVenda, CodigoTipoVenda) values (@p0, @p1, '500001', '1', '001', @p2, '10:00:00', curdate(), '1', 'NT', '', 25.5, '001')", "5FJ33A", varVG_Empresa.CodigoLoja, varHoje)
         Using r As New Respostas(DialogResult.Yes)
             Dim varTela As f_NotasFiscais = Forms.f_NotasFiscais
             Abre(varTela)
@@ -51,14 +78,311 @@ Public Class FiscalJobsTests
             varTela.cmdDataIni.Checked = True
             varTela.cmdDataFim.Value = Date.Today
             varTela.cmdDataFim.Checked = True
-            Evento(varTela, "Processa_VendasG", New Object() {})
+            Evento(varTela, "Processa_VendasG")
             Dim varLinha As DataGridViewRow = varTela.grdDet.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells("CupomFiscal").Value) = "500001")
             Assert.Equal(25.5, CDbl(varLinha.Cells("TotalVenda").FormattedValue))
 
+            ' Situação na SEFAZ: o pedido de consulta vai para a Entrada do conector (no Mono, C: fica na
+            ' pasta de trabalho) e a resposta, dada aqui no lugar do conector, atualiza a venda.
+            Dim varConector As String = Path.Combine(Environment.CurrentDirectory, "C:", "VeltaTia", "Conector")
+            Directory.CreateDirectory(Path.Combine(varConector, "Entrada", "erros"))
+            Directory.CreateDirectory(Path.Combine(varConector, "Saida"))
+            Directory.CreateDirectory(Path.Combine(Environment.CurrentDirectory, "C:", "PNXML"))
+            Dim varPasta As String = Pasta()
+            Dim varNFCe As String = Path.Combine(varPasta, "NFCe-500001.xml")
+            File.WriteAllText(varNFCe, XMLNFCe)
+            Dim varPatchSave As String = BancoDados.Config_VeltaTia("NFe-PatchSave", "", False, False, "*", "")
+            BancoDados.Config_VeltaTia("NFe-PatchSave", varPasta, False, True, "*", "")
+            Dim varPedidos As New List(Of String)
+            Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 100}
+                AddHandler varRelogio.Tick, Sub()
+                                                For Each varPedido As String In Directory.GetFiles(Path.Combine(varConector, "Entrada"), "*.xml")
+                                                    varPedidos.Add(Path.GetFileName(varPedido))
+                                                    File.Delete(varPedido)
+                                                    File.WriteAllText(Path.Combine(varConector, "Saida", "Retorno-500001.xml"), "<Documento><DocModelo>65</DocModelo><DocNumero>500001</DocNumero><Situacao><SitCodigo>100</SitCodigo><SitDescricao>Autorizado o uso</SitDescricao></Situacao><CaminhoXML>" & varNFCe & "</CaminhoXML></Documento>")
+                                                Next
+                                            End Sub
+                varRelogio.Start()
+                Try
+                    varTela.grdDet.CurrentCell = varLinha.Cells("CupomFiscal")
+                    Evento(varTela, "cmdAtualizaSefaz_Click")
+                Finally
+                    BancoDados.Config_VeltaTia("NFe-PatchSave", varPatchSave, False, True, "*", "")
+                End Try
+            End Using
+            Assert.Equal({"Cons-NFCe-500001-1.xml"}, varPedidos)
+            Dim varSefaz As DataRow = Consulta("select * from vendac where Id_Chave = @p0", "5FJ33A").Rows(0)
+            Assert.Equal("100", varSefaz("CodigoRetornoSefaz"))
+            Assert.Equal("00", varSefaz("SituacaoNF"))
+            Assert.Equal("NFCe-35261211222333000181650010005000011500000018", varSefaz("N_ChaveNFCe"))
+            Assert.StartsWith("Processo realizado.", varTela.LblStatus.Text)
+            Directory.Delete(varPasta, True)
+            varLinha = varTela.grdDet.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells("CupomFiscal").Value) = "500001")
+
+            ' Resumo por código de retorno: o documento autorizado entra na linha 100.
             Evento(varTela, "cmdResumo_Click")
-            Console.WriteLine(String.Join("|", r.Textos))
+            Dim varResumo As DataGridViewRow = varTela.grdResDoc.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells("ResCodSituacao").Value) = "100")
+            Assert.Equal("Autorizada", varResumo.Cells("ResSituacao").Value)
+            Assert.True(CDbl(varResumo.Cells("ResValor").Value) >= 25.5)
+
+            ' Importação dos XMLs guardados (sem pasta configurada: <Conector>\Arquivos\XML).
+            varPasta = Pasta()
+            Directory.CreateDirectory(Path.Combine(varPasta, "Arquivos", "XML"))
+            File.WriteAllText(Path.Combine(varPasta, "Arquivos", "XML", "NFe-500002.xml"), XMLNFe)
+            Fiscal_NFe.varVGPastaMigrate = varPasta & "\"
+            Evento(varTela, "cmdImportarSPED_Click")
+            Dim varVenda As DataTable = Consulta("select * from vendac where N_NFe = @p0", "500002")
+            Assert.Equal(1, varVenda.Rows.Count)
+            Assert.Equal(110.0, CDbl(varVenda.Rows(0)("TotalVenda")))
+            Assert.Equal("NFe-35261211222333000181550010005000021500000025", varVenda.Rows(0)("N_ChaveNFe"))
+            Assert.Equal(Date.Parse("2026-12-10"), CDate(varVenda.Rows(0)("Data")))
+            Dim varItens As DataTable = Consulta("select * from vendai where Id_Referencia = @p0 order by Item", "VDC-" & varVenda.Rows(0)("Id_Chave").ToString)
+            Assert.Equal(2, varItens.Rows.Count)
+            Assert.Equal("5102", varItens.Rows(0)("CFOP"))
+            Assert.Equal(90.0, CDbl(varItens.Rows(0)("Subtotal")))   ' vProd 100 menos vDesc 10
+            Assert.Equal(30.0, CDbl(varItens.Rows(0)("ValorUnitario")))
+            Assert.Contains("Processamento dos XML's ok.", r.Textos)
+            Directory.Delete(varPasta, True)
+
+            ' E-mail do contador: inválido é recusado, válido fica na configuração.
+            Evento(varTela, "cmdConfig_Click")
+            varTela.txtEmailEC.Text = "contador5-sem-arroba"
+            Evento(varTela, "cmdGravar_Click")
+            Assert.Contains("E-mail do escritório contábil inválido.", r.Textos)
+            varTela.txtEmailEC.Text = "contador5@escritorio.example"
+            Evento(varTela, "cmdGravar_Click")
+            Assert.Equal("contador5@escritorio.example", BancoDados.Config_VeltaTia("Email-Contador", "", False, False, "*", ""))
             varTela.Close()
         End Using
+    End Sub
+
+    ' Job 34: SPED Fiscal (PVA) e EFD-Contribuições de um mês só com as vendas deste arquivo.
+    <Fact>
+    Public Sub SPED_fiscal_e_contribuicoes_do_mes()
+        Entra()
+        Consulta("delete from vendai where Id_Referencia = @p0", "VDC-5FJ34A")
+        Consulta("delete from vendac where Id_Chave = @p0", "5FJ34A")
+        Consulta("insert into vendac (Id_Chave, CodigoLoja, N_CupomFiscal, NumeroSerie, PDV, DataIND, HoraTXT, Data, DataOperacao, Situacao, SituacaoNF, CodigoRetornoSefaz, TotalVenda, CodigoTipoVenda, N_ChaveNFCe, cabup_data) values ('5FJ34A', @p0, '500034', '1', '001', '20210310', '10:00:00', '2021-03-10', '2021-03-10', '1', '00', '100', 40, '001', 'NFCe-35210311222333000181650010005000341500000340', '20210310')", varVG_Empresa.CodigoLoja)
+        Consulta("insert into vendai (Id_Chave, Id_Referencia, Item, CodigoProduto, Descricao, Quantidade, ValorUnitario, Subtotal, CFOP, CST, Unidade, TipoES, cabup_data) values ('5FJ34I', 'VDC-5FJ34A', 1, '500101', 'PRODUTO FISCAL 5A', 2, 20, 40, '5102', '000', 'UN', 'S', '20210310')")
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_SPED = Forms.f_SPED
+            Abre(varTela)
+            varTela.cmdMesAno.Value = New Date(2021, 3, 15)
+            ' As pastas fixas (C:\color, C:\) ficam, sob o Mono, na pasta de trabalho.
+            Dim varC As String = Path.Combine(Environment.CurrentDirectory, "C:")
+            Directory.CreateDirectory(Path.Combine(varC, "color"))
+            Evento(varTela, "cmdSPED_PVA_Click")
+            Dim varPVA() As String = File.ReadAllLines(Path.Combine(varC, "color", "SPED-PVA-001-032021.TXT"))
+            Assert.StartsWith("|0000|011|0|01032021|31032021|EMPRESA TESTE LTDA|11222333000181|", varPVA(0))
+            Assert.Contains(varPVA, Function(x) x.StartsWith("|C100|1|0||65|00|1|500034|35210311222333000181650010005000341500000340|10032021||40,00|"))
+            ' O bloco 0 fecha com o 0990 (abertura, 0100 e o próprio 0990).
+            Assert.Contains("|0990|5|", varPVA)
+
+            Evento(varTela, "cmdSPED_PIS_Click")
+            Assert.Contains("Cálculo de PIS/Cofins atualizados.", r.Textos)
+            Dim varPC() As String = File.ReadAllLines(Path.Combine(varC, "SPED-PC-001.TXT"))
+            ' Fora do lucro real: PIS 0,65% e Cofins 3% sobre os 40,00 da venda.
+            Assert.Contains(varPC, Function(x) x.StartsWith("|C100|1|0||65|00|1|500034|") And x.EndsWith("|0,26|1,20|||"))
+            Assert.Contains(varPC, Function(x) x.StartsWith("|C175|5102|40,00|"))
+            Assert.Equal(0.26, CDbl(Consulta("select ValorPIS from vendac where Id_Chave = @p0", "5FJ34A").Rows(0)(0)))
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' Job 17: lote de RPS das mensalidades marcadas para NFS-e; o pedido fica na Entrada do conector.
+    <Fact>
+    Public Sub NFSe_lote_gera_RPS_na_entrada_do_conector()
+        Entra()
+        Consulta("delete from vendai where Id_Referencia in (select concat('VDC-', Id_Chave) from vendac where Id_Referencia like @p0)", "NFs-%5FJ17C")
+        Consulta("delete from vendac where Id_Referencia like @p0", "NFs-%5FJ17C")
+        Consulta("delete from contas_rp where Id_Chave = @p0", "5FJ17C")
+        Consulta("insert into clientes (Codigo, Nome, CPF, Endereco, Numero, Bairro, CEP, Municipio, UF) select @p0, 'TOMADOR SERVICO 5', '529.982.247-25', 'RUA DO SERVICO', '17', 'CENTRO', '96400-000', 'Bagé', 'RS' from dual where not exists (select 1 from clientes where Codigo = @p0)", "500017")
+        Consulta("insert into contas_rp (Id_Chave, CodigoParticipante, ValorParcela, Vencimento, GerarNFSe, TipoRP, Situacao, TipoDocumento) values ('5FJ17C', '500017', 150, '2031-05-05', '1', 'R', '00', '')")
+        Dim varPasta As String = Pasta()
+        Directory.CreateDirectory(Path.Combine(varPasta, "Entrada"))
+        Directory.CreateDirectory(Path.Combine(Environment.CurrentDirectory, "C:", "PNXML"))
+        Dim varPatchSave As String = BancoDados.Config_VeltaTia("NFe-PatchSave", "", False, False, "*", "")
+        Try
+            Using r As New Respostas(DialogResult.Yes)
+                Dim varTela As f_NFSeLote = Forms.f_NFSeLote
+                Abre(varTela)
+                varTela.cmdDataIni.Value = New Date(2031, 5, 5)
+                varTela.cmdDataIni.Checked = True
+                varTela.cmdDataFim.Value = New Date(2031, 5, 5)
+                varTela.cmdDataFim.Checked = True
+                Evento(varTela, "cmdPesquisa_Click")
+                Assert.Equal(1, varTela.grdLote.Rows.Count)
+                varTela.grdLote.Rows(0).Cells("Seleciona").Value = True
+
+                ' Sem pasta para guardar os XMLs o lote não é gerado.
+                BancoDados.Config_VeltaTia("NFe-PatchSave", "", False, True, "*", "")
+                varTela.txtServico.Text = "SERVICO MENSAL 5"
+                Evento(varTela, "cmdNotasLote_Click")
+                Assert.Contains("Seu sistema não está configurado para guardar os XMLs. (path)", r.Textos)
+
+                BancoDados.Config_VeltaTia("NFe-PatchSave", varPasta, False, True, "*", "")
+                Fiscal_NFe.varVGPastaMigrate = varPasta & "\"
+                varTela.txtISSQN.Text = "2"
+                Evento(varTela, "cmdNotasLote_Click")
+                Dim varConta As DataTable = Consulta("select * from contas_rp where Id_Chave = @p0", "5FJ17C")
+                Assert.Equal("RPS-Pendente", varConta.Rows(0)("TipoDocumento"))
+                Dim varRPS As String = varConta.Rows(0)("NumeroDocumento").ToString
+                Dim varEnvio As New Xml.XmlDocument
+                varEnvio.Load(Path.Combine(varPasta, "Entrada", "NFSe-" & varRPS & ".xml"))
+                Assert.Equal("150.00", varEnvio.SelectSingleNode("/Envio/InfRps/Servico/Valores/ValorServicos").InnerText)
+                Assert.Equal("3.00", varEnvio.SelectSingleNode("/Envio/InfRps/Servico/Valores/ValorIss").InnerText)
+                Assert.Equal("52998224725", varEnvio.SelectSingleNode("/Envio/InfRps/Tomador/IdentificacaoTomador/CpfCnpj/Cpf").InnerText)
+                ' A venda do serviço fica registrada com o número do RPS, à espera da NFS-e.
+                Dim varVenda As DataTable = Consulta("select * from vendac where Id_Referencia like @p0", "NFs-%5FJ17C")
+                Assert.Equal(1, varVenda.Rows.Count)
+                Assert.Equal(varRPS, varVenda.Rows(0)("N_RPS"))
+                Assert.Equal(150.0, CDbl(varVenda.Rows(0)("TotalVenda")))
+                Assert.Equal("RPS-Pendente", varTela.grdLote.Rows(0).Cells("Situacao").Value)
+
+                ' Um RPS pendente não gera outra NFS-e.
+                Evento(varTela, "cmdNotasLote_Click")
+                Assert.Contains("RPS-Pendente não deve gerar nova NFS-e, atualize o status ou cancele-a primeiramente.", r.Textos)
+                varTela.Close()
+            End Using
+        Finally
+            BancoDados.Config_VeltaTia("NFe-PatchSave", varPatchSave, False, True, "*", "")
+            Directory.Delete(varPasta, True)
+        End Try
+    End Sub
+
+    ' Job 37: "Meu computador" mostra as identificações, o número do terminal e a licença que o código
+    ' calcula sem o servidor do fabricante; "Limpar" apaga os registros repetidos deste computador.
+    <Fact>
+    Public Sub Terminal_mostra_identificacao_numero_e_licenca()
+        Entra()
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_Terminal = Forms.f_Terminal
+            Abre(varTela)
+            Assert.NotEqual("", varTela.LblChave.Text)
+            Assert.Equal(varTela.LblASCII.Text, varVG_Terminal)
+            Assert.Matches("^[0-9]{3}$", varTela.LblTerminal.Text)
+            Dim varTerminal As DataTable = Consulta("select * from terminais where WinCrypto = @p0 and CNPJ = @p1", varTela.LblWindowsCry.Text, varVG_Empresa.CNPJ)
+            Assert.Equal(varTela.LblTerminal.Text, Format(CDbl(varTerminal.Rows(0)("N_Terminal")), "000"))
+            ' Sem o servidor do fabricante a licença fica como o código a calcula.
+            Assert.Contains(varTela.LblTipoLib.Text, {"Completo", "Sem conexão."})
+
+            Consulta("insert into terminais (CNPJ, N_Terminal, WinCrypto) values ('55.555.555/0001-55', '537', @p0)", varTela.LblWindowsCry.Text)
+            Evento(varTela, "cmdLimpar_Click")
+            Assert.Equal(0, Consulta("select * from terminais where N_Terminal = '537'").Rows.Count)
+            Assert.Equal(1, Consulta("select * from terminais where WinCrypto = @p0", varTela.LblWindowsCry.Text).Rows.Count)
+            Assert.Matches("^[1-9][0-9]* registros apagados.$", r.Textos.Last)
+            varTela.Hide()
+        End Using
+    End Sub
+
+    ' Job 38: "Sobre" mostra a edição e a versão; "Atualizações" faz a verificação da abertura, que
+    ' termina sem o servidor do fabricante.
+    <Fact>
+    Public Sub Sobre_e_atualizacoes_sem_o_servidor_do_fabricante()
+        Entra()
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varMenu As f_MenuVeltaTia = Forms.f_MenuVeltaTia
+            Evento(varMenu, "cmdSobre_Click")
+            Assert.True(Forms.f_Sobre.Visible)
+            Assert.Equal("Gestor Gold", Forms.f_Sobre.LblVersaoNome.Text)
+            Evento(Forms.f_Sobre, "cmdSair_Click")
+
+            Evento(varMenu, "cmdAtualizacao_Click")
+            Dim varTela As f_Atualizacoes = Forms.f_Atualizacoes
+            Assert.Equal("Versão atual : " & Forms.f_Sobre.LblVersaoBuild.Text, varTela.LblStatus.Text)
+            Evento(varTela, "cmdAtualizar_Click")
+            Assert.Equal("Verificação concluída. Versão atual : 1.2.06.g", varTela.LblStatus.Text)
+            Assert.True(varTela.cmdAtualizar.Enabled)
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' Job 41: a configuração do servidor mostra o [Gestor] do Veltatia.ini ao lado do programa.
+    <Fact>
+    Public Sub Configuracao_do_servidor_le_o_Gestor_do_ini()
+        Entra()
+        Dim varTela As New f_ConfigServidor
+        varTela.Show()
+        Evento(varTela, "cmdConfigProd_Click")
+        Assert.Equal(cConfig_Ini.ConfigGet(Path.Combine(AFuncoes.App_Path, "Veltatia.ini"), "Gestor", "IPServidor", "localhost"), varTela.txtIPServidor.Text)
+        Assert.Equal(cConfig_Ini.ConfigGet(Path.Combine(AFuncoes.App_Path, "Veltatia.ini"), "Gestor", "BDCliente", "veltatia"), varTela.txtBD.Text)
+        Assert.Equal(2, varTela.tabS.SelectedIndex)
+        varTela.Dispose()
+    End Sub
+
+    ' Job 39: o envio de dados pede confirmação; confirmado, a cópia depende do mysqldump que o
+    ' programa baixaria do fabricante, e sem ele o envio para ali.
+    <Fact>
+    Public Sub Envio_de_dados_pede_confirmacao_e_depende_do_mysqldump()
+        Entra()
+        Dim varTela As f_MenuVeltaTia = Forms.f_MenuVeltaTia
+        Using r As New Respostas(DialogResult.No)
+            Evento(varTela, "cmdEnviarBD_Click")
+            Assert.StartsWith("Envio de dados para análise", r.Textos.Single)
+            Assert.True(varTela.cmdEnviarBD.Enabled)
+        End Using
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varErro As Exception = Assert.Throws(Of TargetInvocationException)(Sub() Evento(varTela, "cmdEnviarBD_Click"))
+            Assert.IsType(Of System.ComponentModel.Win32Exception)(varErro.InnerException)
+            Assert.Equal("Aguarde," & vbCrLf & "criando cópia...", varTela.cmdEnviarBD.Text)
+        End Using
+    End Sub
+
+    ' Job 42: a ferramenta 2014 abre (pela palavra 2014 na busca) com as unidades dos produtos e as
+    ' tributações e grupos fiscais para a conversão.
+    <Fact>
+    Public Sub Ferramenta_2014_abre_com_unidades_e_grupos_fiscais()
+        Entra()
+        Consulta("insert into produtos (CodigoProduto, Descricao, Unidade) select @p0, 'PRODUTO FISCAL 5U', 'U5' from dual where not exists (select 1 from produtos where CodigoProduto = @p0)", "500142")
+        Consulta("insert into grupo_fiscal (Codigo, Descricao) select @p0, 'GRUPO FISCAL 5' from dual where not exists (select 1 from grupo_fiscal where Codigo = @p0)", "542")
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_2014 = Forms.f_2014
+            Abre(varTela)
+            Assert.Contains("U5", varTela.cboUnidOrigem.Items.Cast(Of Object).Select(Function(x) x.ToString))
+            Evento(varTela, "cmdProdutos_Click")
+            Assert.Equal(1, varTela.tab1.SelectedIndex)
+            Assert.Contains("542 - GRUPO FISCAL 5", varTela.cboGrupoFiscal.Items.Cast(Of Object).Select(Function(x) x.ToString))
+            varTela.Close()
+        End Using
+    End Sub
+
+
+    ' SPED Fiscal pelo cSPED (botão "Gerar SPED.TXT"): a NF-e de compra de um fornecedor entra no C100
+    ' como entrada de terceiros, com o fornecedor no 0150, e o 9999 conta as linhas do arquivo.
+    <Fact>
+    Public Sub SPED_pelo_cSPED_le_a_NFe_de_compra()
+        Entra()
+        Dim varPasta As String = Pasta()
+        Try
+            Dim varXMLs As String = Path.Combine(varPasta, "XMLs")
+            Directory.CreateDirectory(varXMLs)
+            File.WriteAllText(Path.Combine(varXMLs, "compra-5.xml"), XMLCompra)
+            Dim varSPED As New cSPED
+            varSPED.vDataReferencia = New Date(2021, 4, 10)
+            varSPED.vEmitente.CNPJ = varVG_Empresa.CNPJ
+            varSPED.vEmitente.RazaoSocial = varVG_Empresa.Nome
+            varSPED.vEmitente.InscricaoEstadual = varVG_Empresa.InscricaoEstadual
+            Assert.True(varSPED.Le_XML_Path(varXMLs & Path.DirectorySeparatorChar))
+            Dim varArquivo As String = Path.Combine(varPasta, "SPED.TXT")
+            varSPED.GeraSPED(varArquivo)
+            Dim varLinhas() As String = File.ReadAllLines(varArquivo)
+            Assert.Contains("|0150|55000000000191|FORNECEDOR FISCAL 5|1058|55000000000191|||3550308||RUA DO FORNECEDOR|55||CENTRO|", varLinhas)
+            Assert.Contains(varLinhas, Function(x) x.StartsWith("|C100|0|1|55000000000191|55|00|1|500035|35210455000000000191550010005000351500000359|05042021|05042021|50,00|"))
+            ' A saída do fornecedor (5102) é entrada aqui (1102), e o ICMS destacado vira crédito.
+            Assert.Contains(varLinhas, Function(x) x.StartsWith("|C170|1|") And x.Contains("|000|1102|"))
+            Assert.Contains(varLinhas, Function(x) x.StartsWith("|E110|0,00|0|0|0|9,00|"))
+            Assert.Equal("|9999|" & varLinhas.Length & "|", varLinhas(varLinhas.Length - 1))
+
+            ' Inventário em XLSX a partir do CSV do inventário (o formato que a tela grava).
+            Dim varCSV As String = Path.Combine(varPasta, "Inventario.CSV")
+            File.WriteAllText(varCSV, "500101;7890000500101;PRODUTO FISCAL 5A;UN;61091000;00;000;18;4;12,5;" & vbCrLf)
+            varSPED.Gera_InventarioXLSX(varCSV)
+            Dim varPlanilha As New cExcel
+            varPlanilha.Open(Path.Combine(varPasta, "Inventario.xlsx"))
+            Assert.Equal("PRODUTO FISCAL 5A", varPlanilha.CellGetValue(1, 3))
+        Finally
+            Directory.Delete(varPasta, True)
+        End Try
     End Sub
 
 End Class

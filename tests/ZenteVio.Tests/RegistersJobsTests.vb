@@ -1,28 +1,48 @@
 Imports System.Windows.Forms
 
-' Cadastros: clientes, produtos, usuários, empresa e as telas de procura.
+' Cadastros (clientes, produtos, usuários, empresa, procuras): cada tela aberta como o programa
+' a abre (instância padrão de My.Forms), preenchida e gravada pelos seus botões; os registros de
+' teste usam códigos começando por 9.
 Public Class RegistersJobsTests
 
-    ' As telas como o programa as abre (instâncias padrão de My.Forms).
     Private ReadOnly Property Telas As ZenteVio.My.MyProject.MyForms
         Get
             Return ZenteVio.My.MyProject.Forms
         End Get
     End Property
 
+    ' Usuário 001 (administrador) no terminal 001, como depois do login, sem outras telas abertas.
     Private Sub Entra()
-        vgNTerminal = "001"
         Inicia_Programa()
+        Using r As New Respostas(DialogResult.No)
+            For Each varForm As Form In Application.OpenForms.Cast(Of Form).ToList
+                If Not TypeOf varForm Is f_Principal Then varForm.Close()
+            Next
+        End Using
+        vgNTerminal = "001"
         Telas.f_Principal.lblUsuarioCod.Text = "001"
         Telas.f_Principal.lblUsuarioNome.Text = "ADMINISTRADOR"
+    End Sub
+
+    ' Um clique do usuário: o botão recebe o foco antes do Click.
+    Private Sub Clica(ByVal varBotao As Button)
+        varBotao.Focus()
+        Application.DoEvents()
+        varBotao.PerformClick()
     End Sub
 
     Private Sub Log(ByVal varTexto As String)
         File.AppendAllText("/tmp/reg/log.txt", varTexto & vbLf)
     End Sub
 
+    Private Sub Produto(ByVal varCodigo As String, ByVal varDescricao As String)
+        Consulta("delete from produtos where CodigoProduto = @p0", varCodigo)
+        Consulta("delete from produtos_movestoquef where CodigoProduto = @p0", varCodigo)
+        Consulta("insert into produtos (CodigoProduto, Descricao, PrecoVenda, Ativo, EstQuantidade_000001, Id_Chave) values (@p0, @p1, 1, '1', 0, @p0)", varCodigo, varDescricao)
+    End Sub
+
     <Fact>
-    Public Sub Cliente_novo_e_gravado_procurado_e_mostra_o_credito()
+    Public Sub Cliente_gravado_procurado_com_credito_e_aniversario()
         Entra()
         Using r As New Respostas(DialogResult.Yes)
             Consulta("delete from clientes where Codigo = @p0", "900001")
@@ -32,6 +52,7 @@ Public Class RegistersJobsTests
             Application.DoEvents()
             varTela.txtCodigo.Text = "900001"
             varTela.txtNome.Text = "CLIENTE TESTE 900001"
+            varTela.txtDataNascimento.Text = Format(Date.Today, "dd/MM") & "/1980"
             varTela.cboUF.Text = "SP"
             varTela.cboMunicipio.Text = "SAO PAULO"
             varTela.txtLimite.Text = "500,00"
@@ -46,23 +67,34 @@ Public Class RegistersJobsTests
             Dim varFind As f_Clientes_Find = Telas.f_Clientes_Find
             varFind.txtProcurar.Text = "CLIENTE TESTE 900001"
             varFind.cmdFind.PerformClick()
-            Application.DoEvents()
-            Log("find: " & varFind.grd1.Rows.Count & " cod=" & varFind.lblCodigo.Text & " cur=" & (varFind.grd1.CurrentRow Is Nothing) & " vis=" & varFind.Visible)
             varFind.cmdConfirma.PerformClick()
-            Log("cli2: " & String.Join("|", r.Textos))
             Assert.Equal("900001", varTela.LblID.Text)
             Assert.Equal("CLIENTE TESTE 900001", varTela.txtNome.Text)
             Assert.Equal("120,00", varTela.lblCredUtilizado.Text)
             Assert.Equal("380,00", varTela.lblDisponivel.Text)
+            varTela.cmdCancelar.PerformClick()
+
+            Dim varAniv As f_Clientes_Contato = Telas.f_Clientes_Contato
+            varAniv.Show()
+            Application.DoEvents()
+            varAniv.cmdMesAno.Value = Date.Today
+            varAniv.Procura_Registros()
+            Dim varLinha As DataGridViewRow = varAniv.grd1.Rows.Cast(Of DataGridViewRow).First(Function(l) CStr(l.Cells("Codigo").Value) = "900001")
+            varAniv.grd1.CurrentCell = varLinha.Cells("Nome")
+            varAniv.Confirma_Codigo()
+            Assert.Equal("900001", varTela.LblID.Text)
+            Log("cli2: " & String.Join("|", r.Textos))
+            varAniv.Close()
+            varTela.Close()
         End Using
     End Sub
 
     <Fact>
-    Public Sub Produto_gravado_com_estoque_e_exclusao_recusada_com_movimento()
+    Public Sub Produto_gravado_e_exclusao_recusada_com_movimento_de_estoque()
         Entra()
         Using r As New Respostas(DialogResult.Yes)
-            Consulta("delete from produtos where CodigoProduto in (@p0, @p1)", "900001", "900002")
-            Consulta("delete from produtos_movestoquef where CodigoProduto in (@p0, @p1)", "900001", "900002")
+            Consulta("delete from produtos where CodigoProduto = @p0", "900001")
+            Consulta("delete from produtos_movestoquef where CodigoProduto = @p0", "900001")
             Consulta("insert ignore into produtos_ncm (Codigo, Descricao) values (@p0, @p1)", "9999.99.99", "NCM TESTE 9")
             Dim varTela As f_Produtos = Telas.f_Produtos
             varTela.Show()
@@ -74,12 +106,353 @@ Public Class RegistersJobsTests
             varTela.txtPrecoVenda.Text = "10,50"
             varTela.txtNCM.Text = "9999.99.99"
             varTela.Procura_NCM()
+            Log("prod0: fen=" & varTela.Enabled & " par=" & (varTela.cmdGravar.Parent Is varTela) & " pen=" & varTela.cmdGravar.Parent.Enabled & " vis=" & varTela.Visible & " disp=" & varTela.IsDisposed & " can=" & varTela.cmdGravar.CanSelect & " btnvis=" & varTela.cmdGravar.Visible & " en=" & varTela.cmdGravar.Enabled)
             varTela.cmdGravar.PerformClick()
             Log("prod1: " & String.Join("|", r.Textos))
             Dim varTb As DataTable = Consulta("select * from produtos where CodigoProduto = @p0", "900001")
             Assert.Equal(1, varTb.Rows.Count)
             Assert.Equal(10.5, CDbl(varTb.Rows(0)("PrecoVenda")))
+            Assert.Equal("1", varTb.Rows(0)("Ativo").ToString)
             Assert.Equal(1, Consulta("select * from produtos_movestoquef where CodigoProduto = @p0 and CodigoHistorico = 'CadProduto'", "900001").Rows.Count)
+
+            ' Com movimento de estoque (uma venda) o produto não pode ser excluído.
+            Consulta("insert into produtos_movestoquef (CodigoProduto, CodigoHistorico, Quantidade, TipoES, Id_Chave) values (@p0, 'Vendas', 1, 'S', @p1)", "900001", "900001-teste")
+            varTela.txtCodigo.Text = "900001"
+            varTela.Procura_Registro()
+            Assert.Equal("PRODUTO TESTE 900001", varTela.txtDescricao.Text)
+            varTela.cmdExcluir.PerformClick()
+            Assert.Contains(r.Textos, Function(t) t.Contains("não pode ser excluído"))
+            Assert.Equal(1, Consulta("select * from produtos where CodigoProduto = @p0", "900001").Rows.Count)
+            Log("prod2: " & String.Join("|", r.Textos))
+            varTela.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Produto_sem_movimento_e_excluido_e_kit_grava_os_componentes()
+        Entra()
+        Using r As New Respostas(DialogResult.Yes)
+            Produto("900011", "COMPONENTE TESTE 900011")
+            Consulta("delete from produtos where CodigoProduto = @p0", "900012")
+            Consulta("delete from subprodutos where CodigoProduto = @p0", "900012")
+            Consulta("insert ignore into produtos_ncm (Codigo, Descricao) values (@p0, @p1)", "9999.99.99", "NCM TESTE 9")
+            Dim varTela As f_Produtos = Telas.f_Produtos
+            varTela.Show()
+            Application.DoEvents()
+            varTela.txtCodigo.Text = "900012"
+            varTela.txtDescricao.Select()
+            varTela.txtDescricao.Text = "KIT TESTE 900012"
+            varTela.txtPrecoVenda.Text = "30,00"
+            varTela.txtNCM.Text = "9999.99.99"
+            varTela.Procura_NCM()
+            varTela.cmdTributacao.PerformClick()
+            varTela.cboTipoItem.SelectedIndex = 5
+            varTela.cmdSubproduto.PerformClick()
+            Assert.Equal(3, varTela.tab1.SelectedIndex)
+            varTela.grdProd.Rows.Add()
+            varTela.grdProd.Rows(0).Cells("CodigoProduto").Value = "900011"
+            varTela.grdProd.CurrentCell = varTela.grdProd.Rows(0).Cells("CodigoProduto")
+            varTela.Procura_Produto()
+            varTela.grdProd.Rows(0).Cells("Quantidade").Value = "3"
+            Log("kit0: " & varTela.grdProd.Rows.Count & " " & String.Join(",", varTela.grdProd.Rows.Cast(Of DataGridViewRow).Select(Function(l) l.Cells("CodigoProduto").Value & "/" & l.Cells("Descricao").Value & "/" & l.Cells("Quantidade").Value)))
+            varTela.cmdGravar.PerformClick()
+            Log("kit: " & String.Join("|", r.Textos))
+            Dim varSub As DataTable = Consulta("select * from subprodutos where CodigoProduto = @p0", "900012")
+            Assert.Equal(1, varSub.Rows.Count)
+            Assert.Equal("900011", varSub.Rows(0)("CodigoComponente").ToString)
+            Assert.Equal(3.0, CDbl(varSub.Rows(0)("Quantidade")))
+
+            varTela.txtCodigo.Text = "900011"
+            varTela.Procura_Registro()
+            varTela.cmdExcluir.PerformClick()
+            Assert.Equal(0, Consulta("select * from produtos where CodigoProduto = @p0", "900011").Rows.Count)
+            varTela.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Calculadora_de_preco_tira_o_icms_da_compra_e_aplica_o_markup()
+        Entra()
+        Dim varCalc As f_Produtos_CalcPV = Telas.f_Produtos_CalcPV
+        varCalc.Show()
+        Application.DoEvents()
+        varCalc.txtValorUnitario.Text = "100,00"
+        varCalc.txtICMSCompra.Text = "10"
+        varCalc.txtMargemPerc.Text = "30"
+        Log("calc: " & varCalc.lblCustoNF.Text & " " & varCalc.lblMarkupMin.Text & " " & varCalc.txtPrecoVenda.Text & " " & varCalc.txtMargemRS.Text)
+        Assert.Equal(90.0, CDbl(varCalc.lblCustoNF.Text))
+        Assert.Equal(128.57, CDbl(varCalc.txtPrecoVenda.Text))
+        varCalc.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Cadastro_simples_de_fabricante_grava_e_altera_sem_duplicar()
+        Entra()
+        Using r As New Respostas(DialogResult.Yes)
+            Telas.f_Produtos.Show()
+            Telas.f_Produtos.cmdFabPAdd.PerformClick()
+            Dim varTela As f_CadastroSimples_Cad = Telas.f_CadastroSimples_Cad
+            Application.DoEvents()
+            Clica(varTela.cmdNew)
+            Dim varCodigo As String = varTela.txtCodigo.Text
+            Try
+                varTela.txtNome.Text = "FABRICANTE TESTE 9"
+                varTela.cmdGravar.PerformClick()
+                Log("simples0: " & varCodigo & " " & Consulta("select count(*) from fabricantes").Rows(0)(0).ToString & String.Join("|", r.Textos) & " tab=" & varTela.LblTabela.Text)
+                varTela.txtCodigo.Text = varCodigo
+                varTela.Procura_Registro()
+                Assert.Equal("FABRICANTE TESTE 9", varTela.txtNome.Text)
+                varTela.txtNome.Text = "FABRICANTE TESTE 9 B"
+                varTela.cmdGravar.PerformClick()
+                Log("simples: " & String.Join("|", r.Textos))
+                Dim varTb As DataTable = Consulta("select * from fabricantes where Codigo = @p0", varCodigo)
+                Assert.Equal(1, varTb.Rows.Count)
+                Assert.Equal("FABRICANTE TESTE 9 B", varTb.Rows(0)("Descricao").ToString)
+                Telas.f_Produtos.txtFabricante.Text = varCodigo
+                Telas.f_Produtos.Procura_Fabricante()
+                Assert.Equal("FABRICANTE TESTE 9 B", Telas.f_Produtos.lblFabricante.Text)
+            Finally
+                Consulta("delete from fabricantes where Codigo = @p0", varCodigo)
+                varTela.Close()
+                Telas.f_Produtos.Close()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Usuario_gravado_com_acesso_restrito_por_funcao()
+        Entra()
+        Using r As New Respostas(DialogResult.Yes)
+            Consulta("delete from usuarios where Codigo = @p0", "901")
+            Consulta("delete from usuarios_acessos where CodigoUsuario = @p0", "901")
+            Dim varTela As f_Usuarios_Cad = Telas.f_Usuarios_Cad
+            varTela.Show()
+            Application.DoEvents()
+            varTela.txtCodigo.Text = "901"
+            varTela.Procura_Registro()
+            varTela.txtNome.Text = "USUARIO TESTE 901"
+            varTela.txtSenha.Text = "s901"
+            varTela.txtGrupo.Text = "002"
+            Dim varLinha As DataGridViewRow = varTela.grdAcessos.Rows.Cast(Of DataGridViewRow).First(Function(l) CStr(l.Cells("acCodigoFuncao").Value) = "CadastroClientes")
+            varLinha.Cells("acTipoAcesso").Value = 1
+            varTela.cmdGravar.PerformClick()
+            Assert.Equal("s901", Consulta("select Senha from usuarios where Codigo = @p0", "901").Rows(0)(0).ToString)
+            Assert.Equal("1", Consulta("select TipoAcesso from usuarios_acessos where CodigoUsuario = @p0 and CodigoFuncao = 'CadastroClientes'", "901").Rows(0)(0).ToString)
+            varTela.Close()
+
+            ' O usuário 901 abre o cadastro de clientes mas não grava (pede acesso 2).
+            Telas.f_Principal.lblUsuarioCod.Text = "901"
+            Try
+                Assert.True(Usuario_Acesso("CadastroClientes", 1, varSNO.N))
+                Assert.False(Usuario_Acesso("CadastroClientes", 2, varSNO.N))
+                Assert.True(Usuario_Acesso("CadastroProdutos", 3, varSNO.N))
+            Finally
+                Telas.f_Principal.lblUsuarioCod.Text = "001"
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Empresa_carrega_a_loja_1_e_grava_a_alteracao()
+        Entra()
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varSite As String = Consulta("select http from empresas where Id = 1").Rows(0)(0).ToString
+            Dim varTela As f_Empresa_Cad = Telas.f_Empresa_Cad
+            varTela.Show()
+            Application.DoEvents()
+            Assert.Equal("000001", varTela.txtCodigo.Text)
+            Assert.Equal(varVG_Empresa.CNPJ, varTela.txtCNPJ.Text)
+            Try
+                varTela.txtSite.Text = "www.empresa-teste-9.example"
+                varTela.cmdGravar.PerformClick()
+                Log("emp: " & String.Join("|", r.Textos))
+                Assert.Equal("www.empresa-teste-9.example", Consulta("select http from empresas where Id = 1").Rows(0)(0).ToString)
+            Finally
+                varTela.txtCodigo.Text = "000001"
+                varTela.Procura_Registro()
+                varTela.txtSite.Text = varSite
+                varTela.cmdGravar.PerformClick()
+                varTela.Close()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Procuras_de_grupo_e_grupo_fiscal_levam_o_codigo_ao_produto()
+        Entra()
+        Using r As New Respostas(DialogResult.OK)
+            Consulta("delete from produtos_grupos where Codigo like @p0", "901%")
+            Consulta("delete from grupo_fiscal where Codigo = @p0", "901")
+            Dim varGrupo As f_GrupoProdutos_Cad = Telas.f_GrupoProdutos_Cad
+            varGrupo.Show()
+            Application.DoEvents()
+            For Each varCodigo As String In {"901", "901.1"}
+                varGrupo.txtCodigo.Text = varCodigo
+                varGrupo.Procura_Registro()
+                varGrupo.txtDescricao.Text = "GRUPO TESTE " & varGrupo.txtCodigo.Text
+                varGrupo.cmdGravar.PerformClick()
+            Next
+            varGrupo.Close()
+            Dim varFiscal As f_GrupoFiscal_Cad = Telas.f_GrupoFiscal_Cad
+            varFiscal.Show()
+            Application.DoEvents()
+            varFiscal.txtCodigo.Text = "901"
+            varFiscal.Procura_Registro()
+            varFiscal.txtDescricao.Text = "GRUPO FISCAL TESTE 901"
+            varFiscal.txtTipoItem.Text = "00"
+            varFiscal.cmdGravar.PerformClick()
+            varFiscal.Close()
+            Log("grupos: " & String.Join("|", r.Textos))
+
+            Dim varProd As f_Produtos = Telas.f_Produtos
+            varProd.Show()
+            Application.DoEvents()
+            varProd.cmdGrupoFind.PerformClick()
+            Dim varFind As f_GrupoProdutos_Find = Telas.f_GrupoProdutos_Find
+            Application.DoEvents()
+            ' Um grupo com subgrupos é recusado; o subgrupo vai para o produto.
+            varFind.tvGrupo.SelectedNode = varFind.tvGrupo.Nodes.Find("901", True)(0)
+            varFind.cmdConfirma.PerformClick()
+            Assert.Contains(r.Textos, Function(t) t.Contains("possui subgrupo"))
+            Assert.Equal("", varProd.txtGrupoInterno.Text)
+            varFind.tvGrupo.SelectedNode = varFind.tvGrupo.Nodes.Find("901.01", True)(0)
+            varFind.cmdConfirma.PerformClick()
+            Assert.Equal("901.01", varProd.txtGrupoInterno.Text)
+            Assert.Equal("GRUPO TESTE 901.01", varProd.lblGrupo.Text)
+            varFind.Close()
+
+            varProd.cmdTributacao.PerformClick()
+            varProd.cmdFindGF.PerformClick()
+            Dim varFindGF As f_GrupoFiscal_Find = Telas.f_GrupoFiscal_Find
+            varFindGF.txtProcurar.Text = "GRUPO FISCAL TESTE 901"
+            varFindGF.cmdFind.PerformClick()
+            varFindGF.Confirma_Codigo()
+            Assert.Equal("901", varProd.txtGrupoFiscal.Text)
+            Assert.Equal("GRUPO FISCAL TESTE 901", varProd.lblGrupoFiscal.Text)
+            varFindGF.Close()
+            varProd.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Procuras_de_produto_pela_descricao_e_pelo_codigo_de_barras()
+        Entra()
+        Using r As New Respostas(DialogResult.OK)
+            Produto("900021", "PRODUTO PROCURA 900021")
+            Consulta("update produtos set CodigoBarras = '|7890000900021|', Unidade = 'UN', PrecoVenda = 7.5 where CodigoProduto = @p0", "900021")
+            Dim varProd As f_Produtos = Telas.f_Produtos
+            varProd.Show()
+            Application.DoEvents()
+            ' f_FindGeral é modal: responde quando aparecer.
+            Dim varTimer As New Timer With {.Interval = 50}
+            AddHandler varTimer.Tick, Sub()
+                                          If Not Telas.f_FindGeral.Visible Then Exit Sub
+                                          varTimer.Stop()
+                                          Telas.f_FindGeral.txtProcurar.Text = "PRODUTO PROCURA 900021"
+                                          Telas.f_FindGeral.cmdConfirma.PerformClick()
+                                      End Sub
+            varTimer.Start()
+            varProd.cmdFind.PerformClick()
+            varTimer.Dispose()
+            Assert.Equal("900021", varProd.lblID.Text)
+            Assert.Equal("PRODUTO PROCURA 900021", varProd.txtDescricao.Text)
+
+            Dim varCons As f_Produtos_Cons = Telas.f_Produtos_Cons
+            varCons.Show()
+            Application.DoEvents()
+            varCons.txtCodigo.Text = "7890000900021"
+            varCons.Procura_Registro()
+            Assert.Equal("PRODUTO PROCURA 900021", varCons.lblDescricao.Text)
+            Assert.Equal(7.5, CDbl(varCons.lblPrecoVenda.Text))
+            varCons.Close()
+            varProd.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Edicao_em_lote_troca_o_grupo_dos_produtos_achados()
+        Entra()
+        Using r As New Respostas(DialogResult.OK)
+            Produto("900031", "EDICAO LOTE 900031")
+            Produto("900032", "EDICAO LOTE 900032")
+            Consulta("delete from produtos_grupos where Codigo = @p0", "903")
+            Consulta("insert into produtos_grupos (Codigo, Descricao) values (@p0, @p1)", "903", "GRUPO LOTE 903")
+            Dim varTela As f_Produtos_Edit = Telas.f_Produtos_Edit
+            varTela.Show()
+            Application.DoEvents()
+            varTela.cmdGrupos.PerformClick()
+            varTela.cmdProdEdit.PerformClick()
+            Application.DoEvents()
+            varTela.chkZerados.Checked = True
+            varTela.txtProcurar.Text = "EDICAO LOTE 9000"
+            varTela.cmdFind.PerformClick()
+            Log("lote: tab1=" & varTela.tab1.SelectedIndex & " tp=" & varTela.tabTPesq.SelectedIndex & " rows=" & varTela.grdProdG.Rows.Count & " ds=" & If(varTela.grdProdG.DataSource Is Nothing, -1, CType(varTela.grdProdG.DataSource, DataTable).Rows.Count) & " gvis=" & varTela.grdProdG.Visible & " h=" & varTela.grdProdG.IsHandleCreated & " findvis=" & varTela.cmdFind.CanSelect & " z=" & varTela.chkZerados.Checked & " neg=" & varTela.chkNegativos.Checked & " pos=" & varTela.chkPositivos.Checked)
+            Assert.Equal(2, varTela.grdProdG.Rows.Cast(Of DataGridViewRow).Count(Function(l) Not l.IsNewRow))
+            For Each varLinha As DataGridViewRow In varTela.grdProdG.Rows
+                If varLinha.IsNewRow Then Continue For
+                varTela.grdProdG.CurrentCell = varLinha.Cells("GCodGrupo")
+                varLinha.Cells("GCodGrupo").Value = "903"
+                varTela.Procura_GrupoIntGrd()
+                Assert.Equal("GRUPO LOTE 903", varLinha.Cells("GGrupo").Value)
+            Next
+            varTela.cmdGravar.PerformClick()
+            Assert.Contains("Grupos atualizados.", r.Textos)
+            Assert.Equal(2, Consulta("select * from produtos where CodigoProduto in ('900031', '900032') and Grupo = '903'").Rows.Count)
+            varTela.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Vinculo_de_produtos_ao_fornecedor_inclui_lista_e_desvincula()
+        Entra()
+        Using r As New Respostas(DialogResult.Yes)
+            Consulta("delete from clientes where Codigo = @p0", "900041")
+            Consulta("insert into clientes (Codigo, Nome, TipoCF, Id_Chave) values (@p0, @p1, 'F', @p0)", "900041", "FORNECEDOR TESTE 900041")
+            Consulta("delete from produtos_fornecedores where CodigoFornecedor = @p0", "900041")
+            Produto("900041", "VINCULO TESTE 900041")
+            Produto("900042", "VINCULO TESTE 900042")
+            Dim varTela As f_ProdutosFornecedor = Telas.f_ProdutosFornecedor
+            varTela.Show()
+            Application.DoEvents()
+            varTela.txtCliente.Text = "900041"
+            varTela.Procura_Cliente()
+            Assert.Equal("FORNECEDOR TESTE 900041", varTela.lblCliente.Text)
+            varTela.cmdNew.PerformClick()
+            varTela.cmdProdEdit.PerformClick()
+            varTela.txtProcurar.Text = "VINCULO TESTE 9000"
+            varTela.cmdFind.PerformClick()
+            varTela.cmdGravar.PerformClick()
+            Assert.Contains("Produtos incluídos para este fornecedor.", r.Textos)
+            Assert.Equal(2, Consulta("select * from produtos_fornecedores where CodigoFornecedor = @p0", "900041").Rows.Count)
+
+            varTela.cmdAtualizar.PerformClick()
+            Dim varLinhas = varTela.grdProd.Rows.Cast(Of DataGridViewRow).Where(Function(l) Not l.IsNewRow).ToList
+            Assert.Equal(2, varLinhas.Count)
+            varTela.grdProd.CurrentCell = varLinhas(0).Cells("CodigoProduto")
+            varTela.cmdDesvincular.PerformClick()
+            Assert.Equal(1, Consulta("select * from produtos_fornecedores where CodigoFornecedor = @p0", "900041").Rows.Count)
+            varTela.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Troca_de_loja_pede_as_outras_telas_fechadas()
+        Entra()
+        Using r As New Respostas(DialogResult.OK)
+            Telas.f_Clientes_Cad.Show()
+            Dim varTela As f_Empresa_Sel = Telas.f_Empresa_Sel
+            varTela.Show()
+            Application.DoEvents()
+            varTela.grd1.CurrentCell = varTela.grd1.Rows.Cast(Of DataGridViewRow).First(Function(l) CStr(l.Cells("Codigo").Value) = "000001").Cells("Codigo")
+            varTela.cmdConfirma.PerformClick()
+            Assert.Contains(r.Textos, Function(t) t.StartsWith("Você precisa fechar todas as telas"))
+            Assert.True(varTela.Visible)
+
+            Telas.f_Clientes_Cad.Close()
+            varTela.cmdConfirma.PerformClick()
+            Assert.Contains(r.Textos, Function(t) t.StartsWith("Empresa selecionada") And t.Contains(varVG_Empresa.CNPJ))
+            Assert.Equal("000001", varVG_Empresa.CodigoLoja)
+            Assert.True(varTela.IsDisposed)
         End Using
     End Sub
 

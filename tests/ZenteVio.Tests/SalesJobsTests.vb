@@ -15,13 +15,30 @@ Public Class SalesJobsTests
         Inicia_Programa()
         Forms.f_Principal.lblUsuarioCod.Text = "001"
         Forms.f_Principal.lblUsuarioNome.Text = "ADMINISTRADOR"
+        ' Sem tipo de documento padrão na loja: a venda é gravada sem documento fiscal (Gravar/F5).
+        BancoDados.Config_VeltaTia("VendaTipoDocumentoPadrao", "", True, True, BancoDados.varVG_Empresa.CodigoLoja, "")
         If Consulta("Select Id from produtos Where CodigoProduto = '800001'").Rows.Count = 0 Then
             Executa("Insert into produtos (CodigoProduto, Descricao, Unidade, PrecoVenda, CodigoBarras, TipoItem, EstQuantidade_000001) values ('800001', 'PRODUTO TESTE VENDAS', 'UN', '10.00', '|7890000800001|', '00', '100')")
+        End If
+        If Consulta("Select Id from cartoes Where CodigoBandeira = '801'").Rows.Count = 0 Then
+            Executa("Insert into cartoes (CodigoBandeira, Descricao, Ativo) values ('801', 'CARTAO TESTE VENDAS', '1')")
         End If
         If Consulta("Select Id from clientes Where Codigo = '800001'").Rows.Count = 0 Then
             Executa("Insert into clientes (Codigo, Nome, CPF, UF, Municipio, Endereco, Numero, Bairro, LimiteCredito) values ('800001', 'CLIENTE TESTE VENDAS', '123.456.789-09', 'SP', 'SAO PAULO', 'RUA A', '1', 'CENTRO', '1000')")
         End If
     End Sub
+
+    ' Abre a venda do cliente 800001 com varQtd do produto 800001 e vai ao pagamento (F5: pagar e gravar).
+    Private Function Venda_Ate_Pagamento(ByVal varQtd As String) As f_Pagamentos
+        Dim varTela As f_Vendas_Add = Forms.f_Vendas_Add
+        Abre(varTela)
+        varTela.txtCliente.Text = "800001"
+        Evento(varTela, "txtCliente_KeyPress", varTela.txtCliente, New KeyPressEventArgs(Chr(13)))
+        Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "800001")
+        Digita(varTela, varTela.grdProd, 0, "Quantidade", varQtd)
+        Evento(varTela, "f_Vendas_Add_KeyDown", varTela, New KeyEventArgs(Keys.F5))
+        Return Forms.f_Pagamentos
+    End Function
 
     Private Sub Executa(ByVal varSQL As String)
         Dim varCmd As New MySqlCommand(varSQL, BancoDados.ADOCom)
@@ -33,29 +50,24 @@ Public Class SalesJobsTests
         varTela.GetType.GetMethod(varNome, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(varTela, varArgs)
     End Sub
 
-    ' Digita um valor numa célula da grade como o usuário: edita a célula (a grade cria a linha
-    ' quando é a nova) e sai dela, o que chama o CellEndEdit da tela.
+    ' Digita um valor numa célula da grade como o usuário: na linha nova a grade primeiro cria a
+    ' linha; o texto vai também para a edição aberta na célula (a tela abre edições sozinha) e ao
+    ' sair da célula vem o CellEndEdit da tela.
     Private Sub Digita(ByVal varTela As Form, ByVal varGrade As DataGridView, ByVal varLinha As Integer, ByVal varColuna As String, ByVal varValor As String)
-        If Not (varGrade.IsCurrentCellInEditMode And varGrade.CurrentCell Is varGrade.Rows(varLinha).Cells(varColuna)) Then
-            varGrade.CurrentCell = varGrade.Rows(varLinha).Cells(varColuna)
-            varGrade.BeginEdit(True)
-        End If
-        varGrade.EditingControl.Text = varValor
-        varGrade.NotifyCurrentCellDirty(True)
-        varGrade.EndEdit()
-        Log("digita " & varColuna & " cur=" & varGrade.CurrentCell.RowIndex & "/" & varGrade.CurrentCell.ColumnIndex & " n=" & varGrade.Rows.Count & " desc0=" & CStr(varGrade.Rows(0).Cells("Descricao").Value))
+        If varGrade.Rows(varLinha).IsNewRow Then varGrade.Rows.Add()
+        varGrade.CurrentCell = varGrade.Rows(varLinha).Cells(varColuna)
+        If varGrade.IsCurrentCellInEditMode Then varGrade.EditingControl.Text = varValor
+        varGrade.Rows(varLinha).Cells(varColuna).Value = varValor
+        Evento(varTela, varGrade.Name & "_CellEndEdit", varGrade, New DataGridViewCellEventArgs(varGrade.Columns(varColuna).Index, varLinha))
     End Sub
 
     ' Abre a tela como o menu (instância padrão) e ativa-a: sob o Xvfb sem gerenciador de janelas
     ' o Activated não vem sozinho.
-    Private Sub Abre(ByVal varTela As Form)
+    Private Sub Abre(ByVal varTela As Form, Optional ByVal varActivated As String = "")
         varTela.Show()
         System.Windows.Forms.Application.DoEvents()
-        Evento(varTela, varTela.Name & "_Activated", varTela, EventArgs.Empty)
-    End Sub
-
-    Private Sub Log(ByVal varTexto As String)
-        File.AppendAllText("/tmp/sj/out.txt", vbLf & varTexto)
+        If varActivated = "" Then varActivated = varTela.Name & "_Activated"
+        Evento(varTela, varActivated, varTela, EventArgs.Empty)
     End Sub
 
     Private Function Estoque() As Double
@@ -72,13 +84,10 @@ Public Class SalesJobsTests
             varTela.Show()
             System.Windows.Forms.Application.DoEvents()
             Evento(varTela, "f_Vendas_Add_Activated", varTela, EventArgs.Empty)
-            File.AppendAllText("/tmp/sj/out.txt", vbLf & "show=" & CStr(varTela.GetType.GetField("varShow", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(varTela)) & " act=" & (Form.ActiveForm Is varTela))
             varTela.txtCliente.Text = "800001"
             Evento(varTela, "txtCliente_KeyPress", varTela.txtCliente, New KeyPressEventArgs(Chr(13)))
             Digita(varTela, varTela.grdProd, 0, "CodBarras", "7890000800001")
-            File.AppendAllText("/tmp/sj/out.txt", vbLf & "rows=" & varTela.grdProd.Rows.Count & " cod=" & CStr(varTela.grdProd.Rows(0).Cells("CodigoProduto").Value) & " desc=" & CStr(varTela.grdProd.Rows(0).Cells("Descricao").Value))
             Digita(varTela, varTela.grdProd, 0, "Quantidade", "3")
-            File.AppendAllText("/tmp/sj/out.txt", vbLf & "cli=" & varTela.lblCliente.Text & " op=" & varTela.lblOperacao.Text & " tot=" & varTela.lblTotalFinal.Text & " MSGS: " & String.Join(" | ", r.Textos))
             Assert.Equal("30,00", varTela.lblTotalFinal.Text)
 
             ' F5: pagamento e gravação.
@@ -86,7 +95,6 @@ Public Class SalesJobsTests
             Dim varPgto As f_Pagamentos = Forms.f_Pagamentos
             varPgto.txtDinheiro.Text = "50,00"
             Evento(varPgto, "txtDinheiro_KeyPress", varPgto.txtDinheiro, New KeyPressEventArgs(Chr(13)))
-            File.AppendAllText("/tmp/sj/out.txt", vbLf & "MSGS: " & String.Join(" | ", r.Textos))
             varTela.Close()
         End Using
         Dim varVendas As DataTable = Consulta("Select Id_Chave, TotalVenda from vendac Where CodigoCliente = '800001' Order by Id Desc")
@@ -104,18 +112,10 @@ Public Class SalesJobsTests
             varOrc.txtCliente.Text = "800001"
             Evento(varOrc, "txtCliente_KeyPress", varOrc.txtCliente, New KeyPressEventArgs(Chr(13)))
             Digita(varOrc, varOrc.grdProd, 0, "CodigoProduto", "800001")
-            For Each varR As DataGridViewRow In varOrc.grdProd.Rows
-                Log("A row " & varR.Index & " cod=" & CStr(varR.Cells("CodigoProduto").Value) & " desc=" & CStr(varR.Cells("Descricao").Value) & " q=" & CStr(varR.Cells("Quantidade").Value) & " vu=" & CStr(varR.Cells("ValorUnitario").Value) & " tot=" & CStr(varR.Cells("Total").Value))
-            Next
             Digita(varOrc, varOrc.grdProd, 0, "Quantidade", "2")
-            For Each varR As DataGridViewRow In varOrc.grdProd.Rows
-                Log("row " & varR.Index & " cod=" & CStr(varR.Cells("CodigoProduto").Value) & " desc=" & CStr(varR.Cells("Descricao").Value) & " q=" & CStr(varR.Cells("Quantidade").Value) & " vu=" & CStr(varR.Cells("ValorUnitario").Value) & " tot=" & CStr(varR.Cells("Total").Value))
-            Next
-            Log("orc cli=" & varOrc.txtNome.Text & " tot=" & varOrc.lblTotalFinal.Text & " MSGS: " & String.Join(" | ", r.Textos))
             Assert.Equal("20,00", varOrc.lblTotalFinal.Text)
             varOrc.cmdGravar.PerformClick()
             Dim varOrcs As DataTable = Consulta("Select Id, Id_Chave, TotalVenda, Situacao from orcamentoc Where CodigoCliente = '800001' Order by Id Desc")
-            Log("orc saved " & varOrcs.Rows.Count & " MSGS: " & String.Join(" | ", r.Textos))
             Dim varId As String = varOrcs.Rows(0)("Id_Chave").ToString
             Assert.Equal(20.0, CDbl(varOrcs.Rows(0)("TotalVenda")))
             Assert.Equal(1, Consulta("Select Id from orcamentoi Where Id_Referencia = @p0 and CodigoProduto = '800001'", "VDC-" & varId).Rows.Count)
@@ -123,10 +123,160 @@ Public Class SalesJobsTests
             ' Consulta e edição do orçamento gravado; duplicado, vira outro orçamento.
             varOrc.txtCliente.Text = "800001"
             varOrc.cmdConsulta.PerformClick()
-            Log("consulta rows " & varOrc.grdDet.Rows.Count & " MSGS: " & String.Join(" | ", r.Textos))
-            varOrc.grdDet.CurrentCell = varOrc.grdDet.Rows(varOrc.grdDet.Rows.Count - 1).Cells("Id")
+            Dim varNum As String = Consulta("Select Id from orcamentoc Where Id_Chave = @p0", varId).Rows(0)(0).ToString
+            For Each varR As DataGridViewRow In varOrc.grdDet.Rows
+                If CStr(varR.Cells("Id").FormattedValue) = varNum Then varOrc.grdDet.CurrentCell = varR.Cells("Id")
+            Next
             varOrc.cmdEditar.PerformClick()
-            Log("editado id=" & varOrc.lblID.Text & " tot=" & varOrc.lblTotalFinal.Text & " MSGS: " & String.Join(" | ", r.Textos))
+            Assert.Equal(varId, varOrc.lblID.Text)
+            Assert.Equal("20,00", varOrc.lblTotalFinal.Text)
+            varOrc.cmdDuplicar.PerformClick()
+            varOrc.cmdVender.PerformClick()
+            Dim varNovo As String = Forms.f_Vendas_Add.txtNumeroOrc.Text
+            Assert.NotEqual(varId, varNovo)
+            Assert.Equal("20,00", Forms.f_Vendas_Add.lblTotalFinal.Text)
+            Evento(Forms.f_Vendas_Add, "f_Vendas_Add_KeyDown", Forms.f_Vendas_Add, New KeyEventArgs(Keys.F5))
+            Forms.f_Pagamentos.txtDinheiro.Text = "20,00"
+            Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13)))
+            Assert.Equal("Faturado", Consulta("Select Situacao from orcamentoc Where Id_Chave = @p0", varNovo).Rows(0)(0).ToString)
+            Assert.Equal("Aberto", Consulta("Select Situacao from orcamentoc Where Id_Chave = @p0", varId).Rows(0)(0).ToString)
+            Forms.f_Vendas_Add.Close()
+            varOrc.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Pre_venda_gravada_consultada_e_faturada_na_venda()
+        Prepara()
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varPV As f_PVenda = Forms.f_PVenda
+            Abre(varPV, "f_Orcamento_Add_Activated")
+            varPV.txtCliente.Text = "800001"
+            Evento(varPV, "txtCliente_KeyPress", varPV.txtCliente, New KeyPressEventArgs(Chr(13)))
+            Digita(varPV, varPV.grdProd, 0, "CodigoProduto", "800001")
+            Digita(varPV, varPV.grdProd, 0, "Quantidade", "4")
+            Assert.Equal("40,00", varPV.lblTotalFinal.Text)
+            varPV.cmdGravar.PerformClick()
+            Dim varPVs As DataTable = Consulta("Select Id_Chave, TotalVenda, Situacao from pvendac Where CodigoCliente = '800001' Order by Id Desc")
+            Dim varId As String = varPVs.Rows(0)("Id_Chave").ToString
+            Assert.Equal(40.0, CDbl(varPVs.Rows(0)("TotalVenda")))
+            Assert.Equal(4.0, CDbl(Consulta("Select Quantidade from pvendai Where Id_Referencia = @p0", "VDC-" & varId).Rows(0)(0)))
+
+            varPV.cmdConsulta.PerformClick()
+            For Each varR As DataGridViewRow In varPV.grdDet.Rows
+                If CStr(varR.Cells("Id").FormattedValue) = varId Then varPV.grdDet.CurrentCell = varR.Cells("Id")
+            Next
+            varPV.cmdVender.PerformClick()
+            Assert.Equal(varId, Forms.f_Vendas_Add.LblPreVenda.Text)
+            Assert.Equal("40,00", Forms.f_Vendas_Add.lblTotalFinal.Text)
+            Evento(Forms.f_Vendas_Add, "f_Vendas_Add_KeyDown", Forms.f_Vendas_Add, New KeyEventArgs(Keys.F5))
+            Forms.f_Pagamentos.txtDinheiro.Text = "40,00"
+            Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13)))
+            Assert.Equal("9", Consulta("Select Situacao from pvendac Where Id_Chave = @p0", varId).Rows(0)(0).ToString)
+            Forms.f_Vendas_Add.Close()
+            varPV.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Condicional_entregue_gravada_reaberta_com_devolucao_e_faturada()
+        Prepara()
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varCd As f_Condicional_Add = Forms.f_Condicional_Add
+            Abre(varCd)
+            varCd.txtCliente.Text = "800001"
+            Evento(varCd, "txtCliente_KeyPress", varCd.txtCliente, New KeyPressEventArgs(Chr(13)))
+            Digita(varCd, varCd.grdProd, 0, "CodigoProduto", "800001")
+            Digita(varCd, varCd.grdProd, 0, "Entregue", "3")
+            Assert.Equal("30,00", varCd.lblTotalFinal.Text)
+            varCd.cmdGravar.PerformClick()
+            Dim varCds As DataTable = Consulta("Select Id_Chave, Situacao from condicionalc Where CodigoCliente = '800001' Order by Id Desc")
+            Dim varId As String = varCds.Rows(0)("Id_Chave").ToString
+            Assert.Equal("Em Aberto", varCds.Rows(0)("Situacao").ToString)
+
+            ' Reaberta (como a consulta faz), volta 1 peça e o resto é faturado na venda.
+            varCd.lblID.Text = varId
+            varCd.Procura_Venda()
+            Digita(varCd, varCd.grdProd, 0, "Devolvido", "1")
+            Assert.Equal("20,00", varCd.lblTotalFinal.Text)
+            varCd.cmdVender.PerformClick()
+            Assert.Equal("Faturada", Consulta("Select Situacao from condicionalc Where Id_Chave = @p0", varId).Rows(0)(0).ToString)
+            Assert.Equal("1", Consulta("Select Devolvido from condicionali Where Id_Referencia = @p0", "CDC-" & varId).Rows(0)(0).ToString)
+            Assert.Equal("20,00", Forms.f_Vendas_Add.lblTotalFinal.Text)
+            Forms.f_Vendas_Add.Close()
+            varCd.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Pagamento_com_cartao_e_o_resto_a_prazo_grava_as_contas_a_receber()
+        Prepara()
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varPgto As f_Pagamentos = Venda_Ate_Pagamento("3")
+            Assert.Equal("30,00", varPgto.lblValorTotal.Text)
+            varPgto.cmdPagamentoT.PerformClick()
+            varPgto.cboTipoCD.SelectedIndex = 0
+            For Each varItem As Object In varPgto.cboBandeira.Items
+                If CStr(varItem).EndsWith("·801") Then varPgto.cboBandeira.SelectedItem = varItem
+            Next
+            varPgto.txtCartaoValor.Text = "10,00"
+            Evento(varPgto, "txtCartaoValor_KeyPress", varPgto.txtCartaoValor, New KeyPressEventArgs(Chr(13)))
+            Assert.Equal("20,00", varPgto.lblValorPagar.Text)
+
+            varPgto.cmdPagamentoP.PerformClick()
+            varPgto.txtParcelas.Text = "2"
+            Evento(varPgto, "txtParcelas_KeyPress", varPgto.txtParcelas, New KeyPressEventArgs(Chr(13)))
+        End Using
+        Dim varVenda As String = Consulta("Select Id_Chave from vendac Where CodigoCliente = '800001' Order by Id Desc").Rows(0)(0).ToString
+        Dim varContas As DataTable = Consulta("Select CodigoParticipante, ValorParcela, Parcela from contas_rp Where Id_Referencia = @p0 Order by CodigoParticipante, Parcela", "VDC-" & varVenda)
+        Assert.Equal(3, varContas.Rows.Count)
+        Assert.Equal("800001", varContas.Rows(0)("CodigoParticipante").ToString)
+        Assert.Equal(10.0, CDbl(varContas.Rows(0)("ValorParcela")))
+        Assert.Equal(10.0, CDbl(varContas.Rows(1)("ValorParcela")))
+        Assert.Equal("801", varContas.Rows(2)("CodigoParticipante").ToString)
+        Assert.Equal(10.0, CDbl(varContas.Rows(2)("ValorParcela")))
+        Forms.f_Vendas_Add.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Venda_na_tela_nova_paga_e_gravada()
+        Prepara()
+        Dim varAntes As Integer = Consulta("Select Id from vendac Where CodigoCliente = '800001' and TotalVenda = 50").Rows.Count
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_VendasPI = Forms.f_VendasPI
+            Abre(varTela, "f_Vendas_Add_Activated")
+            varTela.txtCliente.Text = "800001"
+            Evento(varTela, "txtCliente_KeyPress", varTela.txtCliente, New KeyPressEventArgs(Chr(13)))
+            Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "800001")
+            Digita(varTela, varTela.grdProd, 0, "Quantidade", "5")
+            Assert.Equal("50,00", varTela.lblTotalFinal.Text)
+            Evento(varTela, "f_Vendas_Add_KeyDown", varTela, New KeyEventArgs(Keys.F5))
+            Forms.f_Pagamentos.txtDinheiro.Text = "50,00"
+            Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13)))
+            varTela.btnGravar.PerformClick()
+            varTela.Close()
+        End Using
+        Assert.Equal(varAntes + 1, Consulta("Select Id from vendac Where CodigoCliente = '800001' and TotalVenda = 50").Rows.Count)
+    End Sub
+
+    ' Etiqueta de balança (prefixo BalancaPrefixo "2", 13 dígitos): os 7 primeiros são o código de
+    ' barras do produto e os 5 seguintes o valor em centavos; a quantidade é valor / preço.
+    <Fact>
+    Public Sub Etiqueta_de_balanca_vira_quantidade_pelo_preco()
+        Prepara()
+        If Consulta("Select Id from produtos Where CodigoProduto = '800002'").Rows.Count = 0 Then
+            Executa("Insert into produtos (CodigoProduto, Descricao, Unidade, PrecoVenda, CodigoBarras, TipoItem, EstQuantidade_000001) values ('800002', 'PRODUTO PESADO VENDAS', 'KG', '20.00', '|2800002|', '00', '100')")
+        End If
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_Vendas_Add = Forms.f_Vendas_Add
+            Abre(varTela)
+            Digita(varTela, varTela.grdProd, 0, "CodBarras", "2800002015007")
+            Assert.Equal("800002", varTela.grdProd.Rows(0).Cells("CodigoProduto").Value)
+            Assert.Equal(0.75, Math.Round(CDbl(varTela.grdProd.Rows(0).Cells("Quantidade").Value), 4))
+            Assert.Equal("15,00", varTela.lblTotalFinal.Text)
+            varTela.LblGravada.Visible = True
+            varTela.Cancelar()
+            varTela.Close()
         End Using
     End Sub
 

@@ -32,14 +32,21 @@ Public Class StockJobsTests
     End Function
 
     ' Clique num botão da tela (o OnClick do próprio botão, mesmo em aba que não está à vista).
-    Private Shared Sub Clica(ByVal varBotao As Button)
-        GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(varBotao, {EventArgs.Empty})
+    Private Shared Sub Clica(ByVal varBotao As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(varBotao, {EventArgs.Empty})
+    End Sub
+
+    ' Digita uma célula da grade como a pessoa faria: valor e fim da edição.
+    Private Shared Sub Digita(ByVal varTela As Object, ByVal varGrade As DataGridView, ByVal varLinha As Integer, ByVal varColuna As String, ByVal varValor As Object)
+        varGrade.CurrentCell = varGrade.Rows(varLinha).Cells(varColuna)
+        varGrade.Rows(varLinha).Cells(varColuna).Value = varValor
+        Chama(varTela, varGrade.Name & "_CellEndEdit", varGrade, New DataGridViewCellEventArgs(varGrade.Columns(varColuna).Index, varLinha))
     End Sub
 
     ' Uma venda já gravada (vendac, vendai, pagamentos) do cliente 6xxxxx na data dada.
     Private Shared Function Grava_Venda(ByVal varCliente As String, ByVal varData As Date, ByVal varProduto As String, ByVal varQtd As Double, ByVal varTotal As Double, ByVal varPgto As String, Optional ByVal varSituacao As String = "1") As String
         Dim varChave As String = "6" & CStr(varSorte.Next(10000000, 99999999))
-        Consulta("Insert into vendac (Id_Chave, CodigoLoja, CodigoCliente, NomeCliente, CodigoVendedor, CodigoTipoVenda, DataOperacao, Data, DataIND, HoraTXT, Situacao, SituacaoNF, TotalVenda, N_ChaveNFCe) values (@p0, '000001', @p1, @p2, '001', '001', @p3, @p3, @p4, '10:00:00', @p5, '00', @p6, '')",
+        Consulta("Insert into vendac (Id_Chave, CodigoLoja, CodigoCliente, NomeCliente, CodigoVendedor, CodigoTipoVenda, DataOperacao, Data, DataIND, HoraTXT, Situacao, SituacaoNF, TotalVenda, Desconto, N_ChaveNFCe) values (@p0, '000001', @p1, @p2, '001', '001', @p3, @p3, @p4, '10:00:00', @p5, '00', @p6, 0, '')",
                  varChave, varCliente, "CLIENTE " & varCliente, Format(varData, "yyyy-MM-dd"), Format(varData, "yyyyMMdd"), varSituacao, varTotal)
         Consulta("Insert into vendai (Id_Chave, Id_Referencia, Item, CodigoProduto, Descricao, Quantidade, ValorUnitario, Subtotal, TipoES, Unidade) values (@p0, @p1, 1, @p2, 'PRODUTO', @p3, @p4, @p4, 'S', 'UN')",
                  varChave & "1", "VDC-" & varChave, varProduto, varQtd, varTotal)
@@ -48,15 +55,16 @@ Public Class StockJobsTests
         Return varChave
     End Function
 
-    ' Cliente 6xxxxx próprio destes testes.
+    ' Cliente 6xxxxx próprio de um teste, sem as vendas de execuções anteriores.
     Private Shared Sub Cadastra_Cliente(ByVal varCodigo As String)
-        Consulta("Delete from clientes Where Codigo = @p0; Insert into clientes (Codigo, Nome, CPF, UF, TipoCF) values (@p0, @p1, '', 'SP', '|C1|');", varCodigo, "CLIENTE " & varCodigo)
+        Consulta("Delete vendai, pagamentos from vendac left join vendai on vendai.Id_Referencia = concat('VDC-', vendac.Id_Chave) left join pagamentos on pagamentos.Id_Referencia = concat('VDC-', vendac.Id_Chave) Where vendac.CodigoCliente = @p0; Delete from vendac Where CodigoCliente = @p0", varCodigo)
+        Consulta("Delete from clientes Where Codigo = @p0; Insert into clientes (Ativo, Codigo, Nome, CPF, UF, TipoCF) values ('1', @p0, @p1, '', 'SP', '|C1|');", varCodigo, "CLIENTE " & varCodigo)
     End Sub
 
     ' Fornecedor e produto próprios deste teste (códigos 6xxxxx), com o código de barras do XML.
     Private Shared Sub Cadastra_Fornecedor_Produto(ByVal varCodigo As String, ByVal varCNPJ As String, ByVal varEAN As String)
-        Consulta("Delete from clientes Where Codigo = @p0; Insert into clientes (Codigo, Nome, CPF, UF, TipoCF) values (@p0, @p1, @p2, 'SP', '|C0||F1|');", varCodigo, "FORNECEDOR " & varCodigo, varCNPJ)
-        Consulta("Delete from produtos Where CodigoProduto = @p0; Insert into produtos (CodigoProduto, Descricao, Unidade, CodigoBarras, PrecoVenda, Margem, TipoItem, EstQuantidade_000001, MCusto_NotaFiscalGeral) values (@p0, @p1, 'UN', @p2, 20, 50, '00', 10, 8);", varCodigo, "PRODUTO " & varCodigo, "|" & varEAN & "|")
+        Consulta("Delete from clientes Where Codigo = @p0; Insert into clientes (Ativo, Codigo, Nome, CPF, UF, TipoCF) values ('1', @p0, @p1, @p2, 'SP', '|C0||F1|');", varCodigo, "FORNECEDOR " & varCodigo, varCNPJ)
+        Consulta("Delete from produtos Where CodigoProduto = @p0; Insert into produtos (Ativo, CodigoProduto, Descricao, Unidade, CodigoBarras, PrecoVenda, Margem, TipoItem, EstQuantidade_000001, MCusto_NotaFiscalGeral) values ('1', @p0, @p1, 'UN', @p2, 20, 50, '00', 10, 8);", varCodigo, "PRODUTO " & varCodigo, "|" & varEAN & "|")
     End Sub
 
     ' Uma NF-e 4.00 de compra (leiaute público), do fornecedor para a empresa 1.
@@ -86,8 +94,8 @@ Public Class StockJobsTests
         Dim varXML As String = XML_Compra(varNF, "61000000000106", "F-01", "7890000600016", "12.0000", "5.0000000000", "60.00", "2027-01-15")
 
         Using r As New Respostas(DialogResult.OK)
+            Clica(Telas.f_MenuCadastros.cmdCompras)
             Dim varTela As f_Compras_Add = Telas.f_Compras_Add
-            varTela.Show()
             varTela.ofd1.FileName = varXML
             ' cmdXML: o arquivo escolhido em ofd1 é lido e a nota conferida.
             Chama(varTela, "Processa_XML", varXML)
@@ -113,6 +121,16 @@ Public Class StockJobsTests
             Assert.Equal("NF-" & varNF, Telas.f_ContasP_Add.txtDocumento.Text)
             Assert.Equal("15/01/2027", Telas.f_ContasP_Add.grdVencimentos.Rows(0).Cells(3).Value)
             Telas.f_ContasP_Add.Close()
+
+            ' f_Compras_Mais -> consulta das compras, filtrada pelo fornecedor.
+            Clica(Telas.f_Compras_Mais.cmdConsCompras)
+            Telas.f_Compras_ConsE.txtCliente.Text = "600001"
+            Telas.f_Compras_ConsE.txtNotaFiscal.Text = varNF
+            Clica(Telas.f_Compras_ConsE.cmdProcurar)
+            Assert.Equal(1, Telas.f_Compras_ConsE.grdDet.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow))
+            Assert.Equal(60.0, CDbl(Telas.f_Compras_ConsE.LblTotal.Text))
+            Telas.f_Compras_ConsE.Close()
+            Telas.f_Compras_Mais.Close()
             varTela.Close()
         End Using
     End Sub
@@ -121,19 +139,25 @@ Public Class StockJobsTests
     <Fact>
     Public Sub Operacoes_realizadas_filtram_pelo_cliente_e_excluem_a_venda()
         Prepara()
-        Cadastra_Cliente("600020")
-        Dim varChave As String = Grava_Venda("600020", Date.Today, "600001", 2, 40, "Din")
+        Cadastra_Cliente("600021")
+        Dim varChave As String = Grava_Venda("600021", Date.Today, "600001", 2, 40, "Din")
         Using r As New Respostas(DialogResult.Yes)
+            Clica(Telas.f_MenuConsultas.cmdVendas)
             Dim varTela As f_Vendas_ConsE = Telas.f_Vendas_ConsE
-            varTela.Show()
             varTela.cmdDataIni.Checked = False
             varTela.cmdDataFim.Checked = False
-            varTela.txtCliente.Text = "600020"
+            varTela.txtCliente.Text = "600021"
             Chama(varTela, "txtCliente_LostFocus", varTela.txtCliente, EventArgs.Empty)
             Assert.Equal(1, varTela.grdDet.Rows.Count)
             Assert.Equal(40.0, CDbl(varTela.LblTotalDia.Text))
 
+            ' Reabrir: a venda volta para a tela de vendas.
             varTela.grdDet.CurrentCell = varTela.grdDet.Rows(0).Cells("Id")
+            Clica(varTela.cmdAbrir)
+            Assert.Equal("600021", Telas.f_Vendas_Add.txtCliente.Text)
+            Assert.Equal("600001", Telas.f_Vendas_Add.grdProd.Rows(0).Cells("CodigoProduto").FormattedValue.ToString)
+            Telas.f_Vendas_Add.Close()
+
             Clica(varTela.cmdExcluir)
             Assert.Equal("4", Consulta("Select Situacao from vendac Where Id_Chave = @p0", varChave).Rows(0)(0).ToString)
             varTela.Close()
@@ -152,32 +176,39 @@ Public Class StockJobsTests
         Grava_Venda("600020", varDia, "600030", 1, 25, "Din")
         Grava_Venda("600020", varDia, "600030", 1, 15, "Din")
         Using r As New Respostas(DialogResult.Yes)
+            Clica(Telas.f_MenuMeuDia.cmdVendas)
             Dim varTela As f_Vendas_ConsD = Telas.f_Vendas_ConsD
             varTela.cmdDate.Value = varDia
-            varTela.Show()
-            Application.DoEvents()
-            varTela.Procura_Registros()
             Assert.Equal(1, varTela.grd1.Rows.Count)
             Assert.Equal(40.0, CDbl(varTela.grd1.Rows(0).Cells("Valor").Value))
             varTela.Close()
         End Using
     End Sub
 
-    ' 29. Vendas do mês: calendário do mês, total e ticket médio.
+    ' 29. Vendas do mês: calendário do mês com o total, e vendas por grupo no período.
     <Fact>
     Public Sub Vendas_do_mes_montam_o_calendario_e_o_total()
         Prepara()
         Dim varDia As New Date(2037, 3, 10)
         Consulta("Delete vendai from vendai join vendac on vendai.Id_Referencia = concat('VDC-', vendac.Id_Chave) Where vendac.DataOperacao between '2037-03-01' and '2037-03-31'; Delete from vendac Where DataOperacao between '2037-03-01' and '2037-03-31'")
         Cadastra_Fornecedor_Produto("600030", "", "7890000600030")
+        Consulta("Delete from produtos_grupos Where Codigo = '611'; Insert into produtos_grupos (Codigo, Descricao) values ('611', 'GRUPO SEIS'); Update produtos set Grupo = '611' Where CodigoProduto = '600030'")
         Grava_Venda("600020", varDia, "600030", 1, 30, "Din")
         Grava_Venda("600020", varDia.AddDays(1), "600030", 1, 50, "Din")
         Using r As New Respostas(DialogResult.Yes)
+            Clica(Telas.f_MenuConsultas.cmdCVendas)
             Dim varTela As f_VendaMetas = Telas.f_VendaMetas
-            varTela.Show()
             varTela.cmdMesAno.Value = varDia
             Clica(varTela.cmdAtualizar)
             Assert.Equal(80.0, CDbl(varTela.LblTotal.Text))
+
+            ' Vendas por grupo no período (árvore de grupos, todos marcados).
+            Clica(varTela.cmdGrupos)
+            varTela.cmdDataIni.Value = varDia
+            varTela.cmdDataFim.Value = varDia.AddDays(1)
+            Clica(varTela.cmdProcessaG)
+            Dim varGrupo As DataGridViewRow = varTela.grdpG.Rows.Cast(Of DataGridViewRow).Single(Function(x) x.Cells("GGrupo").FormattedValue.ToString = "GRUPO SEIS")
+            Assert.Equal(80.0, CDbl(varGrupo.Cells("GValor").Value))
             varTela.Close()
         End Using
     End Sub
@@ -190,38 +221,42 @@ Public Class StockJobsTests
         Grava_Venda("600040", Date.Today, "600001", 1, 12, "Din")
         Grava_Venda("600040", Date.Today, "600001", 2, 24, "Din", "2")
         Using r As New Respostas(DialogResult.Yes)
+            Clica(Telas.f_MenuConsultas.cmdConsVDet)
             Dim varTela As f_vendaConsG = Telas.f_vendaConsG
-            varTela.Show()
             varTela.cmdDataIni.Value = Date.Today.AddDays(-1)
             varTela.cmdDataFim.Value = Date.Today
             varTela.txtCliente.Text = "600040"
             Chama(varTela, "txtCliente_LostFocus", varTela.txtCliente, EventArgs.Empty)
-            Console.WriteLine("DBG lbl=" & varTela.lblCliente.Text & " vis=" & varTela.grdVendas.Visible & " tab=" & varTela.Tab1.SelectedIndex)
-            Try
-                Clica(varTela.PN_BotaoFlat1)
-            Catch ex As Exception
-                Console.WriteLine("DBG rows=" & varTela.grdVendas.Rows.Count & " cur=" & (varTela.grdVendas.CurrentRow Is Nothing) & " v=" & (varTela.grdVendas.Rows(0).Cells("vId").Value Is Nothing))
-                Throw
-            End Try
-            Assert.Equal(1, varTela.grdVendas.Rows.Count)
+            Clica(varTela.PN_BotaoFlat1)
+            ' A cancelada aparece (chbCanceladas) e fica fora do líquido.
+            Assert.Equal(2, varTela.grdVendas.Rows.Count)
+            Assert.Equal("36,00", varTela.LblTotalBruto.Text)
+            Assert.Equal("12,00", varTela.LblLiq.Text)
+            Assert.Equal("-24,00", varTela.LblCancel.Text)
             varTela.Close()
         End Using
     End Sub
 
-    ' 31. Pontos de clientes: premiação pede ao menos 3 vendas e marca as escolhidas.
+    ' 31. Pontos de clientes: melhores clientes; a premiação pede ao menos 3 vendas e marca as escolhidas.
     <Fact>
     Public Sub Pontos_de_clientes_premiam_com_tres_vendas()
         Prepara()
         Cadastra_Cliente("600050")
-        Consulta("Delete from vendac Where CodigoCliente = '600050'")
         For i As Integer = 1 To 3
             Grava_Venda("600050", Date.Today, "600001", 1, 10 * i, "Din")
         Next
         Using r As New Respostas(DialogResult.OK)
+            Clica(Telas.f_MenuConsultas.cmdCliPontos)
             Dim varTela As f_vendaConsCli = Telas.f_vendaConsCli
-            varTela.Show()
             varTela.txtCliente.Text = "600050"
             Chama(varTela, "txtCliente_LostFocus", varTela.txtCliente, EventArgs.Empty)
+
+            ' Melhores clientes: as três vendas ainda não premiadas somam 60,00.
+            Clica(varTela.PN_BotaoFlat2)
+            Dim varTop As DataGridViewRow = varTela.grdTopClientes.Rows.Cast(Of DataGridViewRow).Single(Function(x) x.Cells("CodCliente").Value.ToString = "600050")
+            Assert.Equal(60.0, CDbl(varTop.Cells("DataGridViewTextBoxColumn10").Value))
+            Clica(varTela.PN_BotaoFlat2)
+
             Clica(varTela.PN_BotaoFlat1)
             Assert.Equal(3, varTela.grdVendas.Rows.Count)
             varTela.grdVendas.Rows(0).Cells("Selecionar").Value = True
@@ -235,7 +270,7 @@ Public Class StockJobsTests
         End Using
     End Sub
 
-    ' 32. Vendas por forma de pagamento: resumo do mês.
+    ' 32. Vendas por forma de pagamento: resumo do mês e detalhe por dia.
     <Fact>
     Public Sub Vendas_por_pagamento_somam_o_mes_por_forma()
         Prepara()
@@ -244,11 +279,16 @@ Public Class StockJobsTests
         Grava_Venda("600020", varDia, "600001", 1, 30, "Din")
         Grava_Venda("600020", varDia, "600001", 1, 70, "Crt")
         Using r As New Respostas(DialogResult.Yes)
+            Clica(Telas.f_MenuConsultas.cmdPagamentos)
             Dim varTela As f_vendaConsPg = Telas.f_vendaConsPg
-            varTela.Show()
             varTela.dtpResumos.Value = varDia
             Clica(varTela.btnPesquisa)
             Assert.Equal("R$ 100,00", varTela.lblTotalP.Text)
+
+            ' Detalhe por dia: o dinheiro do dia 20 na coluna "20".
+            Clica(varTela.btnDetalhesP)
+            Dim varDinheiro As DataGridViewRow = varTela.grdVendas.Rows.Cast(Of DataGridViewRow).Single(Function(x) x.Cells("DescricaoPagamento").FormattedValue.ToString = "Dinheiro")
+            Assert.Equal(30.0, CDbl(varDinheiro.Cells("20").Value))
             varTela.Close()
         End Using
     End Sub
@@ -259,8 +299,8 @@ Public Class StockJobsTests
         Prepara()
         Cadastra_Fornecedor_Produto("600060", "", "7890000600061")
         Using r As New Respostas(DialogResult.Yes)
+            Clica(Telas.f_MenuCadastrosOutros.cmdInventarios)
             Dim varTela As f_ProdutosInventarios = Telas.f_ProdutosInventarios
-            varTela.Show()
             Clica(varTela.cmdContagem)
             varTela.grdProdCont.Rows.Clear()
             varTela.grdProdCont.Rows.Add()
@@ -273,6 +313,245 @@ Public Class StockJobsTests
             Dim varInv As DataTable = Consulta("Select * from produtos_inventario Where CodigoProduto = '600060' Order by Id desc")
             Assert.Equal("C", varInv.Rows(0)("Fechado").ToString)
             Assert.Equal(1, Consulta("Select * from produtos_movestoquef Where CodigoProduto = '600060' and TipoES = 'C' and ID_Referencia = @p0", "INV-" & varInv.Rows(0)("Id_Chave").ToString).Rows.Count)
+
+            ' Histórico: com as contagens marcadas, a de hoje aparece (Fechado C).
+            Clica(varTela.cmdHistoricos)
+            varTela.chkContagens.Checked = True
+            Assert.Contains(varTela.grdInventarios.Rows.Cast(Of DataGridViewRow), Function(x) CDate(x.Cells("DataInventario").Value) = Date.Today And x.Cells("Situacao").Value.ToString = "C")
+
+            ' Movimento do produto: a contagem aparece como "Contagem manual".
+            Clica(varTela.cmdMovES)
+            varTela.cmdDate.Checked = False
+            varTela.cmdDataFim.Checked = False
+            varTela.txtProduto.Text = "600060"
+            Chama(varTela, "txtProduto_LostFocus", varTela.txtProduto, EventArgs.Empty)
+            Dim varUltima As DataGridViewRow = varTela.grdMovEstoque.Rows.Cast(Of DataGridViewRow).Last(Function(x) Not x.IsNewRow)
+            Assert.StartsWith("Contagem manual", varUltima.Cells("Historico").Value.ToString)
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' 36. Balanças: arquivos do KW (clientes e produtos), tabela de preços do Gertec e vendas do KW.
+    <Fact>
+    Public Sub Balancas_geram_os_arquivos_do_KW_e_do_Gertec()
+        Prepara()
+        Cadastra_Fornecedor_Produto("600070", "", "7890000600078")
+        Dim varPasta As String = Path.Combine(Path.GetTempPath, "kw-" & varSorte.Next(100000, 999999))
+        Directory.CreateDirectory(varPasta)
+        BancoDados.Config_VeltaTia("KW-PathD", varPasta, False, True, "*", "")
+        BancoDados.Config_VeltaTia("Patch-Gertec", varPasta, False, True, "*", "")
+        Using r As New Respostas(DialogResult.OK)
+            Dim varTela As f_Balancas_Cad = Telas.f_Balancas_Cad
+            varTela.Show()
+            Clica(varTela.cmdKWExp)
+            Assert.Contains("PRODUTO 600070", File.ReadAllText(Path.Combine(varPasta, "Produtos.xml")))
+            Assert.True(File.Exists(Path.Combine(varPasta, "Clientes.xml")))
+            Clica(varTela.PN_BotaoFlat1)
+            Assert.Contains("7890000600078|PRODUTO 600070|20,00||||", File.ReadAllLines(Path.Combine(varPasta, "PRICETAB.txt")))
+
+            ' Vendas do KW: cada NFC-e da pasta do dia vira uma venda (PDV KW) com a saída do estoque.
+            Dim varChave As String = "3540051122233300018165001" & CStr(varSorte.Next(100000000, 999999999)) & "1000000015"
+            Consulta("Delete from vendac Where N_ChaveNFCe = @p0", varChave)
+            Dim varDia As String = Path.Combine(varPasta, "NFCEPROC", "11222333000181", "2040-05-05")
+            Directory.CreateDirectory(varDia)
+            File.WriteAllText(Path.Combine(varDia, "nfce.xml"),
+"<?xml version=""1.0"" encoding=""UTF-8""?>
+<NFe xmlns=""http://www.portalfiscal.inf.br/nfe""><infNFe Id=""NFe" & varChave & """ versao=""4.00"">
+<ide><cUF>35</cUF><cNF>00000001</cNF><natOp>VENDA</natOp><mod>65</mod><serie>1</serie><nNF>1234</nNF><dhEmi>2040-05-05T15:30:00-03:00</dhEmi><tpNF>1</tpNF></ide>
+<emit><CNPJ>11222333000181</CNPJ><xNome>EMPRESA TESTE LTDA</xNome></emit>
+<det nItem=""1""><prod><cProd>600070</cProd><cEAN>7890000600078</cEAN><xProd>PRODUTO 600070</xProd><NCM>22021000</NCM><CFOP>5102</CFOP><uCom>UN</uCom><qCom>3.0000</qCom><vUnCom>20.00</vUnCom><vProd>60.00</vProd></prod>
+<imposto><ICMS><ICMSSN102><orig>0</orig><CSOSN>102</CSOSN></ICMSSN102></ICMS></imposto></det>
+<total><ICMSTot><vBC>0.00</vBC><vICMS>0.00</vICMS><vProd>60.00</vProd><vNF>60.00</vNF></ICMSTot></total>
+<pag><detPag><tPag>01</tPag><vPag>60.00</vPag></detPag></pag>
+</infNFe></NFe>")
+            varTela.cmdDataIni.Value = New Date(2040, 5, 5, 8, 0, 0)
+            varTela.cmdDataFim.Value = New Date(2040, 5, 5, 8, 0, 0)
+            Clica(varTela.cmdKWVendas)
+            Clica(varTela.cmdKWVendas)
+            Dim varVenda As DataTable = Consulta("Select * from vendac Where N_ChaveNFCe = @p0", varChave)
+            Assert.Equal(1, varVenda.Rows.Count)
+            Assert.Equal("KW", varVenda.Rows(0)("PDV").ToString)
+            Assert.Equal(60.0, CDbl(varVenda.Rows(0)("TotalVenda")))
+            Assert.Equal(3.0, CDbl(Consulta("Select Quantidade from vendai Where Id_Referencia = @p0", "VDC-" & varVenda.Rows(0)("Id_Chave").ToString).Rows(0)(0)))
+            Assert.Equal(7.0, CDbl(Consulta("Select EstQuantidade_000001 from produtos Where CodigoProduto = '600070'").Rows(0)(0)))
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' Consulta das condicionais: em aberto, do cliente, com os itens da escolhida.
+    <Fact>
+    Public Sub Consulta_de_condicionais_lista_as_em_aberto_do_cliente()
+        Prepara()
+        Cadastra_Cliente("600080")
+        Consulta("Delete condicionali from condicionali join condicionalc on condicionali.Id_Referencia = concat('CDC-', condicionalc.Id_Chave) Where condicionalc.CodigoCliente = '600080'; Delete from condicionalc Where CodigoCliente = '600080'")
+        Dim varChave As String = "6" & CStr(varSorte.Next(10000000, 99999999))
+        Consulta("Insert into condicionalc (Id_Chave, CodigoCliente, CodigoVendedor) values (@p0, '600080', '001'); Insert into condicionali (Id_Chave, Id_Referencia, Item, CodigoProduto, ValorUnitario) values (@p1, @p2, 1, '600001', 20)", varChave, varChave & "1", "CDC-" & varChave)
+        Consulta("Insert into condicionalc (Id_Chave, CodigoCliente, CodigoVendedor, Situacao) values (@p0, '600080', '001', 'Faturada')", varChave & "9")
+        Using r As New Respostas(DialogResult.Yes)
+            Clica(Telas.f_MenuConsultas.cmdCondicional)
+            Dim varTela As f_Condicional_ConsE = Telas.f_Condicional_ConsE
+            varTela.txtCliente.Text = "600080"
+            Clica(varTela.cmdProcurar)
+            Assert.Equal(1, varTela.grdDet.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow))
+            varTela.grdDet.CurrentCell = varTela.grdDet.Rows(0).Cells("CodigoCliente")
+            Chama(varTela, "grdDet_CellClick", varTela.grdDet, New DataGridViewCellEventArgs(0, 0))
+            Assert.Equal(1, varTela.grdProd.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow))
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' --- Regras e caminhos de erro em que as tarefas acima se apoiam ---
+
+    ' 19. Compra digitada à vista: o custo leva frete e IPI e tira o desconto; o total vai inteiro
+    ' para o contas a pagar.
+    <Fact>
+    Public Sub Compra_digitada_calcula_o_custo_e_passa_o_total_a_vista()
+        Prepara()
+        Cadastra_Fornecedor_Produto("600002", "62.000.000/0001-06", "7890000600023")
+        Dim varNF As String = CStr(varSorte.Next(100000, 999999))
+        Using r As New Respostas(DialogResult.OK)
+            Dim varTela As f_Compras_Add = Telas.f_Compras_Add
+            varTela.Show()
+            Clica(varTela.cmdCancelar)
+            varTela.txtCliente.Text = "600002"
+            varTela.Procura_Cliente()
+            varTela.txtNotaFiscal.Text = varNF
+            varTela.cboTipoNF.SelectedIndex = 0
+            varTela.grdProd.Rows.Add()
+            Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "600002")
+            Assert.Equal("PRODUTO 600002", varTela.grdProd.Rows(0).Cells("Descricao").Value)
+            Digita(varTela, varTela.grdProd, 0, "Quantidade", "10")
+            Digita(varTela, varTela.grdProd, 0, "Total", "100")
+            Digita(varTela, varTela.grdProd, 0, "Frete", "10")
+            Digita(varTela, varTela.grdProd, 0, "ValorIPI", "5")
+            Digita(varTela, varTela.grdProd, 0, "Desconto", "2")
+            ' Custo unitário: 10,00 + (10 + 5 - 2) / 10 = 11,30; nota: 100 + 10 + 5 - 2 = 113.
+            Assert.Equal(11.3, CDbl(varTela.grdProd.Rows(0).Cells("Custo").Value))
+            Assert.Equal(113.0, CDbl(varTela.lblTotalFinal.Text))
+
+            varTela.cmdGravar.PerformClick()
+            Assert.Equal(113.0, CDbl(Consulta("Select TotalNotaFiscal from fiscalc Where CodigoParticipante = '600002' and NumeroNFe = @p0", varNF).Rows(0)(0)))
+            Assert.Equal(11.3, CDbl(Consulta("Select UCusto_NotaFiscalGeral from produtos Where CodigoProduto = '600002'").Rows(0)(0)))
+            Assert.Equal(0, Telas.f_ContasP_Add.cboTipo.SelectedIndex)
+            Assert.Equal(113.0, CDbl(Telas.f_ContasP_Add.txtValor.Text))
+            Telas.f_ContasP_Add.Close()
+
+            ' A mesma nota do mesmo fornecedor não é gravada de novo.
+            varTela.txtCliente.Text = "600002"
+            varTela.Procura_Cliente()
+            varTela.txtNotaFiscal.Text = varNF
+            varTela.cmdGravar.PerformClick()
+            Assert.Contains("Esta nota fiscal já foi gravada anteriormente.", r.Textos)
+            Assert.Equal(1, Consulta("Select * from fiscalc Where CodigoParticipante = '600002' and NumeroNFe = @p0", varNF).Rows.Count)
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' Compra de fornecedor e produto sem cadastro: a gravação recusa o item sem código, o
+    ' fornecedor entra pelo XML e cmdCadAuto cadastra o produto.
+    <Fact>
+    Public Sub Compra_de_fornecedor_novo_cadastra_fornecedor_e_produto_pelo_XML()
+        Prepara()
+        Dim varNF As String = CStr(varSorte.Next(100000, 999999))
+        Dim varCNPJ As String = "69" & CStr(varSorte.Next(100000000, 999999999)) & "106"
+        Dim varEAN As String = "78969" & CStr(varSorte.Next(10000000, 99999999))
+        Dim varXML As String = XML_Compra(varNF, varCNPJ, "NOVO-1", varEAN, "2.0000", "7.5000000000", "15.00", "2027-02-10")
+        Using r As New Respostas(DialogResult.OK)
+            Dim varTela As f_Compras_Add = Telas.f_Compras_Add
+            varTela.Show()
+            varTela.ofd1.FileName = varXML
+            Chama(varTela, "Processa_XML", varXML)
+            Try
+                Assert.True(varTela.LblAutoForn.Visible)
+                Assert.Equal("DISTRIBUIDORA SEIS LTDA", varTela.lblCliente.Text)
+                Assert.Equal("ITEM DO FORNECEDOR NOVO-1", varTela.grdProd.Rows(0).Cells("Descricao").Value)
+                Assert.Equal("", varTela.grdProd.Rows(0).Cells("CodigoProduto").FormattedValue.ToString)
+
+                varTela.cmdGravar.PerformClick()
+                Assert.Contains(r.Textos, Function(x) x.StartsWith("Produto sem cadastro"))
+                Assert.Equal(0, Consulta("Select * from fiscalc Where NumeroNFe = @p0 and CodigoParticipante = @p1", varNF, varTela.txtCliente.Text).Rows.Count)
+
+                varTela.grdProd.CurrentCell = varTela.grdProd.Rows(0).Cells("Descricao")
+                Clica(varTela.cmdCadAuto)
+                Dim varProduto As DataTable = Consulta("Select * from produtos Where CodigoBarras = @p0", "|" & varEAN & "|")
+                Assert.Equal(1, varProduto.Rows.Count)
+                Assert.Equal(varProduto.Rows(0)("CodigoProduto").ToString, varTela.grdProd.Rows(0).Cells("CodigoProduto").Value)
+                Assert.Equal("22021000", varProduto.Rows(0)("NCM_SH").ToString)
+            Finally
+                varTela.Close()
+                Consulta("Delete from produtos Where CodigoBarras = @p0", "|" & varEAN & "|")
+                Consulta("Delete from clientes Where replace(replace(replace(replace(CPF, '.', ''), ',', ''), '/', ''), '-', '') = @p0", varCNPJ)
+            End Try
+        End Using
+    End Sub
+
+    ' Fornecedor de outro estado: a diferença de ICMS (17,5% menos a alíquota da nota) entra no
+    ' custo, e desmarcá-la a tira.
+    <Fact>
+    Public Sub Compra_de_outro_estado_soma_a_diferenca_de_ICMS_ao_custo()
+        Prepara()
+        Cadastra_Fornecedor_Produto("600004", "64.000.000/0001-06", "7890000600047")
+        Consulta("Update clientes set UF = 'MG' Where Codigo = '600004'")
+        Dim varXML As String = XML_Compra(CStr(varSorte.Next(100000, 999999)), "64000000000106", "F-04", "7890000600047", "10.0000", "10.0000000000", "100.00", "2027-01-15")
+        File.WriteAllText(varXML, File.ReadAllText(varXML).Replace("<pICMS>18.00</pICMS>", "<pICMS>12.00</pICMS>"))
+        Using r As New Respostas(DialogResult.OK)
+            Dim varTela As f_Compras_Add = Telas.f_Compras_Add
+            varTela.Show()
+            Chama(varTela, "Processa_XML", varXML)
+            Assert.True(varTela.chkDifEstatual.Checked)
+            Assert.Equal("5,50", varTela.grdProd.Rows(0).Cells("DiferencaICMS").Value)
+            Assert.Equal(10.55, CDbl(varTela.grdProd.Rows(0).Cells("Custo").Value))
+            varTela.chkDifEstatual.Checked = False
+            Assert.Equal(10.0, CDbl(varTela.grdProd.Rows(0).Cells("Custo").Value))
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' O XML de outra empresa (destinatário diferente) não entra na compra.
+    <Fact>
+    Public Sub Compra_recusa_o_XML_de_outro_destinatario()
+        Prepara()
+        Dim varXML As String = XML_Compra("600", "61000000000106", "F-01", "7890000600016", "1.0000", "1.00", "1.00", "2027-01-15")
+        File.WriteAllText(varXML, File.ReadAllText(varXML).Replace("<dest><CNPJ>11222333000181", "<dest><CNPJ>99888777000100"))
+        Using r As New Respostas(DialogResult.OK)
+            Dim varTela As f_Compras_Add = Telas.f_Compras_Add
+            varTela.Show()
+            Chama(varTela, "Processa_XML", varXML)
+            Assert.Contains(r.Textos, Function(x) x.StartsWith("O destinatário deste XML não confere com o cadastro da empresa."))
+            Assert.Equal("", varTela.txtNotaFiscal.Text)
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' 35. Estoque mínimo: média de venda por dia do período vezes o fator K, gravada no produto.
+    <Fact>
+    Public Sub Estoque_minimo_calcula_pela_venda_media_e_grava()
+        Prepara()
+        Consulta("Delete from produtos_grupos Where Codigo = '612'; Insert into produtos_grupos (Codigo, Descricao) values ('612', 'GRUPO MINIMO');")
+        Cadastra_Fornecedor_Produto("600090", "", "7890000600092")
+        Consulta("Update produtos set Grupo = '612', EstMinimo_000001 = null Where CodigoProduto = '600090'")
+        Cadastra_Cliente("600091")
+        Consulta("Delete vendai from vendai join vendac on vendai.Id_Referencia = concat('VDC-', vendac.Id_Chave) Where vendac.DataIND between '20390101' and '20390131'; Delete from vendac Where DataIND between '20390101' and '20390131'")
+        Grava_Venda("600091", New Date(2039, 1, 3), "600090", 12, 120, "Din")
+        Grava_Venda("600091", New Date(2039, 1, 8), "600090", 18, 180, "Din")
+        Using r As New Respostas(DialogResult.Yes)
+            Clica(Telas.f_MenuCadastrosOutros.cmdInventarios)
+            Dim varTela As f_ProdutosInventarios = Telas.f_ProdutosInventarios
+            Clica(varTela.cmdMinimo)
+            varTela.txtMinGrupo.Text = "612"
+            Chama(varTela, "txtMinGrupo_LostFocus", varTela.txtMinGrupo, EventArgs.Empty)
+            Assert.Equal("600090", varTela.grdMinimo.Rows(0).Cells("MinCodigoProduto").Value)
+            ' 30 vendidos em 10 dias: 3 por dia; fator K 10 dá mínimo 30.
+            varTela.cmdMinDataIni.Value = New Date(2039, 1, 1)
+            varTela.cmdMinDataIni.Checked = True
+            varTela.cmdMinDataFIM.Value = New Date(2039, 1, 11)
+            varTela.cmdMinDataFIM.Checked = True
+            varTela.txtFatorK.Text = "10"
+            Clica(varTela.cmdCalcMinimo)
+            Assert.Equal("3,000", varTela.grdMinimo.Rows(0).Cells("VMD").Value)
+            Assert.Equal(30, CInt(varTela.grdMinimo.Rows(0).Cells("MinMinimo").Value))
+            Clica(varTela.cmdGravaMinimo)
+            Assert.Equal(30.0, CDbl(Consulta("Select EstMinimo_000001 from produtos Where CodigoProduto = '600090'").Rows(0)(0)))
             varTela.Close()
         End Using
     End Sub

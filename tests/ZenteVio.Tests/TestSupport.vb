@@ -15,6 +15,11 @@ Public Module TestSupport
         BancoDados.Empresa_Dados("")
         If IsNothing(vgADOComLoc) Then vgADOComLoc = New cBancoDados(CType(Nothing, MySql.Data.MySqlClient.MySqlConnection))
         vgADOComLoc.OpenBD("")
+        ' As pastas que uma instalação Windows tem no C: (como start.sh): o Mono não mapeia a letra do disco,
+        ' então "C:\PNXML\x" é "C:/PNXML/x" na pasta atual.
+        For Each varPasta As String In {"C:/PNXML", "C:/SPED", "C:/VeltaTia/Sistema", "C:/VeltaTia/Conector/Entrada", "C:/VeltaTia/Conector/Saida", "C:/VeltaTia/Conector/Logs", "c:"}
+            Directory.CreateDirectory(varPasta)
+        Next
         varIniciado = True
     End Sub
 
