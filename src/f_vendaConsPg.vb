@@ -54,11 +54,10 @@ Public Class f_vendaConsPg
         grdVendas.Rows.Clear()
         grdVendas.Columns.Clear()
 
-        grdVendas.Columns.Add("Descricaopagamento", "Pagamento")
-        grdVendas.Columns.Add("total", "Total")
+        grdVendas.Columns.Add("DescricaoPagamento", "Pagamento")
+        grdVendas.Columns.Add("Total", "Total")
 
-        ' Column lookup by name ignores case, so "DescricaoPagamento" and "Total" find the columns
-        ' added as "Descricaopagamento" and "total".
+        ' Os nomes são os mesmos das buscas abaixo (no Mono a busca por nome difere maiúsculas).
         grdVendas.Columns("DescricaoPagamento").Frozen = True
         grdVendas.Columns("Total").Frozen = True
 

@@ -16,8 +16,19 @@ Public Class FinanceJobsTests
         Af_Fontes.Fontes_PDF() ' como f_Splash, antes do primeiro PDF
         Telas.f_Principal.lblUsuarioCod.Text = "001"
         Telas.f_Principal.lblUsuarioNome.Text = "ADMINISTRADOR"
-        Consulta("insert into clientes (Codigo, Nome, CPF) select @p0, @p1, @p2 from dual where not exists (select 1 from clientes where Codigo = @p0)", "700021", "CLIENTE FINANCEIRO 7", "700.000.000-21")
-        Consulta("insert into caixas (CodigoCaixa, CodigoLoja, Descricao, TipoCaixa) select @p0, @p1, @p2, @p3 from dual where not exists (select 1 from caixas where CodigoCaixa = @p0)", "721", varVG_Empresa.CodigoLoja, "CAIXA TESTE 721", "Geral")
+        Consulta("insert into caixa_planocontas (Codigo, Descricao) select @p0, @p1 from dual where not exists (select 1 from caixa_planocontas where Codigo = @p0)", "003.70", "DESPESAS TESTE 7")
+    End Sub
+
+    ' Cada teste usa os seus clientes e caixas (outras execuções da suíte podem correr ao mesmo tempo).
+    Private Sub Cliente(ByVal varCodigo As String)
+        Consulta("insert into clientes (Codigo, Nome, CPF) select @p0, @p1, @p2 from dual where not exists (select 1 from clientes where Codigo = @p0)", varCodigo, "PARTICIPANTE " & varCodigo, "700.000." & Right(varCodigo, 3) & "-00")
+        Consulta("delete from contas_rp where CodigoParticipante = @p0", varCodigo)
+    End Sub
+
+    Private Sub Caixa(ByVal varCodigo As String, ByVal varTipo As String)
+        Consulta("insert into caixas (CodigoCaixa, CodigoLoja, Descricao, TipoCaixa) select @p0, @p1, @p2, @p3 from dual where not exists (select 1 from caixas where CodigoCaixa = @p0)", varCodigo, varVG_Empresa.CodigoLoja, "CAIXA TESTE " & varCodigo, varTipo)
+        Consulta("delete from caixa_demonstrativo where CodigoCaixa = @p0", varCodigo)
+        Consulta("delete from pagamentos where Caixa = @p0", varCodigo)
     End Sub
 
     ' Chama o tratador (Private) de um botão que a tela deixa escondido por configuração.
@@ -29,8 +40,8 @@ Public Class FinanceJobsTests
     <Fact>
     Public Sub Contas_receber_inclui_baixa_desfaz_e_exclui()
         Entra()
-        Consulta("delete from contas_rp where CodigoParticipante = @p0", "700021")
-        Consulta("delete from caixa_demonstrativo where CodigoCaixa = @p0", "721")
+        Cliente("700021")
+        Caixa("721", "Geral")
         Using r As New Respostas(DialogResult.Yes)
             Dim varTela As f_ContasR_Add = Telas.f_ContasR_Add
             varTela.Show()
@@ -81,9 +92,8 @@ Public Class FinanceJobsTests
     <Fact>
     Public Sub Contas_pagar_inclui_baixa_desfaz_e_exclui()
         Entra()
-        Consulta("delete from contas_rp where CodigoParticipante = @p0", "700020")
-        Consulta("insert into clientes (Codigo, Nome, CPF) select @p0, @p1, @p2 from dual where not exists (select 1 from clientes where Codigo = @p0)", "700020", "FORNECEDOR FINANCEIRO 7", "70.000.000/0001-20")
-        Consulta("insert into caixa_planocontas (Codigo, Descricao) select @p0, @p1 from dual where not exists (select 1 from caixa_planocontas where Codigo = @p0)", "003.70", "DESPESAS TESTE 7")
+        Cliente("700020")
+        Caixa("726", "Geral")
         Using r As New Respostas(DialogResult.Yes)
             Dim varTela As f_ContasP_Add = Telas.f_ContasP_Add
             varTela.Show()
@@ -109,7 +119,7 @@ Public Class FinanceJobsTests
             varTela.cmdAberto.PerformClick()
             Assert.Equal(2, varTela.grdAbertas.Rows.Count)
             varTela.grdAbertas.Rows(0).Cells("Baixar").Value = True
-            varTela.lblCaixaCod.Text = "721"
+            varTela.lblCaixaCod.Text = "726"
             varTela.Procura_Caixa()
             varTela.cmdBaixar.PerformClick()
             Assert.Equal("90", Consulta("select Situacao from contas_rp where Id_Chave = @p0", varChave).Rows(0)(0))
@@ -136,16 +146,15 @@ Public Class FinanceJobsTests
     <Fact>
     Public Sub Caixa_abre_retira_repoe_e_fecha_com_a_contagem()
         Entra()
-        Consulta("insert into caixas (CodigoCaixa, CodigoLoja, Descricao, TipoCaixa) select @p0, @p1, @p2, @p3 from dual where not exists (select 1 from caixas where CodigoCaixa = @p0)", "723", varVG_Empresa.CodigoLoja, "CAIXA PDV 723", "PDV - Atendimento")
-        Consulta("delete from pagamentos where Caixa = @p0", "723")
-        Consulta("delete from caixa_demonstrativo where CodigoCaixa = @p0", "721")
+        Caixa("723", "PDV - Atendimento")
+        Caixa("728", "Geral")
         Using r As New Respostas(DialogResult.Yes)
             Dim varTela As f_Caixa_FD_Cad = Telas.f_Caixa_FD_Cad
             varTela.Show()
             Application.DoEvents()
             varTela.lblCaixaCod.Text = "723"
             varTela.Procura_Caixa()
-            varTela.lblCodCaixaDest.Text = "721"
+            varTela.lblCodCaixaDest.Text = "728"
             varTela.Procura_CaixaDest()
             Assert.Equal("-", varTela.LblSituacao.Text)
 
@@ -164,7 +173,7 @@ Public Class FinanceJobsTests
             Console.WriteLine(String.Join("|", r.Textos))
             Assert.Equal(75.0, CDbl(Consulta("select sum(Valor) from pagamentos where Caixa = @p0", "723").Rows(0)(0)))
             ' o caixa administrativo deu o troco e recebeu a sangria, e repôs os 5,00
-            Assert.Equal(-75.0, CDbl(Consulta("select sum(Valor) from caixa_demonstrativo where CodigoCaixa = @p0", "721").Rows(0)(0)))
+            Assert.Equal(-75.0, CDbl(Consulta("select sum(Valor) from caixa_demonstrativo where CodigoCaixa = @p0", "728").Rows(0)(0)))
             Assert.Equal(75.0, CDbl(varTela.LblTotalDia.Text))
 
             varTela.cmdTransferencias.PerformClick()
@@ -194,13 +203,14 @@ Public Class FinanceJobsTests
     <Fact>
     Public Sub Demonstrativo_lanca_aporte_retirada_e_transferencia()
         Entra()
-        Consulta("insert into caixas (CodigoCaixa, CodigoLoja, Descricao, TipoCaixa) select @p0, @p1, @p2, @p3 from dual where not exists (select 1 from caixas where CodigoCaixa = @p0)", "724", varVG_Empresa.CodigoLoja, "BANCO TESTE 724", "Administrativo")
-        Consulta("delete from caixa_demonstrativo where CodigoCaixa = @p0 or CodigoCaixa = @p1", "721", "724")
+        Caixa("724", "Administrativo")
+        Caixa("729", "Geral")
+        Caixa("730", "Geral")
         Using r As New Respostas(DialogResult.Yes)
             Dim varTela As f_CaixaDemonstrativo_Add = Telas.f_CaixaDemonstrativo_Add
             varTela.Show()
             Application.DoEvents()
-            varTela.lblCaixaCod.Text = "724"
+            varTela.lblCaixaCod.Text = "730"
             varTela.Procura_Caixa()
 
             varTela.cmdMovES.PerformClick()
@@ -218,14 +228,14 @@ Public Class FinanceJobsTests
 
             varTela.cmdTransferencias.PerformClick()
             Application.DoEvents()
-            varTela.lblCodCaixaOrig.Text = "724"
+            varTela.lblCodCaixaOrig.Text = "730"
             varTela.Procura_CaixaOrigem()
-            varTela.lblCodCaixaDest.Text = "721"
+            varTela.lblCodCaixaDest.Text = "729"
             varTela.Procura_CaixaDest()
             varTela.txtValorTransf.Text = "40,00"
             varTela.cmdConfirmaTransf.PerformClick()
             Console.WriteLine(String.Join("|", r.Textos))
-            Assert.Equal(40.0, CDbl(Consulta("select sum(Valor) from caixa_demonstrativo where CodigoCaixa = @p0", "721").Rows(0)(0)))
+            Assert.Equal(40.0, CDbl(Consulta("select sum(Valor) from caixa_demonstrativo where CodigoCaixa = @p0", "729").Rows(0)(0)))
             varTela.cmdTransferencias.PerformClick()
             varTela.cmdRecalcular.PerformClick()
             Assert.Equal(110.0, CDbl(varTela.LblSaldoCx.Text))
@@ -235,7 +245,7 @@ Public Class FinanceJobsTests
             Dim varLinha As DataGridViewRow = varTela.grdDCaixa.Rows.Cast(Of DataGridViewRow).First(Function(l) l.Cells("CodPC").FormattedValue.ToString = "LS")
             varTela.grdDCaixa.CurrentCell = varLinha.Cells("CodPC")
             Handler(varTela, "cmdExcluir_Click")
-            Assert.Equal(0, Consulta("select * from caixa_demonstrativo where CodigoCaixa = @p0", "721").Rows.Count)
+            Assert.Equal(0, Consulta("select * from caixa_demonstrativo where CodigoCaixa = @p0", "729").Rows.Count)
             Assert.Equal(150.0, CDbl(varTela.LblSaldoCx.Text))
 
             ' resumo do mês por grupo do plano de contas
@@ -270,10 +280,9 @@ Public Class FinanceJobsTests
     <Fact>
     Public Sub Mensalidades_geram_as_contas_a_receber_uma_vez_por_mes()
         Entra()
-        Consulta("insert into clientes (Codigo, Nome, CPF) select @p0, @p1, @p2 from dual where not exists (select 1 from clientes where Codigo = @p0)", "700016", "CLIENTE MENSAL 7", "700.000.000-16")
+        Cliente("700016")
         Consulta("insert into caixa_planocontas (Codigo, Descricao) select @p0, @p1 from dual where not exists (select 1 from caixa_planocontas where Codigo = @p0)", "004.70", "MENSALIDADES TESTE 7")
         Consulta("delete from contas_mensalrp where CodigoParticipante = @p0", "700016")
-        Consulta("delete from contas_rp where CodigoParticipante = @p0", "700016")
         Using r As New Respostas(DialogResult.Yes)
             Dim varTela As f_ContasR_Mensais = Telas.f_ContasR_Mensais
             varTela.Show()
@@ -281,7 +290,7 @@ Public Class FinanceJobsTests
             varTela.cmdProdutosAdd.PerformClick()
             varTela.txtCliente.Text = "700016"
             varTela.Procura_Cliente()
-            Assert.Equal("CLIENTE MENSAL 7", varTela.lblClienteInc.Text)
+            Assert.Equal("PARTICIPANTE 700016", varTela.lblClienteInc.Text)
             varTela.txtVencDia.Text = "10"
             varTela.txtValorInc.Text = "99,90"
             varTela.txtPContas.Text = "4.70"
@@ -321,8 +330,7 @@ Public Class FinanceJobsTests
     <Fact>
     Public Sub Listagem_mostra_o_calendario_a_lista_e_o_grafico_do_mes()
         Entra()
-        Consulta("insert into clientes (Codigo, Nome, CPF) select @p0, @p1, @p2 from dual where not exists (select 1 from clientes where Codigo = @p0)", "700022", "FORNECEDOR LISTA 7", "70.000.000/0001-22")
-        Consulta("delete from contas_rp where CodigoParticipante = @p0", "700022")
+        Cliente("700022")
         Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, Observacao) values ('7022A', 'P', @p0, '00', '2033-06-08', 60, ''), ('7022B', 'P', @p0, '00', '2033-06-08', 40, '')", "700022")
         Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, ValorRecebido, DataPagamento, Observacao) values ('7022C', 'P', @p0, '90', '2033-06-09', 25, 25, '2033-06-09', '')", "700022")
         Using r As New Respostas(DialogResult.Yes)
@@ -370,7 +378,7 @@ Public Class FinanceJobsTests
         Entra()
         Consulta("delete from centrocusto where Codigo like '70%'")
         Consulta("delete from contas_rp where Id_Chave = '7025A'")
-        Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, CCentroCusto, Observacao) values ('7025A', 'P', '700020', '00', '2033-07-01', 300, '701', '')")
+        Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, CCentroCusto, Observacao) values ('7025A', 'P', '700029', '00', '2033-07-01', 300, '701', '')")
         Consulta("insert into centrocusto (Codigo, Descricao, TipoCCEv) values ('702', 'OBRAS 7', 'CC')")
         Using r As New Respostas(DialogResult.Yes)
             Telas.f_MenuConsultas.Show()
@@ -411,9 +419,8 @@ Public Class FinanceJobsTests
     <Fact>
     Public Sub DRE_soma_as_despesas_do_plano_por_mes()
         Entra()
-        Consulta("insert into caixa_planocontas (Codigo, Descricao) select @p0, @p1 from dual where not exists (select 1 from caixa_planocontas where Codigo = @p0)", "003.70", "DESPESAS TESTE 7")
         Consulta("delete from contas_rp where Id_Chave like '7026%'")
-        Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, CPlanoContas, Observacao) values ('7026A', 'P', '700020', '00', '2016-02-10', 100, '003.70', ''), ('7026B', 'P', '700020', '90', '2016-02-20', 23, '003.70', '')")
+        Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, CPlanoContas, Observacao) values ('7026A', 'P', '700026', '00', '2016-02-10', 100, '003.70', ''), ('7026B', 'P', '700026', '90', '2016-02-20', 23, '003.70', '')")
         Using r As New Respostas(DialogResult.Yes)
             Telas.f_MenuConsultas.Show()
             Handler(Telas.f_MenuConsultas, "cmdDRE_Click")
@@ -439,7 +446,7 @@ Public Class FinanceJobsTests
     Public Sub Fluxo_de_caixa_acumula_receber_menos_pagar_por_dia()
         Entra()
         Consulta("delete from contas_rp where Id_Chave like '7027%'")
-        Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, Observacao) values ('7027A', 'R', '700021', '00', '2034-03-05', 700, ''), ('7027B', 'P', '700020', '00', '2034-03-10', 300, ''), ('7027C', 'P', '700020', '90', '2034-03-10', 50, '')")
+        Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, Observacao) values ('7027A', 'R', '700028', '00', '2034-03-05', 700, ''), ('7027B', 'P', '700028', '00', '2034-03-10', 300, ''), ('7027C', 'P', '700028', '90', '2034-03-10', 50, '')")
         Using r As New Respostas(DialogResult.Yes)
             Telas.f_Caixa_Mais.Show()
             Telas.f_Caixa_Mais.cmdFluxoCaixa.PerformClick()
@@ -462,8 +469,9 @@ Public Class FinanceJobsTests
     <Fact>
     Public Sub Contas_receber_baixa_bloqueada_por_B3_e_com_juros_e_multa_quando_vencida()
         Entra()
-        Consulta("delete from contas_rp where CodigoParticipante = @p0", "700021")
-        Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, Observacao) values ('7021J', 'R', @p0, '00', @p1, 100, '')", "700021", Date.Today.AddDays(-10))
+        Cliente("700025")
+        Caixa("725", "Geral")
+        Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, Observacao) values ('7025J', 'R', @p0, '00', @p1, 100, '')", "700025", Date.Today.AddDays(-10))
         Try
             Using r As New Respostas(DialogResult.No)
                 Telas.f_ContasR_Mais.Show()
@@ -479,23 +487,23 @@ Public Class FinanceJobsTests
                 Dim varTela As New f_ContasR_Add
                 varTela.Show()
                 Application.DoEvents()
-                varTela.txtCliente.Text = "700021"
+                varTela.txtCliente.Text = "700025"
                 varTela.Procura_Cliente()
                 varTela.cmdAberto.PerformClick()
                 ' 10 dias a 3% ao mês = 1,00; multa de 2% = 2,00
                 Assert.Equal(3.0, CDbl(varTela.grdAbertas.Rows(0).Cells("Acrescimo").Value))
                 varTela.grdAbertas.Rows(0).Cells("Baixar").Value = True
-                varTela.lblCaixaCod.Text = "721"
+                varTela.lblCaixaCod.Text = "725"
                 varTela.Procura_Caixa()
 
                 varVG_RegistroTAviso = "B3"
                 varTela.cmdBaixar.PerformClick()
                 Assert.Contains(varVGAvisoB, r.Textos)
-                Assert.Equal("00", Consulta("select Situacao from contas_rp where Id_Chave = '7021J'").Rows(0)(0))
+                Assert.Equal("00", Consulta("select Situacao from contas_rp where Id_Chave = '7025J'").Rows(0)(0))
 
                 varVG_RegistroTAviso = "N"
                 varTela.cmdBaixar.PerformClick()
-                Dim varConta As DataTable = Consulta("select * from contas_rp where Id_Chave = '7021J'")
+                Dim varConta As DataTable = Consulta("select * from contas_rp where Id_Chave = '7025J'")
                 Assert.Equal("90", varConta.Rows(0)("Situacao"))
                 Assert.Equal(103.0, CDbl(varConta.Rows(0)("ValorRecebido")))
                 varTela.Close()
@@ -512,29 +520,28 @@ Public Class FinanceJobsTests
     <Fact>
     Public Sub Contas_pagar_exige_plano_de_contas_e_a_vista_ja_sai_paga()
         Entra()
-        Consulta("delete from contas_rp where CodigoParticipante = @p0", "700020")
-        Consulta("insert into clientes (Codigo, Nome, CPF) select @p0, @p1, @p2 from dual where not exists (select 1 from clientes where Codigo = @p0)", "700020", "FORNECEDOR FINANCEIRO 7", "70.000.000/0001-20")
-        Consulta("insert into caixa_planocontas (Codigo, Descricao) select @p0, @p1 from dual where not exists (select 1 from caixa_planocontas where Codigo = @p0)", "003.70", "DESPESAS TESTE 7")
+        Cliente("700027")
+        Caixa("727", "Geral")
         Using r As New Respostas(DialogResult.Yes)
             Dim varTela As New f_ContasP_Add
             varTela.Show()
             Application.DoEvents()
-            varTela.txtCliente.Text = "700020"
+            varTela.txtCliente.Text = "700027"
             varTela.Procura_Cliente()
             varTela.grdVencimentos.Rows.Add("1", "", "", "10/02/2030", "80,00")
             varTela.cmdGravar.PerformClick()
             Assert.Contains("É necessário selecionar o plano de contas.", r.Textos)
-            Assert.Equal(0, Consulta("select * from contas_rp where CodigoParticipante = @p0", "700020").Rows.Count)
+            Assert.Equal(0, Consulta("select * from contas_rp where CodigoParticipante = @p0", "700027").Rows.Count)
             Telas.f_Caixa_PC_Find.Close()
 
             varTela.txtPContas.Text = "3.70"
             varTela.Procura_PConta()
             varTela.cboTipo.SelectedIndex = 0
             varTela.txtValor.Text = "45,50"
-            varTela.lblCaixaCod.Text = "721"
+            varTela.lblCaixaCod.Text = "727"
             varTela.Procura_Caixa()
             varTela.cmdGravar.PerformClick()
-            Dim varConta As DataTable = Consulta("select * from contas_rp where CodigoParticipante = @p0", "700020")
+            Dim varConta As DataTable = Consulta("select * from contas_rp where CodigoParticipante = @p0", "700027")
             Assert.Equal(1, varConta.Rows.Count)
             Assert.Equal("90", varConta.Rows(0)("Situacao"))
             Assert.Equal(45.5, CDbl(varConta.Rows(0)("ValorRecebido")))

@@ -386,7 +386,7 @@ Public Class RegistersJobsTests
             varTela.chkZerados.Checked = True
             varTela.txtProcurar.Text = "EDICAO LOTE 9000"
             varTela.cmdFind.PerformClick()
-            Log("lote: tab1=" & varTela.tab1.SelectedIndex & " tp=" & varTela.tabTPesq.SelectedIndex & " rows=" & varTela.grdProdG.Rows.Count & " ds=" & If(varTela.grdProdG.DataSource Is Nothing, -1, CType(varTela.grdProdG.DataSource, DataTable).Rows.Count) & " gvis=" & varTela.grdProdG.Visible & " h=" & varTela.grdProdG.IsHandleCreated & " findvis=" & varTela.cmdFind.CanSelect & " z=" & varTela.chkZerados.Checked & " neg=" & varTela.chkNegativos.Checked & " pos=" & varTela.chkPositivos.Checked)
+            Log("lote: rows=" & varTela.grdProdG.Rows.Count & " h=" & varTela.grdProdG.IsHandleCreated & " par=" & (varTela.grdProdG.Parent Is Nothing) & " tab1h=" & varTela.tab1.IsHandleCreated & " formh=" & varTela.IsHandleCreated & " vis=" & varTela.Visible)
             Assert.Equal(2, varTela.grdProdG.Rows.Cast(Of DataGridViewRow).Count(Function(l) Not l.IsNewRow))
             For Each varLinha As DataGridViewRow In varTela.grdProdG.Rows
                 If varLinha.IsNewRow Then Continue For
