@@ -605,6 +605,7 @@ CREATE TABLE IF NOT EXISTS `fiscali` (
   `Quantidade` decimal(15,4) DEFAULT NULL,
   `QuantidadeEmbalagem` decimal(15,4) DEFAULT NULL,
   `Subtotal` decimal(15,2) DEFAULT NULL,
+  `Sugestao` decimal(15,2) DEFAULT NULL,
   `TipoES` varchar(60) DEFAULT NULL,
   `Unidade` varchar(60) DEFAULT NULL,
   `ValorCofins` decimal(15,2) DEFAULT NULL,
@@ -638,7 +639,7 @@ CREATE TABLE IF NOT EXISTS `grades` (
   `CodigoGrade` varchar(60) DEFAULT NULL,
   `DescricaoAtributo` varchar(150) DEFAULT NULL,
   `DescricaoGrade` varchar(150) DEFAULT NULL,
-  `Item` int(11) DEFAULT NULL,
+  `Item` varchar(60) DEFAULT NULL,
   PRIMARY KEY (`Id`),
   KEY `Id_Chave` (`Id_Chave`)
 ) ENGINE=MyISAM DEFAULT CHARSET=utf8mb4;
@@ -1041,6 +1042,7 @@ CREATE TABLE IF NOT EXISTS `produtos_grupos` (
   `Status_Rede` varchar(5) DEFAULT NULL,
   `Codigo` varchar(60) DEFAULT NULL,
   `Descricao` varchar(150) DEFAULT NULL,
+  `Margem` decimal(15,4) DEFAULT NULL,
   PRIMARY KEY (`Id`),
   KEY `Id_Chave` (`Id_Chave`)
 ) ENGINE=MyISAM DEFAULT CHARSET=utf8mb4;

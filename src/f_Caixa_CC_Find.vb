@@ -93,6 +93,11 @@ Public Class f_Caixa_CC_Find
             f_ContasR_Add.Procura_CCusto()
         End If
 
+        If varTela = "ContaReceberMensal" Then
+            f_ContasR_Mensais.txtCCusto.Text = lblCodigo.Text
+            f_ContasR_Mensais.lblCentroCusto.Text = tvGrupo.SelectedNode.Text
+        End If
+
         ' Grade de contas em aberto: colunas CCentroCusto (código) e CentroCusto (descrição).
         If varTela = "ContasRecGrdAb" Then
             f_ContasR_Add.grdAbertas.Rows(f_ContasR_Add.grdAbertas.CurrentRow.Index).Cells("CCentroCusto").Value = lblCodigo.Text

@@ -1263,7 +1263,7 @@ Partial Class f_Produtos
         'cboTipoItem
         '
         Me.cboTipoItem.Font = New System.Drawing.Font("Segoe UI", 9.75!)
-        Me.cboTipoItem.Items.AddRange(New Object() {"00 - Mercadoria para Revenda", "01 - Matéria-Prima", "02 - Embalagem", "03 - Produto em Processo", "04 - Produto Acabado", "05 - Subproduto", "06 - Produto Intermediário", "07 - Material de Uso e Consumo", "08 - Ativo Imobilizado", "09 - Serviços", "10 - Outros insumos", "99 - Outras"})
+        Me.cboTipoItem.Items.AddRange(New Object() {"00 - Mercadoria para Revenda", "01 - Matéria-Prima", "02 - Embalagem", "03 - Produto em Processo", "04 - Produto Acabado", "05 - Subproduto", "06 - Produto Intermediário", "07 - Material de Uso e Consumo", "08 - Ativo Imobilizado", "09 - Serviços", "10 - Outros insumos", "11 - Produto com grade", "99 - Outras"})
         Me.cboTipoItem.Location = New System.Drawing.Point(110, 28)
         Me.cboTipoItem.Name = "cboTipoItem"
         Me.cboTipoItem.Size = New System.Drawing.Size(260, 23)

@@ -474,7 +474,7 @@ Proxima_LinhaMin:
         LblStatus.Text = ""
     End Sub
 
-    Private Sub chkMinimos_CheckedChanged(sender As Object, e As EventArgs) Handles chkMinimos.CheckedChanged
+    Private Sub chkMinimos_CheckedChanged(sender As Object, e As EventArgs) Handles chkMinimos.CheckedChanged, PN_BotaoFlat1.Click
         Procura_GrupoIntEM()
     End Sub
 End Class

@@ -3,6 +3,7 @@ Imports System.Windows.Forms
 ' Financeiro e caixa: contas a receber e a pagar, mensalidades, caixa, demonstrativo, centros de custo e DRE.
 ' As linhas gravadas por estes testes usam códigos começados por 7.
 Public Class FinanceJobsTests
+    Implements IDisposable
 
     ' As telas como o programa as abre (instâncias padrão de My.Forms).
     Private ReadOnly Property Telas As ZenteVio.My.MyProject.MyForms
@@ -29,6 +30,15 @@ Public Class FinanceJobsTests
         Consulta("insert into caixas (CodigoCaixa, CodigoLoja, Descricao, TipoCaixa) select @p0, @p1, @p2, @p3 from dual where not exists (select 1 from caixas where CodigoCaixa = @p0)", varCodigo, varVG_Empresa.CodigoLoja, "CAIXA TESTE " & varCodigo, varTipo)
         Consulta("delete from caixa_demonstrativo where CodigoCaixa = @p0", varCodigo)
         Consulta("delete from pagamentos where Caixa = @p0", varCodigo)
+    End Sub
+
+    ' Ao fim de cada teste fecha as telas que ele abriu (painéis laterais, relatórios), como o usuário faria.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Using r As New Respostas(DialogResult.Yes)
+            For Each varForm As Form In Application.OpenForms.Cast(Of Form).ToList
+                If varForm.GetType.Assembly Is GetType(f_Principal).Assembly AndAlso Not TypeOf varForm Is f_Principal Then varForm.Close()
+            Next
+        End Using
     End Sub
 
     ' Chama o tratador (Private) de um botão que a tela deixa escondido por configuração.
@@ -283,6 +293,7 @@ Public Class FinanceJobsTests
         Cliente("700016")
         Consulta("insert into caixa_planocontas (Codigo, Descricao) select @p0, @p1 from dual where not exists (select 1 from caixa_planocontas where Codigo = @p0)", "004.70", "MENSALIDADES TESTE 7")
         Consulta("delete from contas_mensalrp where CodigoParticipante = @p0", "700016")
+        Consulta("insert into centrocusto (Codigo, Descricao, TipoCCEv) select '716', 'LOJA 7', 'CC' from dual where not exists (select 1 from centrocusto where Codigo = '716')")
         Using r As New Respostas(DialogResult.Yes)
             Dim varTela As f_ContasR_Mensais = Telas.f_ContasR_Mensais
             varTela.Show()
@@ -290,15 +301,20 @@ Public Class FinanceJobsTests
             varTela.cmdProdutosAdd.PerformClick()
             varTela.txtCliente.Text = "700016"
             varTela.Procura_Cliente()
-            Assert.Equal("PARTICIPANTE 700016", varTela.lblClienteInc.Text)
+            Assert.Equal("700016", varTela.txtClienteInc.Text)
             varTela.txtVencDia.Text = "10"
             varTela.txtValorInc.Text = "99,90"
             varTela.txtPContas.Text = "4.70"
             varTela.Procura_PConta()
+            varTela.cmdCCFind.PerformClick()
+            Application.DoEvents()
+            Telas.f_Caixa_CC_Find.tvGrupo.SelectedNode = Telas.f_Caixa_CC_Find.tvGrupo.Nodes.Find("716", True)(0)
+            Telas.f_Caixa_CC_Find.cmdConfirma.PerformClick()
             varTela.cmdGravar.PerformClick()
             Dim varMensal As DataTable = Consulta("select * from contas_mensalrp where CodigoParticipante = @p0", "700016")
             Assert.Equal(1, varMensal.Rows.Count)
             Assert.Equal("004.70", varMensal.Rows(0)("CPlanoContas"))
+            Assert.Equal("716", varMensal.Rows(0)("CCentroCusto"))
 
             varTela.cmdPesquisa.PerformClick()
             Dim varLinha As DataGridViewRow = varTela.grdGMensal.Rows.Cast(Of DataGridViewRow).First(Function(l) l.Cells("CodigoCliente").FormattedValue.ToString = "700016")
@@ -312,6 +328,7 @@ Public Class FinanceJobsTests
             Assert.Equal(New Date(2031, 1, 10), CDate(varContas.Rows(0)("Vencimento")))
             Assert.Equal(99.9, CDbl(varContas.Rows(2)("ValorParcela")))
             Assert.Equal("004.70", varContas.Rows(2)("CPlanoContas"))
+            Assert.Equal("716", varContas.Rows(2)("CCentroCusto"))
 
             varTela.cmdGerar.PerformClick()
             Assert.Equal(3, Consulta("select * from contas_rp where CodigoParticipante = @p0", "700016").Rows.Count)
@@ -548,6 +565,49 @@ Public Class FinanceJobsTests
             Assert.Equal(-45.5, CDbl(Consulta("select Valor from caixa_demonstrativo where Id_Referencia = @p0", "CPg-" & varConta.Rows(0)("Id_Chave").ToString).Rows(0)(0)))
             varTela.Close()
         End Using
+    End Sub
+
+    ' Regra da retirada com item de caixa (caixa_fditens): sai do PDV, entra no caixa destino e lá vira uma conta a pagar já paga no plano do item.
+    <Fact>
+    Public Sub Caixa_retirada_por_item_gera_conta_paga_no_caixa_destino()
+        Entra()
+        Cliente("700035")
+        Caixa("733", "PDV - Atendimento")
+        Caixa("734", "Geral")
+        Consulta("delete from caixa_fditens where Descricao = 'VALE TESTE 7'")
+        Consulta("insert into caixa_fditens (Descricao, TipoES, CaixaDestino, PlanoContas, CodigoParticipante) values ('VALE TESTE 7', 'S', '734', '003.70', '700035')")
+        Try
+            Using r As New Respostas(DialogResult.Yes)
+                Dim varTela As f_Caixa_FD_Cad = Telas.f_Caixa_FD_Cad
+                varTela.Show()
+                Application.DoEvents()
+                varTela.lblCaixaCod.Text = "733"
+                varTela.Procura_Caixa()
+                varTela.lblCodCaixaDest.Text = "734"
+                varTela.Procura_CaixaDest()
+                varTela.txtAbertura.Text = "50,00"
+                varTela.cmdAbrir.PerformClick()
+
+                varTela.cmdRetirada.PerformClick()
+                varTela.cboItensRet.SelectedIndex = varTela.cboItensRet.FindString("VALE TESTE 7")
+                varTela.txtValor.Text = "20,00"
+                varTela.txtMotivo.Text = "JOAO"
+                varTela.cmdConfirma.PerformClick()
+                Assert.Equal(30.0, CDbl(Consulta("select sum(Valor) from pagamentos where Caixa = @p0", "733").Rows(0)(0)))
+                Dim varConta As DataTable = Consulta("select * from contas_rp where CodigoParticipante = @p0", "700035")
+                Assert.Equal(1, varConta.Rows.Count)
+                Assert.Equal("90", varConta.Rows(0)("Situacao"))
+                Assert.Equal(20.0, CDbl(varConta.Rows(0)("ValorRecebido")))
+                Dim varSaida As DataTable = Consulta("select * from caixa_demonstrativo where Id_Referencia = @p0", "CPg-" & varConta.Rows(0)("Id_Chave").ToString)
+                Assert.Equal("734", varSaida.Rows(0)("CodigoCaixa"))
+                Assert.Equal("003.70", varSaida.Rows(0)("CodigoHistorico"))
+                ' o caixa destino pagou o troco da abertura, recebeu os 20,00 e pagou a conta
+                Assert.Equal(-50.0, CDbl(Consulta("select sum(Valor) from caixa_demonstrativo where CodigoCaixa = @p0", "734").Rows(0)(0)))
+                varTela.Close()
+            End Using
+        Finally
+            Consulta("delete from caixa_fditens where Descricao = 'VALE TESTE 7'")
+        End Try
     End Sub
 
 End Class

@@ -189,6 +189,35 @@ Public Class FiscalJobsTests
         End Using
     End Sub
 
+    ' Aviso de NCM do SPED: o item de compra com crédito de PIS/Cofins cujo NCM não tributa PIS/Cofins
+    ' é apontado; o de NCM que tributa, não.
+    <Fact>
+    Public Sub SPED_aponta_credito_de_PIS_em_NCM_que_nao_tributa()
+        Entra()
+        Consulta("delete from fiscali where Id_Referencia = @p0", "NFC-5FJ34E")
+        Consulta("delete from fiscalc where Id_Chave = @p0", "5FJ34E")
+        Consulta("insert into produtos_ncm (Codigo, Descricao, TributaPC) select @p0, 'NCM FISCAL 5N', 'N' from dual where not exists (select 1 from produtos_ncm where Codigo = @p0)", "55555550")
+        Consulta("insert into produtos_ncm (Codigo, Descricao, TributaPC) select @p0, 'NCM FISCAL 5S', 'S' from dual where not exists (select 1 from produtos_ncm where Codigo = @p0)", "55555551")
+        Consulta("insert into produtos (CodigoProduto, Descricao, Unidade, NCM_SH) select @p0, 'PRODUTO FISCAL 5N', 'UN', '55555550' from dual where not exists (select 1 from produtos where CodigoProduto = @p0)", "500150")
+        Consulta("insert into produtos (CodigoProduto, Descricao, Unidade, NCM_SH) select @p0, 'PRODUTO FISCAL 5S', 'UN', '55555551' from dual where not exists (select 1 from produtos where CodigoProduto = @p0)", "500151")
+        Consulta("insert into fiscalc (Id_Chave, CodigoParticipante, DataEntrada, DataEmissao, NumeroNFe, ChaveNFe, TotalNotaFiscal, TipoPgto, ValorDesconto, ValorProdutos, ValorDespesas, ValorST, BaseCalculoICMS, ValorICMS, ValorIPI) values ('5FJ34E', '500036', '2021-02-10', '2021-02-09', '500036', '', 200, '0', 0, 200, 0, 0, 0, 0, 0)")
+        For Each varItem In {"1;500150", "2;500151"}
+            Consulta("insert into fiscali (Id_Chave, Id_Referencia, Item, CodigoProduto, Quantidade, Unidade, Subtotal, ValorDesconto, CST_ICMS, CFOP, Base_ICMS_Normal, PICMS_Normal, ICMS_Normal, ValorIPI, CST_PIS, ValorPIS, ValorCofins, ValorTotalFinal) values (@p0, 'NFC-5FJ34E', @p1, @p2, 1, 'UN', 100, 0, '000', '5102', 0, 0, 0, 0, '01', 1.65, 7.6, 100)", "5FJ34F" & varItem.Split(";"c)(0), varItem.Split(";"c)(0), varItem.Split(";"c)(1))
+        Next
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_SPED = Forms.f_SPED
+            Abre(varTela)
+            varTela.cmdMesAno.Value = New Date(2021, 2, 15)
+            varTela.lstErros.Items.Clear()
+            Evento(varTela, "cmdContagem_Click")
+            Dim varAvisos As List(Of String) = varTela.lstErros.Items.Cast(Of Object).Select(Function(x) x.ToString).ToList
+            Assert.Contains("- CST de PIS divergente do NCM no produto : 500150", varAvisos)
+            Assert.DoesNotContain("- CST de PIS divergente do NCM no produto : 500151", varAvisos)
+            Assert.Equal("Ok, verificação concluída.", varTela.LblStatus.Text)
+            varTela.Close()
+        End Using
+    End Sub
+
     ' Job 17: lote de RPS das mensalidades marcadas para NFS-e; o pedido fica na Entrada do conector.
     <Fact>
     Public Sub NFSe_lote_gera_RPS_na_entrada_do_conector()
@@ -242,6 +271,25 @@ Public Class FiscalJobsTests
                 ' Um RPS pendente não gera outra NFS-e.
                 Evento(varTela, "cmdNotasLote_Click")
                 Assert.Contains("RPS-Pendente não deve gerar nova NFS-e, atualize o status ou cancele-a primeiramente.", r.Textos)
+
+                ' Consulta da situação: a resposta, dada aqui no lugar do conector, autoriza a NFS-e.
+                Directory.CreateDirectory(Path.Combine(varPasta, "Saida"))
+                Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 100}
+                    AddHandler varRelogio.Tick, Sub()
+                                                    For Each varPedido As String In Directory.GetFiles(Path.Combine(varPasta, "Entrada"), "Consulta-*.xml")
+                                                        File.Delete(varPedido)
+                                                        File.WriteAllText(Path.Combine(varPasta, "Saida", "Retorno-" & varRPS & ".xml"), "<Documento><DocModelo>NFSe</DocModelo><DocNumero>" & varRPS & "</DocNumero><Situacao><SitCodigo>100</SitCodigo><SitDescricao>Autorizada</SitDescricao></Situacao></Documento>")
+                                                    Next
+                                                End Sub
+                    varRelogio.Start()
+                    Evento(varTela, "cmdAtualizar_Click")
+                End Using
+                Assert.Equal("NFS-e", Consulta("select TipoDocumento from contas_rp where Id_Chave = @p0", "5FJ17C").Rows(0)(0))
+                Assert.Equal("NFS-e", varTela.grdLote.Rows(0).Cells("Situacao").Value)
+                ' O cancelamento é só de RPS: uma NFS-e autorizada fica como está.
+                Evento(varTela, "cmdCancelar_Click")
+                Assert.Contains(r.Textos, Function(x) x.EndsWith("Não cancela NFS-e."))
+                Assert.Equal("NFS-e", Consulta("select TipoDocumento from contas_rp where Id_Chave = @p0", "5FJ17C").Rows(0)(0))
                 varTela.Close()
             End Using
         Finally

@@ -386,7 +386,6 @@ Public Class RegistersJobsTests
             varTela.chkZerados.Checked = True
             varTela.txtProcurar.Text = "EDICAO LOTE 9000"
             varTela.cmdFind.PerformClick()
-            Log("lote: rows=" & varTela.grdProdG.Rows.Count & " h=" & varTela.grdProdG.IsHandleCreated & " par=" & (varTela.grdProdG.Parent Is Nothing) & " tab1h=" & varTela.tab1.IsHandleCreated & " formh=" & varTela.IsHandleCreated & " vis=" & varTela.Visible)
             Assert.Equal(2, varTela.grdProdG.Rows.Cast(Of DataGridViewRow).Count(Function(l) Not l.IsNewRow))
             For Each varLinha As DataGridViewRow In varTela.grdProdG.Rows
                 If varLinha.IsNewRow Then Continue For
@@ -453,6 +452,177 @@ Public Class RegistersJobsTests
             Assert.Contains(r.Textos, Function(t) t.StartsWith("Empresa selecionada") And t.Contains(varVG_Empresa.CNPJ))
             Assert.Equal("000001", varVG_Empresa.CodigoLoja)
             Assert.True(varTela.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Grade_cria_a_variacao_do_produto_com_o_item_escolhido()
+        Entra()
+        Using r As New Respostas(DialogResult.OK)
+            Consulta("delete from grades where CodigoGrade = @p0", "901")
+            Consulta("insert into grades (CodigoGrade, DescricaoGrade, CodigoAtributo, DescricaoAtributo, Item) values ('901', 'GRADE TESTE 901', '01', 'TAMANHO', 'P'), ('901', 'GRADE TESTE 901', '01', 'TAMANHO', 'M')")
+            Consulta("insert ignore into produtos_ncm (Codigo, Descricao) values (@p0, @p1)", "9999.99.99", "NCM TESTE 9")
+            Produto("900051", "CAMISETA TESTE 900051")
+            Consulta("update produtos set NCM_SH = '9999.99.99' where CodigoProduto = @p0", "900051")
+            Consulta("delete from produtos where Descricao like @p0", "CAMISETA TESTE 900051 - %")
+            Dim varTela As f_Produtos = Telas.f_Produtos
+            varTela.Show()
+            Application.DoEvents()
+            varTela.txtCodigo.Text = "900051"
+            varTela.Procura_Registro()
+            varTela.cmdTributacao.PerformClick()
+            varTela.cboTipoItem.SelectedIndex = 11
+            varTela.cmdGrade2.PerformClick()
+            Assert.Equal(5, varTela.tab1.SelectedIndex)
+            varTela.cboGrade.SelectedIndex = varTela.cboGrade.Items.Cast(Of Object).ToList.FindIndex(Function(i) i.ToString.EndsWith("◘901"))
+            varTela.cboItem.SelectedIndex = varTela.cboItem.FindStringExact("M")
+            varTela.cmdCriarGrade.PerformClick()
+            Log("grade: " & String.Join("|", r.Textos))
+            Dim varTb As DataTable = Consulta("select * from produtos where Descricao = @p0", "CAMISETA TESTE 900051 - M")
+            Assert.Equal(1, varTb.Rows.Count)
+            Assert.Equal("11", varTb.Rows(0)("TipoItem").ToString)
+            Assert.Equal("901.01.M", varTb.Rows(0)("CodigoGrade").ToString)
+            Consulta("delete from produtos where Descricao like @p0", "CAMISETA TESTE 900051 - %")
+            varTela.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Caixa_gravado_e_lido_pelo_codigo()
+        Entra()
+        Using r As New Respostas(DialogResult.OK)
+            Consulta("delete from caixas where CodigoCaixa = @p0", "901")
+            Dim varTela As f_Caixas_Cad = Telas.f_Caixas_Cad
+            varTela.Show()
+            Application.DoEvents()
+            Try
+                varTela.txtCodigo.Text = "901"
+                varTela.Procura_Registro()
+                varTela.txtDescricao.Text = "CAIXA TESTE 901"
+                varTela.cboTipoCaixa.Text = "Outros"
+                varTela.cmdGravar.PerformClick()
+                Assert.Equal("", varTela.txtDescricao.Text)
+                varTela.txtCodigo.Text = "901"
+                varTela.Procura_Registro()
+                Assert.Equal("CAIXA TESTE 901", varTela.txtDescricao.Text)
+                Assert.Equal("Outros", varTela.cboTipoCaixa.Text)
+                Assert.Equal(varVG_Empresa.CodigoLoja, Consulta("select CodigoLoja from caixas where CodigoCaixa = @p0", "901").Rows(0)(0).ToString)
+            Finally
+                Consulta("delete from caixas where CodigoCaixa = @p0", "901")
+                varTela.Close()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Conta_do_plano_gravada_aparece_na_arvore_da_procura()
+        Entra()
+        Using r As New Respostas(DialogResult.OK)
+            Consulta("delete from caixa_planocontas where Codigo = @p0", "003.91")
+            Dim varFind As f_Caixa_PC_Find = Telas.f_Caixa_PC_Find
+            varFind.Show()
+            Application.DoEvents()
+            varFind.cmdCadUsu.PerformClick()
+            Dim varTela As f_Caixa_PC_Cad = Telas.f_Caixa_PC_Cad
+            varTela.txtCodigo.Text = "3.91"
+            varTela.Procura_Registro()
+            Assert.Equal("003.91", varTela.txtCodigo.Text)
+            varTela.txtDescricao.Text = "DESPESA TESTE 9"
+            varTela.cmdGravar.PerformClick()
+            Try
+                Dim varNo As TreeNode = varFind.tvGrupo.Nodes.Find("003.91", True).Single
+                Assert.Equal("003", varNo.Parent.Name)
+                Assert.Equal("DESPESA TESTE 9", varNo.Text)
+            Finally
+                Consulta("delete from caixa_planocontas where Codigo = @p0", "003.91")
+                varTela.Close()
+                varFind.Close()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Edicao_nova_lista_so_os_produtos_sem_movimento_recente()
+        Entra()
+        Using r As New Respostas(DialogResult.OK)
+            Produto("900061", "PARADO TESTE 900061")
+            Produto("900062", "VENDIDO TESTE 900062")
+            Consulta("insert into produtos_movestoquef (CodigoProduto, CodigoHistorico, DataMovimento, Quantidade, TipoES, Id_Chave) values (@p0, 'Vendas', now(), 1, 'S', @p0)", "900062")
+            Telas.f_Produtos_Edit.Show()
+            Telas.f_Produtos_Edit.cmdInativar.PerformClick()
+            Dim varTela As fProdutosEdit = Telas.fProdutosEdit
+            Application.DoEvents()
+            varTela.btnAtualizar.PerformClick()
+            Dim varCodigos As List(Of String) = varTela.grdProdutos.Rows.Cast(Of DataGridViewRow).Select(Function(l) CStr(l.Cells("colCodigoProduto").Value)).ToList
+            Assert.Contains("900061", varCodigos)
+            Assert.DoesNotContain("900062", varCodigos)
+            varTela.Close()
+            Telas.f_Produtos_Edit.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Troca_de_preco_guarda_o_preco_anterior_e_o_historico()
+        Entra()
+        Using r As New Respostas(DialogResult.OK)
+            Produto("900071", "PRECO TESTE 900071")
+            Consulta("update produtos set PrecoVenda = 20, NCM_SH = '9999.99.99' where CodigoProduto = @p0", "900071")
+            Consulta("insert ignore into produtos_ncm (Codigo, Descricao) values (@p0, @p1)", "9999.99.99", "NCM TESTE 9")
+            Consulta("delete from produtos_precos where CodigoProduto = @p0", "900071")
+            Dim varTela As f_Produtos = Telas.f_Produtos
+            varTela.Show()
+            Application.DoEvents()
+            varTela.txtCodigo.Text = "900071"
+            varTela.Procura_Registro()
+            varTela.txtPrecoVenda.Text = "25,00"
+            varTela.cmdGravar.PerformClick()
+            Dim varProd As DataRow = Consulta("select * from produtos where CodigoProduto = @p0", "900071").Rows(0)
+            Assert.Equal(25.0, CDbl(varProd("PrecoVenda")))
+            Assert.Equal(20.0, CDbl(varProd("PrecoVendaAnterior")))
+            Dim varHist As DataTable = Consulta("select * from produtos_precos where CodigoProduto = @p0", "900071")
+            Assert.Equal(1, varHist.Rows.Count)
+            Assert.Equal(20.0, CDbl(varHist.Rows(0)("PrecoAnterior")))
+            Assert.Equal("Cadastro Produtos", varHist.Rows(0)("OrigemAlteracao").ToString)
+            varTela.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Cadastros_recusam_documento_invalido_e_produto_sem_NCM()
+        Entra()
+        Using r As New Respostas(DialogResult.OK)
+            Consulta("delete from clientes where Codigo in ('900081', '900082')")
+            Dim varCli As f_Clientes_Cad = Telas.f_Clientes_Cad
+            varCli.Show()
+            Application.DoEvents()
+            varCli.txtCodigo.Text = "900081"
+            varCli.txtNome.Text = "CLIENTE CPF ERRADO 900081"
+            varCli.txtCPF.Text = "111.444.777-36"
+            varCli.cboMunicipio.Text = "SAO PAULO"
+            varCli.cmdGravar.PerformClick()
+            Assert.Contains("Erro no CPF do cliente/fornecedor.", r.Textos)
+            Assert.Equal(0, Consulta("select * from clientes where Codigo = '900081'").Rows.Count)
+            ' O mesmo número vale como CNPJ só se for CNPJ: pessoa jurídica confere o CNPJ.
+            varCli.cmdCancelar.PerformClick()
+            varCli.txtCodigo.Text = "900082"
+            varCli.txtNome.Text = "EMPRESA CLIENTE 900082"
+            varCli.optJuridico.Checked = True
+            varCli.txtCPF.Text = "11.222.333/0001-81"
+            varCli.cboMunicipio.Text = "SAO PAULO"
+            varCli.cmdGravar.PerformClick()
+            Assert.Equal("J", Consulta("select Tipo_FJ from clientes where Codigo = '900082'").Rows(0)(0).ToString)
+            varCli.Close()
+
+            Consulta("delete from produtos where CodigoProduto = @p0", "900083")
+            Dim varProd As f_Produtos = Telas.f_Produtos
+            varProd.Show()
+            Application.DoEvents()
+            varProd.txtCodigo.Text = "900083"
+            varProd.txtDescricao.Text = "PRODUTO SEM NCM 900083"
+            varProd.cmdGravar.PerformClick()
+            Assert.Contains("É necessário selecionar um NCM para este produto.", r.Textos)
+            Assert.Equal(0, Consulta("select * from produtos where CodigoProduto = @p0", "900083").Rows.Count)
+            varProd.Close()
         End Using
     End Sub
 

@@ -46,7 +46,7 @@ Public Class StockJobsTests
     ' Uma venda já gravada (vendac, vendai, pagamentos) do cliente 6xxxxx na data dada.
     Private Shared Function Grava_Venda(ByVal varCliente As String, ByVal varData As Date, ByVal varProduto As String, ByVal varQtd As Double, ByVal varTotal As Double, ByVal varPgto As String, Optional ByVal varSituacao As String = "1") As String
         Dim varChave As String = "6" & CStr(varSorte.Next(10000000, 99999999))
-        Consulta("Insert into vendac (Id_Chave, CodigoLoja, CodigoCliente, NomeCliente, CodigoVendedor, CodigoTipoVenda, DataOperacao, Data, DataIND, HoraTXT, Situacao, SituacaoNF, TotalVenda, Desconto, N_ChaveNFCe) values (@p0, '000001', @p1, @p2, '001', '001', @p3, @p3, @p4, '10:00:00', @p5, '00', @p6, 0, '')",
+        Consulta("Insert into vendac (Id_Chave, Cabin_Usu, CodigoLoja, CodigoCliente, NomeCliente, CodigoVendedor, CodigoTipoVenda, DataOperacao, Data, DataIND, HoraTXT, Situacao, SituacaoNF, TotalVenda, Desconto, N_ChaveNFCe) values (@p0, '001 - ADMINISTRADOR', '000001', @p1, @p2, '001', '001', @p3, @p3, @p4, '10:00:00', @p5, '00', @p6, 0, '')",
                  varChave, varCliente, "CLIENTE " & varCliente, Format(varData, "yyyy-MM-dd"), Format(varData, "yyyyMMdd"), varSituacao, varTotal)
         Consulta("Insert into vendai (Id_Chave, Id_Referencia, Item, CodigoProduto, Descricao, Quantidade, ValorUnitario, Subtotal, TipoES, Unidade) values (@p0, @p1, 1, @p2, 'PRODUTO', @p3, @p4, @p4, 'S', 'UN')",
                  varChave & "1", "VDC-" & varChave, varProduto, varQtd, varTotal)
@@ -135,7 +135,7 @@ Public Class StockJobsTests
         End Using
     End Sub
 
-    ' 27. Operações realizadas: o filtro por cliente lista a venda e a exclusão a marca como excluída.
+    ' 27. Operações realizadas: filtros por cliente e produto, reabrir a venda e excluí-la.
     <Fact>
     Public Sub Operacoes_realizadas_filtram_pelo_cliente_e_excluem_a_venda()
         Prepara()
@@ -151,12 +151,21 @@ Public Class StockJobsTests
             Assert.Equal(1, varTela.grdDet.Rows.Count)
             Assert.Equal(40.0, CDbl(varTela.LblTotalDia.Text))
 
+            ' Filtro pelo produto (aba de filtros) e os produtos vendidos.
+            Clica(varTela.cmdFiltros)
+            varTela.txtProduto.Text = "600001"
+            Chama(varTela, "txtProduto_LostFocus", varTela.txtProduto, EventArgs.Empty)
+            Clica(varTela.cmdFiltros)
+            Assert.Equal(1, varTela.grdDet.Rows.Count)
+            Assert.Equal(2.0, CDbl(varTela.grdProd2.Rows(0).Cells("Quantidade2").Value))
+
             ' Reabrir: a venda volta para a tela de vendas.
             varTela.grdDet.CurrentCell = varTela.grdDet.Rows(0).Cells("Id")
             Clica(varTela.cmdAbrir)
             Assert.Equal("600021", Telas.f_Vendas_Add.txtCliente.Text)
             Assert.Equal("600001", Telas.f_Vendas_Add.grdProd.Rows(0).Cells("CodigoProduto").FormattedValue.ToString)
             Telas.f_Vendas_Add.Close()
+            Telas.f_Pagamentos.Close()
 
             Clica(varTela.cmdExcluir)
             Assert.Equal("4", Consulta("Select Situacao from vendac Where Id_Chave = @p0", varChave).Rows(0)(0).ToString)
@@ -164,7 +173,7 @@ Public Class StockJobsTests
         End Using
     End Sub
 
-    ' 28. Resumo do dia (Meu dia): vendas do dia por grupo de produtos.
+    ' 28. Resumo do dia (Meu dia): vendas do dia por grupo de produtos e por vendedor.
     <Fact>
     Public Sub Resumo_do_dia_soma_as_vendas_por_grupo()
         Prepara()
@@ -181,11 +190,15 @@ Public Class StockJobsTests
             varTela.cmdDate.Value = varDia
             Assert.Equal(1, varTela.grd1.Rows.Count)
             Assert.Equal(40.0, CDbl(varTela.grd1.Rows(0).Cells("Valor").Value))
+            ' Por vendedor (cmdVendedores): o vendedor 001 vendeu os 40,00.
+            Clica(varTela.cmdVendedores)
+            Assert.Equal("ADMINISTRADOR", varTela.grdGfVend.Rows(0).Cells("Titulo").Value)
+            Assert.Equal(40.0, CDbl(varTela.grdGfVend.Rows(0).Cells("VendaLiquida").Value))
             varTela.Close()
         End Using
     End Sub
 
-    ' 29. Vendas do mês: calendário do mês com o total, e vendas por grupo no período.
+    ' 29. Vendas do mês: calendário do mês com o total, vendas por grupo no período e por vendedor.
     <Fact>
     Public Sub Vendas_do_mes_montam_o_calendario_e_o_total()
         Prepara()
@@ -209,6 +222,13 @@ Public Class StockJobsTests
             Clica(varTela.cmdProcessaG)
             Dim varGrupo As DataGridViewRow = varTela.grdpG.Rows.Cast(Of DataGridViewRow).Single(Function(x) x.Cells("GGrupo").FormattedValue.ToString = "GRUPO SEIS")
             Assert.Equal(80.0, CDbl(varGrupo.Cells("GValor").Value))
+
+            ' Vendedores do mês (comissões): as duas vendas do vendedor 001.
+            varTela.cmdAnoMesV.Value = varDia
+            Clica(varTela.cmdVendedores)
+            Dim varVendedor As DataGridViewRow = varTela.grdComissao.Rows.Cast(Of DataGridViewRow).Single(Function(x) x.Cells("vdCodigo").FormattedValue.ToString = "001")
+            Assert.Equal(80.0, CDbl(varVendedor.Cells("vdVendas").Value))
+            Assert.Equal(2, CInt(varVendedor.Cells("QtdVendasVd").Value))
             varTela.Close()
         End Using
     End Sub
@@ -482,6 +502,32 @@ Public Class StockJobsTests
                 Consulta("Delete from produtos Where CodigoBarras = @p0", "|" & varEAN & "|")
                 Consulta("Delete from clientes Where replace(replace(replace(replace(CPF, '.', ''), ',', ''), '/', ''), '-', '') = @p0", varCNPJ)
             End Try
+        End Using
+    End Sub
+
+    ' Rateio das despesas da nota (aba de totais): proporcional ao total de cada item, com a
+    ' sobra dos centavos no primeiro item.
+    <Fact>
+    Public Sub Compra_rateia_as_despesas_pelos_itens()
+        Prepara()
+        Using r As New Respostas(DialogResult.OK)
+            Dim varTela As f_Compras_Add = Telas.f_Compras_Add
+            varTela.Show()
+            Clica(varTela.cmdCancelar)
+            For i As Integer = 0 To 2
+                varTela.grdProd.Rows.Add()
+                varTela.grdProd.Rows(i).Cells("Descricao").Value = "ITEM " & i
+                varTela.grdProd.Rows(i).Cells("Quantidade").Value = "1"
+                varTela.grdProd.Rows(i).Cells("Total").Value = "100"
+            Next
+            varTela.txtDespesasS.Text = "10,00"
+            varTela.txtDescontos.Text = "0,00"
+            Clica(varTela.cmdCalcS)
+            Assert.Equal(3.34, CDbl(varTela.grdProd.Rows(0).Cells("Despesa").Value))
+            Assert.Equal(3.33, CDbl(varTela.grdProd.Rows(1).Cells("Despesa").Value))
+            Assert.Equal(3.33, CDbl(varTela.grdProd.Rows(2).Cells("Despesa").Value))
+            Assert.Equal(310.0, CDbl(varTela.lblTotalFinal.Text))
+            varTela.Close()
         End Using
     End Sub
 
