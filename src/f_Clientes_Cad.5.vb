@@ -663,6 +663,15 @@ Partial Public Class f_Clientes_Cad
         tabEnd.SelectedIndex = 2
     End Sub
 
+    ' As abas não mostram cabeçalho: os botões do rodapé alternam entre a aba e os dados.
+    Private Sub cmdReferencias_Click(sender As Object, e As EventArgs) Handles cmdReferencias.Click
+        If tab1.SelectedIndex = 1 Then tab1.SelectedIndex = 0 Else tab1.SelectedIndex = 1
+    End Sub
+
+    Private Sub PN_BotaoFlat5_Click(sender As Object, e As EventArgs) Handles PN_BotaoFlat5.Click
+        If tab1.SelectedIndex = 2 Then tab1.SelectedIndex = 0 Else tab1.SelectedIndex = 2
+    End Sub
+
     Private Sub txtRendaP_TextChanged(sender As Object, e As EventArgs) Handles txtRendaP.TextChanged, txtRendaO.TextChanged
         Dim varTextBox As TextBox = sender
         TextBoxMoeda(varTextBox)

@@ -56,11 +56,14 @@ Public Class RegistersJobsTests
             varTela.cboUF.Text = "SP"
             varTela.cboMunicipio.Text = "SAO PAULO"
             varTela.txtLimite.Text = "500,00"
+            varTela.PN_BotaoFlat5.PerformClick()
+            Assert.Equal(2, varTela.tab1.SelectedIndex)
+            varTela.txtProfissao.Text = "VENDEDOR"
             varTela.cmdGravar.PerformClick()
-            Log("cli1: " & String.Join("|", r.Textos))
             Dim varTb As DataTable = Consulta("select * from clientes where Codigo = @p0", "900001")
             Assert.Equal(1, varTb.Rows.Count)
             Assert.Equal(500.0, CDbl(varTb.Rows(0)("LimiteCredito")))
+            Assert.Equal("VENDEDOR", varTb.Rows(0)("Profissao").ToString)
 
             Consulta("insert into contas_rp (TipoRP, Situacao, CodigoParticipante, ValorParcela, Id_Chave) values ('R', '00', @p0, 120, @p1)", "900001", "900001-teste")
             varTela.cmdFind.PerformClick()
@@ -72,6 +75,8 @@ Public Class RegistersJobsTests
             Assert.Equal("CLIENTE TESTE 900001", varTela.txtNome.Text)
             Assert.Equal("120,00", varTela.lblCredUtilizado.Text)
             Assert.Equal("380,00", varTela.lblDisponivel.Text)
+            varTela.cmdReferencias.PerformClick()
+            Assert.Equal(1, varTela.tab1.SelectedIndex)
             varTela.cmdCancelar.PerformClick()
 
             Dim varAniv As f_Clientes_Contato = Telas.f_Clientes_Contato
@@ -83,7 +88,6 @@ Public Class RegistersJobsTests
             varAniv.grd1.CurrentCell = varLinha.Cells("Nome")
             varAniv.Confirma_Codigo()
             Assert.Equal("900001", varTela.LblID.Text)
-            Log("cli2: " & String.Join("|", r.Textos))
             varAniv.Close()
             varTela.Close()
         End Using
