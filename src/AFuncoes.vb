@@ -242,6 +242,9 @@ Module AFuncoes
 		Dim pathAtual As String
 		Dim pathTeste As String
 
+		' Caminho completo: no Mono só ele mapeia "C:\pasta" para o disco (um caminho com letra de drive é relativo lá).
+		varPathCriar = Path.GetFullPath(varPathCriar)
+
 		If Directory.Exists(varPathCriar) Then
 			Return True
 		End If

@@ -225,13 +225,13 @@ Partial Public Class f_SPED
         LblStatus.Text = "Processando CSV : - Produtos"
         Application.DoEvents()
         ' Each CSV is optional, and a missing file is skipped. The XML folder is always read.
-        If IO.File.Exists("C:\SPED\Produtos.CSV") Then
+        If IO.File.Exists(IO.Path.GetFullPath("C:\SPED\Produtos.CSV")) Then
             cSped.Le_CSV_Produtos("C:\SPED\Produtos.CSV")
         End If
 
         LblStatus.Text = "Processando CSV : - Inventario"
         Application.DoEvents()
-        If IO.File.Exists("C:\SPED\Inventario.CSV") Then
+        If IO.File.Exists(IO.Path.GetFullPath("C:\SPED\Inventario.CSV")) Then
             ' The inventory file goes through the product reader because both exports write the
             ' same ten fields in the same order.
             cSped.Le_CSV_Produtos("C:\SPED\Inventario.CSV")
@@ -239,19 +239,19 @@ Partial Public Class f_SPED
 
         LblStatus.Text = "Processando CSV : - Prodforn"
         Application.DoEvents()
-        If IO.File.Exists("C:\SPED\Prodforn.CSV") Then
+        If IO.File.Exists(IO.Path.GetFullPath("C:\SPED\Prodforn.CSV")) Then
             cSped.Le_CSV_ProdForn("C:\SPED\Prodforn.CSV")
         End If
 
         LblStatus.Text = "Processando CSV : - Chaves"
         Application.DoEvents()
-        If IO.File.Exists("C:\SPED\Chaves.CSV") Then
+        If IO.File.Exists(IO.Path.GetFullPath("C:\SPED\Chaves.CSV")) Then
             cSped.Le_CSV_Chaves("C:\SPED\Chaves.CSV")
         End If
 
         LblStatus.Text = "Processando XMLs..."
         Application.DoEvents()
-        cSped.Le_XML_Path("C:\SPED\XMLs\")
+        cSped.Le_XML_Path(IO.Path.GetFullPath("C:\SPED\XMLs\"))
 
         LblStatus.Text = "Gerando arquivo SPED..."
         Application.DoEvents()

@@ -66,6 +66,8 @@ Namespace Microsoft.Office.Interop.Excel
                              Optional IgnoreReadOnlyRecommended As Object = Nothing, Optional Origin As Object = Nothing, Optional Delimiter As Object = Nothing,
                              Optional Editable As Object = Nothing, Optional Notify As Object = Nothing, Optional Converter As Object = Nothing,
                              Optional AddToMru As Object = Nothing, Optional Local As Object = Nothing, Optional CorruptLoad As Object = Nothing) As Workbook
+            ' Caminho completo: no Mono só ele mapeia "C:\pasta\arquivo" para o disco.
+            Filename = IO.Path.GetFullPath(Filename)
             Dim wb As XLWorkbook
             If IO.Path.GetExtension(Filename).ToLower = ".xls" Then
                 wb = LerXls(Filename)
@@ -138,8 +140,8 @@ Namespace Microsoft.Office.Interop.Excel
                           Optional CreateBackup As Object = Nothing, Optional AccessMode As Object = Nothing,
                           Optional ConflictResolution As Object = Nothing, Optional AddToMru As Object = Nothing,
                           Optional TextCodepage As Object = Nothing, Optional TextVisualLayout As Object = Nothing, Optional Local As Object = Nothing)
-            XL.SaveAs(CStr(Filename))
-            mArquivo = CStr(Filename)
+            mArquivo = IO.Path.GetFullPath(CStr(Filename))
+            XL.SaveAs(mArquivo)
         End Sub
 
         ' Só grava quando SaveChanges é True; o Excel perguntaria, aqui nada é gravado sem pedido.

@@ -69,7 +69,7 @@ Namespace Microsoft.Office.Interop.Word
                              Optional PasswordTemplate As Object = Nothing, Optional Revert As Object = Nothing,
                              Optional WritePasswordDocument As Object = Nothing, Optional WritePasswordTemplate As Object = Nothing,
                              Optional Format As Object = Nothing, Optional Encoding As Object = Nothing, Optional Visible As Object = Nothing) As Document
-            Dim doc As New Document(CStr(FileName))
+            Dim doc As New Document(IO.Path.GetFullPath(CStr(FileName)))
             mAbertos.Add(doc)
             Return doc
         End Function
@@ -148,7 +148,7 @@ Namespace Microsoft.Office.Interop.Word
                            Optional ReadOnlyRecommended As Object = Nothing, Optional EmbedTrueTypeFonts As Object = Nothing,
                            Optional SaveNativePictureFormat As Object = Nothing, Optional SaveFormsData As Object = Nothing,
                            Optional SaveAsAOCELetter As Object = Nothing, Optional Encoding As Object = Nothing)
-            Dim destino As String = If(FileName Is Nothing, mArquivo, CStr(FileName))
+            Dim destino As String = If(FileName Is Nothing, mArquivo, IO.Path.GetFullPath(CStr(FileName)))
             If FileFormat IsNot Nothing AndAlso Not TypeOf FileFormat Is System.Reflection.Missing AndAlso CInt(FileFormat) = WdSaveFormat.wdFormatPDF Then
                 OfficePDF.GravaTexto(Pacote.MainDocumentPart.Document.Descendants(Of W.Paragraph)().Select(Function(p) String.Concat(p.Descendants(Of W.Text)().Select(Function(t) t.Text))), destino)
             Else
