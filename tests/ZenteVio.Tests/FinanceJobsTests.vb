@@ -74,7 +74,6 @@ Public Class FinanceJobsTests
             varTela.lblCaixaCod.Text = "721"
             varTela.Procura_Caixa()
             varTela.cmdBaixar.PerformClick()
-            Console.WriteLine(String.Join("|", r.Textos))
             varConta = Consulta("select * from contas_rp where Id_Chave = @p0", varChave)
             Assert.Equal("90", varConta.Rows(0)("Situacao"))
             Assert.Equal(150.0, CDbl(varConta.Rows(0)("ValorRecebido")))
@@ -117,7 +116,6 @@ Public Class FinanceJobsTests
             varTela.grdVencimentos.Rows.Add("1", "", "", "10/02/2030", "80,00")
             varTela.grdVencimentos.Rows.Add("2", "", "", "10/03/2030", "70,00")
             varTela.cmdGravar.PerformClick()
-            Console.WriteLine(String.Join("|", r.Textos))
             Dim varContas As DataTable = Consulta("select * from contas_rp where CodigoParticipante = @p0 order by Vencimento", "700020")
             Assert.Equal(2, varContas.Rows.Count)
             Assert.Equal("P", varContas.Rows(0)("TipoRP"))
@@ -180,7 +178,6 @@ Public Class FinanceJobsTests
             varTela.cmdEntrar.PerformClick()
             varTela.txtValor.Text = "5,00"
             varTela.cmdConfirma.PerformClick()
-            Console.WriteLine(String.Join("|", r.Textos))
             Assert.Equal(75.0, CDbl(Consulta("select sum(Valor) from pagamentos where Caixa = @p0", "723").Rows(0)(0)))
             ' o caixa administrativo deu o troco e recebeu a sangria, e repôs os 5,00
             Assert.Equal(-75.0, CDbl(Consulta("select sum(Valor) from caixa_demonstrativo where CodigoCaixa = @p0", "728").Rows(0)(0)))
@@ -244,7 +241,6 @@ Public Class FinanceJobsTests
             varTela.Procura_CaixaDest()
             varTela.txtValorTransf.Text = "40,00"
             varTela.cmdConfirmaTransf.PerformClick()
-            Console.WriteLine(String.Join("|", r.Textos))
             Assert.Equal(40.0, CDbl(Consulta("select sum(Valor) from caixa_demonstrativo where CodigoCaixa = @p0", "729").Rows(0)(0)))
             varTela.cmdTransferencias.PerformClick()
             varTela.cmdRecalcular.PerformClick()
@@ -322,7 +318,6 @@ Public Class FinanceJobsTests
             varTela.cmdMesAnoINI.Value = New Date(2031, 1, 15)
             varTela.cmdMesAnoFIM.Value = New Date(2031, 3, 15)
             varTela.cmdGerar.PerformClick()
-            Console.WriteLine(String.Join("|", r.Textos))
             Dim varContas As DataTable = Consulta("select * from contas_rp where CodigoParticipante = @p0 order by Vencimento", "700016")
             Assert.Equal(3, varContas.Rows.Count)
             Assert.Equal(New Date(2031, 1, 10), CDate(varContas.Rows(0)("Vencimento")))
@@ -372,7 +367,6 @@ Public Class FinanceJobsTests
             Assert.Equal(125.0, CDbl(varTela.LblTotalPesq.Text))
             Assert.Equal(25.0, CDbl(varTela.LblTotPago.Text))
             varTela.cmdImprimir.PerformClick()
-            Console.WriteLine(String.Join("|", r.Textos))
             Assert.True(File.Exists(Path.Combine(AFuncoes.App_Path, "Relatorios", "ContasPagar", "PDF2-ContasPagar.pdf")))
 
             varTela.cmdDetalhar.PerformClick()
@@ -425,7 +419,6 @@ Public Class FinanceJobsTests
 
             varTela.tvGrupo.SelectedNode = varTela.tvGrupo.Nodes.Find("702", True)(0)
             varTela.cmdExcluir.PerformClick()
-            Console.WriteLine(String.Join("|", r.Textos))
             Assert.Equal(0, Consulta("select * from centrocusto where Codigo like '702%'").Rows.Count)
             varTela.Close()
             Telas.f_MenuConsultas.Close()
@@ -447,7 +440,6 @@ Public Class FinanceJobsTests
             Assert.Equal("003.70", varTela.lblCodigo.Text)
             varTela.tvGrupo.SelectedNode = varTela.tvGrupo.Nodes.Find("003", True)(0)
             Handler(varTela, "picIcone_Click")
-            Console.WriteLine(String.Join("|", r.Textos))
             Dim varFev As DataGridViewRow = varTela.grdDREs.Rows(1)
             Assert.Equal("02/2016", varFev.Cells(0).Value)
             Assert.Equal(123.0, CDbl(varFev.Cells("DESPESASTESTE7").Value))
