@@ -84,10 +84,11 @@ Partial Module Fiscal_NFe
 
         ' These fields are read by child position inside ide, not by name. An extra or optional
         ' element placed before them shifts every one of these reads.
-        Dim varDocumento As String = varNodo.ChildNodes.Item(2).InnerText
+        ' Lidos pelo nome: no leiaute 4.00 (sem indPag) as posições mudam.
+        Dim varDocumento As String = varNodo("natOp").InnerText
 
-        Dim varSerie As String = varNodo.ChildNodes.Item(5).InnerText
-        Dim varNFCe As String = varNodo.ChildNodes.Item(6).InnerText
+        Dim varSerie As String = varNodo("serie").InnerText
+        Dim varNFCe As String = varNodo("nNF").InnerText
         ' This pads to six digits, so "123" becomes "000123". Longer numbers print in full.
         varNFCe = Format(CDbl(varNFCe) * 1, "000000")
 

@@ -239,8 +239,8 @@ Partial Public Class f_ProdutosInventarios
                 If IsNumeric(VQtd) = False Then
                     VQtd = "1"
                 End If
-                sender.Rows(sender.CurrentRow.Index).Cells.Item("Quantidade").Value = VQtd
-                sender.Rows(sender.CurrentRow.Index).Cells.Item("CodBarras").Value = ""
+                sender.Rows(sender.CurrentRow.Index).Cells.Item("EtqQuantidade").Value = VQtd
+                sender.Rows(sender.CurrentRow.Index).Cells.Item("EtqCodigoBarras").Value = ""
                 Exit Sub
             End If
             ' The barcode is turned into a product code first, so the lookup below runs the same

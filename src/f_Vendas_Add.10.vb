@@ -194,6 +194,7 @@ LoopNFCe:
         Else 'nfe autorizada 
             varRetorno = "100"
             varSEFAZ_Situacao = "00"
+            varAutorizado = True
 
             'oficializar o próximo ...
             If varAutorizado = True Then

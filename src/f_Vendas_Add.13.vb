@@ -532,6 +532,10 @@ Partial Public Class f_Vendas_Add
         Dim varID As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
         Dim varUsuario As String = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
 
+        ' O documento a emitir leva o próximo número (Imprime_NFCe e Imprime_NFe o leem de LblNumeroDoc).
+        If cboTipoNF.SelectedIndex = 0 Then LblNumeroDoc.Text = LblProximaNFCe.Text
+        If cboTipoNF.SelectedIndex = 1 Then LblNumeroDoc.Text = LblProximaNFe.Text
+
         Dim da As New MySql.Data.MySqlClient.MySqlDataAdapter("Select * from VendaC Where Id_Chave = 'NovoNovoNovo';", ADOCom)
         Dim ds As New DataTable
         Dim cb As New MySql.Data.MySqlClient.MySqlCommandBuilder(da)

@@ -31,8 +31,9 @@ Public Class RegistersJobsTests
         varBotao.PerformClick()
     End Sub
 
-    Private Sub Log(ByVal varTexto As String)
-        File.AppendAllText("/tmp/reg/log.txt", varTexto & vbLf)
+    ' NCM de teste, que o cadastro de produtos exige.
+    Private Sub NCM_Teste()
+        Consulta("insert into produtos_ncm (Codigo, Descricao) select @p0, @p1 from dual where not exists (select 1 from produtos_ncm where Codigo = @p0)", "9999.99.99", "NCM TESTE 9")
     End Sub
 
     Private Sub Produto(ByVal varCodigo As String, ByVal varDescricao As String)
@@ -99,7 +100,7 @@ Public Class RegistersJobsTests
         Using r As New Respostas(DialogResult.Yes)
             Consulta("delete from produtos where CodigoProduto = @p0", "900001")
             Consulta("delete from produtos_movestoquef where CodigoProduto = @p0", "900001")
-            Consulta("insert ignore into produtos_ncm (Codigo, Descricao) values (@p0, @p1)", "9999.99.99", "NCM TESTE 9")
+            NCM_Teste()
             Dim varTela As f_Produtos = Telas.f_Produtos
             varTela.Show()
             Application.DoEvents()
@@ -110,9 +111,7 @@ Public Class RegistersJobsTests
             varTela.txtPrecoVenda.Text = "10,50"
             varTela.txtNCM.Text = "9999.99.99"
             varTela.Procura_NCM()
-            Log("prod0: fen=" & varTela.Enabled & " par=" & (varTela.cmdGravar.Parent Is varTela) & " pen=" & varTela.cmdGravar.Parent.Enabled & " vis=" & varTela.Visible & " disp=" & varTela.IsDisposed & " can=" & varTela.cmdGravar.CanSelect & " btnvis=" & varTela.cmdGravar.Visible & " en=" & varTela.cmdGravar.Enabled)
             varTela.cmdGravar.PerformClick()
-            Log("prod1: " & String.Join("|", r.Textos))
             Dim varTb As DataTable = Consulta("select * from produtos where CodigoProduto = @p0", "900001")
             Assert.Equal(1, varTb.Rows.Count)
             Assert.Equal(10.5, CDbl(varTb.Rows(0)("PrecoVenda")))
@@ -127,7 +126,6 @@ Public Class RegistersJobsTests
             varTela.cmdExcluir.PerformClick()
             Assert.Contains(r.Textos, Function(t) t.Contains("não pode ser excluído"))
             Assert.Equal(1, Consulta("select * from produtos where CodigoProduto = @p0", "900001").Rows.Count)
-            Log("prod2: " & String.Join("|", r.Textos))
             varTela.Close()
         End Using
     End Sub
@@ -139,7 +137,7 @@ Public Class RegistersJobsTests
             Produto("900011", "COMPONENTE TESTE 900011")
             Consulta("delete from produtos where CodigoProduto = @p0", "900012")
             Consulta("delete from subprodutos where CodigoProduto = @p0", "900012")
-            Consulta("insert ignore into produtos_ncm (Codigo, Descricao) values (@p0, @p1)", "9999.99.99", "NCM TESTE 9")
+            NCM_Teste()
             Dim varTela As f_Produtos = Telas.f_Produtos
             varTela.Show()
             Application.DoEvents()
@@ -158,9 +156,7 @@ Public Class RegistersJobsTests
             varTela.grdProd.CurrentCell = varTela.grdProd.Rows(0).Cells("CodigoProduto")
             varTela.Procura_Produto()
             varTela.grdProd.Rows(0).Cells("Quantidade").Value = "3"
-            Log("kit0: " & varTela.grdProd.Rows.Count & " " & String.Join(",", varTela.grdProd.Rows.Cast(Of DataGridViewRow).Select(Function(l) l.Cells("CodigoProduto").Value & "/" & l.Cells("Descricao").Value & "/" & l.Cells("Quantidade").Value)))
             varTela.cmdGravar.PerformClick()
-            Log("kit: " & String.Join("|", r.Textos))
             Dim varSub As DataTable = Consulta("select * from subprodutos where CodigoProduto = @p0", "900012")
             Assert.Equal(1, varSub.Rows.Count)
             Assert.Equal("900011", varSub.Rows(0)("CodigoComponente").ToString)
@@ -177,16 +173,17 @@ Public Class RegistersJobsTests
     <Fact>
     Public Sub Calculadora_de_preco_tira_o_icms_da_compra_e_aplica_o_markup()
         Entra()
-        Dim varCalc As f_Produtos_CalcPV = Telas.f_Produtos_CalcPV
-        varCalc.Show()
-        Application.DoEvents()
-        varCalc.txtValorUnitario.Text = "100,00"
-        varCalc.txtICMSCompra.Text = "10"
-        varCalc.txtMargemPerc.Text = "30"
-        Log("calc: " & varCalc.lblCustoNF.Text & " " & varCalc.lblMarkupMin.Text & " " & varCalc.txtPrecoVenda.Text & " " & varCalc.txtMargemRS.Text)
-        Assert.Equal(90.0, CDbl(varCalc.lblCustoNF.Text))
-        Assert.Equal(128.57, CDbl(varCalc.txtPrecoVenda.Text))
-        varCalc.Close()
+        Using r As New Respostas(DialogResult.OK)
+            Dim varCalc As f_Produtos_CalcPV = Telas.f_Produtos_CalcPV
+            varCalc.Show()
+            Application.DoEvents()
+            varCalc.txtValorUnitario.Text = "100,00"
+            varCalc.txtICMSCompra.Text = "10"
+            varCalc.txtMargemPerc.Text = "30"
+            Assert.Equal(90.0, CDbl(varCalc.lblCustoNF.Text))
+            Assert.Equal(128.57, CDbl(varCalc.txtPrecoVenda.Text))
+            varCalc.Close()
+        End Using
     End Sub
 
     <Fact>
@@ -202,13 +199,11 @@ Public Class RegistersJobsTests
             Try
                 varTela.txtNome.Text = "FABRICANTE TESTE 9"
                 varTela.cmdGravar.PerformClick()
-                Log("simples0: " & varCodigo & " " & Consulta("select count(*) from fabricantes").Rows(0)(0).ToString & String.Join("|", r.Textos) & " tab=" & varTela.LblTabela.Text)
                 varTela.txtCodigo.Text = varCodigo
                 varTela.Procura_Registro()
                 Assert.Equal("FABRICANTE TESTE 9", varTela.txtNome.Text)
                 varTela.txtNome.Text = "FABRICANTE TESTE 9 B"
                 varTela.cmdGravar.PerformClick()
-                Log("simples: " & String.Join("|", r.Textos))
                 Dim varTb As DataTable = Consulta("select * from fabricantes where Codigo = @p0", varCodigo)
                 Assert.Equal(1, varTb.Rows.Count)
                 Assert.Equal("FABRICANTE TESTE 9 B", varTb.Rows(0)("Descricao").ToString)
@@ -269,7 +264,6 @@ Public Class RegistersJobsTests
             Try
                 varTela.txtSite.Text = "www.empresa-teste-9.example"
                 varTela.cmdGravar.PerformClick()
-                Log("emp: " & String.Join("|", r.Textos))
                 Assert.Equal("www.empresa-teste-9.example", Consulta("select http from empresas where Id = 1").Rows(0)(0).ToString)
             Finally
                 varTela.txtCodigo.Text = "000001"
@@ -306,7 +300,6 @@ Public Class RegistersJobsTests
             varFiscal.txtTipoItem.Text = "00"
             varFiscal.cmdGravar.PerformClick()
             varFiscal.Close()
-            Log("grupos: " & String.Join("|", r.Textos))
 
             Dim varProd As f_Produtos = Telas.f_Produtos
             varProd.Show()
@@ -374,7 +367,7 @@ Public Class RegistersJobsTests
     End Sub
 
     <Fact>
-    Public Sub Edicao_em_lote_troca_o_grupo_dos_produtos_achados()
+    Public Sub Edicao_em_lote_troca_o_grupo_e_o_preco_dos_produtos_achados()
         Entra()
         Using r As New Respostas(DialogResult.OK)
             Produto("900031", "EDICAO LOTE 900031")
@@ -401,6 +394,19 @@ Public Class RegistersJobsTests
             varTela.cmdGravar.PerformClick()
             Assert.Contains("Grupos atualizados.", r.Textos)
             Assert.Equal(2, Consulta("select * from produtos where CodigoProduto in ('900031', '900032') and Grupo = '903'").Rows.Count)
+
+            ' Preço novo digitado na consulta de preços: grava o preço e o histórico.
+            Consulta("delete from produtos_precos where CodigoProduto = @p0", "900031")
+            varTela.txtDescricaoEd.Text = "EDICAO LOTE 900031"
+            varTela.cmdConsultaP.PerformClick()
+            Dim varPreco As DataGridViewRow = varTela.grdSugestao.Rows.Cast(Of DataGridViewRow).Single(Function(l) CStr(l.Cells("CodigoProduto").Value) = "900031")
+            varPreco.Cells("aGravar").Value = "2,50"
+            varTela.cmdGravar.PerformClick()
+            Assert.Contains("Preços de venda atualizados.", r.Textos)
+            Dim varProd As DataRow = Consulta("select * from produtos where CodigoProduto = @p0", "900031").Rows(0)
+            Assert.Equal(2.5, CDbl(varProd("PrecoVenda")))
+            Assert.Equal(1.0, CDbl(varProd("PrecoVendaAnterior")))
+            Assert.Equal("Tela Edição", Consulta("select OrigemAlteracao from produtos_precos where CodigoProduto = @p0", "900031").Rows(0)(0).ToString)
             varTela.Close()
         End Using
     End Sub
@@ -431,6 +437,10 @@ Public Class RegistersJobsTests
             varTela.cmdAtualizar.PerformClick()
             Dim varLinhas = varTela.grdProd.Rows.Cast(Of DataGridViewRow).Where(Function(l) Not l.IsNewRow).ToList
             Assert.Equal(2, varLinhas.Count)
+            Dim varPlanilha As String = App_Path() & "/Excel/Prod-Forn.xlsx"
+            If File.Exists(varPlanilha) Then File.Delete(varPlanilha)
+            varTela.cmdExcel.PerformClick()
+            Assert.True(File.Exists(varPlanilha))
             varTela.grdProd.CurrentCell = varLinhas(0).Cells("CodigoProduto")
             varTela.cmdDesvincular.PerformClick()
             Assert.Equal(1, Consulta("select * from produtos_fornecedores where CodigoFornecedor = @p0", "900041").Rows.Count)
@@ -465,7 +475,7 @@ Public Class RegistersJobsTests
         Using r As New Respostas(DialogResult.OK)
             Consulta("delete from grades where CodigoGrade = @p0", "901")
             Consulta("insert into grades (CodigoGrade, DescricaoGrade, CodigoAtributo, DescricaoAtributo, Item) values ('901', 'GRADE TESTE 901', '01', 'TAMANHO', 'P'), ('901', 'GRADE TESTE 901', '01', 'TAMANHO', 'M')")
-            Consulta("insert ignore into produtos_ncm (Codigo, Descricao) values (@p0, @p1)", "9999.99.99", "NCM TESTE 9")
+            NCM_Teste()
             Produto("900051", "CAMISETA TESTE 900051")
             Consulta("update produtos set NCM_SH = '9999.99.99' where CodigoProduto = @p0", "900051")
             Consulta("delete from produtos where Descricao like @p0", "CAMISETA TESTE 900051 - %")
@@ -481,7 +491,6 @@ Public Class RegistersJobsTests
             varTela.cboGrade.SelectedIndex = varTela.cboGrade.Items.Cast(Of Object).ToList.FindIndex(Function(i) i.ToString.EndsWith("◘901"))
             varTela.cboItem.SelectedIndex = varTela.cboItem.FindStringExact("M")
             varTela.cmdCriarGrade.PerformClick()
-            Log("grade: " & String.Join("|", r.Textos))
             Dim varTb As DataTable = Consulta("select * from produtos where Descricao = @p0", "CAMISETA TESTE 900051 - M")
             Assert.Equal(1, varTb.Rows.Count)
             Assert.Equal("11", varTb.Rows(0)("TipoItem").ToString)
@@ -571,7 +580,7 @@ Public Class RegistersJobsTests
         Using r As New Respostas(DialogResult.OK)
             Produto("900071", "PRECO TESTE 900071")
             Consulta("update produtos set PrecoVenda = 20, NCM_SH = '9999.99.99' where CodigoProduto = @p0", "900071")
-            Consulta("insert ignore into produtos_ncm (Codigo, Descricao) values (@p0, @p1)", "9999.99.99", "NCM TESTE 9")
+            NCM_Teste()
             Consulta("delete from produtos_precos where CodigoProduto = @p0", "900071")
             Dim varTela As f_Produtos = Telas.f_Produtos
             varTela.Show()
@@ -592,7 +601,7 @@ Public Class RegistersJobsTests
     End Sub
 
     <Fact>
-    Public Sub Cadastros_recusam_documento_invalido_e_produto_sem_NCM()
+    Public Sub Cadastros_recusam_documento_invalido_produto_sem_NCM_e_terminal_bloqueado()
         Entra()
         Using r As New Respostas(DialogResult.OK)
             Consulta("delete from clientes where Codigo in ('900081', '900082')")
@@ -625,6 +634,20 @@ Public Class RegistersJobsTests
             varProd.txtDescricao.Text = "PRODUTO SEM NCM 900083"
             varProd.cmdGravar.PerformClick()
             Assert.Contains("É necessário selecionar um NCM para este produto.", r.Textos)
+            Assert.Equal(0, Consulta("select * from produtos where CodigoProduto = @p0", "900083").Rows.Count)
+
+            ' Terminal bloqueado pela licença (aviso B3): o produto não é gravado.
+            NCM_Teste()
+            varProd.txtNCM.Text = "9999.99.99"
+            varProd.Procura_NCM()
+            Dim varAviso As String = varVG_RegistroTAviso
+            varVG_RegistroTAviso = "B3"
+            Try
+                varProd.cmdGravar.PerformClick()
+            Finally
+                varVG_RegistroTAviso = varAviso
+            End Try
+            Assert.Contains(varVGAvisoB, r.Textos)
             Assert.Equal(0, Consulta("select * from produtos where CodigoProduto = @p0", "900083").Rows.Count)
             varProd.Close()
         End Using

@@ -164,7 +164,9 @@ Public Class StockJobsTests
             Clica(varTela.cmdAbrir)
             Assert.Equal("600021", Telas.f_Vendas_Add.txtCliente.Text)
             Assert.Equal("600001", Telas.f_Vendas_Add.grdProd.Rows(0).Cells("CodigoProduto").FormattedValue.ToString)
+            ' A venda gravada abre os pagamentos desabilitados (só leitura); fecham-se com a venda.
             Telas.f_Vendas_Add.Close()
+            Telas.f_Pagamentos.Enabled = True
             Telas.f_Pagamentos.Close()
 
             Clica(varTela.cmdExcluir)
@@ -565,6 +567,28 @@ Public Class StockJobsTests
             Chama(varTela, "Processa_XML", varXML)
             Assert.Contains(r.Textos, Function(x) x.StartsWith("O destinatário deste XML não confere com o cadastro da empresa."))
             Assert.Equal("", varTela.txtNotaFiscal.Text)
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' Etiquetas: o código lança o produto com o preço; "3*" no código de barras dá a quantidade.
+    <Fact>
+    Public Sub Etiquetas_lancam_o_produto_e_a_quantidade_digitada_com_asterisco()
+        Prepara()
+        Cadastra_Fornecedor_Produto("600061", "", "7890000600610")
+        Using r As New Respostas(DialogResult.Yes)
+            Clica(Telas.f_MenuCadastrosOutros.cmdInventarios)
+            Dim varTela As f_ProdutosInventarios = Telas.f_ProdutosInventarios
+            Clica(varTela.cmdEtiquetas)
+            varTela.grdEtiquetas.Rows.Clear()
+            varTela.grdEtiquetas.Rows.Add()
+            Digita(varTela, varTela.grdEtiquetas, 0, "EtqCodigoProduto", "600061")
+            Assert.Equal("PRODUTO 600061", varTela.grdEtiquetas.Rows(0).Cells("EtqDescricao").Value)
+            Assert.Equal(20.0, CDbl(varTela.grdEtiquetas.Rows(0).Cells("EtqPrecoVenda").Value))
+            Assert.Equal("1", varTela.LblQtdEtiquetas.Text)
+            Digita(varTela, varTela.grdEtiquetas, 0, "EtqCodigoBarras", "3*")
+            Assert.Equal("3", varTela.grdEtiquetas.Rows(0).Cells("EtqQuantidade").Value)
+            Assert.Equal("", varTela.grdEtiquetas.Rows(0).Cells("EtqCodigoBarras").Value)
             varTela.Close()
         End Using
     End Sub

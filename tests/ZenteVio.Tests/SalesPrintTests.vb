@@ -1,0 +1,221 @@
+Imports System.Globalization
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+Imports MySql.Data.MySqlClient
+Imports ZenteVio.My.MyProject
+
+' Impressão da venda (f_Vendas_Add.cmdImprimir → ImprimeDocumento) por tipo de documento, cancelamento
+' de venda gravada com autorização e troca (f_Troca). Produto e cliente 400001 deste arquivo.
+Public Class SalesPrintTests
+
+    Private Sub Prepara()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
+        Inicia_Programa()
+        Af_Fontes.Fontes_PDF()
+        Forms.f_Principal.lblUsuarioCod.Text = "001"
+        Forms.f_Principal.lblUsuarioNome.Text = "ADMINISTRADOR"
+        ' Como em FiscalJobsTests: as pastas do conector (no Mono, C: fica na pasta de trabalho).
+        Directory.CreateDirectory(Path.Combine(Conector(), "Entrada", "erros"))
+        Directory.CreateDirectory(Path.Combine(Conector(), "Saida"))
+        BancoDados.Config_VeltaTia("VendaTipoDocumentoPadrao", "", True, True, BancoDados.varVG_Empresa.CodigoLoja, "")
+        If Consulta("Select Id from produtos Where CodigoProduto = '400001'").Rows.Count = 0 Then
+            Consulta("Insert into produtos (CodigoProduto, Descricao, Unidade, PrecoVenda, CodigoBarras, TipoItem, NCM_SH, EstQuantidade_000001) values ('400001', 'PRODUTO TESTE IMPRESSAO', 'UN', '10.00', '|7890000400001|', '00', '6109.10.00', '100')")
+        End If
+        If Consulta("Select Id from clientes Where Codigo = '400001'").Rows.Count = 0 Then
+            Consulta("Insert into clientes (Codigo, Nome, CPF, UF, Municipio, Endereco, Numero, Bairro, LimiteCredito) values ('400001', 'CLIENTE TESTE IMPRESSAO', '529.982.247-25', 'SP', 'SAO PAULO', 'RUA B', '4', 'CENTRO', '1000')")
+        End If
+    End Sub
+
+    Private Sub Evento(ByVal varTela As Object, ByVal varNome As String, ParamArray varArgs() As Object)
+        varTela.GetType.GetMethod(varNome, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(varTela, varArgs)
+    End Sub
+
+    Private Sub Digita(ByVal varTela As Form, ByVal varGrade As DataGridView, ByVal varLinha As Integer, ByVal varColuna As String, ByVal varValor As String)
+        If varGrade.Rows(varLinha).IsNewRow Then varGrade.Rows.Add()
+        varGrade.CurrentCell = varGrade.Rows(varLinha).Cells(varColuna)
+        If varGrade.IsCurrentCellInEditMode Then varGrade.EditingControl.Text = varValor
+        varGrade.Rows(varLinha).Cells(varColuna).Value = varValor
+        Evento(varTela, varGrade.Name & "_CellEndEdit", varGrade, New DataGridViewCellEventArgs(varGrade.Columns(varColuna).Index, varLinha))
+    End Sub
+
+    ' Abre a venda do cliente 400001 com varQtd do produto 400001, no documento varTipo, e paga em
+    ' dinheiro pelo F6 (pagar e imprimir): o pagamento completo dispara cmdImprimir.
+    Private Function Vende(ByVal varTipo As Integer, ByVal varQtd As String) As f_Vendas_Add
+        Dim varTela As f_Vendas_Add = Forms.f_Vendas_Add
+        varTela.Show()
+        System.Windows.Forms.Application.DoEvents()
+        Evento(varTela, "f_Vendas_Add_Activated", varTela, EventArgs.Empty)
+        varTela.cboTipoNF.SelectedIndex = varTipo
+        varTela.txtCliente.Text = "400001"
+        Evento(varTela, "txtCliente_KeyPress", varTela.txtCliente, New KeyPressEventArgs(Chr(13)))
+        Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "400001")
+        Digita(varTela, varTela.grdProd, 0, "Quantidade", varQtd)
+        Return varTela
+    End Function
+
+    Private Sub Paga_e_Imprime(ByVal varTela As f_Vendas_Add, ByVal varValor As String)
+        varTela.cmdPagamento.PerformClick()
+        Forms.f_Pagamentos.LblComando.Text = "Imprimir"
+        Forms.f_Pagamentos.txtDinheiro.Text = varValor
+        Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13)))
+    End Sub
+
+    Private Function Conector() As String
+        Return Path.Combine(Environment.CurrentDirectory, "C:", "VeltaTia", "Conector")
+    End Function
+
+    ' NFC-e sem resposta do conector: o pedido vai para a Entrada, a espera acaba (sem internet, 4 s),
+    ' a venda fica gravada em contingência ("CT") e a tela é limpa.
+    <Fact>
+    Public Sub NFCe_sem_resposta_do_conector_grava_a_venda_em_contingencia()
+        Prepara()
+        Dim varPedidos As New List(Of String)
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_Vendas_Add = Vende(0, "2")
+            varTela.chkOffLine.Checked = False
+            Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 100}
+                AddHandler varRelogio.Tick, Sub()
+                                                For Each varPedido As String In Directory.GetFiles(Path.Combine(Conector(), "Entrada"), "NFCe-*.xml")
+                                                    If Not varPedidos.Contains(varPedido) Then varPedidos.Add(varPedido) : File.Copy(varPedido, "/tmp/sp-" & Path.GetFileName(varPedido), True)
+                                                Next
+                                            End Sub
+                varRelogio.Start()
+                Paga_e_Imprime(varTela, "20,00")
+            End Using
+            Dim varVenda As DataRow = Consulta("Select * from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)
+            Assert.Equal(20.0, CDbl(varVenda("TotalVenda")))
+            Assert.Equal("CT", varVenda("SituacaoNF").ToString)
+            Assert.Single(varPedidos)
+            Dim varXML As String = File.ReadAllText("/tmp/sp-" & Path.GetFileName(varPedidos(0)))
+            Assert.Contains("<mod>65</mod>", varXML)
+            Assert.Contains("PRODUTO TESTE IMPRESSAO", varXML)
+            Assert.Equal("0,00", varTela.lblTotalFinal.Text)
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' NFC-e autorizada: a resposta do conector (dada aqui no lugar dele, com o XML autorizado em
+    ' Arquivos\XML) leva à impressão HTML pelo modelo Relatorios\Fiscal\NFCe.html; a venda guarda
+    ' número, chave e retorno 100, e o próximo número avança.
+    <Fact>
+    Public Sub NFCe_autorizada_imprime_o_cupom_HTML_e_avanca_a_numeracao()
+        Prepara()
+        Directory.CreateDirectory(Path.Combine(Conector(), "Arquivos", "XML"))
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_Vendas_Add = Vende(0, "3")
+            Dim varNumero As String = varTela.LblProximaNFCe.Text
+            Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 100}
+                AddHandler varRelogio.Tick, Sub()
+                                                For Each varPedido As String In Directory.GetFiles(Path.Combine(Conector(), "Entrada"), "NFCe-*.xml")
+                                                    Dim varNum As String = Path.GetFileName(varPedido).Split("-"c)(1)
+                                                    File.Delete(varPedido)
+                                                    File.WriteAllText(Path.Combine(Conector(), "Arquivos", "XML", Path.GetFileName(varPedido)), NFCeAutorizada(varNum))
+                                                    File.WriteAllText(Path.Combine(Conector(), "Saida", "Retorno-" & varNum & ".xml"), "<Documento><DocModelo>65</DocModelo><DocNumero>" & varNum & "</DocNumero><Situacao><SitCodigo>100</SitCodigo><SitDescricao>Autorizado o uso</SitDescricao></Situacao></Documento>")
+                                                Next
+                                            End Sub
+                varRelogio.Start()
+                Paga_e_Imprime(varTela, "30,00")
+            End Using
+            Dim varVenda As DataRow = Consulta("Select * from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)
+            Assert.Equal("100", varVenda("CodigoRetornoSEFAZ").ToString)
+            Assert.Equal("00", varVenda("SituacaoNF").ToString)
+            Assert.Equal(varNumero, varVenda("N_CupomFiscal").ToString)
+            Dim varHTML As String = File.ReadAllText(Path.Combine(AFuncoes.App_Path, "Relatorios", "Fiscal", "Rel-NFCe.html"))
+            Assert.Contains("PRODUTO TESTE IMPRESSAO", varHTML)
+            ' O número é da loja (outras execuções podem usá-lo ao mesmo tempo): só pode ter avançado.
+            Assert.True(CDbl(varTela.LblProximaNFCe.Text) > CDbl(varNumero))
+            varTela.Close()
+        End Using
+    End Sub
+
+    Private Function NFCeAutorizada(ByVal varNum As String) As String
+        Dim varChave As String = "3526121122233300018165001" & Format(CDbl(varNum), "000000000") & "1400000019"
+        Return "<nfeProc xmlns='http://www.portalfiscal.inf.br/nfe' versao='4.00'><NFe><infNFe versao='4.00' Id='NFe" & varChave & "'>" &
+            "<ide><cUF>35</cUF><cNF>40000001</cNF><natOp>VENDA</natOp><mod>65</mod><serie>1</serie><nNF>" & CDbl(varNum) & "</nNF><dhEmi>2026-12-14T10:00:00-03:00</dhEmi><tpNF>1</tpNF></ide>" &
+            "<emit><CNPJ>11222333000181</CNPJ><xNome>EMPRESA TESTE LTDA</xNome></emit>" &
+            "<det nItem='1'><prod><cProd>400001</cProd><xProd>PRODUTO TESTE IMPRESSAO</xProd><NCM>61091000</NCM><CFOP>5102</CFOP><uCom>UN</uCom><qCom>3.0000</qCom><vUnCom>10.00</vUnCom><vProd>30.00</vProd></prod></det>" &
+            "<total><ICMSTot><vBC>0.00</vBC><vICMS>0.00</vICMS><vProd>30.00</vProd><vDesc>0.00</vDesc><vNF>30.00</vNF></ICMSTot></total>" &
+            "<pag><detPag><tPag>01</tPag><vPag>30.00</vPag></detPag></pag></infNFe></NFe>" &
+            "<protNFe versao='4.00'><infProt><chNFe>" & varChave & "</chNFe><dhRecbto>2026-12-14T10:00:05-03:00</dhRecbto><nProt>135260000040001</nProt><cStat>100</cStat></infProt></protNFe></nfeProc>"
+    End Function
+
+    ' NF-e (modelo 55): o pedido NFe-<número>.xml vai para a Entrada; com a resposta 100 e o PDF que
+    ' o conector deixa em Arquivos\PDF, a venda guarda N_NFe e retorno 100 e a tela é limpa.
+    <Fact>
+    Public Sub NFe_autorizada_grava_numero_e_retorno()
+        Prepara()
+        Directory.CreateDirectory(Path.Combine(Conector(), "Arquivos", "PDF"))
+        Dim varPedidos As New List(Of String)
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_Vendas_Add = Vende(1, "1")
+            Dim varNumero As String = varTela.LblProximaNFe.Text
+            Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 100}
+                AddHandler varRelogio.Tick, Sub()
+                                                For Each varPedido As String In Directory.GetFiles(Path.Combine(Conector(), "Entrada"), "NFe-*.xml")
+                                                    Dim varNum As String = Path.GetFileNameWithoutExtension(varPedido).Split("-"c)(1)
+                                                    varPedidos.Add(File.ReadAllText(varPedido))
+                                                    File.Delete(varPedido)
+                                                    File.WriteAllBytes(Path.Combine(Conector(), "Arquivos", "PDF", "nfe-" & varNum & "-1.pdf"), {37, 80, 68, 70})
+                                                    File.WriteAllText(Path.Combine(Conector(), "Saida", "Retorno-" & varNum & ".xml"), "<Documento><DocModelo>55</DocModelo><DocNumero>" & varNum & "</DocNumero><Situacao><SitCodigo>100</SitCodigo><SitDescricao>Autorizado o uso</SitDescricao></Situacao></Documento>")
+                                                Next
+                                            End Sub
+                varRelogio.Start()
+                Paga_e_Imprime(varTela, "10,00")
+            End Using
+            Assert.Single(varPedidos)
+            Assert.Contains("<mod>55</mod>", varPedidos(0))
+            Dim varVenda As DataRow = Consulta("Select * from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)
+            Assert.Equal(10.0, CDbl(varVenda("TotalVenda")))
+            Assert.Equal("100", varVenda("CodigoRetornoSEFAZ").ToString)
+            Assert.Equal(varNumero, varVenda("N_NFe").ToString)
+            Assert.Equal("0,00", varTela.lblTotalFinal.Text)
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' Talão Manual (índice 3, aceito com SPD-Ativo "0"): grava a venda e gera o recibo pelo modelo
+    ' RelatoriosXML\ReciboServicoA4.xml.
+    <Fact>
+    Public Sub Talao_manual_grava_e_gera_o_recibo()
+        Prepara()
+        Dim varSPD As String = BancoDados.Config_VeltaTia("SPD-Ativo", "1", False, False, "*", "")
+        BancoDados.Config_VeltaTia("SPD-Ativo", "0", False, True, "*", "")
+        Try
+            Using r As New Respostas(DialogResult.Yes)
+                Dim varTela As f_Vendas_Add = Vende(3, "4")
+                Assert.Equal(3, varTela.cboTipoNF.SelectedIndex)
+                Paga_e_Imprime(varTela, "40,00")
+                Dim varVenda As DataRow = Consulta("Select * from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)
+                Assert.Equal(40.0, CDbl(varVenda("TotalVenda")))
+                Assert.True(r.Textos.Count = 0, String.Join(" | ", r.Textos))
+                varTela.Close()
+            End Using
+        Finally
+            BancoDados.Config_VeltaTia("SPD-Ativo", varSPD, False, True, "*", "")
+        End Try
+    End Sub
+
+    ' Empresa MEI: o cupom não fiscal sai pelo modelo Relatorios\Fiscal\CupomMEI.html.
+    <Fact>
+    Public Sub MEI_imprime_o_cupom_nao_fiscal()
+        Prepara()
+        Dim varRegime As String = BancoDados.varVG_Empresa.RegimeApuracao
+        BancoDados.varVG_Empresa.RegimeApuracao = "MEI"
+        Try
+            Using r As New Respostas(DialogResult.Yes)
+                Dim varTela As f_Vendas_Add = Vende(0, "5")
+                Paga_e_Imprime(varTela, "50,00")
+                Dim varVenda As DataRow = Consulta("Select * from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)
+                Assert.Equal(50.0, CDbl(varVenda("TotalVenda")))
+                Dim varHTML As String = File.ReadAllText(Path.Combine(AFuncoes.App_Path, "Relatorios", "Fiscal", "Rel-CupomMEI.html"), System.Text.Encoding.Default)
+                Assert.Contains("PRODUTO TESTE IMPRESSAO", varHTML)
+                Assert.Equal("0,00", varTela.lblTotalFinal.Text)
+                varTela.Close()
+            End Using
+        Finally
+            BancoDados.varVG_Empresa.RegimeApuracao = varRegime
+        End Try
+    End Sub
+
+End Class
