@@ -13,10 +13,16 @@ VALUES (1, '001', 'ADMINISTRADOR', 'admin', '001', '1', '00000001.1', '000001');
 INSERT IGNORE INTO `configpn` (`Id`, `Codigo`, `Valor`, `CodigoLoja`, `Modulo`, `Descricao`)
 VALUES (1, '9998-UltimoDiaInventario', '', '000001', 'Estoque', 'Último dia de inventário automático');
 
--- Operação padrão das telas de venda (VendaOperacaoPadrao = "001"): venda de mercadoria, saída que
+-- Operação padrão das telas de venda (VendaOperacaoPadrao = "001"): "Venda de Mercadorias" (o nome que o
+-- cancelamento em f_NotasFiscais procura para cancelar as contas a receber), saída que
 -- movimenta o estoque e gera caixa; CFOP dentro do estado e (I) para fora dele, com ST e produção própria (PP).
 INSERT IGNORE INTO `operacoes` (`Id`, `Codigo`, `Descricao`, `NaturezaOperacao`, `TipoES`, `TipoCxES`, `TipoNF`, `GeraCaixa`, `MovEstoque`, `TipoPreco`, `TipoCaixa`, `CodigoPlanoContas`, `TributarNFe`, `ExigeNFReferenciada`, `CodigoCFOP`, `CodigoCFOPST`, `CodigoCFOPPP`, `CodigoCFOPSTPP`, `CodigoICFOP`, `CodigoICFOPST`, `CodigoICFOPPP`, `CodigoICFOPSTPP`, `Id_Chave`, `Cabin_Loja`)
-VALUES (1, '001', 'VENDA', 'VENDA DE MERCADORIA', 'S', 'E', '1', '1', '1', 'Venda', '', '004.01', '1', '0', '5102', '5405', '5101', '5401', '6102', '6404', '6101', '6401', '00000001.1', '000001');
+VALUES (1, '001', 'Venda de Mercadorias', 'VENDA DE MERCADORIA', 'S', 'E', '1', '1', '1', 'Venda', '', '004.01', '1', '0', '5102', '5405', '5101', '5401', '6102', '6404', '6101', '6401', '00000001.1', '000001');
+
+-- Operação "003" que a troca (f_Troca.Envia_Estorno) lança na venda: estorno de venda, entrada que volta ao estoque
+-- e sai do caixa; CFOP de devolução dentro e fora do estado.
+INSERT IGNORE INTO `operacoes` (`Id`, `Codigo`, `Descricao`, `NaturezaOperacao`, `TipoES`, `TipoCxES`, `TipoNF`, `GeraCaixa`, `MovEstoque`, `TipoPreco`, `TipoCaixa`, `CodigoPlanoContas`, `TributarNFe`, `ExigeNFReferenciada`, `CodigoCFOP`, `CodigoCFOPST`, `CodigoCFOPPP`, `CodigoCFOPSTPP`, `CodigoICFOP`, `CodigoICFOPST`, `CodigoICFOPPP`, `CodigoICFOPSTPP`, `Id_Chave`, `Cabin_Loja`)
+VALUES (3, '003', 'Estorno de Venda', 'DEVOLUCAO DE VENDA', 'E', 'S', '0', '1', '1', 'Venda', '', '', '1', '0', '1202', '1411', '1201', '1410', '2202', '2411', '2201', '2410', '00000003.1', '000001');
 
 -- Formas de pagamento fixas (as descrições que Processa_Caixa dá a cada código); Caixa_Diario lê a descrição daqui.
 INSERT IGNORE INTO `pagamentos_formas` (`Id`, `CodigoPagamento`, `Descricao`)

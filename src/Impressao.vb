@@ -282,7 +282,8 @@ Module Impressao
 
         ' Mode 1 opens the saved PDF with the program Windows associates with .pdf.
         If varFormaImpressao = 1 Then
-            System.Diagnostics.Process.Start(varArquivoPDF)
+            ' Pelo visualizador do sistema (SumatraPDF), com o aviso quando falta.
+            PDF_Open(varArquivoPDF)
         End If
 
     End Sub

@@ -182,7 +182,8 @@ Partial Public Class f_Troca
             ' Rows where either cell is not numeric add nothing. The credit is the sum of Estornar
             ' times Subtotal, e.g. 2 × 15,00 + 1 × 8,50 = 38,50.
             If IsNumeric(grdProdEnt.Rows(I).Cells("Estornar").FormattedValue.ToString) And IsNumeric(grdProdEnt.Rows(I).Cells("Subtotal").FormattedValue.ToString) Then
-                lblCreditoGerar.Text += grdProdEnt.Rows(I).Cells("Estornar").FormattedValue.ToString * grdProdEnt.Rows(I).Cells("Subtotal").FormattedValue.ToString
+                ' Subtotal é o total do item: o crédito vai pelo preço de cada peça (Subtotal / Quantidade), como em Envia_Estorno.
+                lblCreditoGerar.Text += grdProdEnt.Rows(I).Cells("Estornar").FormattedValue.ToString * grdProdEnt.Rows(I).Cells("Subtotal").FormattedValue.ToString / grdProdEnt.Rows(I).Cells("QuantidadeEntr").FormattedValue.ToString
             End If
         Next
         ' The label holds the running sum as text during the loop. It is formatted as currency for
@@ -264,6 +265,8 @@ Partial Public Class f_Troca
             ' Only rows with a product code and a positive quantity are copied. II counts target
             ' rows, so skipped rows leave no gaps.
             If Not grdProdEnt.Rows(I).Cells("CodigoProdutoEst").FormattedValue.ToString = "" And CDbl(grdProdEnt.Rows(I).Cells("Estornar").FormattedValue.ToString) * 1 > 0 Then
+                ' Na linha nova em branco o valor se perde (Mono): cria a linha antes, como em f_Condicional_Add.
+                If f_Vendas_Add.grdProd.Rows(II).IsNewRow Then f_Vendas_Add.grdProd.Rows.Add() : f_Vendas_Add.grdProd.CurrentCell = f_Vendas_Add.grdProd.Rows(II).Cells(1)
                 f_Vendas_Add.grdProd.Rows(II).Cells("CodigoProduto").Value = grdProdEnt.Rows(I).Cells("CodigoProdutoEst").FormattedValue.ToString
                 f_Vendas_Add.Procura_Produto()
                 f_Vendas_Add.grdProd.Rows(II).Cells("Quantidade").Value = grdProdEnt.Rows(I).Cells("Estornar").FormattedValue.ToString
@@ -359,6 +362,8 @@ Partial Public Class f_Troca
         For I = 0 To grdProd.Rows.Count - 1
             If Not IsNumeric(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString) Then grdProd.Rows(I).Cells("Quantidade").Value = "0"
             If Not grdProd.Rows(I).Cells("Descricao").FormattedValue.ToString = "" And CDbl(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString) * 1 > 0 Then
+                ' Na linha nova em branco o valor se perde (Mono): cria a linha antes, como em f_Condicional_Add.
+                If f_Vendas_Add.grdProd.Rows(II).IsNewRow Then f_Vendas_Add.grdProd.Rows.Add() : f_Vendas_Add.grdProd.CurrentCell = f_Vendas_Add.grdProd.Rows(II).Cells(1)
                 f_Vendas_Add.grdProd.Rows(II).Cells("CodigoProduto").Value = grdProd.Rows(I).Cells("CodigoProduto").FormattedValue.ToString
                 f_Vendas_Add.Procura_Produto()
                 f_Vendas_Add.grdProd.CurrentCell = f_Vendas_Add.grdProd.Rows(I).Cells(4)

@@ -550,7 +550,11 @@ Partial Public Class f_Vendas_Add
         row("PDV") = LblCaixa.Text
         row("Situacao") = "1"
         If varSituacaoNF <> "" Then row("SituacaoNF") = varSituacaoNF
+        ' O número da NFC-e fica na venda já ao gravar (Grava_Atualizacao_SEFAZ só o preenche se vazio).
+        If cboTipoNF.SelectedIndex = 0 And IsNumeric(LblNumeroDoc.Text) Then row("N_CupomFiscal") = LblNumeroDoc.Text : row("NumeroSerie") = varGSerieNFCe
         ' "Site Fazenda" e "Emissão 3ºs", como Procura_Venda os lê de volta.
+        ' Talão Manual: "TM", como a consulta de documentos (f_NotasFiscais) o procura.
+        If cboTipoNF.SelectedIndex = 3 Then row("SituacaoNF") = "TM"
         If cboTipoNF.SelectedIndex = 4 Then row("SituacaoNF") = "FZ"
         If cboTipoNF.SelectedIndex = 5 Then row("SituacaoNF") = "E3"
         row("CodigoTipoVenda") = lblCodigoOperacao.Text

@@ -42,6 +42,8 @@ Public Class SalesPrintTests
     ' Abre a venda do cliente 400001 com varQtd do produto 400001, no documento varTipo, e paga em
     ' dinheiro pelo F6 (pagar e imprimir): o pagamento completo dispara cmdImprimir.
     Private Function Vende(ByVal varTipo As Integer, ByVal varQtd As String) As f_Vendas_Add
+        Forms.f_Vendas_Add = Nothing
+        Forms.f_Pagamentos = Nothing
         Dim varTela As f_Vendas_Add = Forms.f_Vendas_Add
         varTela.Show()
         System.Windows.Forms.Application.DoEvents()
@@ -163,7 +165,7 @@ Public Class SalesPrintTests
                 varRelogio.Start()
                 Paga_e_Imprime(varTela, "10,00")
             End Using
-            Assert.Single(varPedidos)
+            Assert.True(varPedidos.Count = 1, String.Join(" | ", r.Textos))
             Assert.Contains("<mod>55</mod>", varPedidos(0))
             Dim varVenda As DataRow = Consulta("Select * from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)
             Assert.Equal(10.0, CDbl(varVenda("TotalVenda")))
@@ -188,7 +190,8 @@ Public Class SalesPrintTests
                 Paga_e_Imprime(varTela, "40,00")
                 Dim varVenda As DataRow = Consulta("Select * from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)
                 Assert.Equal(40.0, CDbl(varVenda("TotalVenda")))
-                Assert.True(r.Textos.Count = 0, String.Join(" | ", r.Textos))
+                Assert.True(File.Exists(Path.Combine(AFuncoes.App_Path, "RelatoriosXML", "ReciboServicoA4.pdf")))
+                Assert.Contains("Faltando sistema auxiliar SumatraPDF.", r.Textos)
                 varTela.Close()
             End Using
         Finally
@@ -216,6 +219,127 @@ Public Class SalesPrintTests
         Finally
             BancoDados.varVG_Empresa.RegimeApuracao = varRegime
         End Try
+    End Sub
+
+    ' Cancelamento de venda gravada (Talão Manual) na consulta de documentos: o usuário 401 sem acesso
+    ' a "CancelDocFiscal" precisa da senha do administrador 402 (f_Login.Login_Autorizar); o estoque
+    ' volta, os pagamentos são estornados e as contas a receber da venda ficam canceladas.
+    <Fact>
+    Public Sub Cancelamento_de_venda_gravada_com_autorizacao_devolve_o_estoque()
+        Prepara()
+        If Consulta("Select Id from usuarios Where Codigo = '401'").Rows.Count = 0 Then
+            Consulta("Insert into usuarios (Codigo, Grupo, Nome, Senha, Ativo) values ('401', '002', 'USUARIO TESTE 401', '4401', '1'), ('402', '001', 'ADMIN TESTE 402', '4402', '1')")
+            Consulta("Insert into usuarios_acessos (CodigoLoja, CodigoUsuario, CodigoFuncao, TipoAcesso) values (@p0, '401', 'CancelDocFiscal', 0)", BancoDados.varVG_Empresa.CodigoLoja)
+        End If
+        Dim varSPD As String = BancoDados.Config_VeltaTia("SPD-Ativo", "1", False, False, "*", "")
+        BancoDados.Config_VeltaTia("SPD-Ativo", "0", False, True, "*", "")
+        Dim varEstoque As Double = Estoque()
+        Dim varId As String
+        Try
+            Using r As New Respostas(DialogResult.Yes)
+                Dim varTela As f_Vendas_Add = Vende(3, "2")
+                ' A prazo: a venda deixa uma conta a receber.
+                varTela.cmdPagamento.PerformClick()
+                Forms.f_Pagamentos.LblComando.Text = "Imprimir"
+                Forms.f_Pagamentos.cmdPagamentoP.PerformClick()
+                Forms.f_Pagamentos.txtParcelas.Text = "1"
+                Evento(Forms.f_Pagamentos, "txtParcelas_KeyPress", Forms.f_Pagamentos.txtParcelas, New KeyPressEventArgs(Chr(13)))
+                varTela.Close()
+            End Using
+            varId = Consulta("Select Id_Chave from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)(0).ToString
+            Assert.Equal("TM", Consulta("Select SituacaoNF from vendac Where Id_Chave = @p0", varId).Rows(0)(0).ToString)
+            Assert.Equal(varEstoque - 2, Estoque())
+            Assert.Equal(1, Consulta("Select Id from contas_rp Where Id_Referencia = @p0", "VDC-" & varId).Rows.Count)
+        Finally
+            BancoDados.Config_VeltaTia("SPD-Ativo", varSPD, False, True, "*", "")
+        End Try
+
+        Forms.f_Principal.lblUsuarioCod.Text = "401"
+        Forms.f_Principal.lblUsuarioNome.Text = "USUARIO TESTE 401"
+        Dim varAutorizou As Boolean = False
+        Try
+            Using r As New Respostas(DialogResult.Yes)
+                Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 100}
+                    AddHandler varRelogio.Tick, Sub()
+                                                    If Forms.f_Login.Visible And Not varAutorizou Then
+                                                        varAutorizou = True
+                                                        Forms.f_Login.txtUsuario.Text = "402"
+                                                        Forms.f_Login.txtSenha.Text = "4402"
+                                                        Forms.f_Login.cmdEntrar.PerformClick()
+                                                    End If
+                                                End Sub
+                    varRelogio.Start()
+                    Dim varNF As f_NotasFiscais = Forms.f_NotasFiscais
+                    varNF.Show()
+                    System.Windows.Forms.Application.DoEvents()
+                    Evento(varNF, "f_NotasFiscais_Activated", varNF, EventArgs.Empty)
+                    varNF.cboTipoNF.SelectedIndex = 3
+                    varNF.cmdDataIni.Value = Date.Today : varNF.cmdDataIni.Checked = True
+                    varNF.cmdDataFim.Value = Date.Today : varNF.cmdDataFim.Checked = True
+                    Evento(varNF, "Processa_VendasG")
+                    Dim varLinha As DataGridViewRow = varNF.grdDet.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells("Id").FormattedValue) = varId)
+                    varNF.grdDet.CurrentCell = varLinha.Cells("Id")
+                    varNF.cmdCancelarNFe.PerformClick()
+                    varNF.Close()
+                End Using
+                Try
+                    Forms.f_Vendas_Add.Close()
+                Catch ex As Exception
+                End Try
+            End Using
+        Finally
+            Forms.f_Principal.lblUsuarioCod.Text = "001"
+            Forms.f_Principal.lblUsuarioNome.Text = "ADMINISTRADOR"
+        End Try
+        Assert.True(varAutorizou)
+        Assert.Equal("2", Consulta("Select Situacao from vendac Where Id_Chave = @p0", varId).Rows(0)(0).ToString)
+        Assert.Equal(varEstoque, Estoque())
+        Assert.Equal("80", Consulta("Select Situacao from contas_rp Where Id_Referencia = @p0", "VDC-" & varId).Rows(0)(0).ToString)
+    End Sub
+
+    Private Function Estoque() As Double
+        Return CDbl(Consulta("Select EstQuantidade_000001 from produtos Where CodigoProduto = '400001'").Rows(0)(0).ToString.Replace(".", ","))
+    End Function
+
+    ' Job 15, troca: a venda original (com NFC-e emitida: número e série na venda, como a emissão os
+    ' grava) é achada pelo número; 1 das 2 peças volta (Estornar) e o estorno vai para a tela de venda
+    ' com a operação 003; o crédito do cliente fica nas contas (003.02.02).
+    <Fact>
+    Public Sub Troca_acha_a_venda_pelo_cupom_e_gera_o_credito_do_estorno()
+        Prepara()
+        Dim varNumero As String = Format(400000 + New Random().Next(1, 99999), "000000")
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_Vendas_Add = Vende(0, "2")
+            varTela.cmdPagamento.PerformClick()
+            Forms.f_Pagamentos.LblComando.Text = "Gravar"
+            Forms.f_Pagamentos.txtDinheiro.Text = "20,00"
+            Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13)))
+            varTela.Close()
+        End Using
+        Dim varId As String = Consulta("Select Id_Chave from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)(0).ToString
+        Consulta("Update vendac set N_CupomFiscal = @p0, NumeroSerie = '1', SituacaoNF = '00', CodigoRetornoSEFAZ = '100' Where Id_Chave = @p1", varNumero, varId)
+        Dim varCreditos As Integer = Consulta("Select Id from contas_rp Where CodigoParticipante = '400001' and CPlanoContas = '003.02.02'").Rows.Count
+
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTroca As f_Troca = Forms.f_Troca
+            varTroca.Show()
+            System.Windows.Forms.Application.DoEvents()
+            varTroca.txtCliente.Text = "400001"
+            Evento(varTroca, "txtCliente_KeyPress", varTroca.txtCliente, New KeyPressEventArgs(Chr(13)))
+            varTroca.txtNumeroIni.Text = varNumero
+            varTroca.txtNS.Text = "1"
+            Evento(varTroca, "cmdPesqVendaDoc_Click", varTroca, EventArgs.Empty)
+            Assert.Equal(1, varTroca.grdProdEnt.Rows.Cast(Of DataGridViewRow).Count(Function(x) CStr(x.Cells("CodigoProdutoEst").FormattedValue) = "400001"))
+            varTroca.grdProdEnt.Rows(0).Cells("Estornar").Value = "1"
+            Evento(varTroca, "grdProdEnt_CellEndEdit", varTroca.grdProdEnt, New DataGridViewCellEventArgs(varTroca.grdProdEnt.Columns("Estornar").Index, 0))
+            Assert.Equal(10.0, CDbl(varTroca.lblCreditoGerar.Text.Replace("R$", "")))
+            varTroca.cmdImprimirEstorno.PerformClick()
+            Assert.True(r.Textos.Count < 0, String.Join(" | ", r.Textos))
+            varTroca.Close()
+        End Using
+        Dim varCredito As DataTable = Consulta("Select ValorParcela from contas_rp Where CodigoParticipante = '400001' and CPlanoContas = '003.02.02' Order by Id Desc")
+        Assert.Equal(varCreditos + 1, varCredito.Rows.Count)
+        Assert.Equal(10.0, CDbl(varCredito.Rows(0)(0)))
     End Sub
 
 End Class

@@ -137,7 +137,7 @@ Public Class StockJobsTests
 
     ' 27. Operações realizadas: filtros por cliente e produto, reabrir a venda e excluí-la.
     <Fact>
-    Public Sub Operacoes_realizadas_filtram_pelo_cliente_e_excluem_a_venda()
+    Public Sub Operacoes_realizadas_filtram_reabrem_e_excluem_a_venda()
         Prepara()
         Cadastra_Cliente("600021")
         Dim varChave As String = Grava_Venda("600021", Date.Today, "600001", 2, 40, "Din")
@@ -164,11 +164,15 @@ Public Class StockJobsTests
             Clica(varTela.cmdAbrir)
             Assert.Equal("600021", Telas.f_Vendas_Add.txtCliente.Text)
             Assert.Equal("600001", Telas.f_Vendas_Add.grdProd.Rows(0).Cells("CodigoProduto").FormattedValue.ToString)
-            ' A venda gravada abre os pagamentos desabilitados (só leitura); fecham-se com a venda.
-            Telas.f_Vendas_Add.Close()
+            ' A venda gravada abre os pagamentos desabilitados (só leitura); cancelar a tela de vendas
+            ' os fecha, e a tela é fechada em seguida.
             Telas.f_Pagamentos.Enabled = True
-            Telas.f_Pagamentos.Close()
+            Clica(Telas.f_Vendas_Add.cmdCancelar)
+            Telas.f_Vendas_Add.Close()
 
+            ' Excluir aparece com o duplo clique no ícone da tela.
+            Chama(varTela, "picIcone_DoubleClick", varTela.picIcone, EventArgs.Empty)
+            Assert.True(varTela.cmdExcluir.Visible)
             Clica(varTela.cmdExcluir)
             Assert.Equal("4", Consulta("Select Situacao from vendac Where Id_Chave = @p0", varChave).Rows(0)(0).ToString)
             varTela.Close()
