@@ -243,7 +243,7 @@ Module AFuncoes
 		Dim pathTeste As String
 
 		' Caminho completo: no Mono só ele mapeia "C:\pasta" para o disco (um caminho com letra de drive é relativo lá).
-		varPathCriar = Path.GetFullPath(varPathCriar)
+		If varPathCriar Like "[A-Za-z]:*" Then varPathCriar = Path.GetFullPath(varPathCriar)
 
 		If Directory.Exists(varPathCriar) Then
 			Return True

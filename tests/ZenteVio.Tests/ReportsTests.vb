@@ -19,6 +19,7 @@ Public Class ReportsTests
     <InlineData(10, 3)>
     <InlineData(120, 5)>
     Public Sub GeraPDFInventario_ajusta_as_paginas_do_modelo(ByVal varProdutos As Integer, ByVal varEsperadas As Integer)
+        Af_Fontes.Fontes_PDF() ' as fontes do PDF, como f_Splash as prepara na partida
         Dim varArquivo As String = Path.Combine(Pasta(), "inventario.pdf")
         Dim varModelo As New PdfSharp.Pdf.PdfDocument
         For varI As Integer = 1 To 4
