@@ -360,6 +360,8 @@ Partial Public Class f_Troca
         f_Vendas_Add.Procura_Cliente(1)
         Dim II As Integer = 0
         For I = 0 To grdProd.Rows.Count - 1
+            ' A linha nova em branco não leva produto (no Mono o "0" escrito nela se perde).
+            If grdProd.Rows(I).IsNewRow Then Continue For
             If Not IsNumeric(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString) Then grdProd.Rows(I).Cells("Quantidade").Value = "0"
             If Not grdProd.Rows(I).Cells("Descricao").FormattedValue.ToString = "" And CDbl(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString) * 1 > 0 Then
                 ' Na linha nova em branco o valor se perde (Mono): cria a linha antes, como em f_Condicional_Add.

@@ -237,9 +237,9 @@ Partial Public Class f_VendasPI
         row("PDV") = LblCaixa.Text
         row("Situacao") = "1"
         If varSituacaoNF <> "" Then row("SituacaoNF") = varSituacaoNF
-        ' "Site Fazenda" e "Emissão 3ºs", como Procura_Venda os lê de volta.
         ' Talão Manual: "TM", como a consulta de documentos (f_NotasFiscais) o procura.
         If cboTipoNF.SelectedIndex = 3 Then row("SituacaoNF") = "TM"
+        ' "Site Fazenda" e "Emissão 3ºs", como Procura_Venda os lê de volta.
         If cboTipoNF.SelectedIndex = 4 Then row("SituacaoNF") = "FZ"
         If cboTipoNF.SelectedIndex = 5 Then row("SituacaoNF") = "E3"
         row("CodigoTipoVenda") = lblCodigoOperacao.Text

@@ -10,6 +10,8 @@ Partial Public Class f_Vendas_Add
         Dim varRetorno As String, varMensagem As String, varXMLSaida_PDFNomeCompleto As String, varchaveID As String
 
         varSEFAZ_TipoDoc = "NFCe"
+        ' A troca (f_Troca) chama a emissão sem gravar: a venda é gravada antes, como cmdImprimir faz.
+        If Grava_Registro("") = False Then Return False
 
         ' The withdrawal receipt is printed before the fiscal document is generated.
         If BancoDados.Config_VeltaTia("VendaImprimeCompRetirada", "0", False, False, "*", "") = "1" Then Imprime_Doc_N_Fiscal_CompRetirada()

@@ -499,9 +499,10 @@ Partial Public Class f_Vendas_Add
             Exit Function
         End If
 
-        ' O pagamento está finalizado quando a tela de pagamentos não tem mais valor a pagar.
+        ' O pagamento está finalizado quando a tela de pagamentos não tem mais valor a pagar (uma tela
+        ' nova mostra "0,00"; a troca a preenche sem mostrá-la).
         If LblGravada.Visible = False And cmdPagamento.Visible = True Then
-            If f_Pagamentos.Visible = False Or f_Pagamentos.lblValorPagar.Text <> "" Then
+            If f_Pagamentos.lblValorPagar.Text <> "" Then
                 MsgBox("Pagamento não finalizado.", MsgBoxStyle.Information, "Aviso")
                 Exit Function
             End If
@@ -551,10 +552,10 @@ Partial Public Class f_Vendas_Add
         row("Situacao") = "1"
         If varSituacaoNF <> "" Then row("SituacaoNF") = varSituacaoNF
         ' O número da NFC-e fica na venda já ao gravar (Grava_Atualizacao_SEFAZ só o preenche se vazio).
-        If cboTipoNF.SelectedIndex = 0 And IsNumeric(LblNumeroDoc.Text) Then row("N_CupomFiscal") = LblNumeroDoc.Text : row("NumeroSerie") = varGSerieNFCe
-        ' "Site Fazenda" e "Emissão 3ºs", como Procura_Venda os lê de volta.
+        If cboTipoNF.SelectedIndex = 0 And IsNumeric(LblNumeroDoc.Text) And varVG_Empresa.RegimeApuracao <> "MEI" Then row("N_CupomFiscal") = LblNumeroDoc.Text : row("NumeroSerie") = varGSerieNFCe
         ' Talão Manual: "TM", como a consulta de documentos (f_NotasFiscais) o procura.
         If cboTipoNF.SelectedIndex = 3 Then row("SituacaoNF") = "TM"
+        ' "Site Fazenda" e "Emissão 3ºs", como Procura_Venda os lê de volta.
         If cboTipoNF.SelectedIndex = 4 Then row("SituacaoNF") = "FZ"
         If cboTipoNF.SelectedIndex = 5 Then row("SituacaoNF") = "E3"
         row("CodigoTipoVenda") = lblCodigoOperacao.Text

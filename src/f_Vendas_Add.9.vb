@@ -47,6 +47,8 @@ Partial Public Class f_Vendas_Add
         varSEFAZ_TipoDoc = "NFe"
         ' Nothing is written or sent if the sale data fail the check.
         If Confere_Dados("NF") = False Then Exit Function
+        ' A troca (f_Troca) chama a emissão sem gravar: a venda é gravada antes, como cmdImprimir faz.
+        If Grava_Registro("") = False Then Exit Function
 
         ' An unselected payment or freight choice falls back to the first item before the XML is
         ' generated.

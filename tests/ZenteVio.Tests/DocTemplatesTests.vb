@@ -189,12 +189,9 @@ Public Class DocTemplatesTests
             varLinha.Cells("Total").Value = "150"
             varTela.lblCliente.Text = "CLIENTE DO RECIBO"
             varTela.lblTotalFinal.Text = "150,00"
-            Try
-                Impressao.Imprime_PDF2PRN(varModelo, 1, varTela, "")
-            Catch ex As System.ComponentModel.Win32Exception
-                ' sem leitor de PDF na máquina: o PDF já foi gravado
-            End Try
-            Assert.Empty(r.Textos)
+            Impressao.Imprime_PDF2PRN(varModelo, 1, varTela, "")
+            ' O PDF é aberto pelo SumatraPDF do sistema; sem ele, só o aviso (o PDF já foi gravado).
+            Assert.Equal({"Faltando sistema auxiliar SumatraPDF."}, r.Textos)
         End Using
         Dim varTexto As String = Textos(varPDF)
         Assert.Contains(BancoDados.varVG_Empresa.NomeFantasia, varTexto)

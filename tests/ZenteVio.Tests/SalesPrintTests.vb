@@ -72,24 +72,33 @@ Public Class SalesPrintTests
     <Fact>
     Public Sub NFCe_sem_resposta_do_conector_grava_a_venda_em_contingencia()
         Prepara()
-        Dim varPedidos As New List(Of String)
+        Dim varPedidos As New List(Of String), varConteudos As New List(Of String)
         Using r As New Respostas(DialogResult.Yes)
             Dim varTela As f_Vendas_Add = Vende(0, "2")
             varTela.chkOffLine.Checked = False
+            ' Com VendaImprimeCompRetirada o comprovante de retirada sai antes da NFC-e.
+            BancoDados.Config_VeltaTia("VendaImprimeCompRetirada", "1", False, True, "*", "")
             Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 100}
                 AddHandler varRelogio.Tick, Sub()
                                                 For Each varPedido As String In Directory.GetFiles(Path.Combine(Conector(), "Entrada"), "NFCe-*.xml")
-                                                    If Not varPedidos.Contains(varPedido) Then varPedidos.Add(varPedido) : File.Copy(varPedido, "/tmp/sp-" & Path.GetFileName(varPedido), True)
+                                                    If Not varPedidos.Contains(varPedido) Then varPedidos.Add(varPedido) : varConteudos.Add(File.ReadAllText(varPedido))
                                                 Next
                                             End Sub
                 varRelogio.Start()
-                Paga_e_Imprime(varTela, "20,00")
+                Try
+                    Paga_e_Imprime(varTela, "20,00")
+                Finally
+                    BancoDados.Config_VeltaTia("VendaImprimeCompRetirada", "0", False, True, "*", "")
+                End Try
             End Using
+            Assert.Contains("PRODUTO TESTE IMPRESSAO", File.ReadAllText(Path.Combine(AFuncoes.App_Path, "Relatorios", "Fiscal", "Rel-CompRetirada.html"), System.Text.Encoding.Default))
             Dim varVenda As DataRow = Consulta("Select * from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)
             Assert.Equal(20.0, CDbl(varVenda("TotalVenda")))
             Assert.Equal("CT", varVenda("SituacaoNF").ToString)
             Assert.Single(varPedidos)
-            Dim varXML As String = File.ReadAllText("/tmp/sp-" & Path.GetFileName(varPedidos(0)))
+            ' O pedido NFCe-<número>-<série>.xml tem o número que a venda guardou.
+            Assert.Equal("NFCe-" & varVenda("N_CupomFiscal").ToString & "-" & varVenda("NumeroSerie").ToString & ".xml", Path.GetFileName(varPedidos(0)))
+            Dim varXML As String = varConteudos(0)
             Assert.Contains("<mod>65</mod>", varXML)
             Assert.Contains("PRODUTO TESTE IMPRESSAO", varXML)
             Assert.Equal("0,00", varTela.lblTotalFinal.Text)
@@ -211,6 +220,7 @@ Public Class SalesPrintTests
                 Paga_e_Imprime(varTela, "50,00")
                 Dim varVenda As DataRow = Consulta("Select * from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)
                 Assert.Equal(50.0, CDbl(varVenda("TotalVenda")))
+                Assert.Equal("", varVenda("N_CupomFiscal").ToString)
                 Dim varHTML As String = File.ReadAllText(Path.Combine(AFuncoes.App_Path, "Relatorios", "Fiscal", "Rel-CupomMEI.html"), System.Text.Encoding.Default)
                 Assert.Contains("PRODUTO TESTE IMPRESSAO", varHTML)
                 Assert.Equal("0,00", varTela.lblTotalFinal.Text)
@@ -295,6 +305,8 @@ Public Class SalesPrintTests
         Assert.Equal("2", Consulta("Select Situacao from vendac Where Id_Chave = @p0", varId).Rows(0)(0).ToString)
         Assert.Equal(varEstoque, Estoque())
         Assert.Equal("80", Consulta("Select Situacao from contas_rp Where Id_Referencia = @p0", "VDC-" & varId).Rows(0)(0).ToString)
+        ' Cada pagamento da venda ganha o estorno de mesmo valor (PGT- + a chave do pagamento).
+        Assert.Equal(0.0, CDbl(Consulta("Select sum(Valor) from pagamentos Where Id_Referencia = @p0 or Id_Referencia in (Select concat('PGT-', Id_Chave) from (Select Id_Chave from pagamentos Where Id_Referencia = @p0) p)", "VDC-" & varId).Rows(0)(0)))
     End Sub
 
     Private Function Estoque() As Double
@@ -319,6 +331,7 @@ Public Class SalesPrintTests
         Dim varId As String = Consulta("Select Id_Chave from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)(0).ToString
         Consulta("Update vendac set N_CupomFiscal = @p0, NumeroSerie = '1', SituacaoNF = '00', CodigoRetornoSEFAZ = '100' Where Id_Chave = @p1", varNumero, varId)
         Dim varCreditos As Integer = Consulta("Select Id from contas_rp Where CodigoParticipante = '400001' and CPlanoContas = '003.02.02'").Rows.Count
+        Dim varEstoque As Double = Estoque()
 
         Using r As New Respostas(DialogResult.Yes)
             Dim varTroca As f_Troca = Forms.f_Troca
@@ -333,13 +346,88 @@ Public Class SalesPrintTests
             varTroca.grdProdEnt.Rows(0).Cells("Estornar").Value = "1"
             Evento(varTroca, "grdProdEnt_CellEndEdit", varTroca.grdProdEnt, New DataGridViewCellEventArgs(varTroca.grdProdEnt.Columns("Estornar").Index, 0))
             Assert.Equal(10.0, CDbl(varTroca.lblCreditoGerar.Text.Replace("R$", "")))
-            varTroca.cmdImprimirEstorno.PerformClick()
-            Assert.True(r.Textos.Count < 0, String.Join(" | ", r.Textos))
+            ' O estorno sai como NF-e de entrada: a resposta 100 é dada aqui no lugar do conector.
+            Directory.CreateDirectory(Path.Combine(Conector(), "Arquivos", "PDF"))
+            ' A troca recria a tela de venda (Show e Hide): no Windows o Show a ativa (Activated limpa a
+            ' tela e lê a numeração); sob o Xvfb o Activated é chamado aqui, no primeiro DoEvents dela.
+            Dim varAtivada As f_Vendas_Add = Nothing
+            Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 20}
+                AddHandler varRelogio.Tick, Sub()
+                                                If Forms.m_f_Vendas_Add IsNot Nothing AndAlso Forms.m_f_Vendas_Add IsNot varAtivada Then
+                                                    varAtivada = Forms.m_f_Vendas_Add
+                                                    Evento(varAtivada, "f_Vendas_Add_Activated", varAtivada, EventArgs.Empty)
+                                                End If
+                                                For Each varPedido As String In Directory.GetFiles(Path.Combine(Conector(), "Entrada"), "NFe-*.xml")
+                                                    Dim varNum As String = Path.GetFileNameWithoutExtension(varPedido).Split("-"c)(1)
+                                                    File.Delete(varPedido)
+                                                    File.WriteAllBytes(Path.Combine(Conector(), "Arquivos", "PDF", "nfe-" & varNum & "-1.pdf"), {37, 80, 68, 70})
+                                                    File.WriteAllText(Path.Combine(Conector(), "Saida", "Retorno-" & varNum & ".xml"), "<Documento><DocModelo>55</DocModelo><DocNumero>" & varNum & "</DocNumero><Situacao><SitCodigo>100</SitCodigo><SitDescricao>Autorizado o uso</SitDescricao></Situacao></Documento>")
+                                                Next
+                                            End Sub
+                varTroca.Show()
+                Forms.f_Vendas_Add = Nothing
+                varAtivada = Nothing
+                varRelogio.Start()
+                varTroca.cmdImprimirEstorno.PerformClick()
+            End Using
+            Assert.Contains("Faltando sistema auxiliar SumatraPDF.", r.Textos)
             varTroca.Close()
         End Using
+        ' O estorno é gravado como venda da operação 003 (entrada): a peça volta ao estoque.
+        Dim varEstorno As DataRow = Consulta("Select * from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)
+        Assert.Equal("003", varEstorno("CodigoTipoVenda").ToString)
+        Assert.Equal("100", varEstorno("CodigoRetornoSEFAZ").ToString)
+        Assert.Equal(varEstoque + 1, Estoque())
         Dim varCredito As DataTable = Consulta("Select ValorParcela from contas_rp Where CodigoParticipante = '400001' and CPlanoContas = '003.02.02' Order by Id Desc")
         Assert.Equal(varCreditos + 1, varCredito.Rows.Count)
         Assert.Equal(10.0, CDbl(varCredito.Rows(0)(0)))
+    End Sub
+
+    ' Job 15, troca (saída): a nova venda da troca usa o crédito do cliente e vai para a tela de venda,
+    ' que grava e emite a NFC-e (a resposta 100 é dada aqui no lugar do conector).
+    <Fact>
+    Public Sub Troca_nova_venda_com_credito_emite_a_NFCe()
+        Prepara()
+        Dim varInicio As Date = Date.Now
+        Directory.CreateDirectory(Path.Combine(Conector(), "Arquivos", "XML"))
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTroca As f_Troca = Forms.f_Troca
+            varTroca.Show()
+            System.Windows.Forms.Application.DoEvents()
+            varTroca.txtCliente.Text = "400001"
+            Evento(varTroca, "txtCliente_KeyPress", varTroca.txtCliente, New KeyPressEventArgs(Chr(13)))
+            Evento(varTroca, "cmdSai_Click", varTroca.cmdSai, EventArgs.Empty)
+            Digita(varTroca, varTroca.grdProd, 0, "CodigoProduto", "400001")
+            Digita(varTroca, varTroca.grdProd, 0, "Quantidade", "1")
+            Assert.Equal("10,00", varTroca.lblTotalFinal.Text)
+            varTroca.txtCreditoUt.Text = "10,00"
+            Dim varAtivada As f_Vendas_Add = Nothing
+            Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 20}
+                AddHandler varRelogio.Tick, Sub()
+                                                If Forms.m_f_Vendas_Add IsNot Nothing AndAlso Forms.m_f_Vendas_Add IsNot varAtivada Then
+                                                    varAtivada = Forms.m_f_Vendas_Add
+                                                    Evento(varAtivada, "f_Vendas_Add_Activated", varAtivada, EventArgs.Empty)
+                                                End If
+                                                For Each varPedido As String In Directory.GetFiles(Path.Combine(Conector(), "Entrada"), "NFCe-*.xml")
+                                                    Dim varNum As String = Path.GetFileName(varPedido).Split("-"c)(1)
+                                                    File.Delete(varPedido)
+                                                    File.WriteAllText(Path.Combine(Conector(), "Arquivos", "XML", Path.GetFileName(varPedido)), NFCeAutorizada(varNum))
+                                                    File.WriteAllText(Path.Combine(Conector(), "Saida", "Retorno-" & varNum & ".xml"), "<Documento><DocModelo>65</DocModelo><DocNumero>" & varNum & "</DocNumero><Situacao><SitCodigo>100</SitCodigo><SitDescricao>Autorizado o uso</SitDescricao></Situacao></Documento>")
+                                                Next
+                                            End Sub
+                Forms.f_Vendas_Add = Nothing
+                varRelogio.Start()
+                Evento(varTroca, "Envia_Venda") ' o clique de cmdImprimirVenda
+            End Using
+            varTroca.Close()
+        End Using
+        Dim varVenda As DataRow = Consulta("Select * from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)
+        Assert.Equal(10.0, CDbl(varVenda("TotalVenda")))
+        Assert.Equal("001", varVenda("CodigoTipoVenda").ToString)
+        ' Envia_Venda chama só Imprime_NFCe (o retorno SEFAZ na venda é gravado por ImprimeDocumento):
+        ' a venda leva o número da NFC-e, que foi autorizada e impressa.
+        Assert.NotEqual("", varVenda("N_CupomFiscal").ToString)
+        Assert.True(File.GetLastWriteTime(Path.Combine(AFuncoes.App_Path, "Relatorios", "Fiscal", "Rel-NFCe.html")) > varInicio)
     End Sub
 
 End Class
