@@ -565,6 +565,8 @@ Public Class RegistersJobsTests
             Telas.f_Produtos_Edit.cmdInativar.PerformClick()
             Dim varTela As fProdutosEdit = Telas.fProdutosEdit
             Application.DoEvents()
+            ' Sob o Xvfb sem gerenciador de janelas o Activated não dispara: é ele que põe a data de corte (hoje menos dois anos).
+            GetType(fProdutosEdit).GetMethod("fMe_Activated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(varTela, {varTela, EventArgs.Empty})
             varTela.btnAtualizar.PerformClick()
             Dim varCodigos As List(Of String) = varTela.grdProdutos.Rows.Cast(Of DataGridViewRow).Select(Function(l) CStr(l.Cells("colCodigoProduto").Value)).ToList
             Assert.Contains("900061", varCodigos)
