@@ -136,7 +136,7 @@ Partial Public Class NFe_VeltaTia
         If varQRCode <> "" Then
             Dim vEncoder As New MessagingToolkit.QRCode.Codec.QRCodeEncoder
             Dim vBitmap As Bitmap = vEncoder.Encode(varQRCode)
-            Dim vQR As XImage = Imagem_XImage(vBitmap)
+            Dim vQR As XImage = Af_PDF.XImagem(vBitmap)
             gfx.DrawImage(vQR, vX + (vL - 110) / 2, vY + 4, 110, 110)
             vY += 118
         End If
@@ -375,13 +375,6 @@ Partial Public Class NFe_VeltaTia
     End Function
 
     ' O PDFsharp desta versao nao converte System.Drawing.Image: passa por PNG em memoria.
-    Private Function Imagem_XImage(ByVal vImagem As Image) As XImage
-        Dim vStream As New MemoryStream
-        vImagem.Save(vStream, Imaging.ImageFormat.Png)
-        vStream.Position = 0
-        Return XImage.FromStream(vStream)
-    End Function
-
     Private Function Endereco_Emitente() As String
         Dim vTexto As String = NFeEmitente.End_Rua & ", " & NFeEmitente.End_Numero
         If NFeEmitente.End_Complemento <> "" Then vTexto &= " " & NFeEmitente.End_Complemento
