@@ -1,9 +1,16 @@
 #!/usr/bin/env bash
 # Starts ZenteVio here: MariaDB on 127.0.0.1 with the schema and start data, a build of src/,
-# Veltatia.ini beside the exe, then the program under Mono (and Xvfb when there is no display).
+# Veltatia.ini beside the exe, then the program under Mono (and Xvfb with openbox when there is no display).
 # "bash start.sh --db" only brings the database up (used by .ci/run).
 set -u
 cd "$(dirname "$0")"
+# what the program and its outside programs need here (.ci/run installs the same): a window manager, the
+# desktop's document opener with a PDF viewer, 7-Zip and an FTP server
+need=""
+for p in mono-complete xvfb xauth mariadb-server fonts-liberation openbox xdg-utils mupdf p7zip-full vsftpd; do
+  dpkg -s "$p" >/dev/null 2>&1 || need="$need $p"
+done
+[ -n "$need" ] && { apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null || exit 1; }
 # the code names its tables in mixed case (Contas_RP, Vendac …), so the server folds names to lower case
 if [ "$(mysql -N -e 'select @@lower_case_table_names' 2>/dev/null)" != "1" ]; then
   mysqladmin shutdown >/dev/null 2>&1
@@ -24,7 +31,8 @@ mkdir -p C:/PNXML C:/SPED C:/VeltaTia/Sistema C:/VeltaTia/Conector/Entrada C:/Ve
 [ -e c: ] || ln -s C: c:
 export MONO_IOMAP=all LANG=pt_BR.UTF-8
 if [ -z "${DISPLAY:-}" ]; then
-  exec xvfb-run -a -s "-screen 0 1366x768x24" mono ZenteVio.exe
+  # a window manager (openbox), so that windows behave as on a desktop (Mono raises Activated only under one)
+  exec xvfb-run -a -s "-screen 0 1920x1080x24" sh -c 'openbox & exec mono ZenteVio.exe'
 else
   exec mono ZenteVio.exe
 fi

@@ -238,14 +238,18 @@ Module AFuncoes
 
 	End Function
 
+	' O caminho que o código escreve ("C:\pasta\arq", App_Path() & "\Relatorios\...") como este sistema o encontra:
+	' no Windows o mesmo; no Mono as barras invertidas viram "/" e "C:\pasta" é a pasta "C:/pasta" da pasta atual.
+	Function Path_Local(ByVal varPath As String) As String
+		If Path.DirectorySeparatorChar = "\"c OrElse InStr(varPath, "\") = 0 Then Return varPath
+		Return Path.GetFullPath(varPath.Replace("\", "/"))
+	End Function
+
 	Function MKDirSub(ByVal varPathCriar As String) As Boolean
 		Dim pathAtual As String
 		Dim pathTeste As String
 
-		' Caminho completo: no Mono só ele mapeia "C:\pasta" para o disco (um caminho com letra de drive é relativo lá).
-		If varPathCriar Like "[A-Za-z]:*" Then varPathCriar = Path.GetFullPath(varPathCriar)
-
-		If Directory.Exists(varPathCriar) Then
+		If Directory.Exists(Path_Local(varPathCriar)) Then
 			Return True
 		End If
 
@@ -270,7 +274,7 @@ Module AFuncoes
 				End If
 			End If
 
-			If Directory.Exists(pathAtual) Then
+			If Directory.Exists(Path_Local(pathAtual)) Then
 				Continue Do
 			End If
 
@@ -280,7 +284,7 @@ Module AFuncoes
 
 			Try
 				If InStr(pathAtual, ".") = 0 Then
-					Call MkDir(pathAtual) 'somente cria pasta
+					Call MkDir(Path_Local(pathAtual)) 'somente cria pasta
 				End If
 			Catch ex As Exception
 				GravaLogTXT(App_Path() & "\Log.TXT", Date.Now & " ->  Erro ao criar pasta : (" & pathAtual & ") - " & ex.Message)
