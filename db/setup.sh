@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
 # Cria o banco veltatia e os logins padrão do programa (ConectaBanco e cBancoDados) num MariaDB
-# já em execução em 127.0.0.1, e carrega schema.sql e data.sql. Pode ser executado mais de uma vez.
+# já em execução em 127.0.0.1, e carrega schema.sql, data.sql e municipios.sql. Pode ser executado mais de uma vez.
 # O servidor precisa de lower_case_table_names=1 (o código escreve VendaC, Clientes, Empresas...).
 # MYSQL troca o cliente/administrador usado (padrão: mysql -u root, pelo socket local).
 set -euo pipefail
@@ -27,4 +27,5 @@ SQL
 
 $MYSQL veltatia < schema.sql
 $MYSQL veltatia < data.sql
+$MYSQL veltatia < municipios.sql
 echo "setup.sh: banco veltatia pronto"
