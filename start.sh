@@ -22,6 +22,9 @@ fi
 [ -f db/setup.sh ] && { bash db/setup.sh || exit 1; }
 [ "${1:-}" = "--db" ] && exit 0
 dotnet build src/ZenteVio.vbproj -nologo -v q || exit 1
+# the fiscal Conector's stand-in (stubs/Conector, see README)
+dotnet build stubs/Conector/Conector.vbproj -nologo -v q || exit 1
+conector="$(pwd)/stubs/Conector/bin/Debug/net48/Conector.exe"
 out=src/bin/Debug/net48
 cp db/Veltatia.ini "$out/Veltatia.ini"
 cd "$out"
@@ -30,6 +33,9 @@ cd "$out"
 mkdir -p C:/PNXML C:/SPED C:/VeltaTia/Sistema C:/VeltaTia/Conector/Entrada C:/VeltaTia/Conector/Saida C:/VeltaTia/Conector/Logs
 [ -e c: ] || ln -s C: c:
 export MONO_IOMAP=all LANG=pt_BR.UTF-8
+# it answers the requests the program leaves in C:\VeltaTia\Conector\Entrada, and ends with this process ($$ becomes
+# the program, or xvfb-run, at exec)
+mono "$conector" 'C:\VeltaTia\Conector\' $$ >/dev/null 2>&1 &
 if [ -z "${DISPLAY:-}" ]; then
   # a window manager (openbox), so that windows behave as on a desktop (Mono raises Activated only under one)
   exec xvfb-run -a -s "-screen 0 1920x1080x24" sh -c 'openbox & exec mono ZenteVio.exe'

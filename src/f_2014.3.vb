@@ -452,7 +452,7 @@ Partial Public Class f_2014
         Dim XMLNatOp As New Xml.XmlDocument
         Try
             ' A load failure is ignored, and the document stays empty.
-            XMLNatOp.Load("C:\Intel\SubItemNcm.xml")
+            XMLNatOp.Load(Path_Local("C:\Intel\SubItemNcm.xml"))
         Catch ex As Exception
         End Try
         Dim LoteDoc As XmlDocument = New XmlDocument
