@@ -623,7 +623,7 @@ Partial Public Module Af_PDF
 
         ' This is the only place the template's existence is checked; PDF_GetHPDF and TableColunas
         ' read the same path without checking.
-        If File.Exists(varPathOrigem) = False Then
+        If File.Exists(Path_Local(varPathOrigem)) = False Then
             MsgBox("Não foi possível encontrar o modelo de relatório : " & vbCrLf & varPathOrigem, MsgBoxStyle.Critical, "Erro no relatório")
             Exit Function
         End If
@@ -1377,7 +1377,7 @@ Partial Public Module Af_PDF
         document.Save(varArq_Final)
         If varVisualizar Then
             ' Process.Start opens the PDF with the program Windows associates with the file type.
-            Process.Start(varArq_Final)
+            Process.Start(Path_Local(varArq_Final))
         Else
             ' Without preview, only the default Modelo template is sent to PDF_Print2; any other
             ' template is just saved.

@@ -223,7 +223,7 @@ Partial Public Class f_ProdutosInventarios
         If txtMinGrupo.Text = "999" Then
             lblMinGrupo.Text = "** Sem grupo"
             ' Code 999 skips the group lookup. The label is still non-empty, so the search below
-            ' filters on groups starting with 999.
+            ' filters on products without a group, as the count list does.
             GoTo Processa_Produtos_Min
         End If
 
@@ -261,7 +261,7 @@ Processa_Produtos_Min:
         varWSQLMin = ""
 
         ' LIKE with the code plus % also matches every subgroup under that prefix.
-        If lblMinGrupo.Text <> "" Then varWSQLMin = varWSQLMin & " and Grupo like @Grupo "
+        If lblMinGrupo.Text <> "" Then varWSQLMin = varWSQLMin & If(txtMinGrupo.Text = "999", " and (Grupo is null or Grupo = '') ", " and Grupo like @Grupo ")
         varWSQLMin = varWSQLMin & " AND (produtos.Ativo = '1' or produtos.Ativo = '-') "
 
         Dim varEstoque, varWSQLEstMin As String

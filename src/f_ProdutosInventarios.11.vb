@@ -124,7 +124,7 @@ Partial Public Class f_ProdutosInventarios
                         f_Relatorio.varArquivo = fEtq2
                         f_Relatorio.Show()
                         f_Relatorio.Select()
-                        f_Relatorio.Imprimir()
+                        If Not f_Relatorio.Imprimir() Then Exit Sub
 
                         ' Waits before the viewer is closed and its file is deleted.
                         TempoMilisec(qtdeLinhas, True)
@@ -133,9 +133,9 @@ Partial Public Class f_ProdutosInventarios
                             f_Relatorio.Close()
                             If File.Exists(fEtq2) Then Kill(fEtq2)
                             ' Overwrites slot 1 to 3 .bmp images with picNada's image.
-                            picNada.Image.Save(App_Path() & "\docs\Etiquetas\CBarras1.bmp")
-                            picNada.Image.Save(App_Path() & "\docs\Etiquetas\CBarras2.bmp")
-                            picNada.Image.Save(App_Path() & "\docs\Etiquetas\CBarras3.bmp")
+                            picNada.Image.Save(Path_Local(App_Path() & "\docs\Etiquetas\CBarras1.bmp"))
+                            picNada.Image.Save(Path_Local(App_Path() & "\docs\Etiquetas\CBarras2.bmp"))
+                            picNada.Image.Save(Path_Local(App_Path() & "\docs\Etiquetas\CBarras3.bmp"))
 
                             FileCopy(fEtq, fEtq2)
                             html_Modelo = System.IO.File.ReadAllText(fEtq2, System.Text.Encoding.Default)
@@ -168,7 +168,7 @@ Partial Public Class f_ProdutosInventarios
             f_Relatorio.varArquivo = fEtq2
             f_Relatorio.Show()
             f_Relatorio.Select()
-            f_Relatorio.Imprimir()
+            If Not f_Relatorio.Imprimir() Then Exit Sub
         End If
 
     End Sub

@@ -82,4 +82,42 @@ Partial Public Class f_ProdutosInventarios
         End If
     End Sub
 
+    ' Duplo clique num movimento: a entrada por nota de compra (NFI-) abre a nota na consulta de
+    ' compras, como a grade de compras de f_ProdutosFornecedor; os demais abrem o cadastro do
+    ' produto, como as grades de itens das vendas e compras.
+    Private Sub grdMovEstoque_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdMovEstoque.CellContentDoubleClick
+        If e.RowIndex < 0 Or txtProduto.Text = "" Then Exit Sub
+        Dim varRef As String = grdMovEstoque.Rows(e.RowIndex).Cells("Id_Ref").FormattedValue.ToString
+        If LeftPN(varRef, 4) = "NFI-" Then
+            Dim varDAdapter As New MySqlDataAdapter("Select fiscalc.NumeroNFe, fiscalc.CodigoParticipante from fiscali join fiscalc on fiscali.Id_Referencia = concat('NFC-', fiscalc.Id_Chave) Where fiscali.Id_Chave = @IdChave;", ADOCom)
+            varDAdapter.SelectCommand.Parameters.AddWithValue("@IdChave", Mid(varRef, 5))
+            Dim varDTable As New DataTable()
+            varDAdapter.Fill(varDTable)
+            If varDTable.Rows.Count > 0 Then
+                f_Compras_ConsE.cmdDate.Checked = False
+                f_Compras_ConsE.cmdDataFim.Checked = False
+                f_Compras_ConsE.txtNotaFiscal.Text = varDTable.Rows(0)("NumeroNFe").ToString
+                f_Compras_ConsE.txtCliente.Text = varDTable.Rows(0)("CodigoParticipante").ToString
+                f_Compras_ConsE.Procura_Cliente()
+                f_Compras_ConsE.Show()
+                f_Compras_ConsE.Select()
+                f_Compras_ConsE.Processa_Notas()
+                Exit Sub
+            End If
+        End If
+        f_Produtos.txtCodigo.Text = txtProduto.Text
+        f_Produtos.Show()
+        f_Produtos.Select()
+        f_Produtos.Procura_Registro()
+    End Sub
+
+    ' O relatório "Produtos em Promoção" usa a lista só dos produtos em promoção: escolhê-lo marca a
+    ' opção e refaz a lista do grupo.
+    Private Sub cboTipoRel_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboTipoRel.SelectedIndexChanged
+        If cboTipoRel.Text = "Produtos em Promoção" And chkPromocao.Checked = False Then
+            chkPromocao.Checked = True
+            Procura_GrupoInt()
+        End If
+    End Sub
+
 End Class

@@ -60,7 +60,8 @@ Public Class f_Relatorio
     Private Sub cmdImprimir_Click(sender As Object, e As System.EventArgs) Handles cmdImprimir.Click
         Imprimir()
     End Sub
-    Sub Imprimir()
+    ' Devolve False quando a impressão não pôde ser feita (sem impressora), para quem chama parar ali.
+    Function Imprimir() As Boolean
         Dim varArquivoLocal As String
         varArquivoLocal = varArquivo
         ' The hidden lblWkit label picks the printer: "Wkit" uses WebKit with margins, and any
@@ -72,7 +73,13 @@ Public Class f_Relatorio
 
             webPrint.Navigate("file:///" & varArquivoLocal.Replace("\", "/").Replace(" ", "%20"))
             TempoMilisec(2000, True)
-            webPrint.Print()
+            ' Sem impressora (ou sem o motor do navegador, como no Mono) o trabalho para aqui, com o aviso.
+            Try
+                webPrint.Print()
+            Catch ex As Exception
+                MsgBox("Não foi possível imprimir : " & ex.Message, MsgBoxStyle.Information, "Aviso")
+                Return False
+            End Try
 
             TempoMilisec(2000, True)
 
@@ -149,7 +156,8 @@ Public Class f_Relatorio
 
 
         End If
-    End Sub
+        Return True
+    End Function
 
     Private Sub picNada_Click(sender As Object, e As System.EventArgs) Handles picNada.Click
         WebKitBrowser1.Navigate(txtURL.Text)
