@@ -84,8 +84,9 @@ Partial Public Class f_ProdutosInventarios
 
     ' Duplo clique num movimento: a entrada por nota de compra (NFI-) abre a nota na consulta de
     ' compras, como a grade de compras de f_ProdutosFornecedor; os demais abrem o cadastro do
-    ' produto, como as grades de itens das vendas e compras.
-    Private Sub grdMovEstoque_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdMovEstoque.CellContentDoubleClick
+    ' produto, como as grades de itens das vendas e compras. Pelo CellDoubleClick: o Mono não dispara
+    ' o CellContentDoubleClick nas células de texto; o CellDoubleClick vale nos dois.
+    Private Sub grdMovEstoque_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdMovEstoque.CellDoubleClick
         If e.RowIndex < 0 Or txtProduto.Text = "" Then Exit Sub
         Dim varRef As String = grdMovEstoque.Rows(e.RowIndex).Cells("Id_Ref").FormattedValue.ToString
         If LeftPN(varRef, 4) = "NFI-" Then
