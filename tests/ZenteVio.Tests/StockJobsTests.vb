@@ -353,6 +353,15 @@ Public Class StockJobsTests
             Chama(varTela, "txtProduto_LostFocus", varTela.txtProduto, EventArgs.Empty)
             Dim varUltima As DataGridViewRow = varTela.grdMovEstoque.Rows.Cast(Of DataGridViewRow).Last(Function(x) Not x.IsNewRow)
             Assert.StartsWith("Contagem manual", varUltima.Cells("Historico").Value.ToString)
+            ' O duplo clique no movimento (que não é de nota de compra) abre o cadastro do produto.
+            Chama(varTela, "grdMovEstoque_CellDoubleClick", varTela.grdMovEstoque, New DataGridViewCellEventArgs(0, varUltima.Index))
+            Assert.Equal("PRODUTO 600060", Telas.f_Produtos.txtDescricao.Text)
+            Telas.f_Produtos.Close()
+            ' Código desconhecido: aviso e a lista limpa.
+            varTela.txtProduto.Text = "XYZ-INEXISTENTE"
+            Chama(varTela, "txtProduto_LostFocus", varTela.txtProduto, EventArgs.Empty)
+            Assert.Contains("Produto não encontrado : XYZ-INEXISTENTE", r.Textos)
+            Assert.Equal(0, varTela.grdMovEstoque.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow))
             varTela.Close()
         End Using
     End Sub
@@ -597,6 +606,89 @@ Public Class StockJobsTests
         End Using
     End Sub
 
+    ' Lança dois produtos na grade de etiquetas com as quantidades e imprime no modelo dado.
+    Private Function Imprime_Etiquetas(ByVal varModelo As String, ParamArray varItens() As String) As f_ProdutosInventarios
+        Clica(Telas.f_MenuCadastrosOutros.cmdInventarios)
+        Dim varTela As f_ProdutosInventarios = Telas.f_ProdutosInventarios
+        Clica(varTela.cmdEtiquetas)
+        varTela.grdEtiquetas.Rows.Clear()
+        For i As Integer = 0 To varItens.Length - 1 Step 2
+            varTela.grdEtiquetas.Rows.Add()
+            Cadastra_Fornecedor_Produto(varItens(i), "", "78900" & varItens(i) & "1")
+            Digita(varTela, varTela.grdEtiquetas, i \ 2, "EtqCodigoProduto", varItens(i))
+            Digita(varTela, varTela.grdEtiquetas, i \ 2, "EtqQuantidade", varItens(i + 1))
+        Next
+        varTela.cboEtiqueta.Text = varModelo
+        Clica(varTela.cmdImprimirEtq)
+        Return varTela
+    End Function
+
+    ' 35. Etiquetas "PDF - Argox": uma etiqueta por unidade pedida de cada produto.
+    <Fact>
+    Public Sub Etiquetas_PDF_Argox_saem_na_quantidade_pedida()
+        Prepara()
+        Af_Fontes.Fontes_PDF()
+        Dim varPDF As String = App_Path() & "/Relatorios/Produtos/Etiquetas/PDF-Argox.PDF"
+        File.Delete(varPDF)
+        Using r As New Respostas(DialogResult.OK)
+            Try
+                Imprime_Etiquetas("PDF - Argox", "600101", "3", "600102", "2").Close()
+            Catch ex As TargetInvocationException When TypeOf ex.InnerException Is System.ComponentModel.Win32Exception
+                ' Sem programa que abra o PDF na máquina de testes; o arquivo já está gravado.
+                Telas.f_ProdutosInventarios.Close()
+            End Try
+        End Using
+        Dim varTextos = PdfSharp.Pdf.Content.ContentReader.ReadContent(PdfSharp.Pdf.IO.PdfReader.Open(varPDF, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages(0)).OfType(Of PdfSharp.Pdf.Content.Objects.COperator).Where(Function(x) x.OpCode.Name = "Tj").Select(Function(x) CType(x.Operands(0), PdfSharp.Pdf.Content.Objects.CString).Value).ToList
+        ' Cada etiqueta traz o código duas vezes: na descrição ("PRODUTO 600101") e na coluna do código.
+        Assert.Equal(2 * 3, varTextos.Where(Function(x) x = "600101").Count)
+        Assert.Equal(2 * 2, varTextos.Where(Function(x) x = "600102").Count)
+    End Sub
+
+    ' 35. Etiquetas "Html - A4": a folha é gravada; sem impressora o trabalho para ali com aviso e a
+    ' tela fica.
+    <Fact>
+    Public Sub Etiquetas_A4_gravam_a_folha_e_param_sem_impressora()
+        Prepara()
+        Using r As New Respostas(DialogResult.OK)
+            Dim varTela As f_ProdutosInventarios = Imprime_Etiquetas("Html - A4", "600103", "2")
+            Assert.Contains(r.Textos, Function(x) x.StartsWith("Não foi possível imprimir"))
+            Assert.Contains("id=""Descricao-2"">PRODUTO 600103", File.ReadAllText(App_Path() & "/Relatorios/Produtos/Etiquetas/Rel-ModeloA4.Html"))
+            Assert.True(varTela.Visible)
+            Telas.f_Relatorio.Close()
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' 35. Contagem: a lista do grupo segue as opções da tela; o relatório de promoção a deixa só com
+    ' os produtos em promoção, e gravar uma contagem vazia não traz os produtos ativos.
+    <Fact>
+    Public Sub Contagem_lista_o_grupo_pelas_opcoes_e_pela_promocao()
+        Prepara()
+        Consulta("Delete from produtos_grupos Where Codigo = '613'; Insert into produtos_grupos (Codigo, Descricao) values ('613', 'GRUPO CONTAGEM');")
+        For Each varCodigo As String In {"600111", "600112", "600113"}
+            Cadastra_Fornecedor_Produto(varCodigo, "", "78900" & varCodigo & "1")
+        Next
+        Consulta("Update produtos set Grupo = '613' Where CodigoProduto in ('600111', '600112', '600113'); Update produtos set PrecoPromocao = 15, DataFimPromocao = '2099-12-31' Where CodigoProduto = '600111'; Update produtos set EstQuantidade_000001 = 0 Where CodigoProduto = '600113'")
+        Using r As New Respostas(DialogResult.Yes)
+            Clica(Telas.f_MenuCadastrosOutros.cmdInventarios)
+            Dim varTela As f_ProdutosInventarios = Telas.f_ProdutosInventarios
+            Dim Codigos = Function() String.Join(" ", varTela.grdProdCont.Rows.Cast(Of DataGridViewRow).Where(Function(x) Not x.IsNewRow).Select(Function(x) x.Cells("CodigoProduto").Value))
+            Clica(varTela.cmdContagem)
+            varTela.chkPositivos.Checked = True
+            varTela.txtGrupoInterno.Text = "613"
+            Chama(varTela, "txtGrupoInterno_LostFocus", varTela.txtGrupoInterno, EventArgs.Empty)
+            Assert.Equal("600111 600112", Codigos())
+            varTela.cboTipoRel.Text = "Produtos em Promoção"
+            Assert.Equal("600111", Codigos())
+            varTela.txtGrupoInterno.Text = ""
+            Chama(varTela, "txtGrupoInterno_LostFocus", varTela.txtGrupoInterno, EventArgs.Empty)
+            varTela.grdProdCont.Rows.Clear()
+            Clica(varTela.cmdGravar)
+            Assert.Equal("", Codigos())
+            varTela.Close()
+        End Using
+    End Sub
+
     ' 35. Estoque mínimo: média de venda por dia do período vezes o fator K, gravada no produto.
     <Fact>
     Public Sub Estoque_minimo_calcula_pela_venda_media_e_grava()
@@ -626,6 +718,11 @@ Public Class StockJobsTests
             Assert.Equal(30, CInt(varTela.grdMinimo.Rows(0).Cells("MinMinimo").Value))
             Clica(varTela.cmdGravaMinimo)
             Assert.Equal(30.0, CDbl(Consulta("Select EstMinimo_000001 from produtos Where CodigoProduto = '600090'").Rows(0)(0)))
+            ' 999: os produtos sem grupo.
+            Consulta("Update produtos set Grupo = null Where CodigoProduto = '600090'")
+            varTela.txtMinGrupo.Text = "999"
+            Chama(varTela, "txtMinGrupo_LostFocus", varTela.txtMinGrupo, EventArgs.Empty)
+            Assert.Contains(varTela.grdMinimo.Rows.Cast(Of DataGridViewRow), Function(x) x.Cells("MinCodigoProduto").Value = "600090")
             varTela.Close()
         End Using
     End Sub
