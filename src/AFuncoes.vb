@@ -207,13 +207,13 @@ Module AFuncoes
 
 	Function PDF_Print(ByVal varArquivoPDF As String) As Boolean
 
-		If My.Computer.FileSystem.FileExists("C:\VeltaTia\P.Auxiliares\SumatraPDF\SumatraPDF.exe") = False Then
+		If My.Computer.FileSystem.FileExists(Path_Local("C:\VeltaTia\P.Auxiliares\SumatraPDF\SumatraPDF.exe")) = False Then
 			MsgBox("Faltando sistema auxiliar SumatraPDF.", MsgBoxStyle.Information, "Aviso")
 			Return False
 		End If
 
 		Try
-			Call Process.Start("C:\VeltaTia\P.Auxiliares\SumatraPDF\SumatraPDF.exe", " -print-to-default " & varArquivoPDF)
+			Call Process.Start(Path_Local("C:\VeltaTia\P.Auxiliares\SumatraPDF\SumatraPDF.exe"), " -print-to-default " & varArquivoPDF)
 		Catch ex As Exception
 			MsgBox("Problemas ao imprimir PDF." + vbCrLf + ex.Message + vbCrLf + varArquivoPDF, MsgBoxStyle.Information, "Aviso")
 		End Try
@@ -225,7 +225,7 @@ Module AFuncoes
 
 		Try
 			Dim startInfo As New ProcessStartInfo()
-			startInfo.FileName = "C:\Program Files (x86)\Adobe\Acrobat Reader DC\Reader\AcroRd32.exe"
+			startInfo.FileName = Path_Local("C:\Program Files (x86)\Adobe\Acrobat Reader DC\Reader\AcroRd32.exe")
 
 			startInfo.Arguments = " /t " & varArquivoPDF
 			startInfo.WindowStyle = ProcessWindowStyle.Minimized
@@ -300,18 +300,18 @@ Module AFuncoes
 
 	Function PDF_Print2(ByVal varArquivoPDF As String, Optional varImpressora As String = "") As Boolean
 
-		If My.Computer.FileSystem.FileExists("C:\VeltaTia\P.Auxiliares\SumatraPDF\PDFView.exe") = False Then
+		If My.Computer.FileSystem.FileExists(Path_Local("C:\VeltaTia\P.Auxiliares\SumatraPDF\PDFView.exe")) = False Then
 			MsgBox("Faltando sistema auxiliar PDFView.exe", MsgBoxStyle.Information, "Aviso")
 			Return False
 		End If
 
 		If RigthPN(varArquivoPDF.ToLower, 4) = "html" Then
-			If IO.File.Exists(varArquivoPDF.ToLower.Replace(".html", ".pdf")) Then
+			If IO.File.Exists(Path_Local(varArquivoPDF.ToLower.Replace(".html", ".pdf"))) Then
 				varArquivoPDF = varArquivoPDF.ToLower.Replace(".html", ".pdf")
 			End If
 		End If
 
-		If Not IO.File.Exists(varArquivoPDF) Then
+		If Not IO.File.Exists(Path_Local(varArquivoPDF)) Then
 			MsgBox("PDF não localizado : " + vbCrLf + varArquivoPDF, MsgBoxStyle.Information, "Aviso")
 			Return False
 		End If
@@ -324,7 +324,7 @@ Module AFuncoes
 			Return False
 		End If
 
-		Dim myDirInfo As New IO.DirectoryInfo(varPath)
+		Dim myDirInfo As New IO.DirectoryInfo(Path_Local(varPath))
 
 		Dim LISTA_ARQUIVOS As IO.FileInfo() = myDirInfo.GetFiles("*.pdf")
 
@@ -352,7 +352,7 @@ Module AFuncoes
 		Try
 
 			Dim startInfo As New ProcessStartInfo()
-			startInfo.FileName = "C:\VeltaTia\P.Auxiliares\SumatraPDF\PDFView.exe"
+			startInfo.FileName = Path_Local("C:\VeltaTia\P.Auxiliares\SumatraPDF\PDFView.exe")
 
 			' Provide the printer name to assign in the Arguments
 			startInfo.Arguments = " " & varArquivoDestino & " " & """" & varImpressora & """"
@@ -372,13 +372,13 @@ Module AFuncoes
 
 	Function PDF_Open(ByVal varArquivoPDF As String) As Boolean
 
-		If My.Computer.FileSystem.FileExists("C:\VeltaTia\P.Auxiliares\SumatraPDF\SumatraPDF.exe") = False Then
+		If My.Computer.FileSystem.FileExists(Path_Local("C:\VeltaTia\P.Auxiliares\SumatraPDF\SumatraPDF.exe")) = False Then
 			MsgBox("Faltando sistema auxiliar SumatraPDF.", MsgBoxStyle.Information, "Aviso")
 			Return False
 		End If
 
 		Try
-			Call Process.Start("C:\VeltaTia\P.Auxiliares\SumatraPDF\SumatraPDF.exe", varArquivoPDF)
+			Call Process.Start(Path_Local("C:\VeltaTia\P.Auxiliares\SumatraPDF\SumatraPDF.exe"), varArquivoPDF)
 		Catch ex As Exception
 			MsgBox("Problemas ao abrir PDF." + vbCrLf + ex.Message + vbCrLf + varArquivoPDF, MsgBoxStyle.Information, "Aviso")
 		End Try
@@ -1758,8 +1758,8 @@ TemAviso:
 	Optional ByVal varDoEvents As Boolean = False, Optional ByVal varTela As String = "")
 
 		Dim startInfo As ProcessStartInfo = New ProcessStartInfo
-		startInfo.FileName = "C:\VeltaTia\P.Auxiliares\7Zip\7z.exe"
-		startInfo.Arguments = "a " & """" & Replace(varArquivoDestino, """", "") & """" & "  " & """" & Replace(varArquivoOrigem, """", "") & """"
+		startInfo.FileName = Path_Local("C:\VeltaTia\P.Auxiliares\7Zip\7z.exe")
+		startInfo.Arguments = "a " & """" & Replace(Path_Local(varArquivoDestino), """", "") & """" & "  " & """" & Replace(Path_Local(varArquivoOrigem), """", "") & """"
 
 		If varSistemaVersao = "cusco" Then
 			Grava_Log_Net("", "Zip7_Comp", varDoEvents, startInfo.Arguments.ToString)
@@ -1786,7 +1786,7 @@ TemAviso:
 			If varDoEvents Then
 				Application.DoEvents()
 			End If
-			Dim varInfo As New System.IO.FileInfo(varArquivoDestino)
+			Dim varInfo As New System.IO.FileInfo(Path_Local(varArquivoDestino))
 			If varInfo.Exists Then
 				Dim varComp = varInfo.Length
 				If varTela = "RelVeltaTia" Then
@@ -1807,8 +1807,8 @@ TemAviso:
 	Sub Zip7_Descomp(ByVal varArquivoOrigem As String, ByVal varArquivoDestino As String, Optional ByVal varDoEvents As Boolean = False, Optional ByVal varTela As String = "")
 
 		Dim startInfo As ProcessStartInfo = New ProcessStartInfo
-		startInfo.FileName = "C:\VeltaTia\P.Auxiliares\7Zip\7z.exe"
-		startInfo.Arguments = "e " & """" & Replace(varArquivoOrigem, """", "") & """" & " -y -o" & """" & Replace(varArquivoDestino, """", "") & """"
+		startInfo.FileName = Path_Local("C:\VeltaTia\P.Auxiliares\7Zip\7z.exe")
+		startInfo.Arguments = "e " & """" & Replace(Path_Local(varArquivoOrigem), """", "") & """" & " -y -o" & """" & Replace(Path_Local(varArquivoDestino), """", "") & """"
 		startInfo.WindowStyle = ProcessWindowStyle.Hidden
 
 		Dim myProcess As Process = Process.Start(startInfo)
@@ -1830,7 +1830,7 @@ TemAviso:
 				Application.DoEvents()
 			End If
 
-			Dim varInfo As New System.IO.FileInfo(varArquivoDestino)
+			Dim varInfo As New System.IO.FileInfo(Path_Local(varArquivoDestino))
 			If varInfo.Exists Then
 				Dim varComp = varInfo.Length
 				If varTela = "RelVeltaTia" Then
@@ -2122,8 +2122,8 @@ TemAviso:
 
 	Function Dir_Info(ByVal varArquivo As String, Optional ByRef varDataCriacao As String = "") As Boolean
 
-		If File.Exists(varArquivo) Then
-			varDataCriacao = File.GetCreationTime(varArquivo)
+		If File.Exists(Path_Local(varArquivo)) Then
+			varDataCriacao = File.GetCreationTime(Path_Local(varArquivo))
 			Return True
 		Else
 			Return False

@@ -23,8 +23,8 @@ Partial Module BancoDados
         If varSistemaVersao = "cusco" Then
             GravaLogTXT("Cusco.TXT", Date.Now & " - Kill : " & App_Path() & "\Atualizacoes\" & varArqDest)
         End If
-        If File.Exists(App_Path() & "\Atualizacoes\" & varArqDest) = True Then
-            Kill(App_Path() & "\Atualizacoes\" & varArqDest)
+        If File.Exists(Path_Local(App_Path() & "\Atualizacoes\" & varArqDest)) = True Then
+            Kill(Path_Local(App_Path() & "\Atualizacoes\" & varArqDest))
         End If
 
         If varSistemaVersao = "cusco" Then
@@ -32,15 +32,15 @@ Partial Module BancoDados
             GravaLogTXT("Cusco.TXT", Date.Now & " - Descomp : " & varMensagem)
         End If
         RAR_Descompacta(varArqOri, App_Path() & "\Atualizacoes\")
-        If File.Exists(App_Path() & "\Atualizacoes\" & varArqDest) = False Then
-            Kill(varArqOri)
+        If File.Exists(Path_Local(App_Path() & "\Atualizacoes\" & varArqDest)) = False Then
+            Kill(Path_Local(varArqOri))
             Exit Sub
         End If
         On Error Resume Next
-        Kill(App_Path() & "\*.old")
+        Kill(Path_Local(App_Path() & "\*.old"))
         On Error GoTo 0
 
-        If File.Exists(App_Path() & "\" & varArqDest) = True Then
+        If File.Exists(Path_Local(App_Path() & "\" & varArqDest)) = True Then
             My.Computer.FileSystem.RenameFile(App_Path() & "\" & varArqDest,
                                               varArqDest.Replace(".", "-") & Format(Now, "yyyyMMdd") & ".old")
         End If
@@ -57,11 +57,11 @@ Partial Module BancoDados
             On Error GoTo 0
         End If
         On Error Resume Next
-        Kill(App_Path() & "\Atualizacoes\" & varArqDest)
+        Kill(Path_Local(App_Path() & "\Atualizacoes\" & varArqDest))
         On Error GoTo 0
 
-        If File.Exists(App_Path() & "\" & varArqDest) = True Then
-            Process.Start(App_Path() & "\" & varArqDest)
+        If File.Exists(Path_Local(App_Path() & "\" & varArqDest)) = True Then
+            Process.Start(Path_Local(App_Path() & "\" & varArqDest))
             If varEnd = True Then End
         End If
 
@@ -287,7 +287,7 @@ Partial Module BancoDados
         Dim varArqDest As String = "PN-Cusco.rar"
         Dim varArqOri As String = App_Path() & "\Atualizacoes\" & varArqDest
         Try
-            Kill(varArqOri)
+            Kill(Path_Local(varArqOri))
         Catch ex As Exception
             GravaLogTXT("Cusco.TXT", Date.Now & " - Erro : " & ex.Message)
         End Try
@@ -302,7 +302,7 @@ Partial Module BancoDados
         Dim varArqDest As String = "PNConector.rar"
         Dim varArqOri As String = App_Path() & "\Atualizacoes\" & varArqDest
         Try
-            Kill(varArqOri)
+            Kill(Path_Local(varArqOri))
         Catch ex As Exception
             GravaLogTXT("Cusco.TXT", Date.Now & " - Erro : " & ex.Message)
         End Try
@@ -311,21 +311,21 @@ Partial Module BancoDados
 
     End Sub
     Private Sub Verifica_Conector()
-        If File.Exists("C:\VeltaTia\Sistema\PNConector.exe") Then
+        If File.Exists(Path_Local("C:\VeltaTia\Sistema\PNConector.exe")) Then
             Try
-                Process.Start("C:\VeltaTia\Sistema\PNConector.exe")
+                Process.Start(Path_Local("C:\VeltaTia\Sistema\PNConector.exe"))
             Catch ex As Exception
             End Try
             Call TempoMilisec(3000, False)
             Call Fiscal_NFe.PNConector_Versao()
 
             Dim varData As String = "Desconhecida"
-            If File.Exists("C:\VeltaTia\Conector\Logs\Log.txt") Then
+            If File.Exists(Path_Local("C:\VeltaTia\Conector\Logs\Log.txt")) Then
                 For Each ln As String In File.ReadLines("C:\VeltaTia\Conector\Logs\Log.txt")
                     If Trim(ln) <> "" Then varData = ln
                 Next
             End If
-            If File.Exists("C:\VeltaTia\Conector\Logs\" & Format(Date.Now, "yyyy-MM") & ".txt") = True Then
+            If File.Exists(Path_Local("C:\VeltaTia\Conector\Logs\" & Format(Date.Now, "yyyy-MM") & ".txt")) = True Then
                 For Each ln As String In File.ReadLines("C:\VeltaTia\Conector\Logs\" & Format(Date.Now, "yyyy-MM") & ".txt")
                     If Trim(ln) <> "" Then varData = ln
                 Next
@@ -348,7 +348,7 @@ Partial Module BancoDados
         Dim varArqOri As String = App_Path() & "\Atualizacoes\" & varArqDest
         MKDirSub(varArqOri)
         Try
-            Kill(varArqOri)
+            Kill(Path_Local(varArqOri))
         Catch ex As Exception
             GravaLogTXT("Cusco.TXT", Date.Now & " - Erro : " & ex.Message)
         End Try

@@ -122,10 +122,10 @@ Partial Module BancoDados
                     End If
 
                     On Error Resume Next
-                    MkDir("C:\VeltaTia")
-                    MkDir("C:\VeltaTia\Copias")
-                    MkDir("C:\VeltaTia\Copias\Auto")
-                    MkDir("C:\VeltaTia\Copias\Auto\" & Format(Date.Now, "yyyy-MM-dd"))
+                    MkDir(Path_Local("C:\VeltaTia"))
+                    MkDir(Path_Local("C:\VeltaTia\Copias"))
+                    MkDir(Path_Local("C:\VeltaTia\Copias\Auto"))
+                    MkDir(Path_Local("C:\VeltaTia\Copias\Auto\" & Format(Date.Now, "yyyy-MM-dd")))
                     On Error GoTo 0
 
                     Dim varFile As String = "C:\VeltaTia\Copias\Auto\" & Format(Date.Now, "yyyy-MM-dd") & "\Copia-" & varTipo & ".SQL"

@@ -198,10 +198,10 @@ Proximo:
         Next
         If varWhere <> "" Then varArgs &= " " & Argumento_Cmd("--where=" & varWhere)
         ' mysqldump writes the file itself, so no output redirection is needed.
-        varArgs &= " " & Argumento_Cmd("--result-file=" & varArquivoDestino)
+        varArgs &= " " & Argumento_Cmd("--result-file=" & Path_Local(varArquivoDestino))
         'Gera Arquivo de BackUP
         Dim varInfo As New ProcessStartInfo()
-        varInfo.FileName = "C:\VeltaTia\P.Auxiliares\mysqldump.exe"
+        varInfo.FileName = Path_Local("C:\VeltaTia\P.Auxiliares\mysqldump.exe")
         varInfo.Arguments = varArgs
         If varSistemaVersao = "cusco" Then Grava_Log_Net("", "bck_mysql", "", varInfo.FileName & " " & varInfo.Arguments.ToString.Replace(Argumento_Cmd("-p" & varSenha), "-p****"))
         varInfo.WindowStyle = ProcessWindowStyle.Hidden
@@ -329,7 +329,7 @@ Proximo:
     End Function
 
     Private Function Inicia_MySql_Entrada(varArgumentos As String, varArquivoEntrada As String) As Process
-        Dim varInfo As New ProcessStartInfo("C:\VeltaTia\P.Auxiliares\mysql.exe", varArgumentos)
+        Dim varInfo As New ProcessStartInfo(Path_Local("C:\VeltaTia\P.Auxiliares\mysql.exe"), varArgumentos)
         ' Standard input can only be redirected when UseShellExecute is False.
         varInfo.UseShellExecute = False
         varInfo.RedirectStandardInput = True
@@ -363,10 +363,10 @@ Proximo:
         'SOMENTE ARQUIVOS QUE NÂO ENVIAR PARA O VELTATIA, POIS JÁ ESTÃO LÁ
 
         On Error Resume Next
-        MkDir("C:\VeltaTia")
-        MkDir("C:\VeltaTia\Copias")
-        MkDir("C:\VeltaTia\Copias\Auto")
-        MkDir("C:\VeltaTia\Copias\Auto\" & Format(Date.Now, "yyyy-MM-dd"))
+        MkDir(Path_Local("C:\VeltaTia"))
+        MkDir(Path_Local("C:\VeltaTia\Copias"))
+        MkDir(Path_Local("C:\VeltaTia\Copias\Auto"))
+        MkDir(Path_Local("C:\VeltaTia\Copias\Auto\" & Format(Date.Now, "yyyy-MM-dd")))
         On Error GoTo 0
 
         Dim varArquivo As String
@@ -429,7 +429,7 @@ Proximo:
 
             varArquivoXML = Config_VeltaTia("NFe-PatchSave", "", False, False, "*", "")
             varArquivoXML = varArquivoXML & "\" & varAnoMes & "\" & varPastaDoc
-            varDotNet = New DirectoryInfo(varArquivoXML)
+            varDotNet = New DirectoryInfo(Path_Local(varArquivoXML))
 
             Try
                 varCurrentFiles = varDotNet.GetFiles("*.xml")
@@ -545,10 +545,10 @@ Proximo:
     Public Sub Bck_Parcial(varAnoMes As String)
 
         On Error Resume Next
-        MkDir("C:\VeltaTia")
-        MkDir("C:\VeltaTia\Copias")
-        MkDir("C:\VeltaTia\Copias\Auto")
-        MkDir("C:\VeltaTia\Copias\Auto\" & Format(Date.Now, "yyyy-MM-dd"))
+        MkDir(Path_Local("C:\VeltaTia"))
+        MkDir(Path_Local("C:\VeltaTia\Copias"))
+        MkDir(Path_Local("C:\VeltaTia\Copias\Auto"))
+        MkDir(Path_Local("C:\VeltaTia\Copias\Auto\" & Format(Date.Now, "yyyy-MM-dd")))
         On Error GoTo 0
 
         Dim varArquivo As String
@@ -607,7 +607,7 @@ Proximo:
             ' "Parcial" in its path, then deleted. Every occurrence of the table name in the path
             ' is replaced.
             Junta_Arquivos(varArquivo, varArquivo.Replace(varNomeTabela, "Parcial"))
-            Kill(varArquivo)
+            Kill(Path_Local(varArquivo))
 
         Next
 

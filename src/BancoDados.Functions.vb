@@ -337,7 +337,7 @@ Falhou:
             Try
                 Dim pbxBaixarLOGO As New PictureBox
                 pbxBaixarLOGO.Image = Mostra_Foto("EmpresaLogo", varCodigo, "RelatoriosA4")
-                pbxBaixarLOGO.Image.Save(App_Path & "\Relatorios\imagens\Rel-A4.jpg")
+                pbxBaixarLOGO.Image.Save(Path_Local(App_Path & "\Relatorios\imagens\Rel-A4.jpg"))
             Catch ex As Exception
 
             End Try
@@ -346,7 +346,7 @@ Falhou:
 
                 Dim pbxBaixarLOGOx As New PictureBox
                 pbxBaixarLOGOx.Image = Mostra_Foto("EmpresaLogo", varCodigo, "NFCe48C")
-                pbxBaixarLOGOx.Image.Save(App_Path & "\Relatorios\imagens\Rel-48C.jpg")
+                pbxBaixarLOGOx.Image.Save(Path_Local(App_Path & "\Relatorios\imagens\Rel-48C.jpg"))
             Catch ex As Exception
 
             End Try
@@ -355,7 +355,7 @@ Falhou:
 
                 Dim pbxBaixarLOGOx As New PictureBox
                 pbxBaixarLOGOx.Image = Mostra_Foto("EmpresaLogo", varCodigo, "NFe")
-                pbxBaixarLOGOx.Image.Save(App_Path & "\Relatorios\imagens\Logo-NFe.jpg")
+                pbxBaixarLOGOx.Image.Save(Path_Local(App_Path & "\Relatorios\imagens\Logo-NFe.jpg"))
             Catch ex As Exception
 
             End Try

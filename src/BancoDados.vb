@@ -28,7 +28,7 @@ tabVersoes:
                     'Se a versao do sistema esta diferente do site, faz download do executavel para atualizacao
                     If TabDsExe.Tables("TabelaExe").Rows(0).Item("Versao") <> f_Sobre.LblVersaoBuild.Text Then
                         Try
-                            Kill("C:\VeltaTia\P.Auxiliares\Setup_PNet\SetupG.exe")
+                            Kill(Path_Local("C:\VeltaTia\P.Auxiliares\Setup_PNet\SetupG.exe"))
                         Catch ex As Exception
 
                         End Try
@@ -140,13 +140,13 @@ tabVersoes:
 
         On Error Resume Next
 
-        Kill(App_Path() & "\*.old")
+        Kill(Path_Local(App_Path() & "\*.old"))
 
         On Error GoTo 0
-        If File.Exists(String.Concat(App_Path(), "\PN-SistemaInterno.exe")) Then My.Computer.FileSystem.RenameFile(String.Concat(App_Path(), "\PN-SistemaInterno.exe"), String.Concat("PN-SistemaInterno".Replace(".", "-"), Format(Now, "yyyyMMdd"), ".old"))
+        If File.Exists(Path_Local(String.Concat(App_Path(), "\PN-SistemaInterno.exe"))) Then My.Computer.FileSystem.RenameFile(String.Concat(App_Path(), "\PN-SistemaInterno.exe"), String.Concat("PN-SistemaInterno".Replace(".", "-"), Format(Now, "yyyyMMdd"), ".old"))
 
         RAR_Descompacta(String.Concat(App_Path(), "\PN-SistemaInterno.rar"), App_Path)
-        Process.Start(String.Concat(App_Path(), "\PN-SistemaInterno.exe"))
+        Process.Start(Path_Local(String.Concat(App_Path(), "\PN-SistemaInterno.exe")))
         End
 
     End Sub
@@ -154,12 +154,12 @@ tabVersoes:
     Private Sub Atualiza_Versao_EXE(ByVal varArquivoDown As String)
         Dim varArqDown As String = App_Path() & "\Atualizacoes\" & varArquivoDown
         Try
-            MkDir(App_Path() & "\Atualizacoes")
+            MkDir(Path_Local(App_Path() & "\Atualizacoes"))
         Catch ex As Exception
             GravaLogTXT("Cusco.TXT", CStr(Date.Now) + " - Erro : " + ex.Message)
         End Try
         Try
-            Kill(varArqDown)
+            Kill(Path_Local(varArqDown))
         Catch ex As Exception
             GravaLogTXT("Cusco.TXT", CStr(Date.Now) + " - Erro : " + ex.Message)
         End Try
@@ -210,7 +210,7 @@ tabVersoes:
                         varNomeArqAs = ""
                     End If
                     Try
-                        Kill(App_Path() & varNomeArqAs)
+                        Kill(Path_Local(App_Path() & varNomeArqAs))
                     Catch ex As Exception
 
                     End Try
@@ -249,7 +249,7 @@ tabVersoes:
         f_Splash.LblStatus.Text = "Conectando ao servidor .... d2"
         Application.DoEvents()
         On Error Resume Next
-        MkDir(App_Path() & "\Docs")
+        MkDir(Path_Local(App_Path() & "\Docs"))
         On Error GoTo 0
 
         'Versao Banco

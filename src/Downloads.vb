@@ -23,31 +23,31 @@ Module Downloads
 
         On Error Resume Next
 
-        MkDir("C:\VeltaTia\Downs")
-        MkDir(AFuncoes.App_Path + "\skin")
-        MkDir("C:\VeltaTia\P.Auxiliares")
-        MkDir("C:\VeltaTia\P.Auxiliares\SumatraPDF")
-        MkDir("C:\VeltaTia\P.Auxiliares\Setup_PNet")
+        MkDir(Path_Local("C:\VeltaTia\Downs"))
+        MkDir(Path_Local(AFuncoes.App_Path + "\skin"))
+        MkDir(Path_Local("C:\VeltaTia\P.Auxiliares"))
+        MkDir(Path_Local("C:\VeltaTia\P.Auxiliares\SumatraPDF"))
+        MkDir(Path_Local("C:\VeltaTia\P.Auxiliares\Setup_PNet"))
 
         On Error GoTo 0
 
-        If System.IO.File.Exists(AFuncoes.App_Path + "\BarcodeLib.dll") = False Then
+        If System.IO.File.Exists(Path_Local(AFuncoes.App_Path + "\BarcodeLib.dll")) = False Then
             Web_Down("http://" + BancoDados.varServidorPNWeb + "/downs/simplicia/BarcodeLib.dll", AFuncoes.App_Path + "\BarcodeLib.dll")
         End If
-        If System.IO.File.Exists(AFuncoes.App_Path + "\FontAwesome.Sharp.dll") = False Then
+        If System.IO.File.Exists(Path_Local(AFuncoes.App_Path + "\FontAwesome.Sharp.dll")) = False Then
             Web_Down("http://" + BancoDados.varServidorPNWeb + "/downs/simplicia/FontAwesome.Sharp.dll", AFuncoes.App_Path + "\FontAwesome.Sharp.dll")
         End If
-        If System.IO.File.Exists(AFuncoes.App_Path + "\unrar.dll") = False Then
+        If System.IO.File.Exists(Path_Local(AFuncoes.App_Path + "\unrar.dll")) = False Then
             Web_Down("http://" + BancoDados.varServidorPNWeb + "/downs/simplicia/unrar.dll", AFuncoes.App_Path + "\unrar.dll")
         End If
-        If System.IO.File.Exists(AFuncoes.App_Path + "\MySql.Data.dll") = False Then
+        If System.IO.File.Exists(Path_Local(AFuncoes.App_Path + "\MySql.Data.dll")) = False Then
             Web_Down("http://" + BancoDados.varServidorPNWeb + "/downs/simplicia/MySql.Data.dll", AFuncoes.App_Path + "\MySql.Data.dll")
         End If
-        If System.IO.File.Exists(AFuncoes.App_Path + "\skin\001.bmp") = False Then
+        If System.IO.File.Exists(Path_Local(AFuncoes.App_Path + "\skin\001.bmp")) = False Then
             Web_Down("http://" + BancoDados.varServidorPNWeb + "/downs/simplicia/001.bmp", AFuncoes.App_Path + "\skin\001.bmp")
         End If
 
-        If System.IO.File.Exists("C:\VeltaTia\P.Auxiliares\mysqldump.exe") = False Then
+        If System.IO.File.Exists(Path_Local("C:\VeltaTia\P.Auxiliares\mysqldump.exe")) = False Then
             Web_Down("http://" + BancoDados.varServidorPNWeb + "/downs/Simplicia/P.Auxiliares/mysqldump.rar", "C:\VeltaTia\Downs\mysqldump.rar")
             While True
                 If LCase(varArquivo) = "mysqldump.rar" Then
@@ -68,7 +68,7 @@ Module Downloads
             End While
         End If
 
-        If System.IO.File.Exists("C:\VeltaTia\P.Auxiliares\SumatraPDF\SumatraPDF.exe") = False Then
+        If System.IO.File.Exists(Path_Local("C:\VeltaTia\P.Auxiliares\SumatraPDF\SumatraPDF.exe")) = False Then
             Web_Down("http://" + BancoDados.varServidorPNWeb + "/downs/executaveis/SumatraPDF.RAR", "C:\VeltaTia\Downs\SumatraPDF.RAR")
             While True
                 If varArquivo = "SumatraPDF.RAR" Then
@@ -89,7 +89,7 @@ Module Downloads
             End While
         End If
 
-        If System.IO.File.Exists("C:\VeltaTia\P.Auxiliares\SumatraPDF\PDFView.exe") = False Then
+        If System.IO.File.Exists(Path_Local("C:\VeltaTia\P.Auxiliares\SumatraPDF\PDFView.exe")) = False Then
             Web_Down("http://" + BancoDados.varServidorPNWeb + "/downs/Simplicia/P.Auxiliares/PDFView.RAR", "C:\VeltaTia\Downs\PDFView.RAR")
             While True
                 If varArquivo = "PDFView.RAR" Then
@@ -110,7 +110,7 @@ Module Downloads
             End While
         End If
 
-        If System.IO.File.Exists("C:\VeltaTia\P.Auxiliares\7Zip\7z.exe") = False Then
+        If System.IO.File.Exists(Path_Local("C:\VeltaTia\P.Auxiliares\7Zip\7z.exe")) = False Then
             Web_Down("http://" + BancoDados.varServidorPNWeb + "/downs/Simplicia/P.Auxiliares/7Zip.rar", "C:\VeltaTia\Downs\7Zip.rar")
             While True
                 If LCase(varArquivo) = "7zip.rar" Then
@@ -183,7 +183,7 @@ Module Downloads
             httpClient.CancelAsync()
             For i = 1 To 5
                 Try
-                    Kill(varArquivoDestino)
+                    Kill(Path_Local(varArquivoDestino))
                 Catch ex As Exception
                     AFuncoes.Tempo(3)
                     GoTo 1
@@ -191,19 +191,19 @@ Module Downloads
                 Exit For
 1:
             Next
-        ElseIf Not File.Exists(varArquivoDestino) Then
-            ' O destino não pôde ser criado (no Mono, um caminho com letra de unidade, C:\...): não baixou.
+        ElseIf Not File.Exists(Path_Local(varArquivoDestino)) Then
+            ' O destino não foi criado: não baixou.
             varDownCompleto = False
             varArquivo = ""
         Else
-            Dim varFile As New FileInfo(varArquivoDestino)
+            Dim varFile As New FileInfo(Path_Local(varArquivoDestino))
             Dim varSize As Long = varFile.Length
             If varSize = 0 Then
                 varDownCompleto = False
                 varArquivo = ""
                 For i = 1 To 5
                     Try
-                        Kill(varArquivoDestino)
+                        Kill(Path_Local(varArquivoDestino))
                     Catch ex As Exception
                         AFuncoes.Tempo(3)
                         GoTo 2

@@ -26,7 +26,7 @@ Module Impressao
     Public Sub Imprime_PDF2PRN(varArquivoOrigem As String, varFormaImpressao As Short, ByRef form As Form, Optional ByVal varArquivoPDF As String = "")
         'Rotina irá imprimir/gerar o relatório a partir de um XML preconfigurado
 
-        If System.IO.File.Exists(varArquivoOrigem) = False Then
+        If System.IO.File.Exists(Path_Local(varArquivoOrigem)) = False Then
             MsgBox("O arquivo :  " & varArquivoOrigem & " não está na pasta. Relatório não foi impresso!")
             Exit Sub
         End If
@@ -41,8 +41,8 @@ Module Impressao
         If varFormaImpressao = 1 Or varFormaImpressao = 2 Then
             ' ImpressaoPdfSharp adds one page to any PDF already at this path. The file is removed
             ' first so that pages from an earlier run do not stay in front of the new ones.
-            If System.IO.File.Exists(varArquivoPDF) Then
-                System.IO.File.Delete(varArquivoPDF)
+            If System.IO.File.Exists(Path_Local(varArquivoPDF)) Then
+                System.IO.File.Delete(Path_Local(varArquivoPDF))
             End If
         End If
 
@@ -721,7 +721,7 @@ Module Impressao
 
             If NodeFilhoDtSql2.Name.ToString = "ConteudoOrigem" Then
 
-                If System.IO.File.Exists(App_Path() & "\Relatorios\Imagens" & NodeFilhoDtSql2.Value.ToString) Then
+                If System.IO.File.Exists(Path_Local(App_Path() & "\Relatorios\Imagens" & NodeFilhoDtSql2.Value.ToString)) Then
                     Dim nomePathImg As String = App_Path() & "\Relatorios\Imagens" & NodeFilhoDtSql2.Value.ToString
                     xmlDestino.WriteElementString("Path", nomePathImg)
                 End If
@@ -1392,8 +1392,8 @@ Module Impressao
 
                 rect = New Rectangle(varPosX, varPosY, varWidth, varHeight)
 
-                If System.IO.File.Exists(varPathImagem) Then
-                    varWriter.Graphics.DrawImage(System.Drawing.Image.FromFile(varPathImagem), rect)
+                If System.IO.File.Exists(Path_Local(varPathImagem)) Then
+                    varWriter.Graphics.DrawImage(System.Drawing.Image.FromFile(Path_Local(varPathImagem)), rect)
                 End If
 
             End If
@@ -1452,7 +1452,7 @@ Module Impressao
         ' An existing file is reopened and gets one more page. A multi-page report is built this
         ' way, one call per finished page, so the caller must delete the file before the first
         ' page.
-        If System.IO.File.Exists(varPathPDFSave) Then
+        If System.IO.File.Exists(Path_Local(varPathPDFSave)) Then
             document = PdfReader.Open(varPathPDFSave)
         Else
             document = New PdfDocument()
@@ -1665,8 +1665,8 @@ Module Impressao
                 ' gives 108.75, which becomes 109.
                 Dim rectImg As New Rectangle(Convert.ToDouble(varMargemEsquerda) * varFator, Convert.ToDouble(varMargemTopo) * varFator, Convert.ToDouble(varWidth) * varFator, Convert.ToDouble(varHeight) * varFator)
                 xRect = New XRect(rectImg.X, rectImg.Y, rectImg.Width, rectImg.Height)
-                If System.IO.File.Exists(varPathImagem) Then
-                    gfx.DrawImage(XImagem(System.Drawing.Image.FromFile(varPathImagem)), xRect)
+                If System.IO.File.Exists(Path_Local(varPathImagem)) Then
+                    gfx.DrawImage(XImagem(System.Drawing.Image.FromFile(Path_Local(varPathImagem))), xRect)
                 End If
             End If
 

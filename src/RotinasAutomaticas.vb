@@ -443,7 +443,7 @@ VerificaDemonstrativo:
 
         Try
             ' Any failure to start the connector is ignored.
-            Process.Start("C:\VeltaTia\Sistema\PNConector.exe")
+            Process.Start(Path_Local("C:\VeltaTia\Sistema\PNConector.exe"))
 
         Catch ex As Exception
 

@@ -8,7 +8,7 @@ Public Class cConfig_Ini
            ByVal lpReturnedString As StringBuilder, _
            ByVal nSize As Int32, ByVal lpFileName As String) As Int32
        Dim varValor As String = lpDefault
-       If IO.File.Exists(lpFileName) Then
+       If IO.File.Exists(Path_Local(lpFileName)) Then
            Dim varSecao As String = ""
            For Each varLinha As String In IO.File.ReadAllLines(lpFileName)
                Dim varTexto As String = varLinha.Trim
@@ -32,7 +32,7 @@ Public Class cConfig_Ini
            ByVal lpFileName As String) As Int32
        Try
            Dim varLinhas As New List(Of String)
-           If IO.File.Exists(lpFileName) Then varLinhas.AddRange(IO.File.ReadAllLines(lpFileName))
+           If IO.File.Exists(Path_Local(lpFileName)) Then varLinhas.AddRange(IO.File.ReadAllLines(lpFileName))
            Dim varSecao As String = "", varFimSecao As Integer = -1
            For i As Integer = 0 To varLinhas.Count - 1
                Dim varTexto As String = varLinhas(i).Trim

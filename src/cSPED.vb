@@ -227,8 +227,8 @@ Partial Public Class cSPED
         Dim varChave As String
         Dim varProdForn As cProdForn
 
-        If Directory.Exists(vPath) = False Then Return False
-        Dim di As New IO.DirectoryInfo(vPath)
+        If Directory.Exists(Path_Local(vPath)) = False Then Return False
+        Dim di As New IO.DirectoryInfo(Path_Local(vPath))
         Dim diar1 As IO.FileInfo() = di.GetFiles("*.xml")
         Dim dra As IO.FileInfo
         For Each dra In diar1
@@ -1849,8 +1849,8 @@ Partial Public Class cSPED
     ''' name.
     ''' </summary>
     Public Sub Gera_InventarioXLSX(varArquivo As String)
-        If IO.File.Exists(varArquivo) = False Then Exit Sub
-        Dim varInfo As New FileInfo(varArquivo)
+        If IO.File.Exists(Path_Local(varArquivo)) = False Then Exit Sub
+        Dim varInfo As New FileInfo(Path_Local(varArquivo))
         Dim varXlsx As String = varInfo.FullName.Replace(varInfo.Extension, ".xlsx")
         cExcel.CSV2XLSX(varArquivo)
 

@@ -10,7 +10,7 @@ Partial Public Class f_2014
     Private Sub PN_BotaoFlat35_Click(sender As Object, e As EventArgs) Handles PN_BotaoFlat35.Click
         Dim path As String = "C:\AdPM"
 
-        Dim di As DirectoryInfo = New DirectoryInfo(path)
+        Dim di As DirectoryInfo = New DirectoryInfo(Path_Local(path))
 
         Dim rgFiles As FileInfo() = di.GetFiles("*.xml")
         Dim fi As FileInfo
@@ -347,7 +347,7 @@ Partial Public Class f_2014
 
         Dim varpath As String = "C:\Excel"
 
-        Dim varNewDirectoryData As DirectoryInfo = New DirectoryInfo(varpath)
+        Dim varNewDirectoryData As DirectoryInfo = New DirectoryInfo(Path_Local(varpath))
         Dim rgFiles As FileInfo() = varNewDirectoryData.GetFiles("*.xlsx")
         Dim fx As FileInfo
         For Each fx In rgFiles
@@ -357,7 +357,7 @@ Partial Public Class f_2014
 
         Next
 
-        varNewDirectoryData = New DirectoryInfo(varpath)
+        varNewDirectoryData = New DirectoryInfo(Path_Local(varpath))
         rgFiles = varNewDirectoryData.GetFiles("*.csv")
         For Each fx In rgFiles
             LblStatus.Text = "Convertendo.. " & fx.Name

@@ -508,11 +508,11 @@ Partial Public Class f_Balancas_Cad
         ' Pega Data
         For k = 1 To 70
 
-            If Not (System.IO.Directory.Exists(varDirArquivos & Format(varDataProc, "yyyy-MM-dd"))) Then
+            If Not (System.IO.Directory.Exists(Path_Local(varDirArquivos & Format(varDataProc, "yyyy-MM-dd")))) Then
 
             Else
 
-                varDir = New DirectoryInfo(varDirArquivos & Format(varDataProc, "yyyy-MM-dd"))
+                varDir = New DirectoryInfo(Path_Local(varDirArquivos & Format(varDataProc, "yyyy-MM-dd")))
 
                 Dim varContArquivos As Long = 0
 
@@ -673,7 +673,7 @@ Partial Public Class f_Balancas_Cad
         Dim da As New MySqlDataAdapter("Select Codigo, Nome, NomeFantasia, CPF, InscricaoEstadual, Endereco, Numero, Complemento, Bairro, Municipio, UF, CEP, Telefone, E_mail from clientes Where Ativo <> '0' Order by Codigo;", ADOCom)
         Dim dt As New DataTable("Clientes")
         da.Fill(dt)
-        Directory.CreateDirectory(LblCaminhoKW.Text)
+        Directory.CreateDirectory(Path_Local(LblCaminhoKW.Text))
         dt.WriteXml(Path.Combine(LblCaminhoKW.Text, "Clientes.xml"))
     End Sub
 
@@ -681,7 +681,7 @@ Partial Public Class f_Balancas_Cad
         Dim da As New MySqlDataAdapter("Select CodigoProduto, CodigoBarras, Descricao, Unidade, PrecoVenda, NCM_SH, Grupo from produtos Where Ativo <> '0' Order by CodigoProduto;", ADOCom)
         Dim dt As New DataTable("Produtos")
         da.Fill(dt)
-        Directory.CreateDirectory(LblCaminhoKW.Text)
+        Directory.CreateDirectory(Path_Local(LblCaminhoKW.Text))
         dt.WriteXml(Path.Combine(LblCaminhoKW.Text, "Produtos.xml"))
     End Sub
 

@@ -10,6 +10,7 @@ Partial Public Class f_Balancas_Cad
         ' The folder comes from the "Patch-Gertec" setting, defaulting to C:\Gertec; an existing
         ' PRICETAB.txt is overwritten.
         Dim vArquivoTxt As String = Config_VeltaTia("Patch-Gertec", "C:\Gertec", False, False, "*", "") & "\PRICETAB.txt"
+        Directory.CreateDirectory(Path.GetDirectoryName(Path_Local(vArquivoTxt)))
 
         Using vSW As StreamWriter = New StreamWriter(vArquivoTxt)
             Me.MySqlDataTable(vSW)

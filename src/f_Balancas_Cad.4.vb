@@ -29,7 +29,7 @@ Partial Public Class f_Balancas_Cad
     ' descrição (22), preço em centavos (7), validade em dias (3).
     Private Sub cmdGerar_Click(sender As Object, e As EventArgs) Handles cmdGerar.Click
         Dim vPasta As String = Config_VeltaTia("Filizola-PathD", "C:\Filizola", False, False, "*", "")
-        Directory.CreateDirectory(vPasta)
+        Directory.CreateDirectory(Path_Local(vPasta))
 
         Using vSW As StreamWriter = New StreamWriter(vPasta & "\CADTXT.TXT")
             For Each vLinha As DataRow In Produtos_Balanca().Rows
@@ -48,7 +48,7 @@ Partial Public Class f_Balancas_Cad
     ' informação extra (6), imagem (4), informação nutricional (6), imprime validade e embalagem.
     Private Sub cmdToledo_Click(sender As Object, e As EventArgs) Handles cmdToledo.Click
         Dim vPasta As String = Config_VeltaTia("Patch-Toledo", "C:\Toledo", False, False, "*", "")
-        Directory.CreateDirectory(vPasta)
+        Directory.CreateDirectory(Path_Local(vPasta))
 
         Using vSW As StreamWriter = New StreamWriter(vPasta & "\ITENSMGV.TXT")
             For Each vLinha As DataRow In Produtos_Balanca().Rows

@@ -95,7 +95,7 @@ Public Class f_FTP
         ' Only cusco checks that the local file exists. Elsewhere a missing file throws from
         ' OpenRead, which sits outside the Try.
         If varSistemaVersao = "cusco" Then
-            If File.Exists(varArquivo) = False Then
+            If File.Exists(Path_Local(varArquivo)) = False Then
                 Return False
             End If
         End If
@@ -137,7 +137,7 @@ Public Class f_FTP
         Loop
         If varSistemaVersao = "cusco" And varTela <> "XML2" Then Grava_Log_Net("FTP", "upload-subp", "", varPasta)
 
-        Dim infoArquivo As IO.FileInfo = New System.IO.FileInfo(varArquivo)
+        Dim infoArquivo As IO.FileInfo = New System.IO.FileInfo(Path_Local(varArquivo))
 
         Dim girirFtp As String = "ftp://" & varServidorPNFTP & "/" & infoArquivo.Name
 

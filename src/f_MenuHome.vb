@@ -236,12 +236,12 @@ Public Class f_MenuHome
 
         Dim TipoImg As NFe_VeltaTia.TipoCabechalhoNFCe
 
-        If System.IO.File.Exists(App_Path() & "\Relatorios\imagens\Rel-NFCe.jpg") = True Then
+        If System.IO.File.Exists(Path_Local(App_Path() & "\Relatorios\imagens\Rel-NFCe.jpg")) = True Then
             vNFe.PathLogoCliente = App_Path() & "\Relatorios\imagens\Rel-NFCe.jpg"
             TipoImg = NFe_VeltaTia.TipoCabechalhoNFCe.LogoEsquerdo
         End If
 
-        If System.IO.File.Exists(App_Path() & "\Relatorios\imagens\Rel-NFCeC.jpg") = True Then
+        If System.IO.File.Exists(Path_Local(App_Path() & "\Relatorios\imagens\Rel-NFCeC.jpg")) = True Then
             vNFe.PathLogoCliente = App_Path() & "\Relatorios\imagens\Rel-NFCeC.jpg"
             TipoImg = NFe_VeltaTia.TipoCabechalhoNFCe.LogoCenter
         End If

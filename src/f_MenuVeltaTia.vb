@@ -50,10 +50,10 @@ Public Class f_MenuVeltaTia
 
         Application.DoEvents()
         On Error Resume Next
-        MkDir("C:\VeltaTia")
-        MkDir("C:\VeltaTia\Copias")
-        MkDir("C:\VeltaTia\Copias\Auto")
-        MkDir("C:\VeltaTia\Copias\Auto\" & Format(Date.Now, "yyyy-MM-dd"))
+        MkDir(Path_Local("C:\VeltaTia"))
+        MkDir(Path_Local("C:\VeltaTia\Copias"))
+        MkDir(Path_Local("C:\VeltaTia\Copias\Auto"))
+        MkDir(Path_Local("C:\VeltaTia\Copias\Auto\" & Format(Date.Now, "yyyy-MM-dd")))
         On Error GoTo 0
 
         Dim varBD As String = cConfig_Ini.ConfigGet(AFuncoes.App_Path() & "\Veltatia.ini", "Gestor", "BDCliente", "veltatia")

@@ -225,13 +225,13 @@ Partial Public Class f_SPED
         LblStatus.Text = "Processando CSV : - Produtos"
         Application.DoEvents()
         ' Each CSV is optional, and a missing file is skipped. The XML folder is always read.
-        If IO.File.Exists(IO.Path.GetFullPath("C:\SPED\Produtos.CSV")) Then
+        If IO.File.Exists(Path_Local("C:\SPED\Produtos.CSV")) Then
             cSped.Le_CSV_Produtos("C:\SPED\Produtos.CSV")
         End If
 
         LblStatus.Text = "Processando CSV : - Inventario"
         Application.DoEvents()
-        If IO.File.Exists(IO.Path.GetFullPath("C:\SPED\Inventario.CSV")) Then
+        If IO.File.Exists(Path_Local("C:\SPED\Inventario.CSV")) Then
             ' The inventory file goes through the product reader because both exports write the
             ' same ten fields in the same order.
             cSped.Le_CSV_Produtos("C:\SPED\Inventario.CSV")
@@ -239,13 +239,13 @@ Partial Public Class f_SPED
 
         LblStatus.Text = "Processando CSV : - Prodforn"
         Application.DoEvents()
-        If IO.File.Exists(IO.Path.GetFullPath("C:\SPED\Prodforn.CSV")) Then
+        If IO.File.Exists(Path_Local("C:\SPED\Prodforn.CSV")) Then
             cSped.Le_CSV_ProdForn("C:\SPED\Prodforn.CSV")
         End If
 
         LblStatus.Text = "Processando CSV : - Chaves"
         Application.DoEvents()
-        If IO.File.Exists(IO.Path.GetFullPath("C:\SPED\Chaves.CSV")) Then
+        If IO.File.Exists(Path_Local("C:\SPED\Chaves.CSV")) Then
             cSped.Le_CSV_Chaves("C:\SPED\Chaves.CSV")
         End If
 
@@ -266,7 +266,7 @@ Partial Public Class f_SPED
     Private Sub PN_BotaoFlat6_Click(sender As Object, e As EventArgs) Handles PN_BotaoFlat6.Click
         ' Any error from Kill, including a missing file, is ignored. Each row is written by its
         ' own GravaLogTXT call.
-        Try : Kill("C:\SPED\Produtos.CSV") : Catch ex As Exception : End Try
+        Try : Kill(Path_Local("C:\SPED\Produtos.CSV")) : Catch ex As Exception : End Try
 
         Dim WHERE As String = " Where produtos.Id <> '' "
         ' The group filter applies when lblGrupoFiscal has text, but the value comes from
@@ -316,7 +316,7 @@ Partial Public Class f_SPED
         '  REG: I010 *****************************************************************************************************************
 
 
-        Try : Kill("C:\SPED\Inventario.CSV") : Catch ex As Exception : End Try
+        Try : Kill(Path_Local("C:\SPED\Inventario.CSV")) : Catch ex As Exception : End Try
 
         Dim DataInventario As Date = Nothing
         ' Starting at day 28, the day advances while the date stays valid, which leaves the
@@ -373,7 +373,7 @@ Partial Public Class f_SPED
     End Sub
 
     Private Sub PN_BotaoFlat8_Click(sender As Object, e As EventArgs) Handles PN_BotaoFlat8.Click
-        Try : Kill("C:\SPED\Chaves.CSV") : Catch ex As Exception : End Try
+        Try : Kill(Path_Local("C:\SPED\Chaves.CSV")) : Catch ex As Exception : End Try
 
         Dim WHERE As String = " Where fiscalc.id <> '' "
         WHERE += " and mid(DataEntrada, 1, 7) = '" & Format(cmdMesAno.Value, "yyyy-MM") & "' "
@@ -401,7 +401,7 @@ Partial Public Class f_SPED
     End Sub
 
     Private Sub PN_BotaoFlat9_Click(sender As Object, e As EventArgs) Handles PN_BotaoFlat9.Click
-        Try : Kill("C:\SPED\ProdForn.CSV") : Catch ex As Exception : End Try
+        Try : Kill(Path_Local("C:\SPED\ProdForn.CSV")) : Catch ex As Exception : End Try
 
         Dim vSQL As String = "SELECT * from produtos_fornecedores"
 

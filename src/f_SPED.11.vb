@@ -53,11 +53,11 @@ Partial Public Class f_SPED
         Application.DoEvents()
 
         ' Each file is exported only if it exists. A missing file is skipped without notice.
-        If IO.File.Exists(IO.Path.GetFullPath("C:\SPED\Produtos.CSV")) Then
+        If IO.File.Exists(Path_Local("C:\SPED\Produtos.CSV")) Then
             SPD.Gera_InventarioXLSX("C:\SPED\Produtos.CSV")
         End If
 
-        If IO.File.Exists(IO.Path.GetFullPath("C:\SPED\Inventario.CSV")) Then
+        If IO.File.Exists(Path_Local("C:\SPED\Inventario.CSV")) Then
             SPD.Gera_InventarioXLSX("C:\SPED\Inventario.CSV")
 
             ' The PDF is made only when Inventario.CSV exists.

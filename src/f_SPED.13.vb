@@ -195,7 +195,7 @@ Proximo_:
             ' Grava_0150 writes it.
             For varI2 = 0 To grd150.Rows.Count - 1
                 If grd150.Rows(varI2).Cells("Codigo").FormattedValue = varCodCli Then
-                    grd150.Rows(varI2).Cells("chk150").Value = 1
+                    grd150.Rows(varI2).Cells("chk150").Value = True
                 End If
             Next
 

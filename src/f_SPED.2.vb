@@ -332,7 +332,7 @@ Partial Class f_SPED
         Try
             ' The previous archive is deleted so the compressor starts fresh. The error raised
             ' when no archive exists yet is swallowed.
-            Kill(varArquivoDestino)
+            Kill(Path_Local(varArquivoDestino))
         Catch ex As Exception
 
         End Try

@@ -531,7 +531,7 @@ Partial Public Class f_SPED
 
                         ' Marks the supplier as used. A code missing from grd150 marks nothing, so
                         ' Pesquisa_0150 must run first.
-                        grd150.Rows(varLinha_150).Cells("chk150").Value = 1
+                        grd150.Rows(varLinha_150).Cells("chk150").Value = True
 
                         ' Marca o tipo do participante
                         If InStr(Somente_Numero(DtTbl.Rows(varLinha)("ChaveNFe").ToString), Somente_Numero(grd150.Rows(varLinha_150).Cells("CNPJ").FormattedValue)) = 0 Then

@@ -284,7 +284,7 @@ Partial Public Class f_SPED
 
                 ' The folder is listed again for each sale, so files fetched for earlier sales are
                 ' seen.
-                Dim varArquivo As New DirectoryInfo(varVGPastaMigrate & "Arquivos\XML\")
+                Dim varArquivo As New DirectoryInfo(Path_Local(varVGPastaMigrate & "Arquivos\XML\"))
                 Dim varPesquisa As FileInfo() = varArquivo.GetFiles()
                 Dim varTrabalho_Arquivo As FileInfo
                 Dim varAchou As Boolean = False
@@ -331,7 +331,7 @@ Partial Public Class f_SPED
         FilePath = "*.xml"
 
         ' Pesquisa arquivos XML
-        dirInfo = New DirectoryInfo(varVGPastaMigrate & "Arquivos\XML")
+        dirInfo = New DirectoryInfo(Path_Local(varVGPastaMigrate & "Arquivos\XML"))
         dirInfoArray = dirInfo.GetFiles("*.xml")
 
         For Each varArquivoNFCe In dirInfoArray

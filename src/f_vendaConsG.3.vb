@@ -354,7 +354,7 @@ Partial Public Class f_vendaConsG
 
         ' If the HTML template exists, the form is rendered to PDF from it and the PDF is opened.
         ' Otherwise the XML layout is sent to the printer.
-        If System.IO.File.Exists(varArquivo) Then
+        If System.IO.File.Exists(Path_Local(varArquivo)) Then
             Dim varFormPDF As Veltatia_PDF_Form = New Veltatia_PDF_Form
             varFormPDF.GeraPDF(Me, varArquivo)
             PDF_Open(varArquivo)
@@ -368,7 +368,7 @@ Partial Public Class f_vendaConsG
     Private Sub btnImprimirTab1_Click(sender As System.Object, e As System.EventArgs) Handles btnImprimirTab1.Click
         Dim varArquivo As String = App_Path() & "\Relatorios\Vendas\PDF2-GeralDetalhamento.html"
 
-        If System.IO.File.Exists(varArquivo) Then
+        If System.IO.File.Exists(Path_Local(varArquivo)) Then
             Dim varFormPDF As Veltatia_PDF_Form = New Veltatia_PDF_Form
             varFormPDF.GeraPDF(Me, varArquivo)
 
@@ -390,7 +390,7 @@ Partial Public Class f_vendaConsG
             Dim varFormPDF As Veltatia_PDF_Form = New Veltatia_PDF_Form
             varFormPDF.GeraPDF(Me, varArquivo)
 
-            Process.Start(varArquivo.Replace(".html", ".pdf"))
+            Process.Start(Path_Local(varArquivo.Replace(".html", ".pdf")))
         End If
     End Sub
 

@@ -144,8 +144,9 @@ Namespace Microsoft.Office.Interop.Excel
             XL.SaveAs(mArquivo)
         End Sub
 
-        ' Só grava quando SaveChanges é True; o Excel perguntaria, aqui nada é gravado sem pedido.
+        ' Só grava quando SaveChanges é True (ou xlSaveChanges); o Excel perguntaria, aqui nada é gravado sem pedido.
         Public Sub Close(Optional SaveChanges As Object = Nothing, Optional Filename As Object = Nothing, Optional RouteWorkbook As Object = Nothing)
+            If TypeOf SaveChanges Is XlSaveAction Then SaveChanges = (SaveChanges = XlSaveAction.xlSaveChanges)
             If Workbooks.Informado(SaveChanges) AndAlso CBool(SaveChanges) Then
                 If Workbooks.Informado(Filename) Then
                     SaveAs(Filename)
