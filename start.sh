@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Starts ZenteVio here: MariaDB on 127.0.0.1 with the schema and start data, a build of src/,
 # Veltatia.ini beside the exe, then the program under Mono (and Xvfb with openbox when there is no display).
-# "bash start.sh --db" only brings the database up (used by .ci/run).
+# "bash start.sh --db" only brings the database and the FTP stand-in up (used by .ci/run).
 set -u
 cd "$(dirname "$0")"
 # what the program and its outside programs need here (.ci/run installs the same): a window manager, the
@@ -20,6 +20,10 @@ if [ "$(mysql -N -e 'select @@lower_case_table_names' 2>/dev/null)" != "1" ]; th
   for i in $(seq 1 60); do mysqladmin ping >/dev/null 2>&1 && break; sleep 1; done
 fi
 [ -f db/setup.sh ] && { bash db/setup.sh || exit 1; }
+# the maker's FTP server's stand-in (stubs/ftp, see README): Debian's vsftpd on 127.0.0.1, serving src/bin/ftp
+ftp="$(pwd)/src/bin/ftp"
+mkdir -p "$ftp" /var/run/vsftpd/empty && chown ftp "$ftp" && cp stubs/ftp/vsftpd.pam /etc/pam.d/zentevio-ftp || exit 1
+pgrep -x vsftpd >/dev/null || vsftpd "$(pwd)/stubs/ftp/vsftpd.conf" -olocal_root="$ftp" || exit 1
 [ "${1:-}" = "--db" ] && exit 0
 dotnet build src/ZenteVio.vbproj -nologo -v q || exit 1
 out=src/bin/Debug/net48
@@ -29,6 +33,10 @@ cd "$out"
 # working folder, and the code writes both "C:\" and "c:\".
 mkdir -p C:/PNXML C:/SPED C:/VeltaTia/Sistema C:/VeltaTia/Conector/Entrada C:/VeltaTia/Conector/Saida C:/VeltaTia/Conector/Logs
 [ -e c: ] || ln -s C: c:
+# 7-Zip and mysqldump where the code starts them (C:\VeltaTia\P.Auxiliares\...): Debian's p7zip and MariaDB client
+mkdir -p C:/VeltaTia/P.Auxiliares/7Zip
+ln -sf /usr/bin/7z C:/VeltaTia/P.Auxiliares/7Zip/7z.exe
+ln -sf "$(command -v mysqldump)" C:/VeltaTia/P.Auxiliares/mysqldump.exe
 export MONO_IOMAP=all LANG=pt_BR.UTF-8
 if [ -z "${DISPLAY:-}" ]; then
   # a window manager (openbox), so that windows behave as on a desktop (Mono raises Activated only under one)

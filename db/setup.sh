@@ -22,6 +22,11 @@ CREATE USER IF NOT EXISTS 'usuarioweb'@'127.0.0.1' IDENTIFIED BY '<DB_PASSWORD>'
 CREATE USER IF NOT EXISTS 'appdbuser'@'localhost' IDENTIFIED BY 'YOUR_DB_PASSWORD';
 CREATE USER IF NOT EXISTS 'appdbuser'@'127.0.0.1' IDENTIFIED BY 'YOUR_DB_PASSWORD';
 GRANT ALL PRIVILEGES ON veltatia.* TO 'usuarioweb'@'localhost', 'usuarioweb'@'127.0.0.1', 'appdbuser'@'localhost', 'appdbuser'@'127.0.0.1';
+-- o login que "Enviar dados" passa ao mysqldump (f_MenuVeltaTia); o -x dele (FLUSH TABLES WITH READ LOCK) pede RELOAD
+CREATE USER IF NOT EXISTS '<DB_USER>'@'localhost' IDENTIFIED BY '<DB_PASSWORD>';
+CREATE USER IF NOT EXISTS '<DB_USER>'@'127.0.0.1' IDENTIFIED BY '<DB_PASSWORD>';
+GRANT ALL PRIVILEGES ON veltatia.* TO '<DB_USER>'@'localhost', '<DB_USER>'@'127.0.0.1';
+GRANT RELOAD ON *.* TO '<DB_USER>'@'localhost', '<DB_USER>'@'127.0.0.1';
 FLUSH PRIVILEGES;
 SQL
 

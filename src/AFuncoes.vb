@@ -1777,7 +1777,7 @@ TemAviso:
 				End If
 			Catch
 				Try
-					If Not myProcess.Responding Then
+					If myProcess.MainWindowHandle <> IntPtr.Zero AndAlso Not myProcess.Responding Then
 						Exit Do
 					End If
 				Catch

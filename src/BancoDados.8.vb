@@ -209,15 +209,16 @@ Proximo:
         While True
             Try
                 ' ExitTime throws while the process is still running, so the Catch branch is the
-                ' waiting path. The loop ends only when ExitTime becomes readable, or when
-                ' Responding reports False, in which case the sub returns without waiting for the
-                ' exit. There is no timeout.
+                ' waiting path. The loop ends only when ExitTime becomes readable, or when a process
+                ' with a window stops responding, in which case the sub returns without waiting for
+                ' the exit (Windows takes a process without a window as responding; Mono's
+                ' Responding is False for every process). There is no timeout.
                 If varPr.ExitTime < Date.Now Then
                     Exit While
                 End If
             Catch ex As Exception
                 Try
-                    If varPr.Responding = False Then
+                    If varPr.MainWindowHandle <> IntPtr.Zero AndAlso varPr.Responding = False Then
                         Exit Sub
                     End If
                 Catch ex1 As Exception

@@ -58,7 +58,7 @@ Public Class f_MenuVeltaTia
 
         Dim varBD As String = cConfig_Ini.ConfigGet(AFuncoes.App_Path() & "\Veltatia.ini", "Gestor", "BDCliente", "veltatia")
         Dim varFile As String = "C:\VeltaTia\Copias\Auto\" & Format(DateTime.Now, "yyyy-MM-dd") & "\Copia-Geral.SQL"
-        BancoDados.BCK_MySql(varFile, varBD, "", "", "<DB_PASSWORD>", "<DB_USER>", False)
+        BancoDados.BCK_MySql(varFile, varBD, "", "", "<DB_USER>", "<DB_PASSWORD>", False)
         cmdEnviarBD.BackColor = Color.Firebrick
         cmdEnviarBD.Text = "Aguarde," & vbCrLf & "compactando..."
         Application.DoEvents()
