@@ -358,21 +358,16 @@ Public Class FiscalJobsTests
         varTela.Dispose()
     End Sub
 
-    ' Job 39: o envio de dados pede confirmação; confirmado, a cópia depende do mysqldump que o
-    ' programa baixaria do fabricante, e sem ele o envio para ali.
+    ' Job 39: o envio de dados pede confirmação, e sem ela nada é feito (o envio confirmado está em
+    ' ToolsTests).
     <Fact>
-    Public Sub Envio_de_dados_pede_confirmacao_e_depende_do_mysqldump()
+    Public Sub Envio_de_dados_pede_confirmacao()
         Entra()
         Dim varTela As f_MenuVeltaTia = Forms.f_MenuVeltaTia
         Using r As New Respostas(DialogResult.No)
             Evento(varTela, "cmdEnviarBD_Click")
             Assert.StartsWith("Envio de dados para análise", r.Textos.Single)
             Assert.True(varTela.cmdEnviarBD.Enabled)
-        End Using
-        Using r As New Respostas(DialogResult.Yes)
-            Dim varErro As Exception = Assert.Throws(Of TargetInvocationException)(Sub() Evento(varTela, "cmdEnviarBD_Click"))
-            Assert.IsType(Of System.ComponentModel.Win32Exception)(varErro.InnerException)
-            Assert.Equal("Aguarde," & vbCrLf & "criando cópia...", varTela.cmdEnviarBD.Text)
         End Using
     End Sub
 

@@ -19,33 +19,117 @@ Public Class ToolsTests
         Forms.f_Principal.lblUsuarioNome.Text = "ADMINISTRADOR"
     End Sub
 
-    ' KW: as NFC-e do dia, em <KW-PathD>\NFCEPROC\<CNPJ>\<data> (nfeProc sem namespace, como o KW grava e o
-    ' código lê), viram vendas do PDV KW com seus itens.
+    ' Os programas auxiliares onde o código os chama (C:\VeltaTia\P.Auxiliares\...), ligados aos do Debian como start.sh faz.
+    Private Shared Sub Programas_Auxiliares()
+        Directory.CreateDirectory("C:/VeltaTia/P.Auxiliares/7Zip")
+        Process.Start("ln", "-sf /usr/bin/7z C:/VeltaTia/P.Auxiliares/7Zip/7z.exe").WaitForExit()
+        Process.Start("ln", "-sf /usr/bin/mysqldump C:/VeltaTia/P.Auxiliares/mysqldump.exe").WaitForExit()
+    End Sub
+
+    ' Gertec (PRICETAB.txt na pasta com letra de disco, criada) vai ao FTP da VeltaTia e volta de lá.
     <Fact>
-    Public Sub KW_importa_as_NFCe_da_pasta_do_dia()
+    Public Sub Balancas_enviam_e_baixam_os_arquivos_do_servidor()
         Entra()
         Dim varNumero As String = New Random().Next(600000, 699999).ToString
-        Dim varChave As String = "3526121122233300018165001000" & varNumero & "1000" & varNumero
-        Consulta("Delete from produtos Where CodigoProduto = '609992'; Insert into produtos (CodigoProduto, Descricao, PrecoVenda, Unidade, Ativo) values ('609992', 'QUEIJO KW', 39.9, 'KG', '1')")
-        ' Uma pasta com letra de disco, como a padrão C:\KW: sob o Mono fica na pasta de trabalho.
-        BancoDados.Config_VeltaTia("KW-PathD", "C:\KW" & varNumero, False, True, "*", "")
-        Dim varDia As String = Path.Combine("C:", "KW" & varNumero, "NFCEPROC", AFuncoes.Somente_Numero(varVG_Empresa.CNPJ), Format(Date.Now, "yyyy-MM-dd"))
-        Directory.CreateDirectory(varDia)
-        File.WriteAllText(Path.Combine(varDia, varChave & "-procNFe.xml"),
-            "<nfeProc versao='4.00'><NFe xmlns='http://www.portalfiscal.inf.br/nfe'><infNFe versao='4.00' Id='NFe" & varChave & "'>" &
-            "<ide><nNF>" & varNumero & "</nNF><serie>1</serie><dhEmi>" & Format(Date.Now, "yyyy-MM-dd") & "T10:00:00-03:00</dhEmi><tpNF>1</tpNF></ide>" &
-            "<det nItem='1'><prod><cProd>609992</cProd><cEAN>SEM GTIN</cEAN><xProd>QUEIJO KW</xProd><NCM>04069000</NCM><CFOP>5102</CFOP><uCom>KG</uCom><qCom>0.5000</qCom><vUnCom>39.90</vUnCom><vProd>19.95</vProd></prod>" &
-            "<imposto><ICMS><ICMSSN102><orig>0</orig><CSOSN>102</CSOSN></ICMSSN102></ICMS></imposto></det>" &
-            "<total><ICMSTot><vBC>0.00</vBC><vICMS>0.00</vICMS><vNF>19.95</vNF></ICMSTot></total></infNFe></NFe></nfeProc>")
+        Consulta("Delete from produtos Where CodigoProduto = '609993'; Insert into produtos (CodigoProduto, CodigoBarras, Descricao, PrecoVenda, Unidade, Ativo) values ('609993', '2609993000000', 'QUEIJO GERTEC', 41.5, 'KG', '1')")
+        BancoDados.Config_VeltaTia("Patch-Gertec", "C:\Gertec" & varNumero, False, True, "*", "")
+        Dim varArquivo As String = Path.Combine("C:", "Gertec" & varNumero, "PRICETAB.txt")
         Using r As New Respostas(DialogResult.OK)
             Dim varTela As f_Balancas_Cad = Forms.f_Balancas_Cad
             varTela.Show()
-            Clica(varTela.cmdKWVendas)
-            Dim varVenda As DataTable = Consulta("Select Id_Chave, TotalVenda from vendac Where N_ChaveNFCe = @p0", varChave)
-            Assert.Equal(19.95, CDbl(varVenda.Rows(0)("TotalVenda")))
-            Assert.Equal(0.5, CDbl(Consulta("Select Quantidade from vendai Where Id_Referencia = @p0", "VDC-" & varVenda.Rows(0)("Id_Chave").ToString).Rows(0)(0)))
+            Clica(varTela.PN_BotaoFlat1)
+            Dim varTexto As String = File.ReadAllText(varArquivo)
+            Assert.Contains("2609993000000|QUEIJO GERTEC|41,50||||", varTexto)
+            Clica(varTela.cmdEnviar)
+            Assert.Contains("enviado(s)", varTela.LblUpDown.Text)
+            File.Delete(varArquivo)
+            Clica(varTela.cmdTabBaixar)
+            Assert.Equal(varTexto, File.ReadAllText(varArquivo))
             varTela.Close()
         End Using
+    End Sub
+
+    ' BD Repair (F4 no splash): a tela abre na aba do reparo e o servidor verifica cada tabela do banco.
+    <Fact>
+    Public Sub Repara_banco_verifica_cada_tabela()
+        Entra()
+        Dim varAntes As String = BancoDados.varVG_RegistroPN
+        BancoDados.varVG_RegistroPN = "Repair"
+        Forms.f_Balancas_Cad = Nothing ' uma tela nova, que ainda não foi mostrada
+        Try
+            Dim varTela As f_Balancas_Cad = Forms.f_Balancas_Cad
+            varTela.Show()
+            System.Windows.Forms.Application.DoEvents()
+            Assert.Equal(4, varTela.tabI.SelectedIndex)
+            Assert.Equal(Consulta("Show Tables").Rows.Count & " tabelas verificadas, 0 reparada(s).", varTela.LblBDRepair.Text)
+            varTela.Close()
+        Finally
+            BancoDados.varVG_RegistroPN = varAntes
+        End Try
+    End Sub
+
+    ' SPED Fiscal de julho/2021 com uma NF-e a um cliente: o 0150 traz o participante e a cópia .7z é feita.
+    <Fact>
+    Public Sub SPED_fiscal_traz_o_0150_do_participante_e_faz_a_copia()
+        Entra()
+        Programas_Auxiliares()
+        Consulta("Delete from clientes Where Codigo = '600150'; Insert into clientes (Id_Chave, Codigo, Nome, CPF, Endereco, Numero, Bairro, Municipio, CodigoMunicipio, UF, Ativo) values ('6TS150C', '600150', 'CLIENTE SPED 6', '44.555.666/0001-77', 'RUA SEIS', '6', 'CENTRO', 'SAO PAULO', '3550308', 'SP', '1')")
+        Consulta("Delete from vendac Where Id_Chave = '6TS150'; Insert into vendac (Id_Chave, CodigoLoja, N_NFe, NumeroSerie, PDV, DataIND, HoraTXT, Data, DataOperacao, Situacao, SituacaoNF, CodigoRetornoSefaz, TotalVenda, CodigoTipoVenda, N_ChaveNFe, CodigoCliente, NomeCliente, cabup_data) values ('6TS150', @p0, '600150', '1', '001', '20210710', '10:00:00', '2021-07-10', '2021-07-10', '1', '00', '100', 30, '001', '35210711222333000181550010006001501600150150', '600150', 'CLIENTE SPED 6', '20210710')", varVG_Empresa.CodigoLoja)
+        Consulta("Delete from vendai Where Id_Referencia = 'VDC-6TS150'; Insert into vendai (Id_Chave, Id_Referencia, Item, CodigoProduto, Descricao, Quantidade, ValorUnitario, Subtotal, CFOP, CST, Unidade, TipoES, cabup_data) values ('6TS150I', 'VDC-6TS150', 1, '609993', 'QUEIJO GERTEC', 1, 30, 30, '5102', '000', 'KG', 'S', '20210710')")
+        Directory.CreateDirectory("C:/color")
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_SPED = Forms.f_SPED
+            varTela.Show()
+            varTela.cmdMesAno.Value = New Date(2021, 7, 15)
+            varTela.chkEstoque.Checked = False
+            varTela.chkBackUp.Checked = True
+            Clica(varTela.cmdSPED_PVA)
+            Assert.Contains(File.ReadAllLines("C:/color/SPED-PVA-001-072021.TXT"), Function(l) l.StartsWith("|0150|600150|CLIENTE SPED 6|"))
+            Assert.True(File.Exists("C:/VeltaTia/Copias/SPED/SPD-PVA-072021.7z"))
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' Enviar dados (Relacionamento): cópia do banco pelo mysqldump, compactada pelo 7-Zip e enviada ao FTP.
+    <Fact>
+    Public Sub Enviar_dados_copia_compacta_e_envia()
+        Entra()
+        Programas_Auxiliares()
+        Using r As New Respostas(DialogResult.Yes)
+            Clica(Forms.f_MenuVeltaTia.cmdEnviarBD)
+            Assert.Equal("Dados enviados", Forms.f_MenuVeltaTia.cmdEnviarBD.Text)
+        End Using
+        Assert.Contains("CREATE TABLE `vendac`", File.ReadAllText("C:/VeltaTia/Copias/Auto/" & Format(Date.Now, "yyyy-MM-dd") & "/Copia-Geral.SQL"))
+        Dim varNoFTP As List(Of String) = Forms.f_FTP.FTP_ListaArquivos(varVG_Empresa.NomeFantasia & " - " & AFuncoes.Somente_Numero(varVG_Empresa.CNPJ) & "/" & Format(Date.Now, "yyyy-MM") & "/" & Format(Date.Now, "yyyy-MM-dd"))
+        Assert.Contains(varNoFTP, Function(n) n.Contains("Bck-" & Format(Date.Now, "yyyyMMdd")))
+    End Sub
+
+    ' f_2014, importar fornecedores: a planilha C:\Intel\FORNECEDORES.xls (aqui um livro .xlsx com esse nome, que o
+    ' leitor reconhece pelo conteúdo) vira fabricantes, e fechá-la sem gravar deixa o arquivo como estava.
+    <Fact>
+    Public Sub F2014_importa_fornecedores_sem_gravar_a_planilha()
+        Entra()
+        Consulta("Delete from fabricantes Where Codigo in ('601', '602')")
+        Directory.CreateDirectory("C:/Intel")
+        Using varLivro As New ClosedXML.Excel.XLWorkbook
+            Dim varPlan = varLivro.AddWorksheet("Plan1")
+            varPlan.Cell(1, 1).SetValue("Codigo")
+            varPlan.Cell(2, 1).SetValue(601)
+            varPlan.Cell(2, 2).SetValue("FORNECEDOR 601")
+            varPlan.Cell(3, 1).SetValue(602)
+            varPlan.Cell(3, 2).SetValue("FORNECEDOR 602")
+            varLivro.SaveAs("C:/Intel/FORNECEDORES.xlsx")
+        End Using
+        File.Copy("C:/Intel/FORNECEDORES.xlsx", "C:/Intel/FORNECEDORES.xls", True)
+        Dim varAntes() As Byte = File.ReadAllBytes("C:/Intel/FORNECEDORES.xls")
+        Using r As New Respostas(DialogResult.OK)
+            Forms.f_2014.Show()
+            Clica(Forms.f_2014.PN_BotaoFlat32)
+            Assert.Equal("OK", Forms.f_2014.LblStatus.Text)
+            Forms.f_2014.Close()
+        End Using
+        Assert.Equal("FORNECEDOR 602", Consulta("Select Descricao from fabricantes Where Codigo = '602'").Rows(0)(0))
+        Assert.Equal(varAntes, File.ReadAllBytes("C:/Intel/FORNECEDORES.xls"))
     End Sub
 
 End Class
