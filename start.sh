@@ -23,7 +23,7 @@ fi
 # the maker's FTP server's stand-in (stubs/ftp, see README): Debian's vsftpd on 127.0.0.1, serving src/bin/ftp
 ftp="$(pwd)/src/bin/ftp"
 mkdir -p "$ftp" /var/run/vsftpd/empty && chown ftp "$ftp" && cp stubs/ftp/vsftpd.pam /etc/pam.d/zentevio-ftp || exit 1
-pgrep -x vsftpd >/dev/null || vsftpd "$(pwd)/stubs/ftp/vsftpd.conf" -olocal_root="$ftp" || exit 1
+(: </dev/tcp/127.0.0.1/21) 2>/dev/null || vsftpd "$(pwd)/stubs/ftp/vsftpd.conf" -olocal_root="$ftp" || exit 1
 [ "${1:-}" = "--db" ] && exit 0
 dotnet build src/ZenteVio.vbproj -nologo -v q || exit 1
 out=src/bin/Debug/net48

@@ -98,6 +98,7 @@ Public Class ToolsTests
         Using r As New Respostas(DialogResult.Yes)
             Clica(Forms.f_MenuVeltaTia.cmdEnviarBD)
             Assert.Equal("Dados enviados", Forms.f_MenuVeltaTia.cmdEnviarBD.Text)
+            Forms.f_MenuVeltaTia = Nothing ' o botão fica desligado depois do envio; a próxima vez é uma tela nova
         End Using
         Assert.Contains("CREATE TABLE `vendac`", File.ReadAllText("C:/VeltaTia/Copias/Auto/" & Format(Date.Now, "yyyy-MM-dd") & "/Copia-Geral.SQL"))
         Dim varNoFTP As List(Of String) = Forms.f_FTP.FTP_ListaArquivos(varVG_Empresa.NomeFantasia & " - " & AFuncoes.Somente_Numero(varVG_Empresa.CNPJ) & "/" & Format(Date.Now, "yyyy-MM") & "/" & Format(Date.Now, "yyyy-MM-dd"))
