@@ -318,8 +318,8 @@ Public Class Conector
         ' The data is decoded before the existing file is deleted, so invalid base64 throws and
         ' the old file is kept.
         Dim bytes As Byte() = Convert.FromBase64String(varArquivo)
-        If File.Exists(varDestino) Then
-            File.Delete(varDestino)
+        If File.Exists(Path_Local(varDestino)) Then
+            File.Delete(Path_Local(varDestino))
         End If
         Dim arquivo As New FileStream(varDestino, FileMode.Create)
         arquivo.Write(bytes, 0, bytes.Length)

@@ -83,7 +83,7 @@ L0:
         Dim varCChaveAcesso As String
         Try
             ' MkDir throws when the folder exists; the empty Catch lets that case carry on.
-            MkDir("C:\PNXML")
+            MkDir(Path_Local("C:\PNXML"))
         Catch ex As Exception
 
         End Try
@@ -145,7 +145,7 @@ L0:
         If IsNumeric(f_NFSeLote.txtISSQN.Text) Then varAliquota = CDbl(f_NFSeLote.txtISSQN.Text)
 
         Try
-            MkDir("C:\PNXML")
+            MkDir(Path_Local("C:\PNXML"))
         Catch ex As Exception
         End Try
 

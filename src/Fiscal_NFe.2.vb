@@ -18,7 +18,7 @@ Partial Module Fiscal_NFe
 
         ' MkDir throws when the folder already exists. The error is ignored so that an existing
         ' folder does not stop the export.
-        Try : MkDir("C:\PNXML") : Catch ex As Exception : End Try
+        Try : MkDir(Path_Local("C:\PNXML")) : Catch ex As Exception : End Try
 
         ' Passing Nothing as the encoding makes the writer emit UTF-8 with no encoding attribute
         ' in the declaration. The file at this fixed path is replaced on every call.

@@ -9,7 +9,7 @@ Partial Module Fiscal_NFe
     ''' </summary>
     Public Sub Imprime_XML_NFCe(ByVal varPath As String, Optional ByVal varVisualizar As Boolean = False)
 
-        If Not IO.File.Exists(varPath) Then Exit Sub
+        If Not IO.File.Exists(Path_Local(varPath)) Then Exit Sub
 
         ' DoEvents lets the status label repaint, because all of this runs on the UI thread.
         f_Vendas_Add.LblStatus.Text = "impressão xml ... 1"
@@ -85,7 +85,7 @@ Proximo:
             Dim img As Bitmap = BarcodeEncoder.Encode(varURL)
             ' The QR image is overwritten on every call, because the picture is inserted from a
             ' file path.
-            img.Save(App_Path() & "\NFCe-QRCode.jpg")
+            img.Save(Path_Local(App_Path() & "\NFCe-QRCode.jpg"))
 
             ExcelFindandReplacePicture(xsheet, "QRCode", App_Path() & "\NFCe-QRCode.jpg")
 
@@ -120,9 +120,9 @@ Proximo:
             ' Mostra_Foto returns Nothing now.
             If Not IsNothing(Mostra_Foto("EmpresaLogo", varVG_Empresa.CodigoLoja, "NFCe48C")) Then
                 Dim Logo As New Bitmap(Mostra_Foto("EmpresaLogo", varVG_Empresa.CodigoLoja, "NFCe48C"))
-                Logo.Save(App_Path() & "\docs\Logo_NFCe.JPG")
+                Logo.Save(Path_Local(App_Path() & "\docs\Logo_NFCe.JPG"))
             End If
-            If IO.File.Exists(App_Path() & "\docs\Logo_NFCe.JPG") Then
+            If IO.File.Exists(Path_Local(App_Path() & "\docs\Logo_NFCe.JPG")) Then
                 ' Not linked, saved with the sheet, at left 2, top 2, 165 x 60 points. Row 8 is
                 ' raised to 65 so the picture fits.
                 xsheet.Shapes.AddPicture(App_Path() & "\docs\Logo_NFCe.JPG", Microsoft.Office.Core.MsoTriState.msoFalse, Microsoft.Office.Core.MsoTriState.msoTrue, 2, 2, 165, 60)

@@ -7,7 +7,7 @@ Partial Module Fiscal_NFe
         f_Vendas_Add.LblStatus.Text = "impressão h-xml ... 1"
         Application.DoEvents()
         If varPath = "" Then Exit Sub
-        If File.Exists(varPath) = False Then
+        If File.Exists(Path_Local(varPath)) = False Then
             BancoDados.Grava_Log_M("ImpressaoNFCe", "Path", varPath, "Arquivo XML não encontrado.")
         End If
         Dim varPathArq As String = AFuncoes.App_Path & "\Relatorios\Fiscal\NFCe.html"
@@ -73,7 +73,7 @@ Partial Module Fiscal_NFe
         Dim varQrCode As MessagingToolkit.QRCode.Codec.QRCodeEncoder = New MessagingToolkit.QRCode.Codec.QRCodeEncoder
         Dim varimagem As Bitmap = varQrCode.Encode(varStrLink)
         ' Every call overwrites the same bitmap file.
-        varimagem.Save(AFuncoes.App_Path & "\Relatorios\Fiscal\NFCe-QRCode.bmp", Imaging.ImageFormat.Bmp)
+        varimagem.Save(Path_Local(AFuncoes.App_Path & "\Relatorios\Fiscal\NFCe-QRCode.bmp"), Imaging.ImageFormat.Bmp)
         '----------------------------------------------------------------------------------
         varNodo = vDoc.SelectSingleNode(varComplem & "nfe:NFe/nfe:infNFe/nfe:ide", varNameSpace)
 
@@ -383,7 +383,7 @@ Partial Module Fiscal_NFe
         ' generated again and printed if its template exists.
         If varVeltaTiaLocal = True Then Imprime_NFCeCont_PDF(True)
 
-        If File.Exists(AFuncoes.App_Path & "\Relatorios\Fiscal\PDF-NFCeCont.html") Then
+        If File.Exists(Path_Local(AFuncoes.App_Path & "\Relatorios\Fiscal\PDF-NFCeCont.html")) Then
             Imprime_NFCeCont_PDF(False)
         Else
 

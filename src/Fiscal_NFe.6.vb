@@ -12,7 +12,7 @@ Partial Module Fiscal_NFe
 
     Sub Limpa_Migrate(Optional ByVal varPastaSaidas As Boolean = False, Optional ByVal varTXTs As Boolean = False)
 
-        If IO.Directory.Exists(varVGPastaMigrate) Then
+        If IO.Directory.Exists(Path_Local(varVGPastaMigrate)) Then
             AFuncoes.MKDirSub(varVGPastaMigrate & "Entrada\erros\")
             AFuncoes.MKDirSub(varVGPastaMigrate & "Entrada\proc\")
         End If
@@ -34,9 +34,9 @@ Partial Module Fiscal_NFe
         Select Case "PN"
             Case "5"
                 AFuncoes.MKDirSub(varVGPastaMigrate & "Entrada\erro\")
-                varDiretorio = New System.IO.DirectoryInfo(varVGPastaMigrate & "Entrada\erro\")
+                varDiretorio = New System.IO.DirectoryInfo(Path_Local(varVGPastaMigrate & "Entrada\erro\"))
             Case Else
-                varDiretorio = New System.IO.DirectoryInfo(varVGPastaMigrate & "Entrada\erros\")
+                varDiretorio = New System.IO.DirectoryInfo(Path_Local(varVGPastaMigrate & "Entrada\erros\"))
         End Select
 
         ' When the erros folder is missing, nothing is cleared at all, including Entrada and
@@ -63,7 +63,7 @@ Partial Module Fiscal_NFe
         End If
 
         'limpa a pasta Entrada
-        varDiretorio = New System.IO.DirectoryInfo(varVGPastaMigrate & "Entrada")
+        varDiretorio = New System.IO.DirectoryInfo(Path_Local(varVGPastaMigrate & "Entrada"))
         varListaArquivosXML = varDiretorio.GetFiles("*.xml")
         For Each varNFe In varListaArquivosXML
             varArquivo = varNFe.FullName
@@ -113,7 +113,7 @@ Partial Module Fiscal_NFe
         ' Removes old results and logs, so a later wait cannot read a stale answer.
         If varPastaSaidas Then
             'limpa a pasta Saida
-            varDiretorio = New System.IO.DirectoryInfo(varVGPastaMigrate & "Saida")
+            varDiretorio = New System.IO.DirectoryInfo(Path_Local(varVGPastaMigrate & "Saida"))
             varListaArquivosXML = varDiretorio.GetFiles("*.xml")
             For Each varNFe In varListaArquivosXML
                 varArquivo = varNFe.FullName

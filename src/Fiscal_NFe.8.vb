@@ -43,14 +43,14 @@ Partial Module Fiscal_NFe
 
             If CInt(DateDiff(DateInterval.Second, varInicio, DateTime.Now)) > varTimeOut Then
                 Try
-                    Kill(varVGPastaMigrate & "Entrada\" & varPedido)
+                    Kill(Path_Local(varVGPastaMigrate & "Entrada\" & varPedido))
                 Catch ex As Exception
                 End Try
                 Return False
             End If
 
             ' Only the error file named after this request belongs to this wait.
-            For Each varNFe As FileInfo In New DirectoryInfo(varVGPastaMigrate & "Entrada\erros\").GetFiles("*.xml")
+            For Each varNFe As FileInfo In New DirectoryInfo(Path_Local(varVGPastaMigrate & "Entrada\erros\")).GetFiles("*.xml")
                 If LCase(varNFe.Name) <> LCase(varPedido) Then Continue For
                 Dim varConteudo As String = ""
                 For varTentativa As Integer = 0 To 5
@@ -81,7 +81,7 @@ Partial Module Fiscal_NFe
 
             If varNumeroDoc = "porData" Then Return True
 
-            For Each varNFe As FileInfo In New DirectoryInfo(varVGPastaMigrate & "Saida\").GetFiles("*.xml")
+            For Each varNFe As FileInfo In New DirectoryInfo(Path_Local(varVGPastaMigrate & "Saida\")).GetFiles("*.xml")
                 Dim varCarregado As Boolean = False
                 For varTentativa As Integer = 0 To 5
                     Try
@@ -241,7 +241,7 @@ Partial Module Fiscal_NFe
             varNomeArq = "NFCe-" & varNumero & "-" & varSerie & ".xml"
         End If
         Try
-            MkDir("C:\PNXML")
+            MkDir(Path_Local("C:\PNXML"))
         Catch ex As Exception
         End Try
 
@@ -709,7 +709,7 @@ Partial Module Fiscal_NFe
     ' Loads a file the connector may still be writing: six tries, 500 ms apart. Nothing when absent.
     Private Function XML_Carrega(ByVal varArquivo As String) As XmlDocument
         If varArquivo = "" Then Return Nothing
-        If Not File.Exists(varArquivo) Then Return Nothing
+        If Not File.Exists(Path_Local(varArquivo)) Then Return Nothing
         Dim vDoc As New XmlDocument
         vDoc.XmlResolver = Nothing
         For varTentativa As Integer = 0 To 5
@@ -736,10 +736,10 @@ Partial Module Fiscal_NFe
     Public Function Guarda_Copia_XML(ByVal varData As Date, ByVal varTipo As String, ByVal varOrigem As String, ByVal varNomeDestino As String, Optional ByVal varPasta As String = "") As Boolean
         If varPasta = "" Then varPasta = Config_VeltaTia("NFe-PatchSave", "", False, False, "*", "")
         If varPasta = "" Or varOrigem = "" Or varNomeDestino = "" Then Return False
-        If Not File.Exists(varOrigem) Then Return False
+        If Not File.Exists(Path_Local(varOrigem)) Then Return False
         Dim varDestino As String = varPasta & "\" & Format(varData, "yyyy-MM") & "\" & varTipo & "\"
         Try
-            Directory.CreateDirectory(varDestino)
+            Directory.CreateDirectory(Path_Local(varDestino))
             File.Copy(varOrigem, varDestino & varNomeDestino, True)
         Catch ex As Exception
             AFuncoes.GravaLogTXT(AFuncoes.App_Path() & "\Nfe-Log.TXT", CStr(Date.Now) & " - Erro - Copia XML : " & varOrigem & " -> " & varDestino & varNomeDestino & " : " & ex.Message)
@@ -780,7 +780,7 @@ Partial Module Fiscal_NFe
     ''' </summary>
     Public Sub MigrateExcluirArquivo(ByVal varArquivo As String)
         If varArquivo = "" Then Exit Sub
-        If File.Exists(varArquivo) Then File.Delete(varArquivo)
+        If File.Exists(Path_Local(varArquivo)) Then File.Delete(Path_Local(varArquivo))
     End Sub
 
     ''' <summary>

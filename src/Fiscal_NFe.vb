@@ -23,7 +23,7 @@ Partial Module Fiscal_NFe
         ' must match how the connector names its stored XML.
         Dim varArqXML As String = Somente_Numero(varVG_Empresa.CNPJ) & "000" & varNumeroNF & "0000100000000.xml"
         Dim varArquivo As String = varVGPastaMigrate & "Arquivos\XML\" & varArqXML
-        varResult = File.Exists(varArquivo)
+        varResult = File.Exists(Path_Local(varArquivo))
 
         Dim caminho As String = App_Path() & "\Nfe-Log.TXT"
         '' In cria um arquivo de log com o mesmo caminho do executável
@@ -47,7 +47,7 @@ Partial Module Fiscal_NFe
         ' MkDir throws when the folder already exists, and the empty Catch absorbs that along with
         ' any other failure.
         Try
-            MkDir("C:\PNXML")
+            MkDir(Path_Local("C:\PNXML"))
         Catch ex As Exception
         End Try
 
@@ -144,7 +144,7 @@ Partial Module Fiscal_NFe
 
     Public Function PNConector_Fechar() As Boolean
         Try
-            MkDir("C:\PNXML")
+            MkDir(Path_Local("C:\PNXML"))
         Catch ex As Exception
         End Try
 
@@ -177,7 +177,7 @@ Partial Module Fiscal_NFe
 
     Public Function PNConector_Log() As Boolean
         Try
-            MkDir("C:\PNXML")
+            MkDir(Path_Local("C:\PNXML"))
         Catch ex As Exception
         End Try
 
@@ -211,8 +211,8 @@ Partial Module Fiscal_NFe
 
     Public Function PNConector_Versao() As Boolean
         Try
-            MkDir("C:\PNXML")
-            Kill("C:\PNXML\Versao.xml")
+            MkDir(Path_Local("C:\PNXML"))
+            Kill(Path_Local("C:\PNXML\Versao.xml"))
         Catch ex As Exception
             Exit Function
         End Try
@@ -255,7 +255,7 @@ Partial Module Fiscal_NFe
         varNumeroNFe = Format(varNumeroNFe * 1, "000000")
 
         Try
-            MkDir("C:\PNXML")
+            MkDir(Path_Local("C:\PNXML"))
         Catch ex As Exception
         End Try
 
@@ -460,7 +460,7 @@ Partial Module Fiscal_NFe
 
     Public Function Gera_Cancelamento_NFe(varNotaFiscal As String, varChaveNFe As String, varNProtocolo As String, Optional varJustificativa As String = "estou cancelando este documento para testes") As Boolean
         Try
-            MkDir("C:\PNXML")
+            MkDir(Path_Local("C:\PNXML"))
         Catch ex As Exception
         End Try
 

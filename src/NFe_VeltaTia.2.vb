@@ -49,7 +49,7 @@ Partial Public Class NFe_VeltaTia
             vAltura = Desenha_NFCe(gfx, varCabecalho, vPagina.Width.Point) + 8
             gfx.Dispose()
         Next
-        vDoc.Save(Conector.Path_DocumentoPDF)
+        vDoc.Save(Path_Local(Conector.Path_DocumentoPDF))
         If varVisualizar = True Then AFuncoes.PDF_Open(Conector.Path_DocumentoPDF)
     End Sub
 
@@ -280,7 +280,7 @@ Partial Public Class NFe_VeltaTia
         gfx.DrawString("Folha 1/" & vPaginas, vFonteTitulo, XBrushes.Black, New XRect(vX + 235, vItemFolha + 2, 100, 8), XStringFormats.TopCenter)
         gfx.Dispose()
 
-        vDoc.Save(Conector.Path_DocumentoPDF)
+        vDoc.Save(Path_Local(Conector.Path_DocumentoPDF))
     End Sub
 
     ' Sem as fontes do Windows (Mono no Linux) o PDFsharp usa as fontes da maquina (Af_Fontes).
@@ -365,9 +365,9 @@ Partial Public Class NFe_VeltaTia
     End Function
 
     Private Function Carrega_Logo() As XImage
-        If PathLogoCliente = "" OrElse File.Exists(PathLogoCliente) = False Then Return Nothing
+        If PathLogoCliente = "" OrElse File.Exists(Path_Local(PathLogoCliente)) = False Then Return Nothing
         Try
-            Return XImage.FromFile(PathLogoCliente)
+            Return XImage.FromFile(Path_Local(PathLogoCliente))
         Catch ex As Exception
             ' logo ilegivel: o documento sai sem ele
             Return Nothing

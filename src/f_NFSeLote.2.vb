@@ -25,7 +25,7 @@ Partial Public Class f_NFSeLote
                     ' Only a successful check is handled. Code 105 is shown as PENDENTE and leaves
                     ' the row unchanged. Code 100 marks the receivable as NFS-e. Any other code is
                     ' shown in a message box.
-                    If Fiscal_NFe.Verifica_Retorno(nRPS, 30, XMLNomeArquivoSalvar, "", Fiscal_NFe.varNFeCodigoRetorno, Fiscal_NFe.varNFeDescricaoRetorno, True, "", "") Then
+                    If Fiscal_NFe.Verifica_Retorno(nRPS, 30, XMLNomeArquivoSalvar, "", Fiscal_NFe.varNFeCodigoRetorno, "", True, Fiscal_NFe.varNFeDescricaoRetorno, "") Then
                         If Fiscal_NFe.varNFeCodigoRetorno = "105" Then
                             nSalvouXML = True
                             LblProcessando.Text = "Consultando situação do RPS : " & grdLote.Rows(nLin).Cells("RPS").FormattedValue.ToString & "  PENDENTE"

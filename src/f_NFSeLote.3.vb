@@ -58,10 +58,10 @@ Inicio:
             Dim RetFinal As Boolean = True
             Dim varNumeroNota As String = ""
             Dim varChaveNota As String = ""
-            ' Code and description come back in the shared Fiscal_NFe fields; when this returns
-            ' False the row is left as it was.
-            If Fiscal_NFe.Verifica_Retorno(varNumeroRPS, TimeOut, varNomeArquivoEnvio, varCorpoRetorno,
-                      Fiscal_NFe.varNFeCodigoRetorno, Fiscal_NFe.varNFeDescricaoRetorno, RetFinal, varNumeroNota, varChaveNota) Then
+            ' Code and description come back in the shared Fiscal_NFe fields and the NFS-e number
+            ' in varNumeroRPS; when this returns False the row is left as it was.
+            If Fiscal_NFe.Verifica_Retorno(varNumeroRPS, TimeOut, varNomeArquivoEnvio, "nfselote",
+                      Fiscal_NFe.varNFeCodigoRetorno, varCorpoRetorno, RetFinal, Fiscal_NFe.varNFeDescricaoRetorno, varChaveNota) Then
                 ' Code 105 is shown as PENDENTE; the pause spaces out queries to the web service.
                 If Fiscal_NFe.varNFeCodigoRetorno = "105" Then
                     varAguardaResposta = True
@@ -163,8 +163,8 @@ Inicio:
             Dim RetFinal As Boolean = True
             Dim varNumeroNota As String = ""
             Dim varChaveNota As String = ""
-            If Fiscal_NFe.Verifica_Retorno(varNumeroRPS, TimeOut, varNomeArquivoEnvio, varCorpoRetorno,
-                                      Fiscal_NFe.varNFeCodigoRetorno, Fiscal_NFe.varNFeDescricaoRetorno, RetFinal, varNumeroNota, varChaveNota) Then
+            If Fiscal_NFe.Verifica_Retorno(varNumeroRPS, TimeOut, varNomeArquivoEnvio, "nfselote",
+                                      Fiscal_NFe.varNFeCodigoRetorno, varCorpoRetorno, RetFinal, Fiscal_NFe.varNFeDescricaoRetorno, varChaveNota) Then
                 If Fiscal_NFe.varNFeCodigoRetorno = "105" Then
                     varAguardaResposta = True
                     LblProcessando.Text = "Consultando situação do RPS : " & grdLote.Rows(i).Cells("RPS").FormattedValue.ToString & "  PENDENTE"

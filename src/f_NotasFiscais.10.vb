@@ -141,12 +141,12 @@ Partial Public Class f_NotasFiscais
             ' Errors are ignored so that an existing month folder does not stop the process. A
             ' real path problem shows up at FileCopy inside the try below.
             Try
-                MkDir(varNFeXMLPatch & "\" & Format(varDataEmissao2, "yyyy-MM"))
+                MkDir(Path_Local(varNFeXMLPatch & "\" & Format(varDataEmissao2, "yyyy-MM")))
             Catch ex As Exception
             End Try
 
             Try
-                MkDir(varNFeXMLPatch & "\" & Format(varDataEmissao2, "yyyy-MM") & "\" & varModoNFe)
+                MkDir(Path_Local(varNFeXMLPatch & "\" & Format(varDataEmissao2, "yyyy-MM") & "\" & varModoNFe))
             Catch ex As Exception
             End Try
 

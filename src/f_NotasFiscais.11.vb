@@ -27,6 +27,11 @@ Partial Public Class f_NotasFiscais
         Dim varCancelaLocal As Boolean = r.Cells("Situacao").FormattedValue.ToString <> "2" And r.Cells("RetornoSefaz").FormattedValue.ToString <> "100"
         cmdCancelExtra.Visible = varCancelaLocal
         LblCancelLocal.Visible = varCancelaLocal
+        ' Reimpressão e contabilidade valem para a linha com documento fiscal; o e-mail, quando o cliente tem e-mail.
+        Dim varDocumento As Boolean = r.Cells("NFe").FormattedValue.ToString <> "" Or r.Cells("CupomFiscal").FormattedValue.ToString <> "" Or r.Cells("RPS").FormattedValue.ToString <> ""
+        cmdImprimir.Visible = varDocumento
+        cmdEmail.Visible = varDocumento And r.Cells("Email").FormattedValue.ToString <> ""
+        cmdContabilidade.Visible = varDocumento
     End Sub
 
     Private Sub grdDet_Sorted(sender As Object, e As EventArgs) Handles grdDet.Sorted
@@ -66,10 +71,12 @@ Partial Public Class f_NotasFiscais
         If Not IsNumeric(varNumero) Or Not IsDate(r.Cells("Data").FormattedValue) Then Return ""
 
         Dim varPasta As String = Config_VeltaTia("NFe-PatchSave", "", False, False, "*", "") & "\" & Format(CDate(r.Cells("Data").FormattedValue), "yyyy-MM") & "\" & varTipo
-        If Not Directory.Exists(varPasta) Then Return ""
-        Dim varArquivos() As String = Directory.GetFiles(varPasta, varTipo & "-" & Format(varNumero * 1, "000000") & "-*." & varExtensao)
-        If varArquivos.Length = 0 Then Return ""
-        Return varArquivos(0)
+        If Not Directory.Exists(Path_Local(varPasta)) Then Return ""
+        ' As telas de venda guardam o PDF como .PDF: a extensão é comparada sem distinguir maiúsculas.
+        For Each varArquivo As String In Directory.GetFiles(Path_Local(varPasta), varTipo & "-" & Format(varNumero * 1, "000000") & "-*")
+            If LCase(Path.GetExtension(varArquivo)) = "." & varExtensao Then Return varArquivo
+        Next
+        Return ""
     End Function
 
     Private Sub Abre_Arquivo_Doc(ByVal varLinha As Integer, ByVal varExtensao As String)
@@ -189,8 +196,8 @@ Partial Public Class f_NotasFiscais
         End If
         For Each varTipo As String In {"NFe", "NFCe"}
             Dim varDir As String = varPasta & "\" & Format(cmdMesAno.Value, "yyyy-MM") & "\" & varTipo
-            If Not Directory.Exists(varDir) Then Continue For
-            For Each varArquivo As String In Directory.GetFiles(varDir, "*.xml")
+            If Not Directory.Exists(Path_Local(varDir)) Then Continue For
+            For Each varArquivo As String In Directory.GetFiles(Path_Local(varDir), "*.xml")
                 Verifica_XML_BD(varArquivo, False, False)
             Next
         Next
@@ -265,8 +272,8 @@ Partial Public Class f_NotasFiscais
         End If
         Dim varPasta As String = Config_VeltaTia("NFe-PatchSave", "", False, False, "*", "") & "\" & Format(cmdDataIC.Value, "yyyy-MM") & "\"
         Dim varAnexos As New List(Of String)
-        If chkNFeEmitidas.Checked And Directory.Exists(varPasta & "NFe") Then varAnexos.AddRange(Directory.GetFiles(varPasta & "NFe", "*.xml"))
-        If chkNFCeEmitidas.Checked And Directory.Exists(varPasta & "NFCe") Then varAnexos.AddRange(Directory.GetFiles(varPasta & "NFCe", "*.xml"))
+        If chkNFeEmitidas.Checked And Directory.Exists(Path_Local(varPasta & "NFe")) Then varAnexos.AddRange(Directory.GetFiles(Path_Local(varPasta & "NFe"), "*.xml"))
+        If chkNFCeEmitidas.Checked And Directory.Exists(Path_Local(varPasta & "NFCe")) Then varAnexos.AddRange(Directory.GetFiles(Path_Local(varPasta & "NFCe"), "*.xml"))
         If varAnexos.Count = 0 Then
             MsgBox("Nenhum documento encontrado para o mês de referência.", MsgBoxStyle.Information, "Aviso")
             Exit Sub
@@ -324,7 +331,7 @@ Partial Public Class f_NotasFiscais
                 Dim varXML As String = "Consulta-" & Format(cmdDataZ.Value, "yyyyMMddHHmmss") & ".xml"
                 Dim varArquivo As String = ""
                 If Fiscal_NFe.Verifica_Retorno(varNumero, 30, varXML, "nuvem", varNFeCodigoRetorno, varArquivo, False) = True Then
-                    If varArquivo <> "" AndAlso File.Exists(varArquivo) Then Verifica_XML_BD(varArquivo, True, False)
+                    If varArquivo <> "" AndAlso File.Exists(Path_Local(varArquivo)) Then Verifica_XML_BD(varArquivo, True, False)
                 End If
             Next
             cmdDataZ.Value = cmdDataZ.Value.AddMinutes(varMinutos)
@@ -365,6 +372,7 @@ Partial Public Class f_NotasFiscais
         grdContig.DataSource = dt
         grdContig.Refresh()
         LblLoteStatus.Text = dt.Rows.Count & " documento(s)"
+        cmdNotasLote50.Enabled = dt.Rows.Count > 0
     End Sub
 
     ''' <summary>

@@ -399,9 +399,9 @@ ContinuaLoop:
             ' Month folder is named year-month with a two-digit month, under the configured root
             ' and its "NFe" subfolder. With no root configured, one fixed folder is used for every
             ' month.
-            varSubXMLaProcessado = New DirectoryInfo(varPastaXML & "\" & Format(cmdDtSped.Value, "yyyy-MM") & "\" & "NFe" & "\")
+            varSubXMLaProcessado = New DirectoryInfo(Path_Local(varPastaXML & "\" & Format(cmdDtSped.Value, "yyyy-MM") & "\" & "NFe" & "\"))
         Else
-            varSubXMLaProcessado = New DirectoryInfo(varVGPastaMigrate & "Arquivos\XML")
+            varSubXMLaProcessado = New DirectoryInfo(Path_Local(varVGPastaMigrate & "Arquivos\XML"))
         End If
 
         ' Only .xml files directly in the folder are read, not subfolders.

@@ -155,7 +155,7 @@ Partial Public Class f_NotasFiscais
         releaseObject(oSheet)
 
         ' PROCESSANDO XMLS
-        Diretorio2 = New DirectoryInfo(PastaMigra & "\" & Format(dRunData, "yyyy-MM") & "\" & "NFCe" & "\")
+        Diretorio2 = New DirectoryInfo(Path_Local(PastaMigra & "\" & Format(dRunData, "yyyy-MM") & "\" & "NFCe" & "\"))
 
         If Diretorio2.Exists Then
             For Each ArquivoASerQenviado As FileInfo In Diretorio2.GetFiles("*.xml")

@@ -219,7 +219,7 @@ l_NFCe_Loop:
         Dim varQRCode As New MessagingToolkit.QRCode.Codec.QRCodeEncoder
         Dim varQRCodeIMG As System.Drawing.Bitmap = varQRCode.Encode(varQRCode_URL)
         ' The QR image file is overwritten on every sale.
-        varQRCodeIMG.Save(App_Path() + "\Relatorios\Fiscal\NFCe-QRCode.bmp")
+        varQRCodeIMG.Save(Path_Local(App_Path() + "\Relatorios\Fiscal\NFCe-QRCode.bmp"))
 
         '------------------------------------------------------------------
         LblStatus.Text = "impressão xml ... v2"
@@ -245,7 +245,7 @@ l_NFCe_Loop:
         If varImprimir = True Then
             ' Layout priority: PDF-NFCe.html template, then NFCe.html, then the PDF built by
             ' NFe_VeltaTia.
-            If IO.File.Exists(App_Path() + "\Relatorios\Fiscal\PDF-NFCe.html") Then
+            If IO.File.Exists(Path_Local(App_Path() + "\Relatorios\Fiscal\PDF-NFCe.html")) Then
                 For I = 1 To varNumeroVias Step 1
                     ' Later copies wait 2 s after the previous one.
                     If I > 1 Then
@@ -259,7 +259,7 @@ l_NFCe_Loop:
                     Fiscal_NFe.Guarda_Copia_XML(Now, "NFCe", App_Path() + "\Relatorios\Fiscal\PDF-NFCe.PDF", "NFCe-" & varNewNFe & "-" + varGSerieNFCe + ".PDF", "")
                 Catch ex As Exception
                 End Try
-            ElseIf IO.File.Exists(App_Path() + "\Relatorios\Fiscal\NFCe.html") Then
+            ElseIf IO.File.Exists(Path_Local(App_Path() + "\Relatorios\Fiscal\NFCe.html")) Then
                 LblStatus.Text = "gerando impressão html..."
                 TempoMilisec(100, True)
                 Fiscal_NFe.Imprime_NFCe_HTML(varPath_NFCe_XML, False)
@@ -275,13 +275,13 @@ l_NFCe_Loop:
                 '--------------------------------------
                 'logo marca
                 Dim varLayoutCabecalho As TipoCabechalhoNFCe
-                If IO.File.Exists(App_Path() + "\Relatorios\imagens\Rel-NFCe.jpg") = True Then
+                If IO.File.Exists(Path_Local(App_Path() + "\Relatorios\imagens\Rel-NFCe.jpg")) = True Then
                     vNFE.PathLogoCliente = App_Path() + "\Relatorios\imagens\Rel-NFCe.jpg"
                     varLayoutCabecalho = NFe_VeltaTia.TipoCabechalhoNFCe.LogoEsquerdo
                 End If
                 ' The centred logo wins when both files exist; with neither, the enum's default
                 ' layout is used.
-                If IO.File.Exists(App_Path() + "\Relatorios\imagens\Rel-NFCeC.jpg") = True Then
+                If IO.File.Exists(Path_Local(App_Path() + "\Relatorios\imagens\Rel-NFCeC.jpg")) = True Then
                     vNFE.PathLogoCliente = App_Path() + "\Relatorios\imagens\Rel-NFCeC.jpg"
                     varLayoutCabecalho = NFe_VeltaTia.TipoCabechalhoNFCe.LogoCenter
                 End If
@@ -324,7 +324,7 @@ l_NFCe_Loop:
 
         Dim varDir As DirectoryInfo
 l_ImprimePDF01:
-        varDir = New DirectoryInfo(varVGPastaMigrate & "Arquivos\PDF\")
+        varDir = New DirectoryInfo(Path_Local(varVGPastaMigrate & "Arquivos\PDF\"))
         Dim varFiles() As IO.FileInfo = varDir.GetFiles(varNome + "*.pdf")
 
         If varFiles.Count > 0 Then

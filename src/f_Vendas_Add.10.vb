@@ -242,7 +242,7 @@ LoopNFCe:
         bmpQRCode = ImgEncoder.Encode(varNFeQRCode)
 
         'salva imagem
-        bmpQRCode.Save(AFuncoes.App_Path() & "\Relatorios\Fiscal\NFCe-QRCode.bmp")
+        bmpQRCode.Save(Path_Local(AFuncoes.App_Path() & "\Relatorios\Fiscal\NFCe-QRCode.bmp"))
 
 
         LblStatus.Text = "impressão xml ... v2"
@@ -271,7 +271,7 @@ LoopNFCe:
 
         If flgImprimirCupomFiscal = True Then
             ' Print paths in order: the PDF-NFCe.html template, then NFCe.html, then NFe_VeltaTia.
-            If File.Exists(AFuncoes.App_Path() & "\Relatorios\Fiscal\PDF-NFCe.html") Then
+            If File.Exists(Path_Local(AFuncoes.App_Path() & "\Relatorios\Fiscal\PDF-NFCe.html")) Then
                 For i = 1 To varNumeroVias
                     ' Pauses 2 s before each extra copy.
                     If i > 1 Then
@@ -293,7 +293,7 @@ LoopNFCe:
 
 
                 'imprimir sem utilizar  recurso do danfevb.dll
-                If File.Exists(AFuncoes.App_Path() & "\Relatorios\Fiscal\NFCe.html") Then
+                If File.Exists(Path_Local(AFuncoes.App_Path() & "\Relatorios\Fiscal\NFCe.html")) Then
 
                     LblStatus.Text = "gerando impressão html..."
                     AFuncoes.TempoMilisec(100, True)
@@ -312,13 +312,13 @@ LoopNFCe:
                     varImprimeNFCe.LeiaXML("")
                     varImprimeNFCe.MargemEsquerda = BancoDados.Config_VeltaTia("NFCe-MargemEsquerda", "0", True, False, "*", "")
 
-                    If File.Exists(AFuncoes.App_Path() & "\Relatorios\imagens\Rel-NFCe.jpg") Then
+                    If File.Exists(Path_Local(AFuncoes.App_Path() & "\Relatorios\imagens\Rel-NFCe.jpg")) Then
                         varImprimeNFCe.PathLogoCliente = AFuncoes.App_Path() & "\Relatorios\imagens\Rel-NFCe.jpg"
                         varTipoCabechalhoNFCE = NFe_VeltaTia.TipoCabechalhoNFCe.LogoEsquerdo
                     End If
 
                     ' Checked second, so when both logos exist the centered one wins.
-                    If File.Exists(AFuncoes.App_Path() & "\Relatorios\imagens\Rel-NFCeC.jpg") Then
+                    If File.Exists(Path_Local(AFuncoes.App_Path() & "\Relatorios\imagens\Rel-NFCeC.jpg")) Then
                         varImprimeNFCe.PathLogoCliente = AFuncoes.App_Path() & "\Relatorios\imagens\Rel-NFCeC.jpg"
                         varTipoCabechalhoNFCE = NFe_VeltaTia.TipoCabechalhoNFCe.LogoCenter
                     End If
@@ -385,7 +385,7 @@ LoopNFCe:
 
 ReImprime:
 
-        Dim FileStorePDF As New System.IO.DirectoryInfo(Fiscal_NFe.varVGPastaMigrate & "Arquivos\PDF\")
+        Dim FileStorePDF As New System.IO.DirectoryInfo(Path_Local(Fiscal_NFe.varVGPastaMigrate & "Arquivos\PDF\"))
         FilePDF = FileStorePDF.GetFiles(varArqNFe & "*.pdf")
 
         If FilePDF.Count > 0 Then

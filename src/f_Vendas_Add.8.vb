@@ -11,7 +11,7 @@ Partial Public Class f_Vendas_Add
         ' right after sending the PDF to print.
         Dim VarArquivoTemplate As String = App_Path() & "\Relatorios\Fiscal\PDF2-DocMEI.html"
 
-        If File.Exists(VarArquivoTemplate) Then
+        If File.Exists(Path_Local(VarArquivoTemplate)) Then
             Dim PDFPars As New Veltatia_PDF_Form
             PDFPars.GeraPDF(Me, VarArquivoTemplate)
             'Chama a impresão
@@ -110,8 +110,8 @@ Partial Public Class f_Vendas_Add
         ' Write errors are only shown in a message box. Printing still goes ahead with whatever
         ' file is on disk.
         Try
-            If File.Exists(VarArquivo) Then
-                Kill(VarArquivo)
+            If File.Exists(Path_Local(VarArquivo)) Then
+                Kill(Path_Local(VarArquivo))
             End If
             File.WriteAllText(VarArquivo, VarBuildDoc, System.Text.Encoding.Default)
         Catch ex As Exception
@@ -160,8 +160,8 @@ Partial Public Class f_Vendas_Add
 
         'Finalização do arquivo html
         Try
-            If File.Exists(VarArquivo) Then
-                Kill(VarArquivo)
+            If File.Exists(Path_Local(VarArquivo)) Then
+                Kill(Path_Local(VarArquivo))
             End If
             File.WriteAllText(VarArquivo, VarBuildDoc, System.Text.Encoding.Default)
         Catch ex As Exception
@@ -178,6 +178,14 @@ Partial Public Class f_Vendas_Add
             Exit Sub
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Entrega o resultado do documento ao lote de NF-e (f_Vendas_ConsE), que aguarda enquanto
+    ''' LblLoteStatus diz "Enviando...": "OK" quando autorizado, senão o motivo.
+    ''' </summary>
+    Private Sub Resultado_Lote(ByVal varResultado As String)
+        If Application.OpenForms("f_Vendas_ConsE") IsNot Nothing AndAlso f_Vendas_ConsE.LblLoteStatus.Text = "Enviando..." Then f_Vendas_ConsE.LblLoteStatus.Text = varResultado
     End Sub
 
     ''' <summary>
@@ -216,7 +224,7 @@ Partial Public Class f_Vendas_Add
         If cboTipoNF.SelectedIndex = 3 Then
             'O disparo da impressão vai para a classe de impressão da NFCe
             'Automático, não pede parametros
-            If File.Exists(App_Path() & "\RelatoriosXML\ReciboServicoA4.xml") = True Then
+            If File.Exists(Path_Local(App_Path() & "\RelatoriosXML\ReciboServicoA4.xml")) = True Then
                 Imprime_PDF2PRN(App_Path() & "\RelatoriosXML\ReciboServicoA4.xml", 1, Me, "")
                 Exit Function
             End If
@@ -247,6 +255,7 @@ Partial Public Class f_Vendas_Add
             ' On failure, the button and controls are restored here before exiting.
             If Confere_Dados("NF") = False Then ' Deixar por Ultimo, pois ja deve saber se a NF-e foi gerada
                 LblStatus.Text = "-"
+                Resultado_Lote("Dados da venda incompletos")
                 cmdImprimir.Enabled = True
                 DesabilitaControles(True, True)
                 Exit Function
@@ -263,7 +272,7 @@ Partial Public Class f_Vendas_Add
                 ' Polls the PDF folder while pumping UI messages. DateDiff counts whole-second
                 ' boundaries, so it waits about 2 to 3 seconds.
                 While True ' Para aguardar download em processamento
-                    DirInfo = New DirectoryInfo(varVGPastaMigrate & "Arquivos\PDF\")
+                    DirInfo = New DirectoryInfo(Path_Local(varVGPastaMigrate & "Arquivos\PDF\"))
                     FInfo = DirInfo.GetFiles(varNome & "*.pdf")
                     If FInfo.Count > 0 Then
                         varNome = FInfo(0).FullName
@@ -285,21 +294,25 @@ Partial Public Class f_Vendas_Add
                                    "Você deve tentar baixar os arquivos para corrigir esta situação." & vbCrLf & _
                                    "(NUVEM)", MsgBoxStyle.Critical, "Aviso para baixar por 'NUVEM'")
                             LblStatus.Text = ""
+                            Resultado_Lote("NF-e já emitida, PDF não encontrado")
                             Exit Function
                         End If
                     End If
                 End While
                 LblStatus.Text = "Imprimindo NF-e..."
                 PDF_Open(varNome)
+                Resultado_Lote("NF-e já emitida")
             Else
 ' Reached both from the Else and from the GoTo above.
 EmiteNFe:
                 'Aqui deve ser proibido nota que foi criada localmente com defeito.
                 If Imprime_NFe() = True Then
+                    Resultado_Lote("OK")
                     Grava_Atualizacao_SEFAZ()
                     Cancelar()
                 Else
                     Grava_Atualizacao_SEFAZ()
+                    Resultado_Lote("Retorno " & varSEFAZ_Retorno & " " & varSEFAZ_Mensagem)
                 End If
 
             End If

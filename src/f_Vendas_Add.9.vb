@@ -65,7 +65,7 @@ Partial Public Class f_Vendas_Add
         System.Windows.Forms.Application.DoEvents()
         varNomeArquivo = "NFe-" & varNumeroNF & ".xml"
 
-        Dim dirInfo As New System.IO.DirectoryInfo(Fiscal_NFe.varVGPastaMigrate & "Saida")
+        Dim dirInfo As New System.IO.DirectoryInfo(Path_Local(Fiscal_NFe.varVGPastaMigrate & "Saida"))
 
         For Each tmpFile As System.IO.FileInfo In dirInfo.GetFiles("*.xml")
             ' Every XML left in the Saida folder is deleted before this invoice is generated. A
@@ -160,6 +160,8 @@ Verifica_Retorno:
             Exit Function
 
         Else
+            'oficializar o próximo ... (como a NFC-e, pela mesma configuração que a numeração lê)
+            LblProximaNFe.Text = Format(BancoDados.Config_VeltaTia("NFe-ProximoNumero", varNumeroNF * 1 + 1, False, True, BancoDados.varVG_Empresa.CodigoLoja, "") * 1, "000000")
 Re_Imprime_PDF:
 
             varNumeroT = varNumeroT + 1
@@ -182,7 +184,7 @@ Aguarda_CriarPDF:
                 ' Polls for the PDF for about 10 seconds, yielding to the message loop on each
                 ' pass. Once the PDF appears, one more second passes before it is opened. After
                 ' the timeout the code goes on and opens the path anyway.
-                If System.IO.File.Exists(varNomeArquivoRetorno) Then
+                If System.IO.File.Exists(Path_Local(varNomeArquivoRetorno)) Then
                     LblStatus.Text = "PDF encontrado  ..."
                     AFuncoes.TempoMilisec(1000, True)
                 Else
@@ -224,9 +226,9 @@ ImprimirNF:
                     Dim acbrNF As NFe_VeltaTia
                     acbrNF = New NFe_VeltaTia
 
-                    ' Derived from varDoc: NFe-123.xml becomes nfe-123-1.xml in the connector XML
-                    ' folder.
-                    acbrNF.Conector.Path_DocumentoXML = "C:\VeltaTia\Conector\Arquivos\XML\" & varDoc.ToLower.Replace(".xml", "-1.xml")
+                    ' varDoc is the answer's CaminhoXML when it names its folder; a bare name
+                    ' (NFe-123.xml) becomes nfe-123-1.xml in the connector XML folder.
+                    acbrNF.Conector.Path_DocumentoXML = IIf(InStr(varDoc, "\") <> 0, varDoc, "C:\VeltaTia\Conector\Arquivos\XML\" & varDoc.ToLower.Replace(".xml", "-1.xml"))
                     Dim i As Integer = 1
 
                     ' Reads the XML up to five times, one second apart, until it lists at least
@@ -244,15 +246,15 @@ ImprimirNF:
 
                     ' Later checks override earlier ones, so Logo-NFe.jpg wins over Rel-NFCeC.jpg,
                     ' which wins over Rel-NFCe.jpg.
-                    If System.IO.File.Exists(AFuncoes.App_Path & "\Relatorios\imagens\Rel-NFCe.jpg") = True Then
+                    If System.IO.File.Exists(Path_Local(AFuncoes.App_Path & "\Relatorios\imagens\Rel-NFCe.jpg")) = True Then
                         acbrNF.PathLogoCliente = AFuncoes.App_Path & "\Relatorios\imagens\Rel-NFCe.jpg"
                         varFormCabecalho = NFe_VeltaTia.TipoCabechalhoNFCe.LogoEsquerdo
                     End If
-                    If System.IO.File.Exists(AFuncoes.App_Path & "\Relatorios\imagens\Rel-NFCeC.jpg") = True Then
+                    If System.IO.File.Exists(Path_Local(AFuncoes.App_Path & "\Relatorios\imagens\Rel-NFCeC.jpg")) = True Then
                         acbrNF.PathLogoCliente = AFuncoes.App_Path & "\Relatorios\imagens\Rel-NFCeC.jpg"
                         varFormCabecalho = NFe_VeltaTia.TipoCabechalhoNFCe.LogoCenter
                     End If
-                    If System.IO.File.Exists(AFuncoes.App_Path & "\Relatorios\imagens\Logo-NFe.jpg") = True Then
+                    If System.IO.File.Exists(Path_Local(AFuncoes.App_Path & "\Relatorios\imagens\Logo-NFe.jpg")) = True Then
                         acbrNF.PathLogoCliente = AFuncoes.App_Path & "\Relatorios\imagens\Logo-NFe.jpg"
                         varFormCabecalho = NFe_VeltaTia.TipoCabechalhoNFCe.LogoEsquerdo
                     Else
@@ -266,7 +268,7 @@ ImprimirNF:
                         g.Clear(Color.White)
 
                         If acbrNF.PathLogoCliente <> "" Then b = New Bitmap(acbrNF.PathLogoCliente)
-                        b.Save(AFuncoes.App_Path & "\Relatorios\imagens\Logo-NFe.jpg")
+                        b.Save(Path_Local(AFuncoes.App_Path & "\Relatorios\imagens\Logo-NFe.jpg"))
                     End If
 
                     If varImprimeDireta = "2" Then
@@ -334,10 +336,10 @@ ImprimirNF:
         End If
         ' The XML is looked up under its own name, then with the -1 suffix. If neither exists only
         ' a log line is written, and the data are still read from the missing path.
-        If System.IO.File.Exists(varDoc) = False Then
+        If System.IO.File.Exists(Path_Local(varDoc)) = False Then
 
             varDoc = LCase(varDoc).Replace(".xml", "-1.xml")
-            If System.IO.File.Exists(varDoc) = False Then
+            If System.IO.File.Exists(Path_Local(varDoc)) = False Then
                 LogNFeTXT("Erro ao localizar arquivo : " & varDoc, varNumeroNF, "")
             End If
         End If
@@ -363,7 +365,7 @@ Re_ConferirPosCriacao:
 
             ' Waits up to about 5 seconds for the XML to exist, without yielding to the message
             ' loop. After that the mail is sent with both paths regardless.
-            If System.IO.File.Exists(varNomeArquivo) = False Then
+            If System.IO.File.Exists(Path_Local(varNomeArquivo)) = False Then
                 If CInt(DateDiff(DateInterval.Second, varTimeeE, Date.Now)) > 5 Then GoTo Fim_Email
                 GoTo Re_ConferirPosCriacao
             End If
@@ -573,12 +575,12 @@ Verifica_Retorno:
         Try
             ' Creates yyyy-MM and yyyy-MM\NFe under the NFe-PatchSave folder, with the month taken
             ' from the reply date. MkDir fails on an existing folder, and that failure is ignored.
-            MkDir(varVGPastaOfflineXML & "\" & Format(varDataInicio, "yyyy-MM"))
+            MkDir(Path_Local(varVGPastaOfflineXML & "\" & Format(varDataInicio, "yyyy-MM")))
         Catch ex As Exception
 
         End Try
         Try
-            MkDir(varVGPastaOfflineXML & "\" & Format(varDataInicio, "yyyy-MM") & "\" & varXMLSigla)
+            MkDir(Path_Local(varVGPastaOfflineXML & "\" & Format(varDataInicio, "yyyy-MM") & "\" & varXMLSigla))
         Catch ex As Exception
 
         End Try
