@@ -267,7 +267,8 @@ ImprimirNF:
                         g = Graphics.FromImage(b)
                         g.Clear(Color.White)
 
-                        If acbrNF.PathLogoCliente <> "" Then b = New Bitmap(acbrNF.PathLogoCliente)
+                        If acbrNF.PathLogoCliente <> "" Then b = New Bitmap(Path_Local(acbrNF.PathLogoCliente))
+                        AFuncoes.MKDirSub(AFuncoes.App_Path & "\Relatorios\imagens\")
                         b.Save(Path_Local(AFuncoes.App_Path & "\Relatorios\imagens\Logo-NFe.jpg"))
                     End If
 
@@ -331,7 +332,8 @@ ImprimirNF:
             Imprime_NFe = True
         End If
 
-        If varVGPadraoNFe = "PN" Then
+        ' The answer's CaminhoXML (a path with its folder) is the authorised XML itself.
+        If varVGPadraoNFe = "PN" And InStr(varDoc, "\") = 0 Then
             varDoc = Fiscal_NFe.varVGPastaMigrate & "Arquivos\XML\" & varNomeArquivo
         End If
         ' The XML is looked up under its own name, then with the -1 suffix. If neither exists only
@@ -391,7 +393,7 @@ Fim_Email:
             System.Windows.Forms.Application.DoEvents()
 
             'Copia XML no local definido no cadastro da empresa
-            Fiscal_NFe.Guarda_Copia_XML(Date.Now, "NFe", varNomeArquivo, "NFe-" & varNumeroNF & "-1.xml", "")
+            Fiscal_NFe.Guarda_Copia_XML(Date.Now, "NFe", varDoc, "NFe-" & varNumeroNF & "-1.xml", "")
 
             'Copia o PDF no local definido no cadastro da empresa
             Fiscal_NFe.Guarda_Copia_XML(Date.Now, "NFe", varNomeArquivoRetorno, "NFe-" & varNumeroNF & "-1.PDF", "")
