@@ -31,7 +31,7 @@ Inicio:
         For i = 0 To grdLote.Rows.Count - 1
             ' The checkbox text ("True"/"False") is converted to Boolean here; unchecked rows are
             ' skipped.
-            If Not grdLote.Rows(i).Cells("Seleciona").FormattedValue.ToString Then Continue For
+            If Not CBool(grdLote.Rows(i).Cells("Seleciona").FormattedValue.ToString) Then Continue For
             ' *******
             ' Atualiza a situação das NF´s do lote:
             ' *******
@@ -142,7 +142,7 @@ Inicio:
             If grdLote.Rows(x).Cells("Situacao").FormattedValue.ToString <> "RPS-Pendente" Then grdLote.Rows(x).Cells("Seleciona").Value = False
         Next
         For i = 0 To grdLote.Rows.Count - 1
-            If Not grdLote.Rows(i).Cells("Seleciona").FormattedValue.ToString Then Continue For
+            If Not CBool(grdLote.Rows(i).Cells("Seleciona").FormattedValue.ToString) Then Continue For
             ' *******
             ' Atualiza a situação das NF´s do lote:
             ' *******
