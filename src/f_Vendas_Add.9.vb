@@ -59,6 +59,8 @@ Partial Public Class f_Vendas_Add
             cboFrete.SelectedIndex = 0
         End If
 
+        ' Uma venda já gravada sem NF-e (o lote de f_Vendas_ConsE) leva o próximo número, como a venda nova.
+        If Not IsNumeric(LblNumeroDoc.Text) Then LblNumeroDoc.Text = LblProximaNFe.Text
         varNumeroNF = LblNumeroDoc.Text
 
         LblStatus.Text = "Gerando XML da NF-e..."
