@@ -478,8 +478,9 @@ Partial Public Class f_Vendas_Add
 
         ' The scroll range spans 10 numbers on each side of the next number.
         vsNFe.Maximum = CDbl(varNFe) + 10
-        vsNFe.Minimum = CDbl(varNFe) - 10
+        ' Value antes de Minimum: no Mono um Minimum acima do valor o muda e dispara vsNFe_ValueChanged.
         vsNFe.Value = CInt(varNFe)
+        vsNFe.Minimum = CDbl(varNFe) - 10
 
     End Sub
 

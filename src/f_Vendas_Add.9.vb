@@ -270,7 +270,7 @@ ImprimirNF:
                         g.Clear(Color.White)
 
                         If acbrNF.PathLogoCliente <> "" Then b = New Bitmap(Path_Local(acbrNF.PathLogoCliente))
-                        AFuncoes.MKDirSub(AFuncoes.App_Path & "\Relatorios\imagens\")
+                        System.IO.Directory.CreateDirectory(Path_Local(AFuncoes.App_Path & "\Relatorios\imagens"))
                         b.Save(Path_Local(AFuncoes.App_Path & "\Relatorios\imagens\Logo-NFe.jpg"))
                     End If
 

@@ -1,5 +1,8 @@
 Imports System.Globalization
+Imports System.Reflection
 Imports System.Threading
+Imports System.Windows.Forms
+Imports ZenteVio.My.MyProject
 
 ' Emissão pelo conector PN: a resposta em Saida (ou o erro em Entrada\erros) lida por
 ' Fiscal_NFe.Verifica_Retorno e os dados do documento autorizado lidos por XML_DadosNF.
@@ -81,6 +84,79 @@ Public Class FiscalNFeTests
             Assert.False(File.Exists(Path.Combine(varPasta, "Entrada", "NFe-000777.xml")))
         Finally
             Directory.Delete(varPasta, True)
+        End Try
+    End Sub
+
+    ' NF-e em lote (Operações realizadas): duas vendas gravadas recebem NF-e em sequência, respondidas
+    ' como o conector responde (documento em Arquivos\XML, CaminhoXML completo); cada uma guarda número,
+    ' chave e protocolo, o DANFE (NFe-ImpressaoDireta 1) sai ao lado do XML e o lote termina com "OK".
+    <Fact>
+    Public Sub NFe_em_lote_numera_em_sequencia_gera_o_DANFE_e_termina()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
+        Inicia_Programa()
+        Af_Fontes.Fontes_PDF()
+        Forms.f_Principal.lblUsuarioCod.Text = "001"
+        Dim varConector As String = Path.Combine(Environment.CurrentDirectory, "C:", "VeltaTia", "Conector")
+        For Each varSub As String In {"Entrada/erros", "Saida", "Arquivos/XML", "Arquivos/PDF"}
+            Directory.CreateDirectory(Path.Combine(varConector, varSub))
+        Next
+        Consulta("insert into clientes (Codigo, Nome, CPF, Endereco, Numero, Bairro, CEP, Municipio, UF) select '500030', 'CLIENTE LOTE 5', '11.444.777/0001-61', 'RUA DO LOTE', '30', 'CENTRO', '01001-000', 'SAO PAULO', 'SP' from dual where not exists (select 1 from clientes where Codigo = '500030')")
+        Consulta("insert into produtos (CodigoProduto, Descricao, Unidade, PrecoVenda, TipoItem, NCM_SH, EstQuantidade_000001) select '500030', 'PRODUTO LOTE 5', 'UN', 30, '00', '6109.10.00', 100 from dual where not exists (select 1 from produtos where CodigoProduto = '500030')")
+        For Each varId As String In {"5FN30A", "5FN30B"}
+            Consulta("delete from vendai where Id_Referencia = @p0", "VDC-" & varId)
+            Consulta("delete from vendac where Id_Chave = @p0", varId)
+            Consulta("insert into vendac (Id_Chave, CodigoLoja, CodigoCliente, NomeCliente, CodigoTipoVenda, Data, DataIND, HoraTXT, PDV, Situacao, TotalVenda, Desconto) values (@p0, @p1, '500030', 'CLIENTE LOTE 5', '001', curdate(), @p2, '10:00:00', '001', '1', 30, 0)", varId, varVG_Empresa.CodigoLoja, Format(Date.Today, "yyyyMMdd"))
+            Consulta("insert into vendai (Id_Chave, Id_Referencia, Item, CodigoProduto, Descricao, Unidade, Quantidade, ValorUnitario, Subtotal, Desconto, TipoES) values (@p0, @p1, 1, '500030', 'PRODUTO LOTE 5', 'UN', 1, 30, 30, 0, 'S')", varId, "VDC-" & varId)
+        Next
+        Dim varImpressao As String = BancoDados.Config_VeltaTia("NFe-ImpressaoDireta", "0", False, False, "*", "")
+        BancoDados.Config_VeltaTia("NFe-ImpressaoDireta", "1", False, True, "*", "")
+        Dim varNumeros As New List(Of String)
+        Try
+            Using r As New Respostas(DialogResult.Yes)
+                ' A tela de venda que o lote usa, aberta e ativada como o menu a deixa (sem gerenciador de janelas não há Activated).
+                Forms.f_Vendas_Add = Nothing
+                Forms.f_Vendas_Add.Show()
+                Forms.f_Vendas_Add.GetType.GetMethod("f_Vendas_Add_Activated", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(Forms.f_Vendas_Add, {Forms.f_Vendas_Add, EventArgs.Empty})
+                Dim varTela As f_Vendas_ConsE = Forms.f_Vendas_ConsE
+                varTela.Show()
+                For Each varId As String In {"5FN30A", "5FN30B"}
+                    varTela.grdLote.Rows(varTela.grdLote.Rows.Add()).Cells("LoteId").Value = varId
+                Next
+                Dim varInicio As Date = Date.Now
+                Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 100}
+                    AddHandler varRelogio.Tick, Sub()
+                                                    For Each varPedido As String In Directory.GetFiles(Path.Combine(varConector, "Entrada"), "NFe-*.xml")
+                                                        Dim varNum As String = Path.GetFileNameWithoutExtension(varPedido).Split("-"c)(1)
+                                                        Dim varEnvio As String = File.ReadAllText(varPedido)
+                                                        File.Delete(varPedido)
+                                                        varNumeros.Add(varNum)
+                                                        Dim varChave As String = "3526121122233300018155001" & Format(CDbl(varNum), "000000000") & "1300000303"
+                                                        File.WriteAllText(Path.Combine(varConector, "Arquivos", "XML", "NFe-" & varNum & "-1.xml"), "<nfeProc xmlns='http://www.portalfiscal.inf.br/nfe'><NFe><infNFe Id='NFe" & varChave & "'>" &
+                                                            varEnvio.Substring(varEnvio.IndexOf("<ide>"), varEnvio.LastIndexOf("</Envio>") - varEnvio.IndexOf("<ide>")) & "</infNFe></NFe><protNFe><infProt><nProt>13526" & varNum & "</nProt></infProt></protNFe></nfeProc>")
+                                                        File.WriteAllBytes(Path.Combine(varConector, "Arquivos", "PDF", "nfe-" & varNum & "-1.pdf"), {37, 80, 68, 70})
+                                                        File.WriteAllText(Path.Combine(varConector, "Saida", "NFe-" & varNum & ".xml"), "<Documento><DocModelo>55</DocModelo><DocNumero>" & varNum & "</DocNumero><DocSitCodigo>100</DocSitCodigo><DocSitDescricao>Autorizado o uso</DocSitDescricao><CaminhoXML>C:\VeltaTia\Conector\Arquivos\XML\NFe-" & varNum & "-1.xml</CaminhoXML></Documento>")
+                                                    Next
+                                                    ' Um lote que não recebe o resultado não termina: o teste o encerra (e falha).
+                                                    If (Date.Now - varInicio).TotalSeconds > 150 Then varTela.LblLoteStatus.Text = "sem resultado"
+                                                End Sub
+                    varRelogio.Start()
+                    varTela.GetType.GetMethod("cmdImprimirLote_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(varTela, {varTela, EventArgs.Empty})
+                End Using
+                Assert.Equal("Concluído", varTela.LblLoteStatus.Text)
+                Assert.Equal({"OK", "OK"}, varTela.grdLote.Rows.Cast(Of DataGridViewRow).Select(Function(x) CStr(x.Cells("LoteSituacao").Value)).ToArray)
+                Assert.Equal(2, varNumeros.Count)
+                Assert.Equal(CDbl(varNumeros(0)) + 1, CDbl(varNumeros(1)))
+                For i As Integer = 0 To 1
+                    Dim varVenda As DataRow = Consulta("select * from vendac where Id_Chave = @p0", {"5FN30A", "5FN30B"}(i)).Rows(0)
+                    Assert.Equal(varNumeros(i), varVenda("N_NFe").ToString)
+                    Assert.Equal("NFe-3526121122233300018155001" & Format(CDbl(varNumeros(i)), "000000000") & "1300000303", varVenda("N_ChaveNFe").ToString)
+                    Assert.Equal("13526" & varNumeros(i), varVenda("NProtocoloSEFAZ").ToString)
+                    Assert.True(File.Exists(Path.Combine(varConector, "Arquivos", "XML", "NFe-" & varNumeros(i) & "-1.pdf")))
+                Next
+                varTela.Close()
+            End Using
+        Finally
+            BancoDados.Config_VeltaTia("NFe-ImpressaoDireta", varImpressao, False, True, "*", "")
         End Try
     End Sub
 
