@@ -156,6 +156,88 @@ Public Class FiscalJobsTests
         End Using
     End Sub
 
+    ' Documentos fiscais: a linha de uma NF-e mostra reimpressão, e-mail e contabilidade, e a reimpressão acha a
+    ' cópia que a venda guardou (<NFe-PatchSave>\yyyy-MM\NFe\NFe-número-1.PDF).
+    <Fact>
+    Public Sub Notas_fiscais_mostram_os_botoes_e_reimprimem_a_copia_guardada()
+        Entra()
+        Consulta("insert into clientes (Codigo, Nome, CPF, E_mail) select '500040', 'CLIENTE COPIA 5', '529.982.247-25', 'copia5@cliente.example' from dual where not exists (select 1 from clientes where Codigo = '500040')")
+        Consulta("delete from vendac where Id_Chave = @p0", "5FJ40A")
+        Consulta("insert into vendac (Id_Chave, CodigoLoja, CodigoCliente, N_NFe, PDV, DataIND, HoraTXT, Data, Situacao, SituacaoNF, CodigoRetornoSefaz, TotalVenda, CodigoTipoVenda) values ('5FJ40A', @p0, '500040', '500040', '001', @p1, '11:00:00', curdate(), '1', '00', '100', 40, '001')", varVG_Empresa.CodigoLoja, Format(Date.Today, "yyyyMMdd"))
+        Dim varPasta As String = Pasta()
+        Directory.CreateDirectory(Path.Combine(varPasta, Format(Date.Today, "yyyy-MM"), "NFe"))
+        File.WriteAllBytes(Path.Combine(varPasta, Format(Date.Today, "yyyy-MM"), "NFe", "NFe-500040-1.PDF"), {37, 80, 68, 70})
+        Dim varPatchSave As String = BancoDados.Config_VeltaTia("NFe-PatchSave", "", False, False, "*", "")
+        BancoDados.Config_VeltaTia("NFe-PatchSave", varPasta, False, True, "*", "")
+        Try
+            Using r As New Respostas(DialogResult.Yes)
+                Dim varTela As f_NotasFiscais = Forms.f_NotasFiscais
+                Abre(varTela)
+                varTela.cboTipoNF.SelectedIndex = 1
+                varTela.cmdDataIni.Value = Date.Today
+                varTela.cmdDataFim.Value = Date.Today
+                Evento(varTela, "Processa_VendasG")
+                varTela.grdDet.CurrentCell = varTela.grdDet.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells("NFe").Value) = "500040").Cells("NFe")
+                Assert.True(varTela.cmdImprimir.Visible And varTela.cmdEmail.Visible And varTela.cmdContabilidade.Visible)
+                Evento(varTela, "cmdImprimir_Click")
+                Assert.DoesNotContain("Cópia do documento não encontrada.", r.Textos)
+                varTela.Close()
+            End Using
+        Finally
+            BancoDados.Config_VeltaTia("NFe-PatchSave", varPatchSave, False, True, "*", "")
+            Directory.Delete(varPasta, True)
+        End Try
+    End Sub
+
+    ' Contingências: a lista habilita "Transmitir", que consulta e reenvia cada NFC-e marcada ao conector
+    ' (respondido aqui: consulta sem documento, envio autorizado) e grava a autorização na venda.
+    <Fact>
+    Public Sub Contingencias_transmitidas_ao_conector()
+        Entra()
+        Consulta("delete from vendai where Id_Referencia = @p0", "VDC-5FJ41A")
+        Consulta("delete from vendac where Id_Chave = @p0", "5FJ41A")
+        Consulta("insert into vendac (Id_Chave, CodigoLoja, N_CupomFiscal, NumeroSerie, N_ChaveNFCe, PDV, DataIND, HoraTXT, Data, Situacao, SituacaoNF, CodigoRetornoSefaz, TotalVenda, Desconto, CodigoTipoVenda) values ('5FJ41A', @p0, '500041', '1', 'Contigencia', '001', @p1, '12:00:00', curdate(), '1', 'CT', 'NT', 20, 0, '001')", varVG_Empresa.CodigoLoja, Format(Date.Today, "yyyyMMdd"))
+        Consulta("insert into vendai (Id_Chave, Id_Referencia, Item, CodigoProduto, Descricao, Unidade, Quantidade, ValorUnitario, Subtotal, Desconto, TipoES) values ('5FJ41A', 'VDC-5FJ41A', 1, '500041', 'PRODUTO CONTINGENCIA 5', 'UN', 2, 10, 20, 0, 'S')")
+        Dim varConector As String = Path.Combine(Environment.CurrentDirectory, "C:", "VeltaTia", "Conector")
+        For Each varSub As String In {"Entrada/erros", "Saida", "Arquivos/XML"}
+            Directory.CreateDirectory(Path.Combine(varConector, varSub))
+        Next
+        Dim varChave As String = "35261211222333000181650010005000411500000412"
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_NotasFiscais = Forms.f_NotasFiscais
+            Abre(varTela)
+            Assert.False(varTela.cmdNotasLote50.Enabled)
+            varTela.cmdContDataINI.Value = Date.Today
+            varTela.cmdContDataFIM.Value = Date.Today
+            Evento(varTela, "cmdAtualizaGeral_Click")
+            Assert.True(varTela.cmdNotasLote50.Enabled)
+            Dim varLinha As DataGridViewRow = varTela.grdContig.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells("N_CupomFiscal").Value) = "500041")
+            varLinha.Cells("Seleciona").Value = True
+            Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 100}
+                AddHandler varRelogio.Tick, Sub()
+                                                For Each varPedido As String In Directory.GetFiles(Path.Combine(varConector, "Entrada"), "*500041*.xml")
+                                                    Dim varEnvio As String = File.ReadAllText(varPedido)
+                                                    File.Delete(varPedido)
+                                                    If Path.GetFileName(varPedido).StartsWith("Cons-") Then
+                                                        File.WriteAllText(Path.Combine(varConector, "Entrada", "erros", Path.GetFileName(varPedido)), "Nenhum documento localizado na base de dados")
+                                                    Else
+                                                        File.WriteAllText(Path.Combine(varConector, "Arquivos", "XML", "NFCe-500041-1.xml"), "<nfeProc xmlns='http://www.portalfiscal.inf.br/nfe' versao='4.00'><NFe><infNFe versao='4.00' Id='NFe" & varChave & "'>" &
+                                                            varEnvio.Substring(varEnvio.IndexOf("<ide>"), varEnvio.LastIndexOf("</Envio>") - varEnvio.IndexOf("<ide>")) & "</infNFe></NFe></nfeProc>")
+                                                        File.WriteAllText(Path.Combine(varConector, "Saida", "NFCe-500041-1.xml"), "<Documento><DocModelo>65</DocModelo><DocNumero>500041</DocNumero><DocSitCodigo>100</DocSitCodigo><DocSitDescricao>Autorizado o uso</DocSitDescricao><CaminhoXML>C:\VeltaTia\Conector\Arquivos\XML\NFCe-500041-1.xml</CaminhoXML></Documento>")
+                                                    End If
+                                                Next
+                                            End Sub
+                varRelogio.Start()
+                Evento(varTela, "cmdNotasLote50_Click")
+            End Using
+            Assert.Equal("100", varLinha.Cells("Retorno").Value)
+            Dim varVenda As DataRow = Consulta("select * from vendac where Id_Chave = @p0", "5FJ41A").Rows(0)
+            Assert.Equal("100", varVenda("CodigoRetornoSefaz").ToString)
+            Assert.Equal("NFCe-" & varChave, varVenda("N_ChaveNFCe").ToString)
+            varTela.Close()
+        End Using
+    End Sub
+
     ' Job 34: SPED Fiscal (PVA) e EFD-Contribuições de um mês só com as vendas deste arquivo.
     <Fact>
     Public Sub SPED_fiscal_e_contribuicoes_do_mes()
@@ -272,19 +354,27 @@ Public Class FiscalJobsTests
                 Evento(varTela, "cmdNotasLote_Click")
                 Assert.Contains("RPS-Pendente não deve gerar nova NFS-e, atualize o status ou cancele-a primeiramente.", r.Textos)
 
-                ' Consulta da situação: a resposta, dada aqui no lugar do conector, autoriza a NFS-e.
+                ' "Atualizar todas" consulta a situação: a resposta, dada aqui no lugar do conector, recusa e depois
+                ' autoriza; a descrição e o número da NFS-e chegam à tela e à conta.
                 Directory.CreateDirectory(Path.Combine(varPasta, "Saida"))
+                Dim varSituacao As String = "<DocSitCodigo>217</DocSitCodigo><DocSitDescricao>Rejeicao 5</DocSitDescricao>"
                 Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 100}
                     AddHandler varRelogio.Tick, Sub()
                                                     For Each varPedido As String In Directory.GetFiles(Path.Combine(varPasta, "Entrada"), "Consulta-*.xml")
                                                         File.Delete(varPedido)
-                                                        File.WriteAllText(Path.Combine(varPasta, "Saida", "Retorno-" & varRPS & ".xml"), "<Documento><DocModelo>NFSe</DocModelo><DocNumero>" & varRPS & "</DocNumero><Situacao><SitCodigo>100</SitCodigo><SitDescricao>Autorizada</SitDescricao></Situacao></Documento>")
+                                                        File.WriteAllText(Path.Combine(varPasta, "Saida", "Retorno-" & varRPS & ".xml"), "<Documento><DocModelo>NFSe</DocModelo><DocNumero>" & varRPS & "</DocNumero>" & varSituacao & "<NFSe><NFSeNumero>" & (CInt(varRPS) + 7000) & "</NFSeNumero></NFSe></Documento>")
                                                     Next
                                                 End Sub
                     varRelogio.Start()
-                    Evento(varTela, "cmdAtualizar_Click")
+                    Evento(varTela, "cmdAtualizaGeral_Click")
+                    Assert.Contains("Retorno NFS-e : 217 Rejeicao 5", r.Textos)
+                    varSituacao = "<DocSitCodigo>100</DocSitCodigo><DocSitDescricao>Autorizada</DocSitDescricao>"
+                    File.Delete(Path.Combine(varPasta, "Saida", "Retorno-" & varRPS & ".xml"))
+                    Evento(varTela, "cmdAtualizaGeral_Click")
                 End Using
-                Assert.Equal("NFS-e", Consulta("select TipoDocumento from contas_rp where Id_Chave = @p0", "5FJ17C").Rows(0)(0))
+                varConta = Consulta("select * from contas_rp where Id_Chave = @p0", "5FJ17C")
+                Assert.Equal("NFS-e", varConta.Rows(0)("TipoDocumento"))
+                Assert.Equal(CStr(CInt(varRPS) + 7000), varConta.Rows(0)("NumeroDocumento"))
                 Assert.Equal("NFS-e", varTela.grdLote.Rows(0).Cells("Situacao").Value)
                 ' O cancelamento é só de RPS: uma NFS-e autorizada fica como está.
                 Evento(varTela, "cmdCancelar_Click")

@@ -131,7 +131,7 @@ Public Class FiscalNFeTests
                                                         File.Delete(varPedido)
                                                         varNumeros.Add(varNum)
                                                         Dim varChave As String = "3526121122233300018155001" & Format(CDbl(varNum), "000000000") & "1300000303"
-                                                        File.WriteAllText(Path.Combine(varConector, "Arquivos", "XML", "NFe-" & varNum & "-1.xml"), "<nfeProc xmlns='http://www.portalfiscal.inf.br/nfe'><NFe><infNFe Id='NFe" & varChave & "'>" &
+                                                        File.WriteAllText(Path.Combine(varConector, "Arquivos", "XML", "NFe-" & varNum & "-1.xml"), "<nfeProc xmlns='http://www.portalfiscal.inf.br/nfe' versao='4.00'><NFe><infNFe versao='4.00' Id='NFe" & varChave & "'>" &
                                                             varEnvio.Substring(varEnvio.IndexOf("<ide>"), varEnvio.LastIndexOf("</Envio>") - varEnvio.IndexOf("<ide>")) & "</infNFe></NFe><protNFe><infProt><nProt>13526" & varNum & "</nProt></infProt></protNFe></nfeProc>")
                                                         File.WriteAllBytes(Path.Combine(varConector, "Arquivos", "PDF", "nfe-" & varNum & "-1.pdf"), {37, 80, 68, 70})
                                                         File.WriteAllText(Path.Combine(varConector, "Saida", "NFe-" & varNum & ".xml"), "<Documento><DocModelo>55</DocModelo><DocNumero>" & varNum & "</DocNumero><DocSitCodigo>100</DocSitCodigo><DocSitDescricao>Autorizado o uso</DocSitDescricao><CaminhoXML>C:\VeltaTia\Conector\Arquivos\XML\NFe-" & varNum & "-1.xml</CaminhoXML></Documento>")
