@@ -887,7 +887,7 @@ Partial Class f_PVenda
         '
         Me.barTitulo.Controls.Add(Me.picIcone)
         Me.barTitulo.Controls.Add(Me.lblTitulo)
-        Me.barTitulo.Controls.Add(Me.lblID)
+        Me.Controls.Add(Me.lblID)
         Me.barTitulo.Controls.Add(Me.fraBtX)
         Me.barTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(107, Byte), Integer), CType(CType(159, Byte), Integer))
         Me.barTitulo.Dock = System.Windows.Forms.DockStyle.Top

@@ -450,6 +450,7 @@ Partial Public Class f_Clientes_Cad
     End Sub
 
     Private Sub grdTelefone_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdTelefone.CellEndEdit
+        If f_Vendas_Add.Linha_Nova_Depois(grdTelefone, e, AddressOf grdTelefone_CellEndEdit) Then Exit Sub
 
         Dim vCol As Integer = e.ColumnIndex.ToString * 1
         Dim varNomeCol As String = sender.Columns(vCol).Name

@@ -153,6 +153,7 @@ Partial Public Class f_Compras_Add
 #End Region
 
     Private Sub grdProd_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
+        If f_Vendas_Add.Linha_Nova_Depois(grdProd, e, AddressOf grdProd_CellEndEdit) Then Exit Sub
 
         ' Branching is by column name, so reordering columns does not change behaviour.
         Dim varColuna As Integer = e.ColumnIndex.ToString() * 1
@@ -233,7 +234,9 @@ Partial Public Class f_Compras_Add
                 ' A row without a description is dropped after its values are edited; the grid's
                 ' new row cannot be removed.
                 If grdProd.CurrentRow.IsNewRow = False Then
-                    grdProd.Rows.Remove(grdProd.CurrentRow)
+                    ' Sai depois que a grade deixou a célula: no Mono, tirar a linha dentro do CellEndEdit encerra o programa.
+                    Dim varLinha As DataGridViewRow = grdProd.CurrentRow
+                    BeginInvoke(New MethodInvoker(Sub() If varLinha.Index >= 0 Then grdProd.Rows.Remove(varLinha) : Calcula_Total()))
                     ' Moving focus can fail near the end of the grid; the exception is ignored and
                     ' focus stays where the grid put it.
                     Try

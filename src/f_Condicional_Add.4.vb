@@ -46,7 +46,7 @@ Partial Public Class f_Condicional_Add
         ' varCont is used as that item's row, so this relies on the grid holding only the new row
         ' when loading starts.
         grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1)
-        grdProd.BeginEdit(True) : grdProd.Refresh()
+        grdProd.Refresh()
         For varCont = 0 To varDt2.Rows.Count - 1
             ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes.
             If grdProd.Rows(grdProd.Rows.Count - 1).IsNewRow Then grdProd.Rows.Add() : grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 2).Cells(1)
@@ -240,6 +240,7 @@ Partial Public Class f_Condicional_Add
     End Sub
 
     Private Sub grdProd_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
+        If f_Vendas_Add.Linha_Nova_Depois(grdProd, e, AddressOf grdProd_CellEndEdit) Then Exit Sub
         Dim varIndex As Integer = e.ColumnIndex.ToString * 1
         Select Case grdProd.Columns(varIndex).Name
             Case "CodBarras"
@@ -271,7 +272,9 @@ Partial Public Class f_Condicional_Add
         If grdProd.Columns(varIndex).Name = "Quantidade" Or grdProd.Columns(varIndex).Name = "ValorUnitario" Or grdProd.Columns(varIndex).Name = "Desconto" Then
             If grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").FormattedValue = "" Then
                 If Not grdProd.CurrentRow.IsNewRow Then
-                    grdProd.Rows.Remove(grdProd.CurrentRow)
+                    ' Sai depois que a grade deixou a célula: no Mono, tirar a linha dentro do CellEndEdit encerra o programa.
+                    Dim varLinha As DataGridViewRow = grdProd.CurrentRow
+                    BeginInvoke(New MethodInvoker(Sub() If varLinha.Index >= 0 Then grdProd.Rows.Remove(varLinha) : Calcula_Total(True, True)))
                     ' Moving to the following row can run past the end of the grid. That failure
                     ' is ignored and the cursor stays where it is.
                     Try

@@ -154,6 +154,7 @@ Partial Public Class f_Orcamento_Add
     End Sub
 
     Private Sub grdProd_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
+        If f_Vendas_Add.Linha_Nova_Depois(grdProd, e, AddressOf grdProd_CellEndEdit) Then Exit Sub
         Dim varColInt As Integer
         Dim varNome As String
         varColInt = e.ColumnIndex.ToString * 1
@@ -205,7 +206,9 @@ Partial Public Class f_Orcamento_Add
             ' quantity, price or discount is edited, unless it is the grid's placeholder new row.
             If grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").FormattedValue = "" Then
                 If grdProd.CurrentRow.IsNewRow = False Then
-                    grdProd.Rows.Remove(grdProd.CurrentRow)
+                    ' Sai depois que a grade deixou a célula: no Mono, tirar a linha dentro do CellEndEdit encerra o programa.
+                    Dim varLinha As DataGridViewRow = grdProd.CurrentRow
+                    BeginInvoke(New MethodInvoker(Sub() If varLinha.Index >= 0 Then grdProd.Rows.Remove(varLinha) : Calcula_Total(True, True)))
                     Try
                         ' There may be no next row to move to. The failure is ignored and focus
                         ' stays where it is.

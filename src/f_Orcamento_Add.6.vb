@@ -260,7 +260,6 @@ Partial Public Class f_Orcamento_Add
         ' Each stored item is written into the last grid row and Procura_Produto fills that row,
         ' so editing starts on the first row.
         grdProd.CurrentCell = grdProd.Rows(0).Cells(1)
-        grdProd.BeginEdit(True)
 
         For c = 0 To ADOrs2.Rows.Count - 1
             ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes.
@@ -382,6 +381,8 @@ Partial Public Class f_Orcamento_Add
 
         For c = 0 To grdProd.Rows.Count - 1
             If grdProd.Rows(c).Cells("Descricao").FormattedValue.ToString <> "" Then
+                ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes, como em f_Condicional_Add.
+                If f_Vendas_Add.grdProd.Rows(c).IsNewRow Then f_Vendas_Add.grdProd.Rows.Add()
                 f_Vendas_Add.grdProd.Rows(c).Cells("CodigoProduto").Value = grdProd.Rows(c).Cells("CodigoProduto").FormattedValue.ToString
                 f_Vendas_Add.grdProd.CurrentCell = f_Vendas_Add.grdProd.Rows(c).Cells("Descricao")
                 f_Vendas_Add.Procura_Produto()

@@ -75,6 +75,8 @@ Partial Public Class f_PVenda
         ' Rows keep the same index on both grids, and rows with an empty description are skipped.
         For x = 0 To Me.grdProd.Rows.Count - 1
             If Me.grdProd.Rows(x).Cells("Descricao").FormattedValue.ToString <> "" Then
+                ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes, como em f_Condicional_Add.
+                If f_Vendas_Add.grdProd.Rows(x).IsNewRow Then f_Vendas_Add.grdProd.Rows.Add()
                 f_Vendas_Add.grdProd.Rows(x).Cells("CodigoProduto").Value = Me.grdProd.Rows(x).Cells("CodigoProduto").FormattedValue.ToString
                 ' The product lookup works on the current cell, so it is pointed at this row
                 ' before the lookup and again after it.
@@ -632,6 +634,7 @@ Partial Public Class f_PVenda
     End Sub
 
     Private Sub grdProd_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
+        If f_Vendas_Add.Linha_Nova_Depois(grdProd, e, AddressOf grdProd_CellEndEdit) Then Exit Sub
         Dim varNome As String = grdProd.Columns(e.ColumnIndex).Name
 
         If varNome = "CodBarras" Then
@@ -650,7 +653,9 @@ Partial Public Class f_PVenda
         ' Linha sem produto (sem descrição) sai ao editar quantidade, preço ou desconto.
         If varNome = "Quantidade" Or varNome = "ValorUnitario" Or varNome = "Desconto" Then
             If grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").FormattedValue = "" And Not grdProd.CurrentRow.IsNewRow Then
-                grdProd.Rows.Remove(grdProd.CurrentRow)
+                ' Sai depois que a grade deixou a célula: no Mono, tirar a linha dentro do CellEndEdit encerra o programa.
+                Dim varLinha As DataGridViewRow = grdProd.CurrentRow
+                BeginInvoke(New MethodInvoker(Sub() If varLinha.Index >= 0 Then grdProd.Rows.Remove(varLinha) : Calcula_Total(True, True)))
             End If
         End If
         Calcula_Total(True, True)

@@ -1,6 +1,12 @@
 Partial Public Class f_VendasPI
     Inherits System.Windows.Forms.Form
 
+    ' A abertura do primeiro Activated roda quando a tela aparece: mostrada como filha num painel
+    ' (openChildForm, f_Principal2) ela não recebe Activated, e no Mono ele vem só depois do Show.
+    Private Sub f_VendasPI_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Me.Visible And varShow Then f_Vendas_Add_Activated(sender, e)
+    End Sub
+
     ''' <summary>
     ''' Runs on every activation, so the access check repeats each time; if it fails, the form is
     ''' hidden and nothing else runs.

@@ -6,6 +6,7 @@ Partial Public Class f_VendasPI
     Inherits System.Windows.Forms.Form
 
     Private Sub grdProd_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
+        If f_Vendas_Add.Linha_Nova_Depois(grdProd, e, AddressOf grdProd_CellEndEdit) Then Exit Sub
         Dim vLinha As Int32
         ' The string round trip yields the same column index as an integer.
         vLinha = e.ColumnIndex.ToString * 1
@@ -59,7 +60,9 @@ Partial Public Class f_VendasPI
             If grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").FormattedValue = "" Then
                 If Not grdProd.CurrentRow.IsNewRow Then
                     Try
-                        grdProd.Rows.Remove(grdProd.CurrentRow)
+                        ' Sai depois que a grade deixou a célula: no Mono, tirar a linha dentro do CellEndEdit encerra o programa.
+                        Dim varLinha As DataGridViewRow = grdProd.CurrentRow
+                        BeginInvoke(New MethodInvoker(Sub() If varLinha.Index >= 0 Then grdProd.Rows.Remove(varLinha) : Calcula_Total(True, True)))
                         ' After Remove, CurrentRow is whichever row became current, so +1 targets
                         ' the row below it. An out-of-range index is swallowed.
                         grdProd.CurrentCell = grdProd.Rows(grdProd.CurrentRow.Index + 1).Cells("CodBarras")

@@ -386,6 +386,23 @@ Partial Public Class f_Vendas_Add
     End Sub
 
     ''' <summary>
+    ''' No Mono a linha nova da grade só vira linha depois do CellEndEdit (até lá suas células leem
+    ''' vazias, e o valor digitado nela se perderia para a tela). No CellEndEdit de uma linha nova
+    ''' devolve True e roda o tratador depois, com a linha já gravada e a célula atual nela, voltando
+    ''' então à linha nova como o Enter faz. No Windows a linha já vira linha ao digitar.
+    ''' </summary>
+    Friend Shared Function Linha_Nova_Depois(varGrade As DataGridView, e As DataGridViewCellEventArgs, varTratador As DataGridViewCellEventHandler) As Boolean
+        If Not varGrade.Rows(e.RowIndex).IsNewRow Then Return False
+        varGrade.BeginInvoke(New MethodInvoker(Sub()
+                                                    If e.RowIndex >= varGrade.Rows.Count OrElse varGrade.Rows(e.RowIndex).IsNewRow Then Exit Sub
+                                                    varGrade.CurrentCell = varGrade.Rows(e.RowIndex).Cells(e.ColumnIndex)
+                                                    varTratador(varGrade, e)
+                                                    If varGrade.CurrentCell Is varGrade.Rows(e.RowIndex).Cells(e.ColumnIndex) And varGrade.NewRowIndex >= 0 Then varGrade.CurrentCell = varGrade.Rows(varGrade.NewRowIndex).Cells(e.ColumnIndex)
+                                                End Sub))
+        Return True
+    End Function
+
+    ''' <summary>
     ''' Recalcula os totais de uma grade de produtos das telas de venda (venda, orçamento,
     ''' pré-venda, condicional, troca). Com varRecalculaItens o Total de cada item é refeito
     ''' (Quantidade x ValorUnitario menos o Desconto em %); sem ele o Total já na grade fica

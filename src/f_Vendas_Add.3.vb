@@ -3,6 +3,12 @@ Imports MySql.Data.MySqlClient
 Partial Public Class f_Vendas_Add
     Inherits System.Windows.Forms.Form
 
+    ' A abertura do primeiro Activated roda quando a tela aparece (Show): no Mono o Activated vem só
+    ' depois que quem a abriu já carregou a venda (pré-venda, orçamento, troca), e o Cancelar dele a apagaria.
+    Private Sub f_Vendas_Add_VisibleChanged(sender As Object, e As System.EventArgs) Handles Me.VisibleChanged
+        If Me.Visible And varShow Then f_Vendas_Add_Activated(sender, e)
+    End Sub
+
     Private Sub f_Vendas_Add_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         Dim varNomeTela As String = "LancarVendas"
         Dim varAcesso As Integer = 1

@@ -11,6 +11,7 @@ Partial Public Class f_Vendas_Add
     Inherits System.Windows.Forms.Form
 
     Private Sub grdProd_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
+        If f_Vendas_Add.Linha_Nova_Depois(grdProd, e, AddressOf grdProd_CellEndEdit) Then Exit Sub
         Dim Coluna As Integer = e.ColumnIndex.ToString * 1
         Dim ColunaName As String = grdProd.Columns(Coluna).Name
         Dim Calcula As Boolean = True
@@ -56,7 +57,9 @@ Partial Public Class f_Vendas_Add
             If grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").FormattedValue = "" Then
                 If Not (grdProd.CurrentRow.IsNewRow) Then
                     Try
-                        grdProd.Rows.Remove(grdProd.CurrentRow)
+                        ' Sai depois que a grade deixou a célula: no Mono, tirar a linha dentro do CellEndEdit encerra o programa.
+                        Dim varLinha As DataGridViewRow = grdProd.CurrentRow
+                        BeginInvoke(New MethodInvoker(Sub() If varLinha.Index >= 0 Then grdProd.Rows.Remove(varLinha) : Calcula_Total(True, True)))
                         grdProd.CurrentCell = grdProd.Rows(grdProd.CurrentRow.Index + 1).Cells("CodBarras")
                     Catch ex As Exception
 
