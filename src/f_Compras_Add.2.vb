@@ -234,9 +234,9 @@ Partial Public Class f_Compras_Add
                 ' A row without a description is dropped after its values are edited; the grid's
                 ' new row cannot be removed.
                 If grdProd.CurrentRow.IsNewRow = False Then
-                    ' Sai depois que a grade deixou a célula: no Mono, tirar a linha dentro do CellEndEdit encerra o programa.
+                    ' Sai depois que a grade deixou a célula, e a célula atual vai à linha nova: no Mono, tirar a linha dentro do CellEndEdit encerra o programa.
                     Dim varLinha As DataGridViewRow = grdProd.CurrentRow
-                    BeginInvoke(New MethodInvoker(Sub() If varLinha.Index >= 0 Then grdProd.Rows.Remove(varLinha) : Calcula_Total()))
+                    BeginInvoke(New MethodInvoker(Sub() If varLinha.Index >= 0 Then grdProd.CurrentCell = Nothing : grdProd.Rows.Remove(varLinha) : grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1) : Calcula_Total()))
                     ' Moving focus can fail near the end of the grid; the exception is ignored and
                     ' focus stays where the grid put it.
                     Try

@@ -272,9 +272,9 @@ Partial Public Class f_Condicional_Add
         If grdProd.Columns(varIndex).Name = "Quantidade" Or grdProd.Columns(varIndex).Name = "ValorUnitario" Or grdProd.Columns(varIndex).Name = "Desconto" Then
             If grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").FormattedValue = "" Then
                 If Not grdProd.CurrentRow.IsNewRow Then
-                    ' Sai depois que a grade deixou a célula: no Mono, tirar a linha dentro do CellEndEdit encerra o programa.
+                    ' Sai depois que a grade deixou a célula, e a célula atual vai à linha nova: no Mono, tirar a linha dentro do CellEndEdit encerra o programa.
                     Dim varLinha As DataGridViewRow = grdProd.CurrentRow
-                    BeginInvoke(New MethodInvoker(Sub() If varLinha.Index >= 0 Then grdProd.Rows.Remove(varLinha) : Calcula_Total(True, True)))
+                    BeginInvoke(New MethodInvoker(Sub() If varLinha.Index >= 0 Then grdProd.CurrentCell = Nothing : grdProd.Rows.Remove(varLinha) : grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1) : Calcula_Total(True, True)))
                     ' Moving to the following row can run past the end of the grid. That failure
                     ' is ignored and the cursor stays where it is.
                     Try

@@ -206,9 +206,9 @@ Partial Public Class f_Orcamento_Add
             ' quantity, price or discount is edited, unless it is the grid's placeholder new row.
             If grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").FormattedValue = "" Then
                 If grdProd.CurrentRow.IsNewRow = False Then
-                    ' Sai depois que a grade deixou a célula: no Mono, tirar a linha dentro do CellEndEdit encerra o programa.
+                    ' Sai depois que a grade deixou a célula, e a célula atual vai à linha nova: no Mono, tirar a linha dentro do CellEndEdit encerra o programa.
                     Dim varLinha As DataGridViewRow = grdProd.CurrentRow
-                    BeginInvoke(New MethodInvoker(Sub() If varLinha.Index >= 0 Then grdProd.Rows.Remove(varLinha) : Calcula_Total(True, True)))
+                    BeginInvoke(New MethodInvoker(Sub() If varLinha.Index >= 0 Then grdProd.CurrentCell = Nothing : grdProd.Rows.Remove(varLinha) : grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1) : Calcula_Total(True, True)))
                     Try
                         ' There may be no next row to move to. The failure is ignored and focus
                         ' stays where it is.

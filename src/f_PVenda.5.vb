@@ -653,9 +653,9 @@ Partial Public Class f_PVenda
         ' Linha sem produto (sem descrição) sai ao editar quantidade, preço ou desconto.
         If varNome = "Quantidade" Or varNome = "ValorUnitario" Or varNome = "Desconto" Then
             If grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").FormattedValue = "" And Not grdProd.CurrentRow.IsNewRow Then
-                ' Sai depois que a grade deixou a célula: no Mono, tirar a linha dentro do CellEndEdit encerra o programa.
+                ' Sai depois que a grade deixou a célula, e a célula atual vai à linha nova: no Mono, tirar a linha dentro do CellEndEdit encerra o programa.
                 Dim varLinha As DataGridViewRow = grdProd.CurrentRow
-                BeginInvoke(New MethodInvoker(Sub() If varLinha.Index >= 0 Then grdProd.Rows.Remove(varLinha) : Calcula_Total(True, True)))
+                BeginInvoke(New MethodInvoker(Sub() If varLinha.Index >= 0 Then grdProd.CurrentCell = Nothing : grdProd.Rows.Remove(varLinha) : grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1) : Calcula_Total(True, True)))
             End If
         End If
         Calcula_Total(True, True)

@@ -139,8 +139,11 @@ Partial Public Class f_Pagamentos
                 ' This form is disabled while the sale form prints or saves, so no payment can be
                 ' entered meanwhile.
                 Me.Enabled = False
-                f_Vendas_Add.cmdImprimir.PerformClick()
-                Me.Enabled = True
+                ' A impressão roda depois que este tratador voltou: ela termina em Cancelar, que fecha esta tela.
+                BeginInvoke(New MethodInvoker(Sub()
+                                               f_Vendas_Add.cmdImprimir.PerformClick()
+                                               If Not Me.IsDisposed Then Me.Enabled = True
+                                           End Sub))
             End If
             If LblComando.Text = "Gravar" Then
                 If IsNumeric(lblTroco.Text) Then
@@ -151,8 +154,10 @@ Partial Public Class f_Pagamentos
                     End If
                 End If
                 Me.Enabled = False
-                f_Vendas_Add.cmdGravar.PerformClick()
-                Me.Enabled = True
+                BeginInvoke(New MethodInvoker(Sub()
+                                               f_Vendas_Add.cmdGravar.PerformClick()
+                                               If Not Me.IsDisposed Then Me.Enabled = True
+                                           End Sub))
             End If
         End If
 

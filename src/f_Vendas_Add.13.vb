@@ -517,8 +517,9 @@ Partial Public Class f_Vendas_Add
         End If
 
         ' O pagamento está finalizado quando a tela de pagamentos não tem mais valor a pagar (uma tela
-        ' nova mostra "0,00"; a troca a preenche sem mostrá-la).
-        If LblGravada.Visible = False And cmdPagamento.Visible = True Then
+        ' nova mostra "0,00"; a troca a preenche sem mostrá-la). Só a operação de caixa CR dispensa o
+        ' pagamento (Procura_Operacao esconde o botão): o botão, numa aba não mostrada, lê invisível.
+        If LblGravada.Visible = False And varTyOperacao.TipoCaixa <> "CR" Then
             If f_Pagamentos.lblValorPagar.Text <> "" Then
                 MsgBox("Pagamento não finalizado.", MsgBoxStyle.Information, "Aviso")
                 Exit Function
