@@ -292,6 +292,10 @@ CREATE TABLE IF NOT EXISTS `condicionalc` (
   KEY `Id_Chave` (`Id_Chave`)
 ) ENGINE=MyISAM DEFAULT CHARSET=utf8mb4;
 
+-- cabin_data é a hora em que a condicional entra (a consulta filtra por ela); o MySqlCommandBuilder da tela grava
+-- NULL por cima do DEFAULT, e o gatilho põe a hora.
+CREATE TRIGGER IF NOT EXISTS `condicionalc_cabin_data` BEFORE INSERT ON `condicionalc` FOR EACH ROW SET NEW.cabin_data = IFNULL(NEW.cabin_data, NOW());
+
 CREATE TABLE IF NOT EXISTS `condicionali` (
   `Id` int(11) NOT NULL AUTO_INCREMENT,
   `cabin_data` datetime DEFAULT current_timestamp(),

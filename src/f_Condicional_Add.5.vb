@@ -512,7 +512,7 @@ Partial Public Class f_Condicional_Add
     ''' </summary>
     Private Sub Imprime_Doc_Condicional()
         Dim varArquivo As String = App_Path() & "\Relatorios\Condicional\PDF2-Condicional.html"
-        If Not System.IO.File.Exists(varArquivo) Then
+        If Not System.IO.File.Exists(Path_Local(varArquivo)) Then
             MsgBox("Falta arquivo : " & varArquivo, MsgBoxStyle.Information, "Aviso")
             Exit Sub
         End If

@@ -396,7 +396,7 @@ Partial Public Class f_Orcamento_Add
 
         ' The PDF2 template is used first, then the PDF template, and ExcelTeste only when neither
         ' file exists.
-        If System.IO.File.Exists(varArq) = True Then
+        If System.IO.File.Exists(Path_Local(varArq)) = True Then
 
             Dim varImp As String
 
@@ -414,7 +414,7 @@ Partial Public Class f_Orcamento_Add
         Else
 
 
-            If System.IO.File.Exists(AFuncoes.App_Path() & "\Relatorios\Orcamento\PDF-Orcamento48.html") = True Then
+            If System.IO.File.Exists(Path_Local(AFuncoes.App_Path() & "\Relatorios\Orcamento\PDF-Orcamento48.html")) = True Then
 
                 '--------------- Devido ao texto do rodap? n?o estar passando, retirar documento ?PDF- caso haja corre??o no HTML no texto
                 GeraPDF(Me, AFuncoes.App_Path() & "\Relatorios\Orcamento\PDF-Orcamento48.html", False)

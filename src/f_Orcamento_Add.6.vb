@@ -456,7 +456,7 @@ Partial Public Class f_Orcamento_Add
             Dim varArquivo As String = App_Path() & "\Relatorios\Orcamento\PDF2-OrcamentoA4.html"
             ' An HTML template takes priority and is printed as a PDF; only without it is the XML
             ' layout used.
-            If File.Exists(varArquivo) Then
+            If File.Exists(Path_Local(varArquivo)) Then
                 Dim f_PDF As New Veltatia_PDF_Form
                 f_PDF.GeraPDF(Me, varArquivo)
                 AFuncoes.PDF_Print2(varArquivo, varImpressorPadrao)

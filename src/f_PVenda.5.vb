@@ -508,7 +508,7 @@ Partial Public Class f_PVenda
         cmdImprimir.Enabled = False
         If Grava_Registro() Then
             Dim varArq As String = App_Path() & "\Relatorios\Orcamento\PDF2-Orcamento48.html"
-            If System.IO.File.Exists(varArq) Then
+            If System.IO.File.Exists(Path_Local(varArq)) Then
                 Dim varPDF As New Veltatia_PDF_Form
                 varPDF.GeraPDF(Me, varArq)
                 PDF_Print2(varArq, Config_VeltaTia("NFCe-ImpressoraPadrao", "", True, False, "*", ""))

@@ -243,7 +243,7 @@ Partial Public Class f_VendasPI
     Private Sub Imprime_Carne()
 
         ' If the template is missing, nothing is generated or printed and no message is shown.
-        If IO.File.Exists(App_Path() & "\Relatorios\ContasReceber\PDF-CarneTV.html") Then
+        If IO.File.Exists(Path_Local(App_Path() & "\Relatorios\ContasReceber\PDF-CarneTV.html")) Then
 
             LblStatus.Text = "imrprimindo carnê de pagamento ... PDF"
             System.Windows.Forms.Application.DoEvents()
@@ -286,7 +286,7 @@ Partial Public Class f_VendasPI
             varResp = MsgBox("Deseja imprimir comprovantes de carnê e confissão de dívida ?", 4 + 32, "Confirmação")
             If varResp = MsgBoxResult.No Then Exit Sub
             ' The carnê is printed first only when the A4 debt template is absent.
-            If Not IO.File.Exists(App_Path() & "\Relatorios\ContasReceber\PDF-ConfDividaTVA4.html") Then
+            If Not IO.File.Exists(Path_Local(App_Path() & "\Relatorios\ContasReceber\PDF-ConfDividaTVA4.html")) Then
                 Imprime_Carne()
             End If
         End If
@@ -294,7 +294,7 @@ Partial Public Class f_VendasPI
         Dim Af_PDF_Gerador_ArquivoX As String = App_Path() & "\Relatorios\ContasReceber\PDF-ConfDividaTVA4.html"
 
         Dim varImpNFe As String
-        If IO.File.Exists(Af_PDF_Gerador_ArquivoX) Then
+        If IO.File.Exists(Path_Local(Af_PDF_Gerador_ArquivoX)) Then
 
             ' NFe
 
@@ -315,7 +315,7 @@ Partial Public Class f_VendasPI
         Else
             ' This is the fallback to the non-A4 template. If that one is missing too, only the
             ' warning is shown.
-            If IO.File.Exists(App_Path() & "\Relatorios\ContasReceber\PDF-ConfDividaTV.html") Then
+            If IO.File.Exists(Path_Local(App_Path() & "\Relatorios\ContasReceber\PDF-ConfDividaTV.html")) Then
 
                 LblStatus.Text = "imrprimindo confissão de dívida ... PDF"
                 System.Windows.Forms.Application.DoEvents()
@@ -553,7 +553,7 @@ Partial Public Class f_VendasPI
         ' From index 3 up, Gravar is shown and printing is hidden when the receipt layout is
         ' missing. If the layout exists, the print button keeps whatever visibility it had.
         If cboTipoNF.SelectedIndex >= 3 Then
-            If IO.File.Exists(App_Path() & "\RelatoriosXML\ReciboServicoA4.xml") Then
+            If IO.File.Exists(Path_Local(App_Path() & "\RelatoriosXML\ReciboServicoA4.xml")) Then
             Else
                 cmdImprimir.Visible = False
             End If

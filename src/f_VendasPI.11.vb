@@ -348,12 +348,12 @@ Partial Public Class f_VendasPI
 
         Dim _TipoCabechalhoNFCe As NFe_VeltaTia.TipoCabechalhoNFCe
 
-        If File.Exists(App_Path() & "\Relatorios\imagens\Rel-NFCe.jpg") Then
+        If File.Exists(Path_Local(App_Path() & "\Relatorios\imagens\Rel-NFCe.jpg")) Then
             tNFe.PathLogoCliente = App_Path() & "\Relatorios\imagens\Rel-NFCe.jpg"
             _TipoCabechalhoNFCe = NFe_VeltaTia.TipoCabechalhoNFCe.LogoEsquerdo
         End If
 
-        If File.Exists(App_Path() & "\Relatorios\imagens\Rel-NFCeC.jpg") Then
+        If File.Exists(Path_Local(App_Path() & "\Relatorios\imagens\Rel-NFCeC.jpg")) Then
             tNFe.PathLogoCliente = App_Path() & "\Relatorios\imagens\Rel-NFCeC.jpg"
             _TipoCabechalhoNFCe = NFe_VeltaTia.TipoCabechalhoNFCe.LogoCenter
 

@@ -20,7 +20,7 @@ Partial Public Class f_VendasPI
         Dim varArquivo As String
         ' When the PDF template exists, the HTML receipt path is skipped entirely.
         varArquivo = App_Path() & "\Relatorios\Fiscal\PDF2-DocMEI.html"
-        If System.IO.File.Exists(varArquivo) Then
+        If System.IO.File.Exists(Path_Local(varArquivo)) Then
             Dim Relatorio_PDF As New Veltatia_PDF_Form
             Relatorio_PDF.GeraPDF(Me, varArquivo)
             PDF_Print2(varArquivo, "")

@@ -230,7 +230,7 @@ Partial Public Class f_Vendas_Add
 
     Private Sub Imprime_Carne()
         ' Without the template, nothing is printed and no message is shown.
-        If System.IO.File.Exists(App_Path() & "\Relatorios\ContasReceber\PDF-CarneTV.html") Then
+        If System.IO.File.Exists(Path_Local(App_Path() & "\Relatorios\ContasReceber\PDF-CarneTV.html")) Then
 
             Me.LblStatus.Text = "imrprimindo carnê de pagamento ... PDF"
             Application.DoEvents()
@@ -271,13 +271,13 @@ Partial Public Class f_Vendas_Add
             Dim mb As MsgBoxResult = MsgBox("Deseja imprimir comprovantes de carnê e confissão de dívida ?", vbQuestion + vbYesNo + vbDefaultButton1, "Confirmação")
             If mb = vbNo Then Exit Sub
             ' The booklet prints first only when the A4 agreement template is missing.
-            If System.IO.File.Exists(AFuncoes.App_Path & "\Relatorios\ContasReceber\PDF-ConfDividaTVA4.html") = False Then Me.Imprime_Carne()
+            If System.IO.File.Exists(Path_Local(AFuncoes.App_Path & "\Relatorios\ContasReceber\PDF-ConfDividaTVA4.html")) = False Then Me.Imprime_Carne()
 
         End If
 
         varArquivoRel = AFuncoes.App_Path & "\Relatorios\ContasReceber\PDF-ConfDividaTVA4.html"
 
-        If System.IO.File.Exists(varArquivoRel) Then
+        If System.IO.File.Exists(Path_Local(varArquivoRel)) Then
 
             Dim varTextoPrint As String = BancoDados.Config_VeltaTia("NFe-ImpressoraPadrao", "", True, False, "*", "")
             ' The default printer is switched to the NFe printer before printing. It is switched
@@ -295,7 +295,7 @@ Partial Public Class f_Vendas_Add
         End If
 
         ' Fallback template, used only when the A4 one is absent.
-        If System.IO.File.Exists(App_Path() & "\Relatorios\ContasReceber\PDF-ConfDividaTV.html") Then
+        If System.IO.File.Exists(Path_Local(App_Path() & "\Relatorios\ContasReceber\PDF-ConfDividaTV.html")) Then
 
             Me.LblStatus.Text = "imrprimindo confissão de dívida ... PDF"
             Application.DoEvents()
@@ -555,7 +555,7 @@ Partial Public Class f_Vendas_Add
         ' Types from index 3 up show Gravar and keep Imprimir only when the service receipt
         ' template exists.
         If Me.cboTipoNF.SelectedIndex >= 3 Then
-            If System.IO.File.Exists(AFuncoes.App_Path & "\RelatoriosXML\ReciboServicoA4.xml") Then
+            If System.IO.File.Exists(Path_Local(AFuncoes.App_Path & "\RelatoriosXML\ReciboServicoA4.xml")) Then
 
             Else
                 Me.cmdImprimir.Visible = False

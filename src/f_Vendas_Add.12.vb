@@ -543,14 +543,14 @@ Partial Public Class f_Vendas_Add
         NFeNet.MargemEsquerda = Config_VeltaTia("NFCe-MargemEsquerda", "0", True, False, "*", "")
 
         Dim NFe_VeltaTia_TipoCabechalhoNFCe As NFe_VeltaTia.TipoCabechalhoNFCe
-        If File.Exists(AFuncoes.App_Path() & "\Relatorios\imagens\Rel-NFCe.jpg") Then
+        If File.Exists(Path_Local(AFuncoes.App_Path() & "\Relatorios\imagens\Rel-NFCe.jpg")) Then
             NFeNet.PathLogoCliente = AFuncoes.App_Path() & "\Relatorios\imagens\Rel-NFCe.jpg"
             NFe_VeltaTia_TipoCabechalhoNFCe = NFe_VeltaTia.TipoCabechalhoNFCe.LogoEsquerdo
         End If
 
         ' This check runs second, so if both logo files exist the centered logo wins. If neither
         ' exists, the header type keeps the enum's default value.
-        If File.Exists(AFuncoes.App_Path() & "\Relatorios\imagens\Rel-NFCeC.jpg") Then
+        If File.Exists(Path_Local(AFuncoes.App_Path() & "\Relatorios\imagens\Rel-NFCeC.jpg")) Then
             NFeNet.PathLogoCliente = AFuncoes.App_Path() & "\Relatorios\imagens\Rel-NFCeC.jpg"
             NFe_VeltaTia_TipoCabechalhoNFCe = NFe_VeltaTia.TipoCabechalhoNFCe.LogoCenter
         End If

@@ -442,7 +442,7 @@ Partial Public Class f_Vendas_Add
         Dim NomeHTML As String = App_Path() + "\Relatorios\Caixa\PDF2-ValeCredito.html"
         ' The PDF template is used when present. Otherwise the HTML route switches the default
         ' printer first.
-        If File.Exists(NomeHTML) Then
+        If File.Exists(Path_Local(NomeHTML)) Then
             Dim AFPDF As New Veltatia_PDF_Form
             AFPDF.GeraPDF(Me, NomeHTML)
             AFPDF.PDF_Open(NomeHTML)
@@ -466,7 +466,7 @@ Partial Public Class f_Vendas_Add
             Try
                 ' The filled file replaces the template output. A write error is reported, but
                 ' WebPrint still prints whatever file exists.
-                If IO.File.Exists(Arq) Then Kill(Arq)
+                If IO.File.Exists(Path_Local(Arq)) Then Kill(Path_Local(Arq))
                 IO.File.WriteAllText(Arq, ConteudoHTML, System.Text.Encoding.Default)
             Catch ex As Exception
                 MsgBox("Erro : " & ex.Message)
