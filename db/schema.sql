@@ -1376,6 +1376,7 @@ CREATE TABLE IF NOT EXISTS `vendac` (
   `N_ChaveNFe` varchar(60) DEFAULT NULL,
   `N_CupomFiscal` varchar(60) DEFAULT NULL,
   `N_NFe` varchar(60) DEFAULT NULL,
+  `N_NotaFiscal` varchar(60) DEFAULT NULL,
   `N_NFServico` varchar(60) DEFAULT NULL,
   `N_RPS` varchar(60) DEFAULT NULL,
   `NomeCliente` varchar(150) DEFAULT NULL,

@@ -422,6 +422,17 @@ Partial Public Class f_Clientes_Cad
         f_FindGeral.Dispose()
 
     End Sub
+
+    ' Profissões já gravadas nos clientes (uma linha por profissão); a escolhida vai para txtProfissao.
+    Private Sub cmdProfissao_Click(sender As Object, e As EventArgs) Handles cmdProfissao.Click
+        f_FindGeral.LblTitulo.Text = "Pesquisa de profissões"
+        f_FindGeral.varTabela = "clientes"
+        f_FindGeral.varCampoCodigo = "Profissao"
+        f_FindGeral.varCampoDescricao = "Profissao"
+        f_FindGeral.varWhereG = " and clientes.Id in (Select Min(Id) from clientes Where Profissao <> '' Group by Profissao) "
+        If f_FindGeral.ShowDialog() = DialogResult.OK Then txtProfissao.Text = f_FindGeral.lblCodigo.Text
+        f_FindGeral.Dispose()
+    End Sub
     Public Sub Procura_Grupo()
         Dim strSS As String
         Dim daRel As MySqlDataAdapter

@@ -373,7 +373,7 @@ Partial Public Class f_Troca
                 Dim NovoTotal As Double = grdProd.Rows(I).Cells("total").FormattedValue.ToString / grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString
                 f_Vendas_Add.grdProd.Rows(II).Cells("Total").Value = CDbl(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString) * NovoTotal
                 f_Vendas_Add.grdProd.Rows(II).Cells("ValorUnitario").Value = Format(CDbl(f_Vendas_Add.grdProd.Rows(II).Cells("Total").FormattedValue.ToString) / CDbl(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString), "0.00")
-                II = 1
+                II += 1
             End If
         Next
         f_Vendas_Add.Calcula_Total(True, True)
