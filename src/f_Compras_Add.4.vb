@@ -163,11 +163,11 @@ Partial Public Class f_Compras_Add
             xNode = varXML.SelectSingleNode(varTag & "nfe:NFe/nfe:infNFe/nfe:det[" & varSequenciaProduto & "]/nfe:prod/nfe:cProd", varNamespaceManager)
             varCodigoFornecedor = xNode.InnerText
             varCodigoProduto = Procura_Prod_Forn(varCodigoFornecedor)
-            grdProd.Rows.Add()
-            ' This selects the row above the current one, which is meant to be the row just added.
-            ' Every write below goes through CurrentRow, so the current row must not move until
-            ' this item is finished.
-            grdProd.CurrentCell = grdProd.Rows(grdProd.CurrentRow.Index - 1).Cells(1)
+            Dim varLinhaXML As Integer = grdProd.Rows.Add()
+            ' This selects the row just added (by the index Add returns: the Mono grid does not move
+            ' the current row down when a row is inserted above it). Every write below goes through
+            ' CurrentRow, so the current row must not move until this item is finished.
+            grdProd.CurrentCell = grdProd.Rows(varLinhaXML).Cells(1)
             grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").Value = varCodigoProduto
             ' An empty Descricao after the lookup is treated as "not found". The barcode is tried
             ' next, then the XML description in red italics, so unmatched lines stand out.
