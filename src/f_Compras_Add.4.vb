@@ -151,7 +151,9 @@ Partial Public Class f_Compras_Add
         varValorTotalNotaFiscal = xNode.InnerText
 
         ' Items are read by 1-based position det[n], in document order. The loop ends at the first
-        ' position without xProd.
+        ' position without xProd. The edit the screen opened on the new row is undone first: under
+        ' Mono, leaving it would turn the new row into a blank row between the items.
+        If grdProd.IsCurrentCellInEditMode Then grdProd.CancelEdit() : grdProd.EndEdit()
         varSequenciaProduto = 1
         Do While True
             xNode = varXML.SelectSingleNode(varTag & "nfe:NFe/nfe:infNFe/nfe:det[" & varSequenciaProduto & "]/nfe:prod/nfe:xProd", varNamespaceManager)
