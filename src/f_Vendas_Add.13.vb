@@ -393,8 +393,20 @@ Partial Public Class f_Vendas_Add
     ''' </summary>
     Friend Shared Function Linha_Nova_Depois(varGrade As DataGridView, e As DataGridViewCellEventArgs, varTratador As DataGridViewCellEventHandler) As Boolean
         If Not varGrade.Rows(e.RowIndex).IsNewRow Then Return False
+        Dim varLinha As DataGridViewRow = varGrade.Rows(e.RowIndex)
         varGrade.BeginInvoke(New MethodInvoker(Sub()
-                                                    If e.RowIndex >= varGrade.Rows.Count OrElse varGrade.Rows(e.RowIndex).IsNewRow Then Exit Sub
+                                                    If varLinha.Index <> e.RowIndex OrElse varLinha.IsNewRow Then Exit Sub
+                                                    If CStr(varLinha.Cells(e.ColumnIndex).FormattedValue) = "" Then
+                                                        ' Nada digitado (uma edição aberta e fechada na linha nova): em branco ela sai, pois no
+                                                        ' Windows nem viraria linha; preenchida depois pelo código, fica como está.
+                                                        If varLinha.Cells.Cast(Of DataGridViewCell).Any(Function(x) CStr(x.Value) <> "") Then Exit Sub
+                                                        Dim varCelula As DataGridViewCell = varGrade.CurrentCell
+                                                        varGrade.CurrentCell = Nothing
+                                                        varGrade.Rows.Remove(varLinha)
+                                                        If varCelula Is Nothing OrElse varCelula.RowIndex < 0 Then varCelula = varGrade.Rows(varGrade.Rows.Count - 1).Cells(e.ColumnIndex)
+                                                        varGrade.CurrentCell = varCelula
+                                                        Exit Sub
+                                                    End If
                                                     varGrade.CurrentCell = varGrade.Rows(e.RowIndex).Cells(e.ColumnIndex)
                                                     varTratador(varGrade, e)
                                                     If varGrade.CurrentCell Is varGrade.Rows(e.RowIndex).Cells(e.ColumnIndex) And varGrade.NewRowIndex >= 0 Then varGrade.CurrentCell = varGrade.Rows(varGrade.NewRowIndex).Cells(e.ColumnIndex)
