@@ -272,6 +272,9 @@ Partial Public Class f_Orcamento_Add
     End Sub
 
     Private Sub Limpa_Tela()
+        ' Como em f_Condicional_Add: no Mono, limpar a grade com a linha nova em edição deixa nela um
+        ' índice velho, e a grade, ao se desenhar, encerra o programa.
+        grdProd.CancelEdit()
         Call LimpaForm(Me, True, True, True, True)
         cboTabela.Visible = False
         cboTabela.Text = "Preço Venda"

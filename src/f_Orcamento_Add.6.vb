@@ -382,7 +382,7 @@ Partial Public Class f_Orcamento_Add
         For c = 0 To grdProd.Rows.Count - 1
             If grdProd.Rows(c).Cells("Descricao").FormattedValue.ToString <> "" Then
                 ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes, como em f_Condicional_Add.
-                If f_Vendas_Add.grdProd.Rows(c).IsNewRow Then f_Vendas_Add.grdProd.Rows.Add()
+                If f_Vendas_Add.grdProd.Rows(c).IsNewRow Then f_Vendas_Add.grdProd.Rows.Add() : f_Vendas_Add.grdProd.CurrentCell = f_Vendas_Add.grdProd.Rows(c).Cells(1)
                 f_Vendas_Add.grdProd.Rows(c).Cells("CodigoProduto").Value = grdProd.Rows(c).Cells("CodigoProduto").FormattedValue.ToString
                 f_Vendas_Add.grdProd.CurrentCell = f_Vendas_Add.grdProd.Rows(c).Cells("Descricao")
                 f_Vendas_Add.Procura_Produto()

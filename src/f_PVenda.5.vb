@@ -76,7 +76,7 @@ Partial Public Class f_PVenda
         For x = 0 To Me.grdProd.Rows.Count - 1
             If Me.grdProd.Rows(x).Cells("Descricao").FormattedValue.ToString <> "" Then
                 ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes, como em f_Condicional_Add.
-                If f_Vendas_Add.grdProd.Rows(x).IsNewRow Then f_Vendas_Add.grdProd.Rows.Add()
+                If f_Vendas_Add.grdProd.Rows(x).IsNewRow Then f_Vendas_Add.grdProd.Rows.Add() : f_Vendas_Add.grdProd.CurrentCell = f_Vendas_Add.grdProd.Rows(x).Cells(1)
                 f_Vendas_Add.grdProd.Rows(x).Cells("CodigoProduto").Value = Me.grdProd.Rows(x).Cells("CodigoProduto").FormattedValue.ToString
                 ' The product lookup works on the current cell, so it is pointed at this row
                 ' before the lookup and again after it.
@@ -519,6 +519,9 @@ Partial Public Class f_PVenda
     End Sub
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+        ' Como em f_Condicional_Add: no Mono, limpar a grade com a linha nova em edição deixa nela um
+        ' índice velho, e a grade, ao se desenhar, encerra o programa.
+        grdProd.CancelEdit()
         LimpaForm(Me, True, True, True, True)
         f_Pagamentos.Limpa_Zerando()
         varTyCliente = New tyClientes

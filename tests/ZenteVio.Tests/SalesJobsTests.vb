@@ -20,6 +20,9 @@ Public Class SalesJobsTests
         If Consulta("Select Id from produtos Where CodigoProduto = '800001'").Rows.Count = 0 Then
             Executa("Insert into produtos (CodigoProduto, Descricao, Unidade, PrecoVenda, CodigoBarras, TipoItem, EstQuantidade_000001) values ('800001', 'PRODUTO TESTE VENDAS', 'UN', '10.00', '|7890000800001|', '00', '100')")
         End If
+        If Consulta("Select Id from produtos Where CodigoProduto = '800003'").Rows.Count = 0 Then
+            Executa("Insert into produtos (CodigoProduto, Descricao, Unidade, PrecoVenda, CodigoBarras, TipoItem, EstQuantidade_000001) values ('800003', 'SEGUNDO PRODUTO VENDAS', 'UN', '75.50', '|7890000800033|', '00', '100')")
+        End If
         If Consulta("Select Id from cartoes Where CodigoBandeira = '801'").Rows.Count = 0 Then
             Executa("Insert into cartoes (CodigoBandeira, Descricao, Ativo) values ('801', 'CARTAO TESTE VENDAS', '1')")
         End If
@@ -94,7 +97,7 @@ Public Class SalesJobsTests
             Evento(varTela, "f_Vendas_Add_KeyDown", varTela, New KeyEventArgs(Keys.F5))
             Dim varPgto As f_Pagamentos = Forms.f_Pagamentos
             varPgto.txtDinheiro.Text = "50,00"
-            Evento(varPgto, "txtDinheiro_KeyPress", varPgto.txtDinheiro, New KeyPressEventArgs(Chr(13)))
+            Evento(varPgto, "txtDinheiro_KeyPress", varPgto.txtDinheiro, New KeyPressEventArgs(Chr(13))) : System.Windows.Forms.Application.DoEvents()
             varTela.Close()
         End Using
         Dim varVendas As DataTable = Consulta("Select Id_Chave, TotalVenda from vendac Where CodigoCliente = '800001' Order by Id Desc")
@@ -137,7 +140,7 @@ Public Class SalesJobsTests
             Assert.Equal("20,00", Forms.f_Vendas_Add.lblTotalFinal.Text)
             Evento(Forms.f_Vendas_Add, "f_Vendas_Add_KeyDown", Forms.f_Vendas_Add, New KeyEventArgs(Keys.F5))
             Forms.f_Pagamentos.txtDinheiro.Text = "20,00"
-            Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13)))
+            Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13))) : System.Windows.Forms.Application.DoEvents()
             Assert.Equal("Faturado", Consulta("Select Situacao from orcamentoc Where Id_Chave = @p0", varNovo).Rows(0)(0).ToString)
             Assert.Equal("Aberto", Consulta("Select Situacao from orcamentoc Where Id_Chave = @p0", varId).Rows(0)(0).ToString)
             Forms.f_Vendas_Add.Close()
@@ -156,10 +159,18 @@ Public Class SalesJobsTests
             Digita(varPV, varPV.grdProd, 0, "CodigoProduto", "800001")
             Digita(varPV, varPV.grdProd, 0, "Quantidade", "4")
             Assert.Equal("40,00", varPV.lblTotalFinal.Text)
+            Digita(varPV, varPV.grdProd, 1, "CodigoProduto", "800003")
+            varPV.cmdGravar.PerformClick()
+            ' A próxima pré-venda é outro registro (lblID é limpo com a tela).
+            varPV.txtCliente.Text = "800001"
+            Evento(varPV, "txtCliente_KeyPress", varPV.txtCliente, New KeyPressEventArgs(Chr(13)))
+            Digita(varPV, varPV.grdProd, 0, "CodigoProduto", "800001")
             varPV.cmdGravar.PerformClick()
             Dim varPVs As DataTable = Consulta("Select Id_Chave, TotalVenda, Situacao from pvendac Where CodigoCliente = '800001' Order by Id Desc")
-            Dim varId As String = varPVs.Rows(0)("Id_Chave").ToString
-            Assert.Equal(40.0, CDbl(varPVs.Rows(0)("TotalVenda")))
+            Dim varId As String = varPVs.Rows(1)("Id_Chave").ToString
+            Assert.Equal(115.5, CDbl(varPVs.Rows(1)("TotalVenda")))
+            Assert.Equal(10.0, CDbl(varPVs.Rows(0)("TotalVenda")))
+            Assert.Equal(2, Consulta("Select Id from pvendai Where Id_Referencia = @p0", "VDC-" & varId).Rows.Count)
             Assert.Equal(4.0, CDbl(Consulta("Select Quantidade from pvendai Where Id_Referencia = @p0", "VDC-" & varId).Rows(0)(0)))
 
             varPV.cmdConsulta.PerformClick()
@@ -168,10 +179,11 @@ Public Class SalesJobsTests
             Next
             varPV.cmdVender.PerformClick()
             Assert.Equal(varId, Forms.f_Vendas_Add.LblPreVenda.Text)
-            Assert.Equal("40,00", Forms.f_Vendas_Add.lblTotalFinal.Text)
+            Assert.Equal("115,50", Forms.f_Vendas_Add.lblTotalFinal.Text)
+            Assert.Equal(2, Forms.f_Vendas_Add.grdProd.Rows.Cast(Of DataGridViewRow).Count(Function(x) CStr(x.Cells("Descricao").FormattedValue) <> ""))
             Evento(Forms.f_Vendas_Add, "f_Vendas_Add_KeyDown", Forms.f_Vendas_Add, New KeyEventArgs(Keys.F5))
-            Forms.f_Pagamentos.txtDinheiro.Text = "40,00"
-            Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13)))
+            Forms.f_Pagamentos.txtDinheiro.Text = "115,50"
+            Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13))) : System.Windows.Forms.Application.DoEvents()
             Assert.Equal("9", Consulta("Select Situacao from pvendac Where Id_Chave = @p0", varId).Rows(0)(0).ToString)
             Forms.f_Vendas_Add.Close()
             varPV.Close()
@@ -225,7 +237,7 @@ Public Class SalesJobsTests
 
             varPgto.cmdPagamentoP.PerformClick()
             varPgto.txtParcelas.Text = "2"
-            Evento(varPgto, "txtParcelas_KeyPress", varPgto.txtParcelas, New KeyPressEventArgs(Chr(13)))
+            Evento(varPgto, "txtParcelas_KeyPress", varPgto.txtParcelas, New KeyPressEventArgs(Chr(13))) : System.Windows.Forms.Application.DoEvents()
         End Using
         Dim varVenda As String = Consulta("Select Id_Chave from vendac Where CodigoCliente = '800001' Order by Id Desc").Rows(0)(0).ToString
         Dim varContas As DataTable = Consulta("Select CodigoParticipante, ValorParcela, Parcela from contas_rp Where Id_Referencia = @p0 Order by CodigoParticipante, Parcela", "VDC-" & varVenda)
@@ -243,8 +255,11 @@ Public Class SalesJobsTests
         Prepara()
         Dim varAntes As Integer = Consulta("Select Id from vendac Where CodigoCliente = '800001' and TotalVenda = 50").Rows.Count
         Using r As New Respostas(DialogResult.Yes)
+            ' Como f_Principal2 a abre: filha num painel, sem Activated; a abertura vem ao ser mostrada.
             Dim varTela As f_VendasPI = Forms.f_VendasPI
-            Abre(varTela, "f_Vendas_Add_Activated")
+            Forms.f_Principal2.Show()
+            FuncoesForm.openChildForm(varTela)
+            System.Windows.Forms.Application.DoEvents()
             varTela.txtCliente.Text = "800001"
             Evento(varTela, "txtCliente_KeyPress", varTela.txtCliente, New KeyPressEventArgs(Chr(13)))
             Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "800001")
@@ -252,9 +267,10 @@ Public Class SalesJobsTests
             Assert.Equal("50,00", varTela.lblTotalFinal.Text)
             Evento(varTela, "f_Vendas_Add_KeyDown", varTela, New KeyEventArgs(Keys.F5))
             Forms.f_Pagamentos.txtDinheiro.Text = "50,00"
-            Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13)))
+            Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13))) : System.Windows.Forms.Application.DoEvents()
             varTela.btnGravar.PerformClick()
             varTela.Close()
+            Forms.f_Principal2.Close()
         End Using
         Assert.Equal(varAntes + 1, Consulta("Select Id from vendac Where CodigoCliente = '800001' and TotalVenda = 50").Rows.Count)
     End Sub
@@ -278,6 +294,143 @@ Public Class SalesJobsTests
             varTela.Cancelar()
             varTela.Close()
         End Using
+    End Sub
+
+    ' Dois orçamentos seguidos são dois registros e cada um volta com todos os seus itens.
+    <Fact>
+    Public Sub Dois_orcamentos_sao_dois_registros_e_voltam_com_os_itens()
+        Prepara()
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varOrc As f_Orcamento_Add = Forms.f_Orcamento_Add
+            Abre(varOrc)
+            Dim varIds As New List(Of String)
+            For Each varSegundo As String In {"800003", "800001"}
+                varOrc.txtCliente.Text = "800001"
+                Evento(varOrc, "txtCliente_KeyPress", varOrc.txtCliente, New KeyPressEventArgs(Chr(13)))
+                Digita(varOrc, varOrc.grdProd, 0, "CodigoProduto", "800001")
+                Digita(varOrc, varOrc.grdProd, 1, "CodigoProduto", varSegundo)
+                varOrc.cmdGravar.PerformClick()
+                varIds.Add(Consulta("Select Id_Chave from orcamentoc Order by Id Desc").Rows(0)(0).ToString)
+            Next
+            Assert.NotEqual(varIds(0), varIds(1))
+            varOrc.lblID.Text = varIds(0)
+            varOrc.Procura_Orcamento()
+            Assert.Equal("85,50", varOrc.lblTotalFinal.Text)
+            Assert.Equal(2, varOrc.grdProd.Rows.Cast(Of DataGridViewRow).Count(Function(x) CStr(x.Cells("Descricao").FormattedValue) <> ""))
+            varOrc.Close()
+        End Using
+    End Sub
+
+    ' Quantidade numa linha sem produto: a linha sai depois do fim da edição, e a tela segue aberta.
+    <Fact>
+    Public Sub Linha_sem_produto_sai_sem_encerrar_o_programa()
+        Prepara()
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varOrc As f_Orcamento_Add = Forms.f_Orcamento_Add
+            Abre(varOrc)
+            Digita(varOrc, varOrc.grdProd, 0, "CodigoProduto", "800001")
+            Digita(varOrc, varOrc.grdProd, 1, "Quantidade", "2")
+            System.Windows.Forms.Application.DoEvents()
+            Assert.Equal(1, varOrc.grdProd.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow))
+            Assert.Equal("10,00", varOrc.lblTotalFinal.Text)
+            Assert.True(varOrc.Visible)
+            varOrc.Close()
+        End Using
+    End Sub
+
+    ' Venda sem pagamento é recusada, mesmo com outra aba à mostra (o "Documento" troca a aba).
+    <Fact>
+    Public Sub Venda_sem_pagamento_e_recusada()
+        Prepara()
+        Dim varAntes As Integer = Consulta("Select Id from vendac").Rows.Count
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_Vendas_Add = Forms.f_Vendas_Add
+            Abre(varTela)
+            Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "800001")
+            Forms.f_Pagamentos.lblValorPagar.Text = "10,00"
+            varTela.tab1.SelectedIndex = 2
+            varTela.cmdGravar.PerformClick()
+            Assert.Contains("Pagamento não finalizado.", r.Textos)
+            varTela.LblGravada.Visible = True
+            varTela.Close()
+        End Using
+        Assert.Equal(varAntes, Consulta("Select Id from vendac").Rows.Count)
+    End Sub
+
+    ' A condicional gravada aparece na consulta com o filtro que ela abre (cabin_data do mês).
+    <Fact>
+    Public Sub Condicional_gravada_aparece_na_consulta()
+        Prepara()
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varCd As f_Condicional_Add = Forms.f_Condicional_Add
+            Abre(varCd)
+            varCd.txtCliente.Text = "800001"
+            Evento(varCd, "txtCliente_KeyPress", varCd.txtCliente, New KeyPressEventArgs(Chr(13)))
+            Digita(varCd, varCd.grdProd, 0, "CodigoProduto", "800001")
+            Digita(varCd, varCd.grdProd, 0, "Entregue", "1")
+            varCd.cmdGravar.PerformClick()
+            Dim varId As String = Consulta("Select Id_Chave from condicionalc Order by Id Desc").Rows(0)(0).ToString
+            varCd.Close()
+            Dim varCons As f_Condicional_ConsE = Forms.f_Condicional_ConsE
+            varCons.Show()
+            Assert.Equal(1, varCons.grdDet.Rows.Cast(Of DataGridViewRow).Count(Function(x) CStr(x.Cells("IdChave").Value) = varId))
+            varCons.Close()
+        End Using
+    End Sub
+
+    ' Compra pelo XML com dois itens: numerados 1 e 2, com a série da nota e o vínculo com chave.
+    <Fact>
+    Public Sub Compra_pelo_XML_numera_os_itens_e_guarda_a_serie()
+        Prepara()
+        Dim varNF As String = CStr(New Random().Next(100000, 999999))
+        Dim varDet As String = ""
+        For Each varItem As String() In {New String() {"1", "X-1", "7890000800001"}, New String() {"2", "X-3", "7890000800033"}}
+            varDet &= "<det nItem=""" & varItem(0) & """><prod><cProd>" & varItem(1) & "</cProd><cEAN>" & varItem(2) & "</cEAN><xProd>ITEM " & varItem(1) & "</xProd><NCM>22021000</NCM><CFOP>5102</CFOP><uCom>UN</uCom><qCom>2.0000</qCom><vUnCom>5.00</vUnCom><vProd>10.00</vProd><indTot>1</indTot></prod>" &
+                "<imposto><ICMS><ICMS00><orig>0</orig><CST>00</CST><vBC>10.00</vBC><pICMS>18.00</pICMS><vICMS>0.00</vICMS></ICMS00></ICMS><PIS><PISAliq><CST>01</CST><vPIS>0.00</vPIS></PISAliq></PIS><COFINS><COFINSAliq><CST>01</CST><vCOFINS>0.00</vCOFINS></COFINSAliq></COFINS></imposto></det>"
+        Next
+        Dim varXML As String = Path.Combine(Path.GetTempPath, "compra-vendas-" & varNF & ".xml")
+        File.WriteAllText(varXML, "<?xml version=""1.0"" encoding=""UTF-8""?><nfeProc xmlns=""http://www.portalfiscal.inf.br/nfe"" versao=""4.00""><NFe><infNFe Id=""NFe3526126100000000010055003000" & varNF & "1000000010"" versao=""4.00"">" &
+            "<ide><cUF>35</cUF><natOp>VENDA</natOp><mod>55</mod><serie>3</serie><nNF>" & varNF & "</nNF><dhEmi>2026-12-01T10:00:00-03:00</dhEmi><tpNF>1</tpNF></ide>" &
+            "<emit><CNPJ>61000000000106</CNPJ><xNome>FORNECEDOR VENDAS</xNome><enderEmit><xLgr>RUA</xLgr><nro>1</nro><xBairro>B</xBairro><cMun>3550308</cMun><xMun>SAO PAULO</xMun><UF>SP</UF></enderEmit><IE>1</IE><CRT>3</CRT></emit>" &
+            "<dest><CNPJ>11222333000181</CNPJ><xNome>EMPRESA TESTE LTDA</xNome></dest>" & varDet & "<total><ICMSTot><vBC>20.00</vBC><vICMS>0.00</vICMS><vProd>20.00</vProd><vNF>20.00</vNF></ICMSTot></total></infNFe></NFe></nfeProc>")
+        If Consulta("Select Id from clientes Where Codigo = '800061'").Rows.Count = 0 Then
+            Executa("Insert into clientes (Ativo, Codigo, Nome, CPF, UF, TipoCF) values ('1', '800061', 'FORNECEDOR VENDAS', '61.000.000/0001-06', 'SP', '|C0||F1|')")
+        End If
+        Using r As New Respostas(DialogResult.OK)
+            Dim varTela As f_Compras_Add = Forms.f_Compras_Add
+            varTela.Show()
+            System.Windows.Forms.Application.DoEvents()
+            Evento(varTela, "Processa_XML", varXML)
+            varTela.cmdGravar.PerformClick()
+            varTela.Close()
+        End Using
+        Dim varNota As DataRow = Consulta("Select * from fiscalc Where TipoOperacao = 'Compra' and NumeroNFe = @p0", varNF).Rows(0)
+        Assert.Equal("3", varNota("SerieNFe").ToString)
+        Dim varItens As DataTable = Consulta("Select Item from fiscali Where Id_Referencia = @p0 Order by Item", "NFC-" & varNota("Id_Chave").ToString)
+        Assert.Equal({"1", "2"}, varItens.Rows.Cast(Of DataRow).Select(Function(x) x(0).ToString).ToArray)
+        Assert.Equal(0, Consulta("Select Id from produtos_fornecedores Where CodigoProdutoFornecedor in ('X-1', 'X-3') and (Id_Chave is null or Id_Chave = '')").Rows.Count)
+    End Sub
+
+    ' Procura de profissão do cadastro de clientes: as profissões já gravadas, a escolhida vai para o campo.
+    <Fact>
+    Public Sub Profissao_escolhida_na_procura_vai_para_o_cadastro()
+        Prepara()
+        Executa("Update clientes set Profissao = 'ENFERMEIRA' Where Codigo = '800001'")
+        Dim varTela As f_Clientes_Cad = Forms.f_Clientes_Cad
+        varTela.Show()
+        Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler varRelogio.Tick, Sub()
+                                            If Forms.f_FindGeral.Visible Then
+                                                varRelogio.Stop()
+                                                Forms.f_FindGeral.txtProcurar.Text = "ENFERM"
+                                                Forms.f_FindGeral.Confirma_Codigo()
+                                            End If
+                                        End Sub
+            varRelogio.Start()
+            varTela.cmdProfissao.PerformClick()
+        End Using
+        Assert.Equal("ENFERMEIRA", varTela.txtProfissao.Text)
+        varTela.Close()
     End Sub
 
 End Class

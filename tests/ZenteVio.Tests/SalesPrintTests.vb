@@ -22,6 +22,9 @@ Public Class SalesPrintTests
         If Consulta("Select Id from produtos Where CodigoProduto = '400001'").Rows.Count = 0 Then
             Consulta("Insert into produtos (CodigoProduto, Descricao, Unidade, PrecoVenda, CodigoBarras, TipoItem, NCM_SH, EstQuantidade_000001) values ('400001', 'PRODUTO TESTE IMPRESSAO', 'UN', '10.00', '|7890000400001|', '00', '6109.10.00', '100')")
         End If
+        For Each varCodigo As String In {"400002", "400003"}
+            If Consulta("Select Id from produtos Where CodigoProduto = @p0", varCodigo).Rows.Count = 0 Then Consulta("Insert into produtos (CodigoProduto, Descricao, Unidade, PrecoVenda, TipoItem, NCM_SH, EstQuantidade_000001) values (@p0, @p1, 'UN', '10.00', '00', '6109.10.00', '100')", varCodigo, "PRODUTO TROCA " & varCodigo)
+        Next
         If Consulta("Select Id from clientes Where Codigo = '400001'").Rows.Count = 0 Then
             Consulta("Insert into clientes (Codigo, Nome, CPF, UF, Municipio, Endereco, Numero, Bairro, LimiteCredito) values ('400001', 'CLIENTE TESTE IMPRESSAO', '529.982.247-25', 'SP', 'SAO PAULO', 'RUA B', '4', 'CENTRO', '1000')")
         End If
@@ -60,7 +63,7 @@ Public Class SalesPrintTests
         varTela.cmdPagamento.PerformClick()
         Forms.f_Pagamentos.LblComando.Text = "Imprimir"
         Forms.f_Pagamentos.txtDinheiro.Text = varValor
-        Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13)))
+        Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13))) : System.Windows.Forms.Application.DoEvents()
     End Sub
 
     Private Function Conector() As String
@@ -253,7 +256,7 @@ Public Class SalesPrintTests
                 Forms.f_Pagamentos.LblComando.Text = "Imprimir"
                 Forms.f_Pagamentos.cmdPagamentoP.PerformClick()
                 Forms.f_Pagamentos.txtParcelas.Text = "1"
-                Evento(Forms.f_Pagamentos, "txtParcelas_KeyPress", Forms.f_Pagamentos.txtParcelas, New KeyPressEventArgs(Chr(13)))
+                Evento(Forms.f_Pagamentos, "txtParcelas_KeyPress", Forms.f_Pagamentos.txtParcelas, New KeyPressEventArgs(Chr(13))) : System.Windows.Forms.Application.DoEvents()
                 varTela.Close()
             End Using
             varId = Consulta("Select Id_Chave from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)(0).ToString
@@ -325,7 +328,7 @@ Public Class SalesPrintTests
             varTela.cmdPagamento.PerformClick()
             Forms.f_Pagamentos.LblComando.Text = "Gravar"
             Forms.f_Pagamentos.txtDinheiro.Text = "20,00"
-            Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13)))
+            Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13))) : System.Windows.Forms.Application.DoEvents()
             varTela.Close()
         End Using
         Dim varId As String = Consulta("Select Id_Chave from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)(0).ToString
@@ -348,15 +351,9 @@ Public Class SalesPrintTests
             Assert.Equal(10.0, CDbl(varTroca.lblCreditoGerar.Text.Replace("R$", "")))
             ' O estorno sai como NF-e de entrada: a resposta 100 é dada aqui no lugar do conector.
             Directory.CreateDirectory(Path.Combine(Conector(), "Arquivos", "PDF"))
-            ' A troca recria a tela de venda (Show e Hide): no Windows o Show a ativa (Activated limpa a
-            ' tela e lê a numeração); sob o Xvfb o Activated é chamado aqui, no primeiro DoEvents dela.
-            Dim varAtivada As f_Vendas_Add = Nothing
+            ' A troca recria a tela de venda (Show e Hide): a abertura dela roda no Show, sem Activated.
             Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 20}
                 AddHandler varRelogio.Tick, Sub()
-                                                If Forms.m_f_Vendas_Add IsNot Nothing AndAlso Forms.m_f_Vendas_Add IsNot varAtivada Then
-                                                    varAtivada = Forms.m_f_Vendas_Add
-                                                    Evento(varAtivada, "f_Vendas_Add_Activated", varAtivada, EventArgs.Empty)
-                                                End If
                                                 For Each varPedido As String In Directory.GetFiles(Path.Combine(Conector(), "Entrada"), "NFe-*.xml")
                                                     Dim varNum As String = Path.GetFileNameWithoutExtension(varPedido).Split("-"c)(1)
                                                     File.Delete(varPedido)
@@ -366,7 +363,6 @@ Public Class SalesPrintTests
                                             End Sub
                 varTroca.Show()
                 Forms.f_Vendas_Add = Nothing
-                varAtivada = Nothing
                 varRelogio.Start()
                 varTroca.cmdImprimirEstorno.PerformClick()
             End Using
@@ -397,17 +393,14 @@ Public Class SalesPrintTests
             varTroca.txtCliente.Text = "400001"
             Evento(varTroca, "txtCliente_KeyPress", varTroca.txtCliente, New KeyPressEventArgs(Chr(13)))
             Evento(varTroca, "cmdSai_Click", varTroca.cmdSai, EventArgs.Empty)
-            Digita(varTroca, varTroca.grdProd, 0, "CodigoProduto", "400001")
-            Digita(varTroca, varTroca.grdProd, 0, "Quantidade", "1")
-            Assert.Equal("10,00", varTroca.lblTotalFinal.Text)
+            For varLinha As Integer = 0 To 2
+                Digita(varTroca, varTroca.grdProd, varLinha, "CodigoProduto", "40000" & (varLinha + 1))
+                Digita(varTroca, varTroca.grdProd, varLinha, "Quantidade", "1")
+            Next
+            Assert.Equal("30,00", varTroca.lblTotalFinal.Text)
             varTroca.txtCreditoUt.Text = "10,00"
-            Dim varAtivada As f_Vendas_Add = Nothing
             Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 20}
                 AddHandler varRelogio.Tick, Sub()
-                                                If Forms.m_f_Vendas_Add IsNot Nothing AndAlso Forms.m_f_Vendas_Add IsNot varAtivada Then
-                                                    varAtivada = Forms.m_f_Vendas_Add
-                                                    Evento(varAtivada, "f_Vendas_Add_Activated", varAtivada, EventArgs.Empty)
-                                                End If
                                                 For Each varPedido As String In Directory.GetFiles(Path.Combine(Conector(), "Entrada"), "NFCe-*.xml")
                                                     Dim varNum As String = Path.GetFileName(varPedido).Split("-"c)(1)
                                                     File.Delete(varPedido)
@@ -422,7 +415,8 @@ Public Class SalesPrintTests
             varTroca.Close()
         End Using
         Dim varVenda As DataRow = Consulta("Select * from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)
-        Assert.Equal(10.0, CDbl(varVenda("TotalVenda")))
+        Assert.Equal(30.0, CDbl(varVenda("TotalVenda")))
+        Assert.Equal({"400001", "400002", "400003"}, Consulta("Select CodigoProduto from vendai Where Id_Referencia = @p0 Order by CodigoProduto", "VDC-" & varVenda("Id_Chave").ToString).Rows.Cast(Of DataRow).Select(Function(x) x(0).ToString).ToArray)
         Assert.Equal("001", varVenda("CodigoTipoVenda").ToString)
         ' Envia_Venda chama só Imprime_NFCe (o retorno SEFAZ na venda é gravado por ImprimeDocumento):
         ' a venda leva o número da NFC-e, que foi autorizada e impressa.
