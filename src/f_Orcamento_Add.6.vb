@@ -379,6 +379,8 @@ Partial Public Class f_Orcamento_Add
             f_Vendas_Add.cboVendedor.Text = cboVendedor.Text
         End If
 
+        ' Sem edição aberta na grade da venda: no Mono, a linha nova em edição vira linha a mais ao se acrescentarem os itens.
+        f_Vendas_Add.grdProd.CancelEdit() : f_Vendas_Add.grdProd.EndEdit()
         For c = 0 To grdProd.Rows.Count - 1
             If grdProd.Rows(c).Cells("Descricao").FormattedValue.ToString <> "" Then
                 ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes, como em f_Condicional_Add.

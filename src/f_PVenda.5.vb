@@ -73,6 +73,8 @@ Partial Public Class f_PVenda
         'Pesquisa itens
         Dim x As Integer
         ' Rows keep the same index on both grids, and rows with an empty description are skipped.
+        ' Sem edição aberta na grade da venda: no Mono, a linha nova em edição vira linha a mais ao se acrescentarem os itens.
+        f_Vendas_Add.grdProd.CancelEdit() : f_Vendas_Add.grdProd.EndEdit()
         For x = 0 To Me.grdProd.Rows.Count - 1
             If Me.grdProd.Rows(x).Cells("Descricao").FormattedValue.ToString <> "" Then
                 ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes, como em f_Condicional_Add.

@@ -260,6 +260,8 @@ Partial Public Class f_Troca
         f_Vendas_Add.txtCliente.Text = txtCliente.Text
         f_Vendas_Add.Procura_Cliente(1)
         Dim II As Integer = 0
+        ' Sem edição aberta na grade da venda: no Mono, a linha nova em edição vira linha a mais ao se acrescentarem os itens.
+        f_Vendas_Add.grdProd.CancelEdit() : f_Vendas_Add.grdProd.EndEdit()
         For I = 0 To grdProdEnt.Rows.Count - 1
             If Not IsNumeric(grdProdEnt.Rows(I).Cells("Estornar").FormattedValue.ToString) Then grdProdEnt.Rows(I).Cells("Estornar").Value = "0"
             ' Only rows with a product code and a positive quantity are copied. II counts target
@@ -359,6 +361,8 @@ Partial Public Class f_Troca
         f_Vendas_Add.txtCliente.Text = txtCliente.Text
         f_Vendas_Add.Procura_Cliente(1)
         Dim II As Integer = 0
+        ' Sem edição aberta na grade da venda: no Mono, a linha nova em edição vira linha a mais ao se acrescentarem os itens.
+        f_Vendas_Add.grdProd.CancelEdit() : f_Vendas_Add.grdProd.EndEdit()
         For I = 0 To grdProd.Rows.Count - 1
             ' A linha nova em branco não leva produto (no Mono o "0" escrito nela se perde).
             If grdProd.Rows(I).IsNewRow Then Continue For

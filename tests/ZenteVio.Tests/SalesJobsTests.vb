@@ -423,6 +423,7 @@ Public Class SalesJobsTests
                                             If Forms.f_FindGeral.Visible Then
                                                 varRelogio.Stop()
                                                 Forms.f_FindGeral.txtProcurar.Text = "ENFERM"
+                                                Forms.f_FindGeral.grd1.CurrentCell = Forms.f_FindGeral.grd1.Rows(0).Cells("Codigo")
                                                 Forms.f_FindGeral.Confirma_Codigo()
                                             End If
                                         End Sub
