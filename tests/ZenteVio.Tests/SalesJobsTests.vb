@@ -428,7 +428,7 @@ Public Class SalesJobsTests
                                             End If
                                         End Sub
             varRelogio.Start()
-            varTela.cmdProfissao.PerformClick()
+            Evento(varTela, "cmdProfissao_Click", varTela.cmdProfissao, EventArgs.Empty) ' o botão fica numa aba
         End Using
         Assert.Equal("ENFERMEIRA", varTela.txtProfissao.Text)
         varTela.Close()
