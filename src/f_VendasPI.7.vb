@@ -162,6 +162,8 @@ Partial Public Class f_VendasPI
 
         ' Generic clearing comes first; the explicit resets below then restore the values this
         ' screen needs.
+        ' Como em f_Condicional_Add: no Mono, limpar a grade com uma edição aberta deixa nela um índice velho.
+        grdProd.CancelEdit()
         LimpaForm(Me, True, True, True, True)
 
         LblStatus.Text = "Limpando tela .. 3"

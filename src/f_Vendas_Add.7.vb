@@ -169,6 +169,8 @@ Partial Public Class f_Vendas_Add
         varCodigoOperacao = lblCodigoOperacao.Text
         DesabilitaControles(True, True)
         LblStatus.Text = "Limpando tela .. 2" : Application.DoEvents()
+        ' Como em f_Condicional_Add: no Mono, limpar a grade com uma edição aberta deixa nela um índice velho.
+        grdProd.CancelEdit()
         LimpaForm(Me, True, True, True, True)
         LblStatus.Text = "Limpando tela .. 3" : Application.DoEvents()
         fraEnd.Visible = False
