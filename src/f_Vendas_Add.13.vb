@@ -407,7 +407,10 @@ Partial Public Class f_Vendas_Add
                                                         varGrade.CurrentCell = varCelula
                                                         Exit Sub
                                                     End If
+                                                    ' Ir à célula fecha o que a tela abriu no meio tempo (e o CellEndEdit disso pode apagá-la): o valor volta.
+                                                    Dim varValor As Object = varLinha.Cells(e.ColumnIndex).Value
                                                     varGrade.CurrentCell = varGrade.Rows(e.RowIndex).Cells(e.ColumnIndex)
+                                                    varLinha.Cells(e.ColumnIndex).Value = varValor
                                                     varTratador(varGrade, e)
                                                     If varGrade.CurrentCell Is varGrade.Rows(e.RowIndex).Cells(e.ColumnIndex) And varGrade.NewRowIndex >= 0 Then varGrade.CurrentCell = varGrade.Rows(varGrade.NewRowIndex).Cells(e.ColumnIndex)
                                                 End Sub))
