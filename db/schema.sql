@@ -292,6 +292,10 @@ CREATE TABLE IF NOT EXISTS `condicionalc` (
   KEY `Id_Chave` (`Id_Chave`)
 ) ENGINE=MyISAM DEFAULT CHARSET=utf8mb4;
 
+-- cabin_data é a hora em que a condicional entra (a consulta filtra por ela); o MySqlCommandBuilder da tela grava
+-- NULL por cima do DEFAULT, e o gatilho põe a hora.
+CREATE TRIGGER IF NOT EXISTS `condicionalc_cabin_data` BEFORE INSERT ON `condicionalc` FOR EACH ROW SET NEW.cabin_data = IFNULL(NEW.cabin_data, NOW());
+
 CREATE TABLE IF NOT EXISTS `condicionali` (
   `Id` int(11) NOT NULL AUTO_INCREMENT,
   `cabin_data` datetime DEFAULT current_timestamp(),
@@ -1372,6 +1376,7 @@ CREATE TABLE IF NOT EXISTS `vendac` (
   `N_ChaveNFe` varchar(60) DEFAULT NULL,
   `N_CupomFiscal` varchar(60) DEFAULT NULL,
   `N_NFe` varchar(60) DEFAULT NULL,
+  `N_NotaFiscal` varchar(60) DEFAULT NULL,
   `N_NFServico` varchar(60) DEFAULT NULL,
   `N_RPS` varchar(60) DEFAULT NULL,
   `NomeCliente` varchar(150) DEFAULT NULL,

@@ -154,6 +154,7 @@ Partial Public Class f_Orcamento_Add
     End Sub
 
     Private Sub grdProd_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
+        If f_Vendas_Add.Linha_Nova_Depois(grdProd, e, AddressOf grdProd_CellEndEdit) Then Exit Sub
         Dim varColInt As Integer
         Dim varNome As String
         varColInt = e.ColumnIndex.ToString * 1
@@ -205,7 +206,9 @@ Partial Public Class f_Orcamento_Add
             ' quantity, price or discount is edited, unless it is the grid's placeholder new row.
             If grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").FormattedValue = "" Then
                 If grdProd.CurrentRow.IsNewRow = False Then
-                    grdProd.Rows.Remove(grdProd.CurrentRow)
+                    ' Sai depois que a grade deixou a célula, e a célula atual vai à linha nova: no Mono, tirar a linha dentro do CellEndEdit encerra o programa.
+                    Dim varLinha As DataGridViewRow = grdProd.CurrentRow
+                    BeginInvoke(New MethodInvoker(Sub() If varLinha.Index >= 0 Then grdProd.CurrentCell = Nothing : grdProd.Rows.Remove(varLinha) : grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1) : Calcula_Total(True, True)))
                     Try
                         ' There may be no next row to move to. The failure is ignored and focus
                         ' stays where it is.
@@ -269,6 +272,9 @@ Partial Public Class f_Orcamento_Add
     End Sub
 
     Private Sub Limpa_Tela()
+        ' Como em f_Condicional_Add: no Mono, limpar a grade com a linha nova em edição deixa nela um
+        ' índice velho, e a grade, ao se desenhar, encerra o programa.
+        grdProd.CancelEdit()
         Call LimpaForm(Me, True, True, True, True)
         cboTabela.Visible = False
         cboTabela.Text = "Preço Venda"
@@ -393,7 +399,7 @@ Partial Public Class f_Orcamento_Add
 
         ' The PDF2 template is used first, then the PDF template, and ExcelTeste only when neither
         ' file exists.
-        If System.IO.File.Exists(varArq) = True Then
+        If System.IO.File.Exists(Path_Local(varArq)) = True Then
 
             Dim varImp As String
 
@@ -411,7 +417,7 @@ Partial Public Class f_Orcamento_Add
         Else
 
 
-            If System.IO.File.Exists(AFuncoes.App_Path() & "\Relatorios\Orcamento\PDF-Orcamento48.html") = True Then
+            If System.IO.File.Exists(Path_Local(AFuncoes.App_Path() & "\Relatorios\Orcamento\PDF-Orcamento48.html")) = True Then
 
                 '--------------- Devido ao texto do rodap? n?o estar passando, retirar documento ?PDF- caso haja corre??o no HTML no texto
                 GeraPDF(Me, AFuncoes.App_Path() & "\Relatorios\Orcamento\PDF-Orcamento48.html", False)

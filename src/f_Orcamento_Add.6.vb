@@ -260,7 +260,6 @@ Partial Public Class f_Orcamento_Add
         ' Each stored item is written into the last grid row and Procura_Produto fills that row,
         ' so editing starts on the first row.
         grdProd.CurrentCell = grdProd.Rows(0).Cells(1)
-        grdProd.BeginEdit(True)
 
         For c = 0 To ADOrs2.Rows.Count - 1
             ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes.
@@ -380,8 +379,12 @@ Partial Public Class f_Orcamento_Add
             f_Vendas_Add.cboVendedor.Text = cboVendedor.Text
         End If
 
+        ' Sem edição aberta na grade da venda: no Mono, a linha nova em edição vira linha a mais ao se acrescentarem os itens.
+        f_Vendas_Add.grdProd.CancelEdit() : f_Vendas_Add.grdProd.EndEdit()
         For c = 0 To grdProd.Rows.Count - 1
             If grdProd.Rows(c).Cells("Descricao").FormattedValue.ToString <> "" Then
+                ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes, como em f_Condicional_Add.
+                If f_Vendas_Add.grdProd.Rows(c).IsNewRow Then f_Vendas_Add.grdProd.Rows.Add() : f_Vendas_Add.grdProd.CurrentCell = f_Vendas_Add.grdProd.Rows(c).Cells(1)
                 f_Vendas_Add.grdProd.Rows(c).Cells("CodigoProduto").Value = grdProd.Rows(c).Cells("CodigoProduto").FormattedValue.ToString
                 f_Vendas_Add.grdProd.CurrentCell = f_Vendas_Add.grdProd.Rows(c).Cells("Descricao")
                 f_Vendas_Add.Procura_Produto()
@@ -455,7 +458,7 @@ Partial Public Class f_Orcamento_Add
             Dim varArquivo As String = App_Path() & "\Relatorios\Orcamento\PDF2-OrcamentoA4.html"
             ' An HTML template takes priority and is printed as a PDF; only without it is the XML
             ' layout used.
-            If File.Exists(varArquivo) Then
+            If File.Exists(Path_Local(varArquivo)) Then
                 Dim f_PDF As New Veltatia_PDF_Form
                 f_PDF.GeraPDF(Me, varArquivo)
                 AFuncoes.PDF_Print2(varArquivo, varImpressorPadrao)

@@ -73,8 +73,12 @@ Partial Public Class f_PVenda
         'Pesquisa itens
         Dim x As Integer
         ' Rows keep the same index on both grids, and rows with an empty description are skipped.
+        ' Sem edição aberta na grade da venda: no Mono, a linha nova em edição vira linha a mais ao se acrescentarem os itens.
+        f_Vendas_Add.grdProd.CancelEdit() : f_Vendas_Add.grdProd.EndEdit()
         For x = 0 To Me.grdProd.Rows.Count - 1
             If Me.grdProd.Rows(x).Cells("Descricao").FormattedValue.ToString <> "" Then
+                ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes, como em f_Condicional_Add.
+                If f_Vendas_Add.grdProd.Rows(x).IsNewRow Then f_Vendas_Add.grdProd.Rows.Add() : f_Vendas_Add.grdProd.CurrentCell = f_Vendas_Add.grdProd.Rows(x).Cells(1)
                 f_Vendas_Add.grdProd.Rows(x).Cells("CodigoProduto").Value = Me.grdProd.Rows(x).Cells("CodigoProduto").FormattedValue.ToString
                 ' The product lookup works on the current cell, so it is pointed at this row
                 ' before the lookup and again after it.
@@ -506,7 +510,7 @@ Partial Public Class f_PVenda
         cmdImprimir.Enabled = False
         If Grava_Registro() Then
             Dim varArq As String = App_Path() & "\Relatorios\Orcamento\PDF2-Orcamento48.html"
-            If System.IO.File.Exists(varArq) Then
+            If System.IO.File.Exists(Path_Local(varArq)) Then
                 Dim varPDF As New Veltatia_PDF_Form
                 varPDF.GeraPDF(Me, varArq)
                 PDF_Print2(varArq, Config_VeltaTia("NFCe-ImpressoraPadrao", "", True, False, "*", ""))
@@ -517,6 +521,9 @@ Partial Public Class f_PVenda
     End Sub
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+        ' Como em f_Condicional_Add: no Mono, limpar a grade com a linha nova em edição deixa nela um
+        ' índice velho, e a grade, ao se desenhar, encerra o programa.
+        grdProd.CancelEdit()
         LimpaForm(Me, True, True, True, True)
         f_Pagamentos.Limpa_Zerando()
         varTyCliente = New tyClientes
@@ -632,6 +639,7 @@ Partial Public Class f_PVenda
     End Sub
 
     Private Sub grdProd_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
+        If f_Vendas_Add.Linha_Nova_Depois(grdProd, e, AddressOf grdProd_CellEndEdit) Then Exit Sub
         Dim varNome As String = grdProd.Columns(e.ColumnIndex).Name
 
         If varNome = "CodBarras" Then
@@ -650,7 +658,9 @@ Partial Public Class f_PVenda
         ' Linha sem produto (sem descrição) sai ao editar quantidade, preço ou desconto.
         If varNome = "Quantidade" Or varNome = "ValorUnitario" Or varNome = "Desconto" Then
             If grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").FormattedValue = "" And Not grdProd.CurrentRow.IsNewRow Then
-                grdProd.Rows.Remove(grdProd.CurrentRow)
+                ' Sai depois que a grade deixou a célula, e a célula atual vai à linha nova: no Mono, tirar a linha dentro do CellEndEdit encerra o programa.
+                Dim varLinha As DataGridViewRow = grdProd.CurrentRow
+                BeginInvoke(New MethodInvoker(Sub() If varLinha.Index >= 0 Then grdProd.CurrentCell = Nothing : grdProd.Rows.Remove(varLinha) : grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1) : Calcula_Total(True, True)))
             End If
         End If
         Calcula_Total(True, True)

@@ -386,6 +386,38 @@ Partial Public Class f_Vendas_Add
     End Sub
 
     ''' <summary>
+    ''' No Mono a linha nova da grade só vira linha depois do CellEndEdit (até lá suas células leem
+    ''' vazias, e o valor digitado nela se perderia para a tela). No CellEndEdit de uma linha nova
+    ''' devolve True e roda o tratador depois, com a linha já gravada e a célula atual nela, voltando
+    ''' então à linha nova como o Enter faz. No Windows a linha já vira linha ao digitar.
+    ''' </summary>
+    Friend Shared Function Linha_Nova_Depois(varGrade As DataGridView, e As DataGridViewCellEventArgs, varTratador As DataGridViewCellEventHandler) As Boolean
+        If Not varGrade.Rows(e.RowIndex).IsNewRow Then Return False
+        Dim varLinha As DataGridViewRow = varGrade.Rows(e.RowIndex)
+        varGrade.BeginInvoke(New MethodInvoker(Sub()
+                                                    If varLinha.Index <> e.RowIndex OrElse varLinha.IsNewRow Then Exit Sub
+                                                    If CStr(varLinha.Cells(e.ColumnIndex).FormattedValue) = "" Then
+                                                        ' Nada digitado (uma edição aberta e fechada na linha nova): em branco ela sai, pois no
+                                                        ' Windows nem viraria linha; preenchida depois pelo código, fica como está.
+                                                        If varLinha.Cells.Cast(Of DataGridViewCell).Any(Function(x) CStr(x.Value) <> "") Then Exit Sub
+                                                        Dim varCelula As DataGridViewCell = varGrade.CurrentCell
+                                                        varGrade.CurrentCell = Nothing
+                                                        varGrade.Rows.Remove(varLinha)
+                                                        If varCelula Is Nothing OrElse varCelula.RowIndex < 0 Then varCelula = varGrade.Rows(varGrade.Rows.Count - 1).Cells(e.ColumnIndex)
+                                                        varGrade.CurrentCell = varCelula
+                                                        Exit Sub
+                                                    End If
+                                                    ' Ir à célula fecha o que a tela abriu no meio tempo (e o CellEndEdit disso pode apagá-la): o valor volta.
+                                                    Dim varValor As Object = varLinha.Cells(e.ColumnIndex).Value
+                                                    varGrade.CurrentCell = varGrade.Rows(e.RowIndex).Cells(e.ColumnIndex)
+                                                    varLinha.Cells(e.ColumnIndex).Value = varValor
+                                                    varTratador(varGrade, e)
+                                                    If varGrade.CurrentCell Is varGrade.Rows(e.RowIndex).Cells(e.ColumnIndex) And varGrade.NewRowIndex >= 0 Then varGrade.CurrentCell = varGrade.Rows(varGrade.NewRowIndex).Cells(e.ColumnIndex)
+                                                End Sub))
+        Return True
+    End Function
+
+    ''' <summary>
     ''' Recalcula os totais de uma grade de produtos das telas de venda (venda, orçamento,
     ''' pré-venda, condicional, troca). Com varRecalculaItens o Total de cada item é refeito
     ''' (Quantidade x ValorUnitario menos o Desconto em %); sem ele o Total já na grade fica
@@ -500,8 +532,9 @@ Partial Public Class f_Vendas_Add
         End If
 
         ' O pagamento está finalizado quando a tela de pagamentos não tem mais valor a pagar (uma tela
-        ' nova mostra "0,00"; a troca a preenche sem mostrá-la).
-        If LblGravada.Visible = False And cmdPagamento.Visible = True Then
+        ' nova mostra "0,00"; a troca a preenche sem mostrá-la). Só a operação de caixa CR dispensa o
+        ' pagamento (Procura_Operacao esconde o botão): o botão, numa aba não mostrada, lê invisível.
+        If LblGravada.Visible = False And varTyOperacao.TipoCaixa <> "CR" Then
             If f_Pagamentos.lblValorPagar.Text <> "" Then
                 MsgBox("Pagamento não finalizado.", MsgBoxStyle.Information, "Aviso")
                 Exit Function

@@ -11,6 +11,7 @@ Partial Public Class f_Vendas_Add
     Inherits System.Windows.Forms.Form
 
     Private Sub grdProd_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
+        If f_Vendas_Add.Linha_Nova_Depois(grdProd, e, AddressOf grdProd_CellEndEdit) Then Exit Sub
         Dim Coluna As Integer = e.ColumnIndex.ToString * 1
         Dim ColunaName As String = grdProd.Columns(Coluna).Name
         Dim Calcula As Boolean = True
@@ -56,7 +57,9 @@ Partial Public Class f_Vendas_Add
             If grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").FormattedValue = "" Then
                 If Not (grdProd.CurrentRow.IsNewRow) Then
                     Try
-                        grdProd.Rows.Remove(grdProd.CurrentRow)
+                        ' Sai depois que a grade deixou a célula, e a célula atual vai à linha nova: no Mono, tirar a linha dentro do CellEndEdit encerra o programa.
+                        Dim varLinha As DataGridViewRow = grdProd.CurrentRow
+                        BeginInvoke(New MethodInvoker(Sub() If varLinha.Index >= 0 Then grdProd.CurrentCell = Nothing : grdProd.Rows.Remove(varLinha) : grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1) : Calcula_Total(True, True)))
                         grdProd.CurrentCell = grdProd.Rows(grdProd.CurrentRow.Index + 1).Cells("CodBarras")
                     Catch ex As Exception
 
@@ -166,6 +169,8 @@ Partial Public Class f_Vendas_Add
         varCodigoOperacao = lblCodigoOperacao.Text
         DesabilitaControles(True, True)
         LblStatus.Text = "Limpando tela .. 2" : Application.DoEvents()
+        ' Como em f_Condicional_Add: no Mono, limpar a grade com uma edição aberta deixa nela um índice velho.
+        grdProd.CancelEdit()
         LimpaForm(Me, True, True, True, True)
         LblStatus.Text = "Limpando tela .. 3" : Application.DoEvents()
         fraEnd.Visible = False
@@ -439,7 +444,7 @@ Partial Public Class f_Vendas_Add
         Dim NomeHTML As String = App_Path() + "\Relatorios\Caixa\PDF2-ValeCredito.html"
         ' The PDF template is used when present. Otherwise the HTML route switches the default
         ' printer first.
-        If File.Exists(NomeHTML) Then
+        If File.Exists(Path_Local(NomeHTML)) Then
             Dim AFPDF As New Veltatia_PDF_Form
             AFPDF.GeraPDF(Me, NomeHTML)
             AFPDF.PDF_Open(NomeHTML)
@@ -463,7 +468,7 @@ Partial Public Class f_Vendas_Add
             Try
                 ' The filled file replaces the template output. A write error is reported, but
                 ' WebPrint still prints whatever file exists.
-                If IO.File.Exists(Arq) Then Kill(Arq)
+                If IO.File.Exists(Path_Local(Arq)) Then Kill(Path_Local(Arq))
                 IO.File.WriteAllText(Arq, ConteudoHTML, System.Text.Encoding.Default)
             Catch ex As Exception
                 MsgBox("Erro : " & ex.Message)
