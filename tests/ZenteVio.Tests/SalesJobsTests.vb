@@ -391,10 +391,10 @@ Public Class SalesJobsTests
         Dim varXML As String = Path.Combine(Path.GetTempPath, "compra-vendas-" & varNF & ".xml")
         File.WriteAllText(varXML, "<?xml version=""1.0"" encoding=""UTF-8""?><nfeProc xmlns=""http://www.portalfiscal.inf.br/nfe"" versao=""4.00""><NFe><infNFe Id=""NFe3526126100000000010055003000" & varNF & "1000000010"" versao=""4.00"">" &
             "<ide><cUF>35</cUF><natOp>VENDA</natOp><mod>55</mod><serie>3</serie><nNF>" & varNF & "</nNF><dhEmi>2026-12-01T10:00:00-03:00</dhEmi><tpNF>1</tpNF></ide>" &
-            "<emit><CNPJ>61000000000106</CNPJ><xNome>FORNECEDOR VENDAS</xNome><enderEmit><xLgr>RUA</xLgr><nro>1</nro><xBairro>B</xBairro><cMun>3550308</cMun><xMun>SAO PAULO</xMun><UF>SP</UF></enderEmit><IE>1</IE><CRT>3</CRT></emit>" &
+            "<emit><CNPJ>80006100000106</CNPJ><xNome>FORNECEDOR VENDAS</xNome><enderEmit><xLgr>RUA</xLgr><nro>1</nro><xBairro>B</xBairro><cMun>3550308</cMun><xMun>SAO PAULO</xMun><UF>SP</UF></enderEmit><IE>1</IE><CRT>3</CRT></emit>" &
             "<dest><CNPJ>11222333000181</CNPJ><xNome>EMPRESA TESTE LTDA</xNome></dest>" & varDet & "<total><ICMSTot><vBC>20.00</vBC><vICMS>0.00</vICMS><vProd>20.00</vProd><vNF>20.00</vNF></ICMSTot></total></infNFe></NFe></nfeProc>")
         If Consulta("Select Id from clientes Where Codigo = '800061'").Rows.Count = 0 Then
-            Executa("Insert into clientes (Ativo, Codigo, Nome, CPF, UF, TipoCF) values ('1', '800061', 'FORNECEDOR VENDAS', '61.000.000/0001-06', 'SP', '|C0||F1|')")
+            Executa("Insert into clientes (Ativo, Codigo, Nome, CPF, UF, TipoCF) values ('1', '800061', 'FORNECEDOR VENDAS', '80.006.100/0001-06', 'SP', '|C0||F1|')")
         End If
         Using r As New Respostas(DialogResult.OK)
             Dim varTela As f_Compras_Add = Forms.f_Compras_Add

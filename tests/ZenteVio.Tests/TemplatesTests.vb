@@ -181,7 +181,7 @@ Public Class TemplatesTests
         Dim varArquivo As String = Saida("PDF2-Orcamento48.html")
         File.Copy(Modelo("Orcamento\PDF2-Orcamento48.html"), varArquivo)
         Using varTela As New f_Orcamento_Add
-            varTela.lblCliente.Text = "Maria da Silva"
+            varTela.txtNome.Text = "Maria da Silva"
             varTela.lblTotalFinal.Text = "50,00"
             Dim varLinha As Integer = varTela.grdProd.Rows.Add()
             varTela.grdProd.Rows(varLinha).Cells("Descricao").Value = "Arroz 5kg"
