@@ -385,8 +385,8 @@ Proximo_Cone:
              & "" & varSQLCC & " group by c.CentroCusto, c.TipoES"
 
         Adaptador = New MySql.Data.MySqlClient.MySqlDataAdapter(varComando, ADOCom)
-        If dtpDe.Checked = True Then Adaptador.SelectCommand.Parameters.AddWithValue("@De", Format(dtpDe.Value, "yyyy-MM-dd"))
-        If dtpAte.Checked = True Then Adaptador.SelectCommand.Parameters.AddWithValue("@Ate", Format(dtpAte.Value, "yyyy-MM-dd"))
+        If dtpDe.Checked = True Then Adaptador.SelectCommand.Parameters.AddWithValue("@De", Format(dtpDe.Value, "yyyyMMdd"))
+        If dtpAte.Checked = True Then Adaptador.SelectCommand.Parameters.AddWithValue("@Ate", Format(dtpAte.Value, "yyyyMMdd"))
         Adaptador.Fill(dt)
 
         For K = 0 To dt.Rows.Count - 1
@@ -404,8 +404,8 @@ Proximo_Cone:
             Else
 
             End If
-            ' The balance is inflow minus outflow. For example, 500 in and 320 out gives 180.
-            grdCentroCusto.Rows(varRow).Cells("CCSaldo").Value = grdCentroCusto.Rows(varRow).Cells("Entrada").Value - (grdCentroCusto.Rows(varRow).Cells("Saida").Value * 1)
+            ' The balance is inflow minus outflow. Outflows are stored negative, so 500 in and -320 out gives 180.
+            grdCentroCusto.Rows(varRow).Cells("CCSaldo").Value = grdCentroCusto.Rows(varRow).Cells("Entrada").Value + (grdCentroCusto.Rows(varRow).Cells("Saida").Value * 1)
 
             ' A balance of exactly zero keeps the default color.
             If grdCentroCusto.Rows(varRow).Cells("CCSaldo").Value < 0 Then

@@ -381,7 +381,6 @@ Partial Class f_ContasP_Add
         Me.txtCPF.Name = "txtCPF"
         Me.txtCPF.Size = New System.Drawing.Size(110, 23)
         Me.txtCPF.TabIndex = 13
-        Me.txtCPF.Mask = "000.000.000-00"
         '
         'cmdNew
         '
@@ -611,7 +610,6 @@ Partial Class f_ContasP_Add
         Me.cboTipoOC.Name = "cboTipoOC"
         Me.cboTipoOC.Size = New System.Drawing.Size(130, 23)
         Me.cboTipoOC.TabIndex = 46
-        Me.cboTipoOC.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
         Me.cboTipoOC.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         '
         'Label4

@@ -355,7 +355,8 @@ Partial Public Class f_ContasR_Add
     ''' the same edits are not sent again.
     ''' </summary>
     Private Sub Grava_ContaAberta()
-        'Grava alterações das contas em aberto
+        'Grava alterações das contas em aberto (nada a gravar se a aba "Em aberto" nunca foi carregada)
+        If IsNothing(myData_Ab) Then Exit Sub
         Dim changes As DataTable = myData_Ab.GetChanges()
         If Not IsNothing(changes) Then
             BD_TableUpdate("Contas_RP", changes, "Id_Chave")

@@ -364,7 +364,6 @@ Partial Class f_ContasR_Add
         Me.txtCPF.Name = "txtCPF"
         Me.txtCPF.Size = New System.Drawing.Size(110, 23)
         Me.txtCPF.TabIndex = 13
-        Me.txtCPF.Mask = "000.000.000-00"
         '
         'cmdNew
         '

@@ -122,7 +122,7 @@ Public Class f_DRE
         webDRE.AllowNavigation = False
 
         Dim varArquivoRel As String = App_Path() & "\Relatorios\ContasPagar\Rel-GrafCP.html"
-        If System.IO.File.Exists(varArquivoRel) Then Kill(varArquivoRel)
+        If System.IO.File.Exists(Path_Local(varArquivoRel)) Then Kill(Path_Local(varArquivoRel))
         System.IO.File.WriteAllText(varArquivoRel, NewLine)
 
     End Sub
@@ -134,8 +134,8 @@ Public Class f_DRE
         '- - - - - - - - - - - - - - - - - - - - - - - -
         Dim ADOCmd As MySql.Data.MySqlClient.MySqlDataAdapter
         Dim DtoDataTablePC As New System.Data.DataTable
-        ' Start of the five months read by the loop, 01/2016 to 05/2016.
-        Dim DtaInicio As Date = "01/01/2016"
+        ' Start of the five months read by the loop: the four months before the current one and the current one.
+        Dim DtaInicio As Date = DateSerial(Year(Date.Today), Month(Date.Today) - 4, 1)
 
         grdDREs.Columns.Clear()
         grdDREs.Columns.Add("Titulo", "Titulo ->")

@@ -122,17 +122,17 @@ Partial Public Class f_Vendas_ConsE
                 ' Date and time are compared as separate columns, so the time bounds apply to
                 ' every day in the range. With 08:00:00 to 18:00:00 over three days, only sales
                 ' between those hours on each day are returned, not one continuous span.
-                varWhere = varWhere & " and VendaC.DataIND >= '" & Format(cmdDataIni.Value, "yyyyMMdd") & "' and VendaC.HoraTXT >= '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(dtHoraIni.Text) & "' "
+                varWhere = varWhere & " and VendaC.DataIND >= '" & Format(cmdDataIni.Value, "yyyyMMdd") & "' and VendaC.HoraTXT >= '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Format(dtHoraIni.Value, "HH:mm:ss")) & "' "
             End If
             If cmdDataFim.Checked = True Then
-                varWhere = varWhere & " and VendaC.DataIND <= '" & Format(cmdDataFim.Value, "yyyyMMdd") & "' and VendaC.HoraTXT <= '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(dtHoraFim.Text) & "' "
+                varWhere = varWhere & " and VendaC.DataIND <= '" & Format(cmdDataFim.Value, "yyyyMMdd") & "' and VendaC.HoraTXT <= '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Format(dtHoraFim.Value, "HH:mm:ss")) & "' "
             End If
         Else
             If cmdDataIni.Checked = True Then
-                varWhere = varWhere & " and VendaC.DataOperacao >= '" & Format(cmdDataIni.Value, "yyyy-MM-dd") & "' and VendaC.HoraTXT >= '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(dtHoraIni.Text) & "' "
+                varWhere = varWhere & " and VendaC.DataOperacao >= '" & Format(cmdDataIni.Value, "yyyy-MM-dd") & "' and VendaC.HoraTXT >= '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Format(dtHoraIni.Value, "HH:mm:ss")) & "' "
             End If
             If cmdDataFim.Checked = True Then
-                varWhere = varWhere & " and VendaC.DataOperacao <= '" & Format(cmdDataFim.Value, "yyyy-MM-dd") & "' and VendaC.HoraTXT <= '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(dtHoraFim.Text) & "' "
+                varWhere = varWhere & " and VendaC.DataOperacao <= '" & Format(cmdDataFim.Value, "yyyy-MM-dd") & "' and VendaC.HoraTXT <= '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Format(dtHoraFim.Value, "HH:mm:ss")) & "' "
             End If
         End If
 
@@ -298,10 +298,10 @@ Partial Public Class f_Vendas_ConsE
         End If
         ' Here dates always match on DataIND as yyyyMMdd, whatever the database pattern.
         If cmdDataIni.Checked = True Then
-            varWhere = varWhere & " and DataIND >= '" & Format(cmdDataIni.Value, "yyyyMMdd") & "' and HoraTXT >= '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(dtHoraIni.Text) & "' "
+            varWhere = varWhere & " and DataIND >= '" & Format(cmdDataIni.Value, "yyyyMMdd") & "' and HoraTXT >= '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Format(dtHoraIni.Value, "HH:mm:ss")) & "' "
         End If
         If cmdDataFim.Checked = True Then
-            varWhere = varWhere & " and DataIND <= '" & Format(cmdDataFim.Value, "yyyyMMdd") & "' and HoraTXT <= '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(dtHoraFim.Text) & "' "
+            varWhere = varWhere & " and DataIND <= '" & Format(cmdDataFim.Value, "yyyyMMdd") & "' and HoraTXT <= '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Format(dtHoraFim.Value, "HH:mm:ss")) & "' "
         End If
         ' The grouping is appended to the filter, so nothing may be added to varWhere after this
         ' line.

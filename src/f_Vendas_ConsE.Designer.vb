@@ -1007,7 +1007,6 @@ Partial Class f_Vendas_ConsE
         Me.grdProd2.Name = "grdProd2"
         Me.grdProd2.Size = New System.Drawing.Size(852, 310)
         Me.grdProd2.TabIndex = 63
-        Me.grdProd2.AllowUserToAddRows = False
         Me.grdProd2.ReadOnly = True
         '
         'Label5
@@ -1380,6 +1379,7 @@ Partial Class f_Vendas_ConsE
         '
         Me.Chart1.Location = New System.Drawing.Point(432, 6)
         Me.Chart1.Name = "Chart1"
+        Me.Chart1.ChartAreas.Add(New System.Windows.Forms.DataVisualization.Charting.ChartArea("ChartArea1"))
         Me.Chart1.Size = New System.Drawing.Size(420, 310)
         Me.Chart1.TabIndex = 99
         '
@@ -1482,6 +1482,7 @@ Partial Class f_Vendas_ConsE
         '
         Me.ChartVd.Location = New System.Drawing.Point(432, 6)
         Me.ChartVd.Name = "ChartVd"
+        Me.ChartVd.ChartAreas.Add(New System.Windows.Forms.DataVisualization.Charting.ChartArea("ChartArea1"))
         Me.ChartVd.Size = New System.Drawing.Size(420, 310)
         Me.ChartVd.TabIndex = 109
         '
