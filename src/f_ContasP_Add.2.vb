@@ -278,9 +278,10 @@ Partial Public Class f_ContasP_Add
         Dim varNomeColuna As String = grdVencimentos.Columns(iColuna).Name
 
         If varNomeColuna = "Valor" Then
-            ' Non-numeric input becomes 0 first, so FormatCurrency always receives a number.
+            ' Non-numeric input becomes 0 first, so FormatCurrency always receives a number (Value: on the
+            ' grid's new row Mono keeps no value and FormattedValue stays "").
             If IsNumeric(grdVencimentos.Rows(grdVencimentos.CurrentRow.Index).Cells("Valor").FormattedValue.ToString) = False Then grdVencimentos.Rows(grdVencimentos.CurrentRow.Index).Cells("Valor").Value = 0
-            grdVencimentos.Rows(grdVencimentos.CurrentRow.Index).Cells("Valor").Value = FormatCurrency(grdVencimentos.Rows(grdVencimentos.CurrentRow.Index).Cells("Valor").FormattedValue, , TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            grdVencimentos.Rows(grdVencimentos.CurrentRow.Index).Cells("Valor").Value = FormatCurrency(grdVencimentos.Rows(grdVencimentos.CurrentRow.Index).Cells("Valor").Value, , TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
         End If
 
         If varNomeColuna = "Vencimento" Then grdVencimentos.Rows(grdVencimentos.CurrentRow.Index).Cells("Vencimento").Value = Converte_Data(grdVencimentos.Rows(grdVencimentos.CurrentRow.Index).Cells("Vencimento").FormattedValue, 9999, False)

@@ -242,7 +242,7 @@ Partial Public Class f_ContasR_Add
 
         If varNomeColuna = "Valor" Then
             If IsNumeric(Linha.Cells("Valor").FormattedValue.ToString) = False Then Linha.Cells("Valor").Value = 0
-            Linha.Cells("Valor").Value = FormatCurrency(Linha.Cells("Valor").FormattedValue, , TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+            Linha.Cells("Valor").Value = FormatCurrency(Linha.Cells("Valor").Value, , TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
         End If
         If varNomeColuna = "Vencimento" Then Linha.Cells("Vencimento").Value = Converte_Data(Linha.Cells("Vencimento").FormattedValue, 9999, False)
 

@@ -155,7 +155,8 @@ Public Class f_DRE
             varSQL = " Where Contas_RP.Id <> '' "
             varSQL = varSQL & " and TipoRP = 'P'  "
 
-            If lblCodigo.Text <> "" Then
+            ' The root node (Principal), "GP", filters nothing: every account is shown.
+            If lblCodigo.Text <> "" And lblCodigo.Text <> "GP" Then
                 varSQL = varSQL & " and Contas_RP.CPlanoContas like @Codigo "
                 ' Grouping length is segments times 3 plus 3, e.g. "003.01" has 2 segments and
                 ' gives 9, so totals are grouped one level below the selected code. With no

@@ -41,6 +41,25 @@ Public Class FinanceJobsTests
         End Using
     End Sub
 
+    ' O texto de um PDF gerado pelo programa, na ordem em que foi escrito.
+    Private Shared Function Textos(ByVal varArquivo As String) As String
+        Dim varTexto As New System.Text.StringBuilder
+        For Each varPagina As PdfSharp.Pdf.PdfPage In PdfSharp.Pdf.IO.PdfReader.Open(varArquivo, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages
+            Junta(PdfSharp.Pdf.Content.ContentReader.ReadContent(varPagina), varTexto)
+        Next
+        Return varTexto.ToString
+    End Function
+
+    Private Shared Sub Junta(ByVal varObjeto As PdfSharp.Pdf.Content.Objects.CObject, ByVal varTexto As System.Text.StringBuilder)
+        If TypeOf varObjeto Is PdfSharp.Pdf.Content.Objects.CString Then varTexto.Append(CType(varObjeto, PdfSharp.Pdf.Content.Objects.CString).Value).Append(" ")
+        If TypeOf varObjeto Is PdfSharp.Pdf.Content.Objects.COperator Then Junta(CType(varObjeto, PdfSharp.Pdf.Content.Objects.COperator).Operands, varTexto)
+        If TypeOf varObjeto Is PdfSharp.Pdf.Content.Objects.CSequence Then
+            For Each varItem In CType(varObjeto, PdfSharp.Pdf.Content.Objects.CSequence)
+                Junta(varItem, varTexto)
+            Next
+        End If
+    End Sub
+
     ' Chama o tratador (Private) de um botão que a tela deixa escondido por configuração.
     Private Sub Handler(ByVal varTela As Form, ByVal varNome As String)
         varTela.GetType.GetMethod(varNome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(varTela, {varTela, EventArgs.Empty})
@@ -56,6 +75,8 @@ Public Class FinanceJobsTests
             Dim varTela As f_ContasR_Add = Telas.f_ContasR_Add
             varTela.Show()
             Application.DoEvents()
+            ' sair da grade "Em aberto" (ao fechar a tela) antes de ela ser carregada não grava nada
+            Handler(varTela, "grdAbertas_Validated")
             varTela.txtCliente.Text = "700021"
             varTela.Procura_Cliente()
             varTela.txtDocumento.Text = "7DOC21"
@@ -66,11 +87,13 @@ Public Class FinanceJobsTests
             Assert.Equal("00", varConta.Rows(0)("Situacao"))
             Dim varChave As String = varConta.Rows(0)("Id_Chave").ToString
 
-            varTela.txtCliente.Text = "700021"
+            ' "Em aberto" sem cliente na tela lista as contas de todos; marca-se a deste cliente
+            varTela.txtCliente.Text = ""
             varTela.Procura_Cliente()
             varTela.cmdAberto.PerformClick()
-            Assert.Equal(1, varTela.grdAbertas.Rows.Count)
-            varTela.grdAbertas.Rows(0).Cells("Baixar").Value = True
+            Dim varAberta As DataGridViewRow = varTela.grdAbertas.Rows.Cast(Of DataGridViewRow).First(Function(l) l.Cells("Id_Chave").FormattedValue.ToString = varChave)
+            varTela.grdAbertas.CurrentCell = varAberta.Cells("Baixar")
+            varAberta.Cells("Baixar").Value = True
             varTela.lblCaixaCod.Text = "721"
             varTela.Procura_Caixa()
             varTela.cmdBaixar.PerformClick()
@@ -80,8 +103,11 @@ Public Class FinanceJobsTests
             Dim varCaixa As DataTable = Consulta("select * from caixa_demonstrativo where Id_Referencia = @p0", "CRc-" & varChave)
             Assert.Equal(1, varCaixa.Rows.Count)
             Assert.Equal(150.0, CDbl(varCaixa.Rows(0)("Valor")))
-            Assert.True(File.Exists(Path.Combine(AFuncoes.App_Path, "Relatorios", "ContasReceber", "PDF-Recibo.PDF")))
+            ' o recibo nomeia quem pagou
+            Assert.Contains("Recebemos de PARTICIPANTE 700021", Textos(Path.Combine(AFuncoes.App_Path, "Relatorios", "ContasReceber", "PDF-Recibo.PDF")))
 
+            varTela.txtCliente.Text = "700021"
+            varTela.Procura_Cliente()
             varTela.cmdHistorico.PerformClick()
             Assert.Equal(1, varTela.grdPagas.Rows.Count)
             varTela.grdPagas.CurrentCell = varTela.grdPagas.Rows(0).Cells("Id_ChavePg")
@@ -102,6 +128,7 @@ Public Class FinanceJobsTests
     Public Sub Contas_pagar_inclui_baixa_desfaz_e_exclui()
         Entra()
         Cliente("700020")
+        Consulta("update clientes set CPF = '61.000.000/0001-06' where Codigo = '700020'")
         Caixa("726", "Geral")
         Using r As New Respostas(DialogResult.Yes)
             Dim varTela As f_ContasP_Add = Telas.f_ContasP_Add
@@ -113,6 +140,10 @@ Public Class FinanceJobsTests
             varTela.Procura_PConta()
             varTela.cboTipo.Text = "Boletos"
             varTela.txtDocumento.Text = "7DOC20"
+            ' o valor digitado na linha nova da grade (que no Mono não guarda valor) não derruba a tela
+            Dim varNova As Integer = varTela.grdVencimentos.NewRowIndex
+            varTela.grdVencimentos.CurrentCell = varTela.grdVencimentos.Rows(varNova).Cells("Valor")
+            varTela.GetType.GetMethod("grdVencimentos_CellEndEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(varTela, {varTela.grdVencimentos, New DataGridViewCellEventArgs(varTela.grdVencimentos.Columns("Valor").Index, varNova)})
             varTela.grdVencimentos.Rows.Add("1", "", "", "10/02/2030", "80,00")
             varTela.grdVencimentos.Rows.Add("2", "", "", "10/03/2030", "70,00")
             varTela.cmdGravar.PerformClick()
@@ -120,6 +151,7 @@ Public Class FinanceJobsTests
             Assert.Equal(2, varContas.Rows.Count)
             Assert.Equal("P", varContas.Rows(0)("TipoRP"))
             Assert.Equal("003.70", varContas.Rows(0)("CPlanoContas"))
+            Assert.Equal("61.000.000/0001-06", varContas.Rows(0)("CPFCNPJ"))
             Dim varChave As String = varContas.Rows(0)("Id_Chave").ToString
 
             varTela.txtCliente.Text = "700020"
@@ -282,6 +314,32 @@ Public Class FinanceJobsTests
         End Using
     End Sub
 
+    ' Job 24: totais por centro de custo no período (DataIND), saldo = entradas menos saídas gravadas negativas.
+    <Fact>
+    Public Sub Demonstrativo_totaliza_os_centros_de_custo_do_periodo()
+        Entra()
+        Caixa("731", "Geral")
+        Consulta("insert into centrocusto (Codigo, Descricao, TipoCCEv) select '731', 'CENTRO 7 DEMONSTRATIVO', 'CC' from dual where not exists (select 1 from centrocusto where Codigo = '731')")
+        Consulta("delete from caixa_demonstrativo where CentroCusto = '731'")
+        Caixa_Demonstrativo("7031A", New Date(2031, 5, 10), "731", "E", "", "", "", "ENTRADA 7", "500", "004.70", "731")
+        Caixa_Demonstrativo("7031B", New Date(2031, 5, 20), "731", "S", "", "", "", "SAIDA 7", "320", "003.70", "731")
+        Caixa_Demonstrativo("7031C", New Date(2031, 6, 2), "731", "E", "", "", "", "FORA DO PERIODO 7", "99", "004.70", "731")
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_CaixaDemonstrativo_Add = Telas.f_CaixaDemonstrativo_Add
+            varTela.Show()
+            Application.DoEvents()
+            varTela.btnCC.PerformClick()
+            varTela.dtpDe.Value = New Date(2031, 5, 1)
+            varTela.dtpAte.Value = New Date(2031, 5, 31)
+            varTela.btnAtualiza.PerformClick()
+            Dim varLinha As DataGridViewRow = varTela.grdCentroCusto.Rows.Cast(Of DataGridViewRow).Single(Function(l) l.Cells("Desc").FormattedValue.ToString = "CENTRO 7 DEMONSTRATIVO")
+            Assert.Equal(500.0, CDbl(varLinha.Cells("Entrada").Value))
+            Assert.Equal(-320.0, CDbl(varLinha.Cells("Saida").Value))
+            Assert.Equal(180.0, CDbl(varLinha.Cells("CCSaldo").Value))
+            varTela.Close()
+        End Using
+    End Sub
+
     ' Job 16: inclui a mensalidade do cliente e gera as contas a receber de três competências, sem repetir na segunda vez.
     <Fact>
     Public Sub Mensalidades_geram_as_contas_a_receber_uma_vez_por_mes()
@@ -425,12 +483,13 @@ Public Class FinanceJobsTests
         End Using
     End Sub
 
-    ' Job 26: DRE das despesas por plano de contas, mês a mês, com o gráfico gravado em Rel-GrafCP.html.
+    ' Job 26: DRE das despesas por plano de contas nos cinco meses até o atual, com o gráfico gravado em Rel-GrafCP.html.
     <Fact>
     Public Sub DRE_soma_as_despesas_do_plano_por_mes()
         Entra()
+        Dim varMes As Date = DateSerial(Year(Date.Today), Month(Date.Today) - 1, 10)
         Consulta("delete from contas_rp where Id_Chave like '7026%'")
-        Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, CPlanoContas, Observacao) values ('7026A', 'P', '700026', '00', '2016-02-10', 100, '003.70', ''), ('7026B', 'P', '700026', '90', '2016-02-20', 23, '003.70', '')")
+        Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela, CPlanoContas, Observacao) values ('7026A', 'P', '700026', '00', @p0, 100, '003.70', ''), ('7026B', 'P', '700026', '90', @p1, 23, '003.70', '')", varMes, varMes.AddDays(10))
         Using r As New Respostas(DialogResult.Yes)
             Telas.f_MenuConsultas.Show()
             Handler(Telas.f_MenuConsultas, "cmdDRE_Click")
@@ -438,11 +497,13 @@ Public Class FinanceJobsTests
             Application.DoEvents()
             varTela.tvGrupo.SelectedNode = varTela.tvGrupo.Nodes.Find("003.70", True)(0)
             Assert.Equal("003.70", varTela.lblCodigo.Text)
-            varTela.tvGrupo.SelectedNode = varTela.tvGrupo.Nodes.Find("003", True)(0)
+            ' a raiz (Principal), como a tela abre: todas as contas
+            varTela.tvGrupo.SelectedNode = varTela.tvGrupo.Nodes.Find("GP", True)(0)
             Handler(varTela, "picIcone_Click")
-            Dim varFev As DataGridViewRow = varTela.grdDREs.Rows(1)
-            Assert.Equal("02/2016", varFev.Cells(0).Value)
-            Assert.Equal(123.0, CDbl(varFev.Cells("DESPESASTESTE7").Value))
+            Assert.Equal(5, varTela.grdDREs.Rows.Count)
+            Dim varLinha As DataGridViewRow = varTela.grdDREs.Rows(3)
+            Assert.Equal(Format(varMes, "MM/yyyy"), varLinha.Cells(0).Value)
+            Assert.Equal(123.0, CDbl(varLinha.Cells("DESPESASTESTE7").Value))
             Assert.Equal(0.0, CDbl(varTela.grdDREs.Rows(0).Cells("DESPESASTESTE7").Value))
             Assert.Contains("DESPESAS TESTE 7", File.ReadAllText(Path.Combine(AFuncoes.App_Path, "Relatorios", "ContasPagar", "Rel-GrafCP.html")))
             varTela.Close()
