@@ -129,7 +129,7 @@ Partial Public Class f_CaixaDemonstrativo_Add
         varArquivoGravacao = App_Path() & "\Relatorios\Caixa\Rel-PizzaPC.html"
 
         ' Any earlier report file is deleted before the new page is written under the same name.
-        If System.IO.File.Exists(varArquivoGravacao) Then Kill(varArquivoGravacao)
+        If System.IO.File.Exists(Path_Local(varArquivoGravacao)) Then Kill(Path_Local(varArquivoGravacao))
         System.IO.File.WriteAllText(varArquivoGravacao, varCorpo)
 
         varArquivoLeitura = App_Path() & "\Relatorios\Caixa\PizzaPC.html"

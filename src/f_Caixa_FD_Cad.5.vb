@@ -336,7 +336,7 @@ Partial Public Class f_Caixa_FD_Cad
         varArq = AFuncoes.App_Path + "\Relatorios\Caixa\PDF2-FD-Resumo.html"
 
         '------------------------------------------------------------------------
-        If IO.File.Exists(varArq) = True Then
+        If IO.File.Exists(Path_Local(varArq)) = True Then
             Dim XCls As New Veltatia_PDF_Form
             XCls.GeraPDF(Me, varArq)
             XCls.PDF_Print(varArq, varImpPadrao)
@@ -355,7 +355,7 @@ Partial Public Class f_Caixa_FD_Cad
 
             '-------------------------------------------------------------------------------------
             '-------------------------------------------------------------------------------------
-            If IO.File.Exists(AFuncoes.App_Path + "\docs\Logo_NFCe.jpg.JPG") = True Then
+            If IO.File.Exists(Path_Local(AFuncoes.App_Path + "\docs\Logo_NFCe.jpg.JPG")) = True Then
                 oSheet.Shapes.AddPicture(AFuncoes.App_Path + "\docs\Logo_NFCe.jpg.JPG", Microsoft.Office.Core.MsoTriState.msoFalse, Microsoft.Office.Core.MsoTriState.msoTrue, 0, 0, 220, 55)
                 oSheet.Rows(9).RowHeight = 40
             Else
@@ -425,7 +425,7 @@ Partial Public Class f_Caixa_FD_Cad
         varArq = AFuncoes.App_Path + "\Relatorios\Caixa\PDF2-CaixaDet48.html"
         ' The 48 layout is preferred and printed on the NFCe printer. The A4 layout is the
         ' fallback on the NFe printer. If neither template exists, nothing is printed.
-        If IO.File.Exists(varArq) = True Then
+        If IO.File.Exists(Path_Local(varArq)) = True Then
             Dim XCls As New Veltatia_PDF_Form
             XCls.GeraPDF(Me, varArq)
             Dim varImpPadrao As String
@@ -435,7 +435,7 @@ Partial Public Class f_Caixa_FD_Cad
             '***************************************************************************************************************************************
         Else
             varArq = AFuncoes.App_Path + "\Relatorios\Caixa\PDF2-CaixaDetA4.html"
-            If IO.File.Exists(varArq) = True Then
+            If IO.File.Exists(Path_Local(varArq)) = True Then
                 Dim XCls As New Veltatia_PDF_Form
                 XCls.GeraPDF(Me, varArq)
                 Dim varImpPadrao As String
@@ -499,7 +499,7 @@ Partial Public Class f_Caixa_FD_Cad
         Dim varArq As String = ""
         varArq = AFuncoes.App_Path + "\Relatorios\Caixa\PDF2-ComprovanteRetirada.html"
         ' The PDF template is preferred; the HTML receipt is the fallback.
-        If IO.File.Exists(varArq) = True Then
+        If IO.File.Exists(Path_Local(varArq)) = True Then
             Dim XCls As New Veltatia_PDF_Form
             XCls.GeraPDF(Me, varArq)
             XCls.PDF_Print(varArq, varImpPadrao)

@@ -470,7 +470,7 @@ Partial Public Class f_ContasP_Add
         Arquivo = App_Path() & "\docs\Rel-CR\CR2.html"
         ' An existing CR2.html is kept unchanged; the new report is written only when the file is
         ' absent.
-        If System.IO.File.Exists(Arquivo) = False Then
+        If System.IO.File.Exists(Path_Local(Arquivo)) = False Then
             System.IO.File.WriteAllText(Arquivo, html, System.Text.Encoding.UTF8)
         End If
     End Sub

@@ -51,17 +51,17 @@ Partial Public Class f_ContasP_ConsE
             Dim Arquivo_HTML_Bkp As String
 
             If chkPagas.Checked Then
-                If File.Exists(App_Path() & "\Relatorios\ContasReceber\pdf-contaspagas.html") Then
+                If File.Exists(Path_Local(App_Path() & "\Relatorios\ContasReceber\pdf-contaspagas.html")) Then
                     Dim frm As New Veltatia_PDF_Form
                     If frm.GeraPDF(Me, App_Path() & "\Relatorios\ContasReceber\pdf-contaspagas.html") Then
-                        Process.Start(App_Path() & "\Relatorios\ContasReceber\pdf-contaspagas.pdf")
+                        Process.Start(Path_Local(App_Path() & "\Relatorios\ContasReceber\pdf-contaspagas.pdf"))
                     End If
                     Return
                 End If
             End If
 
             Arquivo_HTML_Bkp = App_Path() & "\Relatorios\ContasReceber\PDF2-ContasReceber.html" '---> não retirar esta linha, pois, é usada uma copia desse mesmo arquivo!
-            If File.Exists(Arquivo_HTML_Bkp) Then ' teste para novo modelo de impressão para contas a pagar
+            If File.Exists(Path_Local(Arquivo_HTML_Bkp)) Then ' teste para novo modelo de impressão para contas a pagar
                 Dim frm As New Veltatia_PDF_Form
                 frm.GeraPDF(Me, Arquivo_HTML_Bkp)
                 frm.PDF_Open(Arquivo_HTML_Bkp)
@@ -69,7 +69,7 @@ Partial Public Class f_ContasP_ConsE
                 Return
             End If
 
-            If File.Exists(App_Path() & "\RelatoriosXML\ContasReceberA4.xml") Then
+            If File.Exists(Path_Local(App_Path() & "\RelatoriosXML\ContasReceberA4.xml")) Then
                 ' 01) Altera o telefone que possui caracteres "·"
                 AlteraTelefone()
                 ' 02) Prepara variaveis auxiliares
@@ -85,7 +85,7 @@ Partial Public Class f_ContasP_ConsE
         If varTipoRP = "P" Then
             Dim Arquivo_HTML_Bkp As String
             Arquivo_HTML_Bkp = App_Path() & "\Relatorios\ContasPagar\PDF2-ContasPagar.html" '--> não retirar esta linha, pois, é usada uma copia desse mesmo arquivo!
-            If File.Exists(Arquivo_HTML_Bkp) Then ' teste para novo modelo de impressão para contas a pagar
+            If File.Exists(Path_Local(Arquivo_HTML_Bkp)) Then ' teste para novo modelo de impressão para contas a pagar
                 Dim frm As New Veltatia_PDF_Form
                 frm.GeraPDF(Me, Arquivo_HTML_Bkp)
                 frm.PDF_Open(Arquivo_HTML_Bkp)
@@ -159,7 +159,7 @@ Partial Public Class f_ContasP_ConsE
         contents = ReplaceRegex(contents, "#relatorio#", GridToHTML(Me.grdPagas, False, True, 0, 0, ""))
         pagina = App_Path() & "\docs\Rel-CP\CP2.html"
         ' CP2.html is written only when absent, so an existing copy is never overwritten.
-        If Not File.Exists(pagina) Then
+        If Not File.Exists(Path_Local(pagina)) Then
             System.IO.File.WriteAllText(pagina, contents, System.Text.Encoding.UTF8)
         End If
     End Sub
@@ -169,7 +169,7 @@ Partial Public Class f_ContasP_ConsE
         Dim Arquivo_HTML_Bkp As String
 
         Arquivo_HTML_Bkp = App_Path() & "\Relatorios\ContasReceber\PDF2-ContasReceber.html" '--> não retirar esta linha, pois, é usada uma copia desse mesmo arquivo!
-        If File.Exists(Arquivo_HTML_Bkp) Then
+        If File.Exists(Path_Local(Arquivo_HTML_Bkp)) Then
             Dim frm As Veltatia_PDF_Form
             frm = New Veltatia_PDF_Form
             frm.GeraPDF(Me, Arquivo_HTML_Bkp)

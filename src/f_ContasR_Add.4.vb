@@ -191,7 +191,7 @@ Partial Public Class f_ContasR_Add
         Application.DoEvents()
 
         If tab1.SelectedIndex = 2 Then
-            If File.Exists(App_Path() & "\Relatorios\ContasReceber\PDF-Recibo2v.html") Then
+            If File.Exists(Path_Local(App_Path() & "\Relatorios\ContasReceber\PDF-Recibo2v.html")) Then
                 GeraPDF(Me, App_Path() & "\Relatorios\ContasReceber\PDF-Recibo2v.html", True)
                 TempoMilisec(2000, True)
                 PDF_Print2(App_Path() & "\Relatorios\ContasReceber\PDF-Recibo2v.PDF", "")
@@ -199,7 +199,7 @@ Partial Public Class f_ContasR_Add
             End If
         End If
 
-        If File.Exists(App_Path() & "\Relatorios\ContasReceber\PDF-ReciboInd.html") Then
+        If File.Exists(Path_Local(App_Path() & "\Relatorios\ContasReceber\PDF-ReciboInd.html")) Then
             For FrmCount = 0 To grdAbertas.Rows.Count - 1
                 If CBool(grdAbertas.Rows(FrmCount).Cells("Baixar").FormattedValue.ToString) Then
                     If IsNumeric(grdAbertas.Rows(FrmCount).Cells("ValorParcela").FormattedValue.ToString) Then
@@ -219,7 +219,7 @@ Partial Public Class f_ContasR_Add
             Exit Sub
         End If
 
-        If File.Exists(App_Path() & "\Relatorios\ContasReceber\PDF-Recibo.html") Then
+        If File.Exists(Path_Local(App_Path() & "\Relatorios\ContasReceber\PDF-Recibo.html")) Then
             GeraPDF(Me, App_Path() & "\Relatorios\ContasReceber\PDF-Recibo.html", False)
             TempoMilisec(2000, True)
             NumeroVias = Config_VeltaTia("ReciboCarne-NumeroVias", "1", False, False, "*", "")
@@ -238,7 +238,7 @@ Partial Public Class f_ContasR_Add
         Dim objPlanV As Excel.Worksheet = objVendaTemp.Worksheets("sheet1")
 
         'logo NFCe
-        If File.Exists(App_Path() & "\docs\Logo_NFCe.jpg") Then
+        If File.Exists(Path_Local(App_Path() & "\docs\Logo_NFCe.jpg")) Then
             objPlanV.Shapes.AddPicture(App_Path() & "\docs\Logo_NFCe.jpg", Microsoft.Office.Core.MsoTriState.msoFalse, Microsoft.Office.Core.MsoTriState.msoTrue, 0, 0, 220, 55)
             objPlanV.Rows(9).RowHeight = 40
         Else

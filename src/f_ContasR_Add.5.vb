@@ -117,7 +117,7 @@ Partial Public Class f_ContasR_Add
         ' CarneAb.html on tab 1 and CarneInc.html otherwise. If neither template exists, nothing
         ' more is printed.
         Dim varArquivoSH = App_Path() & "\Relatorios\ContasReceber\PDF-Carne.html"
-        If System.IO.File.Exists(varArquivoSH) = True Then
+        If System.IO.File.Exists(Path_Local(varArquivoSH)) = True Then
             LblStatus.Text = "Gerando PDF .. 1"
             TempoMilisec(500, True)
             Af_PDF.GeraPDF(Me, App_Path() & "\Relatorios\ContasReceber\PDF-Carne.html", False)
@@ -128,7 +128,7 @@ Partial Public Class f_ContasR_Add
             LblStatus.Text = "PDF - OK"
             TempoMilisec(500, True)
         Else
-            If System.IO.File.Exists(App_Path() & "\Relatorios\ContasReceber\CarneInc.html") Then
+            If System.IO.File.Exists(Path_Local(App_Path() & "\Relatorios\ContasReceber\CarneInc.html")) Then
                 Dim varRel = App_Path() & "\Relatorios\ContasReceber\CarneInc.html"
                 If tab1.SelectedIndex = 1 Then
                     varRel = App_Path() & "\Relatorios\ContasReceber\CarneAb.html"
@@ -160,7 +160,7 @@ Partial Public Class f_ContasR_Add
             varAqArquivo = App_Path() & "\Relatorios\ContasReceber\PDF-ReConfDividaTVA4.html"
         End If
 
-        If System.IO.File.Exists(varAqArquivo) Then
+        If System.IO.File.Exists(Path_Local(varAqArquivo)) Then
             ' The TVA4 document goes to the NFe printer, and then the NFCe printer is set back as
             ' the default.
             Dim varPrinter As String = CStr(Config_VeltaTia("NFe-ImpressoraPadrao", "", True, False, "*", ""))
@@ -172,7 +172,7 @@ Partial Public Class f_ContasR_Add
             End If
         Else
             varAqArquivo = App_Path() & "\Relatorios\ContasReceber\PDF-ConfDivida.html"
-            If System.IO.File.Exists(varAqArquivo) Then
+            If System.IO.File.Exists(Path_Local(varAqArquivo)) Then
                 Dim varPrinter As String = CStr(Config_VeltaTia("NFCe-ImpressoraPadrao", "", True, False, "*", ""))
                 If varPrinter <> "" Then
                     DefineImpressoraPadrao(varPrinter)
@@ -498,8 +498,8 @@ Partial Public Class f_ContasR_Add
         ' rewritten in the system ANSI code page.
         Dim txt As String = System.IO.File.ReadAllText(varArquivoHTML, System.Text.Encoding.Default)
         Try
-            If System.IO.File.Exists(varArquivoHTML) = True Then
-                Kill(varArquivoHTML)
+            If System.IO.File.Exists(Path_Local(varArquivoHTML)) = True Then
+                Kill(Path_Local(varArquivoHTML))
             End If
             System.IO.File.WriteAllText(varArquivoHTML, txt, System.Text.Encoding.Default)
         Catch Ex As Exception
@@ -541,7 +541,7 @@ Partial Public Class f_ContasR_Add
                 'aqui chama impressao
                 Dim varAqArquivo As String = App_Path() & "\Relatorios\ContasReceber\PDF-ConfDivida.html"
 
-                If System.IO.File.Exists(varAqArquivo) Then
+                If System.IO.File.Exists(Path_Local(varAqArquivo)) Then
 
                     Af_PDF.GeraPDF(Me, App_Path() & "\Relatorios\ContasReceber\PDF-ConfDivida.html", False)
                     PDF_Print2(App_Path() & "\Relatorios\ContasReceber\PDF-ConfDivida.PDF", "")

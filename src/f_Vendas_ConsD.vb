@@ -431,7 +431,7 @@ Public Class f_Vendas_ConsD
         Me.webDRE.DocumentText = varHTML
 
         Dim varFileDest As String = App_Path() & "\Relatorios\Vendas\Rel-GVendedores.html"
-        If System.IO.File.Exists(varFileDest) Then Kill(varFileDest)
+        If System.IO.File.Exists(Path_Local(varFileDest)) Then Kill(Path_Local(varFileDest))
         System.IO.File.WriteAllText(varFileDest, varHTML)
 
         Me.webDRE.Visible = True
