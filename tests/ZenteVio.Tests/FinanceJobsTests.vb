@@ -128,7 +128,7 @@ Public Class FinanceJobsTests
     Public Sub Contas_pagar_inclui_baixa_desfaz_e_exclui()
         Entra()
         Cliente("700020")
-        Consulta("update clientes set CPF = '61.000.000/0001-06' where Codigo = '700020'")
+        Consulta("update clientes set CPF = '71.700.020/0001-20' where Codigo = '700020'")
         Caixa("726", "Geral")
         Using r As New Respostas(DialogResult.Yes)
             Dim varTela As f_ContasP_Add = Telas.f_ContasP_Add
@@ -151,7 +151,7 @@ Public Class FinanceJobsTests
             Assert.Equal(2, varContas.Rows.Count)
             Assert.Equal("P", varContas.Rows(0)("TipoRP"))
             Assert.Equal("003.70", varContas.Rows(0)("CPlanoContas"))
-            Assert.Equal("61.000.000/0001-06", varContas.Rows(0)("CPFCNPJ"))
+            Assert.Equal("71.700.020/0001-20", varContas.Rows(0)("CPFCNPJ"))
             Dim varChave As String = varContas.Rows(0)("Id_Chave").ToString
 
             varTela.txtCliente.Text = "700020"

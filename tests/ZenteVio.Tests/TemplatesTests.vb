@@ -116,14 +116,16 @@ Public Class TemplatesTests
         Dim varArquivo As String = Saida("PDF-Recibo.html")
         File.Copy(Modelo("ContasReceber\PDF-Recibo.html"), varArquivo)
         Using varTela As New f_ContasR_Add
-            varTela.lblCliente.Text = "Maria da Silva"
             varTela.lblTotalPagar.Text = "R$ 100,00"
             For Each varParcela In {"DOC-01", "DOC-02"}
                 Dim varLinha As Integer = varTela.grdAbertas.Rows.Add()
+                varTela.grdAbertas.Rows(varLinha).Cells("Fornecedor").Value = If(varParcela = "DOC-01", "Maria da Silva", "Outro Cliente")
                 varTela.grdAbertas.Rows(varLinha).Cells("DocumentoAB").Value = varParcela
                 varTela.grdAbertas.Rows(varLinha).Cells("ValorParcela").Value = "100,00"
                 varTela.grdAbertas.Rows(varLinha).Cells("Baixar").Value = (varParcela = "DOC-01")
             Next
+            ' o pagador é o cliente da linha marcada (a corrente)
+            varTela.grdAbertas.CurrentCell = varTela.grdAbertas.Rows(0).Cells("DocumentoAB")
 
             Af_PDF.GeraPDF(varTela, varArquivo, False)
         End Using
