@@ -11,6 +11,10 @@ Public Class f_Sobre
 
 
             Call FuncoesForm.Efect_Form(Me, "OpacyON", "D")
+            ' No Mono a figura de fundo vinha por cima dos textos: refaz a ordem das camadas da tela
+            For Each varControle As Control In Controls.Cast(Of Control).Reverse.ToArray
+                varControle.BringToFront()
+            Next
 
             varShow = False
 
