@@ -227,7 +227,7 @@ Partial Class f_ConfigServidor
         '
         Me.Label5.AutoSize = True
         Me.Label5.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label5.ForeColor = System.Drawing.Color.Transparent
+        Me.Label5.ForeColor = System.Drawing.Color.White
         Me.Label5.Location = New System.Drawing.Point(86, 241)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(323, 21)
@@ -238,7 +238,7 @@ Partial Class f_ConfigServidor
         '
         Me.Label4.AutoSize = True
         Me.Label4.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label4.ForeColor = System.Drawing.Color.Transparent
+        Me.Label4.ForeColor = System.Drawing.Color.White
         Me.Label4.Location = New System.Drawing.Point(86, 179)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(315, 21)
@@ -249,7 +249,7 @@ Partial Class f_ConfigServidor
         '
         Me.Label3.AutoSize = True
         Me.Label3.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label3.ForeColor = System.Drawing.Color.Transparent
+        Me.Label3.ForeColor = System.Drawing.Color.White
         Me.Label3.Location = New System.Drawing.Point(86, 125)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(206, 21)
@@ -260,7 +260,7 @@ Partial Class f_ConfigServidor
         '
         Me.Label2.AutoSize = True
         Me.Label2.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label2.ForeColor = System.Drawing.Color.Transparent
+        Me.Label2.ForeColor = System.Drawing.Color.White
         Me.Label2.Location = New System.Drawing.Point(57, 94)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(79, 21)
@@ -281,7 +281,7 @@ Partial Class f_ConfigServidor
         '
         Me.Label1.AutoSize = True
         Me.Label1.Font = New System.Drawing.Font("Segoe UI", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.ForeColor = System.Drawing.Color.Transparent
+        Me.Label1.ForeColor = System.Drawing.Color.White
         Me.Label1.Location = New System.Drawing.Point(139, 38)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(360, 30)

@@ -88,7 +88,7 @@ Partial Class f_FTP
         Me.LblStatus.AutoSize = True
         Me.LblStatus.BackColor = System.Drawing.Color.Transparent
         Me.LblStatus.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblStatus.ForeColor = System.Drawing.Color.Transparent
+        Me.LblStatus.ForeColor = System.Drawing.Color.White
         Me.LblStatus.Location = New System.Drawing.Point(88, 147)
         Me.LblStatus.Name = "LblStatus"
         Me.LblStatus.Size = New System.Drawing.Size(28, 21)
