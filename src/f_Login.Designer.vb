@@ -5,6 +5,8 @@ Partial Class f_Login
     'Descartar substituições de formulários para limpar a lista de componentes.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' No finalizador (disposing = False) nada de janela: a base mexeria na tela dona fora da sua thread
+        If Not disposing Then Return
         Try
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
