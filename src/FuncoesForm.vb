@@ -584,7 +584,7 @@ Module FuncoesForm
             Dim varProximo As Long = (41 * varPosicao) + 5
             ' The palette file is read on every call, and again for every nested container. If it
             ' is missing, nothing on the form changes.
-            Dim bmpN As New Bitmap(Image.FromFile(App_Path() + "\Skin\001.bmp"))
+            Dim bmpN As New Bitmap(Image.FromFile(Path_Local(App_Path() + "\Skin\001.bmp")))
 
             Dim varLimite As Long = bmpN.Width
             If varProximo > varLimite Then varProximo = 0
@@ -716,7 +716,7 @@ Module FuncoesForm
     Private Sub Skin_FormP(ByRef varForm As Form, ByVal varPosicao As Integer, ByRef varPanel As Control)
         Try
             Dim varProximo As Long = (41 * varPosicao) + 5
-            Dim bmpN As New Bitmap(Image.FromFile(App_Path() + "\Skin\001.bmp"))
+            Dim bmpN As New Bitmap(Image.FromFile(Path_Local(App_Path() + "\Skin\001.bmp")))
 
             Dim varLimite As Long = bmpN.Width
             If varProximo > varLimite Then varProximo = 0
@@ -832,7 +832,7 @@ Module FuncoesForm
 
         Try
             Dim varProximo As Long = (41 * varPosicao) + 5
-            Dim bmpN As New Bitmap(Image.FromFile(App_Path() + "\Skin\001.bmp"))
+            Dim bmpN As New Bitmap(Image.FromFile(Path_Local(App_Path() + "\Skin\001.bmp")))
 
             Dim varLimite As Long = bmpN.Width
             If varProximo > varLimite Then varProximo = 0
@@ -947,7 +947,7 @@ Module FuncoesForm
     Private Sub Skin_FormTab(ByRef varForm As Form, ByVal varPosicao As Integer, ByRef varTab2 As TabControl)
         Try
             Dim varProximo As Long = (41 * varPosicao) + 5
-            Dim bmpN As New Bitmap(Image.FromFile(App_Path() + "\Skin\001.bmp"))
+            Dim bmpN As New Bitmap(Image.FromFile(Path_Local(App_Path() + "\Skin\001.bmp")))
 
             Dim varLimite As Long = bmpN.Width
             If varProximo > varLimite Then varProximo = 0
@@ -1077,7 +1077,7 @@ Module FuncoesForm
         Try
             ' Uses the same column rule as Skin_Form, so position 2 reads column 87.
             Dim varProximo As Long = (41 * varPosicao) + 5
-            Dim bmpN As New Bitmap(Image.FromFile(App_Path() + "\Skin\001.bmp"))
+            Dim bmpN As New Bitmap(Image.FromFile(Path_Local(App_Path() + "\Skin\001.bmp")))
 
             Dim varLimite As Long = bmpN.Width
             If varProximo > varLimite Then varProximo = 0

@@ -71,7 +71,7 @@ Public Class f_Principal
         'cria pasta Skin se não existir
         Try
             ' Errors are ignored here, including the folder already existing.
-            MkDir("C:\VeltaTia\Sistema\Skin")
+            MkDir(Path_Local("C:\VeltaTia\Sistema\Skin"))
         Catch ex As Exception
 
         End Try
@@ -333,7 +333,7 @@ Public Class f_Principal
         If IsNothing(Mostra_Foto("EmpresaLogo", varVG_Empresa.CodigoLoja, "RelatoriosA4")) = False Then
             Dim imagem1 As Bitmap = Mostra_Foto("EmpresaLogo", varVG_Empresa.CodigoLoja, "RelatoriosA4")
             Dim path As String = App_Path() & "\Relatorios\imagens\Rel-A4.jpg"
-            imagem1.Save(path, System.Drawing.Imaging.ImageFormat.Jpeg)
+            imagem1.Save(Path_Local(path), System.Drawing.Imaging.ImageFormat.Jpeg)
         End If
 
 

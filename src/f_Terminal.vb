@@ -192,23 +192,23 @@ Public Class f_Terminal
 
         '--NFe
         Dim fniotemconector As Boolean = False
-        If File.Exists("C:\VeltaTia\Sistema\PNConector.exe") = True Then
+        If File.Exists(Path_Local("C:\VeltaTia\Sistema\PNConector.exe")) = True Then
             Try
-                Process.Start("C:\VeltaTia\Sistema\PNConector.exe")
+                Process.Start(Path_Local("C:\VeltaTia\Sistema\PNConector.exe"))
             Catch ex As Exception
             End Try
             TempoMilisec(3000, False)
             Fiscal_NFe.PNConector_Versao()
             '--
             Dim strVersaoConector As String = "Desconhecida"
-            If File.Exists("C:\VeltaTia\Conector\Logs\Log.txt") Then
+            If File.Exists(Path_Local("C:\VeltaTia\Conector\Logs\Log.txt")) Then
                 For Each line As String In File.ReadLines("C:\VeltaTia\Conector\Logs\Log.txt")
                     If Not Trim(line) = "" Then
                         strVersaoConector = line
                     End If
                 Next
             End If
-            If File.Exists("C:\VeltaTia\Conector\Logs\" & Format(Date.Now, "yyyy-MM") & ".txt") Then
+            If File.Exists(Path_Local("C:\VeltaTia\Conector\Logs\" & Format(Date.Now, "yyyy-MM") & ".txt")) Then
                 For Each line As String In File.ReadLines("C:\VeltaTia\Conector\Logs\" & Format(Date.Now, "yyyy-MM") & ".txt")
                     If Not Trim(line) = "" Then
                         strVersaoConector = line
