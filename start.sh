@@ -30,6 +30,8 @@ cd "$out"
 mkdir -p C:/PNXML C:/SPED C:/VeltaTia/Sistema C:/VeltaTia/Conector/Entrada C:/VeltaTia/Conector/Saida C:/VeltaTia/Conector/Logs
 [ -e c: ] || ln -s C: c:
 export MONO_IOMAP=all LANG=pt_BR.UTF-8
+# the program opens PDFs and XMLs (NF-e) with the desktop's program for the type (xdg-open): both in mupdf
+xdg-mime default mupdf.desktop application/pdf application/xml text/xml
 if [ -z "${DISPLAY:-}" ]; then
   # a window manager (openbox), so that windows behave as on a desktop (Mono raises Activated only under one)
   exec xvfb-run -a -s "-screen 0 1920x1080x24" sh -c 'openbox & exec mono ZenteVio.exe'

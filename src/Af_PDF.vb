@@ -1377,7 +1377,7 @@ Partial Public Module Af_PDF
         document.Save(varArq_Final)
         If varVisualizar Then
             ' Process.Start opens the PDF with the program Windows associates with the file type.
-            Process.Start(varArq_Final)
+            Abre_Documento(varArq_Final)
         Else
             ' Without preview, only the default Modelo template is sent to PDF_Print2; any other
             ' template is just saved.

@@ -1326,4 +1326,11 @@ Module FuncoesForm
         Public mWidth As Double = 0
     End Class
 
+    ' Abre um documento (ou endereço) no programa do sistema para o tipo, como o Process.Start dele faz no Windows.
+    ' O Mono do Debian não entrega um documento ao xdg-open (o Process.Start falha), então aqui o xdg-open é chamado.
+    Public Function Abre_Documento(ByVal varArquivo As String) As Process
+        If IO.Path.DirectorySeparatorChar = "\"c Then Return Process.Start(varArquivo)
+        Return Process.Start("xdg-open", """" & Path_Local(varArquivo) & """")
+    End Function
+
 End Module

@@ -81,7 +81,7 @@ Partial Public Class f_NotasFiscais
         If varExtensao = "pdf" Then
             PDF_Open(varArquivo)
         Else
-            Process.Start(varArquivo)
+            Abre_Documento(varArquivo)
         End If
     End Sub
 
