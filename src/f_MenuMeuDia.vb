@@ -65,9 +65,9 @@ Public Class f_MenuMeuDia
 
         Dim sql As String = ""
 
-        'Aniversários - Clientes
+        'Aniversários - Clientes ativos (Ativo '0' é o inativo); sem nenhum, a consulta não devolve linha
         sql = "Select count(id) as Qtd from clientes " _
-            & "Where Day(DataNascimento) = @dia AND MONTH(DataNascimento) = @mes group by ativo"
+            & "Where Day(DataNascimento) = @dia AND MONTH(DataNascimento) = @mes and (ativo <> '0' or ativo is null) having count(id) > 0"
 
         Dim ADA_func As New MySqlDataAdapter(sql, ADOCom)
         ADA_func.SelectCommand.Parameters.AddWithValue("@dia", DatD)
@@ -167,7 +167,9 @@ Public Class f_MenuMeuDia
         f_ContasR_Add.Show()
         f_ContasR_Add.Select()
         ' Both dates are set to today before the open-items filter is clicked, so it lists only
-        ' what falls due today.
+        ' what falls due today. The filter takes only ticked pickers, and setting Value ticks one
+        ' on Windows but not under Mono, so they are ticked here.
+        f_ContasR_Add.cmdDate.Checked = True : f_ContasR_Add.cmdDataFim.Checked = True
         f_ContasR_Add.cmdDate.Value = Date.Now
         f_ContasR_Add.cmdDataFim.Value = Date.Now
         f_ContasR_Add.cmdAberto.PerformClick()
@@ -176,6 +178,7 @@ Public Class f_MenuMeuDia
     Private Sub cmdPagar_Click(sender As Object, e As EventArgs) Handles cmdPagar.Click
         f_ContasP_Add.Show()
         f_ContasP_Add.Select()
+        f_ContasP_Add.cmdDate.Checked = True : f_ContasP_Add.cmdDataFim.Checked = True
         f_ContasP_Add.cmdDate.Value = Date.Now
         f_ContasP_Add.cmdDataFim.Value = Date.Now
         f_ContasP_Add.cmdAberto.PerformClick()

@@ -20,7 +20,24 @@ Public Class ml_Inicio
         f_Clientes_Cad.Show()
     End Sub
 
+    ' Cada botão abre a tela que o bloco de mesmo nome da janela principal abre.
     Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
+        f_MenuCadastros.Show()
+    End Sub
 
+    Private Sub btnMeuDia_Click(sender As Object, e As EventArgs) Handles btnMeuDia.Click
+        f_MenuMeuDia.Show()
+    End Sub
+
+    Private Sub btnConsultas_Click(sender As Object, e As EventArgs) Handles btnConsultas.Click
+        f_MenuConsultas.Show()
+    End Sub
+
+    Private Sub btnDRE_Click(sender As Object, e As EventArgs) Handles btnDRE.Click
+        f_DRE.Show()
+    End Sub
+
+    Private Sub btnVeltatia_Click(sender As Object, e As EventArgs) Handles btnVeltatia.Click
+        f_MenuVeltaTia.Show()
     End Sub
 End Class
