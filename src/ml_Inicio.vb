@@ -20,24 +20,29 @@ Public Class ml_Inicio
         f_Clientes_Cad.Show()
     End Sub
 
-    ' Cada botão abre a tela que o bloco de mesmo nome da janela principal abre.
+    ' Cada botão abre, à frente, a tela que o bloco de mesmo nome da janela principal abre.
     Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
         f_MenuCadastros.Show()
+        f_MenuCadastros.Select()
     End Sub
 
     Private Sub btnMeuDia_Click(sender As Object, e As EventArgs) Handles btnMeuDia.Click
         f_MenuMeuDia.Show()
+        f_MenuMeuDia.Select()
     End Sub
 
     Private Sub btnConsultas_Click(sender As Object, e As EventArgs) Handles btnConsultas.Click
         f_MenuConsultas.Show()
+        f_MenuConsultas.Select()
     End Sub
 
     Private Sub btnDRE_Click(sender As Object, e As EventArgs) Handles btnDRE.Click
         f_DRE.Show()
+        f_DRE.Select()
     End Sub
 
     Private Sub btnVeltatia_Click(sender As Object, e As EventArgs) Handles btnVeltatia.Click
         f_MenuVeltaTia.Show()
+        f_MenuVeltaTia.Select()
     End Sub
 End Class
