@@ -25,6 +25,8 @@ Public Class StartRunTests
 
         Using varMsg As New Respostas(DialogResult.OK)
             Assert.Equal("", Entrar("001", "errada").LblOK.Text)
+            ' O usuário digitado fica selecionado: a próxima tentativa o substitui.
+            Assert.Equal("001", Forms.f_Login.txtUsuario.SelectedText)
             Assert.Contains("Usuário ou senha inválidos.", varMsg.Textos)
         End Using
         Assert.Equal("---", Forms.f_Principal.lblUsuarioCod.Text)
@@ -34,6 +36,15 @@ Public Class StartRunTests
         Assert.Equal("001", Forms.f_Principal.lblUsuarioCod.Text)
         Assert.Equal("Administrador", Forms.f_Principal.lblUsuarioTipo.Text)
         Assert.True(Usuario_Acesso("1", 1, varSNO.N, ""))
+    End Sub
+
+    <Fact>
+    Public Sub Login_recolhido_pelo_coletor_nao_mexe_na_tela_dona()
+        Dim varDona As New Form
+        Dim varLogin As New f_Login With {.Owner = varDona}
+        ' Dispose(False) é o que o finalizador chama, fora da thread das telas.
+        GetType(f_Login).GetMethod("Dispose", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(Boolean)}, Nothing).Invoke(varLogin, {False})
+        Assert.Same(varDona, varLogin.Owner)
     End Sub
 
     <Fact>

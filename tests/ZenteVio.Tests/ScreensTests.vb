@@ -1,0 +1,74 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports ZenteVio.My.MyProject
+
+' Telas de uso geral: a volta das telas abertas à frente da principal, o Meu dia e o menu novo (pi).
+' As linhas gravadas por estes testes usam códigos começados por 4.
+Public Class ScreensTests
+    Implements IDisposable
+
+    Private Sub Entra()
+        Inicia_Programa()
+        Forms.f_Principal.lblUsuarioCod.Text = "001"
+    End Sub
+
+    ' Aciona o tratador (Private) de um botão como o clique faria.
+    Private Sub Clica(ByVal varTela As Form, ByVal varNome As String)
+        varTela.GetType.GetMethod(varNome, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(varTela, {varTela, EventArgs.Empty})
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Using r As New Respostas(DialogResult.Yes)
+            For Each varForm As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList
+                If varForm.GetType.Assembly Is GetType(f_Principal).Assembly AndAlso Not TypeOf varForm Is f_Principal Then varForm.Close()
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Tela_fechada_pelo_seu_botao_nao_volta_com_as_telas_abertas()
+        Entra()
+        Forms.f_Sobre.Show()
+        Forms.f_Terminal.Show()
+        Clica(Forms.f_Sobre, "cmdSair_Click")
+        Forms.f_Principal.lstTelas.Enabled = True
+        Forms.f_Principal.Carrega_Telas()
+        Assert.False(Forms.f_Sobre.Visible)
+        Assert.True(Forms.f_Terminal.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub Meu_dia_receber_hoje_lista_so_o_que_vence_hoje()
+        Entra()
+        Consulta("delete from contas_rp where CodigoParticipante = @p0", "40031")
+        Consulta("insert into contas_rp (Id_Chave, TipoRP, Situacao, Vencimento, ValorParcela, CodigoParticipante, Parcela) values ('4HOJE', 'R', '00', curdate(), 40.00, @p0, '1'), ('4ONTEM', 'R', '00', curdate() - interval 1 day, 41.00, @p0, '1')", "40031")
+        Using r As New Respostas(DialogResult.OK)
+            Clica(Forms.f_MenuMeuDia, "cmdReceber_Click")
+        End Using
+        Dim varLinhas = Forms.f_ContasR_Add.grdAbertas.Rows.Cast(Of DataGridViewRow).Where(Function(l) Not l.IsNewRow).ToList
+        Assert.Contains(varLinhas, Function(l) l.Cells("Id_Chave").Value.ToString = "4HOJE")
+        Assert.All(varLinhas, Sub(l) Assert.Equal(Today, CDate(l.Cells("VencimentoAb").FormattedValue)))
+    End Sub
+
+    <Fact>
+    Public Sub Meu_dia_conta_os_aniversarios_dos_clientes_ativos()
+        Entra()
+        Consulta("delete from clientes where Codigo like '4004_'")
+        Dim varTela As f_MenuMeuDia = Forms.f_MenuMeuDia
+        Dim varConta = Function() As Integer
+                           varTela.GetType.GetMethod("AniversariosDia", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(varTela, Nothing)
+                           Return Val(Split(varTela.cmdAniversario.Text, vbCrLf)(1))
+                       End Function
+        Dim varAntes As Integer = varConta()
+        Consulta("insert into clientes (Codigo, Nome, Ativo, DataNascimento) values ('40041', 'ANIVERSARIO 1', '1', curdate() - interval 30 year), ('40042', 'ANIVERSARIO 2', null, curdate() - interval 20 year), ('40043', 'ANIVERSARIO INATIVO', '0', curdate() - interval 40 year)")
+        Assert.Equal(varAntes + 2, varConta())
+    End Sub
+
+    <Fact>
+    Public Sub Menu_novo_abre_a_tela_de_consultas()
+        Entra()
+        Clica(Forms.ml_Inicio, "btnConsultas_Click")
+        Assert.True(Forms.f_MenuConsultas.Visible)
+    End Sub
+
+End Class
