@@ -36,14 +36,18 @@ cd "$out"
 # working folder, and the code writes both "C:\" and "c:\".
 mkdir -p C:/PNXML C:/SPED C:/VeltaTia/Sistema C:/VeltaTia/Conector/Entrada C:/VeltaTia/Conector/Saida C:/VeltaTia/Conector/Logs
 [ -e c: ] || ln -s C: c:
-# 7-Zip and mysqldump where the code starts them (C:\VeltaTia\P.Auxiliares\...): Debian's p7zip and MariaDB client
-mkdir -p C:/VeltaTia/P.Auxiliares/7Zip
+# 7-Zip, mysqldump and the PDF viewer where the code starts them (C:\VeltaTia\P.Auxiliares\...): Debian's p7zip,
+# MariaDB client and mupdf
+mkdir -p C:/VeltaTia/P.Auxiliares/7Zip C:/VeltaTia/P.Auxiliares/SumatraPDF
+ln -sf /usr/bin/mupdf C:/VeltaTia/P.Auxiliares/SumatraPDF/SumatraPDF.exe
 ln -sf /usr/bin/7z C:/VeltaTia/P.Auxiliares/7Zip/7z.exe
 ln -sf "$(command -v mysqldump)" C:/VeltaTia/P.Auxiliares/mysqldump.exe
 export MONO_IOMAP=all LANG=pt_BR.UTF-8
 # it answers the requests the program leaves in C:\VeltaTia\Conector\Entrada, and ends with this process ($$ becomes
 # the program, or xvfb-run, at exec)
 mono "$conector" 'C:\VeltaTia\Conector\' $$ >/dev/null 2>&1 &
+# the program opens PDFs and XMLs (NF-e) with the desktop's program for the type (xdg-open): both in mupdf
+xdg-mime default mupdf.desktop application/pdf application/xml text/xml
 if [ -z "${DISPLAY:-}" ]; then
   # a window manager (openbox), so that windows behave as on a desktop (Mono raises Activated only under one)
   exec xvfb-run -a -s "-screen 0 1920x1080x24" sh -c 'openbox & exec mono ZenteVio.exe'

@@ -378,7 +378,7 @@ Module AFuncoes
 		End If
 
 		Try
-			Call Process.Start(Path_Local("C:\VeltaTia\P.Auxiliares\SumatraPDF\SumatraPDF.exe"), varArquivoPDF)
+			Call Process.Start(Path_Local("C:\VeltaTia\P.Auxiliares\SumatraPDF\SumatraPDF.exe"), Path_Local(varArquivoPDF))
 		Catch ex As Exception
 			MsgBox("Problemas ao abrir PDF." + vbCrLf + ex.Message + vbCrLf + varArquivoPDF, MsgBoxStyle.Information, "Aviso")
 		End Try
