@@ -92,7 +92,7 @@ Partial Public Module Af_PDF
         'grava o arquivo
         Dim varArq_Final As String = "C:\TEste2.pdf"
         document.Save(varArq_Final)
-        Process.Start(varArq_Final)
+        Abre_Documento(varArq_Final)
 
     End Function
     Public Function PDFPrint()

@@ -351,7 +351,7 @@ Partial Public Class f_Condicional_Add
         varOrigem = App_Path() & varOrigem
         Dim varPDF As New Veltatia_PDF_Form
         varPDF.GeraPDF(Me, varOrigem)
-        System.Diagnostics.Process.Start(varOrigem.Replace(".html", ".pdf"))
+        Abre_Documento(varOrigem.Replace(".html", ".pdf"))
     End Sub
 
 #Region "Totais, produtos, gravação e impressão"

@@ -54,7 +54,7 @@ Partial Public Class f_ContasP_ConsE
                 If File.Exists(Path_Local(App_Path() & "\Relatorios\ContasReceber\pdf-contaspagas.html")) Then
                     Dim frm As New Veltatia_PDF_Form
                     If frm.GeraPDF(Me, App_Path() & "\Relatorios\ContasReceber\pdf-contaspagas.html") Then
-                        Process.Start(Path_Local(App_Path() & "\Relatorios\ContasReceber\pdf-contaspagas.pdf"))
+                        Abre_Documento(App_Path() & "\Relatorios\ContasReceber\pdf-contaspagas.pdf")
                     End If
                     Return
                 End If

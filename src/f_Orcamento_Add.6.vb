@@ -606,7 +606,7 @@ Partial Public Class f_Orcamento_Add
             f_PDF.GeraPDF(Me, nomeArquivoHTML)
 
             ' The PDF has the template's name with .pdf in place of .html.
-            Process.Start(nomeArquivoHTML.Replace(".html", ".pdf"))
+            Abre_Documento(nomeArquivoHTML.Replace(".html", ".pdf"))
 
         End If
 

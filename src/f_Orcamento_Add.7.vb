@@ -173,7 +173,7 @@ Partial Public Class f_Orcamento_Add
             xlApp.Quit()
             releaseObject(xlApp)
             releaseObject(xlWorkBook)
-            Process.Start(Caminho)
+            Abre_Documento(Caminho)
         Catch ex As Exception
         End Try
         LblStatus.Text = ""

@@ -234,7 +234,7 @@ Partial Public Class f_PVenda
             f.GeraPDF(Me, StrArqModelo)
 
             ' The PDF is opened from the template path with ".html" swapped for ".pdf".
-            Process.Start(StrArqModelo.Replace(".html", ".pdf"))
+            Abre_Documento(StrArqModelo.Replace(".html", ".pdf"))
         End If
     End Sub
 

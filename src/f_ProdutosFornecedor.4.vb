@@ -216,7 +216,7 @@ Partial Public Class f_ProdutosFornecedor
             releaseObject(xlWorkBook)
 
             ' This opens the file with whatever program Windows associates with .xlsx.
-            Process.Start(AFuncoes.App_Path() & "/Excel/Prod-Forn" & AFuncoes.Somente_Numero(txtCPF.Text) & ".xlsx")
+            Abre_Documento(AFuncoes.App_Path() & "/Excel/Prod-Forn" & AFuncoes.Somente_Numero(txtCPF.Text) & ".xlsx")
         Catch ex As Exception
         End Try
 

@@ -337,7 +337,7 @@ Partial Public Class f_VendasPI
 
             Dim TelaPDF As New Veltatia_PDF_Form
             TelaPDF.GeraPDF(Me, pTemplateHTML)
-            System.Diagnostics.Process.Start(pTemplateHTML.Replace(".html", ".pdf"))
+            Abre_Documento(pTemplateHTML.Replace(".html", ".pdf"))
 
         End If
 

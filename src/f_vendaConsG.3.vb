@@ -390,7 +390,7 @@ Partial Public Class f_vendaConsG
             Dim varFormPDF As Veltatia_PDF_Form = New Veltatia_PDF_Form
             varFormPDF.GeraPDF(Me, varArquivo)
 
-            Process.Start(Path_Local(varArquivo.Replace(".html", ".pdf")))
+            Abre_Documento(varArquivo.Replace(".html", ".pdf"))
         End If
     End Sub
 
