@@ -1409,7 +1409,6 @@ CREATE TABLE IF NOT EXISTS `vendai` (
   `BaseCalculoICMS` decimal(15,2) DEFAULT NULL,
   `BasePIS` decimal(15,2) DEFAULT NULL,
   `CFOP` varchar(60) DEFAULT NULL,
-  `CodigoGG` varchar(60) DEFAULT NULL,
   `CodigoProduto` varchar(60) DEFAULT NULL,
   `CST` varchar(60) DEFAULT NULL,
   `CST_PIS` varchar(60) DEFAULT NULL,

@@ -31,4 +31,12 @@ Partial Public Class PN_Tab
         MyBase.WndProc(m)
     End Sub
 
+    ' Mono sends no TCM_ADJUSTRECT, so there the pages take the whole control, without the tab strip, as on Windows.
+    Public Overrides ReadOnly Property DisplayRectangle As Rectangle
+        Get
+            If IO.Path.DirectorySeparatorChar = "\"c Then Return MyBase.DisplayRectangle
+            Return ClientRectangle
+        End Get
+    End Property
+
 End Class

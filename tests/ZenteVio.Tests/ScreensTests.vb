@@ -25,6 +25,19 @@ Public Class ScreensTests
         End Using
     End Sub
 
+    ' As abas PN_Tab não mostram a faixa das abas: a página ocupa o controle todo, e os botões do pé da
+    ' página (Gravar, Imprimir da contagem) ficam à vista como no Windows.
+    <Fact>
+    Public Sub Pagina_da_aba_ocupa_o_controle_sem_a_faixa_das_abas()
+        Entra()
+        Using r As New Respostas(DialogResult.No)
+            Dim varTela As f_ProdutosInventarios = Forms.f_ProdutosInventarios
+            varTela.Show()
+            varTela.tab1.SelectedIndex = 1
+            Assert.Equal(varTela.tab1.ClientRectangle, varTela.tab1.SelectedTab.Bounds)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Tela_fechada_pelo_seu_botao_nao_volta_com_as_telas_abertas()
         Entra()
