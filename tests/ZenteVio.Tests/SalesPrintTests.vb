@@ -120,14 +120,7 @@ Public Class SalesPrintTests
             Dim varTela As f_Vendas_Add = Vende(0, "3")
             Dim varNumero As String = varTela.LblProximaNFCe.Text
             Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 100}
-                AddHandler varRelogio.Tick, Sub()
-                                                For Each varPedido As String In Directory.GetFiles(Path.Combine(Conector(), "Entrada"), "NFCe-*.xml")
-                                                    Dim varNum As String = Path.GetFileName(varPedido).Split("-"c)(1)
-                                                    File.Delete(varPedido)
-                                                    File.WriteAllText(Path.Combine(Conector(), "Arquivos", "XML", Path.GetFileName(varPedido)), NFCeAutorizada(varNum))
-                                                    File.WriteAllText(Path.Combine(Conector(), "Saida", "Retorno-" & varNum & ".xml"), "<Documento><DocModelo>65</DocModelo><DocNumero>" & varNum & "</DocNumero><Situacao><SitCodigo>100</SitCodigo><SitDescricao>Autorizado o uso</SitDescricao></Situacao></Documento>")
-                                                Next
-                                            End Sub
+                AddHandler varRelogio.Tick, AddressOf Autoriza_NFCe
                 varRelogio.Start()
                 Paga_e_Imprime(varTela, "30,00")
             End Using
@@ -141,6 +134,16 @@ Public Class SalesPrintTests
             Assert.True(CDbl(varTela.LblProximaNFCe.Text) > CDbl(varNumero))
             varTela.Close()
         End Using
+    End Sub
+
+    ' Como o Conector: cada pedido de NFC-e em Entrada sai autorizado (o XML em Arquivos\XML e o retorno 100 em Saida).
+    Private Sub Autoriza_NFCe()
+        For Each varPedido As String In Directory.GetFiles(Path.Combine(Conector(), "Entrada"), "NFCe-*.xml")
+            Dim varNum As String = Path.GetFileName(varPedido).Split("-"c)(1)
+            File.Delete(varPedido)
+            File.WriteAllText(Path.Combine(Conector(), "Arquivos", "XML", Path.GetFileName(varPedido)), NFCeAutorizada(varNum))
+            File.WriteAllText(Path.Combine(Conector(), "Saida", "Retorno-" & varNum & ".xml"), "<Documento><DocModelo>65</DocModelo><DocNumero>" & varNum & "</DocNumero><Situacao><SitCodigo>100</SitCodigo><SitDescricao>Autorizado o uso</SitDescricao></Situacao></Documento>")
+        Next
     End Sub
 
     Private Function NFCeAutorizada(ByVal varNum As String) As String
@@ -400,14 +403,7 @@ Public Class SalesPrintTests
             Assert.Equal("30,00", varTroca.lblTotalFinal.Text)
             varTroca.txtCreditoUt.Text = "10,00"
             Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 20}
-                AddHandler varRelogio.Tick, Sub()
-                                                For Each varPedido As String In Directory.GetFiles(Path.Combine(Conector(), "Entrada"), "NFCe-*.xml")
-                                                    Dim varNum As String = Path.GetFileName(varPedido).Split("-"c)(1)
-                                                    File.Delete(varPedido)
-                                                    File.WriteAllText(Path.Combine(Conector(), "Arquivos", "XML", Path.GetFileName(varPedido)), NFCeAutorizada(varNum))
-                                                    File.WriteAllText(Path.Combine(Conector(), "Saida", "Retorno-" & varNum & ".xml"), "<Documento><DocModelo>65</DocModelo><DocNumero>" & varNum & "</DocNumero><Situacao><SitCodigo>100</SitCodigo><SitDescricao>Autorizado o uso</SitDescricao></Situacao></Documento>")
-                                                Next
-                                            End Sub
+                AddHandler varRelogio.Tick, AddressOf Autoriza_NFCe
                 Forms.f_Vendas_Add = Nothing
                 varRelogio.Start()
                 Evento(varTroca, "Envia_Venda") ' o clique de cmdImprimirVenda
