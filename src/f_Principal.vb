@@ -205,8 +205,8 @@ Public Class f_Principal
         If lstTelas.Enabled Then
             For Each frm As Form In My.Application.OpenForms
                 If frm.Name <> "f_Principal" Then
-                    ' Forms placed at Top = -100 and the hidden ones are left hidden.
-                    If frm.Top <> -100 And frm.Visible Then
+                    ' Forms placed at Top = -100, the hidden and the minimised ones are left as they are.
+                    If frm.Top <> -100 And frm.Visible And frm.WindowState <> FormWindowState.Minimized Then
                         frm.Show()
                         frm.Select()
                     End If

@@ -18,6 +18,7 @@ Public Class ml_Inicio
 
     Private Sub btnClientes_Click(sender As Object, e As EventArgs) Handles btnClientes.Click
         f_Clientes_Cad.Show()
+        f_Clientes_Cad.Select()
     End Sub
 
     ' Cada botão abre, à frente, a tela que o bloco de mesmo nome da janela principal abre.
