@@ -680,7 +680,7 @@ CREATE TABLE IF NOT EXISTS `imagens` (
   `keydate` timestamp NULL DEFAULT current_timestamp() ON UPDATE current_timestamp(),
   `Status_Rede` varchar(5) DEFAULT NULL,
   `Codigo` varchar(60) DEFAULT NULL,
-  `imagem` longblob DEFAULT NULL,
+  `imagem` longtext DEFAULT NULL,
   `Referencia` varchar(150) DEFAULT NULL,
   `Titulo` varchar(60) DEFAULT NULL,
   PRIMARY KEY (`Id`),

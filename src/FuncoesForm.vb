@@ -337,6 +337,7 @@ Module FuncoesForm
             If TypeOf (varForm.Controls(I)) Is ComboBox Then
                 Dim varCom As ComboBox = varForm.Controls(I)
                 varCom.SelectedIndex = -1
+                varCom.Text = ""
             End If
 
             If TypeOf (varForm.Controls(I)) Is DataGridView And varTexts Then
@@ -403,6 +404,7 @@ Module FuncoesForm
                 If TypeOf (Ca) Is ComboBox Then
                     Dim varCom As ComboBox = Ca
                     varCom.SelectedIndex = -1
+                    varCom.Text = ""
                 End If
 
                 If TypeOf (Ca) Is DataGridView Then
@@ -476,6 +478,7 @@ Module FuncoesForm
             If TypeOf (Ctrl) Is ComboBox Then
                 Dim varCom As ComboBox = Ctrl
                 varCom.SelectedIndex = -1
+                varCom.Text = ""
             End If
 
             If TypeOf (Ctrl) Is DataGridView Then
@@ -541,6 +544,7 @@ Module FuncoesForm
             If TypeOf (Ctrl) Is ComboBox Then
                 Dim varCom As ComboBox = Ctrl
                 varCom.SelectedIndex = -1
+                varCom.Text = ""
             End If
 
             If TypeOf (Ctrl) Is DataGridView Then

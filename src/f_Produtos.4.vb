@@ -713,7 +713,12 @@ Partial Public Class f_Produtos
         varDAdapter.SelectCommand.Parameters.AddWithValue("@Codigo", txtGrupoFiscal.Text)
         Dim varDTable As New DataTable()
         varDAdapter.Fill(varDTable)
-        If varDTable.Rows.Count > 0 Then lblGrupoFiscal.Text = varDTable.Rows(0)("Descricao").ToString
+        If varDTable.Rows.Count > 0 Then
+            lblGrupoFiscal.Text = varDTable.Rows(0)("Descricao").ToString
+            ' O NCM do produto é o do grupo fiscal (NCM_GF nas demais telas).
+            txtNCM.Text = varDTable.Rows(0)("NCM").ToString
+            Procura_NCM()
+        End If
     End Sub
 
     Public Sub Procura_GrupoInt()
