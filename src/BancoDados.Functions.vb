@@ -402,10 +402,14 @@ Falhou:
     Public Sub Repara_Banco()
 
         ' "Repair" is read while the dialog is open. It is not one of the values listed on
-        ' varVG_RegistroPN.
+        ' varVG_RegistroPN, so the previous value comes back once the dialog closes, and the
+        ' dialog is disposed so the scale screen opens afresh on its own first page.
+        Dim varRegistro As String = varVG_RegistroPN
         varVG_RegistroPN = "Repair"
 
         My.Forms.f_Balancas_Cad.ShowDialog()
+        My.Forms.f_Balancas_Cad.Dispose()
+        varVG_RegistroPN = varRegistro
 
     End Sub
 

@@ -812,6 +812,7 @@ Partial Public Class f_Produtos
         ' Mostra a movimentação de estoque do produto no inventário.
         f_ProdutosInventarios.Show()
         f_ProdutosInventarios.Select()
+        f_ProdutosInventarios.tab1.SelectedIndex = 3
         f_ProdutosInventarios.txtProduto.Text = txtCodigo.Text
         f_ProdutosInventarios.Procura_Produto()
     End Sub

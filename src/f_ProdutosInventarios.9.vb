@@ -122,8 +122,8 @@ Partial Public Class f_ProdutosInventarios
     ''' Unlike the other reports, there is no Excel fallback, so a missing HTML template only shows
     ''' a message.
     ''' </summary>
-    Private Sub Imprime_ContagemEstoque()
-        Dim sPath As String = App_Path() & "\Relatorios\Produtos\PDF2-ContagemEstoque.html"
+    Private Sub Imprime_ContagemEstoque(Optional ByVal varModelo As String = "PDF2-ContagemEstoque.html")
+        Dim sPath As String = App_Path() & "\Relatorios\Produtos\" & varModelo
         If System.IO.File.Exists(sPath) = True Then
             Dim p As New Veltatia_PDF_Form
             p.GeraPDF(Me, sPath)

@@ -101,6 +101,13 @@ Public Class f_Produtos_Find
             f_ProdutosInventarios.Procura_Produto_GrdEtq()
         End If
 
+        ' Na contagem o produto entra numa linha acrescentada antes da linha nova, como um código digitado.
+        If varTela = "inventarios" Then
+            Dim varLinha As Integer = f_ProdutosInventarios.grdProdCont.Rows.Add()
+            f_ProdutosInventarios.grdProdCont.Rows(varLinha).Cells("CodigoProduto").Value = lblCodigo.Text
+            f_ProdutosInventarios.Procura_Produto(varLinha)
+        End If
+
         If varTela = "inventarios_es" Then
             f_ProdutosInventarios.txtProduto.Text = lblCodigo.Text
             f_ProdutosInventarios.Procura_Produto()

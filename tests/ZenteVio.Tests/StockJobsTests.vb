@@ -340,10 +340,19 @@ Public Class StockJobsTests
             Assert.Equal("C", varInv.Rows(0)("Fechado").ToString)
             Assert.Equal(1, Consulta("Select * from produtos_movestoquef Where CodigoProduto = '600060' and TipoES = 'C' and ID_Referencia = @p0", "INV-" & varInv.Rows(0)("Id_Chave").ToString).Rows.Count)
 
-            ' Histórico: com as contagens marcadas, a de hoje aparece (Fechado C).
+            ' Histórico: com as contagens marcadas, a de hoje aparece (Fechado C) na aba que a lista.
             Clica(varTela.cmdHistoricos)
+            Assert.Equal(0, varTela.tab1.SelectedIndex)
             varTela.chkContagens.Checked = True
-            Assert.Contains(varTela.grdInventarios.Rows.Cast(Of DataGridViewRow), Function(x) CDate(x.Cells("DataInventario").Value) = Date.Today And x.Cells("Situacao").Value.ToString = "C")
+            Dim varHoje As DataGridViewRow = varTela.grdInventarios.Rows.Cast(Of DataGridViewRow).First(Function(x) CDate(x.Cells("DataInventario").Value) = Date.Today And x.Cells("Situacao").Value.ToString = "C")
+            ' Detalhada, a impressão da aba Inventarios lista os itens dela.
+            varTela.grdInventarios.CurrentCell = varHoje.Cells("DataInventario")
+            Clica(varTela.cmdDetalhar)
+            Dim varArquivo As String = App_Path() & "/Relatorios/Produtos/PDF2-Inventario.pdf"
+            File.Delete(varArquivo)
+            Clica(varTela.cmdImprimeCE)
+            Dim varPDF As PdfSharp.Pdf.PdfPage = PdfSharp.Pdf.IO.PdfReader.Open(varArquivo, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages(0)
+            Assert.Contains("600060", PdfSharp.Pdf.Content.ContentReader.ReadContent(varPDF).OfType(Of PdfSharp.Pdf.Content.Objects.COperator).Where(Function(x) x.OpCode.Name = "Tj").Select(Function(x) CType(x.Operands(0), PdfSharp.Pdf.Content.Objects.CString).Value))
 
             ' Movimento do produto: a contagem aparece como "Contagem manual".
             Clica(varTela.cmdMovES)
@@ -356,12 +365,35 @@ Public Class StockJobsTests
             ' O duplo clique no movimento (que não é de nota de compra) abre o cadastro do produto.
             Chama(varTela, "grdMovEstoque_CellDoubleClick", varTela.grdMovEstoque, New DataGridViewCellEventArgs(0, varUltima.Index))
             Assert.Equal("PRODUTO 600060", Telas.f_Produtos.txtDescricao.Text)
+            ' O botão de estoque do cadastro mostra a aba Mov. E/S que preenche.
+            varTela.tab1.SelectedIndex = 0
+            Clica(Telas.f_Produtos.cmdFindEstoque)
+            Assert.Equal(3, varTela.tab1.SelectedIndex)
             Telas.f_Produtos.Close()
             ' Código desconhecido: aviso e a lista limpa.
             varTela.txtProduto.Text = "XYZ-INEXISTENTE"
             Chama(varTela, "txtProduto_LostFocus", varTela.txtProduto, EventArgs.Empty)
             Assert.Contains("Produto não encontrado : XYZ-INEXISTENTE", r.Textos)
             Assert.Equal(0, varTela.grdMovEstoque.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow))
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' Contagem: o produto escolhido na pesquisa (cmdFindProd) entra na grade da contagem.
+    <Fact>
+    Public Sub Pesquisa_da_contagem_lanca_o_produto_na_grade()
+        Prepara()
+        Cadastra_Fornecedor_Produto("600062", "", "7890000600627")
+        Using r As New Respostas(DialogResult.OK)
+            Clica(Telas.f_MenuCadastrosOutros.cmdInventarios)
+            Dim varTela As f_ProdutosInventarios = Telas.f_ProdutosInventarios
+            Clica(varTela.cmdContagem)
+            varTela.grdProdCont.Rows.Clear()
+            Clica(varTela.cmdFindProd)
+            Telas.f_Produtos_Find.lblCodigo.Text = "600062"
+            Telas.f_Produtos_Find.Confirma_Codigo()
+            Assert.Equal("PRODUTO 600062", varTela.grdProdCont.Rows(0).Cells("Descricao").Value)
+            Telas.f_Produtos_Find.Close()
             varTela.Close()
         End Using
     End Sub
@@ -582,6 +614,22 @@ Public Class StockJobsTests
             Assert.Equal("", varTela.txtNotaFiscal.Text)
             varTela.Close()
         End Using
+    End Sub
+
+    ' BD Repair (F4 no splash): fechado o diálogo, a tela das balanças volta a abrir na sua primeira aba.
+    <Fact>
+    Public Sub Reparo_do_banco_devolve_a_tela_das_balancas_a_primeira_aba()
+        Prepara()
+        Dim varAntes As String = varVG_RegistroPN
+        Using varFecha As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler varFecha.Tick, Sub() If Telas.f_Balancas_Cad.Visible Then Telas.f_Balancas_Cad.Close()
+            varFecha.Start()
+            BancoDados.Repara_Banco()
+        End Using
+        Assert.Equal(varAntes, varVG_RegistroPN)
+        Telas.f_Balancas_Cad.Show()
+        Assert.Equal(0, Telas.f_Balancas_Cad.tabI.SelectedIndex)
+        Telas.f_Balancas_Cad.Close()
     End Sub
 
     ' Etiquetas: o código lança o produto com o preço; "3*" no código de barras dá a quantidade.
