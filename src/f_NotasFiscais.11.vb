@@ -98,8 +98,7 @@ Partial Public Class f_NotasFiscais
     End Sub
 
     Private Sub cmdImprimirG_Click(sender As Object, e As EventArgs) Handles cmdImprimirG.Click
-        Af_html.ExpForm_to_HTML(Me)
-        Af_PDF.GeraPDF(Me, App_Path() & "\Relatorios\Modelo.html", True)
+        Af_PDF.GeraPDF(Me, App_Path() & "\Relatorios\Fiscal\PDF-NotasFiscais.html", True)
     End Sub
 
     Private Sub cmdEmail_Click(sender As Object, e As EventArgs) Handles cmdEmail.Click

@@ -4,6 +4,8 @@
 ' lê as respostas (Fiscal_NFe.Verifica_RetornPN): Saida\<nome do pedido> com <Documento> (DocNumero, DocModelo,
 ' DocSerie, DocChaAcesso, DocSitCodigo, DocSitDescricao, CaminhoXML e, na NFS-e, NFSe/NFSeNumero), o documento com o
 ' protocolo em Arquivos\XML\, e Entrada\erros\<nome do pedido> com a mensagem quando o pedido não pode ser atendido.
+' Na NF-e/NFC-e autorizada grava também o PDF que a venda espera, Arquivos\PDF\<nfe|nfce>-<número>-1.pdf: uma página simples com
+' o que autorizou (modelo, número, série, chave, protocolo, emitente, total); o leiaute do DANFE não é refeito aqui.
 ' Tudo vem do pedido e dos documentos que ele mesmo autorizou antes (Arquivos\XML\).
 ' Uso: mono Conector.exe [pasta do conector, padrão C:\VeltaTia\Conector\] [pid]  (com pid, termina junto com ele)
 Imports System.Globalization
@@ -22,7 +24,7 @@ Module Conector
         If Right(varPasta, 1) <> "\" Then varPasta &= "\"
         Dim varPid As Integer = 0
         If args.Length > 1 Then varPid = Val(args(1))
-        For Each varSub As String In {"Entrada\erros", "Entrada\Proc", "Saida", "Arquivos\XML", "Logs"}
+        For Each varSub As String In {"Entrada\erros", "Entrada\Proc", "Saida", "Arquivos\XML", "Arquivos\PDF", "Logs"}
             Directory.CreateDirectory(Local(varSub))
         Next
         Grava_Log("Conector (substituto, sem SEFAZ) vigiando " & varPasta & "Entrada")
@@ -132,6 +134,14 @@ Module Conector
         Elemento(varXML, varProt, "xMotivo", "Autorizado o uso da NF-e")
         Dim varArquivo As String = Nome_Doc(varModelo, varNumero, varSerie)
         Grava_XML(varXML, "Arquivos\XML\" & varArquivo)
+        ' O PDF no nome que a venda aguarda (f_Vendas_Add.Imprime_NFe): o nome do documento em minúsculas com "-1.pdf".
+        Grava_PDF("Arquivos\PDF\" & LCase(Nome_Doc(varModelo, varNumero, "1")).Replace(".xml", ".pdf"), {
+            IIf(varModelo = "65", "NFC-e", "NF-e") & " autorizada pelo Conector substituto (sem SEFAZ; não é o leiaute do DANFE)",
+            "Modelo: " & varModelo & "    Número: " & varNumero & "    Série: " & varSerie,
+            "Chave de acesso: " & varChave,
+            "Protocolo: " & varProtocolo & "    em " & varData,
+            "Emitente: " & Texto(varRaiz, "emit/xNome") & "    CNPJ/CPF: " & Texto(varRaiz, "emit/CNPJ") & Texto(varRaiz, "emit/CPF"),
+            "Valor total: " & Texto(varRaiz, "total/ICMSTot/vNF")})
 
         Grava_Resposta(varNome, varModelo, varNumero, varSerie, varChave, varProtocolo, varData, "100", "Autorizado o uso da NF-e", varArquivo)
     End Sub
@@ -404,6 +414,34 @@ Module Conector
             varEscritor.Formatting = Formatting.Indented
             varXML.Save(varEscritor)
         End Using
+        Substitui(Local(varSub & ".tmp"), Local(varSub))
+    End Sub
+
+    ' Um PDF de uma página com as linhas dadas, escrito à mão (Helvetica em WinAnsi; objetos, xref e trailer).
+    Sub Grava_PDF(ByVal varSub As String, ByVal varLinhas As String())
+        Dim varTexto As New StringBuilder("BT /F1 11 Tf 16 TL 50 790 Td")
+        For Each varLinha As String In varLinhas
+            varTexto.Append(" (" & varLinha.Replace("\", "\\").Replace("(", "\(").Replace(")", "\)") & ") Tj T*")
+        Next
+        varTexto.Append(" ET")
+        Dim varObjetos As String() = {"<< /Type /Catalog /Pages 2 0 R >>", "<< /Type /Pages /Kids [3 0 R] /Count 1 >>",
+            "<< /Type /Page /Parent 2 0 R /MediaBox [0 0 595 842] /Resources << /Font << /F1 4 0 R >> >> /Contents 5 0 R >>",
+            "<< /Type /Font /Subtype /Type1 /BaseFont /Helvetica /Encoding /WinAnsiEncoding >>",
+            "<< /Length " & varTexto.Length & " >>" & vbLf & "stream" & vbLf & varTexto.ToString & vbLf & "endstream"}
+        Dim varPDF As New StringBuilder("%PDF-1.4" & vbLf)
+        Dim varPosicoes As New List(Of Integer)
+        For i As Integer = 0 To varObjetos.Length - 1
+            varPosicoes.Add(varPDF.Length)
+            varPDF.Append((i + 1) & " 0 obj" & vbLf & varObjetos(i) & vbLf & "endobj" & vbLf)
+        Next
+        Dim varXref As Integer = varPDF.Length
+        varPDF.Append("xref" & vbLf & "0 " & (varObjetos.Length + 1) & vbLf & "0000000000 65535 f " & vbLf)
+        For Each varPosicao As Integer In varPosicoes
+            varPDF.Append(varPosicao.ToString("0000000000") & " 00000 n " & vbLf)
+        Next
+        varPDF.Append("trailer" & vbLf & "<< /Size " & (varObjetos.Length + 1) & " /Root 1 0 R >>" & vbLf & "startxref" & vbLf & varXref & vbLf & "%%EOF" & vbLf)
+        ' Latin-1: um byte por caractere, então as posições acima são as do arquivo.
+        File.WriteAllBytes(Local(varSub & ".tmp"), Encoding.GetEncoding("ISO-8859-1").GetBytes(varPDF.ToString))
         Substitui(Local(varSub & ".tmp"), Local(varSub))
     End Sub
 

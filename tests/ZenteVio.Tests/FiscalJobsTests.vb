@@ -189,6 +189,28 @@ Public Class FiscalJobsTests
         End Try
     End Sub
 
+    ' Documentos fiscais: a impressão geral lista no PDF os documentos mostrados na grade.
+    <Fact>
+    Public Sub Notas_fiscais_impressao_geral_lista_os_documentos()
+        Entra()
+        Consulta("delete from vendac where Id_Chave = @p0", "5FJ42A")
+        Consulta("insert into vendac (Id_Chave, CodigoLoja, N_NFe, PDV, DataIND, HoraTXT, Data, Situacao, SituacaoNF, CodigoRetornoSefaz, TotalVenda, CodigoTipoVenda) values ('5FJ42A', @p0, '500042', '001', @p1, '12:00:00', curdate(), '1', '00', '100', 42, '001')", varVG_Empresa.CodigoLoja, Format(Date.Today, "yyyyMMdd"))
+        Dim varPDF As String = App_Path() & "/Relatorios/Fiscal/PDF-NotasFiscais.PDF"
+        File.Delete(varPDF)
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_NotasFiscais = Forms.f_NotasFiscais
+            Abre(varTela)
+            varTela.cboTipoNF.SelectedIndex = 1
+            varTela.cmdDataIni.Value = Date.Today
+            varTela.cmdDataFim.Value = Date.Today
+            Evento(varTela, "Processa_VendasG")
+            Evento(varTela, "cmdImprimirG_Click")
+            varTela.Close()
+        End Using
+        Dim varTextos = PdfSharp.Pdf.Content.ContentReader.ReadContent(PdfSharp.Pdf.IO.PdfReader.Open(varPDF, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages(0)).OfType(Of PdfSharp.Pdf.Content.Objects.COperator).Where(Function(x) x.OpCode.Name = "Tj").Select(Function(x) CType(x.Operands(0), PdfSharp.Pdf.Content.Objects.CString).Value).ToList
+        Assert.Contains("500042", varTextos)
+    End Sub
+
     ' Contingências: a lista habilita "Transmitir", que consulta e reenvia cada NFC-e marcada ao conector
     ' (respondido aqui: consulta sem documento, envio autorizado) e grava a autorização na venda.
     <Fact>
