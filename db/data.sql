@@ -13,6 +13,11 @@ VALUES (1, '001', 'ADMINISTRADOR', 'admin', '001', '1', '00000001.1', '000001');
 INSERT IGNORE INTO `configpn` (`Id`, `Codigo`, `Valor`, `CodigoLoja`, `Modulo`, `Descricao`)
 VALUES (1, '9998-UltimoDiaInventario', '', '000001', 'Estoque', 'Último dia de inventário automático');
 
+-- Pasta das cópias de NF-e/NFC-e emitidas (a que a tela de vendas grava quando o servidor é local): a reimpressão
+-- em Documentos Fiscais procura nela.
+INSERT IGNORE INTO `configpn` (`Id`, `Codigo`, `Valor`, `CodigoLoja`, `N_Terminal`, `Modulo`, `Descricao`)
+VALUES (2, 'NFe-PatchSave', 'C:\\VeltaTia\\XMLs', '*', '*', 'Estoque', 'Pasta para salvar NF-e emitidas');
+
 -- Operação padrão das telas de venda (VendaOperacaoPadrao = "001"): "Venda de Mercadorias" (o nome que o
 -- cancelamento em f_NotasFiscais procura para cancelar as contas a receber), saída que
 -- movimenta o estoque e gera caixa; CFOP dentro do estado e (I) para fora dele, com ST e produção própria (PP).
