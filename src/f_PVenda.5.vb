@@ -361,8 +361,10 @@ Partial Public Class f_PVenda
 
         grdProd.CurrentCell = grdProd.Rows(0).Cells(1)
         For c As Integer = 0 To ADOrs2.Rows.Count - 1
-            ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes.
-            If grdProd.Rows(grdProd.Rows.Count - 1).IsNewRow Then grdProd.Rows.Add() : grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 2).Cells(1)
+            ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes, sem célula atual na
+            ' linha nova. Voltar dela à criada, ainda sem descrição, faria o SelectionChanged abrir edição no
+            ' código da criada no meio da troca, e o Mono não a fecha: o código não aparece e, confirmado, apaga a linha.
+            If grdProd.Rows(grdProd.Rows.Count - 1).IsNewRow Then grdProd.CurrentCell = Nothing : grdProd.Rows.Add() : grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 2).Cells(1)
             grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").Value = ADOrs2.Rows(c).Item("CodigoProduto").ToString
             Procura_Produto()
             grdProd.Rows(grdProd.CurrentRow.Index).Cells("Complemento").Value = ADOrs2.Rows(c).Item("DescricaoComplemento").ToString

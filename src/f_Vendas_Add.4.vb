@@ -122,6 +122,9 @@ Partial Public Class f_Vendas_Add
         varProcurandoVenda = True ' Impede processamento desenecessario no PN_Servicos on cellValueChanged
         For varC As Integer = 0 To TabelaI.Rows.Count - 1
 
+            ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes, sem célula atual nela,
+            ' como em f_Orcamento_Add.
+            If grdProd.Rows(varC).IsNewRow Then grdProd.CurrentCell = Nothing : grdProd.Rows.Add() : grdProd.CurrentCell = grdProd.Rows(varC).Cells("Item")
             grdProd.Rows(varC).Cells("CodigoProduto").Value = TabelaI.Rows(varC)("CodigoProduto").ToString
             ' Procura_Produto fills the row from the current catalogue. Quantity, unit price,
             ' discount and total are then overwritten from the stored item, so the saved values

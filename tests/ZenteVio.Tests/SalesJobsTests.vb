@@ -321,6 +321,58 @@ Public Class SalesJobsTests
         End Using
     End Sub
 
+    ' Orçamento e pré-venda reabertos (Consultar → Editar): o código do item, clicado, F2 e Enter, abre
+    ' com o código e a linha fica; regravados, voltam com todos os itens.
+    <Fact>
+    Public Sub Orcamento_e_pre_venda_reabertos_editam_o_codigo_e_regravam_todos_os_itens()
+        Prepara()
+        Using r As New Respostas(DialogResult.Yes)
+            For Each varTela As Form In {Forms.f_Orcamento_Add, Forms.f_PVenda}
+                Dim Tela = Function(varNome As String) CObj(varTela.Controls.Find(varNome, True)(0))
+                Dim varGrade As DataGridView = Tela("grdProd")
+                Abre(varTela, "f_Orcamento_Add_Activated")
+                Digita(varTela, varGrade, 0, "CodigoProduto", "800001")
+                Digita(varTela, varGrade, 1, "CodigoProduto", "800003")
+                Tela("cmdGravar").PerformClick()
+                Dim varTabela As String = If(TypeOf varTela Is f_PVenda, "pvenda", "orcamento")
+                Dim varUltimo As DataRow = Consulta("Select Id, Id_Chave from " & varTabela & "c Order by Id Desc").Rows(0)
+                Tela("cmdConsulta").PerformClick()
+                Dim varDet As DataGridView = Tela("grdDet")
+                varDet.CurrentCell = varDet.Rows.Cast(Of DataGridViewRow).First(Function(x) {varUltimo("Id").ToString, varUltimo("Id_Chave").ToString}.Contains(CStr(x.Cells("Id").FormattedValue))).Cells("Id")
+                Tela("cmdEditar").PerformClick()
+                varGrade.CurrentCell = varGrade.Rows(0).Cells("CodigoProduto")
+                varGrade.BeginEdit(True)
+                Assert.Equal("800001", varGrade.EditingControl.Text)
+                varGrade.EndEdit()
+                Tela("cmdGravar").PerformClick()
+                Assert.Equal(2, Consulta("Select Id from " & varTabela & "i Where Id_Referencia = @p0", "VDC-" & varUltimo("Id_Chave").ToString).Rows.Count)
+                varTela.Close()
+            Next
+        End Using
+    End Sub
+
+    ' Operações realizadas → Abrir: a venda volta à tela de venda com todos os seus itens.
+    <Fact>
+    Public Sub Venda_aberta_nas_operacoes_realizadas_volta_com_todos_os_itens()
+        Prepara()
+        Executa("delete from vendai where Id_Referencia = 'VDC-8000035'; delete from vendac where Id_Chave = '8000035'")
+        Consulta("insert into vendac (Id_Chave, Cabin_Usu, CodigoLoja, CodigoCliente, NomeCliente, CodigoVendedor, CodigoTipoVenda, DataOperacao, Data, DataIND, HoraTXT, Situacao, SituacaoNF, TotalVenda, Desconto, N_ChaveNFCe) values ('8000035', '001 - ADMINISTRADOR', @p0, '800001', 'CLIENTE TESTE VENDAS', '001', '001', @p1, @p1, @p2, '10:00:00', '1', '00', 85.5, 0, '')",
+                 BancoDados.varVG_Empresa.CodigoLoja, Format(Date.Today, "yyyy-MM-dd"), Format(Date.Today, "yyyyMMdd"))
+        Executa("insert into vendai (Id_Referencia, Item, CodigoProduto, Quantidade, ValorUnitario, Subtotal) values ('VDC-8000035', 1, '800001', 1, 10, 10), ('VDC-8000035', 2, '800003', 1, 75.5, 75.5)")
+        Using r As New Respostas(DialogResult.Yes)
+            Forms.f_MenuConsultas.Show()
+            Forms.f_MenuConsultas.cmdVendas.PerformClick()
+            Dim varCons As f_Vendas_ConsE = Forms.f_Vendas_ConsE
+            varCons.grdDet.CurrentCell = varCons.grdDet.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells("Id").FormattedValue) = "8000035").Cells("Id")
+            varCons.cmdAbrir.PerformClick()
+            Assert.Equal({"800001", "800003"}, Forms.f_Vendas_Add.grdProd.Rows.Cast(Of DataGridViewRow).Where(Function(x) CStr(x.Cells("Descricao").FormattedValue) <> "").Select(Function(x) CStr(x.Cells("CodigoProduto").FormattedValue)).OrderBy(Function(x) x))
+            Forms.f_Vendas_Add.Cancelar()
+            Forms.f_Vendas_Add.Close()
+            varCons.Close()
+            Forms.f_MenuConsultas.Close()
+        End Using
+    End Sub
+
     ' Quantidade numa linha sem produto: a linha sai depois do fim da edição, e a tela segue aberta.
     <Fact>
     Public Sub Linha_sem_produto_sai_sem_encerrar_o_programa()
