@@ -1,6 +1,12 @@
 Partial Public Class f_Condicional_Add
     Inherits System.Windows.Forms.Form
 
+    ' A abertura do primeiro Activated roda quando a tela aparece (Show): no Mono o Activated vem só
+    ' depois que a consulta já carregou a condicional, e o Cancelar dele a apagaria.
+    Private Sub f_Condicional_Add_VisibleChanged(sender As Object, e As System.EventArgs) Handles Me.VisibleChanged
+        If Me.Visible And varShow Then f_Condicional_Add_Activated(sender, e)
+    End Sub
+
     Private Sub f_Condicional_Add_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         ' Activated fires every time the form regains focus, so access is checked again on each
         ' activation, and a refused check disposes the form.

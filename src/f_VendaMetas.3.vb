@@ -40,7 +40,7 @@ Partial Public Class f_VendaMetas
         Meses_adp.SelectCommand.Parameters.AddWithValue("@CodigoLoja", varVG_Empresa.CodigoLoja)
         Meses_adp.Fill(Meses_dt)
 
-        LblQtdVendas.Text = Meses_dt.Rows.Count - 1
+        LblQtdVendas.Text = Meses_dt.Rows.Count
 
         ' Total vendas por dia PDV
         Meses_dt.Rows.Clear()

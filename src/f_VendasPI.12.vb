@@ -223,6 +223,9 @@ Partial Public Class f_VendasPI
         Dim varID As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
         Dim varUsuario As String = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
 
+        ' A NFC-e a emitir leva o próximo número (Imprime_NFCe o lê de LblNumeroDoc).
+        If cboTipoNF.SelectedIndex = 0 Then LblNumeroDoc.Text = LblProximaNFCe.Text
+
         Dim da As New MySql.Data.MySqlClient.MySqlDataAdapter("Select * from VendaC Where Id_Chave = 'NovoNovoNovo';", ADOCom)
         Dim ds As New DataTable
         Dim cb As New MySql.Data.MySqlClient.MySqlCommandBuilder(da)
@@ -237,6 +240,8 @@ Partial Public Class f_VendasPI
         row("PDV") = LblCaixa.Text
         row("Situacao") = "1"
         If varSituacaoNF <> "" Then row("SituacaoNF") = varSituacaoNF
+        ' O número da NFC-e fica na venda já ao gravar (Grava_Atualizacao_SEFAZ só o preenche se vazio).
+        If cboTipoNF.SelectedIndex = 0 And IsNumeric(LblNumeroDoc.Text) And varVG_Empresa.RegimeApuracao <> "MEI" Then row("N_CupomFiscal") = LblNumeroDoc.Text : row("NumeroSerie") = varGSerieNFCe
         ' Talão Manual: "TM", como a consulta de documentos (f_NotasFiscais) o procura.
         If cboTipoNF.SelectedIndex = 3 Then row("SituacaoNF") = "TM"
         ' "Site Fazenda" e "Emissão 3ºs", como Procura_Venda os lê de volta.

@@ -183,14 +183,11 @@ l_NFCe_Loop:
 
         varSEFAZ_Situacao = "00"
 
-        ' After a success that followed a duplicate, the stored next number moves past the
-        ' accepted one.
-        If varSEFAZ_204 = True Then
-            If varGSerieNFCe * 1 > 1 Then
-                LblNumeroDoc.Text = Format(Config_VeltaTia("NFCe-ProximoNumero", CDbl(varNewNFe) * 1 + 1, False, True, varVG_Empresa.CodigoLoja + "." + varGSerieNFCe, "") * 1, "000000")
-            Else
-                LblNumeroDoc.Text = Format(Config_VeltaTia("NFCe-ProximoNumero", CDbl(varNewNFe) * 1 + 1, False, True, varVG_Empresa.CodigoLoja, "") * 1, "000000")
-            End If
+        ' After a success, the stored next number moves past the accepted one.
+        If varGSerieNFCe * 1 > 1 Then
+            LblNumeroDoc.Text = Format(Config_VeltaTia("NFCe-ProximoNumero", CDbl(varNewNFe) * 1 + 1, False, True, varVG_Empresa.CodigoLoja + "." + varGSerieNFCe, "") * 1, "000000")
+        Else
+            LblNumeroDoc.Text = Format(Config_VeltaTia("NFCe-ProximoNumero", CDbl(varNewNFe) * 1 + 1, False, True, varVG_Empresa.CodigoLoja, "") * 1, "000000")
         End If
 
         '----------------------------------------------------------------------------------------------------------------

@@ -378,6 +378,61 @@ Public Class SalesJobsTests
         End Using
     End Sub
 
+    ' Condicional aberta pela consulta (duplo clique → Abrir) numa tela nova: o Activated que o Mono dá
+    ' depois de Show não apaga o que a consulta carregou.
+    <Fact>
+    Public Sub Condicional_aberta_pela_consulta_mostra_os_itens()
+        Prepara()
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varCd As f_Condicional_Add = Forms.f_Condicional_Add
+            Abre(varCd)
+            varCd.txtCliente.Text = "800001"
+            Evento(varCd, "txtCliente_KeyPress", varCd.txtCliente, New KeyPressEventArgs(Chr(13)))
+            Digita(varCd, varCd.grdProd, 0, "CodigoProduto", "800003")
+            Digita(varCd, varCd.grdProd, 0, "Entregue", "1")
+            varCd.cmdGravar.PerformClick()
+            Dim varId As String = Consulta("Select Id_Chave from condicionalc Order by Id Desc").Rows(0)(0).ToString
+            varCd.Close()
+            Dim varCons As f_Condicional_ConsE = Forms.f_Condicional_ConsE
+            varCons.Show()
+            varCons.grdDet.CurrentCell = varCons.grdDet.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells("IdChave").Value) = varId).Cells("CodigoCliente")
+            varCons.cmdAbrir.PerformClick()
+            varCd = Forms.f_Condicional_Add
+            Evento(varCd, "f_Condicional_Add_Activated", varCd, EventArgs.Empty)
+            Assert.Equal(varId, varCd.lblID.Text)
+            Assert.Equal("800003", varCd.grdProd.Rows(0).Cells("CodigoProduto").FormattedValue)
+            Assert.Equal("75,50", varCd.lblTotalFinal.Text)
+            varCd.Close()
+            varCons.Close()
+        End Using
+    End Sub
+
+    ' Compra: o produto escolhido na procura (cmdProdutosFind) entra na grade ainda vazia.
+    <Fact>
+    Public Sub Procura_de_produto_da_compra_poe_o_produto_na_grade()
+        Prepara()
+        Using r As New Respostas(DialogResult.OK)
+            Dim varTela As f_Compras_Add = Forms.f_Compras_Add
+            varTela.Show()
+            varTela.cmdCancelar.PerformClick()
+            Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 50}
+                AddHandler varRelogio.Tick, Sub()
+                                                If Forms.f_FindGeral.Visible Then
+                                                    varRelogio.Stop()
+                                                    Forms.f_FindGeral.txtProcurar.Text = "SEGUNDO PRODUTO VENDAS"
+                                                    Forms.f_FindGeral.grd1.CurrentCell = Forms.f_FindGeral.grd1.Rows(0).Cells("Codigo")
+                                                    Forms.f_FindGeral.Confirma_Codigo()
+                                                End If
+                                            End Sub
+                varRelogio.Start()
+                varTela.cmdProdutosFind.PerformClick()
+            End Using
+            Assert.Equal("800003", varTela.grdProd.Rows(0).Cells("CodigoProduto").FormattedValue)
+            Assert.Equal("SEGUNDO PRODUTO VENDAS", varTela.grdProd.Rows(0).Cells("Descricao").FormattedValue)
+            varTela.Close()
+        End Using
+    End Sub
+
     ' Compra pelo XML com dois itens: numerados 1 e 2, com a série da nota e o vínculo com chave.
     <Fact>
     Public Sub Compra_pelo_XML_numera_os_itens_e_guarda_a_serie()

@@ -136,6 +136,43 @@ Public Class SalesPrintTests
         End Using
     End Sub
 
+    ' Venda na tela nova (f_VendasPI, filha de f_Principal2) paga e emitida (cmdImprimir): a NFC-e leva
+    ' o próximo número, a venda o guarda com o retorno 100 e a numeração avança.
+    <Fact>
+    Public Sub NFCe_da_tela_nova_sai_com_o_proximo_numero()
+        Prepara()
+        Directory.CreateDirectory(Path.Combine(Conector(), "Arquivos", "XML"))
+        Using r As New Respostas(DialogResult.Yes)
+            Forms.f_Pagamentos = Nothing
+            ' Instância própria: a filha fechada continua viva e levaria o tipo de documento a outros testes.
+            Dim varTela As New f_VendasPI
+            Forms.f_Principal2.Show()
+            FuncoesForm.openChildForm(varTela)
+            System.Windows.Forms.Application.DoEvents()
+            varTela.cboTipoNF.SelectedIndex = 0
+            varTela.txtCliente.Text = "400001"
+            Evento(varTela, "txtCliente_KeyPress", varTela.txtCliente, New KeyPressEventArgs(Chr(13)))
+            Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "400001")
+            Digita(varTela, varTela.grdProd, 0, "Quantidade", "3")
+            Dim varNumero As String = varTela.LblProximaNFCe.Text
+            varTela.btnPagamento.PerformClick()
+            Forms.f_Pagamentos.txtDinheiro.Text = "30,00"
+            Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13))) : System.Windows.Forms.Application.DoEvents()
+            Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 100}
+                AddHandler varRelogio.Tick, AddressOf Autoriza_NFCe
+                varRelogio.Start()
+                varTela.cmdImprimir_Click(varTela.cmdImprimir, EventArgs.Empty)
+            End Using
+            Dim varVenda As DataRow = Consulta("Select * from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)
+            Assert.Equal(varNumero, varVenda("N_CupomFiscal").ToString)
+            Assert.Equal("100", varVenda("CodigoRetornoSEFAZ").ToString)
+            Assert.True(CDbl(varTela.LblProximaNFCe.Text) > CDbl(varNumero))
+            varTela.grdProd.EndEdit() ' a edição que a tela abre fecha antes do Dispose
+            varTela.Close()
+            Forms.f_Principal2.Close()
+        End Using
+    End Sub
+
     ' Como o Conector: cada pedido de NFC-e em Entrada sai autorizado (o XML em Arquivos\XML e o retorno 100 em Saida).
     Private Sub Autoriza_NFCe()
         For Each varPedido As String In Directory.GetFiles(Path.Combine(Conector(), "Entrada"), "NFCe-*.xml")

@@ -220,6 +220,8 @@ Public Class StockJobsTests
             varTela.cmdMesAno.Value = varDia
             Clica(varTela.cmdAtualizar)
             Assert.Equal(80.0, CDbl(varTela.LblTotal.Text))
+            Assert.Equal("2", varTela.LblQtdVendas.Text)
+            Assert.Equal(40.0, CDbl(varTela.LblTicketMedio.Text))
 
             ' Vendas por grupo no período (árvore de grupos, todos marcados).
             Clica(varTela.cmdGrupos)
