@@ -48,8 +48,9 @@ Partial Public Class f_Condicional_Add
         grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1)
         grdProd.Refresh()
         For varCont = 0 To varDt2.Rows.Count - 1
-            ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes.
-            If grdProd.Rows(grdProd.Rows.Count - 1).IsNewRow Then grdProd.Rows.Add() : grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 2).Cells(1)
+            ' O Mono não guarda valores postos na linha nova da grade: ela é criada antes, sem célula atual na
+            ' linha nova (o SelectionChanged abriria no meio da troca uma edição que o Mono não fecha).
+            If grdProd.Rows(grdProd.Rows.Count - 1).IsNewRow Then grdProd.CurrentCell = Nothing : grdProd.Rows.Add() : grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 2).Cells(1)
             grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").Value = varDt2.Rows(varCont).Item("CodigoProduto").ToString
             Procura_Produto()
             ' The stored discount is copied only when it is numeric.

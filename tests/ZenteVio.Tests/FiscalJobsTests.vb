@@ -130,7 +130,9 @@ Public Class FiscalJobsTests
             Directory.CreateDirectory(Path.Combine(varPasta, "Arquivos", "XML"))
             File.WriteAllText(Path.Combine(varPasta, "Arquivos", "XML", "NFe-500002.xml"), XMLNFe)
             Fiscal_NFe.varVGPastaMigrate = varPasta & "\"
+            BancoDados.Config_VeltaTia("NFe-PatchSave", "", False, True, "*", "")
             Evento(varTela, "cmdImportarSPED_Click")
+            BancoDados.Config_VeltaTia("NFe-PatchSave", varPatchSave, False, True, "*", "")
             Dim varVenda As DataTable = Consulta("select * from vendac where N_NFe = @p0", "500002")
             Assert.Equal(1, varVenda.Rows.Count)
             Assert.Equal(110.0, CDbl(varVenda.Rows(0)("TotalVenda")))
