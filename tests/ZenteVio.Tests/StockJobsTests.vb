@@ -167,7 +167,7 @@ Public Class StockJobsTests
             ' A venda gravada abre os pagamentos desabilitados (só leitura); cancelar a tela de vendas
             ' os fecha, e a tela é fechada em seguida.
             Telas.f_Pagamentos.Enabled = True
-            Clica(Telas.f_Vendas_Add.cmdCancelar)
+            Telas.f_Vendas_Add.Cancelar()
             Telas.f_Vendas_Add.Close()
 
             ' Excluir aparece com o duplo clique no ícone da tela.
