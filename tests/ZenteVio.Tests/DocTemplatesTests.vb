@@ -3,7 +3,6 @@ Imports System.IO
 Imports System.Reflection
 Imports System.Threading
 Imports System.Windows.Forms
-Imports PdfSharp.Pdf.Content.Objects
 
 ' Modelos que o programa lê ao lado do executável (docs\ e RelatoriosXML\): cada tarefa pela
 ' rotina do próprio programa, sobre o modelo que vai junto, conferindo o que sai.
@@ -27,25 +26,6 @@ Public Class DocTemplatesTests
 
     Private Shared Sub Clica(ByVal varBotao As Button)
         GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(varBotao, {EventArgs.Empty})
-    End Sub
-
-    ' Textos das páginas do PDF (as strings dos operadores de texto).
-    Private Shared Function Textos(ByVal varArquivo As String) As String
-        Dim varTexto As New System.Text.StringBuilder
-        For Each varPagina As PdfSharp.Pdf.PdfPage In PdfSharp.Pdf.IO.PdfReader.Open(varArquivo, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages
-            Junta(PdfSharp.Pdf.Content.ContentReader.ReadContent(varPagina), varTexto)
-        Next
-        Return varTexto.ToString
-    End Function
-
-    Private Shared Sub Junta(ByVal varObjeto As CObject, ByVal varTexto As System.Text.StringBuilder)
-        If TypeOf varObjeto Is CString Then varTexto.Append(CType(varObjeto, CString).Value).Append(" ")
-        If TypeOf varObjeto Is COperator Then Junta(CType(varObjeto, COperator).Operands, varTexto)
-        If TypeOf varObjeto Is CSequence Then
-            For Each varItem As CObject In CType(varObjeto, CSequence)
-                Junta(varItem, varTexto)
-            Next
-        End If
     End Sub
 
     ' Dois produtos de dois grupos na grade da contagem, como Procura_Produtos a deixa.
@@ -78,7 +58,7 @@ Public Class DocTemplatesTests
             varTela.cboTipoRel.Text = "Estoque / Venda"
             If File.Exists("c:\EstoqueContagem.PDF") Then File.Delete("c:\EstoqueContagem.PDF")
             Clica(varTela.cmdImprimir)
-            Dim varTexto As String = Textos("c:\EstoqueContagem.PDF")
+            Dim varTexto As String = Textos_PDF("c:\EstoqueContagem.PDF")
             Assert.Contains("P. Venda", varTexto)
             Assert.Contains(BancoDados.varVG_Empresa.NomeFantasia, varTexto)
             Assert.Contains("PARAFUSO DOC", varTexto)
@@ -99,7 +79,7 @@ Public Class DocTemplatesTests
             varTela.cboTipoRel.Text = "Produtos em Promoção"
             If File.Exists("c:\EstoqueTabela.PDF") Then File.Delete("c:\EstoqueTabela.PDF")
             Clica(varTela.cmdImprimir)
-            Dim varTexto As String = Textos("c:\EstoqueTabela.PDF")
+            Dim varTexto As String = Textos_PDF("c:\EstoqueTabela.PDF")
             Assert.Contains("601 - FERRAGENS", varTexto)
             Assert.Contains("602 - TINTAS", varTexto)
             Assert.Contains("11,00", varTexto)
@@ -193,7 +173,7 @@ Public Class DocTemplatesTests
             ' O PDF é aberto pelo SumatraPDF do sistema; sem ele, só o aviso (o PDF já foi gravado).
             Assert.Equal({"Faltando sistema auxiliar SumatraPDF."}, r.Textos)
         End Using
-        Dim varTexto As String = Textos(varPDF)
+        Dim varTexto As String = Textos_PDF(varPDF)
         Assert.Contains(BancoDados.varVG_Empresa.NomeFantasia, varTexto)
         Assert.Contains("CLIENTE DO RECIBO", varTexto)
         Assert.Contains("MONTAGEM DE MOVEIS", varTexto)
@@ -219,7 +199,7 @@ Public Class DocTemplatesTests
 </infNFe></NFe></nfeProc>")
         If File.Exists("c:\DocEmitidos.PDF") Then File.Delete("c:\DocEmitidos.PDF")
         Fiscal_NFe.Imprime_XML_NFe(varXML, True)
-        Dim varTexto As String = Textos("c:\DocEmitidos.PDF")
+        Dim varTexto As String = Textos_PDF("c:\DocEmitidos.PDF")
         For Each varEsperado In {"CHAVE DE ACESSO", "3526 1211 2223 3300 0181", "000001234", "EMPRESA EMITENTE LTDA", "CONSUMIDOR DESTINO", "CADEIRA DOC", "0102", "120,00", "DOCUMENTO DE TESTE"}
             Assert.Contains(varEsperado, varTexto)
         Next

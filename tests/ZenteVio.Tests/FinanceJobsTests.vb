@@ -41,25 +41,6 @@ Public Class FinanceJobsTests
         End Using
     End Sub
 
-    ' O texto de um PDF gerado pelo programa, na ordem em que foi escrito.
-    Private Shared Function Textos(ByVal varArquivo As String) As String
-        Dim varTexto As New System.Text.StringBuilder
-        For Each varPagina As PdfSharp.Pdf.PdfPage In PdfSharp.Pdf.IO.PdfReader.Open(varArquivo, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages
-            Junta(PdfSharp.Pdf.Content.ContentReader.ReadContent(varPagina), varTexto)
-        Next
-        Return varTexto.ToString
-    End Function
-
-    Private Shared Sub Junta(ByVal varObjeto As PdfSharp.Pdf.Content.Objects.CObject, ByVal varTexto As System.Text.StringBuilder)
-        If TypeOf varObjeto Is PdfSharp.Pdf.Content.Objects.CString Then varTexto.Append(CType(varObjeto, PdfSharp.Pdf.Content.Objects.CString).Value).Append(" ")
-        If TypeOf varObjeto Is PdfSharp.Pdf.Content.Objects.COperator Then Junta(CType(varObjeto, PdfSharp.Pdf.Content.Objects.COperator).Operands, varTexto)
-        If TypeOf varObjeto Is PdfSharp.Pdf.Content.Objects.CSequence Then
-            For Each varItem In CType(varObjeto, PdfSharp.Pdf.Content.Objects.CSequence)
-                Junta(varItem, varTexto)
-            Next
-        End If
-    End Sub
-
     ' Chama o tratador (Private) de um botão que a tela deixa escondido por configuração.
     Private Sub Handler(ByVal varTela As Form, ByVal varNome As String)
         varTela.GetType.GetMethod(varNome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(varTela, {varTela, EventArgs.Empty})
@@ -104,7 +85,7 @@ Public Class FinanceJobsTests
             Assert.Equal(1, varCaixa.Rows.Count)
             Assert.Equal(150.0, CDbl(varCaixa.Rows(0)("Valor")))
             ' o recibo nomeia quem pagou
-            Assert.Contains("Recebemos de PARTICIPANTE 700021", Textos(Path.Combine(AFuncoes.App_Path, "Relatorios", "ContasReceber", "PDF-Recibo.PDF")))
+            Assert.Contains("Recebemos de PARTICIPANTE 700021", Textos_PDF(Path.Combine(AFuncoes.App_Path, "Relatorios", "ContasReceber", "PDF-Recibo.PDF")))
 
             varTela.txtCliente.Text = "700021"
             varTela.Procura_Cliente()

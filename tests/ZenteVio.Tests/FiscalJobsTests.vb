@@ -160,6 +160,7 @@ Public Class FiscalJobsTests
 
     ' Documentos fiscais: a linha de uma NF-e mostra reimpressão, e-mail e contabilidade, e a reimpressão acha a
     ' cópia que a venda guardou (<NFe-PatchSave>\yyyy-MM\NFe\NFe-número-1.PDF).
+    ' A impressão geral lista os documentos da grade.
     <Fact>
     Public Sub Notas_fiscais_mostram_os_botoes_e_reimprimem_a_copia_guardada()
         Entra()
@@ -183,34 +184,17 @@ Public Class FiscalJobsTests
                 Assert.True(varTela.cmdImprimir.Visible And varTela.cmdEmail.Visible And varTela.cmdContabilidade.Visible)
                 Evento(varTela, "cmdImprimir_Click")
                 Assert.DoesNotContain("Cópia do documento não encontrada.", r.Textos)
+                ' A impressão geral lista no PDF os documentos mostrados na grade.
+                Dim varPDF As String = App_Path() & "/Relatorios/Fiscal/PDF-NotasFiscais.PDF"
+                File.Delete(varPDF)
+                Evento(varTela, "cmdImprimirG_Click")
+                Assert.Contains("500040", Textos_Tj(varPDF))
                 varTela.Close()
             End Using
         Finally
             BancoDados.Config_VeltaTia("NFe-PatchSave", varPatchSave, False, True, "*", "")
             Directory.Delete(varPasta, True)
         End Try
-    End Sub
-
-    ' Documentos fiscais: a impressão geral lista no PDF os documentos mostrados na grade.
-    <Fact>
-    Public Sub Notas_fiscais_impressao_geral_lista_os_documentos()
-        Entra()
-        Consulta("delete from vendac where Id_Chave = @p0", "5FJ42A")
-        Consulta("insert into vendac (Id_Chave, CodigoLoja, N_NFe, PDV, DataIND, HoraTXT, Data, Situacao, SituacaoNF, CodigoRetornoSefaz, TotalVenda, CodigoTipoVenda) values ('5FJ42A', @p0, '500042', '001', @p1, '12:00:00', curdate(), '1', '00', '100', 42, '001')", varVG_Empresa.CodigoLoja, Format(Date.Today, "yyyyMMdd"))
-        Dim varPDF As String = App_Path() & "/Relatorios/Fiscal/PDF-NotasFiscais.PDF"
-        File.Delete(varPDF)
-        Using r As New Respostas(DialogResult.Yes)
-            Dim varTela As f_NotasFiscais = Forms.f_NotasFiscais
-            Abre(varTela)
-            varTela.cboTipoNF.SelectedIndex = 1
-            varTela.cmdDataIni.Value = Date.Today
-            varTela.cmdDataFim.Value = Date.Today
-            Evento(varTela, "Processa_VendasG")
-            Evento(varTela, "cmdImprimirG_Click")
-            varTela.Close()
-        End Using
-        Dim varTextos = PdfSharp.Pdf.Content.ContentReader.ReadContent(PdfSharp.Pdf.IO.PdfReader.Open(varPDF, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages(0)).OfType(Of PdfSharp.Pdf.Content.Objects.COperator).Where(Function(x) x.OpCode.Name = "Tj").Select(Function(x) CType(x.Operands(0), PdfSharp.Pdf.Content.Objects.CString).Value).ToList
-        Assert.Contains("500042", varTextos)
     End Sub
 
     ' Contingências: a lista habilita "Transmitir", que consulta e reenvia cada NFC-e marcada ao conector

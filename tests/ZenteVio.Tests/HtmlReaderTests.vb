@@ -1,30 +1,10 @@
 Imports System.Windows.Forms
-Imports PdfSharp.Pdf.Content.Objects
 
 ' Leitura dos modelos HTML sem o WebBrowser (Af_HtmlLeitor): PDF dos relatorios pelo modelo
 ' (Af_PDF.GeraPDF) e preenchimento dos modelos de cupom/DANFE (Af_html).
 Public Class HtmlReaderTests
 
     Private Const Estilo As String = "left:20px; width:300px; height:15px; font-size:10px; font-weight:normal; text-align:left"
-
-    ' Textos das paginas do PDF (as strings dos operadores de texto).
-    Private Function Textos(ByVal varArquivo As String) As String
-        Dim varTexto As New System.Text.StringBuilder
-        For Each varPagina As PdfSharp.Pdf.PdfPage In PdfSharp.Pdf.IO.PdfReader.Open(varArquivo, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages
-            Junta(PdfSharp.Pdf.Content.ContentReader.ReadContent(varPagina), varTexto)
-        Next
-        Return varTexto.ToString
-    End Function
-
-    Private Sub Junta(ByVal varObjeto As CObject, ByVal varTexto As System.Text.StringBuilder)
-        If TypeOf varObjeto Is CString Then varTexto.Append(CType(varObjeto, CString).Value).Append(" ")
-        If TypeOf varObjeto Is COperator Then Junta(CType(varObjeto, COperator).Operands, varTexto)
-        If TypeOf varObjeto Is CSequence Then
-            For Each varItem As CObject In CType(varObjeto, CSequence)
-                Junta(varItem, varTexto)
-            Next
-        End If
-    End Sub
 
     <Fact>
     Public Sub GeraPDF_imprime_cabecalho_e_linhas_da_grade()
@@ -52,7 +32,7 @@ Public Class HtmlReaderTests
             Af_PDF.GeraPDF(varTela, varModelo, False)
         End Using
 
-        Dim varTexto As String = Textos(Path.Combine(varPasta, "Teste.PDF"))
+        Dim varTexto As String = Textos_PDF(Path.Combine(varPasta, "Teste.PDF"))
         For Each varEsperado In {"Maria", "Descrição", "Qtde", "Parafuso", "Porca", "10", "Mostrado"}
             Assert.Contains(varEsperado, varTexto)
         Next

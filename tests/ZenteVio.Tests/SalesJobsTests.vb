@@ -409,31 +409,11 @@ Public Class SalesJobsTests
         Assert.Equal(varAntes, Consulta("Select Id from vendac").Rows.Count)
     End Sub
 
-    ' A condicional gravada aparece na consulta com o filtro que ela abre (cabin_data do mês).
+    ' A condicional gravada aparece na consulta com o filtro que ela abre (cabin_data do mês) e, aberta por
+    ' ela (duplo clique → Abrir) numa tela nova, mostra os itens: o Activated que o Mono dá depois de Show
+    ' não apaga o que a consulta carregou.
     <Fact>
-    Public Sub Condicional_gravada_aparece_na_consulta()
-        Prepara()
-        Using r As New Respostas(DialogResult.Yes)
-            Dim varCd As f_Condicional_Add = Forms.f_Condicional_Add
-            Abre(varCd)
-            varCd.txtCliente.Text = "800001"
-            Evento(varCd, "txtCliente_KeyPress", varCd.txtCliente, New KeyPressEventArgs(Chr(13)))
-            Digita(varCd, varCd.grdProd, 0, "CodigoProduto", "800001")
-            Digita(varCd, varCd.grdProd, 0, "Entregue", "1")
-            varCd.cmdGravar.PerformClick()
-            Dim varId As String = Consulta("Select Id_Chave from condicionalc Order by Id Desc").Rows(0)(0).ToString
-            varCd.Close()
-            Dim varCons As f_Condicional_ConsE = Forms.f_Condicional_ConsE
-            varCons.Show()
-            Assert.Equal(1, varCons.grdDet.Rows.Cast(Of DataGridViewRow).Count(Function(x) CStr(x.Cells("IdChave").Value) = varId))
-            varCons.Close()
-        End Using
-    End Sub
-
-    ' Condicional aberta pela consulta (duplo clique → Abrir) numa tela nova: o Activated que o Mono dá
-    ' depois de Show não apaga o que a consulta carregou.
-    <Fact>
-    Public Sub Condicional_aberta_pela_consulta_mostra_os_itens()
+    Public Sub Condicional_gravada_aparece_na_consulta_e_abre_com_os_itens()
         Prepara()
         Using r As New Respostas(DialogResult.Yes)
             Dim varCd As f_Condicional_Add = Forms.f_Condicional_Add
@@ -447,6 +427,7 @@ Public Class SalesJobsTests
             varCd.Close()
             Dim varCons As f_Condicional_ConsE = Forms.f_Condicional_ConsE
             varCons.Show()
+            Assert.Equal(1, varCons.grdDet.Rows.Cast(Of DataGridViewRow).Count(Function(x) CStr(x.Cells("IdChave").Value) = varId))
             varCons.grdDet.CurrentCell = varCons.grdDet.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells("IdChave").Value) = varId).Cells("CodigoCliente")
             varCons.cmdAbrir.PerformClick()
             varCd = Forms.f_Condicional_Add
@@ -459,6 +440,22 @@ Public Class SalesJobsTests
         End Using
     End Sub
 
+    ' Responde à procura (f_FindGeral) que a ação abre: procura varTexto e confirma a primeira linha achada.
+    Private Sub Escolhe_na_Procura(ByVal varTexto As String, ByVal varAcao As Action)
+        Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler varRelogio.Tick, Sub()
+                                            If Forms.f_FindGeral.Visible Then
+                                                varRelogio.Stop()
+                                                Forms.f_FindGeral.txtProcurar.Text = varTexto
+                                                Forms.f_FindGeral.grd1.CurrentCell = Forms.f_FindGeral.grd1.Rows(0).Cells("Codigo")
+                                                Forms.f_FindGeral.Confirma_Codigo()
+                                            End If
+                                        End Sub
+            varRelogio.Start()
+            varAcao()
+        End Using
+    End Sub
+
     ' Compra: o produto escolhido na procura (cmdProdutosFind) entra na grade ainda vazia.
     <Fact>
     Public Sub Procura_de_produto_da_compra_poe_o_produto_na_grade()
@@ -467,18 +464,7 @@ Public Class SalesJobsTests
             Dim varTela As f_Compras_Add = Forms.f_Compras_Add
             varTela.Show()
             varTela.cmdCancelar.PerformClick()
-            Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 50}
-                AddHandler varRelogio.Tick, Sub()
-                                                If Forms.f_FindGeral.Visible Then
-                                                    varRelogio.Stop()
-                                                    Forms.f_FindGeral.txtProcurar.Text = "SEGUNDO PRODUTO VENDAS"
-                                                    Forms.f_FindGeral.grd1.CurrentCell = Forms.f_FindGeral.grd1.Rows(0).Cells("Codigo")
-                                                    Forms.f_FindGeral.Confirma_Codigo()
-                                                End If
-                                            End Sub
-                varRelogio.Start()
-                varTela.cmdProdutosFind.PerformClick()
-            End Using
+            Escolhe_na_Procura("SEGUNDO PRODUTO VENDAS", Sub() varTela.cmdProdutosFind.PerformClick())
             Assert.Equal("800003", varTela.grdProd.Rows(0).Cells("CodigoProduto").FormattedValue)
             Assert.Equal("SEGUNDO PRODUTO VENDAS", varTela.grdProd.Rows(0).Cells("Descricao").FormattedValue)
             varTela.Close()
@@ -525,18 +511,7 @@ Public Class SalesJobsTests
         Executa("Update clientes set Profissao = 'ENFERMEIRA' Where Codigo = '800001'")
         Dim varTela As f_Clientes_Cad = Forms.f_Clientes_Cad
         varTela.Show()
-        Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 50}
-            AddHandler varRelogio.Tick, Sub()
-                                            If Forms.f_FindGeral.Visible Then
-                                                varRelogio.Stop()
-                                                Forms.f_FindGeral.txtProcurar.Text = "ENFERM"
-                                                Forms.f_FindGeral.grd1.CurrentCell = Forms.f_FindGeral.grd1.Rows(0).Cells("Codigo")
-                                                Forms.f_FindGeral.Confirma_Codigo()
-                                            End If
-                                        End Sub
-            varRelogio.Start()
-            Evento(varTela, "cmdProfissao_Click", varTela.cmdProfissao, EventArgs.Empty) ' o botão fica numa aba
-        End Using
+        Escolhe_na_Procura("ENFERM", Sub() Evento(varTela, "cmdProfissao_Click", varTela.cmdProfissao, EventArgs.Empty)) ' o botão fica numa aba
         Assert.Equal("ENFERMEIRA", varTela.txtProfissao.Text)
         varTela.Close()
     End Sub

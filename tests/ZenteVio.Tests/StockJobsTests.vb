@@ -321,7 +321,7 @@ Public Class StockJobsTests
         End Using
     End Sub
 
-    ' 35. Inventário: a contagem digitada grava produtos_inventario e acerta o estoque.
+    ' 35. Inventário: a contagem lançada grava produtos_inventario e acerta o estoque.
     <Fact>
     Public Sub Contagem_de_estoque_grava_o_inventario_e_acerta_o_estoque()
         Prepara()
@@ -331,9 +331,11 @@ Public Class StockJobsTests
             Dim varTela As f_ProdutosInventarios = Telas.f_ProdutosInventarios
             Clica(varTela.cmdContagem)
             varTela.grdProdCont.Rows.Clear()
-            varTela.grdProdCont.Rows.Add()
-            varTela.grdProdCont.Rows(0).Cells("CodigoProduto").Value = "600060"
-            varTela.Procura_Produto(0)
+            ' O produto escolhido na pesquisa (cmdFindProd) entra na grade da contagem.
+            Clica(varTela.cmdFindProd)
+            Telas.f_Produtos_Find.lblCodigo.Text = "600060"
+            Telas.f_Produtos_Find.Confirma_Codigo()
+            Telas.f_Produtos_Find.Close()
             Assert.Equal("PRODUTO 600060", varTela.grdProdCont.Rows(0).Cells("Descricao").Value)
             varTela.grdProdCont.Rows(0).Cells("Quantidade").Value = "7"
             Clica(varTela.cmdGravar)
@@ -353,8 +355,7 @@ Public Class StockJobsTests
             Dim varArquivo As String = App_Path() & "/Relatorios/Produtos/PDF2-Inventario.pdf"
             File.Delete(varArquivo)
             Clica(varTela.cmdImprimeCE)
-            Dim varPDF As PdfSharp.Pdf.PdfPage = PdfSharp.Pdf.IO.PdfReader.Open(varArquivo, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages(0)
-            Assert.Contains("600060", PdfSharp.Pdf.Content.ContentReader.ReadContent(varPDF).OfType(Of PdfSharp.Pdf.Content.Objects.COperator).Where(Function(x) x.OpCode.Name = "Tj").Select(Function(x) CType(x.Operands(0), PdfSharp.Pdf.Content.Objects.CString).Value))
+            Assert.Contains("600060", Textos_Tj(varArquivo))
 
             ' Movimento do produto: a contagem aparece como "Contagem manual".
             Clica(varTela.cmdMovES)
@@ -377,25 +378,6 @@ Public Class StockJobsTests
             Chama(varTela, "txtProduto_LostFocus", varTela.txtProduto, EventArgs.Empty)
             Assert.Contains("Produto não encontrado : XYZ-INEXISTENTE", r.Textos)
             Assert.Equal(0, varTela.grdMovEstoque.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow))
-            varTela.Close()
-        End Using
-    End Sub
-
-    ' Contagem: o produto escolhido na pesquisa (cmdFindProd) entra na grade da contagem.
-    <Fact>
-    Public Sub Pesquisa_da_contagem_lanca_o_produto_na_grade()
-        Prepara()
-        Cadastra_Fornecedor_Produto("600062", "", "7890000600627")
-        Using r As New Respostas(DialogResult.OK)
-            Clica(Telas.f_MenuCadastrosOutros.cmdInventarios)
-            Dim varTela As f_ProdutosInventarios = Telas.f_ProdutosInventarios
-            Clica(varTela.cmdContagem)
-            varTela.grdProdCont.Rows.Clear()
-            Clica(varTela.cmdFindProd)
-            Telas.f_Produtos_Find.lblCodigo.Text = "600062"
-            Telas.f_Produtos_Find.Confirma_Codigo()
-            Assert.Equal("PRODUTO 600062", varTela.grdProdCont.Rows(0).Cells("Descricao").Value)
-            Telas.f_Produtos_Find.Close()
             varTela.Close()
         End Using
     End Sub
@@ -688,7 +670,7 @@ Public Class StockJobsTests
                 Telas.f_ProdutosInventarios.Close()
             End Try
         End Using
-        Dim varTextos = PdfSharp.Pdf.Content.ContentReader.ReadContent(PdfSharp.Pdf.IO.PdfReader.Open(varPDF, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages(0)).OfType(Of PdfSharp.Pdf.Content.Objects.COperator).Where(Function(x) x.OpCode.Name = "Tj").Select(Function(x) CType(x.Operands(0), PdfSharp.Pdf.Content.Objects.CString).Value).ToList
+        Dim varTextos As List(Of String) = Textos_Tj(varPDF)
         ' Cada etiqueta traz o código duas vezes: na descrição ("PRODUTO 600101") e na coluna do código.
         Assert.Equal(2 * 3, varTextos.Where(Function(x) x = "600101").Count)
         Assert.Equal(2 * 2, varTextos.Where(Function(x) x = "600102").Count)

@@ -1,7 +1,6 @@
 Imports System.Globalization
 Imports System.Threading
 Imports System.Windows.Forms
-Imports PdfSharp.Pdf.Content.Objects
 
 ' Modelos de src/Relatorios pelas rotinas e telas que os leem: cupom NFC-e (Imprime_NFCe_HTML),
 ' comprovante de caixa e duplicata (Form_to_HTML), recibo, totais por cliente e carnê (Af_PDF.GeraPDF) e
@@ -17,25 +16,6 @@ Public Class TemplatesTests
         Directory.CreateDirectory(varPasta)
         Return Path.Combine(varPasta, varNome)
     End Function
-
-    ' Textos das paginas do PDF (as strings dos operadores de texto).
-    Private Function TextoPDF(ByVal varArquivo As String) As String
-        Dim varTexto As New System.Text.StringBuilder
-        For Each varPagina As PdfSharp.Pdf.PdfPage In PdfSharp.Pdf.IO.PdfReader.Open(varArquivo, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages
-            Junta(PdfSharp.Pdf.Content.ContentReader.ReadContent(varPagina), varTexto)
-        Next
-        Return varTexto.ToString
-    End Function
-
-    Private Sub Junta(ByVal varObjeto As CObject, ByVal varTexto As System.Text.StringBuilder)
-        If TypeOf varObjeto Is CString Then varTexto.Append(CType(varObjeto, CString).Value).Append(" ")
-        If TypeOf varObjeto Is COperator Then Junta(CType(varObjeto, COperator).Operands, varTexto)
-        If TypeOf varObjeto Is CSequence Then
-            For Each varItem As CObject In CType(varObjeto, CSequence)
-                Junta(varItem, varTexto)
-            Next
-        End If
-    End Sub
 
     ' Af_PDF.GeraPDF grava o PDF no caminho do modelo em minúsculas, com "PDF" no lugar de "html".
     Private Function PDFdoModelo(ByVal varModelo As String) As String
@@ -130,7 +110,7 @@ Public Class TemplatesTests
             Af_PDF.GeraPDF(varTela, varArquivo, False)
         End Using
 
-        Dim varTexto As String = TextoPDF(PDFdoModelo(varArquivo))
+        Dim varTexto As String = Textos_PDF(PDFdoModelo(varArquivo))
         Assert.Contains("Maria da Silva", varTexto)
         Assert.Contains("DOC-01", varTexto)
         Assert.DoesNotContain("DOC-02", varTexto)
@@ -152,7 +132,7 @@ Public Class TemplatesTests
             Af_PDF.GeraPDF(varTela, varArquivo, False)
         End Using
 
-        Dim varTexto As String = TextoPDF(PDFdoModelo(varArquivo))
+        Dim varTexto As String = Textos_PDF(PDFdoModelo(varArquivo))
         Assert.Contains("TOTAL : 15,50", varTexto)
         Assert.Contains("TOTAL : 7,00", varTexto)
         Assert.Contains("TOTAL GERAL : 22,50", varTexto)
@@ -171,7 +151,7 @@ Public Class TemplatesTests
             Af_PDF.GeraPDF(varTela, varArquivo, False)
         End Using
 
-        Dim varTexto As String = TextoPDF(PDFdoModelo(varArquivo))
+        Dim varTexto As String = Textos_PDF(PDFdoModelo(varArquivo))
         For Each varEsperado In {"Maria da Silva", "DOC-77", "10/01/2027", "100,00"}
             Assert.Contains(varEsperado, varTexto)
         Next
@@ -192,7 +172,7 @@ Public Class TemplatesTests
             Assert.True(New Veltatia_PDF_Form().GeraPDF(varTela, varArquivo))
         End Using
 
-        Dim varTexto As String = TextoPDF(Path.ChangeExtension(varArquivo, ".pdf"))
+        Dim varTexto As String = Textos_PDF(Path.ChangeExtension(varArquivo, ".pdf"))
         For Each varEsperado In {"Maria da Silva", "Arroz 5kg", "50,00", "TOTAL R$"}
             Assert.Contains(varEsperado, varTexto)
         Next

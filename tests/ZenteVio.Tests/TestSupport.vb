@@ -1,5 +1,6 @@
 Imports System.Reflection
 Imports System.Windows.Forms
+Imports PdfSharp.Pdf.Content.Objects
 
 ' Apoio dos testes: liga o programa ao banco como a tela inicial faz (passo 5 de f_Splash) e
 ' responde às mensagens (MsgBox) que as telas mostram, pois sob o Xvfb ninguém as fecha.
@@ -34,6 +35,30 @@ Public Module TestSupport
             varAdp.Fill(varTabela)
         End Using
         Return varTabela
+    End Function
+
+    ' Texto de todas as páginas de um PDF gerado pelo programa (as strings dos operadores de texto, na ordem escrita).
+    Public Function Textos_PDF(ByVal varArquivo As String) As String
+        Dim varTexto As New System.Text.StringBuilder
+        For Each varPagina As PdfSharp.Pdf.PdfPage In PdfSharp.Pdf.IO.PdfReader.Open(varArquivo, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages
+            Junta(PdfSharp.Pdf.Content.ContentReader.ReadContent(varPagina), varTexto)
+        Next
+        Return varTexto.ToString
+    End Function
+
+    Private Sub Junta(ByVal varObjeto As CObject, ByVal varTexto As System.Text.StringBuilder)
+        If TypeOf varObjeto Is CString Then varTexto.Append(CType(varObjeto, CString).Value).Append(" ")
+        If TypeOf varObjeto Is COperator Then Junta(CType(varObjeto, COperator).Operands, varTexto)
+        If TypeOf varObjeto Is CSequence Then
+            For Each varItem As CObject In CType(varObjeto, CSequence)
+                Junta(varItem, varTexto)
+            Next
+        End If
+    End Sub
+
+    ' Os textos da primeira página de um PDF, um por operador Tj (cada texto escrito, inteiro).
+    Public Function Textos_Tj(ByVal varArquivo As String) As List(Of String)
+        Return PdfSharp.Pdf.Content.ContentReader.ReadContent(PdfSharp.Pdf.IO.PdfReader.Open(varArquivo, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages(0)).OfType(Of COperator).Where(Function(x) x.OpCode.Name = "Tj").Select(Function(x) CType(x.Operands(0), CString).Value).ToList
     End Function
 
 End Module
