@@ -339,9 +339,7 @@ Partial Public Class f_Orcamento_Add
 
         LblEditada.Visible = False
         cmdDuplicar.Visible = False
-        On Error Resume Next
-        grdProd.Select()
-        grdProd.BeginEdit(True)
+        Foca_grdProdutos()
     End Sub
 #End Region
 

@@ -148,6 +148,36 @@ Public Class SalesJobsTests
         End Using
     End Sub
 
+    ' Orçamento reaberto e duplicado: o clique na Qtd da linha 1 fica nela (nenhuma edição aberta na
+    ' linha nova a puxa de volta) e o duplicado grava como outro orçamento com a quantidade nova.
+    <Fact>
+    Public Sub Orcamento_duplicado_toma_a_quantidade_na_celula_clicada()
+        Prepara()
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varOrc As f_Orcamento_Add = Forms.f_Orcamento_Add
+            Abre(varOrc)
+            Digita(varOrc, varOrc.grdProd, 0, "CodigoProduto", "800001")
+            Digita(varOrc, varOrc.grdProd, 1, "CodigoProduto", "800003")
+            varOrc.cmdGravar.PerformClick()
+            Dim varId As String = Consulta("Select Id_Chave from orcamentoc Order by Id Desc").Rows(0)(0).ToString
+            varOrc.lblID.Text = varId
+            varOrc.Procura_Orcamento()
+            varOrc.cmdDuplicar.PerformClick()
+            ' O clique na Qtd da linha 1, pelo tratamento de mouse da própria grade (trocar a CurrentCell não fecha a edição como o clique).
+            Dim varR As Drawing.Rectangle = varOrc.grdProd.GetCellDisplayRectangle(varOrc.grdProd.Columns("Quantidade").Index, 0, False)
+            Dim varM As New MouseEventArgs(MouseButtons.Left, 1, varR.X + 5, varR.Y + 5, 0)
+            Evento(varOrc.grdProd, "OnMouseDown", varM)
+            System.Windows.Forms.Application.DoEvents()
+            Assert.Same(varOrc.grdProd.Rows(0).Cells("Quantidade"), varOrc.grdProd.CurrentCell)
+            Digita(varOrc, varOrc.grdProd, 0, "Quantidade", "4")
+            varOrc.cmdGravar.PerformClick()
+            Dim varNovo As String = Consulta("Select Id_Chave from orcamentoc Order by Id Desc").Rows(0)(0).ToString
+            Assert.NotEqual(varId, varNovo)
+            Assert.Equal({"800001 4", "800003 1"}, Consulta("Select CodigoProduto, Quantidade from orcamentoi Where Id_Referencia = @p0 Order by Item", "VDC-" & varNovo).Rows.Cast(Of DataRow).Select(Function(x) x(0).ToString & " " & CDbl(x(1))))
+            varOrc.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Pre_venda_gravada_consultada_e_faturada_na_venda()
         Prepara()
