@@ -288,37 +288,37 @@ Partial Class f_Orcamento_Add
         '
         'lblEndereco
         '
-        Me.lblEndereco.AutoSize = True
-        Me.lblEndereco.Location = New System.Drawing.Point(8, 99)
+        Me.lblEndereco.AutoEllipsis = True
+        Me.lblEndereco.Location = New System.Drawing.Point(515, 99)
         Me.lblEndereco.Name = "lblEndereco"
-        Me.lblEndereco.Size = New System.Drawing.Size(20, 17)
+        Me.lblEndereco.Size = New System.Drawing.Size(361, 17)
         Me.lblEndereco.TabIndex = 10
         Me.lblEndereco.Text = ""
         '
         'lblBairro
         '
-        Me.lblBairro.AutoSize = True
-        Me.lblBairro.Location = New System.Drawing.Point(34, 99)
+        Me.lblBairro.AutoEllipsis = True
+        Me.lblBairro.Location = New System.Drawing.Point(515, 118)
         Me.lblBairro.Name = "lblBairro"
-        Me.lblBairro.Size = New System.Drawing.Size(20, 17)
+        Me.lblBairro.Size = New System.Drawing.Size(125, 17)
         Me.lblBairro.TabIndex = 11
         Me.lblBairro.Text = ""
         '
         'lblMunicipio
         '
-        Me.lblMunicipio.AutoSize = True
-        Me.lblMunicipio.Location = New System.Drawing.Point(60, 99)
+        Me.lblMunicipio.AutoEllipsis = True
+        Me.lblMunicipio.Location = New System.Drawing.Point(646, 118)
         Me.lblMunicipio.Name = "lblMunicipio"
-        Me.lblMunicipio.Size = New System.Drawing.Size(20, 17)
+        Me.lblMunicipio.Size = New System.Drawing.Size(125, 17)
         Me.lblMunicipio.TabIndex = 12
         Me.lblMunicipio.Text = ""
         '
         'lblTelefone
         '
-        Me.lblTelefone.AutoSize = True
-        Me.lblTelefone.Location = New System.Drawing.Point(86, 99)
+        Me.lblTelefone.AutoEllipsis = True
+        Me.lblTelefone.Location = New System.Drawing.Point(777, 118)
         Me.lblTelefone.Name = "lblTelefone"
-        Me.lblTelefone.Size = New System.Drawing.Size(20, 17)
+        Me.lblTelefone.Size = New System.Drawing.Size(99, 17)
         Me.lblTelefone.TabIndex = 13
         Me.lblTelefone.Text = ""
         '

@@ -663,22 +663,21 @@ Partial Class f_Vendas_Add
         Me.Panel2.Controls.Add(Me.lblMunicipio)
         Me.Panel2.Location = New System.Drawing.Point(641, 138)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(87, 27)
+        Me.Panel2.Size = New System.Drawing.Size(235, 74)
         Me.Panel2.TabIndex = 31
         '
         'lblEndereco
         '
-        Me.lblEndereco.AutoSize = True
         Me.lblEndereco.Location = New System.Drawing.Point(3, 3)
         Me.lblEndereco.Name = "lblEndereco"
-        Me.lblEndereco.Size = New System.Drawing.Size(20, 17)
+        Me.lblEndereco.Size = New System.Drawing.Size(229, 34)
         Me.lblEndereco.TabIndex = 32
         Me.lblEndereco.Text = ""
         '
         'lblBairro
         '
         Me.lblBairro.AutoSize = True
-        Me.lblBairro.Location = New System.Drawing.Point(29, 3)
+        Me.lblBairro.Location = New System.Drawing.Point(3, 37)
         Me.lblBairro.Name = "lblBairro"
         Me.lblBairro.Size = New System.Drawing.Size(20, 17)
         Me.lblBairro.TabIndex = 33
@@ -687,7 +686,7 @@ Partial Class f_Vendas_Add
         'lblMunicipio
         '
         Me.lblMunicipio.AutoSize = True
-        Me.lblMunicipio.Location = New System.Drawing.Point(55, 3)
+        Me.lblMunicipio.Location = New System.Drawing.Point(3, 54)
         Me.lblMunicipio.Name = "lblMunicipio"
         Me.lblMunicipio.Size = New System.Drawing.Size(20, 17)
         Me.lblMunicipio.TabIndex = 34

@@ -80,4 +80,26 @@ Public Class ReportsTests
         Assert.InRange(varDoc.Pages(0).Height.Point, 150, 300)
     End Sub
 
+    ' Relatórios da aba de contagem (f_ProdutosInventarios.cmdImprimir) pelos modelos PDF2-*.html: a contagem
+    ' não tem data de inventário, então o PDF não traz o rótulo "Inventário: 00/00/0000".
+    <Fact>
+    Public Sub Relatorios_da_contagem_saem_sem_a_data_de_inventario()
+        Inicia_Programa()
+        Af_Fontes.Fontes_PDF()
+        Using r As New Respostas(DialogResult.OK)
+            Dim varTela As f_ProdutosInventarios = ZenteVio.My.MyProject.Forms.f_ProdutosInventarios
+            varTela.Show()
+            varTela.cmdContagem.PerformClick()
+            For Each varRel As String() In {({"Tabela de Preços", "PDF2-Tabela"}), ({"Estoque / Últ. Custo", "PDF2-EstoqueCusto"}), ({"Estoque Custo / Venda", "PDF2-CustoVenda"})}
+                Dim varArquivo As String = App_Path() & "/Relatorios/Produtos/" & varRel(1) & ".pdf"
+                File.Delete(varArquivo)
+                varTela.cboTipoRel.Text = varRel(0)
+                varTela.cmdImprimir.PerformClick()
+                Dim varTexto As String = Textos_PDF(varArquivo)
+                Assert.DoesNotContain("00/00/0000", varTexto)
+            Next
+            varTela.Close()
+        End Using
+    End Sub
+
 End Class

@@ -457,4 +457,32 @@ Public Class SalesPrintTests
         Assert.True(File.GetLastWriteTime(Path.Combine(AFuncoes.App_Path, "Relatorios", "Fiscal", "Rel-NFCe.html")) > varInicio)
     End Sub
 
+    ' Endereço do cliente no orçamento e na venda (Procura_Cliente): cada rótulo preenchido se lê
+    ' inteiro, dentro do que o contém, sem sobrepor os outros.
+    <Fact>
+    Public Sub Endereco_do_cliente_se_le_no_orcamento_e_na_venda()
+        Prepara()
+        Consulta("Delete from clientes Where Codigo = '400009'; Insert into clientes (Codigo, Nome, CPF, UF, Municipio, Endereco, Numero, Complemento, Bairro, Telefone) values ('400009', 'CLIENTE ENDERECO LONGO', '', 'SP', 'AGUAS DA PRATA', 'RUA CENTRAL DAS AGUAS DA PRATA', '1234', 'APTO 56 BLOCO B', 'JARDIM PRIMAVERA', '(19) 99876-5432')")
+        Using r As New Respostas(DialogResult.Yes)
+            Forms.f_Orcamento_Add = Nothing
+            Forms.f_Vendas_Add = Nothing
+            For Each varTela As Form In {Forms.f_Orcamento_Add, Forms.f_Vendas_Add}
+                varTela.Show()
+                System.Windows.Forms.Application.DoEvents()
+                Evento(varTela, varTela.Name & "_Activated", varTela, EventArgs.Empty)
+                Dim varCliente As TextBox = varTela.Controls.Find("txtCliente", True)(0)
+                varCliente.Text = "400009"
+                Evento(varTela, "txtCliente_KeyPress", varCliente, New KeyPressEventArgs(Chr(13)))
+                Dim varRotulos As List(Of Label) = {"lblEndereco", "lblBairro", "lblMunicipio", "lblTelefone"}.SelectMany(Function(x) varTela.Controls.Find(x, True)).Cast(Of Label).ToList
+                Assert.Equal("RUA CENTRAL DAS AGUAS DA PRATA, 1234 - APTO 56 BLOCO B", varRotulos(0).Text)
+                For Each varRotulo As Label In varRotulos
+                    Assert.True(varRotulo.Parent.ClientRectangle.Contains(varRotulo.Bounds), varRotulo.Name & " fora de " & varRotulo.Parent.Name)
+                    Assert.InRange(TextRenderer.MeasureText(varRotulo.Text, varRotulo.Font, New System.Drawing.Size(varRotulo.Width, 999), TextFormatFlags.WordBreak Or TextFormatFlags.NoPadding).Height, 1, varRotulo.Height)
+                    Assert.DoesNotContain(varRotulos, Function(x) x IsNot varRotulo AndAlso x.Bounds.IntersectsWith(varRotulo.Bounds))
+                Next
+                varTela.Close()
+            Next
+        End Using
+    End Sub
+
 End Class
