@@ -502,7 +502,7 @@ Partial Public Class f_Clientes_Cad
         chkAtivo.Checked = (varReg("Ativo").ToString <> "0")
         lblTipoCF.Text = varReg("TipoCF").ToString
         txtNome.Text = varReg("Nome").ToString
-        cboSexo.SelectedIndex = cboSexo.FindString(varReg("Sexo").ToString)
+        If varReg("Sexo").ToString <> "" Then cboSexo.SelectedIndex = cboSexo.FindString(varReg("Sexo").ToString)
         If IsDate(varReg("DataNascimento").ToString) Then txtDataNascimento.Text = Format(CDate(varReg("DataNascimento")), "dd/MM/yyyy")
         txtNomeFantasia.Text = varReg("NomeFantasia").ToString
 

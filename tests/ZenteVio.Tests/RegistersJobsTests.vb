@@ -687,6 +687,53 @@ Public Class RegistersJobsTests
     End Sub
 
     <Fact>
+    Public Sub Cliente_sem_sexo_reaberto_e_regravado_continua_sem_sexo()
+        Entra()
+        Using r As New Respostas(DialogResult.Yes)
+            Consulta("delete from clientes where Codigo = @p0", "900091")
+            Dim varTela As f_Clientes_Cad = Telas.f_Clientes_Cad
+            varTela.Show()
+            Application.DoEvents()
+            varTela.txtCodigo.Text = "900091"
+            varTela.txtNome.Text = "CLIENTE TESTE 900091"
+            Escolhe(varTela.cboUF, "SP") : Escolhe(varTela.cboMunicipio, "SAO PAULO")
+            varTela.cmdGravar.PerformClick()
+            ' Reaberto como a procura de clientes o abre: o código em txtCPF.
+            varTela.txtCPF.Text = "900091"
+            varTela.Procura_Registro()
+            Assert.Equal("", varTela.cboSexo.Text)
+            varTela.cmdGravar.PerformClick()
+            Assert.Equal("", Consulta("select Sexo from clientes where Codigo = @p0", "900091").Rows(0)(0).ToString)
+            varTela.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Produto_com_tributacao_propria_grava_e_reabre_a_CST_de_PIS_COFINS()
+        Entra()
+        Using r As New Respostas(DialogResult.Yes)
+            Consulta("delete from produtos where CodigoProduto = @p0", "900092")
+            NCM_Teste()
+            Dim varTela As f_Produtos = Telas.f_Produtos
+            varTela.Show()
+            Application.DoEvents()
+            varTela.txtCodigo.Text = "900092"
+            varTela.txtDescricao.Text = "PRODUTO TESTE 900092"
+            varTela.txtPrecoVenda.Text = "5,00"
+            varTela.txtNCM.Text = "9999.99.99"
+            varTela.Procura_NCM()
+            varTela.cmdTributacao.PerformClick()
+            varTela.cboPIS_S.SelectedIndex = varTela.cboPIS_S.FindString("04 - ")
+            varTela.cmdGravar.PerformClick()
+            Assert.Equal("04", Consulta("select CST_PISs from produtos where CodigoProduto = @p0", "900092").Rows(0)(0).ToString)
+            varTela.txtCodigo.Text = "900092"
+            varTela.Procura_Registro()
+            Assert.Equal("04 - Operação Tributável Monofásica - Revenda a Alíquota Zero", varTela.cboPIS_S.Text)
+            varTela.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Produto_com_grupo_fiscal_grava_o_ncm_do_grupo()
         Entra()
         Using r As New Respostas(DialogResult.Yes)
