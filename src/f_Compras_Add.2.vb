@@ -263,6 +263,9 @@ Partial Public Class f_Compras_Add
 
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+        ' No current cell, so no edit stays open across the clear: under Mono an edit left open (the
+        ' one below, on a hidden tab) makes the clear leave the new row with a stale index.
+        grdProd.CurrentCell = Nothing
         Limpa_Tela()
         ' This is a fixed comma-decimal text, not produced by FormatCurrency.
         lblTotalFinal.Text = "0,00"
