@@ -486,7 +486,7 @@ Public Class SalesJobsTests
         End Using
     End Sub
 
-    ' Compra: o produto escolhido na procura (cmdProdutosFind) entra na grade ainda vazia.
+    ' Compra: o produto escolhido na procura (cmdProdutosFind) entra na grade ainda vazia; o escolhido depois entra noutra linha.
     <Fact>
     Public Sub Procura_de_produto_da_compra_poe_o_produto_na_grade()
         Prepara()
@@ -497,6 +497,8 @@ Public Class SalesJobsTests
             Escolhe_na_Procura("SEGUNDO PRODUTO VENDAS", Sub() varTela.cmdProdutosFind.PerformClick())
             Assert.Equal("800003", varTela.grdProd.Rows(0).Cells("CodigoProduto").FormattedValue)
             Assert.Equal("SEGUNDO PRODUTO VENDAS", varTela.grdProd.Rows(0).Cells("Descricao").FormattedValue)
+            Escolhe_na_Procura("PRODUTO TESTE VENDAS", Sub() varTela.cmdProdutosFind.PerformClick())
+            Assert.Equal({"800003", "800001"}, varTela.grdProd.Rows.Cast(Of DataGridViewRow).Where(Function(x) Not x.IsNewRow).Select(Function(x) x.Cells("CodigoProduto").FormattedValue.ToString).ToArray)
             varTela.Close()
         End Using
     End Sub

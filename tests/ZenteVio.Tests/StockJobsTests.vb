@@ -618,34 +618,6 @@ Public Class StockJobsTests
         End Using
     End Sub
 
-    ' Dois produtos escolhidos na procura da compra (cmdProdutosFind), um após o outro: cada um entra numa linha.
-    <Fact>
-    Public Sub Procura_de_produto_da_compra_acrescenta_cada_produto_escolhido()
-        Prepara()
-        Cadastra_Fornecedor_Produto("600007", "", "7890000600078")
-        Cadastra_Fornecedor_Produto("600008", "", "7890000600085")
-        Using r As New Respostas(DialogResult.OK)
-            Dim varTela As f_Compras_Add = Telas.f_Compras_Add
-            varTela.Show()
-            Clica(varTela.cmdCancelar)
-            For Each varCodigo As String In {"600007", "600008"}
-                Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 50}
-                    AddHandler varRelogio.Tick, Sub()
-                                                    If Not Telas.f_FindGeral.Visible Then Exit Sub
-                                                    varRelogio.Stop()
-                                                    Telas.f_FindGeral.txtProcurar.Text = "PRODUTO " & varCodigo
-                                                    Telas.f_FindGeral.grd1.CurrentCell = Telas.f_FindGeral.grd1.Rows(0).Cells("Codigo")
-                                                    Telas.f_FindGeral.Confirma_Codigo()
-                                                End Sub
-                    varRelogio.Start()
-                    varTela.cmdProdutosFind.PerformClick()
-                End Using
-            Next
-            Assert.Equal({"600007", "600008"}, varTela.grdProd.Rows.Cast(Of DataGridViewRow).Where(Function(x) Not x.IsNewRow).Select(Function(x) x.Cells("CodigoProduto").FormattedValue.ToString).ToArray)
-            varTela.Close()
-        End Using
-    End Sub
-
     ' BD Repair (F4 no splash): fechado o diálogo, a tela das balanças volta a abrir na sua primeira aba.
     <Fact>
     Public Sub Reparo_do_banco_devolve_a_tela_das_balancas_a_primeira_aba()
