@@ -285,7 +285,7 @@ Partial Public Class f_Vendas_Add
             ' The last grid row is the new-row placeholder, so the cursor lands where the next
             ' barcode goes.
             grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells("CodBarras")
-            grdProd.BeginEdit(True)
+            grdProd.Select()
         Catch ex As Exception
         End Try
     End Sub

@@ -89,20 +89,26 @@ Public Class SalesJobsTests
             Evento(varTela, "f_Vendas_Add_Activated", varTela, EventArgs.Empty)
             varTela.txtCliente.Text = "800001"
             Evento(varTela, "txtCliente_KeyPress", varTela.txtCliente, New KeyPressEventArgs(Chr(13)))
-            Digita(varTela, varTela.grdProd, 0, "CodBarras", "7890000800001")
-            Digita(varTela, varTela.grdProd, 0, "Quantidade", "3")
-            Assert.Equal("30,00", varTela.lblTotalFinal.Text)
+            ' Clique no Código da linha nova logo depois do cliente, pelo tratamento de mouse da própria grade: a célula fica atual e toma o código.
+            Dim varR As Drawing.Rectangle = varTela.grdProd.GetCellDisplayRectangle(varTela.grdProd.Columns("CodigoProduto").Index, 0, False)
+            Evento(varTela.grdProd, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, varR.X + 5, varR.Y + 5, 0))
+            System.Windows.Forms.Application.DoEvents()
+            Assert.Same(varTela.grdProd.Rows(0).Cells("CodigoProduto"), varTela.grdProd.CurrentCell)
+            Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "800003")
+            Digita(varTela, varTela.grdProd, 1, "CodBarras", "7890000800001")
+            Digita(varTela, varTela.grdProd, 1, "Quantidade", "3")
+            Assert.Equal("105,50", varTela.lblTotalFinal.Text)
 
             ' F5: pagamento e gravação.
             Evento(varTela, "f_Vendas_Add_KeyDown", varTela, New KeyEventArgs(Keys.F5))
             Dim varPgto As f_Pagamentos = Forms.f_Pagamentos
-            varPgto.txtDinheiro.Text = "50,00"
+            varPgto.txtDinheiro.Text = "110,00"
             Evento(varPgto, "txtDinheiro_KeyPress", varPgto.txtDinheiro, New KeyPressEventArgs(Chr(13))) : System.Windows.Forms.Application.DoEvents()
             varTela.Close()
         End Using
         Dim varVendas As DataTable = Consulta("Select Id_Chave, TotalVenda from vendac Where CodigoCliente = '800001' Order by Id Desc")
         Assert.Equal(varAntes + 1, varVendas.Rows.Count)
-        Assert.Equal(30.0, CDbl(varVendas.Rows(0)("TotalVenda")))
+        Assert.Equal(105.5, CDbl(varVendas.Rows(0)("TotalVenda")))
         Assert.Equal(varEstoque - 3, Estoque())
     End Sub
 
