@@ -302,7 +302,7 @@ Partial Public Class f_VendasPI
     Private Sub Foca_grdProdutos()
         Try
             grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells("CodBarras")
-            grdProd.BeginEdit(True)
+            grdProd.Select()
         Catch ex As Exception
         End Try
 

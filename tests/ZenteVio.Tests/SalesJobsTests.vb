@@ -292,6 +292,11 @@ Public Class SalesJobsTests
             System.Windows.Forms.Application.DoEvents()
             varTela.txtCliente.Text = "800001"
             Evento(varTela, "txtCliente_KeyPress", varTela.txtCliente, New KeyPressEventArgs(Chr(13)))
+            ' O clique no Código da linha nova, pelo tratamento de mouse da própria grade: a tecla seguinte lê a CurrentCell.
+            Dim varR As Drawing.Rectangle = varTela.grdProd.GetCellDisplayRectangle(varTela.grdProd.Columns("CodigoProduto").Index, 0, False)
+            Evento(varTela.grdProd, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, varR.X + 5, varR.Y + 5, 0))
+            System.Windows.Forms.Application.DoEvents()
+            Assert.Same(varTela.grdProd.Rows(0).Cells("CodigoProduto"), varTela.grdProd.CurrentCell)
             Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "800001")
             Digita(varTela, varTela.grdProd, 0, "Quantidade", "5")
             Assert.Equal("50,00", varTela.lblTotalFinal.Text)
