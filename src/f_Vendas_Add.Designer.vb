@@ -423,17 +423,17 @@ Partial Class f_Vendas_Add
         '
         'lblCliente
         '
-        Me.lblCliente.AutoSize = True
+        Me.lblCliente.AutoEllipsis = True
         Me.lblCliente.Location = New System.Drawing.Point(408, 67)
         Me.lblCliente.Name = "lblCliente"
-        Me.lblCliente.Size = New System.Drawing.Size(20, 17)
+        Me.lblCliente.Size = New System.Drawing.Size(200, 17)
         Me.lblCliente.TabIndex = 5
         Me.lblCliente.Text = ""
         '
         'LblIdCliente
         '
         Me.LblIdCliente.AutoSize = True
-        Me.LblIdCliente.Location = New System.Drawing.Point(434, 67)
+        Me.LblIdCliente.Location = New System.Drawing.Point(614, 67)
         Me.LblIdCliente.Name = "LblIdCliente"
         Me.LblIdCliente.Size = New System.Drawing.Size(20, 17)
         Me.LblIdCliente.TabIndex = 6
@@ -441,15 +441,15 @@ Partial Class f_Vendas_Add
         '
         'txtCPF
         '
-        Me.txtCPF.Location = New System.Drawing.Point(460, 67)
+        Me.txtCPF.Location = New System.Drawing.Point(658, 67)
         Me.txtCPF.Name = "txtCPF"
-        Me.txtCPF.Size = New System.Drawing.Size(100, 23)
+        Me.txtCPF.Size = New System.Drawing.Size(124, 23)
         Me.txtCPF.TabIndex = 7
         '
         'Label39
         '
         Me.Label39.AutoSize = True
-        Me.Label39.Location = New System.Drawing.Point(566, 67)
+        Me.Label39.Location = New System.Drawing.Point(371, 177)
         Me.Label39.Name = "Label39"
         Me.Label39.Size = New System.Drawing.Size(111, 17)
         Me.Label39.TabIndex = 8
@@ -457,7 +457,7 @@ Partial Class f_Vendas_Add
         '
         'txtInscEstadual
         '
-        Me.txtInscEstadual.Location = New System.Drawing.Point(683, 67)
+        Me.txtInscEstadual.Location = New System.Drawing.Point(488, 177)
         Me.txtInscEstadual.Name = "txtInscEstadual"
         Me.txtInscEstadual.Size = New System.Drawing.Size(100, 23)
         Me.txtInscEstadual.TabIndex = 9
@@ -514,17 +514,17 @@ Partial Class f_Vendas_Add
         '
         'lblOperacao
         '
-        Me.lblOperacao.AutoSize = True
+        Me.lblOperacao.AutoEllipsis = True
         Me.lblOperacao.Location = New System.Drawing.Point(178, 99)
         Me.lblOperacao.Name = "lblOperacao"
-        Me.lblOperacao.Size = New System.Drawing.Size(20, 17)
+        Me.lblOperacao.Size = New System.Drawing.Size(150, 17)
         Me.lblOperacao.TabIndex = 15
         Me.lblOperacao.Text = ""
         '
         'lblCodigoOperacao
         '
         Me.lblCodigoOperacao.AutoSize = True
-        Me.lblCodigoOperacao.Location = New System.Drawing.Point(204, 99)
+        Me.lblCodigoOperacao.Location = New System.Drawing.Point(334, 99)
         Me.lblCodigoOperacao.Name = "lblCodigoOperacao"
         Me.lblCodigoOperacao.Size = New System.Drawing.Size(20, 17)
         Me.lblCodigoOperacao.TabIndex = 16
@@ -545,7 +545,7 @@ Partial Class f_Vendas_Add
         Me.fraVendedor.Controls.Add(Me.cboVendedor)
         Me.fraVendedor.Controls.Add(Me.lblCodVendedor)
         Me.fraVendedor.Controls.Add(Me.lblVendedor)
-        Me.fraVendedor.Location = New System.Drawing.Point(256, 99)
+        Me.fraVendedor.Location = New System.Drawing.Point(360, 99)
         Me.fraVendedor.Name = "fraVendedor"
         Me.fraVendedor.Size = New System.Drawing.Size(289, 33)
         Me.fraVendedor.TabIndex = 18
@@ -588,7 +588,7 @@ Partial Class f_Vendas_Add
         'LblTabela
         '
         Me.LblTabela.AutoSize = True
-        Me.LblTabela.Location = New System.Drawing.Point(551, 99)
+        Me.LblTabela.Location = New System.Drawing.Point(655, 99)
         Me.LblTabela.Name = "LblTabela"
         Me.LblTabela.Size = New System.Drawing.Size(51, 17)
         Me.LblTabela.TabIndex = 23
@@ -598,7 +598,7 @@ Partial Class f_Vendas_Add
         'cboTabela
         '
         Me.cboTabela.Items.AddRange(New Object() {"Tabela 1", "Tabela 2"})
-        Me.cboTabela.Location = New System.Drawing.Point(608, 99)
+        Me.cboTabela.Location = New System.Drawing.Point(712, 99)
         Me.cboTabela.Name = "cboTabela"
         Me.cboTabela.Size = New System.Drawing.Size(160, 23)
         Me.cboTabela.TabIndex = 24

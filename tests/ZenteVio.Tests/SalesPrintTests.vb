@@ -466,6 +466,7 @@ Public Class SalesPrintTests
         Using r As New Respostas(DialogResult.Yes)
             Forms.f_Orcamento_Add = Nothing
             Forms.f_Vendas_Add = Nothing
+            Consulta("Update clientes Set CPF = '123.456.789-09' Where Codigo = '400009'")
             For Each varTela As Form In {Forms.f_Orcamento_Add, Forms.f_Vendas_Add}
                 varTela.Show()
                 System.Windows.Forms.Application.DoEvents()
@@ -480,6 +481,14 @@ Public Class SalesPrintTests
                     Assert.InRange(TextRenderer.MeasureText(varRotulo.Text, varRotulo.Font, New System.Drawing.Size(varRotulo.Width, 999), TextFormatFlags.WordBreak Or TextFormatFlags.NoPadding).Height, 1, varRotulo.Height)
                     Assert.DoesNotContain(varRotulos, Function(x) x IsNot varRotulo AndAlso x.Bounds.IntersectsWith(varRotulo.Bounds))
                 Next
+                ' Na venda, nome, id e CPF do cliente e nome e código da operação, como o programa os preenche, se leem lado a lado.
+                If TypeOf varTela Is f_Vendas_Add Then
+                    Dim varCampos As List(Of Control) = {"lblCliente", "LblIdCliente", "txtCPF", "lblOperacao", "lblCodigoOperacao"}.Select(Function(x) varTela.Controls.Find(x, True)(0)).ToList
+                    For Each varCampo As Control In varCampos
+                        Assert.InRange(TextRenderer.MeasureText(varCampo.Text, varCampo.Font, System.Drawing.Size.Empty, TextFormatFlags.NoPadding).Width, 1, varCampo.ClientSize.Width)
+                        Assert.DoesNotContain(varCampos, Function(x) x IsNot varCampo AndAlso x.Bounds.IntersectsWith(varCampo.Bounds))
+                    Next
+                End If
                 varTela.Close()
             Next
         End Using
