@@ -316,9 +316,9 @@ Partial Class f_Orcamento_Add
         'lblTelefone
         '
         Me.lblTelefone.AutoEllipsis = True
-        Me.lblTelefone.Location = New System.Drawing.Point(777, 118)
+        Me.lblTelefone.Location = New System.Drawing.Point(8, 118)
         Me.lblTelefone.Name = "lblTelefone"
-        Me.lblTelefone.Size = New System.Drawing.Size(99, 17)
+        Me.lblTelefone.Size = New System.Drawing.Size(222, 17)
         Me.lblTelefone.TabIndex = 13
         Me.lblTelefone.Text = ""
         '
