@@ -462,11 +462,10 @@ Public Class SalesPrintTests
     <Fact>
     Public Sub Endereco_do_cliente_se_le_no_orcamento_e_na_venda()
         Prepara()
-        Consulta("Delete from clientes Where Codigo = '400009'; Insert into clientes (Codigo, Nome, CPF, UF, Municipio, Endereco, Numero, Complemento, Bairro, Telefone) values ('400009', 'CLIENTE ENDERECO LONGO', '', 'SP', 'AGUAS DA PRATA', 'RUA CENTRAL DAS AGUAS DA PRATA', '1234', 'APTO 56 BLOCO B', 'JARDIM PRIMAVERA', '(75) 9.8888-7777·Celular··')")
+        Consulta("Delete from clientes Where Codigo = '400009'; Insert into clientes (Codigo, Nome, CPF, UF, Municipio, Endereco, Numero, Complemento, Bairro, Telefone) values ('400009', 'CLIENTE ENDERECO LONGO', '123.456.789-09', 'SP', 'AGUAS DA PRATA', 'RUA CENTRAL DAS AGUAS DA PRATA', '1234', 'APTO 56 BLOCO B', 'JARDIM PRIMAVERA', '(75) 9.8888-7777·Celular··')")
         Using r As New Respostas(DialogResult.Yes)
             Forms.f_Orcamento_Add = Nothing
             Forms.f_Vendas_Add = Nothing
-            Consulta("Update clientes Set CPF = '123.456.789-09' Where Codigo = '400009'")
             For Each varTela As Form In {Forms.f_Orcamento_Add, Forms.f_Vendas_Add}
                 varTela.Show()
                 System.Windows.Forms.Application.DoEvents()
