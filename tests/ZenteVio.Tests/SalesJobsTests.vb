@@ -64,6 +64,15 @@ Public Class SalesJobsTests
         Evento(varTela, varGrade.Name & "_CellEndEdit", varGrade, New DataGridViewCellEventArgs(varGrade.Columns(varColuna).Index, varLinha))
     End Sub
 
+    ' Clica numa célula pelo tratamento de mouse da própria grade (trocar a CurrentCell não fecha a edição
+    ' aberta como o clique) e confere que ela ficou atual: a tecla seguinte lê a CurrentCell.
+    Private Sub Clica(ByVal varGrade As DataGridView, ByVal varLinha As Integer, ByVal varColuna As String)
+        Dim varR As Drawing.Rectangle = varGrade.GetCellDisplayRectangle(varGrade.Columns(varColuna).Index, varLinha, False)
+        Evento(varGrade, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, varR.X + 5, varR.Y + 5, 0))
+        System.Windows.Forms.Application.DoEvents()
+        Assert.Same(varGrade.Rows(varLinha).Cells(varColuna), varGrade.CurrentCell)
+    End Sub
+
     ' Abre a tela como o menu (instância padrão) e ativa-a: sob o Xvfb sem gerenciador de janelas
     ' o Activated não vem sozinho.
     Private Sub Abre(ByVal varTela As Form, Optional ByVal varActivated As String = "")
@@ -89,11 +98,8 @@ Public Class SalesJobsTests
             Evento(varTela, "f_Vendas_Add_Activated", varTela, EventArgs.Empty)
             varTela.txtCliente.Text = "800001"
             Evento(varTela, "txtCliente_KeyPress", varTela.txtCliente, New KeyPressEventArgs(Chr(13)))
-            ' Clique no Código da linha nova logo depois do cliente, pelo tratamento de mouse da própria grade: a célula fica atual e toma o código.
-            Dim varR As Drawing.Rectangle = varTela.grdProd.GetCellDisplayRectangle(varTela.grdProd.Columns("CodigoProduto").Index, 0, False)
-            Evento(varTela.grdProd, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, varR.X + 5, varR.Y + 5, 0))
-            System.Windows.Forms.Application.DoEvents()
-            Assert.Same(varTela.grdProd.Rows(0).Cells("CodigoProduto"), varTela.grdProd.CurrentCell)
+            ' Clique no Código da linha nova logo depois do cliente: a célula fica atual e toma o código.
+            Clica(varTela.grdProd, 0, "CodigoProduto")
             Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "800003")
             Digita(varTela, varTela.grdProd, 1, "CodBarras", "7890000800001")
             Digita(varTela, varTela.grdProd, 1, "Quantidade", "3")
@@ -169,12 +175,8 @@ Public Class SalesJobsTests
             varOrc.lblID.Text = varId
             varOrc.Procura_Orcamento()
             varOrc.cmdDuplicar.PerformClick()
-            ' O clique na Qtd da linha 1, pelo tratamento de mouse da própria grade (trocar a CurrentCell não fecha a edição como o clique).
-            Dim varR As Drawing.Rectangle = varOrc.grdProd.GetCellDisplayRectangle(varOrc.grdProd.Columns("Quantidade").Index, 0, False)
-            Dim varM As New MouseEventArgs(MouseButtons.Left, 1, varR.X + 5, varR.Y + 5, 0)
-            Evento(varOrc.grdProd, "OnMouseDown", varM)
-            System.Windows.Forms.Application.DoEvents()
-            Assert.Same(varOrc.grdProd.Rows(0).Cells("Quantidade"), varOrc.grdProd.CurrentCell)
+            ' O clique na Qtd da linha 1.
+            Clica(varOrc.grdProd, 0, "Quantidade")
             Digita(varOrc, varOrc.grdProd, 0, "Quantidade", "4")
             varOrc.cmdGravar.PerformClick()
             Dim varNovo As String = Consulta("Select Id_Chave from orcamentoc Order by Id Desc").Rows(0)(0).ToString
@@ -298,11 +300,8 @@ Public Class SalesJobsTests
             System.Windows.Forms.Application.DoEvents()
             varTela.txtCliente.Text = "800001"
             Evento(varTela, "txtCliente_KeyPress", varTela.txtCliente, New KeyPressEventArgs(Chr(13)))
-            ' O clique no Código da linha nova, pelo tratamento de mouse da própria grade: a tecla seguinte lê a CurrentCell.
-            Dim varR As Drawing.Rectangle = varTela.grdProd.GetCellDisplayRectangle(varTela.grdProd.Columns("CodigoProduto").Index, 0, False)
-            Evento(varTela.grdProd, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, varR.X + 5, varR.Y + 5, 0))
-            System.Windows.Forms.Application.DoEvents()
-            Assert.Same(varTela.grdProd.Rows(0).Cells("CodigoProduto"), varTela.grdProd.CurrentCell)
+            ' O clique no Código da linha nova.
+            Clica(varTela.grdProd, 0, "CodigoProduto")
             Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "800001")
             Digita(varTela, varTela.grdProd, 0, "Quantidade", "5")
             Assert.Equal("50,00", varTela.lblTotalFinal.Text)
