@@ -464,17 +464,17 @@ Partial Class f_Vendas_Add
         '
         'LblCredSusp
         '
-        Me.LblCredSusp.AutoSize = True
-        Me.LblCredSusp.Location = New System.Drawing.Point(789, 67)
+        Me.LblCredSusp.AutoEllipsis = True
+        Me.LblCredSusp.Location = New System.Drawing.Point(788, 67)
         Me.LblCredSusp.Name = "LblCredSusp"
-        Me.LblCredSusp.Size = New System.Drawing.Size(20, 17)
+        Me.LblCredSusp.Size = New System.Drawing.Size(88, 30)
         Me.LblCredSusp.TabIndex = 10
-        Me.LblCredSusp.Text = ""
+        Me.LblCredSusp.Text = "Crédito suspenso"
         '
         'LblContasVencidas
         '
         Me.LblContasVencidas.AutoSize = True
-        Me.LblContasVencidas.Location = New System.Drawing.Point(815, 67)
+        Me.LblContasVencidas.Location = New System.Drawing.Point(8, 177)
         Me.LblContasVencidas.Name = "LblContasVencidas"
         Me.LblContasVencidas.Size = New System.Drawing.Size(20, 17)
         Me.LblContasVencidas.TabIndex = 11
@@ -937,7 +937,7 @@ Partial Class f_Vendas_Add
         'Label12
         '
         Me.Label12.AutoSize = True
-        Me.Label12.Location = New System.Drawing.Point(142, 160)
+        Me.Label12.Location = New System.Drawing.Point(170, 160)
         Me.Label12.Name = "Label12"
         Me.Label12.Size = New System.Drawing.Size(73, 17)
         Me.Label12.TabIndex = 55
@@ -946,7 +946,7 @@ Partial Class f_Vendas_Add
         'lblAcrescimo
         '
         Me.lblAcrescimo.AutoSize = True
-        Me.lblAcrescimo.Location = New System.Drawing.Point(221, 160)
+        Me.lblAcrescimo.Location = New System.Drawing.Point(249, 160)
         Me.lblAcrescimo.Name = "lblAcrescimo"
         Me.lblAcrescimo.Size = New System.Drawing.Size(36, 17)
         Me.lblAcrescimo.TabIndex = 56
@@ -955,7 +955,7 @@ Partial Class f_Vendas_Add
         'Label37
         '
         Me.Label37.AutoSize = True
-        Me.Label37.Location = New System.Drawing.Point(263, 160)
+        Me.Label37.Location = New System.Drawing.Point(319, 160)
         Me.Label37.Name = "Label37"
         Me.Label37.Size = New System.Drawing.Size(118, 17)
         Me.Label37.TabIndex = 57
@@ -963,7 +963,7 @@ Partial Class f_Vendas_Add
         '
         'txtOutrasDespesas
         '
-        Me.txtOutrasDespesas.Location = New System.Drawing.Point(387, 160)
+        Me.txtOutrasDespesas.Location = New System.Drawing.Point(443, 160)
         Me.txtOutrasDespesas.Name = "txtOutrasDespesas"
         Me.txtOutrasDespesas.Size = New System.Drawing.Size(120, 23)
         Me.txtOutrasDespesas.TabIndex = 58
@@ -971,7 +971,7 @@ Partial Class f_Vendas_Add
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(513, 160)
+        Me.Label2.Location = New System.Drawing.Point(569, 160)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(66, 17)
         Me.Label2.TabIndex = 59
@@ -980,7 +980,7 @@ Partial Class f_Vendas_Add
         'lblTotalServicos
         '
         Me.lblTotalServicos.AutoSize = True
-        Me.lblTotalServicos.Location = New System.Drawing.Point(585, 160)
+        Me.lblTotalServicos.Location = New System.Drawing.Point(641, 160)
         Me.lblTotalServicos.Name = "lblTotalServicos"
         Me.lblTotalServicos.Size = New System.Drawing.Size(36, 17)
         Me.lblTotalServicos.TabIndex = 60
@@ -992,7 +992,7 @@ Partial Class f_Vendas_Add
         Me.cmdTXT.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdTXT.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdTXT.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdTXT.Location = New System.Drawing.Point(627, 160)
+        Me.cmdTXT.Location = New System.Drawing.Point(711, 160)
         Me.cmdTXT.Name = "cmdTXT"
         Me.cmdTXT.Size = New System.Drawing.Size(80, 30)
         Me.cmdTXT.TabIndex = 61
@@ -1020,7 +1020,7 @@ Partial Class f_Vendas_Add
         'lblTotalPrazo
         '
         Me.lblTotalPrazo.AutoSize = True
-        Me.lblTotalPrazo.Location = New System.Drawing.Point(142, 196)
+        Me.lblTotalPrazo.Location = New System.Drawing.Point(170, 196)
         Me.lblTotalPrazo.Name = "lblTotalPrazo"
         Me.lblTotalPrazo.Size = New System.Drawing.Size(36, 17)
         Me.lblTotalPrazo.TabIndex = 64
@@ -1029,7 +1029,7 @@ Partial Class f_Vendas_Add
         'LblTitCusto
         '
         Me.LblTitCusto.AutoSize = True
-        Me.LblTitCusto.Location = New System.Drawing.Point(184, 196)
+        Me.LblTitCusto.Location = New System.Drawing.Point(240, 196)
         Me.LblTitCusto.Name = "LblTitCusto"
         Me.LblTitCusto.Size = New System.Drawing.Size(43, 17)
         Me.LblTitCusto.TabIndex = 65
@@ -1038,7 +1038,7 @@ Partial Class f_Vendas_Add
         'lblTotCusto
         '
         Me.lblTotCusto.AutoSize = True
-        Me.lblTotCusto.Location = New System.Drawing.Point(233, 196)
+        Me.lblTotCusto.Location = New System.Drawing.Point(289, 196)
         Me.lblTotCusto.Name = "lblTotCusto"
         Me.lblTotCusto.Size = New System.Drawing.Size(36, 17)
         Me.lblTotCusto.TabIndex = 66
@@ -1048,9 +1048,9 @@ Partial Class f_Vendas_Add
         '
         Me.Panel1.Controls.Add(Me.LblTitLucro)
         Me.Panel1.Controls.Add(Me.lblLucro)
-        Me.Panel1.Location = New System.Drawing.Point(275, 196)
+        Me.Panel1.Location = New System.Drawing.Point(359, 196)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(100, 27)
+        Me.Panel1.Size = New System.Drawing.Size(122, 27)
         Me.Panel1.TabIndex = 67
         '
         'LblTitLucro
@@ -1074,7 +1074,7 @@ Partial Class f_Vendas_Add
         'LblDescAuto
         '
         Me.LblDescAuto.AutoSize = True
-        Me.LblDescAuto.Location = New System.Drawing.Point(381, 196)
+        Me.LblDescAuto.Location = New System.Drawing.Point(487, 196)
         Me.LblDescAuto.Name = "LblDescAuto"
         Me.LblDescAuto.Size = New System.Drawing.Size(20, 17)
         Me.LblDescAuto.TabIndex = 70
@@ -1083,7 +1083,7 @@ Partial Class f_Vendas_Add
         'lblValorContraVale
         '
         Me.lblValorContraVale.AutoSize = True
-        Me.lblValorContraVale.Location = New System.Drawing.Point(407, 196)
+        Me.lblValorContraVale.Location = New System.Drawing.Point(513, 196)
         Me.lblValorContraVale.Name = "lblValorContraVale"
         Me.lblValorContraVale.Size = New System.Drawing.Size(36, 17)
         Me.lblValorContraVale.TabIndex = 71
@@ -1092,7 +1092,7 @@ Partial Class f_Vendas_Add
         'chkManter
         '
         Me.chkManter.AutoSize = True
-        Me.chkManter.Location = New System.Drawing.Point(449, 196)
+        Me.chkManter.Location = New System.Drawing.Point(555, 196)
         Me.chkManter.Name = "chkManter"
         Me.chkManter.Size = New System.Drawing.Size(66, 21)
         Me.chkManter.TabIndex = 72
@@ -1116,17 +1116,17 @@ Partial Class f_Vendas_Add
         '
         'LblValorExtenso
         '
-        Me.LblValorExtenso.AutoSize = True
+        Me.LblValorExtenso.AutoEllipsis = True
         Me.LblValorExtenso.Location = New System.Drawing.Point(519, 229)
         Me.LblValorExtenso.Name = "LblValorExtenso"
-        Me.LblValorExtenso.Size = New System.Drawing.Size(20, 17)
+        Me.LblValorExtenso.Size = New System.Drawing.Size(264, 40)
         Me.LblValorExtenso.TabIndex = 75
         Me.LblValorExtenso.Text = ""
         '
         'lblTribAproximado
         '
         Me.lblTribAproximado.AutoSize = True
-        Me.lblTribAproximado.Location = New System.Drawing.Point(545, 229)
+        Me.lblTribAproximado.Location = New System.Drawing.Point(789, 229)
         Me.lblTribAproximado.Name = "lblTribAproximado"
         Me.lblTribAproximado.Size = New System.Drawing.Size(20, 17)
         Me.lblTribAproximado.TabIndex = 76
@@ -1234,7 +1234,7 @@ Partial Class f_Vendas_Add
         '
         'vsNFe
         '
-        Me.vsNFe.Location = New System.Drawing.Point(134, 35)
+        Me.vsNFe.Location = New System.Drawing.Point(165, 35)
         Me.vsNFe.Name = "vsNFe"
         Me.vsNFe.Size = New System.Drawing.Size(17, 40)
         Me.vsNFe.TabIndex = 86
@@ -1245,7 +1245,7 @@ Partial Class f_Vendas_Add
         Me.PN_BotaoFlat1.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.PN_BotaoFlat1.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.PN_BotaoFlat1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.PN_BotaoFlat1.Location = New System.Drawing.Point(157, 35)
+        Me.PN_BotaoFlat1.Location = New System.Drawing.Point(188, 35)
         Me.PN_BotaoFlat1.Name = "PN_BotaoFlat1"
         Me.PN_BotaoFlat1.Size = New System.Drawing.Size(112, 30)
         Me.PN_BotaoFlat1.TabIndex = 87
@@ -1255,7 +1255,7 @@ Partial Class f_Vendas_Add
         'LblNFeEmitida
         '
         Me.LblNFeEmitida.AutoSize = True
-        Me.LblNFeEmitida.Location = New System.Drawing.Point(275, 35)
+        Me.LblNFeEmitida.Location = New System.Drawing.Point(306, 35)
         Me.LblNFeEmitida.Name = "LblNFeEmitida"
         Me.LblNFeEmitida.Size = New System.Drawing.Size(20, 17)
         Me.LblNFeEmitida.TabIndex = 88
@@ -1267,7 +1267,7 @@ Partial Class f_Vendas_Add
         Me.cmdTransportadora.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdTransportadora.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdTransportadora.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdTransportadora.Location = New System.Drawing.Point(301, 35)
+        Me.cmdTransportadora.Location = New System.Drawing.Point(476, 35)
         Me.cmdTransportadora.Name = "cmdTransportadora"
         Me.cmdTransportadora.Size = New System.Drawing.Size(96, 30)
         Me.cmdTransportadora.TabIndex = 89
@@ -1280,7 +1280,7 @@ Partial Class f_Vendas_Add
         Me.cmdFaturas.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdFaturas.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdFaturas.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdFaturas.Location = New System.Drawing.Point(403, 35)
+        Me.cmdFaturas.Location = New System.Drawing.Point(578, 35)
         Me.cmdFaturas.Name = "cmdFaturas"
         Me.cmdFaturas.Size = New System.Drawing.Size(72, 30)
         Me.cmdFaturas.TabIndex = 90
@@ -1295,7 +1295,7 @@ Partial Class f_Vendas_Add
         Me.cmdConfig.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdConfig.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdConfig.Image = My.Resources.Resources.Config_b
-        Me.cmdConfig.Location = New System.Drawing.Point(481, 35)
+        Me.cmdConfig.Location = New System.Drawing.Point(656, 35)
         Me.cmdConfig.Name = "cmdConfig"
         Me.cmdConfig.PN_ImageOff = My.Resources.Resources.Config_b
         Me.cmdConfig.PN_ImageOn = My.Resources.Resources.Config_p
@@ -1530,35 +1530,35 @@ Partial Class f_Vendas_Add
         '
         'lblTransportadora
         '
-        Me.lblTransportadora.AutoSize = True
+        Me.lblTransportadora.AutoEllipsis = True
         Me.lblTransportadora.Location = New System.Drawing.Point(611, 64)
         Me.lblTransportadora.Name = "lblTransportadora"
-        Me.lblTransportadora.Size = New System.Drawing.Size(20, 17)
+        Me.lblTransportadora.Size = New System.Drawing.Size(207, 17)
         Me.lblTransportadora.TabIndex = 112
         Me.lblTransportadora.Text = ""
         '
         'lblTranspEndereco
         '
-        Me.lblTranspEndereco.AutoSize = True
-        Me.lblTranspEndereco.Location = New System.Drawing.Point(6, 100)
+        Me.lblTranspEndereco.AutoEllipsis = True
+        Me.lblTranspEndereco.Location = New System.Drawing.Point(132, 129)
         Me.lblTranspEndereco.Name = "lblTranspEndereco"
-        Me.lblTranspEndereco.Size = New System.Drawing.Size(20, 17)
+        Me.lblTranspEndereco.Size = New System.Drawing.Size(380, 17)
         Me.lblTranspEndereco.TabIndex = 113
         Me.lblTranspEndereco.Text = ""
         '
         'lblTranspMunicipio
         '
-        Me.lblTranspMunicipio.AutoSize = True
-        Me.lblTranspMunicipio.Location = New System.Drawing.Point(32, 100)
+        Me.lblTranspMunicipio.AutoEllipsis = True
+        Me.lblTranspMunicipio.Location = New System.Drawing.Point(518, 129)
         Me.lblTranspMunicipio.Name = "lblTranspMunicipio"
-        Me.lblTranspMunicipio.Size = New System.Drawing.Size(20, 17)
+        Me.lblTranspMunicipio.Size = New System.Drawing.Size(240, 17)
         Me.lblTranspMunicipio.TabIndex = 114
         Me.lblTranspMunicipio.Text = ""
         '
         'lblTranspUF
         '
         Me.lblTranspUF.AutoSize = True
-        Me.lblTranspUF.Location = New System.Drawing.Point(58, 100)
+        Me.lblTranspUF.Location = New System.Drawing.Point(764, 129)
         Me.lblTranspUF.Name = "lblTranspUF"
         Me.lblTranspUF.Size = New System.Drawing.Size(20, 17)
         Me.lblTranspUF.TabIndex = 115
@@ -1771,10 +1771,10 @@ Partial Class f_Vendas_Add
         '
         'LblCaminhoNFe
         '
-        Me.LblCaminhoNFe.AutoSize = True
+        Me.LblCaminhoNFe.AutoEllipsis = True
         Me.LblCaminhoNFe.Location = New System.Drawing.Point(123, 6)
         Me.LblCaminhoNFe.Name = "LblCaminhoNFe"
-        Me.LblCaminhoNFe.Size = New System.Drawing.Size(20, 17)
+        Me.LblCaminhoNFe.Size = New System.Drawing.Size(360, 17)
         Me.LblCaminhoNFe.TabIndex = 138
         Me.LblCaminhoNFe.Text = ""
         '
@@ -1786,7 +1786,7 @@ Partial Class f_Vendas_Add
         Me.cmdFindFolder.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdFindFolder.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.cmdFindFolder.Image = My.Resources.Resources.procura
-        Me.cmdFindFolder.Location = New System.Drawing.Point(149, 6)
+        Me.cmdFindFolder.Location = New System.Drawing.Point(489, 6)
         Me.cmdFindFolder.Name = "cmdFindFolder"
         Me.cmdFindFolder.PN_ImageOff = My.Resources.Resources.procura
         Me.cmdFindFolder.PN_ImageOn = My.Resources.Resources.procura_P
@@ -1800,7 +1800,7 @@ Partial Class f_Vendas_Add
         Me.cmdCancelaPath.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdCancelaPath.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdCancelaPath.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdCancelaPath.Location = New System.Drawing.Point(181, 6)
+        Me.cmdCancelaPath.Location = New System.Drawing.Point(521, 6)
         Me.cmdCancelaPath.Name = "cmdCancelaPath"
         Me.cmdCancelaPath.Size = New System.Drawing.Size(64, 30)
         Me.cmdCancelaPath.TabIndex = 140
@@ -1852,7 +1852,7 @@ Partial Class f_Vendas_Add
         'Label47
         '
         Me.Label47.AutoSize = True
-        Me.Label47.Location = New System.Drawing.Point(560, 42)
+        Me.Label47.Location = New System.Drawing.Point(634, 42)
         Me.Label47.Name = "Label47"
         Me.Label47.Size = New System.Drawing.Size(81, 17)
         Me.Label47.TabIndex = 146
@@ -1861,9 +1861,9 @@ Partial Class f_Vendas_Add
         'cboXML
         '
         Me.cboXML.Items.AddRange(New Object() {"4.00"})
-        Me.cboXML.Location = New System.Drawing.Point(647, 42)
+        Me.cboXML.Location = New System.Drawing.Point(721, 42)
         Me.cboXML.Name = "cboXML"
-        Me.cboXML.Size = New System.Drawing.Size(160, 23)
+        Me.cboXML.Size = New System.Drawing.Size(100, 23)
         Me.cboXML.TabIndex = 147
         '
         'chkPDFCopia
@@ -1956,7 +1956,7 @@ Partial Class f_Vendas_Add
         '
         'txtProxNFCe
         '
-        Me.txtProxNFCe.Location = New System.Drawing.Point(141, 6)
+        Me.txtProxNFCe.Location = New System.Drawing.Point(172, 6)
         Me.txtProxNFCe.Name = "txtProxNFCe"
         Me.txtProxNFCe.Size = New System.Drawing.Size(120, 23)
         Me.txtProxNFCe.TabIndex = 156
@@ -1965,7 +1965,7 @@ Partial Class f_Vendas_Add
         'LblSerieNFCe
         '
         Me.LblSerieNFCe.AutoSize = True
-        Me.LblSerieNFCe.Location = New System.Drawing.Point(267, 6)
+        Me.LblSerieNFCe.Location = New System.Drawing.Point(298, 6)
         Me.LblSerieNFCe.Name = "LblSerieNFCe"
         Me.LblSerieNFCe.Size = New System.Drawing.Size(20, 17)
         Me.LblSerieNFCe.TabIndex = 157
@@ -1977,7 +1977,7 @@ Partial Class f_Vendas_Add
         Me.cmdNFCePN.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdNFCePN.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdNFCePN.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdNFCePN.Location = New System.Drawing.Point(293, 6)
+        Me.cmdNFCePN.Location = New System.Drawing.Point(324, 6)
         Me.cmdNFCePN.Name = "cmdNFCePN"
         Me.cmdNFCePN.Size = New System.Drawing.Size(112, 30)
         Me.cmdNFCePN.TabIndex = 158
@@ -1987,7 +1987,7 @@ Partial Class f_Vendas_Add
         'Label24
         '
         Me.Label24.AutoSize = True
-        Me.Label24.Location = New System.Drawing.Point(411, 6)
+        Me.Label24.Location = New System.Drawing.Point(442, 6)
         Me.Label24.Name = "Label24"
         Me.Label24.Size = New System.Drawing.Size(43, 17)
         Me.Label24.TabIndex = 159
@@ -1996,7 +1996,7 @@ Partial Class f_Vendas_Add
         'lblcNF
         '
         Me.lblcNF.AutoSize = True
-        Me.lblcNF.Location = New System.Drawing.Point(460, 6)
+        Me.lblcNF.Location = New System.Drawing.Point(491, 6)
         Me.lblcNF.Name = "lblcNF"
         Me.lblcNF.Size = New System.Drawing.Size(20, 17)
         Me.lblcNF.TabIndex = 160
@@ -2322,11 +2322,11 @@ Partial Class f_Vendas_Add
         '
         'LblStatus
         '
-        Me.LblStatus.AutoSize = True
+        Me.LblStatus.AutoEllipsis = True
         Me.LblStatus.ForeColor = System.Drawing.Color.White
-        Me.LblStatus.Location = New System.Drawing.Point(417, 3)
+        Me.LblStatus.Location = New System.Drawing.Point(644, 3)
         Me.LblStatus.Name = "LblStatus"
-        Me.LblStatus.Size = New System.Drawing.Size(20, 17)
+        Me.LblStatus.Size = New System.Drawing.Size(234, 46)
         Me.LblStatus.TabIndex = 189
         Me.LblStatus.Text = ""
         '
@@ -2374,7 +2374,7 @@ Partial Class f_Vendas_Add
         '
         Me.LblGravada.AutoSize = True
         Me.LblGravada.ForeColor = System.Drawing.Color.White
-        Me.LblGravada.Location = New System.Drawing.Point(548, 3)
+        Me.LblGravada.Location = New System.Drawing.Point(580, 3)
         Me.LblGravada.Name = "LblGravada"
         Me.LblGravada.Size = New System.Drawing.Size(20, 17)
         Me.LblGravada.TabIndex = 194
@@ -2382,7 +2382,7 @@ Partial Class f_Vendas_Add
         '
         'picAutorizada
         '
-        Me.picAutorizada.Location = New System.Drawing.Point(574, 3)
+        Me.picAutorizada.Location = New System.Drawing.Point(606, 3)
         Me.picAutorizada.Name = "picAutorizada"
         Me.picAutorizada.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picAutorizada.Size = New System.Drawing.Size(32, 32)
@@ -2429,7 +2429,7 @@ Partial Class f_Vendas_Add
         '
         Me.lblID.AutoSize = True
         Me.lblID.ForeColor = System.Drawing.Color.White
-        Me.lblID.Location = New System.Drawing.Point(200, 21)
+        Me.lblID.Location = New System.Drawing.Point(212, 21)
         Me.lblID.Name = "lblID"
         Me.lblID.Size = New System.Drawing.Size(20, 17)
         Me.lblID.TabIndex = 199
