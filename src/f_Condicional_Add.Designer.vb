@@ -266,17 +266,17 @@ Partial Class f_Condicional_Add
         '
         'lblCliente
         '
-        Me.lblCliente.AutoSize = True
+        Me.lblCliente.AutoEllipsis = True
         Me.lblCliente.Location = New System.Drawing.Point(292, 67)
         Me.lblCliente.Name = "lblCliente"
-        Me.lblCliente.Size = New System.Drawing.Size(20, 17)
+        Me.lblCliente.Size = New System.Drawing.Size(250, 17)
         Me.lblCliente.TabIndex = 4
         Me.lblCliente.Text = ""
         '
         'Label14
         '
         Me.Label14.AutoSize = True
-        Me.Label14.Location = New System.Drawing.Point(318, 67)
+        Me.Label14.Location = New System.Drawing.Point(548, 67)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(66, 17)
         Me.Label14.TabIndex = 5
@@ -284,15 +284,15 @@ Partial Class f_Condicional_Add
         '
         'txtCPF
         '
-        Me.txtCPF.Location = New System.Drawing.Point(390, 67)
+        Me.txtCPF.Location = New System.Drawing.Point(620, 67)
         Me.txtCPF.Name = "txtCPF"
-        Me.txtCPF.Size = New System.Drawing.Size(110, 23)
+        Me.txtCPF.Size = New System.Drawing.Size(124, 23)
         Me.txtCPF.TabIndex = 6
         '
         'Label12
         '
         Me.Label12.AutoSize = True
-        Me.Label12.Location = New System.Drawing.Point(506, 67)
+        Me.Label12.Location = New System.Drawing.Point(506, 99)
         Me.Label12.Name = "Label12"
         Me.Label12.Size = New System.Drawing.Size(141, 17)
         Me.Label12.TabIndex = 7
@@ -301,7 +301,7 @@ Partial Class f_Condicional_Add
         'cmdDataPrev
         '
         Me.cmdDataPrev.Format = System.Windows.Forms.DateTimePickerFormat.Short
-        Me.cmdDataPrev.Location = New System.Drawing.Point(653, 67)
+        Me.cmdDataPrev.Location = New System.Drawing.Point(653, 99)
         Me.cmdDataPrev.Name = "cmdDataPrev"
         Me.cmdDataPrev.Size = New System.Drawing.Size(100, 23)
         Me.cmdDataPrev.TabIndex = 8
@@ -540,7 +540,7 @@ Partial Class f_Condicional_Add
         'lblQtdProdutos
         '
         Me.lblQtdProdutos.AutoSize = True
-        Me.lblQtdProdutos.Location = New System.Drawing.Point(450, 162)
+        Me.lblQtdProdutos.Location = New System.Drawing.Point(488, 162)
         Me.lblQtdProdutos.Name = "lblQtdProdutos"
         Me.lblQtdProdutos.Size = New System.Drawing.Size(20, 17)
         Me.lblQtdProdutos.TabIndex = 30
@@ -934,35 +934,35 @@ Partial Class f_Condicional_Add
         '
         'lblTransportadora
         '
-        Me.lblTransportadora.AutoSize = True
+        Me.lblTransportadora.AutoEllipsis = True
         Me.lblTransportadora.Location = New System.Drawing.Point(541, 64)
         Me.lblTransportadora.Name = "lblTransportadora"
-        Me.lblTransportadora.Size = New System.Drawing.Size(20, 17)
+        Me.lblTransportadora.Size = New System.Drawing.Size(285, 17)
         Me.lblTransportadora.TabIndex = 68
         Me.lblTransportadora.Text = ""
         '
         'lblTranspEndereco
         '
-        Me.lblTranspEndereco.AutoSize = True
-        Me.lblTranspEndereco.Location = New System.Drawing.Point(6, 96)
+        Me.lblTranspEndereco.AutoEllipsis = True
+        Me.lblTranspEndereco.Location = New System.Drawing.Point(327, 35)
         Me.lblTranspEndereco.Name = "lblTranspEndereco"
-        Me.lblTranspEndereco.Size = New System.Drawing.Size(20, 17)
+        Me.lblTranspEndereco.Size = New System.Drawing.Size(280, 17)
         Me.lblTranspEndereco.TabIndex = 69
         Me.lblTranspEndereco.Text = ""
         '
         'lblTranspMunicipio
         '
-        Me.lblTranspMunicipio.AutoSize = True
-        Me.lblTranspMunicipio.Location = New System.Drawing.Point(32, 96)
+        Me.lblTranspMunicipio.AutoEllipsis = True
+        Me.lblTranspMunicipio.Location = New System.Drawing.Point(613, 35)
         Me.lblTranspMunicipio.Name = "lblTranspMunicipio"
-        Me.lblTranspMunicipio.Size = New System.Drawing.Size(20, 17)
+        Me.lblTranspMunicipio.Size = New System.Drawing.Size(160, 17)
         Me.lblTranspMunicipio.TabIndex = 70
         Me.lblTranspMunicipio.Text = ""
         '
         'lblTranspUF
         '
         Me.lblTranspUF.AutoSize = True
-        Me.lblTranspUF.Location = New System.Drawing.Point(58, 96)
+        Me.lblTranspUF.Location = New System.Drawing.Point(779, 35)
         Me.lblTranspUF.Name = "lblTranspUF"
         Me.lblTranspUF.Size = New System.Drawing.Size(20, 17)
         Me.lblTranspUF.TabIndex = 71

@@ -466,7 +466,8 @@ Public Class SalesPrintTests
         Using r As New Respostas(DialogResult.Yes)
             Forms.f_Orcamento_Add = Nothing
             Forms.f_Vendas_Add = Nothing
-            For Each varTela As Form In {Forms.f_Orcamento_Add, Forms.f_Vendas_Add}
+            Forms.f_Condicional_Add = Nothing
+            For Each varTela As Form In {Forms.f_Orcamento_Add, Forms.f_Vendas_Add, Forms.f_Condicional_Add}
                 varTela.Show()
                 System.Windows.Forms.Application.DoEvents()
                 Evento(varTela, varTela.Name & "_Activated", varTela, EventArgs.Empty)
@@ -474,16 +475,18 @@ Public Class SalesPrintTests
                 varCliente.Text = "400009"
                 Evento(varTela, "txtCliente_KeyPress", varCliente, New KeyPressEventArgs(Chr(13)))
                 Dim varRotulos As List(Of Label) = {"lblEndereco", "lblBairro", "lblMunicipio", "lblTelefone"}.SelectMany(Function(x) varTela.Controls.Find(x, True)).Cast(Of Label).ToList
-                Assert.Equal("RUA CENTRAL DAS AGUAS DA PRATA, 1234 - APTO 56 BLOCO B", varRotulos(0).Text)
+                If Not TypeOf varTela Is f_Condicional_Add Then Assert.Equal("RUA CENTRAL DAS AGUAS DA PRATA, 1234 - APTO 56 BLOCO B", varRotulos(0).Text)
                 For Each varRotulo As Label In varRotulos
                     Assert.True(varRotulo.Parent.ClientRectangle.Contains(varRotulo.Bounds), varRotulo.Name & " fora de " & varRotulo.Parent.Name)
                     Assert.InRange(TextRenderer.MeasureText(varRotulo.Text, varRotulo.Font, New System.Drawing.Size(varRotulo.Width, 999), TextFormatFlags.WordBreak Or TextFormatFlags.NoPadding).Height, 1, varRotulo.Height)
                     Assert.DoesNotContain(varRotulos, Function(x) x IsNot varRotulo AndAlso x.Bounds.IntersectsWith(varRotulo.Bounds))
                 Next
-                ' Na venda, nome, id e CPF do cliente e nome e código da operação, como o programa os preenche, se leem lado a lado.
-                If TypeOf varTela Is f_Vendas_Add Then
-                    Dim varCampos As List(Of Control) = {"lblCliente", "LblIdCliente", "txtCPF", "lblOperacao", "lblCodigoOperacao"}.Select(Function(x) varTela.Controls.Find(x, True)(0)).ToList
+                ' Na venda, nome, id e CPF do cliente e nome e código da operação; na condicional (sem endereço), nome e CPF do
+                ' cliente e a devolução prevista; como o programa os preenche, se leem lado a lado, dentro da tela.
+                If Not TypeOf varTela Is f_Orcamento_Add Then
+                    Dim varCampos As List(Of Control) = If(TypeOf varTela Is f_Vendas_Add, {"lblCliente", "LblIdCliente", "txtCPF", "lblOperacao", "lblCodigoOperacao"}, {"lblCliente", "Label14", "txtCPF", "Label12", "cmdDataPrev"}).Select(Function(x) varTela.Controls.Find(x, True)(0)).ToList
                     For Each varCampo As Control In varCampos
+                        Assert.True(varCampo.Parent.ClientRectangle.Contains(varCampo.Bounds), varCampo.Name & " fora de " & varCampo.Parent.Name)
                         Assert.InRange(TextRenderer.MeasureText(varCampo.Text, varCampo.Font, System.Drawing.Size.Empty, TextFormatFlags.NoPadding).Width, 1, varCampo.ClientSize.Width)
                         Assert.DoesNotContain(varCampos, Function(x) x IsNot varCampo AndAlso x.Bounds.IntersectsWith(varCampo.Bounds))
                     Next
