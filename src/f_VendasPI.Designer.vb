@@ -312,7 +312,7 @@ Partial Class f_VendasPI
         Me.pnlObjetos.Controls.Add(Me.fraCC)
         Me.pnlObjetos.Location = New System.Drawing.Point(8, 48)
         Me.pnlObjetos.Name = "pnlObjetos"
-        Me.pnlObjetos.Size = New System.Drawing.Size(868, 100)
+        Me.pnlObjetos.Size = New System.Drawing.Size(868, 113)
         Me.pnlObjetos.TabIndex = 0
         '
         'Label7
@@ -378,33 +378,33 @@ Partial Class f_VendasPI
         '
         'lblCliente
         '
-        Me.lblCliente.AutoSize = True
+        Me.lblCliente.AutoEllipsis = True
         Me.lblCliente.Location = New System.Drawing.Point(403, 3)
         Me.lblCliente.Name = "lblCliente"
-        Me.lblCliente.Size = New System.Drawing.Size(20, 17)
+        Me.lblCliente.Size = New System.Drawing.Size(200, 17)
         Me.lblCliente.TabIndex = 6
         Me.lblCliente.Text = ""
         '
         'txtCPF
         '
-        Me.txtCPF.Location = New System.Drawing.Point(429, 3)
+        Me.txtCPF.Location = New System.Drawing.Point(609, 3)
         Me.txtCPF.Name = "txtCPF"
-        Me.txtCPF.Size = New System.Drawing.Size(100, 23)
+        Me.txtCPF.Size = New System.Drawing.Size(124, 23)
         Me.txtCPF.TabIndex = 7
         '
         'LblCredSusp
         '
         Me.LblCredSusp.AutoSize = True
-        Me.LblCredSusp.Location = New System.Drawing.Point(535, 3)
+        Me.LblCredSusp.Location = New System.Drawing.Point(739, 3)
         Me.LblCredSusp.Name = "LblCredSusp"
-        Me.LblCredSusp.Size = New System.Drawing.Size(20, 17)
+        Me.LblCredSusp.Size = New System.Drawing.Size(112, 17)
         Me.LblCredSusp.TabIndex = 8
-        Me.LblCredSusp.Text = ""
+        Me.LblCredSusp.Text = "Crédito suspenso"
         '
         'LblContasVencidas
         '
         Me.LblContasVencidas.AutoSize = True
-        Me.LblContasVencidas.Location = New System.Drawing.Point(561, 3)
+        Me.LblContasVencidas.Location = New System.Drawing.Point(631, 66)
         Me.LblContasVencidas.Name = "LblContasVencidas"
         Me.LblContasVencidas.Size = New System.Drawing.Size(118, 17)
         Me.LblContasVencidas.TabIndex = 9
@@ -413,7 +413,7 @@ Partial Class f_VendasPI
         'lblCredDisponivel
         '
         Me.lblCredDisponivel.AutoSize = True
-        Me.lblCredDisponivel.Location = New System.Drawing.Point(685, 3)
+        Me.lblCredDisponivel.Location = New System.Drawing.Point(636, 88)
         Me.lblCredDisponivel.Name = "lblCredDisponivel"
         Me.lblCredDisponivel.Size = New System.Drawing.Size(36, 17)
         Me.lblCredDisponivel.TabIndex = 10
@@ -422,7 +422,7 @@ Partial Class f_VendasPI
         'lblCredUtilizado
         '
         Me.lblCredUtilizado.AutoSize = True
-        Me.lblCredUtilizado.Location = New System.Drawing.Point(727, 3)
+        Me.lblCredUtilizado.Location = New System.Drawing.Point(701, 88)
         Me.lblCredUtilizado.Name = "lblCredUtilizado"
         Me.lblCredUtilizado.Size = New System.Drawing.Size(36, 17)
         Me.lblCredUtilizado.TabIndex = 11
@@ -462,17 +462,17 @@ Partial Class f_VendasPI
         '
         'lblOperacao
         '
-        Me.lblOperacao.AutoSize = True
+        Me.lblOperacao.AutoEllipsis = True
         Me.lblOperacao.Location = New System.Drawing.Point(173, 35)
         Me.lblOperacao.Name = "lblOperacao"
-        Me.lblOperacao.Size = New System.Drawing.Size(20, 17)
+        Me.lblOperacao.Size = New System.Drawing.Size(140, 17)
         Me.lblOperacao.TabIndex = 15
         Me.lblOperacao.Text = ""
         '
         'lblCodigoOperacao
         '
         Me.lblCodigoOperacao.AutoSize = True
-        Me.lblCodigoOperacao.Location = New System.Drawing.Point(199, 35)
+        Me.lblCodigoOperacao.Location = New System.Drawing.Point(319, 35)
         Me.lblCodigoOperacao.Name = "lblCodigoOperacao"
         Me.lblCodigoOperacao.Size = New System.Drawing.Size(20, 17)
         Me.lblCodigoOperacao.TabIndex = 16
@@ -481,7 +481,7 @@ Partial Class f_VendasPI
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(225, 35)
+        Me.Label3.Location = New System.Drawing.Point(346, 35)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(20, 17)
         Me.Label3.TabIndex = 17
@@ -493,9 +493,9 @@ Partial Class f_VendasPI
         Me.fraVendedor.Controls.Add(Me.cboVendedor)
         Me.fraVendedor.Controls.Add(Me.lblCodVendedor)
         Me.fraVendedor.Controls.Add(Me.lblVendedor)
-        Me.fraVendedor.Location = New System.Drawing.Point(251, 35)
+        Me.fraVendedor.Location = New System.Drawing.Point(352, 35)
         Me.fraVendedor.Name = "fraVendedor"
-        Me.fraVendedor.Size = New System.Drawing.Size(289, 33)
+        Me.fraVendedor.Size = New System.Drawing.Size(289, 29)
         Me.fraVendedor.TabIndex = 18
         Me.fraVendedor.Visible = False
         '
@@ -536,7 +536,7 @@ Partial Class f_VendasPI
         'LblTabela
         '
         Me.LblTabela.AutoSize = True
-        Me.LblTabela.Location = New System.Drawing.Point(546, 35)
+        Me.LblTabela.Location = New System.Drawing.Point(647, 35)
         Me.LblTabela.Name = "LblTabela"
         Me.LblTabela.Size = New System.Drawing.Size(51, 17)
         Me.LblTabela.TabIndex = 23
@@ -546,7 +546,7 @@ Partial Class f_VendasPI
         'cboTabela
         '
         Me.cboTabela.Items.AddRange(New Object() {"Tabela 1", "Tabela 2"})
-        Me.cboTabela.Location = New System.Drawing.Point(603, 35)
+        Me.cboTabela.Location = New System.Drawing.Point(704, 35)
         Me.cboTabela.Name = "cboTabela"
         Me.cboTabela.Size = New System.Drawing.Size(160, 23)
         Me.cboTabela.TabIndex = 24
@@ -557,9 +557,9 @@ Partial Class f_VendasPI
         '
         Me.fraDep.Controls.Add(Me.Label41)
         Me.fraDep.Controls.Add(Me.cboDependente)
-        Me.fraDep.Location = New System.Drawing.Point(3, 74)
+        Me.fraDep.Location = New System.Drawing.Point(3, 85)
         Me.fraDep.Name = "fraDep"
-        Me.fraDep.Size = New System.Drawing.Size(252, 33)
+        Me.fraDep.Size = New System.Drawing.Size(252, 28)
         Me.fraDep.TabIndex = 25
         Me.fraDep.Visible = False
         '
@@ -583,9 +583,9 @@ Partial Class f_VendasPI
         '
         Me.fraEnd.Controls.Add(Me.Label40)
         Me.fraEnd.Controls.Add(Me.cboEndereco)
-        Me.fraEnd.Location = New System.Drawing.Point(261, 74)
+        Me.fraEnd.Location = New System.Drawing.Point(261, 85)
         Me.fraEnd.Name = "fraEnd"
-        Me.fraEnd.Size = New System.Drawing.Size(369, 33)
+        Me.fraEnd.Size = New System.Drawing.Size(369, 28)
         Me.fraEnd.TabIndex = 28
         Me.fraEnd.Visible = False
         '
@@ -607,28 +607,28 @@ Partial Class f_VendasPI
         '
         'lblEndereco
         '
-        Me.lblEndereco.AutoSize = True
-        Me.lblEndereco.Location = New System.Drawing.Point(636, 74)
+        Me.lblEndereco.AutoEllipsis = True
+        Me.lblEndereco.Location = New System.Drawing.Point(3, 66)
         Me.lblEndereco.Name = "lblEndereco"
-        Me.lblEndereco.Size = New System.Drawing.Size(20, 17)
+        Me.lblEndereco.Size = New System.Drawing.Size(360, 17)
         Me.lblEndereco.TabIndex = 31
         Me.lblEndereco.Text = ""
         '
         'lblBairro
         '
-        Me.lblBairro.AutoSize = True
-        Me.lblBairro.Location = New System.Drawing.Point(662, 74)
+        Me.lblBairro.AutoEllipsis = True
+        Me.lblBairro.Location = New System.Drawing.Point(369, 66)
         Me.lblBairro.Name = "lblBairro"
-        Me.lblBairro.Size = New System.Drawing.Size(20, 17)
+        Me.lblBairro.Size = New System.Drawing.Size(120, 17)
         Me.lblBairro.TabIndex = 32
         Me.lblBairro.Text = ""
         '
         'lblMunicipio
         '
-        Me.lblMunicipio.AutoSize = True
-        Me.lblMunicipio.Location = New System.Drawing.Point(688, 74)
+        Me.lblMunicipio.AutoEllipsis = True
+        Me.lblMunicipio.Location = New System.Drawing.Point(495, 66)
         Me.lblMunicipio.Name = "lblMunicipio"
-        Me.lblMunicipio.Size = New System.Drawing.Size(20, 17)
+        Me.lblMunicipio.Size = New System.Drawing.Size(130, 17)
         Me.lblMunicipio.TabIndex = 33
         Me.lblMunicipio.Text = ""
         '
@@ -693,7 +693,7 @@ Partial Class f_VendasPI
         Me.tab1.Controls.Add(Me.TabPage7)
         Me.tab1.ItemSize = New System.Drawing.Size(1, 1)
         Me.tab1.SizeMode = System.Windows.Forms.TabSizeMode.Fixed
-        Me.tab1.Location = New System.Drawing.Point(8, 154)
+        Me.tab1.Location = New System.Drawing.Point(8, 167)
         Me.tab1.Name = "tab1"
         Me.tab1.Size = New System.Drawing.Size(868, 245)
         Me.tab1.TabIndex = 39
@@ -847,7 +847,7 @@ Partial Class f_VendasPI
         'lblAcrescimo
         '
         Me.lblAcrescimo.AutoSize = True
-        Me.lblAcrescimo.Location = New System.Drawing.Point(142, 155)
+        Me.lblAcrescimo.Location = New System.Drawing.Point(160, 155)
         Me.lblAcrescimo.Name = "lblAcrescimo"
         Me.lblAcrescimo.Size = New System.Drawing.Size(36, 17)
         Me.lblAcrescimo.TabIndex = 52
@@ -856,7 +856,7 @@ Partial Class f_VendasPI
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(184, 155)
+        Me.Label2.Location = New System.Drawing.Point(202, 155)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(66, 17)
         Me.Label2.TabIndex = 53
@@ -865,7 +865,7 @@ Partial Class f_VendasPI
         'lblTotalServicos
         '
         Me.lblTotalServicos.AutoSize = True
-        Me.lblTotalServicos.Location = New System.Drawing.Point(256, 155)
+        Me.lblTotalServicos.Location = New System.Drawing.Point(274, 155)
         Me.lblTotalServicos.Name = "lblTotalServicos"
         Me.lblTotalServicos.Size = New System.Drawing.Size(36, 17)
         Me.lblTotalServicos.TabIndex = 54
@@ -874,7 +874,7 @@ Partial Class f_VendasPI
         'Label50
         '
         Me.Label50.AutoSize = True
-        Me.Label50.Location = New System.Drawing.Point(298, 155)
+        Me.Label50.Location = New System.Drawing.Point(334, 155)
         Me.Label50.Name = "Label50"
         Me.Label50.Size = New System.Drawing.Size(88, 17)
         Me.Label50.TabIndex = 55
@@ -883,7 +883,7 @@ Partial Class f_VendasPI
         'lblFTotalBruto
         '
         Me.lblFTotalBruto.AutoSize = True
-        Me.lblFTotalBruto.Location = New System.Drawing.Point(392, 155)
+        Me.lblFTotalBruto.Location = New System.Drawing.Point(428, 155)
         Me.lblFTotalBruto.Name = "lblFTotalBruto"
         Me.lblFTotalBruto.Size = New System.Drawing.Size(36, 17)
         Me.lblFTotalBruto.TabIndex = 56
@@ -892,7 +892,7 @@ Partial Class f_VendasPI
         'lblTotalPrazo
         '
         Me.lblTotalPrazo.AutoSize = True
-        Me.lblTotalPrazo.Location = New System.Drawing.Point(434, 155)
+        Me.lblTotalPrazo.Location = New System.Drawing.Point(470, 155)
         Me.lblTotalPrazo.Name = "lblTotalPrazo"
         Me.lblTotalPrazo.Size = New System.Drawing.Size(36, 17)
         Me.lblTotalPrazo.TabIndex = 57
@@ -901,7 +901,7 @@ Partial Class f_VendasPI
         'LblTitCusto
         '
         Me.LblTitCusto.AutoSize = True
-        Me.LblTitCusto.Location = New System.Drawing.Point(476, 155)
+        Me.LblTitCusto.Location = New System.Drawing.Point(512, 155)
         Me.LblTitCusto.Name = "LblTitCusto"
         Me.LblTitCusto.Size = New System.Drawing.Size(43, 17)
         Me.LblTitCusto.TabIndex = 58
@@ -911,7 +911,7 @@ Partial Class f_VendasPI
         'lblTotCusto
         '
         Me.lblTotCusto.AutoSize = True
-        Me.lblTotCusto.Location = New System.Drawing.Point(525, 155)
+        Me.lblTotCusto.Location = New System.Drawing.Point(561, 155)
         Me.lblTotCusto.Name = "lblTotCusto"
         Me.lblTotCusto.Size = New System.Drawing.Size(36, 17)
         Me.lblTotCusto.TabIndex = 59
@@ -922,9 +922,9 @@ Partial Class f_VendasPI
         '
         Me.Panel1.Controls.Add(Me.LblTitLucro)
         Me.Panel1.Controls.Add(Me.lblLucro)
-        Me.Panel1.Location = New System.Drawing.Point(567, 155)
+        Me.Panel1.Location = New System.Drawing.Point(621, 155)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(100, 27)
+        Me.Panel1.Size = New System.Drawing.Size(115, 27)
         Me.Panel1.TabIndex = 60
         '
         'LblTitLucro
@@ -950,7 +950,7 @@ Partial Class f_VendasPI
         'LblDescAuto
         '
         Me.LblDescAuto.AutoSize = True
-        Me.LblDescAuto.Location = New System.Drawing.Point(673, 155)
+        Me.LblDescAuto.Location = New System.Drawing.Point(742, 155)
         Me.LblDescAuto.Name = "LblDescAuto"
         Me.LblDescAuto.Size = New System.Drawing.Size(20, 17)
         Me.LblDescAuto.TabIndex = 63
@@ -959,7 +959,7 @@ Partial Class f_VendasPI
         'lblValorContraVale
         '
         Me.lblValorContraVale.AutoSize = True
-        Me.lblValorContraVale.Location = New System.Drawing.Point(699, 155)
+        Me.lblValorContraVale.Location = New System.Drawing.Point(768, 155)
         Me.lblValorContraVale.Name = "lblValorContraVale"
         Me.lblValorContraVale.Size = New System.Drawing.Size(36, 17)
         Me.lblValorContraVale.TabIndex = 64
@@ -978,13 +978,13 @@ Partial Class f_VendasPI
         '
         Me.txtObservacao.Location = New System.Drawing.Point(93, 188)
         Me.txtObservacao.Name = "txtObservacao"
-        Me.txtObservacao.Size = New System.Drawing.Size(420, 40)
+        Me.txtObservacao.Size = New System.Drawing.Size(380, 40)
         Me.txtObservacao.TabIndex = 66
         '
         'lblTribAproximado
         '
         Me.lblTribAproximado.AutoSize = True
-        Me.lblTribAproximado.Location = New System.Drawing.Point(519, 188)
+        Me.lblTribAproximado.Location = New System.Drawing.Point(479, 188)
         Me.lblTribAproximado.Name = "lblTribAproximado"
         Me.lblTribAproximado.Size = New System.Drawing.Size(20, 17)
         Me.lblTribAproximado.TabIndex = 67
@@ -1049,7 +1049,7 @@ Partial Class f_VendasPI
         'LblSerieNFCe
         '
         Me.LblSerieNFCe.AutoSize = True
-        Me.LblSerieNFCe.Location = New System.Drawing.Point(141, 6)
+        Me.LblSerieNFCe.Location = New System.Drawing.Point(185, 6)
         Me.LblSerieNFCe.Name = "LblSerieNFCe"
         Me.LblSerieNFCe.Size = New System.Drawing.Size(20, 17)
         Me.LblSerieNFCe.TabIndex = 72
@@ -1061,7 +1061,7 @@ Partial Class f_VendasPI
         Me.cmdNFCePN.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdNFCePN.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdNFCePN.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdNFCePN.Location = New System.Drawing.Point(167, 6)
+        Me.cmdNFCePN.Location = New System.Drawing.Point(211, 6)
         Me.cmdNFCePN.Name = "cmdNFCePN"
         Me.cmdNFCePN.Size = New System.Drawing.Size(112, 30)
         Me.cmdNFCePN.TabIndex = 73
@@ -1071,7 +1071,7 @@ Partial Class f_VendasPI
         'Label24
         '
         Me.Label24.AutoSize = True
-        Me.Label24.Location = New System.Drawing.Point(285, 6)
+        Me.Label24.Location = New System.Drawing.Point(329, 6)
         Me.Label24.Name = "Label24"
         Me.Label24.Size = New System.Drawing.Size(43, 17)
         Me.Label24.TabIndex = 74
@@ -1080,7 +1080,7 @@ Partial Class f_VendasPI
         'lblcNF
         '
         Me.lblcNF.AutoSize = True
-        Me.lblcNF.Location = New System.Drawing.Point(334, 6)
+        Me.lblcNF.Location = New System.Drawing.Point(378, 6)
         Me.lblcNF.Name = "lblcNF"
         Me.lblcNF.Size = New System.Drawing.Size(20, 17)
         Me.lblcNF.TabIndex = 75
@@ -1172,7 +1172,7 @@ Partial Class f_VendasPI
         'lblIDFiscalC
         '
         Me.lblIDFiscalC.AutoSize = True
-        Me.lblIDFiscalC.Location = New System.Drawing.Point(258, 78)
+        Me.lblIDFiscalC.Location = New System.Drawing.Point(313, 78)
         Me.lblIDFiscalC.Name = "lblIDFiscalC"
         Me.lblIDFiscalC.Size = New System.Drawing.Size(20, 17)
         Me.lblIDFiscalC.TabIndex = 85
@@ -1375,11 +1375,11 @@ Partial Class f_VendasPI
         '
         'LblStatus
         '
-        Me.LblStatus.AutoSize = True
+        Me.LblStatus.AutoEllipsis = True
         Me.LblStatus.ForeColor = System.Drawing.Color.White
         Me.LblStatus.Location = New System.Drawing.Point(279, 3)
         Me.LblStatus.Name = "LblStatus"
-        Me.LblStatus.Size = New System.Drawing.Size(20, 17)
+        Me.LblStatus.Size = New System.Drawing.Size(140, 17)
         Me.LblStatus.TabIndex = 103
         Me.LblStatus.Text = ""
         '
@@ -1387,7 +1387,7 @@ Partial Class f_VendasPI
         '
         Me.LblPreVenda.AutoSize = True
         Me.LblPreVenda.ForeColor = System.Drawing.Color.White
-        Me.LblPreVenda.Location = New System.Drawing.Point(305, 3)
+        Me.LblPreVenda.Location = New System.Drawing.Point(425, 3)
         Me.LblPreVenda.Name = "LblPreVenda"
         Me.LblPreVenda.Size = New System.Drawing.Size(20, 17)
         Me.LblPreVenda.TabIndex = 104
@@ -1397,7 +1397,7 @@ Partial Class f_VendasPI
         '
         Me.LblSituacaoNF.AutoSize = True
         Me.LblSituacaoNF.ForeColor = System.Drawing.Color.White
-        Me.LblSituacaoNF.Location = New System.Drawing.Point(331, 3)
+        Me.LblSituacaoNF.Location = New System.Drawing.Point(431, 3)
         Me.LblSituacaoNF.Name = "LblSituacaoNF"
         Me.LblSituacaoNF.Size = New System.Drawing.Size(20, 17)
         Me.LblSituacaoNF.TabIndex = 105
@@ -1407,7 +1407,7 @@ Partial Class f_VendasPI
         '
         Me.LblNumeroDoc.AutoSize = True
         Me.LblNumeroDoc.ForeColor = System.Drawing.Color.White
-        Me.LblNumeroDoc.Location = New System.Drawing.Point(357, 3)
+        Me.LblNumeroDoc.Location = New System.Drawing.Point(457, 3)
         Me.LblNumeroDoc.Name = "LblNumeroDoc"
         Me.LblNumeroDoc.Size = New System.Drawing.Size(20, 17)
         Me.LblNumeroDoc.TabIndex = 106
@@ -1417,7 +1417,7 @@ Partial Class f_VendasPI
         '
         Me.LblGravada.AutoSize = True
         Me.LblGravada.ForeColor = System.Drawing.Color.White
-        Me.LblGravada.Location = New System.Drawing.Point(383, 3)
+        Me.LblGravada.Location = New System.Drawing.Point(521, 3)
         Me.LblGravada.Name = "LblGravada"
         Me.LblGravada.Size = New System.Drawing.Size(20, 17)
         Me.LblGravada.TabIndex = 107
@@ -1427,7 +1427,7 @@ Partial Class f_VendasPI
         '
         Me.LblNFeEmitida.AutoSize = True
         Me.LblNFeEmitida.ForeColor = System.Drawing.Color.White
-        Me.LblNFeEmitida.Location = New System.Drawing.Point(409, 3)
+        Me.LblNFeEmitida.Location = New System.Drawing.Point(527, 3)
         Me.LblNFeEmitida.Name = "LblNFeEmitida"
         Me.LblNFeEmitida.Size = New System.Drawing.Size(20, 17)
         Me.LblNFeEmitida.TabIndex = 108
@@ -1435,7 +1435,7 @@ Partial Class f_VendasPI
         '
         'picAutorizada
         '
-        Me.picAutorizada.Location = New System.Drawing.Point(435, 3)
+        Me.picAutorizada.Location = New System.Drawing.Point(693, 3)
         Me.picAutorizada.Name = "picAutorizada"
         Me.picAutorizada.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picAutorizada.Size = New System.Drawing.Size(32, 32)
@@ -1444,7 +1444,7 @@ Partial Class f_VendasPI
         '
         'picInternet
         '
-        Me.picInternet.Location = New System.Drawing.Point(473, 3)
+        Me.picInternet.Location = New System.Drawing.Point(731, 3)
         Me.picInternet.Name = "picInternet"
         Me.picInternet.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picInternet.Size = New System.Drawing.Size(32, 32)
@@ -1453,7 +1453,7 @@ Partial Class f_VendasPI
         '
         'picOffLine
         '
-        Me.picOffLine.Location = New System.Drawing.Point(511, 3)
+        Me.picOffLine.Location = New System.Drawing.Point(769, 3)
         Me.picOffLine.Name = "picOffLine"
         Me.picOffLine.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picOffLine.Size = New System.Drawing.Size(32, 32)
@@ -1465,7 +1465,7 @@ Partial Class f_VendasPI
         '
         Me.lblID.AutoSize = True
         Me.lblID.ForeColor = System.Drawing.Color.White
-        Me.lblID.Location = New System.Drawing.Point(549, 3)
+        Me.lblID.Location = New System.Drawing.Point(807, 3)
         Me.lblID.Name = "lblID"
         Me.lblID.Size = New System.Drawing.Size(20, 17)
         Me.lblID.TabIndex = 112

@@ -466,10 +466,12 @@ Public Class SalesPrintTests
         Using r As New Respostas(DialogResult.Yes)
             Forms.f_Orcamento_Add = Nothing
             Forms.f_Vendas_Add = Nothing
-            For Each varTela As Form In {Forms.f_Orcamento_Add, Forms.f_Vendas_Add}
-                varTela.Show()
+            Forms.f_VendasPI = Nothing
+            For Each varTela As Form In {Forms.f_Orcamento_Add, Forms.f_Vendas_Add, Forms.f_VendasPI}
+                ' A venda da tela nova abre como f_Principal2 a abre: filha num painel, aberta ao ser mostrada.
+                If TypeOf varTela Is f_VendasPI Then Forms.f_Principal2.Show() : FuncoesForm.openChildForm(varTela) Else varTela.Show()
                 System.Windows.Forms.Application.DoEvents()
-                Evento(varTela, varTela.Name & "_Activated", varTela, EventArgs.Empty)
+                If TypeOf varTela IsNot f_VendasPI Then Evento(varTela, varTela.Name & "_Activated", varTela, EventArgs.Empty)
                 Dim varCliente As TextBox = varTela.Controls.Find("txtCliente", True)(0)
                 varCliente.Text = "400009"
                 Evento(varTela, "txtCliente_KeyPress", varCliente, New KeyPressEventArgs(Chr(13)))
@@ -480,16 +482,18 @@ Public Class SalesPrintTests
                     Assert.InRange(TextRenderer.MeasureText(varRotulo.Text, varRotulo.Font, New System.Drawing.Size(varRotulo.Width, 999), TextFormatFlags.WordBreak Or TextFormatFlags.NoPadding).Height, 1, varRotulo.Height)
                     Assert.DoesNotContain(varRotulos, Function(x) x IsNot varRotulo AndAlso x.Bounds.IntersectsWith(varRotulo.Bounds))
                 Next
-                ' Na venda, nome, id e CPF do cliente e nome e código da operação, como o programa os preenche, se leem lado a lado.
-                If TypeOf varTela Is f_Vendas_Add Then
-                    Dim varCampos As List(Of Control) = {"lblCliente", "LblIdCliente", "txtCPF", "lblOperacao", "lblCodigoOperacao"}.Select(Function(x) varTela.Controls.Find(x, True)(0)).ToList
+                ' Na venda, nome, id e CPF do cliente (na tela nova também o endereço) e nome e código da operação, como o programa os preenche, se leem lado a lado.
+                If TypeOf varTela IsNot f_Orcamento_Add Then
+                    Dim varCampos As List(Of Control) = If(TypeOf varTela Is f_VendasPI, {"lblCliente", "txtCPF", "lblEndereco", "lblBairro", "lblMunicipio", "lblOperacao", "lblCodigoOperacao"}, {"lblCliente", "LblIdCliente", "txtCPF", "lblOperacao", "lblCodigoOperacao"}).Select(Function(x) varTela.Controls.Find(x, True)(0)).ToList
                     For Each varCampo As Control In varCampos
+                        Assert.True(varCampo.Parent.ClientRectangle.Contains(varCampo.Bounds), varCampo.Name & " fora de " & varCampo.Parent.Name)
                         Assert.InRange(TextRenderer.MeasureText(varCampo.Text, varCampo.Font, System.Drawing.Size.Empty, TextFormatFlags.NoPadding).Width, 1, varCampo.ClientSize.Width)
                         Assert.DoesNotContain(varCampos, Function(x) x IsNot varCampo AndAlso x.Bounds.IntersectsWith(varCampo.Bounds))
                     Next
                 End If
                 varTela.Close()
             Next
+            Forms.f_Principal2.Close()
         End Using
     End Sub
 
