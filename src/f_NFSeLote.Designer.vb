@@ -335,7 +335,7 @@ Partial Class f_NFSeLote
         'Label21
         '
         Me.Label21.AutoSize = True
-        Me.Label21.Location = New System.Drawing.Point(304, 282)
+        Me.Label21.Location = New System.Drawing.Point(350, 282)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(51, 17)
         Me.Label21.TabIndex = 7
@@ -344,7 +344,7 @@ Partial Class f_NFSeLote
         'LblTotal
         '
         Me.LblTotal.AutoSize = True
-        Me.LblTotal.Location = New System.Drawing.Point(361, 282)
+        Me.LblTotal.Location = New System.Drawing.Point(407, 282)
         Me.LblTotal.Name = "LblTotal"
         Me.LblTotal.Size = New System.Drawing.Size(20, 17)
         Me.LblTotal.TabIndex = 8
@@ -353,7 +353,7 @@ Partial Class f_NFSeLote
         'Label22
         '
         Me.Label22.AutoSize = True
-        Me.Label22.Location = New System.Drawing.Point(387, 282)
+        Me.Label22.Location = New System.Drawing.Point(441, 282)
         Me.Label22.Name = "Label22"
         Me.Label22.Size = New System.Drawing.Size(88, 17)
         Me.Label22.TabIndex = 9
@@ -362,7 +362,7 @@ Partial Class f_NFSeLote
         'LblTotAutorizados
         '
         Me.LblTotAutorizados.AutoSize = True
-        Me.LblTotAutorizados.Location = New System.Drawing.Point(481, 282)
+        Me.LblTotAutorizados.Location = New System.Drawing.Point(535, 282)
         Me.LblTotAutorizados.Name = "LblTotAutorizados"
         Me.LblTotAutorizados.Size = New System.Drawing.Size(20, 17)
         Me.LblTotAutorizados.TabIndex = 10
@@ -371,7 +371,7 @@ Partial Class f_NFSeLote
         'Label23
         '
         Me.Label23.AutoSize = True
-        Me.Label23.Location = New System.Drawing.Point(507, 282)
+        Me.Label23.Location = New System.Drawing.Point(569, 282)
         Me.Label23.Name = "Label23"
         Me.Label23.Size = New System.Drawing.Size(73, 17)
         Me.Label23.TabIndex = 11
@@ -380,7 +380,7 @@ Partial Class f_NFSeLote
         'LblTotPendentes
         '
         Me.LblTotPendentes.AutoSize = True
-        Me.LblTotPendentes.Location = New System.Drawing.Point(586, 282)
+        Me.LblTotPendentes.Location = New System.Drawing.Point(648, 282)
         Me.LblTotPendentes.Name = "LblTotPendentes"
         Me.LblTotPendentes.Size = New System.Drawing.Size(20, 17)
         Me.LblTotPendentes.TabIndex = 12
@@ -389,7 +389,7 @@ Partial Class f_NFSeLote
         'Label24
         '
         Me.Label24.AutoSize = True
-        Me.Label24.Location = New System.Drawing.Point(612, 282)
+        Me.Label24.Location = New System.Drawing.Point(682, 282)
         Me.Label24.Name = "Label24"
         Me.Label24.Size = New System.Drawing.Size(96, 17)
         Me.Label24.TabIndex = 13
@@ -398,7 +398,7 @@ Partial Class f_NFSeLote
         'LblTotNEnv
         '
         Me.LblTotNEnv.AutoSize = True
-        Me.LblTotNEnv.Location = New System.Drawing.Point(714, 282)
+        Me.LblTotNEnv.Location = New System.Drawing.Point(784, 282)
         Me.LblTotNEnv.Name = "LblTotNEnv"
         Me.LblTotNEnv.Size = New System.Drawing.Size(20, 17)
         Me.LblTotNEnv.TabIndex = 14
@@ -407,7 +407,7 @@ Partial Class f_NFSeLote
         'Label25
         '
         Me.Label25.AutoSize = True
-        Me.Label25.Location = New System.Drawing.Point(740, 282)
+        Me.Label25.Location = New System.Drawing.Point(299, 309)
         Me.Label25.Name = "Label25"
         Me.Label25.Size = New System.Drawing.Size(66, 17)
         Me.Label25.TabIndex = 15
@@ -416,7 +416,7 @@ Partial Class f_NFSeLote
         'LblProximos
         '
         Me.LblProximos.AutoSize = True
-        Me.LblProximos.Location = New System.Drawing.Point(812, 282)
+        Me.LblProximos.Location = New System.Drawing.Point(371, 309)
         Me.LblProximos.Name = "LblProximos"
         Me.LblProximos.Size = New System.Drawing.Size(20, 17)
         Me.LblProximos.TabIndex = 16
@@ -850,7 +850,7 @@ Partial Class f_NFSeLote
         'lblCodPrefeitura
         '
         Me.lblCodPrefeitura.AutoSize = True
-        Me.lblCodPrefeitura.Location = New System.Drawing.Point(460, 160)
+        Me.lblCodPrefeitura.Location = New System.Drawing.Point(530, 160)
         Me.lblCodPrefeitura.Name = "lblCodPrefeitura"
         Me.lblCodPrefeitura.Size = New System.Drawing.Size(20, 17)
         Me.lblCodPrefeitura.TabIndex = 58
@@ -1152,7 +1152,7 @@ Partial Class f_NFSeLote
         '
         Me.LblProcessando.AutoSize = True
         Me.LblProcessando.ForeColor = System.Drawing.Color.White
-        Me.LblProcessando.Location = New System.Drawing.Point(3, 39)
+        Me.LblProcessando.Location = New System.Drawing.Point(3, 35)
         Me.LblProcessando.Name = "LblProcessando"
         Me.LblProcessando.Size = New System.Drawing.Size(111, 17)
         Me.LblProcessando.TabIndex = 85

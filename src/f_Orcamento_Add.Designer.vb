@@ -324,10 +324,10 @@ Partial Class f_Orcamento_Add
         '
         'LblContasVencidas
         '
-        Me.LblContasVencidas.AutoSize = True
-        Me.LblContasVencidas.Location = New System.Drawing.Point(112, 99)
+        Me.LblContasVencidas.AutoEllipsis = True
+        Me.LblContasVencidas.Location = New System.Drawing.Point(8, 99)
         Me.LblContasVencidas.Name = "LblContasVencidas"
-        Me.LblContasVencidas.Size = New System.Drawing.Size(118, 17)
+        Me.LblContasVencidas.Size = New System.Drawing.Size(222, 17)
         Me.LblContasVencidas.TabIndex = 14
         Me.LblContasVencidas.Text = "Contas vencidas"
         Me.LblContasVencidas.Visible = False
@@ -495,7 +495,7 @@ Partial Class f_Orcamento_Add
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(514, 162)
+        Me.Label2.Location = New System.Drawing.Point(552, 162)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(66, 17)
         Me.Label2.TabIndex = 29
@@ -504,7 +504,7 @@ Partial Class f_Orcamento_Add
         'lblTotalServicos
         '
         Me.lblTotalServicos.AutoSize = True
-        Me.lblTotalServicos.Location = New System.Drawing.Point(586, 162)
+        Me.lblTotalServicos.Location = New System.Drawing.Point(624, 162)
         Me.lblTotalServicos.Name = "lblTotalServicos"
         Me.lblTotalServicos.Size = New System.Drawing.Size(36, 17)
         Me.lblTotalServicos.TabIndex = 30
@@ -513,7 +513,7 @@ Partial Class f_Orcamento_Add
         'Label50
         '
         Me.Label50.AutoSize = True
-        Me.Label50.Location = New System.Drawing.Point(628, 162)
+        Me.Label50.Location = New System.Drawing.Point(704, 162)
         Me.Label50.Name = "Label50"
         Me.Label50.Size = New System.Drawing.Size(88, 17)
         Me.Label50.TabIndex = 31
@@ -523,7 +523,7 @@ Partial Class f_Orcamento_Add
         'lblFTotalBruto
         '
         Me.lblFTotalBruto.AutoSize = True
-        Me.lblFTotalBruto.Location = New System.Drawing.Point(722, 162)
+        Me.lblFTotalBruto.Location = New System.Drawing.Point(798, 162)
         Me.lblFTotalBruto.Name = "lblFTotalBruto"
         Me.lblFTotalBruto.Size = New System.Drawing.Size(36, 17)
         Me.lblFTotalBruto.TabIndex = 32
@@ -971,7 +971,7 @@ Partial Class f_Orcamento_Add
         '
         Me.LblEditada.AutoSize = True
         Me.LblEditada.ForeColor = System.Drawing.Color.White
-        Me.LblEditada.Location = New System.Drawing.Point(3, 49)
+        Me.LblEditada.Location = New System.Drawing.Point(187, 35)
         Me.LblEditada.Name = "LblEditada"
         Me.LblEditada.Size = New System.Drawing.Size(58, 17)
         Me.LblEditada.TabIndex = 70

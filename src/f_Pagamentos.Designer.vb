@@ -242,7 +242,7 @@ Partial Class f_Pagamentos
         'cboMoedas
         '
         Me.cboMoedas.Items.AddRange(New Object() {"Real", "Peso", "Dólar"})
-        Me.cboMoedas.Location = New System.Drawing.Point(159, 67)
+        Me.cboMoedas.Location = New System.Drawing.Point(253, 67)
         Me.cboMoedas.Name = "cboMoedas"
         Me.cboMoedas.Size = New System.Drawing.Size(160, 23)
         Me.cboMoedas.TabIndex = 2
@@ -252,7 +252,7 @@ Partial Class f_Pagamentos
         'LblReais
         '
         Me.LblReais.AutoSize = True
-        Me.LblReais.Location = New System.Drawing.Point(325, 67)
+        Me.LblReais.Location = New System.Drawing.Point(419, 67)
         Me.LblReais.Name = "LblReais"
         Me.LblReais.Size = New System.Drawing.Size(20, 17)
         Me.LblReais.TabIndex = 3
@@ -262,7 +262,7 @@ Partial Class f_Pagamentos
         'LblPeso
         '
         Me.LblPeso.AutoSize = True
-        Me.LblPeso.Location = New System.Drawing.Point(351, 67)
+        Me.LblPeso.Location = New System.Drawing.Point(445, 67)
         Me.LblPeso.Name = "LblPeso"
         Me.LblPeso.Size = New System.Drawing.Size(20, 17)
         Me.LblPeso.TabIndex = 4
@@ -272,7 +272,7 @@ Partial Class f_Pagamentos
         'LblDolar
         '
         Me.LblDolar.AutoSize = True
-        Me.LblDolar.Location = New System.Drawing.Point(377, 67)
+        Me.LblDolar.Location = New System.Drawing.Point(471, 67)
         Me.LblDolar.Name = "LblDolar"
         Me.LblDolar.Size = New System.Drawing.Size(20, 17)
         Me.LblDolar.TabIndex = 5
@@ -291,7 +291,7 @@ Partial Class f_Pagamentos
         'lblDocumento
         '
         Me.lblDocumento.AutoSize = True
-        Me.lblDocumento.Location = New System.Drawing.Point(34, 96)
+        Me.lblDocumento.Location = New System.Drawing.Point(80, 96)
         Me.lblDocumento.Name = "lblDocumento"
         Me.lblDocumento.Size = New System.Drawing.Size(20, 17)
         Me.lblDocumento.TabIndex = 7
@@ -300,7 +300,7 @@ Partial Class f_Pagamentos
         'lblCentroCusto
         '
         Me.lblCentroCusto.AutoSize = True
-        Me.lblCentroCusto.Location = New System.Drawing.Point(60, 96)
+        Me.lblCentroCusto.Location = New System.Drawing.Point(200, 96)
         Me.lblCentroCusto.Name = "lblCentroCusto"
         Me.lblCentroCusto.Size = New System.Drawing.Size(20, 17)
         Me.lblCentroCusto.TabIndex = 8
@@ -591,7 +591,7 @@ Partial Class f_Pagamentos
         Me.cmdConfirmaCartao.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdConfirmaCartao.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdConfirmaCartao.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdConfirmaCartao.Location = New System.Drawing.Point(405, 35)
+        Me.cmdConfirmaCartao.Location = New System.Drawing.Point(475, 35)
         Me.cmdConfirmaCartao.Name = "cmdConfirmaCartao"
         Me.cmdConfirmaCartao.Size = New System.Drawing.Size(88, 30)
         Me.cmdConfirmaCartao.TabIndex = 33
@@ -939,7 +939,7 @@ Partial Class f_Pagamentos
         'Label21
         '
         Me.Label21.AutoSize = True
-        Me.Label21.Location = New System.Drawing.Point(120, 6)
+        Me.Label21.Location = New System.Drawing.Point(174, 6)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(81, 17)
         Me.Label21.TabIndex = 67
@@ -948,7 +948,7 @@ Partial Class f_Pagamentos
         'lblDisponivel
         '
         Me.lblDisponivel.AutoSize = True
-        Me.lblDisponivel.Location = New System.Drawing.Point(207, 6)
+        Me.lblDisponivel.Location = New System.Drawing.Point(261, 6)
         Me.lblDisponivel.Name = "lblDisponivel"
         Me.lblDisponivel.Size = New System.Drawing.Size(36, 17)
         Me.lblDisponivel.TabIndex = 68
@@ -957,7 +957,7 @@ Partial Class f_Pagamentos
         'Label22
         '
         Me.Label22.AutoSize = True
-        Me.Label22.Location = New System.Drawing.Point(249, 6)
+        Me.Label22.Location = New System.Drawing.Point(357, 6)
         Me.Label22.Name = "Label22"
         Me.Label22.Size = New System.Drawing.Size(73, 17)
         Me.Label22.TabIndex = 69
@@ -966,7 +966,7 @@ Partial Class f_Pagamentos
         'lblCredUtilizado
         '
         Me.lblCredUtilizado.AutoSize = True
-        Me.lblCredUtilizado.Location = New System.Drawing.Point(328, 6)
+        Me.lblCredUtilizado.Location = New System.Drawing.Point(436, 6)
         Me.lblCredUtilizado.Name = "lblCredUtilizado"
         Me.lblCredUtilizado.Size = New System.Drawing.Size(36, 17)
         Me.lblCredUtilizado.TabIndex = 70
@@ -1189,7 +1189,7 @@ Partial Class f_Pagamentos
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.Location = New System.Drawing.Point(99, 565)
+        Me.Label5.Location = New System.Drawing.Point(153, 565)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(36, 17)
         Me.Label5.TabIndex = 92
@@ -1198,7 +1198,7 @@ Partial Class f_Pagamentos
         'LblValorPago
         '
         Me.LblValorPago.AutoSize = True
-        Me.LblValorPago.Location = New System.Drawing.Point(141, 565)
+        Me.LblValorPago.Location = New System.Drawing.Point(195, 565)
         Me.LblValorPago.Name = "LblValorPago"
         Me.LblValorPago.Size = New System.Drawing.Size(36, 17)
         Me.LblValorPago.TabIndex = 93
@@ -1207,7 +1207,7 @@ Partial Class f_Pagamentos
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(183, 565)
+        Me.Label2.Location = New System.Drawing.Point(291, 565)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(43, 17)
         Me.Label2.TabIndex = 94
@@ -1216,7 +1216,7 @@ Partial Class f_Pagamentos
         'lblTroco
         '
         Me.lblTroco.AutoSize = True
-        Me.lblTroco.Location = New System.Drawing.Point(232, 565)
+        Me.lblTroco.Location = New System.Drawing.Point(340, 565)
         Me.lblTroco.Name = "lblTroco"
         Me.lblTroco.Size = New System.Drawing.Size(36, 17)
         Me.lblTroco.TabIndex = 95
@@ -1243,7 +1243,7 @@ Partial Class f_Pagamentos
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(99, 588)
+        Me.Label10.Location = New System.Drawing.Point(153, 588)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(73, 17)
         Me.Label10.TabIndex = 98
@@ -1252,7 +1252,7 @@ Partial Class f_Pagamentos
         'lblAcrescimoTotal
         '
         Me.lblAcrescimoTotal.AutoSize = True
-        Me.lblAcrescimoTotal.Location = New System.Drawing.Point(178, 588)
+        Me.lblAcrescimoTotal.Location = New System.Drawing.Point(232, 588)
         Me.lblAcrescimoTotal.Name = "lblAcrescimoTotal"
         Me.lblAcrescimoTotal.Size = New System.Drawing.Size(36, 17)
         Me.lblAcrescimoTotal.TabIndex = 99

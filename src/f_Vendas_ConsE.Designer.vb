@@ -381,7 +381,7 @@ Partial Class f_Vendas_ConsE
         'LblTAnulados
         '
         Me.LblTAnulados.AutoSize = True
-        Me.LblTAnulados.Location = New System.Drawing.Point(162, 322)
+        Me.LblTAnulados.Location = New System.Drawing.Point(216, 322)
         Me.LblTAnulados.Name = "LblTAnulados"
         Me.LblTAnulados.Size = New System.Drawing.Size(66, 17)
         Me.LblTAnulados.TabIndex = 6
@@ -391,7 +391,7 @@ Partial Class f_Vendas_ConsE
         'LblAnulados
         '
         Me.LblAnulados.AutoSize = True
-        Me.LblAnulados.Location = New System.Drawing.Point(234, 322)
+        Me.LblAnulados.Location = New System.Drawing.Point(288, 322)
         Me.LblAnulados.Name = "LblAnulados"
         Me.LblAnulados.Size = New System.Drawing.Size(36, 17)
         Me.LblAnulados.TabIndex = 7
@@ -575,17 +575,17 @@ Partial Class f_Vendas_ConsE
         '
         'lblCliente
         '
-        Me.lblCliente.AutoSize = True
+        Me.lblCliente.AutoEllipsis = True
         Me.lblCliente.Location = New System.Drawing.Point(228, 35)
         Me.lblCliente.Name = "lblCliente"
-        Me.lblCliente.Size = New System.Drawing.Size(20, 17)
+        Me.lblCliente.Size = New System.Drawing.Size(200, 17)
         Me.lblCliente.TabIndex = 21
         Me.lblCliente.Text = ""
         '
         'Label14
         '
         Me.Label14.AutoSize = True
-        Me.Label14.Location = New System.Drawing.Point(254, 35)
+        Me.Label14.Location = New System.Drawing.Point(434, 35)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(66, 17)
         Me.Label14.TabIndex = 22
@@ -593,7 +593,7 @@ Partial Class f_Vendas_ConsE
         '
         'txtCPF
         '
-        Me.txtCPF.Location = New System.Drawing.Point(326, 35)
+        Me.txtCPF.Location = New System.Drawing.Point(506, 35)
         Me.txtCPF.Name = "txtCPF"
         Me.txtCPF.Size = New System.Drawing.Size(120, 23)
         Me.txtCPF.TabIndex = 23
@@ -634,10 +634,10 @@ Partial Class f_Vendas_ConsE
         '
         'lblOperacao
         '
-        Me.lblOperacao.AutoSize = True
+        Me.lblOperacao.AutoEllipsis = True
         Me.lblOperacao.Location = New System.Drawing.Point(136, 67)
         Me.lblOperacao.Name = "lblOperacao"
-        Me.lblOperacao.Size = New System.Drawing.Size(20, 17)
+        Me.lblOperacao.Size = New System.Drawing.Size(200, 17)
         Me.lblOperacao.TabIndex = 27
         Me.lblOperacao.Text = ""
         '
@@ -647,7 +647,7 @@ Partial Class f_Vendas_ConsE
         Me.cmdCancelOperacao.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdCancelOperacao.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdCancelOperacao.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdCancelOperacao.Location = New System.Drawing.Point(162, 67)
+        Me.cmdCancelOperacao.Location = New System.Drawing.Point(342, 67)
         Me.cmdCancelOperacao.Name = "cmdCancelOperacao"
         Me.cmdCancelOperacao.Size = New System.Drawing.Size(26, 26)
         Me.cmdCancelOperacao.TabIndex = 28
@@ -882,7 +882,7 @@ Partial Class f_Vendas_ConsE
         Me.fraCC.Controls.Add(Me.lblCentroCusto)
         Me.fraCC.Location = New System.Drawing.Point(6, 266)
         Me.fraCC.Name = "fraCC"
-        Me.fraCC.Size = New System.Drawing.Size(317, 36)
+        Me.fraCC.Size = New System.Drawing.Size(517, 36)
         Me.fraCC.TabIndex = 51
         Me.fraCC.Visible = False
         '
@@ -920,10 +920,10 @@ Partial Class f_Vendas_ConsE
         '
         'lblCentroCusto
         '
-        Me.lblCentroCusto.AutoSize = True
+        Me.lblCentroCusto.AutoEllipsis = True
         Me.lblCentroCusto.Location = New System.Drawing.Point(285, 3)
         Me.lblCentroCusto.Name = "lblCentroCusto"
-        Me.lblCentroCusto.Size = New System.Drawing.Size(20, 17)
+        Me.lblCentroCusto.Size = New System.Drawing.Size(226, 17)
         Me.lblCentroCusto.TabIndex = 55
         Me.lblCentroCusto.Text = ""
         '
@@ -1039,7 +1039,7 @@ Partial Class f_Vendas_ConsE
         'Label24
         '
         Me.Label24.AutoSize = True
-        Me.Label24.Location = New System.Drawing.Point(236, 322)
+        Me.Label24.Location = New System.Drawing.Point(290, 322)
         Me.Label24.Name = "Label24"
         Me.Label24.Size = New System.Drawing.Size(43, 17)
         Me.Label24.TabIndex = 67
@@ -1048,7 +1048,7 @@ Partial Class f_Vendas_ConsE
         'LblTotCusto
         '
         Me.LblTotCusto.AutoSize = True
-        Me.LblTotCusto.Location = New System.Drawing.Point(285, 322)
+        Me.LblTotCusto.Location = New System.Drawing.Point(339, 322)
         Me.LblTotCusto.Name = "LblTotCusto"
         Me.LblTotCusto.Size = New System.Drawing.Size(36, 17)
         Me.LblTotCusto.TabIndex = 68
@@ -1057,7 +1057,7 @@ Partial Class f_Vendas_ConsE
         'Label25
         '
         Me.Label25.AutoSize = True
-        Me.Label25.Location = New System.Drawing.Point(327, 322)
+        Me.Label25.Location = New System.Drawing.Point(435, 322)
         Me.Label25.Name = "Label25"
         Me.Label25.Size = New System.Drawing.Size(43, 17)
         Me.Label25.TabIndex = 69
@@ -1066,7 +1066,7 @@ Partial Class f_Vendas_ConsE
         'LblTotLucro
         '
         Me.LblTotLucro.AutoSize = True
-        Me.LblTotLucro.Location = New System.Drawing.Point(376, 322)
+        Me.LblTotLucro.Location = New System.Drawing.Point(484, 322)
         Me.LblTotLucro.Name = "LblTotLucro"
         Me.LblTotLucro.Size = New System.Drawing.Size(36, 17)
         Me.LblTotLucro.TabIndex = 70
@@ -1078,7 +1078,7 @@ Partial Class f_Vendas_ConsE
         Me.cmdConfigProd.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.cmdConfigProd.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.cmdConfigProd.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.cmdConfigProd.Location = New System.Drawing.Point(418, 322)
+        Me.cmdConfigProd.Location = New System.Drawing.Point(580, 322)
         Me.cmdConfigProd.Name = "cmdConfigProd"
         Me.cmdConfigProd.Size = New System.Drawing.Size(96, 30)
         Me.cmdConfigProd.TabIndex = 71
@@ -1255,35 +1255,35 @@ Partial Class f_Vendas_ConsE
         '
         'lblTransportadora
         '
-        Me.lblTransportadora.AutoSize = True
+        Me.lblTransportadora.AutoEllipsis = True
         Me.lblTransportadora.Location = New System.Drawing.Point(541, 231)
         Me.lblTransportadora.Name = "lblTransportadora"
-        Me.lblTransportadora.Size = New System.Drawing.Size(20, 17)
+        Me.lblTransportadora.Size = New System.Drawing.Size(313, 17)
         Me.lblTransportadora.TabIndex = 87
         Me.lblTransportadora.Text = ""
         '
         'lblTranspEndereco
         '
-        Me.lblTranspEndereco.AutoSize = True
+        Me.lblTranspEndereco.AutoEllipsis = True
         Me.lblTranspEndereco.Location = New System.Drawing.Point(6, 263)
         Me.lblTranspEndereco.Name = "lblTranspEndereco"
-        Me.lblTranspEndereco.Size = New System.Drawing.Size(20, 17)
+        Me.lblTranspEndereco.Size = New System.Drawing.Size(280, 17)
         Me.lblTranspEndereco.TabIndex = 88
         Me.lblTranspEndereco.Text = ""
         '
         'lblTranspMunicipio
         '
-        Me.lblTranspMunicipio.AutoSize = True
-        Me.lblTranspMunicipio.Location = New System.Drawing.Point(32, 263)
+        Me.lblTranspMunicipio.AutoEllipsis = True
+        Me.lblTranspMunicipio.Location = New System.Drawing.Point(292, 263)
         Me.lblTranspMunicipio.Name = "lblTranspMunicipio"
-        Me.lblTranspMunicipio.Size = New System.Drawing.Size(20, 17)
+        Me.lblTranspMunicipio.Size = New System.Drawing.Size(170, 17)
         Me.lblTranspMunicipio.TabIndex = 89
         Me.lblTranspMunicipio.Text = ""
         '
         'lblTranspUF
         '
         Me.lblTranspUF.AutoSize = True
-        Me.lblTranspUF.Location = New System.Drawing.Point(58, 263)
+        Me.lblTranspUF.Location = New System.Drawing.Point(468, 263)
         Me.lblTranspUF.Name = "lblTranspUF"
         Me.lblTranspUF.Size = New System.Drawing.Size(20, 17)
         Me.lblTranspUF.TabIndex = 90
@@ -1292,7 +1292,7 @@ Partial Class f_Vendas_ConsE
         'Label15
         '
         Me.Label15.AutoSize = True
-        Me.Label15.Location = New System.Drawing.Point(84, 263)
+        Me.Label15.Location = New System.Drawing.Point(494, 263)
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(43, 17)
         Me.Label15.TabIndex = 91
@@ -1300,7 +1300,7 @@ Partial Class f_Vendas_ConsE
         '
         'txtPlaca
         '
-        Me.txtPlaca.Location = New System.Drawing.Point(133, 263)
+        Me.txtPlaca.Location = New System.Drawing.Point(543, 263)
         Me.txtPlaca.Name = "txtPlaca"
         Me.txtPlaca.Size = New System.Drawing.Size(120, 23)
         Me.txtPlaca.TabIndex = 92
@@ -1308,7 +1308,7 @@ Partial Class f_Vendas_ConsE
         'Label11
         '
         Me.Label11.AutoSize = True
-        Me.Label11.Location = New System.Drawing.Point(259, 263)
+        Me.Label11.Location = New System.Drawing.Point(669, 263)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(20, 17)
         Me.Label11.TabIndex = 93
@@ -1317,7 +1317,7 @@ Partial Class f_Vendas_ConsE
         'Label17
         '
         Me.Label17.AutoSize = True
-        Me.Label17.Location = New System.Drawing.Point(285, 263)
+        Me.Label17.Location = New System.Drawing.Point(695, 263)
         Me.Label17.Name = "Label17"
         Me.Label17.Size = New System.Drawing.Size(20, 17)
         Me.Label17.TabIndex = 94
