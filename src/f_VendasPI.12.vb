@@ -26,7 +26,6 @@ Partial Public Class f_VendasPI
         sender.Enabled = True
         Try
             grdProd.Select()
-            Me.grdProd.BeginEdit(True)
         Catch ex As Exception
 
         End Try

@@ -446,7 +446,7 @@ Partial Public Class f_VendasPI
             Me.Show()
             Application.DoEvents()
             grdProd.CurrentCell = grdProd.Rows(0).Cells("CodBarras")
-            grdProd.BeginEdit(True)
+            grdProd.Select()
         Catch ex As Exception
 
         End Try

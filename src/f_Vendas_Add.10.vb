@@ -519,7 +519,6 @@ Re_ImprimeFim:
         ' Focus returns to the grid for the next item. Errors here are ignored.
         Try
             grdProd.Select()
-            grdProd.BeginEdit(True)
         Catch ex As Exception
 
         End Try

@@ -73,6 +73,13 @@ Public Class SalesJobsTests
         Assert.Same(varGrade.Rows(varLinha).Cells(varColuna), varGrade.CurrentCell)
     End Sub
 
+    ' Clica numa caixa pela mensagem do botão do mouse, como o clique real, e confere que ela tomou o foco.
+    Private Sub Clica(ByVal varCaixa As Control)
+        Evento(varCaixa, "WndProc", Message.Create(varCaixa.Handle, &H201, New IntPtr(1), IntPtr.Zero))
+        System.Windows.Forms.Application.DoEvents()
+        Assert.True(varCaixa.Focused)
+    End Sub
+
     ' Abre a tela como o menu (instância padrão) e ativa-a: sob o Xvfb sem gerenciador de janelas
     ' o Activated não vem sozinho.
     Private Sub Abre(ByVal varTela As Form, Optional ByVal varActivated As String = "")
@@ -110,6 +117,11 @@ Public Class SalesJobsTests
             Dim varPgto As f_Pagamentos = Forms.f_Pagamentos
             varPgto.txtDinheiro.Text = "110,00"
             Evento(varPgto, "txtDinheiro_KeyPress", varPgto.txtDinheiro, New KeyPressEventArgs(Chr(13))) : System.Windows.Forms.Application.DoEvents()
+            ' Gravada, a próxima venda começa com um clique no Cliente.
+            Clica(varTela.txtCliente)
+            varTela.txtCliente.Text = "800001"
+            Evento(varTela, "txtCliente_KeyPress", varTela.txtCliente, New KeyPressEventArgs(Chr(13)))
+            Assert.Equal("CLIENTE TESTE VENDAS", varTela.lblCliente.Text)
             varTela.Close()
         End Using
         Dim varVendas As DataTable = Consulta("Select Id_Chave, TotalVenda from vendac Where CodigoCliente = '800001' Order by Id Desc")
@@ -309,6 +321,10 @@ Public Class SalesJobsTests
             Forms.f_Pagamentos.txtDinheiro.Text = "50,00"
             Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13))) : System.Windows.Forms.Application.DoEvents()
             varTela.btnGravar.PerformClick()
+            Clica(varTela.txtCliente)
+            varTela.txtCliente.Text = "800001"
+            Evento(varTela, "txtCliente_KeyPress", varTela.txtCliente, New KeyPressEventArgs(Chr(13)))
+            Assert.Equal("CLIENTE TESTE VENDAS", varTela.lblCliente.Text)
             varTela.Close()
             Forms.f_Principal2.Close()
         End Using
