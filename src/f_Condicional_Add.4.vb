@@ -329,7 +329,7 @@ Partial Public Class f_Condicional_Add
         ' product code, otherwise column 2 for the barcode.
         If Config_VeltaTia("VendaTipoCodigoPadrao", "CodigoProduto" _
          , True, False, varVG_Empresa.CodigoLoja, "") = "CodigoProduto" Then grdProd.CurrentCell = grdProd.Rows(0).Cells(1) Else grdProd.CurrentCell = grdProd.Rows(0).Cells(2)
-        grdProd.ReadOnly = False : grdProd.BeginEdit(True)
+        grdProd.ReadOnly = False : grdProd.Select()
         cmdGravar.Visible = True : cmdVender.Visible = True : LblEditada.Visible = False
         grdProd.Enabled = True : cmdGravar.Enabled = True : LblContasVencidas.Visible = False
         cboPagamento.SelectedIndex = 0 : cboFrete.SelectedIndex = 0 : cboReferente.SelectedIndex = 0

@@ -246,8 +246,11 @@ Public Class SalesJobsTests
         Using r As New Respostas(DialogResult.Yes)
             Dim varCd As f_Condicional_Add = Forms.f_Condicional_Add
             Abre(varCd)
+            ' Aberta a tela, um clique no Cliente já toma o código digitado.
+            Clica(varCd.txtCliente)
             varCd.txtCliente.Text = "800001"
             Evento(varCd, "txtCliente_KeyPress", varCd.txtCliente, New KeyPressEventArgs(Chr(13)))
+            Assert.Equal("CLIENTE TESTE VENDAS", varCd.lblCliente.Text)
             Digita(varCd, varCd.grdProd, 0, "CodigoProduto", "800001")
             Digita(varCd, varCd.grdProd, 0, "Entregue", "3")
             Assert.Equal("30,00", varCd.lblTotalFinal.Text)
