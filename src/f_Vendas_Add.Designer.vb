@@ -449,7 +449,7 @@ Partial Class f_Vendas_Add
         'Label39
         '
         Me.Label39.AutoSize = True
-        Me.Label39.Location = New System.Drawing.Point(371, 177)
+        Me.Label39.Location = New System.Drawing.Point(371, 164)
         Me.Label39.Name = "Label39"
         Me.Label39.Size = New System.Drawing.Size(111, 17)
         Me.Label39.TabIndex = 8
@@ -457,7 +457,7 @@ Partial Class f_Vendas_Add
         '
         'txtInscEstadual
         '
-        Me.txtInscEstadual.Location = New System.Drawing.Point(488, 177)
+        Me.txtInscEstadual.Location = New System.Drawing.Point(488, 164)
         Me.txtInscEstadual.Name = "txtInscEstadual"
         Me.txtInscEstadual.Size = New System.Drawing.Size(100, 23)
         Me.txtInscEstadual.TabIndex = 9
@@ -474,7 +474,7 @@ Partial Class f_Vendas_Add
         'LblContasVencidas
         '
         Me.LblContasVencidas.AutoSize = True
-        Me.LblContasVencidas.Location = New System.Drawing.Point(8, 177)
+        Me.LblContasVencidas.Location = New System.Drawing.Point(8, 164)
         Me.LblContasVencidas.Name = "LblContasVencidas"
         Me.LblContasVencidas.Size = New System.Drawing.Size(20, 17)
         Me.LblContasVencidas.TabIndex = 11
@@ -547,7 +547,7 @@ Partial Class f_Vendas_Add
         Me.fraVendedor.Controls.Add(Me.lblVendedor)
         Me.fraVendedor.Location = New System.Drawing.Point(360, 99)
         Me.fraVendedor.Name = "fraVendedor"
-        Me.fraVendedor.Size = New System.Drawing.Size(289, 33)
+        Me.fraVendedor.Size = New System.Drawing.Size(490, 33)
         Me.fraVendedor.TabIndex = 18
         Me.fraVendedor.Visible = False
         '
@@ -578,17 +578,17 @@ Partial Class f_Vendas_Add
         '
         'lblVendedor
         '
-        Me.lblVendedor.AutoSize = True
+        Me.lblVendedor.AutoEllipsis = True
         Me.lblVendedor.Location = New System.Drawing.Point(257, 3)
         Me.lblVendedor.Name = "lblVendedor"
-        Me.lblVendedor.Size = New System.Drawing.Size(20, 17)
+        Me.lblVendedor.Size = New System.Drawing.Size(230, 17)
         Me.lblVendedor.TabIndex = 22
         Me.lblVendedor.Text = ""
         '
         'LblTabela
         '
         Me.LblTabela.AutoSize = True
-        Me.LblTabela.Location = New System.Drawing.Point(655, 99)
+        Me.LblTabela.Location = New System.Drawing.Point(472, 189)
         Me.LblTabela.Name = "LblTabela"
         Me.LblTabela.Size = New System.Drawing.Size(51, 17)
         Me.LblTabela.TabIndex = 23
@@ -598,9 +598,9 @@ Partial Class f_Vendas_Add
         'cboTabela
         '
         Me.cboTabela.Items.AddRange(New Object() {"Tabela 1", "Tabela 2"})
-        Me.cboTabela.Location = New System.Drawing.Point(712, 99)
+        Me.cboTabela.Location = New System.Drawing.Point(529, 189)
         Me.cboTabela.Name = "cboTabela"
-        Me.cboTabela.Size = New System.Drawing.Size(160, 23)
+        Me.cboTabela.Size = New System.Drawing.Size(100, 23)
         Me.cboTabela.TabIndex = 24
         Me.cboTabela.Visible = False
         '
@@ -608,9 +608,9 @@ Partial Class f_Vendas_Add
         '
         Me.fraDep.Controls.Add(Me.Label41)
         Me.fraDep.Controls.Add(Me.cboDependente)
-        Me.fraDep.Location = New System.Drawing.Point(8, 138)
+        Me.fraDep.Location = New System.Drawing.Point(8, 133)
         Me.fraDep.Name = "fraDep"
-        Me.fraDep.Size = New System.Drawing.Size(252, 33)
+        Me.fraDep.Size = New System.Drawing.Size(252, 29)
         Me.fraDep.TabIndex = 25
         Me.fraDep.Visible = False
         '
@@ -634,9 +634,9 @@ Partial Class f_Vendas_Add
         '
         Me.fraEnd.Controls.Add(Me.Label40)
         Me.fraEnd.Controls.Add(Me.cboEndereco)
-        Me.fraEnd.Location = New System.Drawing.Point(266, 138)
+        Me.fraEnd.Location = New System.Drawing.Point(266, 133)
         Me.fraEnd.Name = "fraEnd"
-        Me.fraEnd.Size = New System.Drawing.Size(369, 33)
+        Me.fraEnd.Size = New System.Drawing.Size(369, 29)
         Me.fraEnd.TabIndex = 28
         Me.fraEnd.Visible = False
         '
@@ -698,9 +698,9 @@ Partial Class f_Vendas_Add
         Me.fraCC.Controls.Add(Me.txtCCusto)
         Me.fraCC.Controls.Add(Me.cmdCCFind)
         Me.fraCC.Controls.Add(Me.lblCentroCusto)
-        Me.fraCC.Location = New System.Drawing.Point(8, 177)
+        Me.fraCC.Location = New System.Drawing.Point(8, 189)
         Me.fraCC.Name = "fraCC"
-        Me.fraCC.Size = New System.Drawing.Size(273, 36)
+        Me.fraCC.Size = New System.Drawing.Size(458, 29)
         Me.fraCC.TabIndex = 35
         Me.fraCC.Visible = False
         '
@@ -738,17 +738,17 @@ Partial Class f_Vendas_Add
         '
         'lblCentroCusto
         '
-        Me.lblCentroCusto.AutoSize = True
+        Me.lblCentroCusto.AutoEllipsis = True
         Me.lblCentroCusto.Location = New System.Drawing.Point(225, 3)
         Me.lblCentroCusto.Name = "lblCentroCusto"
-        Me.lblCentroCusto.Size = New System.Drawing.Size(36, 17)
+        Me.lblCentroCusto.Size = New System.Drawing.Size(230, 17)
         Me.lblCentroCusto.TabIndex = 39
         Me.lblCentroCusto.Text = "0,00"
         '
         'lblCredDisponivel
         '
         Me.lblCredDisponivel.AutoSize = True
-        Me.lblCredDisponivel.Location = New System.Drawing.Point(287, 177)
+        Me.lblCredDisponivel.Location = New System.Drawing.Point(287, 164)
         Me.lblCredDisponivel.Name = "lblCredDisponivel"
         Me.lblCredDisponivel.Size = New System.Drawing.Size(36, 17)
         Me.lblCredDisponivel.TabIndex = 40
@@ -757,7 +757,7 @@ Partial Class f_Vendas_Add
         'lblCredUtilizado
         '
         Me.lblCredUtilizado.AutoSize = True
-        Me.lblCredUtilizado.Location = New System.Drawing.Point(329, 177)
+        Me.lblCredUtilizado.Location = New System.Drawing.Point(329, 164)
         Me.lblCredUtilizado.Name = "lblCredUtilizado"
         Me.lblCredUtilizado.Size = New System.Drawing.Size(36, 17)
         Me.lblCredUtilizado.TabIndex = 41
