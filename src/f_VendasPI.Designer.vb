@@ -312,7 +312,7 @@ Partial Class f_VendasPI
         Me.pnlObjetos.Controls.Add(Me.fraCC)
         Me.pnlObjetos.Location = New System.Drawing.Point(8, 48)
         Me.pnlObjetos.Name = "pnlObjetos"
-        Me.pnlObjetos.Size = New System.Drawing.Size(868, 113)
+        Me.pnlObjetos.Size = New System.Drawing.Size(868, 142)
         Me.pnlObjetos.TabIndex = 0
         '
         'Label7
@@ -495,7 +495,7 @@ Partial Class f_VendasPI
         Me.fraVendedor.Controls.Add(Me.lblVendedor)
         Me.fraVendedor.Location = New System.Drawing.Point(352, 35)
         Me.fraVendedor.Name = "fraVendedor"
-        Me.fraVendedor.Size = New System.Drawing.Size(289, 29)
+        Me.fraVendedor.Size = New System.Drawing.Size(490, 29)
         Me.fraVendedor.TabIndex = 18
         Me.fraVendedor.Visible = False
         '
@@ -526,17 +526,17 @@ Partial Class f_VendasPI
         '
         'lblVendedor
         '
-        Me.lblVendedor.AutoSize = True
+        Me.lblVendedor.AutoEllipsis = True
         Me.lblVendedor.Location = New System.Drawing.Point(257, 3)
         Me.lblVendedor.Name = "lblVendedor"
-        Me.lblVendedor.Size = New System.Drawing.Size(20, 17)
+        Me.lblVendedor.Size = New System.Drawing.Size(230, 17)
         Me.lblVendedor.TabIndex = 22
         Me.lblVendedor.Text = ""
         '
         'LblTabela
         '
         Me.LblTabela.AutoSize = True
-        Me.LblTabela.Location = New System.Drawing.Point(647, 35)
+        Me.LblTabela.Location = New System.Drawing.Point(647, 116)
         Me.LblTabela.Name = "LblTabela"
         Me.LblTabela.Size = New System.Drawing.Size(51, 17)
         Me.LblTabela.TabIndex = 23
@@ -546,7 +546,7 @@ Partial Class f_VendasPI
         'cboTabela
         '
         Me.cboTabela.Items.AddRange(New Object() {"Tabela 1", "Tabela 2"})
-        Me.cboTabela.Location = New System.Drawing.Point(704, 35)
+        Me.cboTabela.Location = New System.Drawing.Point(704, 116)
         Me.cboTabela.Name = "cboTabela"
         Me.cboTabela.Size = New System.Drawing.Size(160, 23)
         Me.cboTabela.TabIndex = 24
@@ -640,7 +640,7 @@ Partial Class f_VendasPI
         Me.fraCC.Controls.Add(Me.lblCentroCusto)
         Me.fraCC.Location = New System.Drawing.Point(3, 113)
         Me.fraCC.Name = "fraCC"
-        Me.fraCC.Size = New System.Drawing.Size(257, 36)
+        Me.fraCC.Size = New System.Drawing.Size(458, 29)
         Me.fraCC.TabIndex = 34
         Me.fraCC.Visible = False
         '
@@ -678,10 +678,10 @@ Partial Class f_VendasPI
         '
         'lblCentroCusto
         '
-        Me.lblCentroCusto.AutoSize = True
+        Me.lblCentroCusto.AutoEllipsis = True
         Me.lblCentroCusto.Location = New System.Drawing.Point(225, 3)
         Me.lblCentroCusto.Name = "lblCentroCusto"
-        Me.lblCentroCusto.Size = New System.Drawing.Size(20, 17)
+        Me.lblCentroCusto.Size = New System.Drawing.Size(230, 17)
         Me.lblCentroCusto.TabIndex = 38
         Me.lblCentroCusto.Text = ""
         '
@@ -693,7 +693,7 @@ Partial Class f_VendasPI
         Me.tab1.Controls.Add(Me.TabPage7)
         Me.tab1.ItemSize = New System.Drawing.Size(1, 1)
         Me.tab1.SizeMode = System.Windows.Forms.TabSizeMode.Fixed
-        Me.tab1.Location = New System.Drawing.Point(8, 167)
+        Me.tab1.Location = New System.Drawing.Point(8, 196)
         Me.tab1.Name = "tab1"
         Me.tab1.Size = New System.Drawing.Size(868, 245)
         Me.tab1.TabIndex = 39
