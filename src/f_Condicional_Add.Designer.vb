@@ -369,7 +369,7 @@ Partial Class f_Condicional_Add
         Me.fraCC.Controls.Add(Me.lblCentroCusto)
         Me.fraCC.Location = New System.Drawing.Point(287, 122)
         Me.fraCC.Name = "fraCC"
-        Me.fraCC.Size = New System.Drawing.Size(317, 36)
+        Me.fraCC.Size = New System.Drawing.Size(550, 36)
         Me.fraCC.TabIndex = 15
         Me.fraCC.Visible = False
         '
@@ -407,10 +407,10 @@ Partial Class f_Condicional_Add
         '
         'lblCentroCusto
         '
-        Me.lblCentroCusto.AutoSize = True
+        Me.lblCentroCusto.AutoEllipsis = True
         Me.lblCentroCusto.Location = New System.Drawing.Point(285, 3)
         Me.lblCentroCusto.Name = "lblCentroCusto"
-        Me.lblCentroCusto.Size = New System.Drawing.Size(20, 17)
+        Me.lblCentroCusto.Size = New System.Drawing.Size(260, 17)
         Me.lblCentroCusto.TabIndex = 19
         Me.lblCentroCusto.Text = ""
         '
