@@ -458,48 +458,67 @@ Public Class SalesPrintTests
     End Sub
 
     ' Endereço do cliente no orçamento e na venda (Procura_Cliente): cada rótulo preenchido se lê
-    ' inteiro, dentro do que o contém, sem sobrepor os outros.
+    ' inteiro, dentro do que o contém, sem sobrepor os outros. Com vendedor e centro de custo à mostra
+    ' (lidos ao abrir cada tela) e o cliente com conta vencida, o aviso não cobre o centro de custo.
     <Fact>
     Public Sub Endereco_do_cliente_se_le_no_orcamento_e_na_venda()
         Prepara()
         Consulta("Delete from clientes Where Codigo = '400009'; Insert into clientes (Codigo, Nome, CPF, UF, Municipio, Endereco, Numero, Complemento, Bairro, Telefone) values ('400009', 'CLIENTE ENDERECO LONGO', '123.456.789-09', 'SP', 'AGUAS DA PRATA', 'RUA CENTRAL DAS AGUAS DA PRATA', '1234', 'APTO 56 BLOCO B', 'JARDIM PRIMAVERA', '(75) 9.8888-7777·Celular··')")
-        Using r As New Respostas(DialogResult.Yes)
-            Forms.f_Orcamento_Add = Nothing
-            Forms.f_Vendas_Add = Nothing
-            Forms.f_Condicional_Add = Nothing
-            Forms.f_VendasPI = Nothing
-            For Each varTela As Form In {Forms.f_Orcamento_Add, Forms.f_Vendas_Add, Forms.f_Condicional_Add, Forms.f_VendasPI}
-                ' A venda da tela nova abre como f_Principal2 a abre: filha num painel, aberta ao ser mostrada.
-                If TypeOf varTela Is f_VendasPI Then Forms.f_Principal2.Show() : FuncoesForm.openChildForm(varTela) Else varTela.Show()
-                System.Windows.Forms.Application.DoEvents()
-                If TypeOf varTela IsNot f_VendasPI Then Evento(varTela, varTela.Name & "_Activated", varTela, EventArgs.Empty)
-                Dim varCliente As TextBox = varTela.Controls.Find("txtCliente", True)(0)
-                varCliente.Text = "400009"
-                Evento(varTela, "txtCliente_KeyPress", varCliente, New KeyPressEventArgs(Chr(13)))
-                Dim varRotulos As List(Of Label) = {"lblEndereco", "lblBairro", "lblMunicipio", "lblTelefone"}.SelectMany(Function(x) varTela.Controls.Find(x, True)).Cast(Of Label).ToList
-                If Not TypeOf varTela Is f_Condicional_Add Then Assert.Equal("RUA CENTRAL DAS AGUAS DA PRATA, 1234 - APTO 56 BLOCO B", varRotulos(0).Text)
-                For Each varRotulo As Label In varRotulos
-                    Assert.True(varRotulo.Parent.ClientRectangle.Contains(varRotulo.Bounds), varRotulo.Name & " fora de " & varRotulo.Parent.Name)
-                    Assert.InRange(TextRenderer.MeasureText(varRotulo.Text, varRotulo.Font, New System.Drawing.Size(varRotulo.Width, 999), TextFormatFlags.WordBreak Or TextFormatFlags.NoPadding).Height, 1, varRotulo.Height)
-                    Assert.DoesNotContain(varRotulos, Function(x) x IsNot varRotulo AndAlso x.Bounds.IntersectsWith(varRotulo.Bounds))
-                Next
-                ' Na venda, nome, id e CPF do cliente e nome e código da operação (na tela nova também o endereço); na condicional
-                ' (sem endereço), nome e CPF do cliente e a devolução prevista; como o programa os preenche, se leem lado a lado, dentro da tela.
-                If TypeOf varTela IsNot f_Orcamento_Add Then
-                    Dim varNomes As String() = {"lblCliente", "LblIdCliente", "txtCPF", "lblOperacao", "lblCodigoOperacao"}
-                    If TypeOf varTela Is f_VendasPI Then varNomes = {"lblCliente", "txtCPF", "lblEndereco", "lblBairro", "lblMunicipio", "lblOperacao", "lblCodigoOperacao"}
-                    If TypeOf varTela Is f_Condicional_Add Then varNomes = {"lblCliente", "Label14", "txtCPF", "Label12", "cmdDataPrev"}
-                    Dim varCampos As List(Of Control) = varNomes.Select(Function(x) varTela.Controls.Find(x, True)(0)).ToList
-                    For Each varCampo As Control In varCampos
-                        Assert.True(varCampo.Parent.ClientRectangle.Contains(varCampo.Bounds), varCampo.Name & " fora de " & varCampo.Parent.Name)
-                        Assert.InRange(TextRenderer.MeasureText(varCampo.Text, varCampo.Font, System.Drawing.Size.Empty, TextFormatFlags.NoPadding).Width, 1, varCampo.ClientSize.Width)
-                        Assert.DoesNotContain(varCampos, Function(x) x IsNot varCampo AndAlso x.Bounds.IntersectsWith(varCampo.Bounds))
+        Consulta("Delete from contas_rp Where CodigoParticipante = '400009'; Insert into contas_rp (CodigoParticipante, TipoRP, Situacao, Vencimento, ValorParcela) values ('400009', 'R', '00', '2020-01-10', '50.00')")
+        Dim varMostra As String() = {"VendaMostraVendedor", "VendaMostraCentroCusto"}, varAntes As String() = varMostra.Select(Function(x) CStr(BancoDados.Config_VeltaTia(x, "0", False, False, "*", ""))).ToArray
+        For Each varCodigo As String In varMostra : BancoDados.Config_VeltaTia(varCodigo, "1", False, True, "*", "") : Next
+        Try
+            Using r As New Respostas(DialogResult.Yes)
+                Forms.f_Orcamento_Add = Nothing
+                Forms.f_Vendas_Add = Nothing
+                Forms.f_Condicional_Add = Nothing
+                Forms.f_VendasPI = Nothing
+                For Each varTela As Form In {Forms.f_Orcamento_Add, Forms.f_Vendas_Add, Forms.f_Condicional_Add, Forms.f_VendasPI}
+                    ' A venda da tela nova abre como f_Principal2 a abre: filha num painel, aberta ao ser mostrada.
+                    If TypeOf varTela Is f_VendasPI Then Forms.f_Principal2.Show() : FuncoesForm.openChildForm(varTela) Else varTela.Show()
+                    System.Windows.Forms.Application.DoEvents()
+                    If TypeOf varTela IsNot f_VendasPI Then Evento(varTela, varTela.Name & "_Activated", varTela, EventArgs.Empty)
+                    Dim varCliente As TextBox = varTela.Controls.Find("txtCliente", True)(0)
+                    varCliente.Text = "400009"
+                    Evento(varTela, "txtCliente_KeyPress", varCliente, New KeyPressEventArgs(Chr(13)))
+                    Dim varRotulos As List(Of Label) = {"lblEndereco", "lblBairro", "lblMunicipio", "lblTelefone"}.SelectMany(Function(x) varTela.Controls.Find(x, True)).Cast(Of Label).ToList
+                    If Not TypeOf varTela Is f_Condicional_Add Then Assert.Equal("RUA CENTRAL DAS AGUAS DA PRATA, 1234 - APTO 56 BLOCO B", varRotulos(0).Text)
+                    For Each varRotulo As Label In varRotulos
+                        Assert.True(varRotulo.Parent.ClientRectangle.Contains(varRotulo.Bounds), varRotulo.Name & " fora de " & varRotulo.Parent.Name)
+                        Assert.InRange(TextRenderer.MeasureText(varRotulo.Text, varRotulo.Font, New System.Drawing.Size(varRotulo.Width, 999), TextFormatFlags.WordBreak Or TextFormatFlags.NoPadding).Height, 1, varRotulo.Height)
+                        Assert.DoesNotContain(varRotulos, Function(x) x IsNot varRotulo AndAlso x.Bounds.IntersectsWith(varRotulo.Bounds))
                     Next
-                End If
-                varTela.Close()
-            Next
-            Forms.f_Principal2.Close()
-        End Using
+                    If TypeOf varTela Is f_Vendas_Add Then
+                        With DirectCast(varTela, f_Vendas_Add)
+                            Assert.True(.LblContasVencidas.Visible And .fraCC.Visible)
+                            Assert.False(.LblContasVencidas.Bounds.IntersectsWith(.fraCC.Bounds), "LblContasVencidas sobre fraCC")
+                        End With
+                    ElseIf TypeOf varTela Is f_VendasPI Then
+                        With DirectCast(varTela, f_VendasPI)
+                            Assert.True(.fraCC.Visible)
+                            Assert.True(.pnlObjetos.ClientRectangle.Contains(.fraCC.Bounds), "fraCC fora de pnlObjetos")
+                        End With
+                    End If
+                    ' Na venda, nome, id e CPF do cliente e nome e código da operação (na tela nova também o endereço); na condicional
+                    ' (sem endereço), nome e CPF do cliente e a devolução prevista; como o programa os preenche, se leem lado a lado, dentro da tela.
+                    If TypeOf varTela IsNot f_Orcamento_Add Then
+                        Dim varNomes As String() = {"lblCliente", "LblIdCliente", "txtCPF", "lblOperacao", "lblCodigoOperacao"}
+                        If TypeOf varTela Is f_VendasPI Then varNomes = {"lblCliente", "txtCPF", "lblEndereco", "lblBairro", "lblMunicipio", "lblOperacao", "lblCodigoOperacao"}
+                        If TypeOf varTela Is f_Condicional_Add Then varNomes = {"lblCliente", "Label14", "txtCPF", "Label12", "cmdDataPrev"}
+                        Dim varCampos As List(Of Control) = varNomes.Select(Function(x) varTela.Controls.Find(x, True)(0)).ToList
+                        For Each varCampo As Control In varCampos
+                            Assert.True(varCampo.Parent.ClientRectangle.Contains(varCampo.Bounds), varCampo.Name & " fora de " & varCampo.Parent.Name)
+                            Assert.InRange(TextRenderer.MeasureText(varCampo.Text, varCampo.Font, System.Drawing.Size.Empty, TextFormatFlags.NoPadding).Width, 1, varCampo.ClientSize.Width)
+                            Assert.DoesNotContain(varCampos, Function(x) x IsNot varCampo AndAlso x.Bounds.IntersectsWith(varCampo.Bounds))
+                        Next
+                    End If
+                    varTela.Close()
+                Next
+                Forms.f_Principal2.Close()
+            End Using
+        Finally
+            For i As Integer = 0 To 1 : BancoDados.Config_VeltaTia(varMostra(i), varAntes(i), False, True, "*", "") : Next
+        End Try
     End Sub
 
 End Class
