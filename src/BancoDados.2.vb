@@ -110,6 +110,7 @@ Partial Module BancoDados
         Try
             cmdAlterar.ExecuteNonQuery()
         Catch ex As Exception
+            Grava_Log_Net("Rede", varTabelaAs, "", ex.Message)
         End Try
         If IsNothing(ADOComNet) = False Then ADOComNet.Close()
         f_Splash.LblStatus.Text = ""
@@ -197,8 +198,12 @@ Partial Module BancoDados
                 varSque = "Alter table " & varTabelaAs & " ADD " & varCampo
                 varCampo = objConsulta.Tables("TabOrigem").Rows(intI)("Type").ToString
                 varSque = varSque & " " & varCampo & " "
-                varCampo = objConsulta.Tables("TabOrigem").Rows(intI - 1)("Field").ToString
-                varSque = varSque & " After " & varCampo
+                If intI = 0 Then
+                    varSque = varSque & " First"
+                Else
+                    varCampo = objConsulta.Tables("TabOrigem").Rows(intI - 1)("Field").ToString
+                    varSque = varSque & " After " & varCampo
+                End If
                 Dim cmd4 As MySqlCommand
                 cmd4 = New MySqlCommand(varSque, ADOCom)
                 cmd4.CommandTimeout = 1800000
@@ -226,7 +231,13 @@ Partial Module BancoDados
                 varConsultaD.SelectCommand.Parameters.AddWithValue("@Indice", varIndex)
                 varConsultaD.Fill(objConsultaD, "TabDest")
                 If objConsultaD.Tables("TabDest").Rows.Count = 0 Then
-                    varCampo = objConsulta.Tables("TabOrigem").Rows(intX)("Column_name").ToString
+                    varCampo = ""
+                    For Each varLinha As DataRow In objConsulta.Tables("TabOrigem").Rows
+                        If LCase(varLinha("key_name").ToString) = varIndex Then
+                            If varCampo <> "" Then varCampo = varCampo & ", "
+                            varCampo = varCampo & varLinha("Column_name").ToString
+                        End If
+                    Next
                     varSQL = "Alter table " & varTabelaAs & " ADD INDEX " & varIndex & " (" & varCampo & ")"
                     Dim cmd4 As MySqlCommand
                     cmd4 = New MySqlCommand(varSQL, ADOCom)
@@ -419,6 +430,7 @@ Partial Module BancoDados
                     MsgBox("Erro com servidor : " & vbNewLine & ex.Message, MsgBoxStyle.Critical, "Aviso de erro")
                 End If
                 Grava_Log_Net("Rede", "Id_Chave", "", ex.Message)
+                Exit Function
             End Try
 
             BD_Id_Chave = Format(CDbl(Qtd_Registros.Tables("TabelaFind").Rows(varRegistros)("Id").ToString) * 1, "00000000") & "." & Val(varVG_Empresa.CodigoLoja)
