@@ -30,25 +30,25 @@ Partial Module BancoDados
             ' Id 42 with store code "07" gives "00000042.7". Only the first matching row is read.
             varSQLUpdate = " Id_Chave = '" & Format(CDbl(dtsTmpVD.Tables("TabelaFind").Rows(lngi).Item("Id").ToString) * 1, "00000000") & "." & Val(varVG_Empresa.CodigoLoja) & "' "
             ' The stamp is yyyyMMdd, a dash, HHmmss, then three-digit milliseconds.
-            varSQLUpdate = varSQLUpdate & ", cabup_data = '" & Format(Date.Now, "yyyyMMdd") & "-" & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & "' "
+            varSQLUpdate = varSQLUpdate & ", cabup_data = '" & Format(Date.Now, "yyyyMMdd-HHmmssfff") & "' "
             cmdTmpVD = New MySqlCommand("Update " & varTabela & " Set " & varSQLUpdate & " Where Id_Chave = @IdChave", ADOComNet)
             cmdTmpVD.Parameters.AddWithValue("@IdChave", varTmpIdChave)
 
             Try
                 cmdTmpVD.ExecuteNonQuery()
             Catch ex As Exception
-                ' A lost connection ends the whole program. Any other error is only shown, and the
-                ' function goes on.
+                ' A lost connection ends the whole program. Any other error is shown, and the
+                ' function returns Nothing.
                 If InStr(ex.Message.ToLower, "connection must be valid and open") Then
                     MsgBox("Houve perda de sinal na conexão com o servidor." & vbNewLine & "Verifique os equipamentos da rede : cabos, switch's, etc.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Aviso de erro")
                     End
                 Else
                     MsgBox("Erro com servidor : " & vbNewLine & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Aviso de erro")
+                    Return Nothing
                 End If
             End Try
 
-            ' The new key is returned even when the update raised an error other than a lost
-            ' connection.
+            ' The new key is returned only when the update succeeded.
             Return (Format(CDbl(dtsTmpVD.Tables("TabelaFind").Rows(lngi).Item("Id").ToString) * 1, "00000000") & "." & Val(varVG_Empresa.CodigoLoja))
         End If
         ' Returns Nothing when no row has the given key.
@@ -70,7 +70,7 @@ Partial Module BancoDados
         If dtsTmpVD.Tables("TabelaFind").Rows.Count > 0 Then
             Dim varSQLUpdate As String
             varSQLUpdate = " Id_Chave = '" & Format(CDbl(dtsTmpVD.Tables("TabelaFind").Rows(lngi).Item("Id").ToString) * 1, "00000000") & "." & Val(varVG_Empresa.CodigoLoja) & "' "
-            varSQLUpdate = varSQLUpdate & ", cabup_data = '" & Format(Date.Now, "yyyyMMdd") & "-" & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & "' "
+            varSQLUpdate = varSQLUpdate & ", cabup_data = '" & Format(Date.Now, "yyyyMMdd-HHmmssfff") & "' "
             cmdTmpVD = New MySqlCommand("Update " & varTabela & " Set " & varSQLUpdate & " Where Id_Chave = @IdChave", ADOComBridge)
             cmdTmpVD.Parameters.AddWithValue("@IdChave", varTmpIdChave)
 
@@ -82,6 +82,7 @@ Partial Module BancoDados
                     End
                 Else
                     MsgBox("Erro com servidor : " & vbNewLine & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Aviso de erro")
+                    Return Nothing
                 End If
             End Try
 
