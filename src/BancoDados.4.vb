@@ -541,7 +541,7 @@ Partial Module BancoDados
         End If
         '------------------------------------------------------------------------
         'Não apresentar esta mensagem caso o sistema seja o cusco. 
-        If varDescricao = "" Then
+        If IsNothing(varModulo) Then
             If varSistemaVersao <> "cusco" Then
                 ' The code itself is shown so an unlisted setting can be found in the list above.
                 MsgBox("Configuração não reconhecida : " & varCodigo, MsgBoxStyle.Information, "Aviso")
