@@ -147,7 +147,7 @@ Partial Module BancoDados
         ADOTabela.Fill(BDTabela)
 
         Dim varEstoque As Double = 0
-        Dim varSubCodigoProduto As System.Random
+        Static varSubCodigoProduto As System.Random
 
         ' If the product is not found, no stock is updated, but a movement row is still written
         ' with a balance of 0.
@@ -225,14 +225,14 @@ Partial Module BancoDados
 
         End If
 
-        varSubCodigoProduto = New System.Random
+        If varSubCodigoProduto Is Nothing Then varSubCodigoProduto = New System.Random
 
         ' The key is six date digits, six time digits, then the millisecond and a random 0 to 998,
-        ' neither padded, so it runs from 14 to 18 characters.
+        ' both padded to three digits, so it is always 18 characters.
         Dim varCodigoTabela As String = Format(Date.Now, "yyMMdd") &
                 Format(TimeOfDay, "HHmmss") &
-                Date.Now.Millisecond &
-                varSubCodigoProduto.Next(0, 999)
+                Date.Now.Millisecond.ToString("000") &
+                varSubCodigoProduto.Next(0, 999).ToString("000")
 
         ' Generated keys start with digits, so the NNN prefix normally matches nothing and the
         ' fill only loads the column layout for the new row.
