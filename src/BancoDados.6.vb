@@ -58,6 +58,7 @@ Partial Module BancoDados
         dr.Item("Hora") = Format(Date.Now, "HH:mm:ss")
         dr.Item("Tela") = varTela
         dr.Item("Funcao") = varFuncao
+        dr.Item("Registro") = varRegistro
         dr.Item("Historico") = varHistorico
 
         ' Errors are swallowed so a failed log never reaches the caller.
