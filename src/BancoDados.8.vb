@@ -116,7 +116,7 @@ Partial Module BancoDados
                     Dim cmd As MySqlCommand = New MySqlCommand(varComandoSql, cn)
                     ' The task is not awaited, so errors from the statement itself never reach the
                     ' Catch, and async calls always return 0.
-                    cmd.ExecuteNonQueryAsync()
+                    cmd.ExecuteNonQueryAsync().ContinueWith(Sub(t) cn.Close())
 
                 End If
             Catch ex As Exception
