@@ -63,6 +63,7 @@ Partial Module BancoDados
         varComando.WindowStyle = ProcessWindowStyle.Hidden
 
         varExecuta = Process.Start(varComando)
+        Try
 
         ' Waits at most 15 seconds for the append. The sub returns even if cmd is still running.
         varDataTempo = Date.Now
@@ -87,6 +88,9 @@ Partial Module BancoDados
             End Try
 
         Loop
+        Finally
+            If varExecuta IsNot Nothing Then varExecuta.Dispose()
+        End Try
 
     End Sub
 
@@ -128,6 +132,7 @@ Partial Module BancoDados
         Catch ex As Exception
             Exit Sub
         End Try
+        Try
 
 
         Dim varSql As String
@@ -266,14 +271,15 @@ SelectNovamente:
                 Dim varTabConf As New DataTable
 
                 ' If the fill fails on a closed connection, it reopens and tries once more. If it
-                ' fails with the connection still open, the error is swallowed and the empty table
-                ' is handled as a missing row.
+                ' fails with the connection still open, the error is raised again.
                 Try
                     varDb_Dest.Fill(varTabConf)
                 Catch ex As Exception
                     If ADOComBridge.State = ConnectionState.Closed Then
                         ADOComBridge.Open()
                         varDb_Dest.Fill(varTabConf)
+                    Else
+                        Throw
                     End If
 
                 End Try
@@ -345,7 +351,9 @@ Proximo2:
 Proximo1:
         Next
 
-        ADOComBridge.Close()
+        Finally
+            ADOComBridge.Close()
+        End Try
 
     End Sub
 
@@ -371,6 +379,7 @@ End Module
 
 
 Module BD_CReceber
+    Private varGeradorChave As New Random
     Public Function Grava_ContaReceber(ByVal varIdReferencia As String, ByVal varCodigoParticipante As String, ByVal varCPFCNPJ As String) As Boolean
 
         Dim varTabELinha As DataRow
@@ -379,11 +388,11 @@ Module BD_CReceber
             ' Only grid rows with a Vencimento are saved. Parcela is the grid index plus one, so a
             ' blank row leaves a gap in the numbering.
             If Not f_Pagamentos.grdVencimentos.Rows(x).Cells("Vencimento").FormattedValue.ToString = "" Then
-                ' A new Random is created per row and seeded from the clock, so rows written in
-                ' quick succession can draw the same number.
-                Dim random As New Random
+                ' One Random shared by the module is used, so rows written in quick succession
+                ' draw from a single sequence.
+                Dim random As Random = varGeradorChave
 
-                Dim varId_Chave As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & random.Next(0, 999)
+                Dim varId_Chave As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(random.Next(0, 999), "000")
                 ' Loads the Contas_RP column layout into varTabConf so a new row can be built on
                 ' it and inserted by Update.
                 Dim varSqlPesq As String = "Select * from Contas_RP Where Id_Chave = 'NovoNovoNovo';"
@@ -396,10 +405,10 @@ Module BD_CReceber
                 varTabELinha = varTabConf.NewRow()
                 varTabConf.Rows.Add(varTabELinha)
 
-                ' Id_Chave is yyMMdd, HHmmss, unpadded milliseconds and Random.Next(0, 999), which
-                ' yields 0 to 998. For example, 13:45:07.042 with a random 5 ends in "134507425".
-                ' Length varies with the millisecond and random digits.
-                varId_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & random.Next(0, 999)
+                ' Id_Chave is yyMMdd, HHmmss, milliseconds padded to three digits and Random.Next(0, 999),
+                ' which yields 0 to 998, padded to three digits. For example, 13:45:07.042 with a random 5
+                ' ends in "134507042005". Length is always 18 characters.
+                varId_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(random.Next(0, 999), "000")
 
                 varTabELinha("Id_Chave") = varId_Chave
                 varTabELinha("Id_Referencia") = varIdReferencia
@@ -455,7 +464,7 @@ Module BD_CReceber
             ' each grid row, not from a parameter.
             If Not f_Pagamentos.grdVencCartoes.Rows(x).Cells("CrtVencimento").FormattedValue.ToString = "" Then
 
-                Dim random As New Random
+                Dim random As Random = varGeradorChave
                 Dim varId_Chave As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & random.Next(0, 999)
                 Dim varSqlPesq As String = "Select * from Contas_RP Where Id_Chave = 'NovoNovoNovo';"
 
