@@ -211,6 +211,8 @@ Partial Module BancoDados
         End If
 
 Reconectar:
+        On Error GoTo -1
+        On Error GoTo 0
         If ADOComNet IsNot Nothing Then
             ADOComNet.Close()
         End If
