@@ -191,7 +191,7 @@ tabVersoes:
                 Dim varSQLD2 As String = "Select * from _arquivos Where (Sistema = @Sistema or Sistema = 'geral') and TipoArq = 'ini' Order by Id Desc "
                 If varSistemaVersao = "cusco" Then varSQLD2 = "Select * from _arquivos Where (Sistema = @Sistema) and TipoArq = 'ini' Order by Id Desc "
 
-                varSQLD2 = "select * from (" & varSQLD2 & ") as t group by t.nome"
+                varSQLD2 = "select t.* from (" & varSQLD2 & ") as t inner join (select t3.nome, max(t3.Id) as MaxId from (" & varSQLD2 & ") as t3 group by t3.nome) as m on m.MaxId = t.Id"
                 Dim TabelaVerif As MySqlDataAdapter = New MySqlDataAdapter(varSQLD2, ADOComNet)
                 TabelaVerif.SelectCommand.Parameters.AddWithValue("@Sistema", varSistemaVersao)
                 Dim TabDsVerif As DataTable = New DataTable
@@ -204,6 +204,7 @@ tabVersoes:
                     varVersao = TabDsVerif.Rows(rowref).Item("Versao").ToString
                     varNomeLocDown = TabDsVerif.Rows(rowref).Item("LocalDown").ToString
                     If LeftPN(varNomeArqAs, 1) <> "\" Then varNomeArqAs = "\" & varNomeArqAs
+                    Dim varArqDestino As String = App_Path() & varNomeArqAs
                     If RigthPN(LCase(varNomeLocDown), 3) = "rar" Then
                         varNomeArqAs = LeftPN(varNomeArqAs, InStrRev(varNomeArqAs, ".")) & "RAR"
                     Else
@@ -217,6 +218,7 @@ tabVersoes:
                     Dim varVersInstal As String = cConfig_Ini.ConfigGet(App_Path() & "\Veltatia.ini", "Arquivos", varNomeArq, "0")
                     If varVersInstal <> varVersao Then
                         Dim varArqDown As String = App_Path() & "\Atualizacoes" & varNomeArqAs
+                        If varNomeArqAs = "" Then varArqDown = varArqDestino
                         If Web_Down("http://" & varServidorPNWeb & varNomeLocDown, varArqDown) Then
                             If RigthPN(LCase(varNomeArqAs), 3) = "rar" Then RAR_Descompacta(varArqDown, App_Path())
                         Else
