@@ -135,10 +135,8 @@ Public Class Conector
             ' the &amp; doubling below.
             Doc_PNxmlString = Doc_PNxmlString.Replace("<", "&lt;")
             Doc_PNxmlString = Doc_PNxmlString.Replace(">", "&gt;")
-            Doc_PNxmlString = Doc_PNxmlString.Replace("\", "&quot;")
             Doc_Parametros = Doc_Parametros.Replace("<", "&lt;")
             Doc_Parametros = Doc_Parametros.Replace(">", "&gt;")
-            Doc_Parametros = Doc_Parametros.Replace("\", "&quot;")
             Doc_PNxmlString = Doc_PNxmlString.Replace("&amp;", "&amp;amp;")
             Doc_PNxmlString = Doc_PNxmlString.Replace("&quot;", "&amp;quot;")
             Doc_Parametros = Doc_Parametros.Replace("&amp;", "&amp;amp;")
@@ -198,11 +196,13 @@ Public Class Conector
             req.Dispose()
             Try
                 'RECEBE RETORNO
-                Dim httpResponse As WebResponse = httpRequest.GetResponse
-                Dim responseStream As StreamReader = New StreamReader(httpResponse.GetResponseStream)
-                SoapRetorno = responseStream.ReadToEnd.Trim.Replace("\n", "").Replace("\t", "")
-                responseStream.Close()
-                responseStream.Dispose()
+                Using httpResponse As WebResponse = httpRequest.GetResponse
+                    Using responseStream As StreamReader = New StreamReader(httpResponse.GetResponseStream)
+                        SoapRetorno = responseStream.ReadToEnd.Trim.Replace(vbLf, "").Replace(vbTab, "")
+                        responseStream.Close()
+                        responseStream.Dispose()
+                    End Using
+                End Using
                 Retorno_DocumentoXML = XDocument.Parse(SoapRetorno)
                 'PEGA DADOS IMPORTANTES DO XML DE RETORNO
                 Retorno_WS_Codigo = SeparaXML_String(Retorno_DocumentoXML, "<Codigo>", "</Codigo>")
