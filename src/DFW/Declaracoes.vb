@@ -176,7 +176,7 @@ Public Class Declaracoes
 
         Dim strRet As String = String.Empty
         ' Only the codes tested here reach the Select, and any other value returns String.Empty.
-        If iRetorno = 1 Or iRetorno = 0 Or iRetorno = -1 Or iRetorno = -2 Or iRetorno = -3 Or iRetorno = -4 Or iRetorno = -5 Or iRetorno = -135 Or iRetorno = -134 Or iRetorno = -133 Or iRetorno = -132 Or iRetorno = -131 Or iRetorno = -130 Or iRetorno = -99 Or iRetorno = -52 Then
+        If iRetorno = 1 Or iRetorno = 0 Or iRetorno = -1 Or iRetorno = -2 Or iRetorno = -3 Or iRetorno = -4 Or iRetorno = -5 Or iRetorno = -6 Or iRetorno = -11 Or iRetorno = -12 Or iRetorno = -21 Or iRetorno = -30 Or iRetorno = -31 Or iRetorno = -100 Or iRetorno = -120 Or iRetorno = -121 Or iRetorno = -122 Or iRetorno = -123 Or iRetorno = -135 Or iRetorno = -134 Or iRetorno = -133 Or iRetorno = -132 Or iRetorno = -131 Or iRetorno = -130 Or iRetorno = -99 Or iRetorno = -52 Then
             Select Case iRetorno
                 Case 0
                     strRet = "0 - Não foi possível comunicar com a impressora não fiscal!"
