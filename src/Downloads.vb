@@ -7,6 +7,7 @@ Module Downloads
     Dim varArquivo As String
     Dim varDownCompleto As Boolean = False
     Dim varBaixando As Boolean = False
+    Dim varDownFalhou As Boolean = False
     Public varStatusDown As String
 
     Public Sub PN_ConfereArquivosDown()
@@ -149,6 +150,7 @@ Module Downloads
         AddHandler httpClient.DownloadFileCompleted, AddressOf Downloaded
 
         varDownCompleto = False
+        varDownFalhou = False
 
         AFuncoes.MKDirSub(AFuncoes.LeftPN(varArquivoDestino, varArquivoDestino.Length - varArquivo.Length))
 
@@ -156,27 +158,29 @@ Module Downloads
 
         Dim varInicio As Date
 
-        varInicio = TimeOfDay
+        varInicio = Now
 
         While True
 
             If varBaixando = False Then
-                varStatusDown = "Sem conexão ... " + (DateDiff(DateInterval.Second, varInicio, TimeOfDay)).ToString
+                varStatusDown = "Sem conexão ... " + (DateDiff(DateInterval.Second, varInicio, Now)).ToString
                 Application.DoEvents()
             End If
 
             Application.DoEvents()
             If varDownCompleto = True Then Exit While
 
-            If DateDiff(DateInterval.Second, varInicio, TimeOfDay) > 10 Then
+            If DateDiff(DateInterval.Second, varInicio, Now) > 10 Then
                 If varBaixando = True Then
                     varBaixando = False
-                    varInicio = TimeOfDay
+                    varInicio = Now
                 Else
                     Exit While
                 End If
             End If
         End While
+
+        If varDownFalhou = True Then varDownCompleto = False
 
         If varDownCompleto = False Then
             varArquivo = ""
@@ -233,14 +237,16 @@ Module Downloads
         varBaixando = True
         varStatusDown = "Baixando arquivo " + varArquivo + " ... " + e.ProgressPercentage.ToString + "%"
 
-        If e.ProgressPercentage = 100 Then varDownCompleto = True
-
         Application.DoEvents()
     End Sub
 
+    Private Sub DownloadedErro(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles httpClient.DownloadFileCompleted
+        If e.Error IsNot Nothing OrElse e.Cancelled Then varDownFalhou = True
+    End Sub
+
     Private Sub Downloaded()
+        varDownCompleto = True
         If BancoDados.varSistemaVersao <> "cusco" Then
-            varDownCompleto = True
             Application.DoEvents()
             f_Status.Close()
         End If
@@ -272,8 +278,9 @@ Module Downloads
         Dim buff(buffLength - 1) As Byte
 
         Dim _FileStream As System.IO.FileStream = _FileInfo.OpenRead()
+        Dim _Stream As System.IO.Stream = Nothing
         Try
-            Dim _Stream As System.IO.Stream = _FtpWebRequest.GetRequestStream()
+            _Stream = _FtpWebRequest.GetRequestStream()
             Dim contentLen As Integer = _FileStream.Read(buff, 0, buffLength)
 
             Do While contentLen <> 0
@@ -289,6 +296,9 @@ Module Downloads
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Upload Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If _Stream IsNot Nothing Then _Stream.Dispose()
+            _FileStream.Dispose()
         End Try
     End Sub
 
