@@ -80,6 +80,7 @@ Module Exemplos
 
         Dim APP As New Microsoft.Office.Interop.Excel.Application
         APP.Visible = False
+        Try
         Dim xlArquivo As Microsoft.Office.Interop.Excel.Workbook = APP.Workbooks.Open("c:\Book1.xlsx")
         Dim xlPlanilha As Microsoft.Office.Interop.Excel.Worksheet = xlArquivo.Worksheets("sheet1")
 
@@ -92,11 +93,13 @@ Module Exemplos
 
         ' The workbook closes without saving, so the text written to B2 (row 2, column 2) only
         ' appears on the printout.
-        xlArquivo.Close(Microsoft.Office.Interop.Excel.XlSaveAction.xlDoNotSaveChanges)
+        xlArquivo.Close(False)
 
+        Finally
         ' Ends the hidden Excel instance started above. Without this call it keeps running
         ' invisibly.
         APP.Quit()
+        End Try
 
     End Sub
 
@@ -173,11 +176,11 @@ Module Exemplos
         psi.WindowStyle = ProcessWindowStyle.Hidden
         Dim process__1 As System.Diagnostics.Process = System.Diagnostics.Process.Start(psi)
 
-        ' The only way out is Responding turning False. DoEvents keeps the form processing
+        ' The only way out is the process exiting. DoEvents keeps the form processing
         ' messages while it waits.
         Do While True
 
-            If (process__1.Responding = False) Then Exit Sub
+            If (process__1.HasExited) Then Exit Sub
             Try
             Catch ex As Exception
             End Try
@@ -231,6 +234,7 @@ Module Exemplos
 
             Loop
 
+            process__1.Dispose()
             TempoMilisec(10000, True)
             intX += 1
 
@@ -269,6 +273,7 @@ Module Exemplos
 
             Loop
 
+            process__1.Dispose()
             TempoMilisec(10000, True)
             intY += 1
 
