@@ -64,6 +64,7 @@ Partial Public Class f_SPED2
             If TabelaC190.Rows(varC190)("CST_ICMS").ToString.Length = 4 Then
                 grdC190E.Rows(varC190).Cells("EC190CST").Value = "090"
             End If
+            grdC190E.Rows(varC190).Cells("EC190CFOP").Value = Converte_CFOPs_CFOPe(TabelaC190.Rows(varC190)("CFOP").ToString, grdC190E.Rows(varC190).Cells("EC190CST").FormattedValue)
 
             If grdC190E.Rows(varC190).Cells("EC190CST").Value = "000" Then
                 Dim ListaNTributadas As String = "-1403-2403-"
