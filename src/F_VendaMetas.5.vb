@@ -356,10 +356,9 @@ Partial Public Class f_VendaMetas
             mStrSQL &= " Where " & StrWhere & " Group by vendaC.CodigoVendedor, VendaC.CodigoTipoVenda" &
         " order by vendaC.CodigoVendedor "
         Else
-            mStrSQL = "Select count(vendaC.id) as QtdVdC, mid(vendaC.cabin_usu,1,3) as codigovendedor, VendaC.CodigoTipoVenda, produtos.Comissao, sum(vendai.subtotal) as Valor from vendai"
-            ' This branch relies on mStrF as rebuilt before the returns query, which already joins
-            ' vendaC and produtos.
-            mStrSQL &= mStrF & " Where " & StrWhere & " Group by mid(vendaC.cabin_usu,1,3), vendai.codigoproduto" &
+            mStrSQL = "Select count(vendaC.id) as QtdVdC, mid(vendaC.cabin_usu,1,3) as codigovendedor, VendaC.CodigoTipoVenda from VendaC "
+            ' This branch counts headers straight from VendaC, grouped by salesperson and sale type.
+            mStrSQL &= " Where " & StrWhere & " Group by mid(vendaC.cabin_usu,1,3), VendaC.CodigoTipoVenda" &
         " order by mid(vendaC.cabin_usu,1,3)"
         End If
 
@@ -437,11 +436,17 @@ Partial Public Class f_VendaMetas
         Try
             If IsNothing(grdComissao.CurrentRow.Index) Then Exit Sub
         Catch ex As Exception
+            grdVGrupos.DataSource = Nothing
+            LblProcessando.Visible = False
             Exit Sub
         End Try
 
         varCodigo = grdComissao.Rows(grdComissao.CurrentRow.Index).Cells("vdCodigo").FormattedValue
-        StrWhere &= " and VendaC.CodigoVendedor = @vendedor "
+        If Config_VeltaTia("VendaMostraVendedor", "0", False, False, "*", "") = "1" Then
+            StrWhere &= " and VendaC.CodigoVendedor = @vendedor "
+        Else
+            StrWhere &= " and mid(vendaC.cabin_usu,1,3) = @vendedor "
+        End If
         mStrSQL &= mstrFV & mStrF & " Where " & StrWhere & " Group by CodigoGG Order by sum(vendai.subtotal) desc"
 
         Dim varAdapter As New MySqlDataAdapter(mStrSQL, ADOCom)
