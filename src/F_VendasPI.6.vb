@@ -116,13 +116,12 @@ Partial Public Class f_VendasPI
                 varTyCliente.End_UF = dtbClientes.Rows(0)("UF3").ToString
                 varTyCliente.End_CEP = dtbClientes.Rows(0)("CEP3").ToString
             End If
-            Dim varRetornoTelefone As String
+            Dim varRetornoTelefone As String = dtbClientes.Rows(0)("Telefone").ToString
             Dim varRetornoRecado As String
             Dim varTelefone As String = dtbClientes.Rows(0)("Telefone").ToString
             ' The phone field holds parts separated by "·", and only the text before the first
             ' separator is kept. For example, "A·B·C" gives Telefone "A". The loop runs at most
-            ' once because of Exit Do. With no separator, varRetornoTelefone is never set, so
-            ' Telefone ends up Nothing.
+            ' once because of Exit Do. With no separator, the whole field is kept as Telefone.
             Do While InStr(varTelefone, "·") <> 0
                 varRetornoTelefone = LeftPN(varTelefone, InStr(varTelefone, "·") - 1)
                 varTelefone = Mid(varTelefone, InStr(varTelefone, "·") + 1, 500)
@@ -262,7 +261,7 @@ Partial Public Class f_VendasPI
         Dim varCaixa As String = "Select * from caixas Where CodigoLoja = @CodigoLoja and CodigoCaixa = @CodigoCaixa;"
         Dim adpCaixas As New MySqlDataAdapter(varCaixa, ADOCom)
         adpCaixas.SelectCommand.Parameters.AddWithValue("@CodigoLoja", varVG_Empresa.CodigoLoja)
-        adpCaixas.SelectCommand.Parameters.AddWithValue("@CodigoCaixa", varAuxCaixa)
+        adpCaixas.SelectCommand.Parameters.AddWithValue("@CodigoCaixa", lblID.Text)
         Dim dtbCaixas As New DataTable
         adpCaixas.Fill(dtbCaixas)
         If dtbCaixas.Rows.Count > 0 Then
@@ -298,6 +297,7 @@ Partial Public Class f_VendasPI
             End If
         Next
         Calcula_Total(True, True)
+        If lblTotalFinal.Text * 1 = 0 Then Exit Sub
         ' Target net total. For example, a total of 300,00 with 10,00 discount gives 290,00.
         varRatear = lblTotalFinal.Text - varDesconto
         Application.DoEvents()
