@@ -13,7 +13,8 @@ Module Fiscal_NFSe
     ''' </summary>
     Public Function Gera_Consulta_NFSeNum(ByVal varNumeroNFe As String) As Boolean
         Dim xmlGravado_NFSe As System.Xml.XmlTextWriter
-        ' C:\PNXML must already exist here; only Gera_Cancelamento_NFSe creates it.
+        ' C:\PNXML is created here if missing, as Gera_Cancelamento_NFSe also does.
+        Directory.CreateDirectory(Path_Local("C:\PNXML"))
         xmlGravado_NFSe = New XmlTextWriter("C:\PNXML\NFe-Consulta.xml", Nothing)
         xmlGravado_NFSe.WriteStartDocument()
         xmlGravado_NFSe.Formatting = Formatting.Indented
@@ -57,11 +58,12 @@ Module Fiscal_NFSe
         xmlGravado_NFSe.WriteFullEndElement()
         xmlGravado_NFSe.Close()
         ' Up to six copy attempts are made, 500 ms apart, while the UI keeps pumping. If all fail,
-        ' no error is raised. An existing file for the same number is overwritten.
+        ' no error is raised and False is returned. An existing file for the same number is overwritten.
         Dim contador As Integer = 0
         Do
             Try
                 File.Copy("C:\PNXML\NFe-Consulta.xml", varVGPastaMigrate & "Entrada\Consulta-" & varNumeroNFe & ".xml", True)
+                Gera_Consulta_NFSeNum = True
 
             Catch ex As Exception
                 Application.DoEvents()
