@@ -98,6 +98,7 @@ Partial Module Fiscal_NFe
         varxArquivo.WriteEndElement() 'Evento
         varxArquivo.WriteFullEndElement() 'EnvioEvento
         varxArquivo.Close()
+        RetForm = True
 
         Return RetForm
 
@@ -221,11 +222,11 @@ Partial Module Fiscal_NFe
             varX = ""
             varNode = varXMLDOC.SelectSingleNode("nfe:NFe/nfe:infNFe/nfe:ide", varXMLnsm)
         End If
-        ' The ide children are read by position (2, 5, 6), so this depends on the element order in
-        ' the file. Whitespace is not counted as nodes because the document does not preserve it.
+        ' The ide child at position 2 is read by position, so it depends on the element order in
+        ' the file; serie and nNF are read by name. Whitespace is not counted as nodes because the document does not preserve it.
         varNF1 = varNode.ChildNodes(2).InnerText
-        varSerie = varNode.ChildNodes(5).InnerText
-        varNF2 = varNode.ChildNodes(6).InnerText
+        varSerie = varNode.SelectSingleNode("nfe:serie", varXMLnsm).InnerText
+        varNF2 = varNode.SelectSingleNode("nfe:nNF", varXMLnsm).InnerText
         ' Padded to six digits, so "123" becomes "000123". CDbl throws if the text is not numeric.
         varNF2 = Format(CDbl(varNF2) * 1, "000000")
         ' The printed emission date is the current clock time, not a date read from the XML.
@@ -262,7 +263,7 @@ Partial Module Fiscal_NFe
             Dim varCodigoBarra As String
             ' Interleaved 2 of 5 encodes digits only, in pairs, and the 44-digit key has even
             ' length. The image path is fixed, so each call overwrites the previous barcode.
-            varCodigoBarra = Somente_Numero(varNodeSelec.Attributes(1).InnerText)
+            varCodigoBarra = Somente_Numero(varIdNFe)
 
             If IsNumeric(Somente_Numero(varCodigoBarra)) = True Then
                 Dim Barcode As New BarcodeLib.Barcode()
