@@ -21,6 +21,7 @@ Partial Module Fiscal_NFe
         Dim xcel As New Microsoft.Office.Interop.Excel.Application
         Dim xbook As Microsoft.Office.Interop.Excel.Workbook
         Dim xsheet As Microsoft.Office.Interop.Excel.Worksheet
+        Try
         xcel.Visible = False
         ' The template is opened read-only and later closed without saving, so every receipt
         ' starts from the same layout.
@@ -80,7 +81,8 @@ Proximo:
             varChaveDeAcesso = Mid(varChaveDeAcesso, 2, 100)
             xsheet.Cells(35, 2) = " " & varChaveDeAcesso
 
-            Dim varURL As String = "https://www.sefaz.rs.gov.br/NFCE/NFCE-COM.aspx?&chNFe=" & Somente_Numero(varChaveDeAcesso) & "&nVersao=100&tpAmb=2"
+            Dim NoTpAmb As XmlNode = xml.SelectSingleNode(NameSpace_Col & "nfe:NFe/nfe:infNFe/nfe:ide/nfe:tpAmb", nsmgr)
+            Dim varURL As String = "https://www.sefaz.rs.gov.br/NFCE/NFCE-COM.aspx?&chNFe=" & Somente_Numero(varChaveDeAcesso) & "&nVersao=100&tpAmb=" & If(IsNothing(NoTpAmb), "2", NoTpAmb.InnerText)
             Dim BarcodeEncoder As New MessagingToolkit.QRCode.Codec.QRCodeEncoder
             Dim img As Bitmap = BarcodeEncoder.Encode(varURL)
             ' The QR image is overwritten on every call, because the picture is inserted from a
@@ -398,19 +400,21 @@ Proximo:
         If varVisualizar Then
             ' Pages 1 to 99, ignoring print areas, written to a fixed path that is overwritten on
             ' each call and opened after publishing.
-            xsheet.ExportAsFixedFormat(Microsoft.Office.Interop.Excel.XlFixedFormatType.xlTypePDF, "c:\DocEmitidos.PDF", Microsoft.Office.Interop.Excel.XlFixedFormatQuality.xlQualityStandard, False, True, 1, 99, True)
+            xsheet.ExportAsFixedFormat(Microsoft.Office.Interop.Excel.XlFixedFormatType.xlTypePDF, IO.Path.Combine(IO.Path.GetTempPath(), "DocEmitidos.PDF"), Microsoft.Office.Interop.Excel.XlFixedFormatQuality.xlQualityStandard, False, True, 1, 99, True)
         Else
             ' One collated copy on the default printer.
             xsheet.PrintOut(, , 1, , , , True)
         End If
         f_Vendas_Add.LblStatus.Text = "impressão xml ... 4"
         Application.DoEvents()
+        Finally
         ' Excel is quit before the COM references are released.
-        xbook.Close(False)
+        If xbook IsNot Nothing Then xbook.Close(False)
         xcel.Quit()
         releaseObject(xcel)
-        releaseObject(xbook)
-        releaseObject(xsheet)
+        If xbook IsNot Nothing Then releaseObject(xbook)
+        If xsheet IsNot Nothing Then releaseObject(xsheet)
+        End Try
 
     End Sub
 
