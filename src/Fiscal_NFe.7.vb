@@ -58,7 +58,7 @@ Partial Module Fiscal_NFe
         ' Three digits: only the last two select the description.
         If Somente_Numero(varCST).ToString.Length = 3 Then
             If LeftPN(varCST, 1) = "9" Then
-                If varCST = "00" Then Return "Simples Nacional - Outros"
+                If RigthPN(varCST, 2) = "00" Then Return "Simples Nacional - Outros"
                 Return ""
             End If
             ' For example "020" becomes "20", which gives "Com redução da base de cálculo".
