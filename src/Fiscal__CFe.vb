@@ -22,7 +22,13 @@ Module Fiscal__CFe
         '........................................VARIAVEIS PADRÃO........................................
         '................................VERIFICA PORTA E VELOCIDADE UTILIZADOS..........................
         retorno = eBuscarPortaVelocidade_DUAL_DarumaFramework()
+        If retorno <> 1 Then
+            MessageBox.Show(DarumaFramework_Mostrar_Retorno_DUAL(retorno), "Daruma DLL Framework", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
         retorno = iCFImprimir_NFCe_Daruma("C:\NFe.xml", "C:\NFEr.xml", "", 48, 1)
+        If retorno <> 1 Then
+            MessageBox.Show(DarumaFramework_Mostrar_Retorno_NFCe(retorno), "Daruma DLL Framework", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
     End Sub
     ''' <summary>
     ''' Port and speed are read first. A failure there only shows a message, and the receipt is
@@ -43,7 +49,9 @@ Module Fiscal__CFe
         retorno = eBuscarPortaVelocidade_DUAL_DarumaFramework()
         If retorno = 1 Then
             retorno = regRetornaValorChave_DarumaFramework("DUAL", "PortaComunicacao", porta)
-            retorno = regRetornaValorChave_DarumaFramework("DUAL", "Velocidade", velocidade)
+            If retorno = 1 Then
+                retorno = regRetornaValorChave_DarumaFramework("DUAL", "Velocidade", velocidade)
+            End If
 
             If retorno = 1 Then
             Else
