@@ -20,7 +20,7 @@ Public Class c_Migrate
             ' Stays a file name unless the file exists. If it does, the file content is sent as
             ' Base64.
             varCertificado = "Cert-" & Somente_Numero(varEmpresa.CNPJ) & ".pfx"
-            Dim varArquivoPFX As String = ""
+            Dim varArquivoPFX As String = varCertificado
             If File.Exists(varArquivoPFX) Then
                 Dim conteudoBin As Byte() = File.ReadAllBytes(varArquivoPFX)
                 varCertificado = Convert.ToBase64String(conteudoBin)
@@ -130,7 +130,6 @@ Public Class c_Migrate
             ' The hash is computed over this compact, single-line XML before any escaping. Any
             ' change to steps 118 to 120 changes the EmpCK value sent in the header.
             varXml = XElement.Parse(varXml).ToString(SaveOptions.DisableFormatting)
-            varXml = varXml.Replace("\", "&quot;")
             varXml = varXml.Replace("&gt;", ">")
             'Gerando o hash da requisição
             Dim varhashgerado As String = GeraHashMD5(varEmpPK, varXml)
@@ -143,7 +142,6 @@ Public Class c_Migrate
             ped = ped.Replace("(?ism)(?<=>)[^a-z|0-9]*(?=<)", "")
             ped = ped.Replace("<", "&lt;")
             ped = ped.Replace(">", "&gt;")
-            ped = ped.Replace("\", "&quot")
             ped = ped.Replace("&amp;", "&amp;amp;")
             ped = ped.Replace("&quot;", "&amp;quot;")
 
@@ -242,8 +240,8 @@ Public Class c_Migrate
                 Dim respostaStream As New StreamReader(respostaReader.GetResponseStream())
                 varRet = respostaStream.ReadToEnd()
                 varRet = varRet.Trim()
-                varRet = varRet.Replace("\n", "")
-                varRet = varRet.Replace("\t", "")
+                varRet = varRet.Replace(vbLf, "")
+                varRet = varRet.Replace(vbTab, "")
                 respostaStream.Close()
                 respostaStream.Dispose()
             Catch ex As WebException
@@ -381,6 +379,8 @@ Public Class c_Migrate_Cancelamento
                 Return False
             End If
         Catch ex As Exception
+            _varCodErro = 999
+            _varDescErro = ex.Message & ex.StackTrace
             Return False
         End Try
         Return True
