@@ -7,6 +7,14 @@ Public Class PN_BotaoFlat
 
     Private vPN_ImageOff As Image
     Private vPN_ImageOn As Image
+    Private vPN_ImageShown As Image
+
+    Private Sub PN_ShowImage(ByVal vIMGNEW As Image)
+        Dim vOld As Image = Image
+        Image = vIMGNEW
+        If vOld IsNot Nothing AndAlso vOld Is vPN_ImageShown Then vOld.Dispose()
+        vPN_ImageShown = vIMGNEW
+    End Sub
 
     Public Sub New()
         FlatStyle = FlatStyle.Flat
@@ -38,13 +46,14 @@ Public Class PN_BotaoFlat
             If FlatAppearance.BorderSize = 0 Then
                 ' With no border, the image is scaled to the button minus 2 pixels each way, so a
                 ' 100x40 button gets a 98x38 image. With a border, it keeps the size of the image
-                ' already shown.
+                ' already shown, or its own size when none is shown.
                 Dim vIMGNEW As New Bitmap(vIMG, Me.Size.Width - 2, Me.Size.Height - 2)
-                Image = vIMGNEW
+                PN_ShowImage(vIMGNEW)
             Else
-                Dim vIMGNEW As New Bitmap(vIMG, Image.Size.Width, Image.Size.Height)
-                Image = vIMGNEW
+                Dim vIMGNEW As New Bitmap(vIMG, If(Image Is Nothing, vIMG.Size, Image.Size))
+                PN_ShowImage(vIMGNEW)
             End If
+            vIMG.Dispose()
         End If
     End Sub
     Protected Overrides Sub OnMouseLeave(ByVal e As System.EventArgs)
@@ -53,11 +62,12 @@ Public Class PN_BotaoFlat
             Dim vIMG As New Bitmap(vPN_ImageOff)
             If FlatAppearance.BorderSize = 0 Then
                 Dim vIMGNEW As New Bitmap(vIMG, Me.Size.Width - 2, Me.Size.Height - 2)
-                Image = vIMGNEW
+                PN_ShowImage(vIMGNEW)
             Else
-                Dim vIMGNEW As New Bitmap(vIMG, Image.Size.Width, Image.Size.Height)
-                Image = vIMGNEW
+                Dim vIMGNEW As New Bitmap(vIMG, If(Image Is Nothing, vIMG.Size, Image.Size))
+                PN_ShowImage(vIMGNEW)
             End If
+            vIMG.Dispose()
         End If
     End Sub
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
