@@ -246,6 +246,13 @@ Module Veltatia_Form
                 Dim RetPnl As DataGridView = Procure_DtGrd_Pnl(varForm.Controls.Item(i), varGradeName)
                 If Not IsNothing(RetPnl) Then Return RetPnl
             End If
+
+            If TypeOf varForm.Controls.Item(i) Is SplitContainer Then
+                For Each SpltPnl As Control In varForm.Controls.Item(i).Controls
+                    Dim RetSplt As DataGridView = Procure_DtGrd_Pnl(SpltPnl, varGradeName)
+                    If Not IsNothing(RetSplt) Then Return RetSplt
+                Next
+            End If
         Next
         Return Nothing
     End Function
