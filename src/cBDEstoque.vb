@@ -74,9 +74,9 @@ Public Class cBDEstoque
                 varDataInventarioReferencia = Format(CDate(tInventario.Rows(0)("DataInventario").ToString), "yyyy-MM-dd")
                 If IsNumeric(tInventario.Rows(0)("EstoqueContado").ToString) Then
                     varEstoqueFinal = CDbl(tInventario.Rows(0)("EstoqueContado").ToString)
-                    If IsNumeric(tProdutos.Rows(iContProd)("UCusto_NotaFiscalGeral").ToString) Then vCusto_NotaFiscal = CDbl(tProdutos.Rows(iContProd)("UCusto_NotaFiscalGeral").ToString) * varEstoqueFinal
+                    If IsNumeric(tProdutos.Rows(iContProd)("UCusto_NotaFiscalGeral").ToString) Then vCusto_NotaFiscal = CDbl(tProdutos.Rows(iContProd)("UCusto_NotaFiscalGeral").ToString)
                     If IsNumeric(tInventario.Rows(0)("Calc_CustoMedio").ToString) Then
-                        If (CDbl(tInventario.Rows(0)("Calc_CustoMedio").ToString) * 1) > 0 Then vCusto_NotaFiscal = CDbl(tInventario.Rows(0)("Calc_CustoMedio").ToString) * varEstoqueFinal
+                        If (CDbl(tInventario.Rows(0)("Calc_CustoMedio").ToString) * 1) > 0 Then vCusto_NotaFiscal = CDbl(tInventario.Rows(0)("Calc_CustoMedio").ToString)
                     End If
                     If IsNumeric(tInventario.Rows(0)("Custo_NF").ToString) Then vCusto_NotaFiscal = CDbl(tInventario.Rows(0)("Custo_NF").ToString)
                 Else
@@ -84,17 +84,21 @@ Public Class cBDEstoque
                 End If
             End If
             'somo as entradas e retiro as saídas a partir da Data desse inventário
-            vSQL = "Select id, TipoES, sum(Quantidade) as Quantidade, sum(Quantidade * CustoFiscal) as TotCusto from produtos_movestoquef Where CodigoLoja = '" & varVG_Empresa.CodigoLoja & "' and CodigoProduto = '" & tProdutos.Rows(iContProd)("CodigoProduto") & "' and DataMovimento > '" & varDataInventarioReferencia & "' and DataMovimento < '" & Format(varDataInventario, "yyyy-MM-dd") & "' Group by TipoES "
+            vSQL = "Select id, TipoES, Quantidade, (Quantidade * CustoFiscal) as TotCusto from produtos_movestoquef Where CodigoLoja = '" & varVG_Empresa.CodigoLoja & "' and CodigoProduto = '" & tProdutos.Rows(iContProd)("CodigoProduto") & "' and DataMovimento > '" & varDataInventarioReferencia & "' and DataMovimento < '" & Format(varDataInventario, "yyyy-MM-dd") & "' Order by DataMovimento, Id "
             Dim tEntradas_FMov As DataTable = vcADOCom.FillTable(vSQL)
             For iCont = 0 To tEntradas_FMov.Rows.Count - 1
                 If tEntradas_FMov.Rows(iCont)("TipoES").ToString = "E" Then
                     'Soma as entradas ao Estoque Final
                     varEstoqueFinal = varEstoqueFinal + (CDbl(tEntradas_FMov.Rows(iCont)("Quantidade").ToString) * 1)
-                    vCusto_NotaFiscal = CDbl(Format((vCusto_NotaFiscal + CDbl(tEntradas_FMov.Rows(iCont)("TotCusto").ToString)) / varEstoqueFinal, "0.000"))
+                    'Custo médio unitário: o saldo anterior ao custo médio mais o custo da entrada, sobre o novo saldo
+                    If varEstoqueFinal <> 0 Then vCusto_NotaFiscal = CDbl(Format((vCusto_NotaFiscal * (varEstoqueFinal - CDbl(tEntradas_FMov.Rows(iCont)("Quantidade").ToString)) + CDbl(tEntradas_FMov.Rows(iCont)("TotCusto").ToString)) / varEstoqueFinal, "0.000"))
                 End If
                 If tEntradas_FMov.Rows(iCont)("TipoES").ToString = "S" Then
                     'Subtrai as saídas do Estoque Final
                     varEstoqueFinal = varEstoqueFinal - (CDbl(tEntradas_FMov.Rows(iCont)("Quantidade").ToString) * 1)
+                End If
+                If tEntradas_FMov.Rows(iCont)("TipoES").ToString = "C" Then
+                    varEstoqueFinal = CDbl(tEntradas_FMov.Rows(iCont)("Quantidade").ToString) * 1
                 End If
             Next
             vSQL = "Select * from produtos_inventario Where Fechado = 'A' and CodigoLoja = '" & varVG_Empresa.CodigoLoja & "' and CodigoProduto = '" & tProdutos.Rows(iContProd)("CodigoProduto").ToString & "' and DataInventario = '" & Format(varDataInventario, "yyyy-MM-dd") & "' ;"
