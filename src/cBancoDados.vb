@@ -251,7 +251,7 @@ Public Class cBancoDados
     Function GetRowID() As Integer
         If Not IsNothing(vRow) Then
             If vIDNew Then
-                Dim varSql As String = "Select max(id) as MaxID from " & vRow.Table.TableName
+                Dim varSql As String = "Select LAST_INSERT_ID() as MaxID"
                 Dim mAdapter = New MySqlDataAdapter(varSql, vADOComLoc)
                 Dim mDataSet = New DataTable
                 mAdapter.Fill(mDataSet)
@@ -315,6 +315,7 @@ Public Class cBancoDados
     End Sub
 
     Public Sub Dispose()
+        If Not vADOComLoc Is Nothing Then vADOComLoc.Close()
         Finalize()
         System.GC.SuppressFinalize(Me)
     End Sub
