@@ -391,15 +391,15 @@ Partial Public Class cSPED
                         varC170.ValorICMSNormal = varNFeVeltaTia.NFeProdutos(X).ICMS_Normal_ValorICMS
                         ' Third-party items whose CST ends in 10 lose their own ICMS here. It
                         ' comes off the document base, off the document ICMS and off the credit
-                        ' total. The credit/debit step below then adds the XML value back, because
-                        ' it reads NFeProdutos(X) rather than the zeroed varC170 fields. For a
-                        ' document kept as TipoES "0" with 18.00 of ICMS, the credit nets to zero.
-                        ' For TipoES "1", the credit drops 18.00 and the debit rises 18.00. The
+                        ' or debit total that matches TipoES. The credit/debit step below then adds
+                        ' the XML value back, because it reads NFeProdutos(X) rather than the zeroed
+                        ' varC170 fields. With 18.00 of ICMS, that total nets to zero for either
+                        ' TipoES. The
                         ' CST must not be empty, because Substring(1) throws on an empty string.
                         If varC170.CST.Substring(1) = "10" And cC100Aux.Emitente = "1" Then
                             cC100Aux.BaseCalculo -= varC170.BaseCalculoNormal
                             cC100Aux.ValorICMS -= varC170.ValorICMSNormal
-                            varECreditoICMS -= varC170.ValorICMSNormal
+                            If cC100Aux.TipoES = "0" Then varECreditoICMS -= varC170.ValorICMSNormal Else varEDebitoICMS -= varC170.ValorICMSNormal
                             varC170.BaseCalculoNormal = 0.0
                             varC170.AliquotaICMSNormal = 0.0
                             varC170.ValorICMSNormal = 0.0
@@ -418,13 +418,11 @@ Partial Public Class cSPED
                         varC170.ValorICMSST = varNFeVeltaTia.NFeProdutos(X).ICMS_ST_ValorICMS + varNFeVeltaTia.NFeProdutos(X).ICMS_FCPST * 1
 
                         'PIS
-                        varC170.CSTPIS = varNFeVeltaTia.NFeProdutos(X).CSTPIS
                         varC170.BasePIS = varNFeVeltaTia.NFeProdutos(X).BasePIS
                         varC170.AliquotaPIS = varNFeVeltaTia.NFeProdutos(X).AliquotaPIS
                         varC170.ValorPIS = varNFeVeltaTia.NFeProdutos(X).ValorPIS
 
                         'COFINS
-                        varC170.CSTCofins = varNFeVeltaTia.NFeProdutos(X).CSTCofins
                         varC170.BaseCofins = varNFeVeltaTia.NFeProdutos(X).BaseCofins
                         varC170.AliquotaCofins = varNFeVeltaTia.NFeProdutos(X).AliquotaCofins
                         varC170.ValorCofins = varNFeVeltaTia.NFeProdutos(X).ValorCofins
@@ -854,12 +852,12 @@ Partial Public Class cSPED
         Next
     End Sub
     ''' <summary>
-    ''' Every C170 line with this SPD ID is converted, whichever supplier it came from. For example,
+    ''' Every C170 line with this SPD ID and this mapping's composite key is converted. For example,
     ''' 3 boxes with multiplier 12 become 36 of the destination unit.
     ''' </summary>
     Private Sub Atualiza_C170(vcProdForn As cProdForn)
         For X = 0 To cC170sped.Count - 1
-            If cC170sped(X)._CodigoSpdID = vcProdForn.CodigoSpdID Then
+            If cC170sped(X)._CodigoSpdID = vcProdForn.CodigoSpdID And cC170sped(X)._CodigoFornecedorComposto = vcProdForn.CodigoFornecedorComposto Then
                 cC170sped(X).Unidade = vcProdForn.UnidadeDestino
                 cC170sped(X).Quantidade = cC170sped(X).Quantidade * vcProdForn.Multiplicador
 
@@ -886,8 +884,8 @@ Partial Public Class cSPED
         varPDF.DocTitulo = "www.inventario.example"
         '01.Definir Linhas por pagina e Quantidade de Paginas
         Dim varLinhasTotal As Integer = 0
-        ' For example, 120 products give 119 - 50 = 69, then 19, then -31, so 3 pages.
-        varLinhasTotal = cProdutos.Count - 1
+        ' For example, 120 products give 120 - 50 = 70, then 20, then -30, so 3 pages.
+        varLinhasTotal = cProdutos.Count
         varLinhasTotal -= varLinhas1
         Do While varLinhasTotal > 0
             varTotalPaginas += 1
@@ -1071,8 +1069,7 @@ Partial Public Class cSPED
     ''' Order matters. Pesquisa_ProdForn fills SPD IDs and destination units before Exporta_ProdForn
     ''' writes them and before any C170 line is written. Pesquisa_H marks stocked products as used
     ''' before Pesquisa_0190 collects units, so their units reach 0190. Output file names are
-    ''' derived by replacing the upper-case ".TXT" in vArquivo, and String.Replace is
-    ''' case-sensitive.
+    ''' derived by replacing ".TXT" in vArquivo, in any letter case.
     ''' </summary>
     Public Function GeraSPED(vArquivo As String) As Boolean
         'Pesquisar
@@ -1293,7 +1290,7 @@ Partial Public Class cSPED
         Dim varCodigoPagamento As String = "10" & Format(varVencimento, "MMyyyy")
 
         If varTotalDebitoGeral > 0.0 Then
-            varLinha = "|E116|000|" & varTotalDebitoGeral & "|" & varCodigoPagamento & "|0285|||||032015|"
+            varLinha = "|E116|000|" & varTotalDebitoGeral & "|" & varCodigoPagamento & "|0285|||||" & Format(vDataReferencia, "MMyyyy") & "|"
             varArqTXT.Write(varLinha & vbCrLf)
             varT0999 += 1
             varE110 += 1
@@ -1783,7 +1780,7 @@ Partial Public Class cSPED
     End Sub
 
     Private Sub Grava_Avisos(vArquivo As String)
-        vArquivo = vArquivo.Replace(".TXT", "-LOG.TXT")
+        vArquivo = Replace(vArquivo, ".TXT", "-LOG.TXT", , , CompareMethod.Text)
         Dim varArqTXT As StreamWriter = File.CreateText(vArquivo)
         For X = 0 To cAvisosErros.Count - 1
             varArqTXT.Write(cAvisosErros(X) & vbCrLf)
@@ -1796,7 +1793,7 @@ Partial Public Class cSPED
     End Sub
 
     Private Sub Exporta_0200(vArquivo As String)
-        vArquivo = vArquivo.Replace(".TXT", "-0200.TXT")
+        vArquivo = Replace(vArquivo, ".TXT", "-0200.TXT", , , CompareMethod.Text)
         Dim varArqTXT As StreamWriter = File.CreateText(vArquivo)
 
         For X = 0 To cProdutos.Count - 1
@@ -1826,7 +1823,7 @@ Partial Public Class cSPED
     ''' Runs after Pesquisa_ProdForn, so SPD IDs and destination units are already filled.
     ''' </summary>
     Private Sub Exporta_ProdForn(vArquivo As String)
-        vArquivo = vArquivo.Replace(".TXT", "-ProdForn.TXT")
+        vArquivo = Replace(vArquivo, ".TXT", "-ProdForn.TXT", , , CompareMethod.Text)
         Dim varArqTXT As StreamWriter = File.CreateText(vArquivo)
 
         For X = 0 To ProdFornList.Count - 1
