@@ -94,12 +94,10 @@ Public Class c_Migrate_CartaCorrecao
     ''' <returns></returns>
     Private Function EnviarRequisição() As Boolean
         ' Any failure before the web call, such as XML that XElement.Parse rejects, returns
-        ' False without touching VarCodErro or VarDescErro. Those keep whatever values they
-        ' had before.
+        ' False with VarCodErro 999 and the error text in VarDescErro.
         Try
             'XML não pode ter quebras de linha senão dá problema na soma do HASH na hora de enviar
             _varXmlDoc = System.Xml.Linq.XElement.Parse(_varXmlDoc).ToString(System.Xml.Linq.SaveOptions.DisableFormatting)
-            _varXmlDoc = _varXmlDoc.Replace("\", "&quot;")
             _varXmlDoc = _varXmlDoc.Replace("&gt;", ">")
 
             ' The hash covers the document as it stands here, unformatted but not yet escaped.
@@ -110,9 +108,9 @@ Public Class c_Migrate_CartaCorrecao
             ' The document goes inside inv:Documento as text, so its markup is escaped. These
             ' run before the &amp; step so that the &lt; and &gt; they produce are not escaped
             ' twice.
+            _varXmlDoc = _varXmlDoc.Replace("&lt;", "&#38;lt;")
             _varXmlDoc = _varXmlDoc.Replace("<", "&lt;")
             _varXmlDoc = _varXmlDoc.Replace(">", "&gt;")
-            _varXmlDoc = _varXmlDoc.Replace("\", "&quot;")
             ' Existing entities gain one extra level. For example, "A &amp; B" becomes "A
             ' &amp;amp; B", which reads back as "A &amp; B" once the envelope is parsed.
             _varXmlDoc = _varXmlDoc.Replace("&amp;", "&amp;amp;")
@@ -128,6 +126,8 @@ Public Class c_Migrate_CartaCorrecao
             End If
 
         Catch ex As Exception
+            _varCodErro = 999
+            _varDescErro = ex.Message & ex.StackTrace
             Return False
         End Try
 
@@ -200,7 +200,7 @@ Public Class c_Migrate_CartaCorrecao
             Try
                 Dim webResponse2 As WebResponse = webReqSoap.GetResponse()
                 Dim sr As New StreamReader(webResponse2.GetResponseStream)
-                _varSoapRet = sr.ReadToEnd.Trim.Replace("\n", "").Replace("\t", "")
+                _varSoapRet = sr.ReadToEnd.Trim.Replace(vbLf, "").Replace(vbTab, "")
                 _varCodErro = 100
                 sr.Close()
                 sr.Dispose()
