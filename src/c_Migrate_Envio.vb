@@ -105,7 +105,6 @@ Public Class c_Migrate_Envio
         Try
             'XML não pode ter quebras de linha senão dá problema na soma do HASH na hora de enviar
             VarXmlDoc = System.Xml.Linq.XElement.Parse(VarXmlDoc).ToString(System.Xml.Linq.SaveOptions.DisableFormatting)
-            VarXmlDoc = VarXmlDoc.Replace("\", "&quot;")
             VarXmlDoc = VarXmlDoc.Replace("&gt;", ">")
 
             ' The hash covers the document as it stands here, unformatted but not yet escaped.
@@ -113,16 +112,14 @@ Public Class c_Migrate_Envio
             Dim varHashGerado = GeraHashMD5()
 
             VarXmlDoc = VarXmlDoc.Replace("(?ism)(?<=>)[^a-z|0-9]*(?=<)", "")
+            ' Existing entities gain one extra level. For example, "A &amp; B" becomes "A
+            ' &amp;amp; B", which reads back as "A &amp; B" once the envelope is parsed.
+            VarXmlDoc = VarXmlDoc.Replace("&", "&amp;")
             ' The document goes inside inv:Documento as text, so its markup is escaped. These
-            ' run before the &amp; step so that the &lt; and &gt; they produce are not escaped
+            ' run after the &amp; step so that the &lt; and &gt; they produce are not escaped
             ' twice.
             VarXmlDoc = VarXmlDoc.Replace("<", "&lt;")
             VarXmlDoc = VarXmlDoc.Replace(">", "&gt;")
-            VarXmlDoc = VarXmlDoc.Replace("\", "&quot;")
-            ' Existing entities gain one extra level. For example, "A &amp; B" becomes "A
-            ' &amp;amp; B", which reads back as "A &amp; B" once the envelope is parsed.
-            VarXmlDoc = VarXmlDoc.Replace("&amp;", "&amp;amp;")
-            VarXmlDoc = VarXmlDoc.Replace("&quot;", "&amp;quot;")
 
             Dim varEmpPK As String = "EMP_PK_PLACEHOLDER"
 
@@ -199,12 +196,14 @@ Public Class c_Migrate_Envio
             requestStream.Dispose()
 
             Try
-                Dim webResponse2 As WebResponse = webReqSoap.GetResponse()
-                Dim sr As New StreamReader(webResponse2.GetResponseStream)
-                _VarSoapRet = sr.ReadToEnd.Trim.Replace("\n", "").Replace("\t", "")
-                _varCodErro = 100
-                sr.Close()
-                sr.Dispose()
+                Using webResponse2 As WebResponse = webReqSoap.GetResponse()
+                    Using sr As New StreamReader(webResponse2.GetResponseStream)
+                        _VarSoapRet = sr.ReadToEnd.Trim.Replace(vbLf, "").Replace(vbTab, "")
+                        _varCodErro = 100
+                        sr.Close()
+                        sr.Dispose()
+                    End Using
+                End Using
             Catch e As WebException
                 ' If no response came back at all, e.Response is Nothing and the next line
                 ' throws, ending in code 999 instead of 801.
