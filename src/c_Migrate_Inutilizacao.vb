@@ -84,11 +84,10 @@ Public Class c_Migrate_Inutilizacao
     ''' <returns></returns>
     Private Function EnviarRequisição() As Boolean
         ' Any failure before the web call, such as XML that XElement.Parse rejects, returns
-        ' False without touching VarCodErro or VarDescErro.
+        ' False with VarCodErro 999 and the cause in VarDescErro.
         Try
             'XML não pode ter quebras de linha senão dá problema na soma do HASH na hora de enviar
             _varXmlDoc = System.Xml.Linq.XElement.Parse(_varXmlDoc).ToString(System.Xml.Linq.SaveOptions.DisableFormatting)
-            _varXmlDoc = _varXmlDoc.Replace("\", "&quot;")
             _varXmlDoc = _varXmlDoc.Replace("&gt;", ">")
 
             ' The hash covers the document as it stands here, unformatted but not yet escaped.
@@ -96,16 +95,14 @@ Public Class c_Migrate_Inutilizacao
             Dim varHashGerado = GeraHashMD5()
 
             _varXmlDoc = _varXmlDoc.Replace("(?ism)(?<=>)[^a-z|0-9]*(?=<)", "")
-            ' The document goes inside inv:Documento as text, so its markup is escaped. These
-            ' run before the &amp; step so that the &lt; and &gt; they produce are not escaped
-            ' twice.
-            _varXmlDoc = _varXmlDoc.Replace("<", "&lt;")
-            _varXmlDoc = _varXmlDoc.Replace(">", "&gt;")
-            _varXmlDoc = _varXmlDoc.Replace("\", "&quot;")
+            ' The document goes inside inv:Documento as text, so its markup is escaped. The
+            ' ampersand step runs first so that the &lt; and &gt; produced after it are not
+            ' escaped twice.
             ' Existing entities gain one extra level. For example, "A &amp; B" becomes "A
             ' &amp;amp; B", which reads back as "A &amp; B" once the envelope is parsed.
-            _varXmlDoc = _varXmlDoc.Replace("&amp;", "&amp;amp;")
-            _varXmlDoc = _varXmlDoc.Replace("&quot;", "&amp;quot;")
+            _varXmlDoc = _varXmlDoc.Replace("&", "&amp;")
+            _varXmlDoc = _varXmlDoc.Replace("<", "&lt;")
+            _varXmlDoc = _varXmlDoc.Replace(">", "&gt;")
 
             Dim varEmpPK As String = "EMP_PK_PLACEHOLDER"
 
@@ -116,6 +113,8 @@ Public Class c_Migrate_Inutilizacao
             End If
 
         Catch ex As Exception
+            _varCodErro = 999
+            _varDescErro = ex.Message & ex.StackTrace
             Return False
         End Try
 
@@ -177,7 +176,7 @@ Public Class c_Migrate_Inutilizacao
             Try
                 Dim webResponse2 As WebResponse = webReqSoap.GetResponse()
                 Dim sr As New StreamReader(webResponse2.GetResponseStream)
-                _varSoapRet = sr.ReadToEnd.Trim.Replace("\n", "").Replace("\t", "")
+                _varSoapRet = sr.ReadToEnd.Trim.Replace(vbCr, "").Replace(vbLf, "").Replace(vbTab, "")
                 _varCodErro = 100
                 sr.Close()
                 sr.Dispose()
@@ -205,9 +204,8 @@ Public Class c_Migrate_Inutilizacao
     End Function
 
     Private Function GeraHashMD5() As String
-        ' This local shadows the field, so the hash uses this key and never the value set
-        ' through VarChaveCliente.
-        Dim varChaveCliente = "CHAVE_CLIENTE_PLACEHOLDER"
+        ' The hash uses the key set through VarChaveCliente.
+        Dim varChaveCliente = _varChaveCliente
 
         ' Lowercase hex of the MD5 of key plus trimmed XML: 16 bytes become 32 characters, and
         ' a byte of 10 is written as "0a".
