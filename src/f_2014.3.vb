@@ -401,9 +401,9 @@ Partial Public Class f_2014
     ''' already ran.
     ''' </summary>
     Private Sub PN_BotaoFlat5_Click(sender As System.Object, e As System.EventArgs) Handles PN_BotaoFlat5.Click, PN_BotaoFlat27.Click
+        sender.Visible = False
         ImportaContasPagar()
         ' agora, verificar se é boleto, com Banco e Trocar por CRT-099
-        sender.Visible = False
         Dim sSQL3 As String = "Select * from contas_rp Where TipoRP = 'R' and id_referencia like 'IMP-%' Order by id desc;"
         Dim ADO_3 As MySqlDataAdapter = New MySqlDataAdapter(sSQL3, ADOCom)
         Dim TDR_3 As DataTable = New DataTable
@@ -423,11 +423,11 @@ Partial Public Class f_2014
             ' Zero or several matches show "Erro" for that row and leave it unchanged, and the
             ' loop carries on.
             If TDR_1.Rows.Count = 1 Then
-                If Mid(TDR_1.Rows(0)("CodigoFormaPagamento").ToString, 1, 2) = "04" Then
+                If Mid(TDR_1.Rows(0)("CodigoFormaPagamento").ToString, 1, 2) = "04" AndAlso TDR_3.Rows(k)("CodigoParticipante").ToString <> "Crt.099" Then
                     ' 4 é boleto
                     Dim DRContas As DataRow
-                    ' This step is not repeatable. A row converted in an earlier run still
-                    ' matches, so a second run would copy "Crt.099" into Banco.
+                    ' A row converted in an earlier run already holds "Crt.099" and is skipped
+                    ' above, so a second run does not copy it into Banco.
                     DRContas = TDR_3.Rows(k)
                     DRContas("Banco") = DRContas("CodigoParticipante")
                     DRContas("CodigoParticipante") = "Crt.099"
