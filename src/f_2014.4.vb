@@ -97,7 +97,7 @@ Partial Public Class f_2014
             LblStatus.Text = "Processando ... " & tb.Rows(a)("Id").ToString
             Application.DoEvents()
         Next
-        BancoDados.Comando_SQL("delete produtos where ativo = '0'", False)
+        BancoDados.Comando_SQL("delete from produtos where ativo = '0'", False)
         LblStatus.Text = "OK"
     End Sub
 
@@ -173,6 +173,7 @@ Partial Public Class f_2014
         xApp = New Microsoft.Office.Interop.Excel.Application
         xApp.Visible = False
         Dim xWrk As Microsoft.Office.Interop.Excel.Workbook
+        Try
         xWrk = xApp.Workbooks.Open("D:\Tributacoes.xlsx")
         Dim xSht As Microsoft.Office.Interop.Excel.Worksheet
         xSht = xWrk.Worksheets("Tributacoes")
@@ -189,7 +190,7 @@ Partial Public Class f_2014
                 Beep()
                 Exit For
             End Try
-            If xSht.Cells(a, 3).value.ToString = "" Then Continue For
+            If xSht.Cells(a, 3).value Is Nothing OrElse xSht.Cells(a, 3).value.ToString = "" Then Continue For
             If Grupo_Ant = "" Then Beep()
             Tributacao = xSht.Cells(a, 2).value
             SituacaoTribu = xSht.Cells(a, 3).value
@@ -244,8 +245,10 @@ Partial Public Class f_2014
                 Beep()
             End If
         Next
-        xWrk.Close(SaveChanges:=Microsoft.Office.Interop.Excel.XlSaveAction.xlDoNotSaveChanges)
-        xApp.Quit()
+        Finally
+            If xWrk IsNot Nothing Then xWrk.Close(SaveChanges:=Microsoft.Office.Interop.Excel.XlSaveAction.xlDoNotSaveChanges)
+            xApp.Quit()
+        End Try
     End Sub
 
     Private Sub PN_BotaoFlat15_Click(sender As Object, e As EventArgs) Handles PN_BotaoFlat15.Click
@@ -433,7 +436,7 @@ Partial Public Class f_2014
             QtdeEF = QtdeAtual
             ' Only movements strictly after the base date are added, so that day's movements are
             ' not counted twice.
-            SQL = "Select sum(Quantidade) as Quantidade  from movestoque Where CodigoLoja = '000001' and CodigoProduto = '" & MySqlHelper.EscapeString(tb.Rows(i)("CodigoProduto").ToString) & "' and Dataind > '" & StrDataI & "' Group by codigoproduto"
+            SQL = "Select sum(Quantidade) as Quantidade  from movestoque Where CodigoLoja = '" & MySqlHelper.EscapeString(varVG_Empresa.CodigoLoja) & "' and CodigoProduto = '" & MySqlHelper.EscapeString(tb.Rows(i)("CodigoProduto").ToString) & "' and Dataind > '" & StrDataI & "' Group by codigoproduto"
             Dae = New MySqlDataAdapter(SQL, BancoDados.ADOCom)
             Dat = New DataTable
             Dae.Fill(Dat)
