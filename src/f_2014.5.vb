@@ -11,10 +11,13 @@ Imports System.Windows.Forms
 Partial Public Class f_2014
     Inherits System.Windows.Forms.Form
 
+    Private Shared ReadOnly numeroGerador As New Random()
+
     Private Sub PN_BotaoFlat19_Click(sender As Object, e As EventArgs) Handles PN_BotaoFlat19.Click
         Dim xlApp As New Excel.Application
         xlApp.Visible = False
         Dim xlWorkBook As Excel.Workbook = xlApp.Workbooks.Open("C:\Intel\epapro.xls")
+        Try
         Dim xlWorkSheet1 As Excel.Worksheet = xlWorkBook.Worksheets(1)
 
         Dim varEcoluna As String
@@ -23,7 +26,7 @@ Partial Public Class f_2014
         ' varLinhaTitulo holds the column number of the supplier header, not a row; it stays 0 if
         ' the header is absent.
         For i = 1 To 999
-            Dim varNomeColuna = xlWorkSheet1.Cells(1, i).value.ToString()
+            Dim varNomeColuna = Convert.ToString(xlWorkSheet1.Cells(1, i).value)
             If varNomeColuna = "COD_FORNEC,C,13" Then
                 varLinhaTitulo = i
                 Exit For
@@ -165,7 +168,7 @@ Partial Public Class f_2014
                 ' Existing products are never changed here; a differing price only writes an
                 ' UPDATE statement to Precos.txt, with the comma decimal turned into a dot for
                 ' SQL.
-                If (varPrecoVenda * 1 <> L_S_Produtos("PrecoVenda").ToString() * 1) Then
+                If varPrecoVenda <> "" AndAlso (varPrecoVenda * 1 <> L_S_Produtos("PrecoVenda").ToString() * 1) Then
                     Dim VarNovaLinha As String = "Update produtos set PrecoVenda = '" & varPrecoVenda.Replace(",", ".") & "' Where Id = '" & L_S_Produtos("Id").ToString & "'; "
                     GravaLogTXT("C:\Intel\Precos.txt", VarNovaLinha)
                 End If
@@ -196,9 +199,11 @@ Partial Public Class f_2014
 
         Next
 
+        Finally
         ' The workbook is closed without saving so the source file is never modified.
         xlWorkBook.Close(Excel.XlSaveAction.xlDoNotSaveChanges)
         xlApp.Quit()
+        End Try
         LblStatus.Text = "OK"
 
     End Sub
@@ -355,7 +360,7 @@ Partial Public Class f_2014
 
                 'Para identificar melhor
                 L_S_Produtos("CEST") = varCEST
-                L_S_Produtos("CST_PISs") = varCEST
+                L_S_Produtos("CST_PISs") = varStTributarioPIS
                 L_S_Produtos("Tributacao") = varTributação
                 L_S_Produtos("PrecoVenda") = varValorVenda
 
@@ -375,6 +380,7 @@ Partial Public Class f_2014
         Dim xlApp As New Excel.Application
         xlApp.Visible = False
         Dim xlWorkBook As Excel.Workbook = xlApp.Workbooks.Open("M:\Tordaza\contas.XLSx")
+        Try
         Dim xlWorkSheet1 As Excel.Worksheet = xlWorkBook.Worksheets(1)
 
         'Processar as linhas da Planilha
@@ -425,13 +431,13 @@ Partial Public Class f_2014
             Dim Linha As DataRow = DT.NewRow
             DT.Rows.Add(Linha)
 
-            Dim numero As New Random()
+            Dim numero As Random = numeroGerador
             Dim VarChave As String
 
-            ' The key is six date digits, six time digits, unpadded milliseconds (1–3 digits) and
-            ' a random 0–998 (1–3 digits), so its length varies from 14 to 18.
-            VarChave = Format(Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Now.Millisecond & numero.Next(0, 999)
-            VarChave = Format(Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Now.Millisecond & numero.Next(0, 999)
+            ' The key is six date digits, six time digits, three millisecond digits and a random
+            ' 0–998 padded to three digits, so its length is always 18.
+            VarChave = Format(Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Now.Millisecond, "000") & Format(numero.Next(0, 999), "000")
+            VarChave = Format(Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Now.Millisecond, "000") & Format(numero.Next(0, 999), "000")
             Linha("Id_Chave") = VarChave
             Linha("Id_Referencia") = "IMP-"
             Linha("CodigoParticipante") = VarCodParticipante
@@ -463,7 +469,7 @@ Partial Public Class f_2014
                 DT2.Rows.Add(Linha2)
 
                 Dim VarChaveClientes As String
-                VarChaveClientes = Format(Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Now.Millisecond & numero.Next(0, 999)
+                VarChaveClientes = Format(Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Now.Millisecond, "000") & Format(numero.Next(0, 999), "000")
 
                 Linha2("Id_Chave") = VarChaveClientes
                 Linha2("Codigo") = VarCodParticipante
@@ -475,8 +481,10 @@ Partial Public Class f_2014
 
         Next
 
+        Finally
         xlWorkBook.Close(Excel.XlSaveAction.xlDoNotSaveChanges)
         xlApp.Quit()
+        End Try
 
     End Sub
 
@@ -520,7 +528,7 @@ Partial Public Class f_2014
 
             'Controle 4 - Arredondamentos em CPFs de clientes
             Dim cmd As New MySqlCommand("Update Clientes set CPF = @CPF Where Id = @Id ", ADOCom)
-            cmd.Parameters.AddWithValue("@CPF", DT.Rows(i)("CPF").ToString().Replace(".", ","))
+            cmd.Parameters.AddWithValue("@CPF", DT.Rows(i)("CPF").ToString().Replace(",", "."))
             cmd.Parameters.AddWithValue("@Id", DT.Rows(i)("Id").ToString())
             cmd.ExecuteNonQuery()
 
