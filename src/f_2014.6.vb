@@ -102,6 +102,7 @@ pulafora:
         Dim ReadLinha As StreamReader
 
         ReadLinha = My.Computer.FileSystem.OpenTextFileReader("c:\Intel\G_RELATORIO.html")
+        Try
 
         Dim linha As String
 
@@ -302,7 +303,9 @@ pulafora:
                 End If
             End If
         Loop Until linha Is Nothing
+        Finally
         ReadLinha.Close()
+        End Try
     End Sub
 
     Private Sub PN_BotaoFlat34_Click(sender As Object, e As EventArgs) Handles PN_BotaoFlat34.Click
