@@ -393,7 +393,7 @@ Partial Public Class f_2014
                 Dim vaRowProduto As DataRow = _BancoDados.FindRow("Produtos", "CodigoProduto = '" & vaCodigo & "'")
                 If Not _BancoDados.vIDNew Then
                     If IsNumeric(vaRowProduto("UCusto_NotaFiscalGeral")) Then
-                        If vaRowProduto("UCusto_NotaFiscalGeral") <> custo * 1 Then
+                        If IsNumeric(custo) AndAlso vaRowProduto("UCusto_NotaFiscalGeral") <> custo * 1 Then
                             Dim _PodeAlterarNotaCompra As Boolean = True
                             Dim _SQLProduto_ComprasF As String = "SELECT * FROM produtos_movestoquef WHERE CodigoHistorico = 'NFCompras' and codigoproduto = '" & vaCodigo & "' order by DataMovimento Desc Limit 1"
                             Dim _Tabela_ComprasF As DataTable = _BancoDados.FillTable(_SQLProduto_ComprasF)
@@ -474,11 +474,12 @@ Partial Public Class f_2014
     Private Sub PN_BotaoFlat42_Click(sender As Object, e As EventArgs) Handles PN_BotaoFlat42.Click
         Dim _SQL As String = ""
 
-        _SQL = "SELECT COUNT(*) AS qtd, id, codigoproduto FROM produtos_inventario WHERE Fechado = 'A' and datainventario = '" & Format(cmdDataEstoque.Value, "yyyy-MM-dd") & "' GROUP BY codigoproduto ORDER BY COUNT(*)"
+        _SQL = "SELECT COUNT(*) AS qtd, MAX(id) AS id, codigoproduto FROM produtos_inventario WHERE Fechado = 'A' and CodigoLoja = '" & BancoDados.varVG_Empresa.CodigoLoja & "' and datainventario = '" & Format(cmdDataEstoque.Value, "yyyy-MM-dd") & "' GROUP BY codigoproduto ORDER BY COUNT(*)"
         Dim _Tabela As DataTable = vgADOComLoc.FillTable(_SQL)
         For varI As Integer = 0 To _Tabela.Rows.Count - 1
             If _Tabela.Rows(varI)("qtd").ToString * 1 > 1 Then
-                _SQL = "Delete from produtos_inventario WHERE id = '" & _Tabela.Rows(varI)("Id").ToString & "' "
+                _SQL = "Delete from produtos_inventario WHERE Fechado = 'A' and CodigoLoja = '" & BancoDados.varVG_Empresa.CodigoLoja & "' and datainventario = '" & Format(cmdDataEstoque.Value, "yyyy-MM-dd") &
+                    "' and codigoproduto = '" & _Tabela.Rows(varI)("codigoproduto").ToString & "' and id <> '" & _Tabela.Rows(varI)("Id").ToString & "' "
                 vgADOComLoc.Comando_SQL(_SQL, False)
             End If
             LblStatus.Text = _Tabela.Rows.Count - varI
