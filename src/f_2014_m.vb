@@ -136,7 +136,7 @@ Partial Public Class f_2014
                         ' Fixed columns, 1-based: code 1-10, description 12-61, stock 80-89, price
                         ' 90-101.
                         Dim CODPROD As String = Trim(Mid(linha, 1, 10))
-                        Desc = Trim(Mid(linha, 12, 50))
+                        Desc = Trim(Mid(linha, 12, 50)).Replace("'", "''")
                         Dim Estoque As String = Trim(Mid(linha, 80, 10))
                         Dim Preco As String = Trim(Mid(linha, 90, 12))
 
@@ -295,6 +295,7 @@ Partial Public Class f_2014
         Erros = 0
         ' Rows 3 to 2742 are fixed. Column C (ValC) is the product code and column F (ValD) is the
         ' price.
+        Try
         For Y = 3 To 2742
 
             ValA = Excel_Sheet.Cells(Y, 2).value
@@ -321,14 +322,14 @@ Partial Public Class f_2014
                 If TABX_defend.Rows.Count = 1 Then
                     LinhaI = TABX_defend.Rows(0)
                     If IsDBNull(LinhaI("PrecoVenda")) Then
-                        Sqlx = "Update produtos set precovenda = '" & ValD.ToString().Replace(",", ".") & "' where codigoproduto = '" & ValC & "'; "
+                        Sqlx = "Update produtos set precovenda = '" & (ValD & "").Replace(",", ".") & "' where codigoproduto = '" & ValC & "'; "
                         GravaLogTXT("C:\Intel\DefendPrecosExcel.sql", Sqlx)
                     Else
                         If LinhaI("PrecoVenda") * 1 <= 0 Then
-                            Sqlx = "Update produtos set precovenda = '" & ValD.ToString().Replace(",", ".") & "' where codigoproduto = '" & ValC & "'; "
+                            Sqlx = "Update produtos set precovenda = '" & (ValD & "").Replace(",", ".") & "' where codigoproduto = '" & ValC & "'; "
                             GravaLogTXT("C:\Intel\DefendPrecosExcel.sql", Sqlx)
                         End If
-                        If ValD.ToString() * 1 <> LinhaI("Precovenda").ToString() * 1 Then
+                        If ValD * 1 <> LinhaI("Precovenda").ToString() * 1 Then
                             Beep()
                         End If
                     End If
@@ -340,12 +341,14 @@ Partial Public Class f_2014
 
         Next
 
+        Finally
         ' The workbook is saved on close before Excel quits.
         Excel_Book.Close(True)
         Excel_App.Quit()
         releaseObject(Excel_App)
         releaseObject(Excel_Book)
         releaseObject(Excel_Sheet)
+        End Try
 
         MsgBox("OK : " & OK & vbCrLf & "Erros : " & Erros)
     End Sub
