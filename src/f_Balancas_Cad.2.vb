@@ -131,7 +131,7 @@ Partial Public Class f_Balancas_Cad
 
         varAntNS = "nfe:nfeProc/"
 
-        varAntNS = "nfeProc/"
+        varAntNS = "nfe:nfeProc/"
 
         Dim node As XmlNode = doc.SelectSingleNode("nfe:nfeProc", mgr)
 
