@@ -174,26 +174,26 @@ Partial Public Class f_Balancas_Cad
                 e.CellStyle.ForeColor = Color.Firebrick
                 e.CellStyle.Font = New Font("Segoe UI", 11, FontStyle.Italic Or FontStyle.Strikeout)
                 e.CellStyle.BackColor = Color.Silver
-                grdVendas.Rows(e.RowIndex).Cells("Situacao").Value = "-"
+                If e.ColumnIndex = grdVendas.Columns("Situacao").Index Then e.Value = "-"
             End If
 
             If vCRM = "90" Then 'Paga
                 e.CellStyle.ForeColor = Color.DarkGreen
                 e.CellStyle.BackColor = Color.FromArgb(167, 218, 190)
-                grdVendas.Rows(e.RowIndex).Cells("Situacao").Value = "Pago"
+                If e.ColumnIndex = grdVendas.Columns("Situacao").Index Then e.Value = "Pago"
             End If
 
             If vCRM = "00" Then
                 e.CellStyle.ForeColor = Color.Firebrick
                 e.CellStyle.BackColor = Color.FromArgb(243, 231, 180)
-                grdVendas.Rows(e.RowIndex).Cells("Situacao").Value = "Aberto"
-                ' A due date of today at 00:00 is earlier than Now, so an invoice due today shows
-                ' as overdue.
-                If Date.Compare(grdVendas.Rows(e.RowIndex).Cells("Vencimento").Value.ToString, Date.Now) > 0 Then
+                If e.ColumnIndex = grdVendas.Columns("Situacao").Index Then e.Value = "Aberto"
+                ' The due date is compared with today's date, so an invoice due today is still
+                ' open.
+                If Date.Compare(grdVendas.Rows(e.RowIndex).Cells("Vencimento").Value.ToString, Date.Today) >= 0 Then
 
                 Else
                     e.CellStyle.BackColor = Color.FromArgb(231, 182, 182)
-                    grdVendas.Rows(e.RowIndex).Cells("Situacao").Value = "Vencida"
+                    If e.ColumnIndex = grdVendas.Columns("Situacao").Index Then e.Value = "Vencida"
                 End If
             End If
 
