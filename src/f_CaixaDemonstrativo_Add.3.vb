@@ -13,7 +13,8 @@ Partial Public Class f_CaixaDemonstrativo_Add
 
         ' Leitura do arquivo
         Dim varTipo As String
-        Dim reader As Microsoft.VisualBasic.FileIO.TextFieldParser = New Microsoft.VisualBasic.FileIO.TextFieldParser(LblArquivo.Text)
+        Dim varLinhasInvalidas As String = ""
+        Using reader As Microsoft.VisualBasic.FileIO.TextFieldParser = New Microsoft.VisualBasic.FileIO.TextFieldParser(LblArquivo.Text)
         reader.TextFieldType = FileIO.FieldType.Delimited
         reader.Delimiters = New String() {";"}
         reader.HasFieldsEnclosedInQuotes = True
@@ -77,11 +78,17 @@ Partial Public Class f_CaixaDemonstrativo_Add
                 Next
 
             Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
+                varLinhasInvalidas &= " " & ex.LineNumber
                 Debugger.Break()
             End Try
         End While
+        End Using
 
-        MsgBox("OK")
+        If varLinhasInvalidas <> "" Then
+            MsgBox("Linhas inválidas não importadas:" & varLinhasInvalidas, MsgBoxStyle.Exclamation, "Aviso")
+        Else
+            MsgBox("OK")
+        End If
 
 
     End Sub
