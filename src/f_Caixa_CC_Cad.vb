@@ -132,7 +132,7 @@ Public Class f_Caixa_CC_Cad
 
         If Dt.Rows.Count > 0 Then
             txtDescricao.Text = Dt.Rows(0).Item("Descricao").ToString
-            cmdDataINI.Value = Dt.Rows(0).Item("DataEventoINI").ToString
+            If IsDate(Dt.Rows(0).Item("DataEventoINI").ToString) Then cmdDataINI.Value = Dt.Rows(0).Item("DataEventoINI").ToString
 
             If Dt.Rows(0).Item("TipoCCEv").ToString = "EV" Then
                 EventoResumo()
@@ -205,6 +205,12 @@ Public Class f_Caixa_CC_Cad
         cmdNew.Enabled = True
     End Sub
 
+    Private Function Codigo_Existe(varCod As String) As Boolean
+        Dim SqlCmd As New MySqlCommand("Select count(*) from centrocusto Where Codigo = @Codigo", BancoDados.ADOCom)
+        SqlCmd.Parameters.AddWithValue("@Codigo", varCod)
+        Return CInt(SqlCmd.ExecuteScalar()) > 0
+    End Function
+
     Private Sub cmdNew_Click(sender As Object, e As EventArgs) Handles cmdNew.Click
         Dim varCodigo As String = "0"
         Dim varCodPai As String
@@ -239,6 +245,9 @@ Public Class f_Caixa_CC_Cad
             ' Verifica se é o topo
             If tvGrupo.SelectedNode.Name = "GP" Then
                 varCodigo = Format(CDbl(varCodigo) * 1, "000")
+                Do While Codigo_Existe(varCodigo)
+                    varCodigo = Format(CDbl(varCodigo) * 1 + 1, "000")
+                Loop
             Else
                 varCodigo = varCodPai & "." & varCodigo
             End If
@@ -538,6 +547,7 @@ Public Class f_Caixa_CC_Cad
 
     Private Sub cmdCC_Click(sender As Object, e As EventArgs) Handles cmdCC.Click
         PN_Tab1.SelectedIndex = 0
+        Procura_Registros()
         cmdGravar.Visible = False
         cmdCancelar.Visible = False
         cmdImprimir.Visible = False
