@@ -74,7 +74,8 @@ Partial Public Class f_Caixa_FD_Cad
         End If
 
         If Usuario_Acesso("CaixaFechamentoDiario", 1, varSNO.S, "") = False Then
-            MyBase.Dispose()
+            Me.Close()
+            Exit Sub
         Else
             Procura_Caixa()
             lblCodCaixaDest.Text = Config_VeltaTia("DC-CaixaAdmPadrao", "010", False, False, "*", "")
@@ -270,14 +271,14 @@ Partial Public Class f_Caixa_FD_Cad
         rw("DataCotacao") = Date.Now
         rw("Moeda") = "Peso"
         rw("Valor") = txtPeso.Text
-        db.UpdateRow()
+        Dim varPesoOk As Boolean = db.UpdateRow()
 
         rw = db.FindRow("cotacoes", "Id = 'New'")
         rw("DataCotacao") = Date.Now
         rw("Moeda") = "Dolar"
         rw("Valor") = txtDolar.Text
-        ' Only the dollar write decides the message shown.
-        If db.UpdateRow Then
+        ' Both writes decide the message shown.
+        If db.UpdateRow And varPesoOk Then
             MsgBox("Cotações atualizadas.", MsgBoxStyle.Information, "Aviso")
         Else
             MsgBox("Erro ao atualizar cotação", MsgBoxStyle.Critical, "Erro")
