@@ -174,6 +174,8 @@ Partial Public Class f_Caixa_FD_Cad
             ' visibility; otherwise they keep their state.
             Me.cmdQuebra.Enabled = Me.chkSequencia.Visible
             Me.cmdTransferencias.Enabled = Me.chkSequencia.Visible
+        Else
+            Me.lblQuebraSobra.Text = ""
         End If
 
         'Controle de lançamentos Retro aqui! ******
@@ -265,19 +267,21 @@ Partial Public Class f_Caixa_FD_Cad
 
         For X As Integer = 0 To dtbLoc.Rows.Count - 1
             If dtbLoc.Rows(X)("ValorTr").ToString = "0" Then
-                ' For a reference summing to zero, the change entry is zeroed and the cash entry
-                ' is set to the sale total.
-                Comando_SQL("Update pagamentos set status_rede = 'Cor', Valor = '0' Where id_referencia = '" & dtbLoc.Rows(X)("id_referencia").ToString & "' and DescricaoPagamento = 'Troco' ", False)
-
                 Dim dtbTMP2 As New DataTable
                 Dim ADOTMP2 As MySql.Data.MySqlClient.MySqlDataAdapter
                 ' The sale key is id_referencia without its first four characters.
                 ADOTMP2 = New MySql.Data.MySqlClient.MySqlDataAdapter("select VendaC.TotalVenda from  VendaC Where Id_Chave = '" & Mid(dtbLoc.Rows(X)("id_referencia").ToString, 5, 100) & "' ", ADOCom)
                 ADOTMP2.Fill(dtbTMP2)
 
-                ' Expects the sale to exist in VendaC; with no row, Rows(0) throws. The
-                ' comma-to-dot swap sends a dot decimal to MySQL whatever the culture.
-                Comando_SQL("Update pagamentos set status_rede = 'Cor', Valor = '" & Format(((dtbTMP2.Rows(0)("TotalVenda").ToString) * 1), "0.00").Replace(",", ".") & "' Where id_referencia = '" & dtbLoc.Rows(X)("id_referencia").ToString & "' and DescricaoPagamento = 'Dinheiro' ", False)
+                If dtbTMP2.Rows.Count > 0 Then
+                    ' For a reference summing to zero, the change entry is zeroed and the cash entry
+                    ' is set to the sale total.
+                    Comando_SQL("Update pagamentos set status_rede = 'Cor', Valor = '0' Where id_referencia = '" & dtbLoc.Rows(X)("id_referencia").ToString & "' and DescricaoPagamento = 'Troco' ", False)
+
+                    ' Runs only when the sale exists in VendaC. The
+                    ' comma-to-dot swap sends a dot decimal to MySQL whatever the culture.
+                    Comando_SQL("Update pagamentos set status_rede = 'Cor', Valor = '" & Format(((dtbTMP2.Rows(0)("TotalVenda").ToString) * 1), "0.00").Replace(",", ".") & "' Where id_referencia = '" & dtbLoc.Rows(X)("id_referencia").ToString & "' and DescricaoPagamento = 'Dinheiro' ", False)
+                End If
             End If
         Next
 
@@ -317,7 +321,11 @@ Partial Public Class f_Caixa_FD_Cad
         If ExigeAbertura = "1" And chkSequencia.Checked Then
             ComplemWhere = " Where SequenciaCaixa = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.txtSequencia.Text) & "' and Codigoloja = '" & varVG_Empresa.CodigoLoja & "' "
             If Me.cboPgtos.Text <> "** Todos **" Then
-                ComplemWhere &= " and pagamentos.CodigoPagamento = '" & Me.grdPgtos.Rows(Me.grdPgtos.CurrentRow.Index).Cells("CodigoPagamento").FormattedValue.ToString & "' "
+                If Not IsNothing(Me.grdPgtos.CurrentRow) Then
+                    ComplemWhere &= " and pagamentos.CodigoPagamento = '" & Me.grdPgtos.Rows(Me.grdPgtos.CurrentRow.Index).Cells("CodigoPagamento").FormattedValue.ToString & "' "
+                Else
+                    Exit Sub
+                End If
             End If
         Else
             If Me.cboPgtos.Text <> "** Todos **" Then
@@ -408,15 +416,23 @@ Partial Public Class f_Caixa_FD_Cad
     Private Sub cboPgtos_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboPgtos.SelectedIndexChanged
         '** Selecionar linha conforme combo escolhido
         Dim Procura As String = Me.cboPgtos.Text
+        Dim Achou As Boolean = False
         For Each RW As DataGridViewRow In Me.grdPgtos.Rows
             ' Picks the first row whose description contains the text and makes it current,
             ' because the detail query reads CurrentRow.
             If InStr(RW.Cells("Descricao").Value.ToString, Procura) <> 0 Then
                 Me.grdPgtos.Rows(RW.Index).Selected = True
                 Me.grdPgtos.CurrentCell = Me.grdPgtos.Rows(RW.Index).Cells(1)
+                Achou = True
                 Exit For
             End If
         Next
+        If Not Achou And Procura <> "** Todos **" Then
+            ' No summary row has this type, so there is no code to filter the detail by.
+            Me.grdDet.DataSource = Nothing
+            Me.LblTotalDet.Text = FormatCurrency(0)
+            Exit Sub
+        End If
         Preenche_Grd_Detalhamento()
     End Sub
 
