@@ -81,7 +81,7 @@ Partial Public Class f_Caixa_FD_Cad
         If varSubTotal > 0 Then ' Havia esquecido de dinheiro ?
             BancoDados.Caixa_Diario("", lblCaixaCod.Text, varTipoES, "Din", "",
                                           varTexto,
-                                          Format(varValor, "0.00"), "",
+                                          Format(If(varTipoES = "S", varSubTotal * -1, varSubTotal), "0.00"), "",
                                           "",
                                           varDescricaoES, cmdDate.Value, "")
         End If
@@ -253,7 +253,7 @@ Partial Public Class f_Caixa_FD_Cad
         Dim varSQL As String = ""
         ' Only cash rows of the selected day and register are listed, and rows with TipoAF 'F' are
         ' left out.
-        varSQL = " Where DataIND = @DataIND and pagamentos.CodigoPagamento = 'Dinheiro' and TipoAF <> 'F' "
+        varSQL = " Where DataIND = @DataIND and pagamentos.CodigoPagamento = 'Din' and TipoAF <> 'F' "
         varSQL = varSQL + " and pagamentos.Caixa = @Caixa "
         varSQL = varSQL + " Order by pagamentos.horaTXT "
         sqlA = sqlA + varSQL
@@ -348,10 +348,13 @@ Partial Public Class f_Caixa_FD_Cad
             Dim oExcel As New Microsoft.Office.Interop.Excel.Application
             oExcel.Visible = False
             Dim oBooks As Microsoft.Office.Interop.Excel.Workbooks = oExcel.Workbooks
+            Dim oBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+            Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
+            Try
             ' The template is opened read-only and closed without saving, so the .xlsx file is
             ' never changed.
-            Dim oBook As Microsoft.Office.Interop.Excel.Workbook = oBooks.Open(AFuncoes.App_Path + "\docs\CaixaFD_Res.xlsx", , True)
-            Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet = oBook.Worksheets("sheet1")
+            oBook = oBooks.Open(AFuncoes.App_Path + "\docs\CaixaFD_Res.xlsx", , True)
+            oSheet = oBook.Worksheets("sheet1")
 
             '-------------------------------------------------------------------------------------
             '-------------------------------------------------------------------------------------
@@ -404,12 +407,16 @@ Partial Public Class f_Caixa_FD_Cad
             oSheet.PrintOut(Copies:=1, Collate:=True)
             LblStatus.Text = "impressão xml ... 4"
             Application.DoEvents()
-            oBook.Close(False)
+            Finally
+            If oBook IsNot Nothing Then oBook.Close(False)
             ' Quit comes before releasing the COM references, so no Excel process keeps the
             ' workbook open.
             oExcel.Quit()
             AFuncoes.releaseObject(oExcel)
-            AFuncoes.releaseObject(oBook) : AFuncoes.releaseObject(oSheet)
+            If oBook IsNot Nothing Then AFuncoes.releaseObject(oBook)
+            If oSheet IsNot Nothing Then AFuncoes.releaseObject(oSheet)
+            AFuncoes.releaseObject(oBooks)
+            End Try
         End If
 
     End Sub
