@@ -68,6 +68,7 @@ Partial Public Class f_Caixa_FD_Cad
         LblTotalDet.Text = "0"
         For i = 0 To grdDet.Rows.Count - 1
             grdDet.Rows(i).Visible = True
+            grdDet.Rows(i).Height = grdDet.RowTemplate.Height
             ' Rows of another origin are hidden, except row 0, which is only shrunk to 1 pixel. If
             ' hiding fails, the row is also shrunk, so it stays in the grid but is left out of the
             ' total.
@@ -96,10 +97,12 @@ Partial Public Class f_Caixa_FD_Cad
 
         sender.Enabled = False 'Para que o botão salvar não possa ser clicado varias vezes, para não duplicar o id chave.
 
-        ' The closing entry takes the SequenciaCaixa of the latest Abertura, so it closes that
-        ' opening. If there is none, or it has a blank sequence, 1 is used.
-        Dim vSQL9 As String = "Select * from pagamentos Where OrigemPagamento = 'Abertura' Order by DataIND Desc, SequenciaCaixa Desc, Id Desc limit 1;"
+        ' The closing entry takes the SequenciaCaixa of the latest Abertura of this register and
+        ' store, so it closes that opening. If there is none, or it has a blank sequence, 1 is used.
+        Dim vSQL9 As String = "Select * from pagamentos Where OrigemPagamento = 'Abertura' And Caixa = @Caixa And CodigoLoja = @CodigoLoja Order by DataIND Desc, SequenciaCaixa Desc, Id Desc limit 1;"
         Dim ADODBa_9 As New MySqlDataAdapter(vSQL9, ADOCom)
+        ADODBa_9.SelectCommand.Parameters.AddWithValue("@Caixa", lblCaixaCod.Text)
+        ADODBa_9.SelectCommand.Parameters.AddWithValue("@CodigoLoja", varVG_Empresa.CodigoLoja)
         Dim RSa_9 As New DataTable
         Dim ADODBa_cb_9 As New MySqlCommandBuilder(ADODBa_9)
         ADODBa_9.Fill(RSa_9)
