@@ -5,6 +5,7 @@ Public Class f_Caixa_PC_Find
     Private mousex, mousey As Integer
     Public varTela As String
     Private varShow As Boolean = True
+    Private varConfirmado As Boolean = False
 
     Private Sub f_Caixa_PC_Find_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' Runs on the first activation, and again on any later one where the height is not 505, so
@@ -161,13 +162,16 @@ Public Class f_Caixa_PC_Find
         If Tab1.SelectedIndex = 0 Then
             lblCodigo.Text = lblCodigo.Text.Replace("*", "")
         Else
+            If grd1.CurrentRow Is Nothing Then Exit Sub
+            Dim arrG() As TreeNode = tvGrupo.Nodes.Find(grd1.Rows(grd1.CurrentRow.Index).Cells("Codigo").FormattedValue.ToString, True)
+            If arrG.Length > 0 Then tvGrupo.SelectedNode = arrG(0)
             lblCodigo.Text = grd1.Rows(grd1.CurrentRow.Index).Cells("Codigo").FormattedValue.ToString
         End If
 
         ' ConsContaPagar and DemCaixa may take group accounts, such as 001, 002 and nodes with
         ' children. Every other caller is refused them.
         If varTela <> "ConsContaPagar" And varTela <> "DemCaixa" Then
-            If InStr(lblCodigo.Text, "*") <> 0 Or lblCodigo.Text = "001" Or lblCodigo.Text = "002" Then
+            If InStr(lblCodigo.Text, "*") <> 0 Or lblCodigo.Text = "001" Or lblCodigo.Text = "002" Or (Tab1.SelectedIndex = 1 AndAlso tvGrupo.SelectedNode.Name = lblCodigo.Text AndAlso tvGrupo.SelectedNode.Nodes.Count > 0) Then
                 MsgBox("Esta conta possui subdivisões e não permite lançamento.", vbInformation, "Aviso")
                 Exit Sub
             End If
@@ -249,12 +253,14 @@ Public Class f_Caixa_PC_Find
             f_ContasP_Add.Select()
         End If
 
+        varConfirmado = True
         Me.Close()
     End Sub
 
     Private Sub cmdConfirma_Click(sender As Object, e As EventArgs) Handles cmdConfirma.Click
+        varConfirmado = False
         Call Confirma_Codigo()
-        Me.Hide()
+        If varConfirmado Then Me.Hide()
     End Sub
 
     Private Sub cmdCadUsu_Click(sender As Object, e As EventArgs) Handles cmdCadUsu.Click
@@ -303,7 +309,7 @@ Public Class f_Caixa_PC_Find
         ' A condition that is always there, so each filter can start with "and".
         varSQL2 = " Where id <> '' "
         '----------------------- APLICAR FILTRO -----------------------------------------------------
-        If lblGrupoContas.Text <> "" Then
+        If lblGrupoContas.Text <> "" And lblGrupoContas.Text <> "---" Then
             varSQL2 = varSQL2 + " and  Codigo like @grupo "
         End If
 
@@ -312,7 +318,7 @@ Public Class f_Caixa_PC_Find
         End If
 
         da_P = New MySqlDataAdapter("Select * from caixa_planocontas " + varSQL2, BancoDados.ADOCom)
-        If lblGrupoContas.Text <> "" Then
+        If lblGrupoContas.Text <> "" And lblGrupoContas.Text <> "---" Then
             da_P.SelectCommand.Parameters.AddWithValue("@grupo", lblGrupoContas.Text + "%")
         End If
         If txtProcurar.Text <> "" Then
