@@ -45,6 +45,7 @@ Partial Public Class f_Clientes_Cad
 
         If Usuario_Acesso("CadastroClientes", 1, varSNO.S, "") = False Then
             MyBase.Dispose()
+            Exit Sub
         End If
         LblID.Visible = varClienteID
         Call Skin_Form(Me, 7)
@@ -55,12 +56,14 @@ Partial Public Class f_Clientes_Cad
 
         ' The icons are scaled copies sized to fit the option buttons: 28x23 for the legal-entity
         ' button and 16x21 for the individual button.
-        Dim oBMP As New Bitmap(My.Resources.Home_B)
+        Dim oBMP As Bitmap = My.Resources.Home_B
         Dim oResized As New Bitmap(oBMP, 28, 23)
+        oBMP.Dispose()
         optJuridico.Image = oResized
 
-        oBMP = New Bitmap(My.Resources.Clientes)
+        oBMP = My.Resources.Clientes
         oResized = New Bitmap(oBMP, 16, 21)
+        oBMP.Dispose()
         optFisico.Image = oResized
 
         ' Shrinking the tab headers to 1x1 makes them practically invisible, so the form's own
