@@ -131,10 +131,11 @@ Partial Public Class f_Clientes_Cad
         NovoRegistro("Complemento") = txtComplemento.Text
         NovoRegistro("UF") = cboUF.Text
         NovoRegistro("Municipio") = cboMunicipio.Text
-        ' If the municipality code cannot be read, the error is ignored and the column keeps its
-        ' earlier value.
+        ' If the municipality code cannot be read, the save stops and nothing is written.
         Try : NovoRegistro("CodigoMunicipio") = cCombobox.GetValue(cboMunicipio)
         Catch ex As Exception
+            MsgBox("O código do município não foi encontrado.", vbInformation, "Aviso")
+            Me.LblStatus.Text = "." : Me.cboMunicipio.Select() : Exit Function
         End Try
         NovoRegistro("CEP2") = txtCEP2.Text
         NovoRegistro("Endereco2") = txtEndereco2.Text
