@@ -298,6 +298,7 @@ Partial Public Class f_Clientes_Cad
         Dim varLinRef As Integer = 0
 
         grdDep.Rows.Clear()
+        grdRefP.Rows.Clear()
 
         For ss As Integer = 0 To dsRel.Rows.Count - 1
 
