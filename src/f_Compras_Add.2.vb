@@ -38,7 +38,7 @@ Partial Public Class f_Compras_Add
             ' before it is added.
             UnitComDespesa = 0
 
-            If IsNumeric(grdProd.Rows(x).Cells("Quantidade").FormattedValue.ToString) And IsNumeric(grdProd.Rows(x).Cells("Total").FormattedValue.ToString) Then
+            If IsNumeric(grdProd.Rows(x).Cells("Quantidade").FormattedValue.ToString) And IsNumeric(grdProd.Rows(x).Cells("Total").FormattedValue.ToString) AndAlso grdProd.Rows(x).Cells("Quantidade").FormattedValue.ToString * 1 <> 0 Then
 
                 ' Total is the source value, so ValorUnitario is always rebuilt as Total /
                 ' Quantidade on every recalculation, e.g. 120,00 / 12 = 10,00; a unit price typed
@@ -119,7 +119,7 @@ Partial Public Class f_Compras_Add
                     Unitario = CDbl(grdProd.Rows(x).Cells("Custo").FormattedValue.ToString)
                     grdProd.Rows(x).Cells("Sugestao").Value = FormatCurrency(CDbl(Unitario + (Unitario * grdProd.Rows(x).Cells("Margem").FormattedValue.ToString / 100)), -1, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
                     'alert TOTAL MENOR QUE O VENDIDO
-                    If grdProd.Rows(x).Cells("Sugestao").FormattedValue.ToString * 1 > grdProd.Rows(x).Cells("Venda").FormattedValue.ToString * 1 Then
+                    If IsNumeric(grdProd.Rows(x).Cells("Venda").FormattedValue.ToString) AndAlso grdProd.Rows(x).Cells("Sugestao").FormattedValue.ToString * 1 > grdProd.Rows(x).Cells("Venda").FormattedValue.ToString * 1 Then
                         ' Red marks a suggested price above the current sale price.
                         grdProd.Rows(x).Cells("Sugestao").Style.ForeColor = Color.Firebrick
                     Else
@@ -127,7 +127,7 @@ Partial Public Class f_Compras_Add
                     End If
                 End If
 
-                ' Only rows with numeric Quantidade and Total reach the products total.
+                ' Only rows with numeric, non-zero Quantidade and numeric Total reach the products total.
                 lblTotalProdutos.Text = lblTotalProdutos.Text * 1 + grdProd.Rows(x).Cells("Total").FormattedValue.ToString
 
             End If
@@ -301,10 +301,10 @@ Partial Public Class f_Compras_Add
     End Sub
 
     Private Sub grdProd_KeyDown(sender As Object, e As KeyEventArgs) Handles grdProd.KeyDown
+        If sender.Rows.Count = 0 OrElse sender.CurrentCell Is Nothing Then Exit Sub
+
         Dim varColuna As Integer = sender.CurrentCell.ColumnIndex
         Dim varColunaName As String = sender.Columns(varColuna).Name
-
-        If sender.Rows.Count = 0 Then Exit Sub
 
         'F1 Produto
         If e.KeyCode = Keys.F1 And (varColunaName = "CodigoProduto" Or varColunaName = "CodBarras") Then
