@@ -59,6 +59,7 @@ Partial Public Class f_Compras_Add
         Ado.Fill(rs)
         If rs.Rows.Count > 0 Then
             Linha = rs.Rows(0)
+            varCodigo = Linha.Item("Codigo").ToString
         Else
             ' Multiplying by 1 forces a number before formatting to six digits. Example: a next
             ' code of 42 becomes "000042".
