@@ -10,7 +10,7 @@ Partial Public Class f_Condicional_Add
     Private Sub f_Condicional_Add_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         ' Activated fires every time the form regains focus, so access is checked again on each
         ' activation, and a refused check disposes the form.
-        If AFuncoes.Usuario_Acesso("Condicional", 1, AFuncoes.varSNO.S, "") = False Then Me.Dispose()
+        If AFuncoes.Usuario_Acesso("Condicional", 1, AFuncoes.varSNO.S, "") = False Then Me.Dispose() : Exit Sub
         ' Opening steps run only when varShow is set or the height is not 505, and are skipped
         ' when varMaximizar is True.
         If varShow = True Or Me.Height <> 505 Then
