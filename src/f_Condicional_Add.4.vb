@@ -20,7 +20,6 @@ Partial Public Class f_Condicional_Add
             varDaVend.SelectCommand.Parameters.AddWithValue("@Codigo", varDt.Rows(0).Item("CodigoVendedor").ToString)
             Dim varDtVend = New DataTable : varDaVend.Fill(varDtVend)
             If varDtVend.Rows.Count > 0 Then Procura_Vendedor(varDtVend.Rows(0).Item("Nome"))
-        End If
         If Not varDt.Rows(0).Item("CodigoCentroCusto").ToString = "" Then txtCCusto.Text = varDt.Rows(0).Item("CodigoCentroCusto").ToString : Procura_CCusto()
         ' "Faturada" and "Encerrada" records are shown read-only, with save and sell hidden. Any
         ' other situation stays editable as "Em Aberto".
@@ -36,6 +35,7 @@ Partial Public Class f_Condicional_Add
             cmdDataPrev.Value = varDt.Rows(0).Item("DataLimite").ToString : cmdDataPrev.Checked = True
         Else
             cmdDataPrev.Value = Now : cmdDataPrev.Checked = False
+        End If
         End If
         varCmd = "Select * from CondicionalI where Id_Referencia = @Id_Referencia Order by Item;"
         Dim varDa2 = New MySqlDataAdapter(varCmd, ADOCom)
