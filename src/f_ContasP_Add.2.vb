@@ -27,7 +27,7 @@ Partial Public Class f_ContasP_Add
         End If
     End Sub
     Private Sub f_ContasP_Add_Load(sender As Object, e As EventArgs) Handles Me.Load
-        If Usuario_Acesso("ContasPagar", 1, varSNO.S, "") = False Then MyBase.Dispose()
+        If Usuario_Acesso("ContasPagar", 1, varSNO.S, "") = False Then MyBase.Dispose() : Exit Sub
         Skin_Form(Me, 8)
 
         ' A 1x1 item size hides the tab headers, so tabs change only through cmdNew, cmdAberto and
@@ -137,7 +137,7 @@ Partial Public Class f_ContasP_Add
     End Sub
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         Call Limpa_Tela() : grdVencimentos.Rows.Clear() : lblValorTotal.Text = "0,00"
-        cboTipo.Text = "Boletos" : cboTipoOC.SelectedIndex = 0 : cboTipoOC.Items.Add("TESTE")
+        cboTipo.Text = "Boletos" : cboTipoOC.SelectedIndex = 0
         Processa_ContasAberto() : Processa_ContasPagas()
     End Sub
     Private Sub cmdMinimizar_Click(sender As Object, e As EventArgs) Handles cmdMinimizar.Click
