@@ -22,6 +22,7 @@ Partial Public Class f_ContasP_Add
         Dim wb As Microsoft.Office.Interop.Excel.Workbook
         Dim ws As Microsoft.Office.Interop.Excel.Worksheet
 
+        Try
         appx.Visible = False
         ' The template opens read-only, and Close(False) below discards the changes, so the
         ' template file is never altered.
@@ -85,13 +86,15 @@ Partial Public Class f_ContasP_Add
         ws.ExportAsFixedFormat(Tipo, varArquivoPDF, _
                                Qualidade, False, True, 1, 99, True)
 
+        Finally
         ' Excel is closed and quit before its COM objects are released, so no hidden Excel process
         ' is left running.
-        wb.Close(False)
+        If wb IsNot Nothing Then wb.Close(False)
         appx.Quit()
         releaseObject(appx)
-        releaseObject(wb)
-        releaseObject(ws)
+        If wb IsNot Nothing Then releaseObject(wb)
+        If ws IsNot Nothing Then releaseObject(ws)
+        End Try
 
         chkTodas.Checked = False
 
@@ -301,7 +304,7 @@ Partial Public Class f_ContasP_Add
         e.DrawBackground()
         e.DrawFocusRectangle()
 
-        If e.State = DrawItemState.Selected Then
+        If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
             myTextColor = Brushes.White
         Else
             myTextColor = Brushes.Black
@@ -319,7 +322,7 @@ Partial Public Class f_ContasP_Add
             e.Graphics.DrawRectangle(Pens.Black, v_PaintingRectangle)
 
             e.Graphics.DrawString(
-                v_Forecolor.Name,
+                cboTipoOC.GetItemText(cboTipoOC.Items(e.Index)),
                 cboTipoOC.Font, myTextColor,
                 e.Bounds.Height + 5,
                 CSng(((e.Bounds.Height - cboTipoOC.Font.Height) \ 2) + e.Bounds.Top))
