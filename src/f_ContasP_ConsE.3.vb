@@ -220,16 +220,16 @@ Partial Public Class f_ContasP_ConsE
 
         Juntar = "left join caixa_planocontas on caixa_planocontas.Codigo = Contas_RP.CPlanoContas "
         Juntar &= "left join centrocusto on centrocusto.Codigo = Contas_RP.CCentroCusto "
-        If varTipoRP = "R" And chkPagas.Checked = True Then
+        If varTipoRP = "R" And chkPagas.Checked = True And chkTotPart.Checked = False Then
             CamposA = " pagamentos.DescricaoPagamento, "
             ' A receivable can have several payments with the same Id_Referencia, so the join is
             ' paired with a group by contas_rp.id to keep one row per bill.
             Juntar &= "left join pagamentos on pagamentos.Id_Referencia = CONCAT('CRc-',Contas_RP.id_chave) "
         End If
 
-        ' In SQL, NULL <> 'Venda cancelada.' is not true, so rows with a NULL observacao are also
-        ' left out.
-        Totaliza &= " and Contas_RP.observacao <> 'Venda cancelada.'"
+        ' In SQL, NULL <> 'Venda cancelada.' is not true, so rows with a NULL observacao are
+        ' kept by an explicit is null test.
+        Totaliza &= " and (Contas_RP.observacao is null or Contas_RP.observacao <> 'Venda cancelada.')"
 
         If chkTotPart.Checked = True Then
             ' In the per-participant view, rows are summed per CodigoParticipante and the
@@ -340,7 +340,7 @@ Partial Public Class f_ContasP_ConsE
 
             ' Only receivables older than the tolerance get a late fee. With a tolerance of 2, the
             ' due date must be earlier than now minus 3 days.
-            If varTipoRP = "R" And CDate(RowG.Cells("Vencimento").Value.ToString) < Date.Now.AddDays((varToleranciaD + 1) * -1) Then
+            If varTipoRP = "R" AndAlso IsDate(RowG.Cells("Vencimento").Value) AndAlso CDate(RowG.Cells("Vencimento").Value.ToString) < Date.Now.AddDays((varToleranciaD + 1) * -1) Then
                 ' This is the only place that sets the column visible, so it stays visible for
                 ' later listings.
                 grdPagas.Columns("Acrescimo").Visible = True
