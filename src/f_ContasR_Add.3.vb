@@ -10,6 +10,7 @@ Partial Public Class f_ContasR_Add
 #Region "GRID ABERTAS"
 
     Private Sub grdAbertas_CellDoubleClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdAbertas.CellDoubleClick
+        If e.ColumnIndex < 0 Then Exit Sub
         Dim varColuna As Integer = e.ColumnIndex.ToString * 1
         Dim varColunaAb As String = sender.Columns(varColuna).Name
         If sender.Rows.Count = 0 Then Exit Sub
@@ -94,7 +95,7 @@ Partial Public Class f_ContasR_Add
                 ' The Baixar checkbox acts as the selection mark for deletion.
                 If grdAbertas.Rows(i).Cells("Baixar").FormattedValue.ToString = True Then
                     Dim varFornecedor As String = Mid(grdAbertas.Rows(i).Cells("Fornecedor").FormattedValue, 1, 15)
-                    Dim varDocumento As String = grdAbertas.Rows(i).Cells("VencimentoAb").FormattedValue
+                    Dim varDocumento As String = grdAbertas.Rows(i).Cells("DocumentoAB").FormattedValue
                     Dim varValor As String = grdAbertas.Rows(i).Cells("ValorParcela").FormattedValue
                     ' The log line is written before the update, so it exists even if the update
                     ' then fails.
