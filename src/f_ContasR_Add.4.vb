@@ -231,11 +231,13 @@ Partial Public Class f_ContasR_Add
         End If
 
         objxApp = New Excel.Application
+        Dim objPlanV As Excel.Worksheet = Nothing
+        Try
         objxApp.Visible = False
         ' The template is opened read-only and closed without saving, so the file itself never
         ' changes.
         objVendaTemp = objxApp.Workbooks.Open(App_Path() & "\docs\Recibo48.xlsx", ReadOnly:=True)
-        Dim objPlanV As Excel.Worksheet = objVendaTemp.Worksheets("sheet1")
+        objPlanV = objVendaTemp.Worksheets("sheet1")
 
         'logo NFCe
         If File.Exists(Path_Local(App_Path() & "\docs\Logo_NFCe.jpg")) Then
@@ -327,13 +329,15 @@ Partial Public Class f_ContasR_Add
 
         Me.LblStatus.Text = "impressão xml ... 4"
         Application.DoEvents()
+        Finally
         ' Quitting and releasing every COM object keeps no Excel process running after printing.
-        objVendaTemp.Close(False)
+        If Not IsNothing(objVendaTemp) Then objVendaTemp.Close(False)
         objxApp.Quit()
 
         releaseObject(objxApp)
-        releaseObject(objVendaTemp)
-        releaseObject(objPlanV)
+        If Not IsNothing(objVendaTemp) Then releaseObject(objVendaTemp)
+        If Not IsNothing(objPlanV) Then releaseObject(objPlanV)
+        End Try
 
         Me.LblStatus.Text = "---"
 
@@ -389,7 +393,8 @@ Partial Public Class f_ContasR_Add
             Case "DocumentoAB"
                 Dim Cliente As String
                 Cliente = Mid(lblCliente.Text, 1, 15)
-                Grava_Log_M("CR", "AlteracaoDocumento", "", "Alterando documento da conta (CR) : " & Cliente & "  de : " & varDocumentoAnt & " para : " & sender.CurrentCell.Value)
+                sender.CurrentCell.Value = value
+                Grava_Log_M("CR", "AlteracaoDocumento", "", "Alterando documento da conta (CR) : " & Cliente & "  de : " & varDocumentoAnt & " para : " & value)
 
                 sender.CurrentCell = sender.Rows(e.RowIndex).Cells("VencimentoAb")
                 sender.CurrentCell = sender.Rows(e.RowIndex).Cells("DocumentoAB")
