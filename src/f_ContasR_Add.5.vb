@@ -165,7 +165,7 @@ Partial Public Class f_ContasR_Add
             ' the default.
             Dim varPrinter As String = CStr(Config_VeltaTia("NFe-ImpressoraPadrao", "", True, False, "*", ""))
             Af_PDF.GeraPDF(Me, varAqArquivo, False)
-            PDF_Print2(App_Path() & "\Relatorios\ContasReceber\PDF-ConfDividaTVA4.PDF", varPrinter)
+            PDF_Print2(System.IO.Path.ChangeExtension(varAqArquivo, ".PDF"), varPrinter)
             varPrinter = CStr(Config_VeltaTia("NFCe-ImpressoraPadrao", "", True, False, "*", ""))
             If varPrinter <> "" Then
                 DefineImpressoraPadrao(varPrinter)
