@@ -112,6 +112,8 @@ Partial Public Class f_ContasR_Mensais
             Select Case sender.Columns(Campo).Name
                 Case "Vencimento"
 
+                    If Not IsNumeric(sender.Rows(sender.CurrentRow.Index).Cells("Vencimento").FormattedValue.ToString) Then Exit Sub
+
                     ' The due day is capped at 28 so it falls in every month, including February.
                     ' For example, 31 is saved as 28.
                     If CDbl(sender.Rows(sender.CurrentRow.Index).Cells("Vencimento").FormattedValue.ToString) * 1 > 28 Then
