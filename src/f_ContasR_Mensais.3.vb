@@ -30,6 +30,8 @@ Partial Public Class f_ContasR_Mensais
         txtValorInc.Text = ""
         txtPContas.Text = ""
         lblPlanoContas.Text = ""
+        txtCCusto.Text = ""
+        lblCentroCusto.Text = ""
 
         tab1.SelectedIndex = 0
     End Sub
@@ -103,7 +105,7 @@ Partial Public Class f_ContasR_Mensais
     End Sub
 
     Private Sub grdGMensal_MouseUp(sender As Object, e As MouseEventArgs) Handles grdGMensal.MouseUp
-        If sender.Rows(sender.CurrentRow.Index).Cells("Id").FormattedValue.ToString <> "" Then
+        If sender.CurrentRow IsNot Nothing AndAlso sender.Rows(sender.CurrentRow.Index).Cells("Id").FormattedValue.ToString <> "" Then
             ' EndEdit commits the checkbox click, so the total below sees the new state.
             sender.EndEdit()
         End If
