@@ -40,30 +40,33 @@ Public Class f_FTP
 
         ' Get the FTP Server's Response Stream
         response = request.GetResponse()
-        responseStream = response.GetResponseStream()
-        ' FileMode.Create overwrites any existing local file with the same name.
-        reader = New FileStream(varArquivo, FileMode.Create)
+        Try
+            responseStream = response.GetResponseStream()
+            ' FileMode.Create overwrites any existing local file with the same name.
+            reader = New FileStream(varArquivo, FileMode.Create)
 
-        Dim fileSize As Long = response.ContentLength
+            Dim fileSize As Long = response.ContentLength
 
-        Dim Length As Integer = 2048
-        Dim buffer As Byte() = New Byte(Length - 1) {}
-        ' Create a buffer of the content length
-        Dim Readcount As Integer = responseStream.Read(buffer, 0, Length)
-        'Read the response into the buffer, and set the readcount to the Length
-        While Readcount > 0
-            ' Writes the chunk already read, then reads the next one. Read returns 0 only at end
-            ' of stream, which ends the loop.
-            reader.Write(buffer, 0, Readcount)
-            Readcount = responseStream.Read(buffer, 0, Length)
-            'Write from the buffer into the File, and further read from the readcount stream.
-            LblStatus.Text = Val(LblStatus.Text) + Length
-            ' Lets the label repaint while the download runs on the UI thread.
-            Application.DoEvents()
-        End While
-        responseStream.Close()
-        response.Close()
-        reader.Close()
+            Dim Length As Integer = 2048
+            Dim buffer As Byte() = New Byte(Length - 1) {}
+            ' Create a buffer of the content length
+            Dim Readcount As Integer = responseStream.Read(buffer, 0, Length)
+            'Read the response into the buffer, and set the readcount to the Length
+            While Readcount > 0
+                ' Writes the chunk already read, then reads the next one. Read returns 0 only at end
+                ' of stream, which ends the loop.
+                reader.Write(buffer, 0, Readcount)
+                LblStatus.Text = Val(LblStatus.Text) + Readcount
+                Readcount = responseStream.Read(buffer, 0, Length)
+                'Write from the buffer into the File, and further read from the readcount stream.
+                ' Lets the label repaint while the download runs on the UI thread.
+                Application.DoEvents()
+            End While
+        Finally
+            If responseStream IsNot Nothing Then responseStream.Close()
+            response.Close()
+            If reader IsNot Nothing Then reader.Close()
+        End Try
 
     End Sub
     Public Sub Excluir_Arquivo(ArquivoFtp As String, varTela As String)
@@ -83,6 +86,7 @@ Public Class f_FTP
         ' DELE is the raw FTP delete command, the same as WebRequestMethods.Ftp.DeleteFile.
         request.Method = "DELE"
         response = request.GetResponse()
+        response.Close()
 
     End Sub
     Public Function Envia_Arquivo3(ByVal varArquivo As String, ByVal ArquivoFtp As String, varTela As String) As Boolean
@@ -230,6 +234,11 @@ Public Class f_FTP
             If varSistemaVersao = "cusco" And varTela <> "XML2" Then Grava_Log_Net("FTP", "upload-OK", "", "")
 
         Catch ex As Exception
+            fs.Close()
+            Try
+                If strm IsNot Nothing Then strm.Close()
+            Catch
+            End Try
             If varSistemaVersao = "cusco" Then
                 f_MenuHome.LblStatus.Text = "Erro Upload ... " & ex.Message
                 Application.DoEvents()
@@ -241,6 +250,7 @@ Public Class f_FTP
                 Else
                     MessageBox.Show(ex.Message, "Upload Error")
                 End If
+                Return False
             End If
         End Try
 
@@ -303,14 +313,20 @@ Public Class f_FTP
         ' The array's upper bound is Length - 1, so an empty file gives a zero-length array. CInt
         ' limits this method to files under 2 GB.
         Dim file(CInt(filestream.Length - 1)) As Byte
-        filestream.Read(file, 0, file.Length)
-        filestream.Close()
+        Try
+            filestream.Read(file, 0, file.Length)
+        Finally
+            filestream.Close()
+        End Try
 
         ' Opening the request stream starts the transfer, so the folders must already be created
         ' by this point.
         Dim stream As System.IO.Stream = destinationFileWebRequest.GetRequestStream()
-        stream.Write(file, 0, file.Length)
-        stream.Close()
+        Try
+            stream.Write(file, 0, file.Length)
+        Finally
+            stream.Close()
+        End Try
 
 
     End Sub
@@ -403,7 +419,7 @@ Public Class f_FTP
         Catch ex As Net.WebException
             Dim ftpResponse As Net.FtpWebResponse = ex.Response
 
-            If (ftpResponse.StatusCode = Net.FtpStatusCode.ActionNotTakenFileUnavailable) Then
+            If (ftpResponse IsNot Nothing AndAlso ftpResponse.StatusCode = Net.FtpStatusCode.ActionNotTakenFileUnavailable) Then
                 Return False 'directory already exists 
             End If
         End Try
