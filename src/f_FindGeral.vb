@@ -55,6 +55,8 @@ retorna:
             If x1 < 3 Then
                 ConectaBancoWeb()
                 GoTo retorna
+            Else
+                MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
         grd1.DataSource = db
@@ -78,6 +80,11 @@ retorna:
     Private Sub grd1_SelectionChanged(sender As Object, e As EventArgs) Handles grd1.SelectionChanged
         ' CurrentRow is Nothing when the grid is empty.
         On Error Resume Next
+        If grd1.CurrentRow Is Nothing Then
+            lblCodigo.Text = ""
+            lblDescricao.Text = ""
+            Exit Sub
+        End If
         lblCodigo.Text = grd1.Rows(grd1.CurrentRow.Index).Cells("Codigo").FormattedValue.ToString()
         lblDescricao.Text = grd1.Rows(grd1.CurrentRow.Index).Cells("Descricao").FormattedValue.ToString()
     End Sub
