@@ -81,12 +81,13 @@ Public Class f_GrupoFiscal_Find
 
     Private Sub grd1_SelectionChanged(sender As Object, e As System.EventArgs) Handles grd1.SelectionChanged
         On Error Resume Next
-        ' With no current row this fails silently and lblCodigo keeps its previous code.
+        lblCodigo.Text = ""
+        ' With no current row this fails silently and lblCodigo stays empty.
         lblCodigo.Text = grd1.Rows(grd1.CurrentRow.Index).Cells("Codigo").FormattedValue.ToString
     End Sub
 
     Private Sub grd1_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles grd1.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = 13 AndAlso grd1.CurrentRow IsNot Nothing Then
             Confirma_Codigo()
         End If
     End Sub
