@@ -74,7 +74,12 @@ Public Class f_GrupoProdutos_Find
                 Exit Sub
             Else
                 f_Produtos_Edit.lblCodGrupo.Text = lblCodigo.Text
-                f_Produtos_Edit.lblNGrupo.Text = grd1.Rows(grd1.CurrentRow.Index).Cells("Descricao").FormattedValue.ToString
+                Dim xNode() As TreeNode = tvGrupo.Nodes.Find(lblCodigo.Text, True)
+                If xNode.Length > 0 Then
+                    f_Produtos_Edit.lblNGrupo.Text = xNode(0).Text
+                Else
+                    f_Produtos_Edit.lblNGrupo.Text = grd1.Rows(grd1.CurrentRow.Index).Cells("Descricao").FormattedValue.ToString
+                End If
                 f_Produtos_Edit.Produtos_Atualiza_Grupo()
             End If
         End If
