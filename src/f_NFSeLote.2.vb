@@ -48,6 +48,7 @@ Partial Public Class f_NFSeLote
                                 DtRow9 = DtTab9.Rows(0)
                             Else
                                 MsgBox("erro")
+                                Continue For
                             End If
                             ' The database row is written before the grid, so the grid shows NFS-e
                             ' only after Update has run.
@@ -201,6 +202,7 @@ Partial Public Class f_NFSeLote
                     grdLote.Rows(nLin).Cells("Seleciona").Value = False
                     TempoMilisec(3000, True)
                     LblProcessando.Text = ""
+                    Continue For
                 End If
                 If grdLote.Rows(nLin).Cells("Numero").FormattedValue.ToString = "" Then
                     MsgBox("Erro no número do endereço do cliente.", MsgBoxStyle.Information, "Aviso")
@@ -231,6 +233,9 @@ Partial Public Class f_NFSeLote
 
         ' This runs only after all selected rows passed the checks above.
         Fiscal_NFSe.Gera_NFSeLote_XML()
+
+        grdLote.Enabled = True
+        cmdNotasLote.Enabled = True
     End Sub
 
     ''' <summary>
@@ -266,6 +271,7 @@ Partial Public Class f_NFSeLote
                     DtRow9 = DtTab9.Rows(0)
                 Else
                     MsgBox("erro")
+                    Continue For
                 End If
 
                 ' Clearing RPS and Situacao returns the receivable to "not sent", so a later batch
@@ -314,6 +320,8 @@ Partial Public Class f_NFSeLote
         Next
         If Not IsNumeric(txtISSQN.Text) Then
             MsgBox("Valor do percentual de ISSQN inválido.", MsgBoxStyle.Information, "Aviso")
+            cmdNotasLote50.Enabled = True
+            cmdAtualizaGeral.Enabled = True
             Exit Sub
         End If
 
@@ -347,6 +355,8 @@ Partial Public Class f_NFSeLote
                 ' a new NFS-e is generated.
                 If grdLote.Rows(nLin).Cells("Situacao").FormattedValue.ToString = "RPS-Pendente" Then
                     MsgBox("RPS-Pendente não deve gerar nova NFS-e, atualize o status ou cancele-a primeiramente.", MsgBoxStyle.Information, "Aviso")
+                    cmdNotasLote50.Enabled = True
+                    cmdAtualizaGeral.Enabled = True
                     Exit Sub
                 End If
                 If grdLote.Rows(nLin).Cells("Situacao").FormattedValue.ToString = "NFS-e" Then
@@ -361,10 +371,14 @@ Partial Public Class f_NFSeLote
                     grdLote.Rows(nLin).Cells("Cliente").Style.BackColor = Color.Goldenrod
                     If nLin > 10 Then nLin = nLin - 5
                     grdLote.FirstDisplayedScrollingRowIndex = nLin
+                    cmdNotasLote50.Enabled = True
+                    cmdAtualizaGeral.Enabled = True
                     Exit Sub
                 End If
                 If grdLote.Rows(nLin).Cells("CodMunicipio").FormattedValue.ToString = "" Then
                     MsgBox("Erro no município.", MsgBoxStyle.Information, "Aviso")
+                    cmdNotasLote50.Enabled = True
+                    cmdAtualizaGeral.Enabled = True
                     Exit Sub
                 End If
 
@@ -373,6 +387,8 @@ Partial Public Class f_NFSeLote
         Next
         If lConfirm = False Then
             LblProcessando.Text = "Não existe NFS-e's selecionadas para gerar."
+            cmdNotasLote50.Enabled = True
+            cmdAtualizaGeral.Enabled = True
             Exit Sub
         End If
 
