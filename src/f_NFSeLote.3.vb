@@ -87,6 +87,7 @@ Inicio:
                         drcontaReceber = dtrContasReceber.Rows(0)
                     Else
                         MsgBox("erro")
+                        Continue For
                     End If
                     drcontaReceber("NumeroDocumento") = varNumeroRPS
                     drcontaReceber("TipoDocumento") = "NFS-e"
@@ -133,6 +134,7 @@ Inicio:
     Private Sub PN_BotaoFlat1_Click(sender As Object, e As EventArgs) Handles PN_BotaoFlat1.Click
         Dim drcontaReceber As DataRow
         PN_BotaoFlat1.Enabled = False
+        cmdAtualizaGeral.Enabled = False
         cmdNotasLote50.Enabled = False
         ' remove notas ja autorizadas
         Dim x As Integer
@@ -184,6 +186,7 @@ Inicio:
                         drcontaReceber = dtrContasReceber.Rows(0)
                     Else
                         MsgBox("erro")
+                        Continue For
                     End If
                     drcontaReceber("NumeroDocumento") = varNumeroRPS
                     drcontaReceber("TipoDocumento") = "NFS-e"
@@ -202,6 +205,7 @@ Inicio:
         LblProcessando.Text = "Processamento atualizado."
         LblStatus.Text = ""
         PN_BotaoFlat1.Enabled = True
+        cmdAtualizaGeral.Enabled = True
         cmdNotasLote50.Enabled = True
     End Sub
 
