@@ -109,13 +109,14 @@ Partial Public Class f_NFSeLote
             'não deve gerar uma nova nota se o retorno desta fora um RPS_Ok
             If grdLote.Rows(g).Cells("Situacao").FormattedValue.ToString = "NFS-e" Then
                 ' A row already issued as NFS-e does not stop the batch. It is deselected, and the
-                ' message stays up for 3000 ms. The remaining checks still run on it.
+                ' message stays up for 3000 ms. The remaining checks are skipped for it.
                 LblProcessando.Text = "NFS-e já emitida : " + grdLote.Rows(g).Cells("RPS").FormattedValue.ToString
 
                 grdLote.Rows(g).Cells("Seleciona").Value = False
 
                 AFuncoes.TempoMilisec(3000, True)
                 LblProcessando.Text = ""
+                Continue For
 
             End If
 
@@ -150,11 +151,14 @@ Partial Public Class f_NFSeLote
         grdLote.Enabled = False
         cmdNotasLote.Enabled = False
 
-        Call Fiscal_NFSe.Gera_NFSeLote_XML()
+        Try
+            Call Fiscal_NFSe.Gera_NFSeLote_XML()
 
-        LblProcessando.Text = "Lotes enviados.     " & DateTime.Now
-        grdLote.Enabled = True
-        cmdNotasLote.Enabled = True
+            LblProcessando.Text = "Lotes enviados.     " & DateTime.Now
+        Finally
+            grdLote.Enabled = True
+            cmdNotasLote.Enabled = True
+        End Try
 
     End Sub
 
@@ -185,6 +189,7 @@ Partial Public Class f_NFSeLote
             vRow = vTable.Rows(0)
         Else
             MsgBox("erro")
+            Exit Sub
         End If
 
         vRow("NumeroDocumento") = varNumeroDocumento
@@ -334,6 +339,7 @@ Partial Public Class f_NFSeLote
             vRow = vTable.Rows(0)
         Else
             MsgBox("erro")
+            Exit Sub
         End If
 
         vRow("NumeroDocumento") = grdLote.Rows(varRPSrow).Cells("RPS").FormattedValue.ToString
