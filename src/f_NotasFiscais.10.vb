@@ -32,9 +32,9 @@ Partial Public Class f_NotasFiscais
         Fiscal_NFe.Limpa_Migrate(True, True)
         Dim varCNF As String = txtNumeroIni.Text
         ' Drops everything from the first dot and pads to six digits, so "123.0" becomes "000123".
-        ' Text that is not numeric throws here.
-        If InStr(varCNF, ".") <> 0 Then varCNF = Format(Mid(varCNF, 1, InStr(varCNF, ".") - 1) * 1, "000000")
-        varCNF = Format(varCNF * 1, "000000")
+        ' Outside month mode, text that is not numeric throws here.
+        If cboTipoB.Text <> "por Mês" AndAlso InStr(varCNF, ".") <> 0 Then varCNF = Format(Mid(varCNF, 1, InStr(varCNF, ".") - 1) * 1, "000000")
+        If cboTipoB.Text <> "por Mês" Then varCNF = Format(varCNF * 1, "000000")
         Dim varXMLConsulta As String
 
         If cboTipoB.Text = "por Nota Fiscal" Then
@@ -44,7 +44,7 @@ Partial Public Class f_NotasFiscais
 
         If cboTipoB.Text = "por Cupom Fiscal" Then
             varXMLConsulta = "Consulta-" & varCNF & ".xml"
-            BancoDados.Comando_SQL("update vendaC set n_Cupomfiscal = RIGHT(concat('000000',n_Cupomfiscal),6) where vendaC.n_Cupomfiscal like '&" & MySqlHelper.EscapeString(txtNumeroIni.Text) & "%' ", False)
+            BancoDados.Comando_SQL("update vendaC set n_Cupomfiscal = RIGHT(concat('000000',n_Cupomfiscal),6) where vendaC.n_Cupomfiscal like '" & MySqlHelper.EscapeString(Split(txtNumeroIni.Text, ".")(0)) & "%' ", False)
             Fiscal_NFe.Gera_Consulta_NFCeNum(txtNumeroIni.Text, "", "", "")
         End If
 
@@ -187,8 +187,8 @@ Partial Public Class f_NotasFiscais
         Dim varResp = MsgBox("Ao editar esta operação será aproveitado somente os produtos lançados." & vbNewLine & "Após confirmado, será gerada uma NOVA operação." & vbNewLine & "Confirma esta edição ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Confirmação de nova operação")
         If varResp = MsgBoxResult.No Then Exit Sub
         sender.Enabled = False
-        If grdDet.Rows.Count = 0 Then Exit Sub
-        If grdDet.Rows(grdDet.CurrentRow.Index).Cells("Id").FormattedValue = "" Then Exit Sub
+        If grdDet.Rows.Count = 0 Then sender.Enabled = True : Exit Sub
+        If grdDet.Rows(grdDet.CurrentRow.Index).Cells("Id").FormattedValue = "" Then sender.Enabled = True : Exit Sub
         f_Vendas_Add.Show()
         f_Vendas_Add.Select()
         f_Vendas_Add.lblID.Text = grdDet.Rows(grdDet.CurrentRow.Index).Cells("Id").FormattedValue
@@ -201,8 +201,8 @@ Partial Public Class f_NotasFiscais
 
     Private Sub cmdAbrir_Click(sender As Object, e As EventArgs) Handles cmdAbrir.Click
         sender.Enabled = False
-        If grdDet.Rows.Count = 0 Then Exit Sub
-        If grdDet.Rows(grdDet.CurrentRow.Index).Cells("Id").FormattedValue = "" Then Exit Sub
+        If grdDet.Rows.Count = 0 Then sender.Enabled = True : Exit Sub
+        If grdDet.Rows(grdDet.CurrentRow.Index).Cells("Id").FormattedValue = "" Then sender.Enabled = True : Exit Sub
         f_Vendas_Add.Show()
         f_Vendas_Add.Select()
         f_Vendas_Add.lblID.Text = grdDet.Rows(grdDet.CurrentRow.Index).Cells("Id").FormattedValue
