@@ -222,7 +222,7 @@ Partial Public Class f_NotasFiscais
             ' Left-pads the stored receipt numbers to six digits, as "45" to "000045"; longer
             ' values keep their last six. Quotes and backslashes in the typed number are doubled,
             ' so it cannot break the SQL string.
-            Comando_SQL("update vendaC set n_Cupomfiscal = RIGHT(concat('000000',n_Cupomfiscal),6) where vendaC.n_Cupomfiscal like '&" & txtNumeroIni.Text.Replace("\", "\\").Replace("'", "''") & "%' ", False)
+            Comando_SQL("update vendaC set n_Cupomfiscal = RIGHT(concat('000000',n_Cupomfiscal),6) where vendaC.n_Cupomfiscal like '" & Split(txtNumeroIni.Text, ".")(0).Replace("\", "\\").Replace("'", "''") & "%' ", False)
 
             Dim varChave As String
             Dim varCodigoNF As String
@@ -230,8 +230,8 @@ Partial Public Class f_NotasFiscais
             varChave = ""
             varCodigoNF = ""
             varData = ""
-            ' Unlike the NFe branch, this reads the current grid row on every tab except 7.
-            If Not (Me.tab1.SelectedIndex = 7) Then
+            ' As in the NFe branch, this reads the current grid row only on tab 0.
+            If Me.tab1.SelectedIndex = 0 Then
                 varChave = Somente_Numero(Me.grdDet.Rows(Me.grdDet.CurrentRow.Index).Cells("DocChave").FormattedValue)
                 varCodigoNF = Somente_Numero(Me.grdDet.Rows(Me.grdDet.CurrentRow.Index).Cells("DocCodigoNF").FormattedValue)
                 varData = Me.grdDet.Rows(Me.grdDet.CurrentRow.Index).Cells("Data").FormattedValue
