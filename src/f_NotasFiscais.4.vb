@@ -55,13 +55,13 @@ Partial Public Class f_NotasFiscais
         Else
             If varSistemaVersao = "cusco" Then
                 ' When no sale carries this number, the newest sale of the same series with the
-                ' returned cNF, on or after the authorization date, is used. It then receives the
-                ' number in N_CupomFiscal.
-                varComandoSQL = "Select * from VendaC Where CodigoNF = @CodigoNF and DataOperacao >= @DataOperacao and  NumeroSerie = @Serie Order by Id Desc;"
+                ' returned cNF, on or after the authorization date when there is one, is used. It
+                ' then receives the number in N_CupomFiscal.
+                varComandoSQL = "Select * from VendaC Where CodigoNF = @CodigoNF and (@DataOperacao is null or DataOperacao >= @DataOperacao) and  NumeroSerie = @Serie Order by Id Desc;"
                 Tabela = New MySql.Data.MySqlClient.MySqlDataAdapter(varComandoSQL, ADOCom)
                 Tabela.SelectCommand.Parameters.AddWithValue("@CodigoNF", varSEFAZ_cNF)
-                ' CDate raises an error when the authorization date is not a valid date.
-                Tabela.SelectCommand.Parameters.AddWithValue("@DataOperacao", Format(CDate(varSEFAZ_DataAutorizacao), "yyyy-MM-dd"))
+                ' An authorization date that is not a valid date is passed as null and skips the date filter.
+                Tabela.SelectCommand.Parameters.AddWithValue("@DataOperacao", If(IsDate(varSEFAZ_DataAutorizacao), CObj(Format(CDate(varSEFAZ_DataAutorizacao), "yyyy-MM-dd")), DBNull.Value))
                 Tabela.SelectCommand.Parameters.AddWithValue("@Serie", sPDV)
                 RegistrosVenda = New DataTable
                 ' A new builder is needed because the adapter was replaced. Update must run
