@@ -49,10 +49,9 @@ Partial Public Class f_NotasFiscais
         Dim varTipoNotaEntradaSaida As String
 
 
-        ' Reads by child position under ide, not by element name. An extra or reordered element
-        ' would shift both values.
-        varVG_NumeroNota = xmlNode.ChildNodes(6).InnerText
-        varVG_Serie = xmlNode.ChildNodes(5).InnerText
+        ' Reads nNF and serie under ide by element name, so their position does not matter.
+        varVG_NumeroNota = xmlNode.SelectSingleNode("nfe:nNF", ns).InnerText
+        varVG_Serie = xmlNode.SelectSingleNode("nfe:serie", ns).InnerText
 
         xmlNode = xmlDoc.SelectSingleNode(patchNotas & "nfe:NFe/nfe:infNFe/nfe:ide/nfe:dhEmi", ns)
         varVG_DataEmissao = xmlNode.InnerText
@@ -94,11 +93,11 @@ Partial Public Class f_NotasFiscais
         If dt.Rows.Count > 0 Then
             tr = dt.Rows.Item(0)
         Else
-            Dim vVG_Total As String = Replace(Format("132133", "0.00"), ",", ".")
+            Dim vVG_Total As String = xmlDoc.SelectSingleNode(patchNotas & "nfe:NFe/nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vNF", ns).InnerText
 
             SQL = "Select * from VendaC Where DataIND = @DataIND and TotalVenda = @TotalVenda and N_NFe is null  ;"
             da = New MySqlDataAdapter(SQL, ADOCom)
-            da.SelectCommand.Parameters.AddWithValue("@DataIND", varVG_NumeroNota)
+            da.SelectCommand.Parameters.AddWithValue("@DataIND", Format(CDate(LeftPN(varVG_DataEmissao, 10)), "yyyyMMdd"))
             da.SelectCommand.Parameters.AddWithValue("@TotalVenda", vVG_Total)
             dt.Clear()
             cb = New MySqlCommandBuilder(da)
