@@ -318,11 +318,11 @@ ContinuaLoop:
         If Verifica_Caixa_Aberto(True, varCaixa, Now, varSequenciaCaixa) = False Then
             Exit Sub
         End If
+        Dim rand As New Random
         For i = 0 To Dtb_Consulta.Rows.Count - 1
             adpPgto.Fill(Dtb_Pgto)
             rowPgto = Dtb_Pgto.NewRow()
             Dtb_Pgto.Rows.Add(rowPgto)
-            Dim rand As New Random
             ' Key is yyMMdd, HHmmss, the unpadded millisecond and a random 0 to 998, so its length
             ' varies between rows.
             varData = Format(Now, "yyMMdd") & Format(TimeOfDay(), "HHmmss") & Now.Millisecond & rand.Next(0, 999)
@@ -366,7 +366,7 @@ ContinuaLoop:
         If cboSerie.Visible = True Then
             For d = 0 To grdDet.Rows.Count - 1
                 Dim varSerie As String = grdDet.Rows(d).Cells("Serie").FormattedValue.ToString
-                Dim varPosicao As Integer = cboSerie.FindString(varSerie)
+                Dim varPosicao As Integer = cboSerie.FindStringExact(varSerie)
                 If varPosicao = -1 Then
                     cboSerie.Items.Add(varSerie)
                 End If
@@ -382,7 +382,7 @@ ContinuaLoop:
         If cboSerie.Visible = True Then
             For d = 0 To grdDet.Rows.Count - 1
                 Dim varSerie As String = grdDet.Rows(d).Cells("Serie").FormattedValue.ToString
-                Dim varPosicao As Integer = cboSerie.FindString(varSerie)
+                Dim varPosicao As Integer = cboSerie.FindStringExact(varSerie)
                 If varPosicao = -1 Then
                     cboSerie.Items.Add(varSerie)
                 End If
@@ -402,6 +402,11 @@ ContinuaLoop:
             varSubXMLaProcessado = New DirectoryInfo(Path_Local(varPastaXML & "\" & Format(cmdDtSped.Value, "yyyy-MM") & "\" & "NFe" & "\"))
         Else
             varSubXMLaProcessado = New DirectoryInfo(Path_Local(varVGPastaMigrate & "Arquivos\XML"))
+        End If
+
+        If Not varSubXMLaProcessado.Exists Then
+            MsgBox("Pasta não encontrada: " & varSubXMLaProcessado.FullName, MsgBoxStyle.Information, "Aviso")
+            Exit Sub
         End If
 
         ' Only .xml files directly in the folder are read, not subfolders.
