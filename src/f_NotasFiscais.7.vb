@@ -48,10 +48,9 @@ Partial Public Class f_NotasFiscais
         End If
 
         Dim node_Nota = node_loja
-        ' These read ide children by position, so they depend on the element order of the layout.
-        ' An extra or missing element before them shifts both values.
-        Dim varNotaNumer = node_Nota.ChildNodes(6).InnerText
-        Dim varECF = node_Nota.ChildNodes(5).InnerText
+        ' These read ide children by name, so they do not depend on the element order of the layout.
+        Dim varNotaNumer = node_Nota.SelectSingleNode("nfe:nNF", nsMgr).InnerText
+        Dim varECF = node_Nota.SelectSingleNode("nfe:serie", nsMgr).InnerText
 
         node_loja = xmlDoc.SelectSingleNode(varNodePai1 & "nfe:NFe/nfe:infNFe/nfe:ide/nfe:mod", nsMgr)
         Dim varTipoModelo = node_loja.InnerText
@@ -129,7 +128,7 @@ Partial Public Class f_NotasFiscais
             Do While True
                 If varTipoModelo = "65" Then
                     '-----IMPORTAR MESMO QUE TENHA ECF IGUAL--------------'
-                    If dr("TotalVenda") * 1 <> (CDbl(varVProd.Replace(".", ",")) * 1) - (CDbl(varVST.Replace(".", ",")) * 1) Then
+                    If Math.Round(CDbl(dr("TotalVenda")), 2) <> Math.Round(CDbl(varVProd.Replace(".", ",")) - CDbl(varVST.Replace(".", ",")), 2) Then
                         If varRegistro >= dtC.Rows.Count - 1 Then
                             dr = dtC.NewRow
                             dtC.Rows.Add(dr)
@@ -322,13 +321,17 @@ Partial Public Class f_NotasFiscais
             'Não identificada -->14 Crédito loja
 
             node_loja = xmlDoc.SelectSingleNode(varNodePai1 & "nfe:NFe/nfe:infNFe", nsMgr)
-            ' Every pag child of infNFe is posted. Form and amount are read by position as its
-            ' first and second children.
+            ' Every pag child of infNFe is posted. Form and amount are read by name as tPag and
+            ' vPag, from its detPag group when there is one.
             For varX = 0 To node_loja.ChildNodes.Count - 1
                 If node_loja.ChildNodes(varX).Name = "pag" Then
-                    Dim pagForma As String = node_loja.ChildNodes(varX).ChildNodes(0).InnerText
+                    Dim pagNode As XmlNode = node_loja.ChildNodes(varX)
+                    If pagNode.SelectSingleNode("nfe:detPag", nsMgr) IsNot Nothing Then
+                        pagNode = pagNode.SelectSingleNode("nfe:detPag", nsMgr)
+                    End If
+                    Dim pagForma As String = pagNode.SelectSingleNode("nfe:tPag", nsMgr).InnerText
 
-                    Dim pagTxtX As String = node_loja.ChildNodes(varX).ChildNodes(1).InnerText
+                    Dim pagTxtX As String = pagNode.SelectSingleNode("nfe:vPag", nsMgr).InnerText
                     pagTxtX = pagTxtX.Replace(".", ",")
 
                     Dim XADO_X As New MySqlDataAdapter
@@ -397,11 +400,14 @@ Partial Public Class f_NotasFiscais
             Else
 
                 ' An item missing on a matched sale deletes all its items once, then switches to
-                ' insert mode. varIncluir keeps the delete from running again.
+                ' insert mode and restarts from the first item. varIncluir keeps the delete from
+                ' running again.
                 If Not varIncluir Then
                     '-exclui todos os itens
                     Comando_SQL("Delete from VendaI Where Id_Referencia = 'VDC-" & Id_NovoChave & "'", False)
                     varIncluir = True
+                    varItem = 1
+                    Continue Do
                 End If
 
 
