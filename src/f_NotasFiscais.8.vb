@@ -91,8 +91,8 @@ REENVIAR:
         ' or 395 ("09"), and it is recorded before any message is shown.
         If varNFeCodigoRetorno <> "100" Then
             varSEFAZ_Situacao = "-"
-            If varErroRetorno <> "" Then
-                varSEFAZ_Mensagem = varErroRetorno
+            If varErroMsg <> "" Then
+                varSEFAZ_Mensagem = varErroMsg
             End If
             If varNFeCodigoRetorno = "101" Then
                 varSEFAZ_Situacao = "02"
