@@ -37,6 +37,7 @@ Partial Public Class f_NotasFiscais
         Dim dUltDia As Date = System.DateTime.Now.AddDays(-1000)
         Dim sDataTamp As String
 
+        Try
         Do
 
             If oSheet.Cells(X, 6).value = "" Then Exit Do
@@ -122,7 +123,7 @@ Partial Public Class f_NotasFiscais
                     GravaLogTXT("c:\NFCe-Consultas.TXT", sDia & "." & sDataTamp & " Retorno : " & sProtoc)
 
                     ' Coupon 123, series 1 is stored as "NFCe-000123-1.xml".
-                    Dim sNomeXML As String = "NFCe-" & Format(CDbl(sDia) * 1, "000000-" & sDataTamp) & ".xml"
+                    Dim sNomeXML As String = "NFCe-" & Format(CDbl(sDia) * 1, "000000") & "-" & sDataTamp & ".xml"
                     ' The month folder scanned after the loop is built from dRunData, which is
                     ' passed to these calls.
                     Fiscal_NFe.XML_DadosNF(sRetorno, dRunData, "", "", "", "", "", "", "", "", "", "", "")
@@ -142,6 +143,14 @@ Partial Public Class f_NotasFiscais
 
             X += 1
         Loop While X <= 99000
+        Catch
+            oBooks.Close(False)
+            oExcel.Quit()
+            releaseObject(oExcel)
+            releaseObject(oBooks)
+            releaseObject(oSheet)
+            Throw
+        End Try
 
         oBooks.SaveAs("c:\NFCe-" & Somente_Numero(System.DateTime.Now) & ".XLSX")
         ' After SaveAs the workbook refers to the new file, so Close(True) writes there and
