@@ -81,7 +81,9 @@ Partial Public Class f_Orcamento_Add
                                 ' With a valid start date but no valid end date, the promotion has
                                 ' no end and applies from the start date on. Without a valid start
                                 ' date it never applies.
-                                varPreco = dt.Rows(0).Item("PrecoPromocao").ToString * 1
+                                If Not Format(CDate(dt.Rows(0).Item("DataEntradaPromocao").ToString), "yyyyMMdd") > Format(Date.Now, "yyyyMMdd") Then
+                                    varPreco = dt.Rows(0).Item("PrecoPromocao").ToString * 1
+                                End If
                             End If
                         End If
                     End If
@@ -108,7 +110,7 @@ Partial Public Class f_Orcamento_Add
                 ' If that also finds nothing, the function returns "".
                 Verifica_Existe = True
                 If IsNumeric(varCodigoBarras) Then varCodigoBarras = Format(varCodigoBarras * 1, "000000")
-                Sql = "Select codigoproduto, precovenda from produtos where CodigoProduto = @CodigoProduto " _
+                Sql = "Select codigoproduto, precovenda, PrecoPromocao, DataEntradaPromocao, DataFimPromocao from produtos where CodigoProduto = @CodigoProduto " _
                     & " Order by CodigoProduto desc"
             End If
         Loop
@@ -194,8 +196,10 @@ Partial Public Class f_Orcamento_Add
                             End If
                         End If
                     Else
-                        grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").Value = dt.Rows(0).Item("PrecoPromocao").ToString * 1
-                        grdProd.Rows(grdProd.CurrentRow.Index).Cells("Promocao").Value = "1"
+                        If Not Format(CDate(dt.Rows(0).Item("DataEntradaPromocao").ToString), "yyyyMMdd") > Format(Date.Now, "yyyyMMdd") Then
+                            grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").Value = dt.Rows(0).Item("PrecoPromocao").ToString * 1
+                            grdProd.Rows(grdProd.CurrentRow.Index).Cells("Promocao").Value = "1"
+                        End If
                     End If
                 End If
             End If
@@ -289,6 +293,7 @@ Partial Public Class f_Orcamento_Add
 
         ' Components are appended after the last grid row and not inserted at the kit's row, so
         ' the index passed in is replaced here.
+        Dim varRowKit As Integer = varRowProd
         varRowProd = grdProd.Rows.Count - 1
         For i As Integer = 0 To dt.Rows.Count - 1
             grdProd.Rows.Add()
@@ -305,7 +310,7 @@ Partial Public Class f_Orcamento_Add
 
         grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1)
         grdProd.Refresh()
-        grdProd.Rows.Remove(grdProd.Rows(varRowProd - 1))
+        grdProd.Rows.Remove(grdProd.Rows(varRowKit))
     End Sub
 
 #End Region
@@ -320,6 +325,11 @@ Partial Public Class f_Orcamento_Add
         txtNome.Text = ""
         txtCPF.Text = ""
         LblContasVencidas.Visible = False
+        lblEndereco.Text = ""
+        lblBairro.Text = ""
+        lblMunicipio.Text = ""
+        lblTelefone.Text = ""
+        cboTabela.Visible = False
 
         If txtCliente.Text = "" Then
             Exit Sub
