@@ -163,9 +163,9 @@ Partial Public Class f_Orcamento_Add
         If varNome = "CodBarras" Then
             ' A "*" in this cell means the entry sets the quantity and does no product lookup. A
             ' non-numeric prefix falls back to a quantity of 1, and the barcode cell is cleared.
-            If InStr(grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString, "*") Then
+            If InStr(grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").FormattedValue.ToString, "*") Then
                 Dim varQtd As String
-                varQtd = grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString
+                varQtd = grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").FormattedValue.ToString
                 varQtd = LeftPN(varQtd, Len(varQtd) - 1)
                 If IsNumeric(varQtd) = False Then
                     varQtd = "1"
