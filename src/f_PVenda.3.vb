@@ -48,6 +48,7 @@ Partial Public Class f_PVenda
 
         If Usuario_Acesso("PreVenda", 1, AFuncoes.varSNO.S, "") = False Then
             Me.Dispose()
+            Exit Sub
         End If
 
         Skin_Form(Me, 4)
