@@ -102,7 +102,7 @@ Partial Public Class f_PVenda
             ' For the second pass, a numeric code is padded to six digits, so 42 becomes 000042.
             If IsNumeric(varCodigoBarras) Then varCodigoBarras = Format((varCodigoBarras * 1), "000000")
 
-            strSQL = "Select codigoproduto, precovenda from produtos where CodigoProduto = @CodigoBarras " & " Order by CodigoProduto desc"
+            strSQL = "Select codigoproduto, precovenda, PrecoPromocao, DataEntradaPromocao, DataFimPromocao from produtos where CodigoProduto = @CodigoBarras " & " Order by CodigoProduto desc"
         Loop
 
     End Function
