@@ -39,13 +39,17 @@ Partial Public Class f_Pagamentos
 
         ' This sits outside the Try, so its exceptions still escape the Load handler.
         Call Carrega_Cartoes()
-        ' Any failure here is swallowed so the form still opens; if Procura_CE throws,
-        ' Procura_Convenios is skipped.
+        ' A failure in either loader is reported and the form still opens; each loader runs
+        ' even if the other one throws.
         Try
             Call Procura_CE()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+        Try
             Call Procura_Convenios()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
         ' This throws if cboMoedas has no items; it runs even when the loaders above failed.
         cboMoedas.SelectedIndex = 0
