@@ -175,7 +175,7 @@ Partial Public Class f_Pagamentos
             If cboMoedas.SelectedIndex > 0 Then
                 ' A foreign-currency payment must cover the whole remaining amount, so it cannot
                 ' be split.
-                If CDbl(txtDinheiro.Text) * 1 < CDbl(lblValorPagar.Text) * 1 Then
+                If IsNumeric(lblValorPagar.Text) AndAlso CDbl(txtDinheiro.Text) * 1 < CDbl(lblValorPagar.Text) * 1 Then
                     MsgBox("Valor em moeda estrangeira deve ser igual ou maior que o valor total compra.", vbOKOnly + vbInformation, "Aviso")
                     Exit Sub
                 End If
@@ -541,7 +541,7 @@ Partial Public Class f_Pagamentos
         lblJuros.Text = CDbl(txtCartaoValor.Text) * varJur / 100
         Calcula_Troco()
         If IsNumeric(lblValorPagar.Text) Then
-            lblValorPagar.Text = Format((CDbl(lblValorPagar.Text) * 1) + CDbl(lblJuros.Text), "0.00")
+            lblValorPagar.Text = Format(CDbl(lblValorPagar.Text) * 1, "0.00")
         End If
         txtCartaoValor.Text = lblValorPagar.Text
 
