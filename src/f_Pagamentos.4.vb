@@ -72,11 +72,10 @@ Partial Public Class f_Pagamentos
                             Dim Dia_Mes As String = Format(DateTime.Now.Day * 1, "00")
 
                             ' Each row is one month after the previous one, counted from the
-                            ' edited date. AddMonths is applied step by step, so a day 31 becomes
-                            ' 28 or 29 after February and stays there for every later month.
+                            ' edited date. Every month is added to the edited date itself, so a day 31
+                            ' becomes 28 or 29 only in February and returns to 31 in later months.
                             For i As Integer = 0 To grdVencimentos.RowCount - 1
-                                grdVencimentos.Rows(i).Cells("Vencimento").Value = Format(Dt_data, "dd/MM/yyyy")
-                                Dt_data = Dt_data.AddMonths(1)
+                                grdVencimentos.Rows(i).Cells("Vencimento").Value = Format(Dt_data.AddMonths(i), "dd/MM/yyyy")
                             Next
                         End If
                     End If
@@ -402,7 +401,7 @@ Partial Public Class f_Pagamentos
         End If
 
         ' A vale credit may not exceed the amount still due.
-        If txtValeCredito.Text * 1 > lblValorPagar.Text * 1 Then
+        If lblValorPagar.Text <> "" AndAlso txtValeCredito.Text * 1 > lblValorPagar.Text * 1 Then
             MsgBox("Valor de crédito utilizado não pode ser superior ao valor a pagar.", vbInformation, "Aviso")
             Exit Sub
         End If
@@ -451,6 +450,10 @@ Partial Public Class f_Pagamentos
 
         ' The combo text must contain "·". The part before it becomes the description, and up to 9
         ' characters after it become the code: "Name·123" gives "Cvn.123".
+        If InStr(cboConvenio.Text, "·") = 0 Then
+            MsgBox("Selecione um convênio.", vbInformation, "Aviso")
+            Exit Sub
+        End If
         Dim varCodigo As String = "Cvn." & Mid(cboConvenio.Text, InStr(cboConvenio.Text, "·") + 1, 9)
         grdPgtos.Rows.Add(varCodigo, Trim(Trim(Mid(cboConvenio.Text, 1, InStr(cboConvenio.Text, "·") - 1))), txtValorConvenio.Text, txtValorConvenio.Text)
         Calcula_Troco()
