@@ -28,6 +28,7 @@ Partial Public Class f_Produtos
     Private Sub f_Produtos_Cad_Load(sender As Object, e As EventArgs) Handles Me.Load
         If Usuario_Acesso("CadastroProdutos", 1, varSNO.S, "") = False Then
             Me.Dispose()
+            Exit Sub
         End If
 
         ' When products are managed on the web, the save, delete and new buttons are hidden and a
