@@ -435,6 +435,7 @@ Partial Public Class f_Produtos
         ' All of the product's subprodutos are deleted and rebuilt from the grid, and rows with an
         ' empty GradeCodProd are not written back.
         Comando_SQL("Delete from subprodutos where CodigoProduto = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(txtCodigo.Text) & "'", False)
+        Dim varAleatorio As New Random
 
         For n = 0 To grdGrade.Rows.Count - 1
             If grdGrade.Rows(n).Cells("GradeCodProd").FormattedValue.ToString <> "" Then
@@ -458,7 +459,6 @@ Partial Public Class f_Produtos
                 End If
 
                 ' This uses the same key scheme as Grava_Registro.
-                Dim varAleatorio As New Random
                 Dim Id_Chave As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varAleatorio.Next(0, 999)
                 linha("Id_Chave") = Id_Chave
                 linha("CodigoProduto") = Me.txtCodigo.Text
