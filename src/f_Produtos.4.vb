@@ -197,6 +197,7 @@ Partial Public Class f_Produtos
         Dim varExcluirSub As New MySqlCommand("Delete from subprodutos where CodigoProduto = @CodigoProduto", ADOCom)
         varExcluirSub.Parameters.AddWithValue("@CodigoProduto", txtCodigo.Text)
         varExcluirSub.ExecuteNonQuery()
+        Dim Randomico As New Random
         For i As Integer = 0 To grdProd.Rows.Count - 1
             If grdProd.Rows(i).Cells("Descricao").FormattedValue.ToString <> "" Then
                 ' This query is used to get a table with the subprodutos columns for the command
@@ -216,10 +217,9 @@ Partial Public Class f_Produtos
                     varDRow("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
                     varDRow("Cabin_Loja") = varVG_Empresa.CodigoLoja
                 End If
-                Dim Randomico As New Random
-                ' The key is yyMMdd, then HHmmss, then the unpadded millisecond, then a random
-                ' number from 0 to 998, so its length varies.
-                Dim varIdChave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & Randomico.Next(0, 999)
+                ' The key is yyMMdd, then HHmmss, then the millisecond padded to three digits, then a
+                ' random number from 0 to 998 padded to three digits.
+                Dim varIdChave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(Randomico.Next(0, 999), "000")
 
                 varDRow("Id_Chave") = varIdChave
                 varDRow("CodigoProduto") = txtCodigo.Text
