@@ -18,7 +18,7 @@ Public Class f_ProdutosCad2
     Private Sub Desenha(ByVal vartes As String)
 
         Dim canetaVermelha As New Pen(Color.Red)
-        Dim botaoGrafx As Graphics
+        Dim botaoGrafx As Graphics = Me.CreateGraphics()
 
         botaoGrafx.DrawLine(canetaVermelha, 0, 0, 200, 200)
         canetaVermelha.Dispose()
