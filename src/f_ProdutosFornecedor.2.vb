@@ -267,8 +267,9 @@ Partial Public Class f_ProdutosFornecedor
 
         ' The per-store columns are summed into Estoque, and its header becomes "Est. Total". For
         ' example, Est_000001 = 5 and Est_000002 = 3 give 8. Non-numeric cells are skipped.
-        If lsLoja <> "" Then
+        If lsLoja <> "" Or chkVendasM.Checked = True Then
             For lbc = 0 To grdProd.Rows.Count - 1
+                If lsLoja <> "" Then
                 Dim ltlSaldo As String = "0"
                 For lb2 = 0 To grdProd.Columns.Count - 1
                     If grdProd.Columns(lb2).Name Like "Est_*" Then
@@ -284,6 +285,7 @@ Partial Public Class f_ProdutosFornecedor
 
                 LblStatus.Text = "Somando estoques... " & grdProd.Rows.Count - 1 - lbc
                 Application.DoEvents()
+                End If
                 If chkVendasM.Checked = True Then
                     ' lblCodigo is set to this row's product before Procura_Vendas. The grdVendas
                     ' rows that follow are then bucketed by the month of DataVd.
