@@ -123,11 +123,12 @@ Partial Public Class f_ProdutosFornecedor
         ' The workbook is opened read-only from the template and closed unsaved, so the template
         ' file is never changed.
         Dim xlsApp As Excel.Application = New Excel.Application
+        Dim varAreaTrabalho As Excel.Workbook = Nothing
+        Dim varPlan As Excel.Worksheet = Nothing
+        Try
         xlsApp.Visible = False
 
-        Dim varAreaTrabalho As Excel.Workbook
         varAreaTrabalho = xlsApp.Workbooks.Open(App_Path() & "\docs\Estoque_CustoVenda.xlsx", , True)
-        Dim varPlan As Excel.Worksheet
         varPlan = varAreaTrabalho.Worksheets("sheet1")
 
         varPlan.Cells(2, 4) = varVG_Empresa.NomeFantasia
@@ -172,8 +173,8 @@ Partial Public Class f_ProdutosFornecedor
             ' cell.
             varPlan.Cells(9 + i, 6) = grdProd.Rows(i - 1).Cells("Estoque").FormattedValue.ToString.Replace(",", ".")
             varPlan.Cells(9 + i, 7) = grdProd.Rows(i - 1).Cells("Unidade").FormattedValue.ToString
-            varPlan.Cells(9 + i, 8) = "'" & Format(CDbl(grdProd.Rows(i - 1).Cells("Custo").FormattedValue.ToString * 1), "0.00")
-            varPlan.Cells(9 + i, 9) = "'" & Format(CDbl(grdProd.Rows(i - 1).Cells("Venda").FormattedValue.ToString * 1), "0.00")
+            If IsNumeric(grdProd.Rows(i - 1).Cells("Custo").FormattedValue.ToString) Then varPlan.Cells(9 + i, 8) = "'" & Format(CDbl(grdProd.Rows(i - 1).Cells("Custo").FormattedValue.ToString * 1), "0.00")
+            If IsNumeric(grdProd.Rows(i - 1).Cells("Venda").FormattedValue.ToString) Then varPlan.Cells(9 + i, 9) = "'" & Format(CDbl(grdProd.Rows(i - 1).Cells("Venda").FormattedValue.ToString * 1), "0.00")
 
             LblStatus.Text = "Gerando relatório... " & grdProd.RowCount - 1 - i
             Application.DoEvents()
@@ -184,11 +185,13 @@ Partial Public Class f_ProdutosFornecedor
         ' published.
         varPlan.ExportAsFixedFormat(Type:=Excel.XlFixedFormatType.xlTypePDF, Filename:="c:\EstoqueContagem.PDF", Quality:=Excel.XlFixedFormatQuality.xlQualityStandard, IncludeDocProperties:=False, IgnorePrintAreas:=True, From:=1, To:=99, OpenAfterPublish:=True)
 
-        varAreaTrabalho.Close(False)
+        Finally
+        If varAreaTrabalho IsNot Nothing Then varAreaTrabalho.Close(False)
         xlsApp.Quit()
         releaseObject(xlsApp)
-        releaseObject(varAreaTrabalho)
-        releaseObject(varPlan)
+        If varAreaTrabalho IsNot Nothing Then releaseObject(varAreaTrabalho)
+        If varPlan IsNot Nothing Then releaseObject(varPlan)
+        End Try
     End Sub
 
     Private Sub cmdImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImprimir.Click
@@ -244,6 +247,10 @@ Partial Public Class f_ProdutosFornecedor
         On Error Resume Next
         lblCodigo.Text = sender.Rows(sender.CurrentRow.Index).Cells("CodigoProduto").FormattedValue.ToString
         LblProcessando.Visible = True
+        grdVendas.DataSource = Nothing
+        grdCompras.DataSource = Nothing
+        LblQtdVd.Text = ""
+        LblValorVd.Text = ""
         Application.DoEvents()
         'Carrega dados das vendas de produto
         Procura_Vendas()
