@@ -415,8 +415,8 @@ Proxima_LinhaMin:
 
         Dim varIntervaloDias As Integer
         ' The divisor always comes from both pickers, even when a picker is unchecked and its date
-        ' filter is off. It is DateDiff in days, so equal start and end dates make it 0.
-        varIntervaloDias = DateDiff(DateInterval.Day, cmdMinDataIni.Value, cmdMinDataFIM.Value)
+        ' filter is off. It is DateDiff in days plus one, so equal start and end dates make it 1.
+        varIntervaloDias = DateDiff(DateInterval.Day, cmdMinDataIni.Value, cmdMinDataFIM.Value) + 1
 
         varWSQLV = varWSQLV & " group by VendaI.codigoproduto Order by VendaI.codigoproduto"
 
