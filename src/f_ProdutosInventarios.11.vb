@@ -88,9 +88,9 @@ Partial Public Class f_ProdutosInventarios
                     ' 95.00.
                     etq_ValorVista_D = Format((etq_ValorVista_D - ((etq_ValorVista_D * VendaDescMaxDin) / 100) * 1), "#,##0.00")
                     Dim etq_ValorPrazo_D As String = etq_ValorVista.Replace("R$ ", "")
-                    ' Discounted price minus price divided by CR_Parcelamento. For example, 95.00
-                    ' - 100.00 / 4 gives 70.00.
-                    etq_ValorPrazo_D = Format((etq_ValorVista_D - (etq_ValorPrazo_D / CR_Parcelamento) * 1), "#,##0.00")
+                    ' Price divided by CR_Parcelamento, taken as 1 when it is 0. For example,
+                    ' 100.00 / 4 gives 25.00.
+                    etq_ValorPrazo_D = Format((etq_ValorPrazo_D / If(CR_Parcelamento = 0, 1, CR_Parcelamento)) * 1, "#,##0.00")
 
                     ' The installment price is the undiscounted sale price, only reformatted.
                     Dim etq_ValorPrazo As String = Format((Trim(etq_ValorVista.Replace("R$", ""))) * 1, "#,##0.00")
