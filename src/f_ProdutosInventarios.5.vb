@@ -247,6 +247,7 @@ Partial Public Class f_ProdutosInventarios
             ' way as for a typed code.
             sender.Rows(sender.CurrentRow.Index).Cells.Item("EtqCodigoProduto").Value = Procura_CodigoBarras(sender.Rows(sender.CurrentRow.Index).Cells(2).FormattedValue.ToString)
             Procura_Produto_GrdEtq()
+            CalculaEtiquetas()
         End If
         If vColuna = "EtqCodigoProduto" Then
             Procura_Produto_GrdEtq()
