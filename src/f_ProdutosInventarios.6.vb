@@ -57,6 +57,7 @@ Partial Public Class f_ProdutosInventarios
         Dim oDoc As Microsoft.Office.Interop.Word.Document
 
         oWord = New Microsoft.Office.Interop.Word.Application
+        Try
         oDoc = oWord.Documents.Open(App_Path() & "\docs\" & cboEtiqueta.Text & ".docx", , True)
         oWord.Visible = False
         oWord.DisplayAlerts = Microsoft.Office.Interop.Word.WdAlertLevel.wdAlertsNone
@@ -136,7 +137,8 @@ Partial Public Class f_ProdutosInventarios
                         ' Undoing restores the [CodigoN], [DescricaoN] and other label
                         ' placeholders so the next page can be filled. The UndoClear before the
                         ' loop keeps company details and logo from being undone too.
-                        oDoc.Undo(50)
+                        Do While oDoc.Undo()
+                        Loop
                         Application.DoEvents()
                         nProximaPagina = False
                     End If
@@ -149,10 +151,12 @@ Partial Public Class f_ProdutosInventarios
             oWord.PrintOut()
         End If
         oDoc.Undo(50)
+        Finally
         oWord.Documents.Close(Microsoft.Office.Interop.Word.WdSaveOptions.wdDoNotSaveChanges)
         oWord.Quit()
         releaseObject(oDoc)
         releaseObject(oWord)
+        End Try
     End Sub
 
 End Class
