@@ -11,7 +11,8 @@ Partial Public Class f_ProdutosInventarios
     Private Sub EtiquetaXLS()
         Dim AppWd As New Word.Application
         Dim DocsWd As Word.Documents
-        Dim DocWd As Word.Document
+        Dim DocWd As Word.Document = Nothing
+        Try
 
         DocsWd = AppWd.Documents
         DocWd = DocsWd.Open(App_Path() & "\docs\" & cboEtiqueta.Text & ".docx", , True)
@@ -25,8 +26,8 @@ Partial Public Class f_ProdutosInventarios
         WordFindandReplacePicture(DocWd, "Logo", App_Path() & "\docs\Logo_48C.JPG", True)
 
         Dim varPercDesc As Double = Config_VeltaTia("VendaDescMaxDin", "0", False, False, "*", "")
-        ' Clearing the undo stack here keeps the company fields and logo, so each later Undo(50)
-        ' reverts only label placeholders filled since this point, at most 50 edits.
+        ' Clearing the undo stack here keeps the company fields and logo, so each later undo loop
+        ' reverts only label placeholders filled since this point.
         DocWd.UndoClear()
 
         Dim varCodigo As String = ""
@@ -113,7 +114,8 @@ Partial Public Class f_ProdutosInventarios
                         AppWd.PrintOut()
                         TempoMilisec(500, True)
                         Application.DoEvents()
-                        DocWd.Undo(50)
+                        Do While DocWd.Undo()
+                        Loop
 
                         Application.DoEvents()
                         varImprimir = False
@@ -129,12 +131,14 @@ Partial Public Class f_ProdutosInventarios
         End If
         DocWd.Undo(50)
 
+        Finally
         ' Closing without saving leaves the template file with its placeholders.
         AppWd.Documents.Close(Word.WdSaveOptions.wdDoNotSaveChanges)
 
         AppWd.Quit()
         releaseObject(DocWd)
         releaseObject(AppWd)
+        End Try
     End Sub
 
     Private Sub cmdEtiquetas_Click(sender As Object, e As EventArgs) Handles cmdEtiquetas.Click
@@ -153,7 +157,7 @@ Partial Public Class f_ProdutosInventarios
     ''' Situacao, and without the negatives box only items with counted stock above 0.
     ''' </summary>
     Private Sub cmdDetalhar_Click(sender As Object, e As EventArgs) Handles cmdDetalhar.Click
-        If Not IsDate(grdInventarios.Rows(grdInventarios.CurrentRow.Index).Cells("DataInventario").FormattedValue) Then
+        If grdInventarios.CurrentRow Is Nothing OrElse Not IsDate(grdInventarios.Rows(grdInventarios.CurrentRow.Index).Cells("DataInventario").FormattedValue) Then
             Exit Sub
         End If
         LblDataInventario.Text = grdInventarios.Rows(grdInventarios.CurrentRow.Index).Cells("DataInventario").FormattedValue
@@ -219,15 +223,19 @@ Partial Public Class f_ProdutosInventarios
 
         Dim app_xls As New Excel.Application
         app_xls.Visible = False
+        Dim wb_xls As Excel.Workbook = Nothing
+        Dim ws_plan1 As Excel.Worksheet = Nothing
+        Dim ws_estoqueC As Excel.Worksheet = Nothing
+        Try
 
-        Dim wb_xls As Excel.Workbook = app_xls.Workbooks.Open("C:\NCMs.xlsx")
-        Dim ws_plan1 As Excel.Worksheet = wb_xls.Worksheets("Plan1")
+        wb_xls = app_xls.Workbooks.Open("C:\NCMs.xlsx")
+        ws_plan1 = wb_xls.Worksheets("Plan1")
 
-        Dim ws_estoqueC As Excel.Worksheet = wb_xls.Worksheets("EstoqueC")
+        ws_estoqueC = wb_xls.Worksheets("EstoqueC")
 
         Dim varNCM As String
         '***********  NCMS  ********************************************
-        Dim varCriterio As String = " and ("
+        Dim varCriterio As String = " and (1=0 or "
         For linhaNcm As Integer = 3 To 270
             If ws_plan1.Cells(linhaNcm, 6).value = "S" Then
                 varNCM = ws_plan1.Cells(linhaNcm, 2).value
@@ -272,13 +280,15 @@ Partial Public Class f_ProdutosInventarios
         ws_estoqueC.Cells(i + 2, 7).value = varTotal
 
         wb_xls.SaveAs("c:\NCM-2.XLSX")
-        wb_xls.Close(True)
+        Finally
+        If wb_xls IsNot Nothing Then wb_xls.Close(False)
         app_xls.Quit()
 
         releaseObject(app_xls)
         releaseObject(wb_xls)
         releaseObject(ws_plan1)
         releaseObject(ws_estoqueC)
+        End Try
 
         MsgBox(MsgBoxResult.Ok)
 
