@@ -16,6 +16,7 @@ Partial Public Class f_ProdutosInventarios
         Dim ExcelWorkBook = ExcelApp.Workbooks.Open(AFuncoes.App_Path & "\docs\Estoque_Promocao.xlsx", , True)
         Dim ExcelWorkSheet As Excel.Worksheet
         ExcelWorkSheet = CType(ExcelWorkBook.Worksheets("sheet1"), Excel.Worksheet)
+        Try
         'VARIÁVEIS GERAIS
         ExcelWorkSheet.Cells(2, 4) = varVG_Empresa.NomeFantasia
         ExcelWorkSheet.Cells(3, 4) = varVG_Empresa.End_Rua & ", " & varVG_Empresa.End_Numero
@@ -110,12 +111,14 @@ Partial Public Class f_ProdutosInventarios
         ' writes the same fixed file, so each run overwrites the last.
         ExcelWorkSheet.ExportAsFixedFormat(Excel.XlFixedFormatType.xlTypePDF, "c:\EstoqueTabela.PDF",
                                            Excel.XlFixedFormatQuality.xlQualityStandard, False, True, 1, 99, True)
+        Finally
         'ENCERRANDO O PROCESSO EXCEL PARA LIBERAR MEMÓRIA
         ExcelWorkBook.Close(False)
         ExcelApp.Quit()
         releaseObject(ExcelApp)
         releaseObject(ExcelWorkBook)
         releaseObject(ExcelWorkSheet)
+        End Try
     End Sub
 
     ''' <summary>
@@ -234,6 +237,7 @@ Partial Public Class f_ProdutosInventarios
         Dim ExcelWorkBook = ExcelApp.Workbooks.Open(App_Path() & "\docs\Estoque_Contagem.xlsx", , True)
         Dim ExcelWorkSheet As Excel.Worksheet
         ExcelWorkSheet = CType(ExcelWorkBook.Worksheets("sheet1"), Excel.Worksheet)
+        Try
 
         'VARIÁVEIS GERAIS
         ExcelWorkSheet.Cells(2, 4) = varVG_Empresa.NomeFantasia
@@ -273,12 +277,14 @@ Partial Public Class f_ProdutosInventarios
         LblStatus.Text = ""
         ExcelWorkSheet.ExportAsFixedFormat(Excel.XlFixedFormatType.xlTypePDF, "c:\EstoqueContagem.PDF",
                                            Excel.XlFixedFormatQuality.xlQualityStandard, False, True, 1, 99, True)
+        Finally
         'ENCERRANDO O PROCESSO EXCEL PARA LIBERAR MEMÓRIA
         ExcelWorkBook.Close(False)
         ExcelApp.Quit()
         releaseObject(ExcelApp)
         releaseObject(ExcelWorkBook)
         releaseObject(ExcelWorkSheet)
+        End Try
     End Sub
 
     ''' <summary>
