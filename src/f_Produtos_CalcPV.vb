@@ -84,8 +84,13 @@ Public Class f_Produtos_CalcPV
         cmdCalcPVenda.Visible = False
 
         lblCustoNF.Text = "0,00"
+        lblICMSCompra.Text = "0,00"
+        lblIPI.Text = "0,00"
 
-        If Not IsNumeric(txtValorUnitario.Text) Then Return
+        If Not IsNumeric(txtValorUnitario.Text) Then
+            CalculaCustoOp()
+            Return
+        End If
 
         Dim varICMSC As Double = 0
 
@@ -204,11 +209,19 @@ Public Class f_Produtos_CalcPV
 
         Dim varPMargem As Double = varComis + varICMSV + varCartao + varDesconto + varDespesa + varPIScofins + varMargem
 
-        ' At 100% or more the divisor above becomes zero or negative. In that case only the
-        ' message is set, and the result fields keep the zeros written above.
+        ' At 100% or more the divisor above becomes zero or negative. In that case the
+        ' message is set, and the result fields are zeroed.
         If varPMargem >= 100 Then
 
             LblMensagem.Text = "Seu percentual de despesas e custos não podem superar 100% do seu preço de venda."
+
+            lblMarkupMin.Text = "0,00"
+            txtMarkup.Text = "0,00"
+            LblPVendaMin.Text = "0,00"
+            txtPrecoVenda.Text = "0,00"
+            lblPISCofins.Text = "0,00"
+            txtMargemRS.Text = "0,00"
+            lblLucroSDesc.Visible = False
 
         Else
 
