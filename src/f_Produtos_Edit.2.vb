@@ -35,6 +35,8 @@ Partial Public Class f_Produtos_Edit
                         Dim dif As Object = sender.Rows(crow).Cells("Sugestao").FormattedValue - sender.Rows(crow).Cells("Custo").FormattedValue
 
                         Dim Margem As String = (dif / sender.Rows(crow).Cells("Custo").FormattedValue) * 100
+                        ' As in aGravar below, the Margem column follows only when varCalMargem is "1".
+                        If varCalMargem = "1" Then sender.Rows(crow).Cells("Margem").Value = Format(CDbl(Margem), "0.0")
                     End If
                 End If
 
