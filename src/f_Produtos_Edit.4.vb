@@ -3,7 +3,14 @@ Imports MySql.Data.MySqlClient
 Partial Public Class f_Produtos_Edit
     Inherits Form
 
+    Private emProcura As Boolean
+    Private procuraPendente As Boolean
+
     Private Sub Procura_Produtos_Sugestao()
+        If emProcura Then
+            procuraPendente = True
+            Exit Sub
+        End If
         Dim xsql, juncoes, xfiltro, xorder As String
         Dim dt As New DataTable
         Dim da As MySqlDataAdapter
@@ -232,14 +239,21 @@ Partial Public Class f_Produtos_Edit
             End If
             s += 1
             ' DoEvents handles pending UI events. These include the checkbox and date handlers,
-            ' which call this method again and clear the grid.
+            ' which call this method again; such a call is deferred until this fill ends.
+            emProcura = True
             Application.DoEvents()
+            emProcura = False
         Next
 
         ' Colours are applied only after the loop, once the final set of rows is known.
         Pinta_grdSugestao()
 
         grdSugestao.Visible = True
+
+        If procuraPendente Then
+            procuraPendente = False
+            Procura_Produtos_Sugestao()
+        End If
 
     End Sub
     ''' <summary>
