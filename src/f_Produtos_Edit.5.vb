@@ -17,14 +17,14 @@ Partial Public Class f_Produtos_Edit
 
         For I As Integer = 0 To grdSugestao.Rows.Count - 1
 
-            f_ProdutosInventarios.grdEtiquetas.Rows.Add()
-            f_ProdutosInventarios.grdEtiquetas.CurrentCell = f_ProdutosInventarios.grdEtiquetas.Rows(I).Cells("EtqCodigoProduto")
+            Dim varLinha As Integer = f_ProdutosInventarios.grdEtiquetas.Rows.Add()
+            f_ProdutosInventarios.grdEtiquetas.CurrentCell = f_ProdutosInventarios.grdEtiquetas.Rows(varLinha).Cells("EtqCodigoProduto")
 
-            f_ProdutosInventarios.grdEtiquetas.Rows(I).Cells("EtqCodigoProduto").Value = grdSugestao.Rows(I).Cells("CodigoProduto").FormattedValue
+            f_ProdutosInventarios.grdEtiquetas.Rows(varLinha).Cells("EtqCodigoProduto").Value = grdSugestao.Rows(I).Cells("CodigoProduto").FormattedValue
 
             f_ProdutosInventarios.Procura_Produto_GrdEtq()
 
-            f_ProdutosInventarios.grdEtiquetas.Rows(I).Cells("EtqQuantidade").Value = grdSugestao.Rows(I).Cells("Compra").FormattedValue
+            f_ProdutosInventarios.grdEtiquetas.Rows(varLinha).Cells("EtqQuantidade").Value = grdSugestao.Rows(I).Cells("Compra").FormattedValue
 
         Next
 
@@ -201,29 +201,29 @@ Partial Public Class f_Produtos_Edit
         ' An ativo of '1', '-' or null counts as active; any other value hides the product.
         varComandoSQL = varComandoSQL & " and (produtos.ativo = '1' or produtos.ativo is null or produtos.ativo = '-') "
 
-        If chkZerados.Checked = False Then
-            ' Each unticked box removes one stock band. Unticking Positivos keeps stock below
-            ' 0.001 and unticking Negativos keeps stock above -0.001. With all three unticked,
-            ' only nonzero stock strictly between -0.001 and 0.001 remains.
-            varComandoSQL = varComandoSQL & " and produtos.EstQuantidade_" & varVG_Empresa.CodigoLoja & " <> 0 "
-        End If
-        If chkPositivos.Checked = False Then
-            varComandoSQL = varComandoSQL & " and produtos.EstQuantidade_" & varVG_Empresa.CodigoLoja & " < 0.001 "
-        End If
-        If chkNegativos.Checked = False Then
-            varComandoSQL = varComandoSQL & " and produtos.EstQuantidade_" & varVG_Empresa.CodigoLoja & " > -0.001 "
-        End If
-        If txtNCM.Text <> "" Then
-            varComandoSQL = varComandoSQL & " and produtos.NCM_SH like @NCM "
-            varParametros.Add(New MySqlParameter("@NCM", txtNCM.Text & "%"))
-        End If
-
-        ' Only the estoque column alias uses this fallback code when the company has no store
-        ' code.
+        ' The stock filters and the estoque column alias use this fallback code when the company
+        ' has no store code.
         Dim varCodLoja As String = "000001"
 
         If varVG_Empresa.CodigoLoja <> "" Then
             varCodLoja = varVG_Empresa.CodigoLoja
+        End If
+
+        If chkZerados.Checked = False Then
+            ' Each unticked box removes one stock band. Unticking Positivos keeps stock below
+            ' 0.001 and unticking Negativos keeps stock above -0.001. With all three unticked,
+            ' only nonzero stock strictly between -0.001 and 0.001 remains.
+            varComandoSQL = varComandoSQL & " and produtos.EstQuantidade_" & varCodLoja & " <> 0 "
+        End If
+        If chkPositivos.Checked = False Then
+            varComandoSQL = varComandoSQL & " and produtos.EstQuantidade_" & varCodLoja & " < 0.001 "
+        End If
+        If chkNegativos.Checked = False Then
+            varComandoSQL = varComandoSQL & " and produtos.EstQuantidade_" & varCodLoja & " > -0.001 "
+        End If
+        If txtNCM.Text <> "" Then
+            varComandoSQL = varComandoSQL & " and produtos.NCM_SH like @NCM "
+            varParametros.Add(New MySqlParameter("@NCM", txtNCM.Text & "%"))
         End If
 
         varComandoJoin = " "
@@ -253,6 +253,12 @@ Partial Public Class f_Produtos_Edit
             End If
         End If
 
+        If tab1.SelectedIndex = 3 AndAlso chkSemNCM.Checked = True Then
+            ' Products with no NCM row at all also pass, because the LEFT JOIN leaves the
+            ' description null.
+            varComandoSQL = varComandoSQL & " and (produtos_ncm.Descricao = '**com erro**' or produtos_ncm.Descricao = '' or produtos_ncm.Descricao is null) "
+        End If
+
         If tabTPesq.SelectedIndex = 1 Then
             ' The trailing % makes a group code also match every longer code that begins with it.
             ' GROUP BY and ORDER BY are appended only on this tab, so the other tabs return rows
@@ -268,12 +274,6 @@ Partial Public Class f_Produtos_Edit
             varComandoJoin = varComandoJoin & " LEFT JOIN produtos_ncm ON produtos.NCM_SH = produtos_ncm.Codigo "
             varComandoJoin = varComandoJoin & " LEFT JOIN sped_piscofins ON produtos.CST_PISs = sped_piscofins.Codigo "
             varComandoJoin = varComandoJoin & " LEFT JOIN grupo_fiscal ON produtos.grupof = grupo_fiscal.Codigo "
-
-            If chkSemNCM.Checked = True Then
-                ' Products with no NCM row at all also pass, because the LEFT JOIN leaves the
-                ' description null.
-                varComandoSQL = varComandoSQL & " and (produtos_ncm.Descricao = '**com erro**' or produtos_ncm.Descricao = '' or produtos_ncm.Descricao is null) "
-            End If
 
             Dim varCmdTrib As String
 
