@@ -3,6 +3,8 @@ Imports MySql.Data.MySqlClient
 Public Class f_Produtos_NCM_Find
     Public varTela As String
     Dim varShow As Boolean = True
+    Private Shared ReadOnly fonteCodigo As New Drawing.Font("Segoe UI", 8, FontStyle.Italic)
+    Private Shared ReadOnly fonteDescricao As New Drawing.Font("Segoe UI", 10, FontStyle.Italic)
 
     Private Sub f_Produtos_Find_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' The entry effect runs only on the first activation.
@@ -86,9 +88,9 @@ Public Class f_Produtos_NCM_Find
             ' Codes with fewer than 8 characters after Somente_Numero are shown greyed and italic.
             If Len(Somente_Numero(row.Cells("Codigo").Value.ToString)) < 8 Then
                 grd1.Rows(row.Index).Cells("Codigo").Style.ForeColor = Drawing.Color.DimGray
-                grd1.Rows(row.Index).Cells("Codigo").Style.Font = New Drawing.Font("Segoe UI", 8, FontStyle.Italic)
+                grd1.Rows(row.Index).Cells("Codigo").Style.Font = fonteCodigo
                 grd1.Rows(row.Index).Cells("Descricao").Style.ForeColor = Drawing.Color.DimGray
-                grd1.Rows(row.Index).Cells("Descricao").Style.Font = New Drawing.Font("Segoe UI", 10, FontStyle.Italic)
+                grd1.Rows(row.Index).Cells("Descricao").Style.Font = fonteDescricao
             End If
         Next
 
