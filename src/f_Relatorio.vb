@@ -16,8 +16,8 @@ Public Class f_Relatorio
             varArquivoLocal = varArquivo
             If varPaginado = True Then
                 ' Paged reports are stored one file per page: "C:\rel\vendas.htm" becomes
-                ' "C:\rel\vendas-P001.htm". String.Replace changes every "." in the path.
-                varArquivoLocal = varArquivo.Replace(".", "-P" & "001" & ".")
+                ' "C:\rel\vendas-P001.htm". Only the dot before the extension gets the suffix.
+                varArquivoLocal = ArquivoPagina("001")
 
                 LblPagina.Text = "01"
                 ' LblPaginas.Text must hold a number, because the implicit conversion throws
@@ -117,15 +117,15 @@ Public Class f_Relatorio
             Dim varPaginaFim As Integer = LblPaginas.Text
             Dim i As Integer
 
-            ' A range such as "a-b" is parsed and each side is clamped to 0..page count, and an
-            ' end below the start is raised to it. With 10 pages, "3-99" gives 3..10 and "5-2"
-            ' gives 5..5. Text without "-" prints every page.
+            ' A range such as "a-b" is parsed, the start is clamped to 1..page count and the end
+            ' to 0..page count, and an end below the start is raised to it. With 10 pages, "3-99"
+            ' gives 3..10 and "5-2" gives 5..5. Text without "-" prints every page.
             If optPaginas.Checked = True Then
                 If InStr(txtPaginas.Text, "-") <> 0 Then
                     If IsNumeric(Mid(txtPaginas.Text, 1, InStr(txtPaginas.Text, "-") - 1)) Then
                         varPaginaInicio = Mid(txtPaginas.Text, 1, InStr(txtPaginas.Text, "-") - 1)
 
-                        If varPaginaInicio < 0 Then varPaginaInicio = 0
+                        If varPaginaInicio < 1 Then varPaginaInicio = 1
                         If varPaginaInicio > LblPaginas.Text * 1 Then varPaginaInicio = LblPaginas.Text
                     End If
                     If IsNumeric(Mid(txtPaginas.Text, InStr(txtPaginas.Text, "-") + 1, 999)) Then
@@ -143,7 +143,7 @@ Public Class f_Relatorio
             ' "-P007".
             For i = varPaginaInicio - 1 To varPaginaFim - 1
                 If varPaginado = True Then
-                    varArquivoLocal = varArquivo.Replace(".", "-P" & Format((i + 1), "000") & ".")
+                    varArquivoLocal = ArquivoPagina(Format((i + 1), "000"))
                 End If
 
                 WebKitBrowser1.Navigate("file:///" & varArquivoLocal.Replace("\", "/").Replace(" ", "%20"))
@@ -157,6 +157,12 @@ Public Class f_Relatorio
 
         End If
         Return True
+    End Function
+
+    Private Function ArquivoPagina(ByVal varNumero As String) As String
+        Dim varExtensao As String = Path.GetExtension(varArquivo)
+        If varExtensao = "" Then Return varArquivo
+        Return varArquivo.Substring(0, varArquivo.Length - varExtensao.Length) & "-P" & varNumero & varExtensao
     End Function
 
     Private Sub picNada_Click(sender As Object, e As System.EventArgs) Handles picNada.Click
@@ -178,7 +184,7 @@ Public Class f_Relatorio
         LblPagina.Text = vsPagina.Value
 
         varArquivoLocal = varArquivo
-        varArquivoLocal = varArquivo.Replace(".", "-P" & Format((LblPagina.Text * 1), "000") & ".")
+        varArquivoLocal = ArquivoPagina(Format((LblPagina.Text * 1), "000"))
         ' Presets the range from the shown page to the last page, e.g. "3-10".
         txtPaginas.Text = LblPagina.Text & "-" & LblPaginas.Text
 
