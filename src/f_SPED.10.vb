@@ -13,11 +13,14 @@ Partial Public Class f_SPED
         cmdNFCeExcel.Enabled = False
 
         Dim appxls As New Microsoft.Office.Interop.Excel.Application
+        Dim wb As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim PlanExcel As Microsoft.Office.Interop.Excel.Worksheet = Nothing
+        Try
 
         appxls.Visible = False
-        Dim wb As Microsoft.Office.Interop.Excel.Workbook = appxls.Workbooks.Open("C:\ExtratoNFCe.xlsx")
+        wb = appxls.Workbooks.Open("C:\ExtratoNFCe.xlsx")
 
-        Dim PlanExcel As Microsoft.Office.Interop.Excel.Worksheet = wb.Worksheets("ExtratoNFce")
+        PlanExcel = wb.Worksheets("ExtratoNFce")
 
         Dim vCodigoCNPJ As String
         Dim VNumero As String
@@ -105,15 +108,17 @@ Partial Public Class f_SPED
         ' The result is saved under a new name built from the current time, so the opened workbook
         ' is left as it was.
         wb.SaveAs("c:\NFCe-" & AFuncoes.Somente_Numero(Date.Now) & ".XLSX")
-        wb.Close(True)
+        Finally
+        If wb IsNot Nothing Then wb.Close(False)
         appxls.Quit()
 
         releaseObject(appxls)
-        releaseObject(wb)
-        releaseObject(PlanExcel)
+        If wb IsNot Nothing Then releaseObject(wb)
+        If PlanExcel IsNot Nothing Then releaseObject(PlanExcel)
 
         LblStatus.Text = ""
         cmdNFCeExcel.Enabled = True
+        End Try
     End Sub
 
 
