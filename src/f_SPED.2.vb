@@ -35,6 +35,7 @@ Partial Class f_SPED
     Private Sub f_SPED_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         If AFuncoes.Usuario_Acesso("SPED", 1, AFuncoes.varSNO.S, "") = False Then
             Me.Dispose()
+            Exit Sub
         End If
         Call FuncoesForm.Skin_Form(Me, 3)
         Me.LblPesquisa.ForeColor = Color.White
@@ -127,14 +128,16 @@ Partial Class f_SPED
             Me.LblStatus.Text = "Calculando PIS/Cofins ... C4"
             Application.DoEvents()
         Else
-            ' This branch uses 3% and 0.65%, so 100.00 gives 3.00 and 0.65. These updates have no
-            ' date or CST filter and rewrite every vendai row.
-            Call Comando_SQL("update vendai set valorcofins =  round( subtotal * 0.03,2) ", False)
-            Call Comando_SQL("update vendai set valorpis =  round( subtotal * 0.0065,2)", False)
+            ' This branch uses 3% and 0.65%, so 100.00 gives 3.00 and 0.65. These updates use the
+            ' same date and CST filters as the LR branch.
+            Call Comando_SQL("update vendai set valorcofins =  round( subtotal * 0.03,2) where CST_PIS = '01' and Cabup_data >= '20160701' ", False)
+            Call Comando_SQL("update vendai set valorpis =  round( subtotal * 0.0065,2) where CST_PIS = '01'  and Cabup_data >= '20160701' ", False)
+            Call Comando_SQL("update vendai set valorcofins = 0 where CST_PIS = '05' and Cabup_data >= '20160701' ", False)
+            Call Comando_SQL("update vendai set valorpis = 0 where CST_PIS = '05'  and Cabup_data >= '20160701' ", False)
 
             Me.LblStatus.Text = "Calculando PIS/Cofins ... C2"
             Application.DoEvents()
-            Call Comando_SQL("update vendai set perccofins = 3, percpis = 0.65", False)
+            Call Comando_SQL("update vendai set perccofins = 3, percpis = 0.65 where CST_PIS = '01'  and Cabup_data >= '20160701' ", False)
             Me.LblStatus.Text = "Calculando PIS/Cofins ... C4"
             Application.DoEvents()
 
@@ -213,6 +216,7 @@ Partial Class f_SPED
             Me.LblErros.Visible = True
             Me.lstErros.Visible = True
         End If
+        Me.LblProcessando.Visible = False
         Me.LblStatus.Text = "Pronto."
     End Sub
     Private Sub cmdSPED_PVA_Click(sender As Object, e As EventArgs) Handles cmdSPED_PVA.Click
