@@ -259,7 +259,7 @@ Partial Public Class f_SPED
             If DtTbl.Rows(i)("GrupoF").ToString = "004" Then grdH010.Rows(i).Cells("H000").Value = "060"
 
             grdH010.Rows(i).Cells("HCodigo").Value = DtTbl.Rows(i)("CodigoProduto").ToString
-            grdH010.Rows(i).Cells("HUnidade").Value = "C" & DtTbl.Rows(i)("Unidade").ToString
+            grdH010.Rows(i).Cells("HUnidade").Value = "C" & ConfereUnidade(DtTbl.Rows(i)("Unidade").ToString)
 
             grdH010.Rows(i).Cells("HQuantidade").Value = DtTbl.Rows(i)("EstoqueContado").ToString
             grdH010.Rows(i).Cells("HValorUnitario").Value = DtTbl.Rows(i)("Custo_NF").ToString
@@ -445,8 +445,8 @@ Partial Public Class f_SPED
 
             ' Tax substitution is folded into other expenses, while the ST base and value columns
             ' are written as zero. The right side is numeric, so + adds: expenses "10" and ST "5"
-            ' give 15. Both fields must hold numbers.
-            grdC100E.Rows(x).Cells("EValorDespesas").Value = DtTbl.Rows(i)("ValorDespesas").ToString + (DtTbl.Rows(i)("ValorST").ToString * 1)
+            ' give 15. The expenses field must hold a number, and an ST that is not numeric counts as zero.
+            grdC100E.Rows(x).Cells("EValorDespesas").Value = DtTbl.Rows(i)("ValorDespesas").ToString + If(IsNumeric(DtTbl.Rows(i)("ValorST").ToString), DtTbl.Rows(i)("ValorST").ToString * 1, 0)
 
             grdC100E.Rows(x).Cells("EBaseICMSN").Value = DtTbl.Rows(i)("BaseCalculoICMS").ToString
             grdC100E.Rows(x).Cells("EValorICMSN").Value = DtTbl.Rows(i)("ValorICMS").ToString
