@@ -7,13 +7,14 @@ Partial Public Class f_SPED
     ''' CST ICMS, or CFOP 5116/5922 has its row removed instead.
     ''' </summary>
     Private Sub Pesquisa_C170E()
+        Dim varRowC100 As System.Windows.Forms.DataGridViewRow = grdC100E.CurrentRow
         If (grdC100E.Rows(grdC100E.CurrentRow.Index).Cells("ENumero").FormattedValue * 1) = 4103 Then
             Beep()
         End If
         '
         LblStatus.Text = "Pesquisando produtos ... "
-        ' DoEvents handles pending UI messages. grdC100E.CurrentRow is read again after the loop,
-        ' so it must not change while this runs.
+        ' DoEvents handles pending UI messages. The invoice row is taken once above, so results
+        ' stay with that row even if grdC100E.CurrentRow changes while this runs.
         Application.DoEvents()
         Dim varCredPIS As Double
         Dim varCredCOFINS As Double
@@ -21,7 +22,7 @@ Partial Public Class f_SPED
         '
         Dim tbl As New DataTable
         '
-        Dim varId_Referencia As String = grdC100E.Rows(grdC100E.CurrentRow.Index).Cells("EId_Chave").FormattedValue
+        Dim varId_Referencia As String = varRowC100.Cells("EId_Chave").FormattedValue
         '
         Dim varString As String = " Where id <> '' and Id_Referencia = @Id_Referencia" &
                                                 " Order by Item"
@@ -33,8 +34,8 @@ Partial Public Class f_SPED
         If tbl.Rows.Count = 0 Then
             '
             LblErros.Visible = True
-            lstErros.Items.Add("- Erro nos itens (sem produtos) da NF-e de compra : " & grdC100E.Rows(grdC100E.CurrentRow.Index).Cells("ENumero").FormattedValue)
-            grdC100E.Rows.Remove(grdC100E.CurrentRow)
+            lstErros.Items.Add("- Erro nos itens (sem produtos) da NF-e de compra : " & varRowC100.Cells("ENumero").FormattedValue)
+            grdC100E.Rows.Remove(varRowC100)
             '
         Else
             '
@@ -47,14 +48,14 @@ Partial Public Class f_SPED
                 If tbl.Rows(b).Item("CFOP").ToString = "5116" Or tbl.Rows(b).Item("CFOP").ToString = "5922" Then
                     ' These CFOPs drop the invoice without an error entry. Rows already added to
                     ' grdC170E stay, and totals and Pesquisa_C190EBD are skipped.
-                    grdC100E.Rows.Remove(grdC100E.CurrentRow)
+                    grdC100E.Rows.Remove(varRowC100)
                     Exit Sub
                 End If
                 '
                 If tbl.Rows(b).Item("CST_ICMS").ToString = "" Then
                     LblErros.Visible = True
-                    lstErros.Items.Add("- Erro nos itens (CST ICMS) da NF-e de compra : " & grdC100E.Rows(grdC100E.CurrentRow.Index).Cells("ENumero").FormattedValue)
-                    grdC100E.Rows.Remove(grdC100E.CurrentRow)
+                    lstErros.Items.Add("- Erro nos itens (CST ICMS) da NF-e de compra : " & varRowC100.Cells("ENumero").FormattedValue)
+                    grdC100E.Rows.Remove(varRowC100)
                     Exit Sub
                 End If
                 '
@@ -192,13 +193,15 @@ Partial Public Class f_SPED
                 Check_0200(tbl.Rows(b).Item("CodigoProduto").ToString)
                 '
             Next
-            grdC100E.Rows(grdC100E.CurrentRow.Index).Cells("EValorPIS").Value = Format(varCredPIS, "0.00")
-            grdC100E.Rows(grdC100E.CurrentRow.Index).Cells("EValorCofins").Value = Format(varCredCOFINS, "0.00")
+            varRowC100.Cells("EValorPIS").Value = Format(varCredPIS, "0.00")
+            varRowC100.Cells("EValorCofins").Value = Format(varCredCOFINS, "0.00")
             ' The discount is written unformatted, unlike the PIS/COFINS totals.
-            grdC100E.Rows(grdC100E.CurrentRow.Index).Cells("EDesconto").Value = varDesconto
+            varRowC100.Cells("EDesconto").Value = varDesconto
             '
             varTC170 += grdC170E.Rows.Count
             '
+            ' Pesquisa_C190EBD reads the current row, so it is put back on this invoice first.
+            grdC100E.CurrentCell = varRowC100.Cells(1)
             Pesquisa_C190EBD() ' Pesquisa banco de dados
             '
         End If
