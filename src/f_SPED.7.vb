@@ -186,7 +186,7 @@ Partial Public Class f_SPED
         ' The due date is day 10 of the month after the picked period, written as ddMMyyyy;
         ' AddMonths carries December into January of the next year.
         varDTVencimento = "10" & Format(varProximoMes, "MMyyyy")
-        Linha = "|E116|000|" & varICMS_Apurado & "|" & varDTVencimento & "|0285|||||032015|"
+        Linha = "|E116|000|" & varICMS_Apurado & "|" & varDTVencimento & "|0285|||||" & Format(cmdMesAno.Value, "MMyyyy") & "|"
         varLinha = Linha
         varArqTXT.Write(varLinha + vbNewLine)
         varT0999 += 1
@@ -387,10 +387,10 @@ Partial Public Class f_SPED
                 Application.DoEvents()
             Next
 
-            Linha = "|H990|" & grdH010.Rows.Count + 4 & "|"
+            Linha = "|H990|" & grdH010.Rows.Count * 2 + 3 & "|"
             varLinha = Linha
             varArqTXT.Write(varLinha + vbNewLine)
-            varT0999 += 2
+            varT0999 += 1
 
 
         End If
@@ -579,7 +579,7 @@ Partial Public Class f_SPED
         varT0999 += 1
 
         ' Eight lines: M001, M200, M205, M210, M600, M605, M610 and this M990.
-        If varVG_Empresa.RegimeApuracao = "LP" Then Linha = "|M990|" & 8 & "|"
+        If varVG_Empresa.RegimeApuracao <> "LR" Then Linha = "|M990|" & 8 & "|"
         ' LR adds M100, M500, and one M105 plus one M505 per grid row to the eight LP lines, so
         ' three rows give 16.
         If varVG_Empresa.RegimeApuracao = "LR" Then Linha = "|M990|" & 10 + grdM105_M505.Rows.Count * 2 & "|"
