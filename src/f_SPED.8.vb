@@ -204,6 +204,9 @@ Partial Public Class f_SPED
                 varContador9900 = 37
             End If
         End If
+        If varSPED = "PC" Then
+            varContador9900 = 61
+        End If
         varLinha = "|9900|9900|" & varContador9900 & "|"
         varArqTXT.Write(varLinha + vbNewLine)
 
@@ -214,8 +217,8 @@ Partial Public Class f_SPED
         End If
 
         If varSPED = "PC" Then
-            varT0999 = varT0999 + 64
-            varLinha = "|9990|62|"
+            varT0999 = varT0999 + 66
+            varLinha = "|9990|64|"
         End If
 
         ' For PVA from 2016 on, this replaces the 9990 value set above.
@@ -369,6 +372,7 @@ Partial Public Class f_SPED
             prefix = ""
             node = XmlDoc.SelectSingleNode("nfe:NFe/nfe:infNFe/nfe:ide", nsManager)
         End If
+        If node Is Nothing Then Exit Sub
 
 
         Dim varCupomFiscal As String
@@ -469,8 +473,9 @@ RepeteCupomFiscal:
                 varCupomFiscalCaixaLocal = varCupomFiscalCaixaLocal + 1
                 GoTo RepeteCupomFiscal
             Else
-                ' Segue a rotina normal
+                ' Encerra sem gravar
                 MsgBox("erro n")
+                Exit Sub
 
             End If
         End If
@@ -529,7 +534,7 @@ Continuar:
         Application.DoEvents()
         Dim spd As New cSPED
 
-        spd.vEmitente.CNPJ = "12.345.678/0001-00"
+        spd.vEmitente.CNPJ = varVG_Empresa.CNPJ
         spd.vEmitente.CodigoMunicipio = varVG_Empresa.CodigoMunicipio
         spd.vEmitente.InscricaoEstadual = varVG_Empresa.InscricaoEstadual
         spd.vEmitente.RazaoSocial = varVG_Empresa.Nome
