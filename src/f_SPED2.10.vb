@@ -218,7 +218,7 @@ XRepeteNFeNuvem:
                     AFuncoes.GravaLogTXT("c:\NFCe-Consultas.TXT", Numero & "." & Serie & " Retorno : " & Situacao)
 
                     ' monta o nome 
-                    NomeArq = "NFe-" & Format(CDbl(Numero) * 1, "000000-" & Serie) & ".xml"
+                    NomeArq = "NFe-" & Format(CDbl(Numero) * 1, "000000") & "-" & Serie & ".xml"
 
                     ' Verifica se foi autorizado ...
                     ' pega dados relevante para gravação
