@@ -203,7 +203,7 @@ MudouTudo:
                 Dim R As DataRow = Data_Table.Rows(0)
                 R("Situacao") = "1"
                 R("SituacaoNF") = "00"
-                If R("N_ChaveNFCe") = "Contigencia" Then R("N_ChaveNFCe") = "NFCe-" & M_ChaveNFCe
+                If R("N_ChaveNFCe").ToString = "Contigencia" Then R("N_ChaveNFCe") = "NFCe-" & M_ChaveNFCe
                 cb.GetUpdateCommand() 'Monta os comandos de atualização
                 Tdf.Update(Data_Table)
                 ' Validated lines are hidden, so the grid shows only those still needing
@@ -234,7 +234,7 @@ NaoExiste:
                     Grava_Log_M("Ecac", "Consulta", MNum & "." & MSerie, "Retorno : " & M_Status)
                     GravaLogTXT("c:\NFCe-Consultas.TXT", MNum & "." & MSerie & " Retorno : " & M_Status)
                     ' Number "000123" with series "1" gives "NFCe-000123-1.xml".
-                    MArqResp1 = "NFCe-" & Format(CDbl(MNum) * 1, "000000-" & MSerie) & ".xml"
+                    MArqResp1 = "NFCe-" & Format(CDbl(MNum) * 1, "000000") & "-" & MSerie & ".xml"
 
                     Dim mxArqXML As String = MArqResp
                     Dim MNomeArqRetornoXML As String = MArqResp1
