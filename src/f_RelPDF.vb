@@ -145,13 +145,13 @@ Public Class f_RelPDF
             Dim paginaATE As Integer = LblPaginas.Text
 
             If optPaginas.Checked = True Then
-                ' A range reads as "start-end", e.g. "3-5". Each side is clamped to 0..page count,
-                ' and an end below the start is raised to the start. Text without "-" leaves all
-                ' pages selected.
+                ' A range reads as "start-end", e.g. "3-5". The start is clamped to 1..page count, the
+                ' end to 0..page count, and an end below the start is raised to the start. Text
+                ' without "-" leaves all pages selected.
                 If InStr(txtPaginas.Text, "-") <> 0 Then
                     If IsNumeric(Mid(txtPaginas.Text, 1, InStr(txtPaginas.Text, "-") - 1)) = True Then
                         paginaDE = Mid(txtPaginas.Text, 1, InStr(txtPaginas.Text, "-") - 1)
-                        If paginaDE < 0 Then paginaDE = 0
+                        If paginaDE < 1 Then paginaDE = 1
                         If paginaDE > LblPaginas.Text * 1 Then paginaDE = LblPaginas.Text
                     End If
                     If IsNumeric(Mid(txtPaginas.Text, InStr(txtPaginas.Text, "-") + 1, 999)) = True Then
