@@ -66,7 +66,7 @@ Public Class f_Produtos_NCM_Find
     End Sub
 
     Private Sub grd1_KeyDown(sender As Object, e As KeyEventArgs) Handles grd1.KeyDown
-        If e.KeyCode = Keys.Enter Then Confirma_Codigo()
+        If e.KeyCode = Keys.Enter AndAlso grd1.CurrentRow IsNot Nothing Then Confirma_Codigo()
     End Sub
 
 
