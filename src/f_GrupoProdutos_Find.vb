@@ -149,7 +149,7 @@ Public Class f_GrupoProdutos_Find
     End Sub
 
     Private Sub grd1_KeyDown(sender As Object, e As KeyEventArgs) Handles grd1.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso grd1.CurrentRow IsNot Nothing Then
             Call Confirma_Codigo()
         End If
     End Sub
