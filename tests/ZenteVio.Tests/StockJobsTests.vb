@@ -425,6 +425,12 @@ Public Class StockJobsTests
             Assert.Equal(60.0, CDbl(varVenda.Rows(0)("TotalVenda")))
             Assert.Equal(3.0, CDbl(Consulta("Select Quantidade from vendai Where Id_Referencia = @p0", "VDC-" & varVenda.Rows(0)("Id_Chave").ToString).Rows(0)(0)))
             Assert.Equal(7.0, CDbl(Consulta("Select EstQuantidade_000001 from produtos Where CodigoProduto = '600070'").Rows(0)(0)))
+            ' A NFC-e guardada depois de autorizada, dentro do nfeProc, também vira venda.
+            Dim varChaveProc As String = "3540051122233300018165001" & CStr(varSorte.Next(100000000, 999999999)) & "1000000015"
+            Consulta("Delete from vendac Where N_ChaveNFCe = @p0", varChaveProc)
+            File.WriteAllText(Path.Combine(varDia, "nfceproc.xml"), File.ReadAllText(Path.Combine(varDia, "nfce.xml")).Replace(varChave, varChaveProc).Replace("<?xml version=""1.0"" encoding=""UTF-8""?>", "<nfeProc xmlns=""http://www.portalfiscal.inf.br/nfe"" versao=""4.00"">") & "<protNFe/></nfeProc>")
+            Clica(varTela.cmdKWVendas)
+            Assert.Equal(1, Consulta("Select Id from vendac Where N_ChaveNFCe = @p0", varChaveProc).Rows.Count)
             varTela.Close()
         End Using
     End Sub
