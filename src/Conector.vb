@@ -107,7 +107,6 @@ Public Class Conector
                         ' DisableFormatting returns the element on one line, without the
                         ' indentation added by ToString.
                         xmlRetorno = XElement.Parse(xmlRetorno).ToString(SaveOptions.DisableFormatting) 'SEM FORMATAÇÃO
-                        xmlRetorno = xmlRetorno.Replace("\", "&quot;")
                         xmlRetorno = xmlRetorno.Replace("&gt;", ">")
                     End If
                 End If
