@@ -132,8 +132,10 @@ Public Class Conector
             Doc_Parametros = Doc_Parametros.Replace("(?ism)(?<=>)[^a-z|0-9]*(?=<)", "")
             ' The markup is escaped first, so the &lt; and &gt; produced here are not matched by
             ' the &amp; doubling below.
+            Doc_PNxmlString = Doc_PNxmlString.Replace("&lt;", "&#38;lt;")
             Doc_PNxmlString = Doc_PNxmlString.Replace("<", "&lt;")
             Doc_PNxmlString = Doc_PNxmlString.Replace(">", "&gt;")
+            Doc_Parametros = Doc_Parametros.Replace("&lt;", "&#38;lt;")
             Doc_Parametros = Doc_Parametros.Replace("<", "&lt;")
             Doc_Parametros = Doc_Parametros.Replace(">", "&gt;")
             Doc_PNxmlString = Doc_PNxmlString.Replace("&amp;", "&amp;amp;")
