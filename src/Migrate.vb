@@ -140,6 +140,7 @@ Public Class c_Migrate
             Dim ped As String
             ped = varXml
             ped = ped.Replace("(?ism)(?<=>)[^a-z|0-9]*(?=<)", "")
+            ped = ped.Replace("&lt;", "&#38;lt;")
             ped = ped.Replace("<", "&lt;")
             ped = ped.Replace(">", "&gt;")
             ped = ped.Replace("&amp;", "&amp;amp;")
