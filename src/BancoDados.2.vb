@@ -417,7 +417,7 @@ Partial Module BancoDados
         If Qtd_Registros.Tables("TabelaFind").Rows.Count > 0 Then
             Dim varUpIdChave As String
             varUpIdChave = " Id_Chave = '" & Format(CDbl(Qtd_Registros.Tables("TabelaFind").Rows(varRegistros)("Id").ToString) * 1, "00000000") & "." & Val(varVG_Empresa.CodigoLoja) & "' "
-            varUpIdChave = varUpIdChave & ", cabup_data = '" & Format(Date.Now, "yyyyMMdd") & "-" & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & "' "
+            varUpIdChave = varUpIdChave & ", cabup_data = '" & Format(Date.Now, "yyyyMMdd-HHmmssfff") & "' "
             Dim varCMD_Update As MySqlCommand = New MySqlCommand("Update " & varTabela & " Set " & varUpIdChave & " Where Id_Chave = @IdChave", ADOCom)
             varCMD_Update.Parameters.AddWithValue("@IdChave", varTmpIdChave)
             Try
