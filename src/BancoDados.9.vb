@@ -465,7 +465,7 @@ Module BD_CReceber
             If Not f_Pagamentos.grdVencCartoes.Rows(x).Cells("CrtVencimento").FormattedValue.ToString = "" Then
 
                 Dim random As Random = varGeradorChave
-                Dim varId_Chave As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & random.Next(0, 999)
+                Dim varId_Chave As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(random.Next(0, 999), "000")
                 Dim varSqlPesq As String = "Select * from Contas_RP Where Id_Chave = 'NovoNovoNovo';"
 
                 Dim varDb_Pesq As New MySqlDataAdapter(varSqlPesq, ADOCom)
@@ -476,7 +476,7 @@ Module BD_CReceber
                 varTabELinha = varTabConf.NewRow()
                 varTabConf.Rows.Add(varTabELinha)
 
-                varId_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & random.Next(0, 999)
+                varId_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(random.Next(0, 999), "000")
 
                 varTabELinha("Id_Chave") = varId_Chave
                 varTabELinha("Id_Referencia") = varIdReferencia
