@@ -130,6 +130,24 @@ Public Class SalesJobsTests
         Assert.Equal(varEstoque - 3, Estoque())
     End Sub
 
+    ' Com as cotações de moedas ligadas, a tela de venda abre com o peso do dia lançado e o dólar não.
+    <Fact>
+    Public Sub Venda_abre_com_a_cotacao_do_peso_e_sem_a_do_dolar()
+        Prepara()
+        Executa("Delete from cotacoes Where DataCotacao >= curdate(); Insert into cotacoes (DataCotacao, Moeda, Valor) values (curdate() - interval 1 day, 'Dolar', 5), (now(), 'Peso', 0.25)")
+        BancoDados.Config_VeltaTia("Caixa-CotacaoMoedas", "1", False, True, "*", "")
+        Try
+            Using r As New Respostas(DialogResult.Yes)
+                Dim varTela As f_Vendas_Add = Forms.f_Vendas_Add
+                Abre(varTela)
+                Assert.True(varTela.Visible)
+                varTela.Close()
+            End Using
+        Finally
+            BancoDados.Config_VeltaTia("Caixa-CotacaoMoedas", "0", False, True, "*", "")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Orcamento_gravado_consultado_duplicado_e_vendido()
         Prepara()
