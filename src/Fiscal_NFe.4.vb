@@ -97,11 +97,11 @@ Proximo:
                 No = xml.SelectSingleNode("nfe:NFe/nfe:infNFe/nfe:ide", nsmgr)
             End If
 
-            ' The ide children are read by position (2, 5 and 6), so this depends on the element
-            ' order in the XML.
+            ' The ide child at position 2 is read by position; serie and nNF are read by name, so
+            ' layout 4.00 (without indPag) reads the same.
             Dim varSerie As String = No.ChildNodes.Item(2).InnerText
-            Dim varNumero As String = No.ChildNodes.Item(5).InnerText
-            Dim varCCF As String = No.ChildNodes.Item(6).InnerText
+            Dim varNumero As String = No.SelectSingleNode("nfe:serie", nsmgr).InnerText
+            Dim varCCF As String = No.SelectSingleNode("nfe:nNF", nsmgr).InnerText
             ' The value must be numeric. "* 1" converts it so it can be padded, e.g. "123" becomes
             ' "000123".
             varCCF = Format(varCCF * 1, "000000")
