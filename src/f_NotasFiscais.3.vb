@@ -186,9 +186,10 @@ Partial Public Class f_NotasFiscais
         Dim varRazaoPadrao As String
         varRazaoPadrao = txtNumeroIni.Text
         ' A number with a series, as "123.2", keeps only the part before the dot, so it becomes
-        ' "000123". Text that is not numeric or is empty makes the "* 1" conversion throw.
-        If InStr(varRazaoPadrao, ".") Then varRazaoPadrao = Format((Mid(varRazaoPadrao, 1, InStr(varRazaoPadrao, ".") - 1) * 1), "000000")
-        varRazaoPadrao = Format((varRazaoPadrao * 1), "000000")
+        ' "000123". Outside month mode, text that is not numeric or is empty makes the "* 1"
+        ' conversion throw.
+        If cboTipoB.Text <> "por Mês" AndAlso InStr(varRazaoPadrao, ".") Then varRazaoPadrao = Format((Mid(varRazaoPadrao, 1, InStr(varRazaoPadrao, ".") - 1) * 1), "000000")
+        If cboTipoB.Text <> "por Mês" Then varRazaoPadrao = Format((varRazaoPadrao * 1), "000000")
 
         Dim varXML As String
         Dim varArquivoPDF As String
