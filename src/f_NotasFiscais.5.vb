@@ -64,8 +64,8 @@ Partial Public Class f_NotasFiscais
 
         xmlNode = xmlDoc.SelectSingleNode(patchNotas & "nfe:NFe/nfe:infNFe", ns)
         Dim varChNFe As String
-        ' Takes the access key by attribute position on infNFe, not by name.
-        varChNFe = xmlNode.Attributes(1).Value
+        ' Takes the access key by attribute name on infNFe, so the attribute order does not matter.
+        varChNFe = xmlNode.Attributes("Id").Value
 
         Me.LblStatus.Text = varVG_NumeroNota & "  -  " & varArquivoXML
         Application.DoEvents()
