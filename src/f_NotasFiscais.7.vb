@@ -65,8 +65,8 @@ Partial Public Class f_NotasFiscais
         End If
 
         node_loja = xmlDoc.SelectSingleNode(varNodePai1 & "nfe:NFe/nfe:infNFe", nsMgr)
-        ' Attribute read by position in infNFe, not by name.
-        Dim varChaveNFe = node_loja.Attributes(1).Value
+        ' Attribute read by name in infNFe, so the attribute order does not matter.
+        Dim varChaveNFe = node_loja.Attributes("Id").Value
 
         LblStatus.Text = varNotaNumer & "  -  " & varArquivoXML
         Application.DoEvents()
