@@ -197,11 +197,11 @@ Partial Public Class f_SPED
         ' The 9900 count and the fixed amounts added to varT0999 are not derived from the lines
         ' written above. Adding or removing a line here means updating them by hand.
         Dim varContador9900 As Integer
-        varContador9900 = 35
+        varContador9900 = 37
         If varSPED = "PVA" Then
             If cmdMesAno.Value.Year >= 2016 Then
                 varT0999 = varT0999 + 2
-                varContador9900 = 37
+                varContador9900 = 39
             End If
         End If
         If varSPED = "PC" Then
@@ -212,8 +212,8 @@ Partial Public Class f_SPED
 
         ' varT0999 must arrive holding the line total from the earlier blocks.
         If varSPED = "PVA" Then
-            varT0999 = varT0999 + 41
-            varLinha = "|9990|38|"
+            varT0999 = varT0999 + 43
+            varLinha = "|9990|40|"
         End If
 
         If varSPED = "PC" Then
@@ -224,7 +224,7 @@ Partial Public Class f_SPED
         ' For PVA from 2016 on, this replaces the 9990 value set above.
         If varSPED = "PVA" Then
             If cmdMesAno.Value.Year >= 2016 Then
-                varLinha = "|9990|40|"
+                varLinha = "|9990|42|"
             End If
         End If
 
