@@ -369,9 +369,9 @@ Prox_Reg3:
                 Grava_Log_M("Ecac", "Consulta", varNota & "." & varNFeItem, "Retorno : " & varPULA)
 
                 GravaLogTXT("c:\NFCe-Consultas.TXT", varNota & "." & varNFeItem & " Retorno : " & varPULA)
-                ' For note 2825 with series 1 this gives "NFCe-002825-1.xml". The series is part
-                ' of the format string.
-                varArquivoNome = "NFCe-" & Format(varNota * 1, "000000-" & varNFeItem) & ".xml"
+                ' For note 2825 with series 1 this gives "NFCe-002825-1.xml". The series is added
+                ' after the formatted number.
+                varArquivoNome = "NFCe-" & Format(varNota * 1, "000000") & "-" & varNFeItem & ".xml"
 
                 Dim varTipoDoc As String
 
@@ -382,7 +382,7 @@ Prox_Reg3:
                     Guarda_Copia_XML(varDataFind, "NFCe", varWS1, varArquivoNome, "")
                 Else
                     varTipoDoc = "NFe"
-                    varArquivoNome = "NFe-" & Format(varNota * 1, "000000-" & varNFeItem) & ".xml"
+                    varArquivoNome = "NFe-" & Format(varNota * 1, "000000") & "-" & varNFeItem & ".xml"
                     Guarda_Copia_XML(varDataFind, "NFe", varWS1, varArquivoNome, "")
                 End If
 
