@@ -502,7 +502,7 @@ Partial Public Class f_SPED2
                     Grava_Log_M("Ecac", "Consulta", varCupomF & "." & varSerieF, "Retorno : " & varSituacao_O_Cod)
                     GravaLogTXT("c:\NFCe-Consultas.TXT", varCupomF & "." & varSerieF & " Retorno : " & varSituacao_O_Cod)
                     '----------------------------------------------------
-                    Dim varArquivoNFCe As String = "NFCe-" & Format(CDbl(varCupomF) * 1, "000000-" & varSerieF) & ".xml"
+                    Dim varArquivoNFCe As String = "NFCe-" & Format(CDbl(varCupomF) * 1, "000000") & "-" & varSerieF & ".xml"
                     Call Fiscal_NFe.XML_DadosNF(varArquivoXMLBase, varDataNF, "", "", "", "", "", "", "", "", "", "", "")
 
                     Call Fiscal_NFe.Guarda_Copia_XML(varDataNF, "NFCe", varArquivoXMLBase, varArquivoNFCe, "")
