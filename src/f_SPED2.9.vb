@@ -467,7 +467,7 @@ Partial Public Class f_SPED2
                     .Item("SituacaoNF") = "00"
                     ' Contingency sales get the key "NFCe-" & varNF_Chave, and varNF_Chave is
                     ' "0000" throughout this method.
-                    If .Item("N_ChaveNFCe") = "Contigencia" Then .Item("N_ChaveNFCe") = "NFCe-" & varNF_Chave
+                    If .Item("N_ChaveNFCe").ToString = "Contigencia" Then .Item("N_ChaveNFCe") = "NFCe-" & varNF_Chave
                 End With
                 ACBr.GetUpdateCommand()
                 ADODigita.Update(db)
