@@ -252,8 +252,13 @@ Public Class FiscalJobsTests
         Entra()
         Consulta("delete from vendai where Id_Referencia = @p0", "VDC-5FJ34A")
         Consulta("delete from vendac where Id_Chave = @p0", "5FJ34A")
-        Consulta("insert into vendac (Id_Chave, CodigoLoja, N_CupomFiscal, NumeroSerie, PDV, DataIND, HoraTXT, Data, DataOperacao, Situacao, SituacaoNF, CodigoRetornoSefaz, TotalVenda, CodigoTipoVenda, N_ChaveNFCe, cabup_data) values ('5FJ34A', @p0, '500034', '1', '001', '20210310', '10:00:00', '2021-03-10', '2021-03-10', '1', '00', '100', 40, '001', 'NFCe-35210311222333000181650010005000341500000340', '20210310')", varVG_Empresa.CodigoLoja)
-        Consulta("insert into vendai (Id_Chave, Id_Referencia, Item, CodigoProduto, Descricao, Quantidade, ValorUnitario, Subtotal, CFOP, CST, Unidade, TipoES, cabup_data) values ('5FJ34I', 'VDC-5FJ34A', 1, '500101', 'PRODUTO FISCAL 5A', 2, 20, 40, '5102', '000', 'UN', 'S', '20210310')")
+        Consulta("insert into vendac (Id_Chave, CodigoLoja, N_CupomFiscal, NumeroSerie, PDV, DataIND, HoraTXT, Data, DataOperacao, Situacao, SituacaoNF, CodigoRetornoSefaz, TotalVenda, CodigoTipoVenda, N_ChaveNFCe, cabup_data) values ('5FJ34A', @p0, '500034', '1', '001', '20210310', '10:00:00', '2021-03-10', '2021-03-10', '1', '00', '100', 50, '001', 'NFCe-35210311222333000181650010005000341500000340', '20210310')", varVG_Empresa.CodigoLoja)
+        ' Um produto tributa PIS/Cofins (CST 01), o outro não (CST 05).
+        For Each varProd In {"500134;01", "500135;05"}
+            Consulta("insert into produtos (CodigoProduto, Descricao, Unidade, CST_PISs) select @p0, 'PRODUTO FISCAL 5P', 'UN', @p1 from dual where not exists (select 1 from produtos where CodigoProduto = @p0)", varProd.Split(";"c)(0), varProd.Split(";"c)(1))
+        Next
+        Consulta("insert into vendai (Id_Chave, Id_Referencia, Item, CodigoProduto, Descricao, Quantidade, ValorUnitario, Subtotal, CFOP, CST, Unidade, TipoES, cabup_data) values ('5FJ34I', 'VDC-5FJ34A', 1, '500134', 'PRODUTO FISCAL 5A', 2, 20, 40, '5102', '000', 'UN', 'S', '20210310')")
+        Consulta("insert into vendai (Id_Chave, Id_Referencia, Item, CodigoProduto, Descricao, Quantidade, ValorUnitario, Subtotal, CFOP, CST, Unidade, TipoES, cabup_data) values ('5FJ34J', 'VDC-5FJ34A', 2, '500135', 'PRODUTO FISCAL 5B', 1, 10, 10, '5405', '060', 'UN', 'S', '20210310')")
         Using r As New Respostas(DialogResult.Yes)
             Dim varTela As f_SPED = Forms.f_SPED
             Abre(varTela)
@@ -264,17 +269,23 @@ Public Class FiscalJobsTests
             Evento(varTela, "cmdSPED_PVA_Click")
             Dim varPVA() As String = File.ReadAllLines(Path.Combine(varC, "color", "SPED-PVA-001-032021.TXT"))
             Assert.StartsWith("|0000|011|0|01032021|31032021|EMPRESA TESTE LTDA|11222333000181|", varPVA(0))
-            Assert.Contains(varPVA, Function(x) x.StartsWith("|C100|1|0||65|00|1|500034|35210311222333000181650010005000341500000340|10032021||40,00|"))
+            Assert.Contains(varPVA, Function(x) x.StartsWith("|C100|1|0||65|00|1|500034|35210311222333000181650010005000341500000340|10032021||50,00|"))
             ' O bloco 0 fecha com o 0990 (abertura, 0100 e o próprio 0990).
             Assert.Contains("|0990|5|", varPVA)
+            Assert.Contains("|E116|000|0|10042021|0285|||||032021|", varPVA)
+            Assert.Contains("|9900|9900|" & varPVA.Count(Function(x) x.StartsWith("|9900|")) & "|", varPVA)
+            Assert.Equal("|9999|" & varPVA.Length & "|", varPVA(varPVA.Length - 1))
 
             Evento(varTela, "cmdSPED_PIS_Click")
             Assert.Contains("Cálculo de PIS/Cofins atualizados.", r.Textos)
             Dim varPC() As String = File.ReadAllLines(Path.Combine(varC, "SPED-PC-001.TXT"))
-            ' Fora do lucro real: PIS 0,65% e Cofins 3% sobre os 40,00 da venda.
+            ' Fora do lucro real: PIS 0,65% e Cofins 3% sobre os 40,00 do item que tributa; o de CST 05 fica sem.
             Assert.Contains(varPC, Function(x) x.StartsWith("|C100|1|0||65|00|1|500034|") And x.EndsWith("|0,26|1,20|||"))
             Assert.Contains(varPC, Function(x) x.StartsWith("|C175|5102|40,00|"))
             Assert.Equal(0.26, CDbl(Consulta("select ValorPIS from vendac where Id_Chave = @p0", "5FJ34A").Rows(0)(0)))
+            Assert.Contains("|M990|8|", varPC)
+            Assert.Contains("|9900|9900|" & varPC.Count(Function(x) x.StartsWith("|9900|")) & "|", varPC)
+            Assert.Equal("|9999|" & varPC.Length & "|", varPC(varPC.Length - 1))
             varTela.Close()
         End Using
     End Sub
