@@ -509,6 +509,8 @@ Public Class FiscalJobsTests
             Dim varXMLs As String = Path.Combine(varPasta, "XMLs")
             Directory.CreateDirectory(varXMLs)
             File.WriteAllText(Path.Combine(varXMLs, "compra-5.xml"), XMLCompra)
+            ' Nota de entrada do mesmo fornecedor (tpNF 0) com item de CST 10: o ICMS próprio dela sai da apuração.
+            File.WriteAllText(Path.Combine(varXMLs, "entrada-5.xml"), XMLCompra.Replace("0005000351500000359", "0005000361500000364").Replace("<nNF>500035", "<nNF>500036").Replace("<tpNF>1", "<tpNF>0").Replace("ICMS00>", "ICMS10>").Replace("<CST>00", "<CST>10"))
             Dim varSPED As New cSPED
             varSPED.vDataReferencia = New Date(2021, 4, 10)
             varSPED.vEmitente.CNPJ = varVG_Empresa.CNPJ
