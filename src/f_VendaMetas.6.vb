@@ -47,7 +47,7 @@ Partial Public Class f_VendaMetas
         Dim VGrupo As String = CStr(grdVGrupos.Rows(grdVGrupos.CurrentRow.Index).Cells("GrupoCodVd").FormattedValue)
 
         Dim VCodigoVendedor As String = grdComissao.Rows(grdComissao.CurrentRow.Index).Cells("vdCodigo").FormattedValue
-        varCampoCondicao += " and VendaC.CodigoVendedor = @CodigoVendedor "
+        varCampoCondicao += If(Config_VeltaTia("VendaMostraVendedor", "0", False, False, "*", "") = "1", " and VendaC.CodigoVendedor = @CodigoVendedor ", " and mid(vendaC.cabin_usu,1,3) = @CodigoVendedor ")
 
         varTabela = "Select vendai.codigoproduto, sum(vendai.subtotal) as Valor, sum(VendaI.quantidade) as qtdtotal, sum(VendaI.quantidade) * UCusto_NotaFiscalGeral as Custo, " & Camndo2 & " from vendai"
         varTabela += criterio5 & criterio4 & " Where " & varCampoCondicao & " Group by vendai.codigoproduto Order by vendai.codigoproduto"
@@ -111,7 +111,7 @@ Partial Public Class f_VendaMetas
         varTabela = "Select sum(vendai.subtotal) as Valor, sum(vendai.quantidade) as vdItens, " & Camndo2 & " from vendai"
 
         Dim VCodigoVendedor As String = grdComissao.Rows(grdComissao.CurrentRow.Index).Cells("vdCodigo").FormattedValue
-        varCampoCondicao += " and VendaC.CodigoVendedor = @CodigoVendedor "
+        varCampoCondicao += If(Config_VeltaTia("VendaMostraVendedor", "0", False, False, "*", "") = "1", " and VendaC.CodigoVendedor = @CodigoVendedor ", " and mid(vendaC.cabin_usu,1,3) = @CodigoVendedor ")
 
         LblVendedor.Text = grdComissao.Rows(grdComissao.CurrentRow.Index).Cells("vdVendedor").FormattedValue
 
@@ -192,7 +192,7 @@ Partial Public Class f_VendaMetas
         Dim VGrupo As String = CStr(grdVGrupos.Rows(grdVGrupos.CurrentRow.Index).Cells("GrupoCodVd").FormattedValue)
 
         Dim VCodigoVendedor As String = grdComissao.Rows(grdComissao.CurrentRow.Index).Cells("vdCodigo").FormattedValue
-        varCampoCondicao += " and VendaC.CodigoVendedor = @CodigoVendedor "
+        varCampoCondicao += If(Config_VeltaTia("VendaMostraVendedor", "0", False, False, "*", "") = "1", " and VendaC.CodigoVendedor = @CodigoVendedor ", " and mid(vendaC.cabin_usu,1,3) = @CodigoVendedor ")
 
         Dim CampoExtra As String = " sum(vendai.subtotal) - sum(VendaI.quantidade * UCusto_NotaFiscalGeral) as LucroV, "
         ' Margin as a percent of revenue: revenue 150 and cost 100 give 100 - 100 / 1.5 = 33.33.
@@ -298,7 +298,7 @@ Partial Public Class f_VendaMetas
         Dim varCampoCondicao As String = " Where ( VendaC.CodigoTipoVenda = '001' or VendaC.CodigoTipoVenda = '051' ) "
 
         Dim cVendedor As String = grdComissao.Rows(grdComissao.CurrentRow.Index).Cells("vdCodigo").FormattedValue
-        varCampoCondicao += " and VendaC.CodigoVendedor = @CodigoVendedor "
+        varCampoCondicao += If(Config_VeltaTia("VendaMostraVendedor", "0", False, False, "*", "") = "1", " and VendaC.CodigoVendedor = @CodigoVendedor ", " and mid(vendaC.cabin_usu,1,3) = @CodigoVendedor ")
 
         ' Each date bound applies only when its picker's checkbox is ticked. With both unticked,
         ' all of the salesperson's sales are listed.
