@@ -40,6 +40,7 @@ Partial Public Class f_Vendas_Add
         varTyCliente.DocEstrangeiro = ""
         varTyCliente.LimiteCredito = 0
         LblContasVencidas.Visible = False
+        lblEndereco.Text = "" : lblBairro.Text = "" : lblMunicipio.Text = ""
 
         If txtCliente.Text = "" Then Exit Sub
 
@@ -135,8 +136,9 @@ Partial Public Class f_Vendas_Add
             End If
 
             ' Only the text before the first "·" becomes the phone number. The loop runs at most
-            ' once. With no "·" in the field, the loop never runs and Telefone is set to Nothing.
+            ' once. With no "·" in the field, the whole field is kept as Telefone.
             varTelFone = varDT.Rows(0)("Telefone").ToString
+            varTelefone1 = varTelFone
             While InStr(varTelFone, "·") <> 0
 
                 varTelefone1 = LeftPN(varTelFone, InStr(varTelFone, "·") - 1)
@@ -303,8 +305,7 @@ Partial Public Class f_Vendas_Add
 
         Dim varID As String = LblCaixa.Text
 
-        ' The label shows the padded code, but the query uses the unpadded text, so "5" shows as
-        ' "005" and is queried as "5".
+        ' The label shows the padded code and the query uses it too, so "5" is queried as "005".
         If IsNumeric(varID) = True Then
             lblID.Text = Format(CDbl(varID) * 1, "000")
         Else
@@ -316,7 +317,7 @@ Partial Public Class f_Vendas_Add
         Dim varCom As String = "Select * from caixas Where CodigoLoja = @CodigoLoja and CodigoCaixa = @CodigoCaixa;"
         Dim varAD As New MySqlDataAdapter(varCom, ADOCom)
         varAD.SelectCommand.Parameters.AddWithValue("@CodigoLoja", varVG_Empresa.CodigoLoja)
-        varAD.SelectCommand.Parameters.AddWithValue("@CodigoCaixa", varID)
+        varAD.SelectCommand.Parameters.AddWithValue("@CodigoCaixa", lblID.Text)
         Dim varDT As New DataTable
         varAD.Fill(varDT)
 
@@ -370,6 +371,7 @@ Partial Public Class f_Vendas_Add
         Next
 
         Calcula_Total(True, True)
+        If lblTotalFinal.Text * 1 = 0 Then Exit Sub
 
         ' lblTotalFinal now holds the total with every row discount at zero, so this is the amount
         ' the item totals must reach.
