@@ -37,6 +37,7 @@ Partial Public Class f_VendasPI
         varTyCliente.DocEstrangeiro = ""
         varTyCliente.LimiteCredito = 0
         LblContasVencidas.Visible = False
+        lblEndereco.Text = "" : lblBairro.Text = "" : lblMunicipio.Text = ""
         If txtCliente.Text = "" Then Exit Sub
         ' Numeric codes are padded to six digits, so "42" becomes "000042" to match the stored
         ' code. Non-numeric text is searched as typed.
