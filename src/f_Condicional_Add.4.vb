@@ -187,6 +187,7 @@ Partial Public Class f_Condicional_Add
             If IsNumeric(grdProd.Rows(varCont).Cells("Quantidade").FormattedValue.ToString) And IsNumeric(grdProd.Rows(varCont).Cells("ValorUnitario").FormattedValue.ToString) Then grdProd.Rows(varCont).Cells("Desconto").Value = 0
         Next varCont
         Calcula_Total(True, True)
+        If lblTotalFinal.Text * 1 = 0 Then Exit Sub
         ' This is the final total the items must add up to after the discount.
         Dim varDiferenca As Double = lblTotalFinal.Text - varDescontoRS
         Application.DoEvents()

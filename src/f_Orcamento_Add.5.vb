@@ -45,6 +45,7 @@ Partial Public Class f_Orcamento_Add
         ' All item discounts are zero at this point, so lblTotalFinal holds the gross total that
         ' the percentage is taken from.
         Calcula_Total(True, True)
+        If lblTotalFinal.Text * 1 = 0 Then Exit Sub
 
 
         ' This is the net total the item totals must reach after the correction below.

@@ -260,6 +260,7 @@ Partial Public Class f_PVenda
         Next
 
         Calcula_Total(True, True)
+        If lblTotalFinal.Text * 1 = 0 Then Exit Sub
 
         ' Arithmetic on these label texts relies on Visual Basic converting strings to numbers
         ' under the current culture.
