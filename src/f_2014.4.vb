@@ -137,6 +137,7 @@ Partial Public Class f_2014
         xApp.Visible = False
         Dim xWrk As Microsoft.Office.Interop.Excel.Workbook
         xWrk = xApp.Workbooks.Open("c:\PlanoContas.xlsx")
+        Try
         Dim xSht As Microsoft.Office.Interop.Excel.Worksheet
         xSht = xWrk.Worksheets("PlanoContas")
         Dim Codigo_Ant As String, Codigo_Nvo As String
@@ -161,8 +162,10 @@ Partial Public Class f_2014
             ' code can never match an account that was already converted.
             BancoDados.Comando_SQL("Update contas_rp set CPlanoContas = '" & MySqlHelper.EscapeString(Codigo_Nvo) & "' where CPlanoContas = '" & MySqlHelper.EscapeString(Codigo_Ant) & "'", False)
         Next
+        Finally
         xWrk.Close(SaveChanges:=Microsoft.Office.Interop.Excel.XlSaveAction.xlDoNotSaveChanges)
         xApp.Quit()
+        End Try
         ' The prefix is stripped only after every sheet row is applied, so this must stay after
         ' the loop.
         BancoDados.Comando_SQL("Update contas_rp set CPlanoContas = replace(CPlanoContas,'Novo-','')", False)

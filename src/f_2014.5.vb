@@ -123,7 +123,7 @@ Partial Public Class f_2014
                 ' The brand column is located by its header on every row; a numeric brand is
                 ' padded to three digits, e.g. "7" becomes "007", text becomes "" and an
                 ' unreadable cell becomes "999".
-                If xlWorkSheet1.Cells(1, j).value.ToString() = "MARCA,C,15" Then
+                If Convert.ToString(xlWorkSheet1.Cells(1, j).value) = "MARCA,C,15" Then
                     Try
                         varGrupoM = Trim(xlWorkSheet1.Cells(i, j).value.ToString())
                         If varGrupoM <> "" Then

@@ -18,6 +18,7 @@ Partial Public Class f_2014
         Dim Guarda As Microsoft.Office.Interop.Excel.Worksheet
         Excel.Visible = False
         Fica = Excel.Workbooks.Open("C:\Intel\FORNECEDORES.xls")
+        Try
         Guarda = Fica.Worksheets(1)
 
         Dim iCodigo As String
@@ -87,8 +88,10 @@ pulafora:
         Next
 
         ' The spreadsheet is closed without saving, so the source file is not changed.
+        Finally
         Fica.Close(Microsoft.Office.Interop.Excel.XlSaveAction.xlDoNotSaveChanges)
         Excel.Quit()
+        End Try
 
         LblStatus.Text = "OK"
 
@@ -330,6 +333,7 @@ pulafora:
         Dim Guarda As Microsoft.Office.Interop.Excel.Worksheet
         Excel.Visible = False
         Fica = Excel.Workbooks.Open("C:\Intel\Adval.xlsx")
+        Try
         Guarda = Fica.Worksheets(1)
 
         Dim Xproduto As String
@@ -427,6 +431,7 @@ lupula:
             Next
 
         Next
+        Finally
         ' After SaveAs the workbook points at Advalcolor.xlsx. Close(True) then saves there, and
         ' Adval.xlsx keeps its original contents.
         Fica.SaveAs("C:\Intel\Advalcolor.xlsx",
@@ -434,6 +439,7 @@ lupula:
         Fica.Close(True)
 
         Excel.Quit()
+        End Try
 
     End Sub
 
