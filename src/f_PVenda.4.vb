@@ -67,9 +67,9 @@ Partial Public Class f_PVenda
                                         varPreco_BD = tabProd.Rows(0).Item("PrecoPromocao").ToString * 1
                                     End If
                                 End If
-                            Else
+                            ElseIf Not Format(CDate(tabProd.Rows(0).Item("DataEntradaPromocao").ToString), "yyyyMMdd") > Format(Date.Now, "yyyyMMdd") Then
                                 ' When the start is a date but the end is not, the promotion price
-                                ' applies without checking the start.
+                                ' applies from the start day on.
                                 varPreco_BD = tabProd.Rows(0).Item("PrecoPromocao").ToString * 1
                             End If
                         End If

@@ -549,10 +549,10 @@ Partial Public Class f_VendasPI
                                         varPreco = sqlDataSet.Rows(0)("PrecoPromocao").ToString * 1
                                     End If
                                 End If
-                            Else
+                            ElseIf Format(CDate(sqlDataSet.Rows(0)("DataEntradaPromocao").ToString), "yyyyMMdd") <= Format(System.DateTime.Now, "yyyyMMdd") Then
                                 ' With a valid start date but no valid end date, the promotional
-                                ' price applies without checking the start date. With no valid
-                                ' start date, the regular price is kept.
+                                ' price applies from the start date on. With no valid start date,
+                                ' the regular price is kept.
                                 varPreco = sqlDataSet.Rows(0)("PrecoPromocao").ToString * 1
                             End If
                         End If

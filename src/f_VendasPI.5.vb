@@ -124,7 +124,7 @@ Partial Public Class f_VendasPI
 
             ' A promotion needs a numeric price and a valid start date. With a valid end date,
             ' today must fall within start and end, both inclusive; without one, the promotion
-            ' applies regardless of the start date.
+            ' applies from the start date on.
             If IsNumeric(varDtProd.Rows(0)("PrecoPromocao").ToString) Then
                 If IsDate(varDtProd.Rows(0)("DataEntradaPromocao").ToString) Then
                     If IsDate(varDtProd.Rows(0)("DataFimPromocao").ToString) Then
@@ -136,7 +136,7 @@ Partial Public Class f_VendasPI
                                 grdProd.Rows(grdProd.CurrentRow.Index).Cells("Promocao").Value = "1"
                             End If
                         End If
-                    Else
+                    ElseIf Format(CDate(varDtProd.Rows(0)("DataEntradaPromocao").ToString), "yyyyMMdd") <= Format(Date.Now, "yyyyMMdd") Then
                         grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").Value = AFuncoes.FormatMoeda(varDtProd.Rows(0)("PrecoPromocao").ToString, "")
                         grdProd.Rows(grdProd.CurrentRow.Index).Cells("Promocao").Value = "1"
                     End If

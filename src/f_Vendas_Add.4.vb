@@ -320,7 +320,7 @@ Partial Public Class f_Vendas_Add
                     Dim PPromoVenda As Double = CDbl(TabPrd.Rows(0)("precovenda").ToString)
                     ' The promotion price applies when it is numeric and its start date is valid.
                     ' With a valid end date, today must fall between start and end. Without one,
-                    ' the promotion has no end. Dates are compared as yyyyMMdd strings, which sort
+                    ' the promotion has no end and applies from the start day on. Dates are compared as yyyyMMdd strings, which sort
                     ' in date order.
                     If IsNumeric(TabPrd.Rows(0)("PrecoPromocao").ToString) Then
                         If IsDate(TabPrd.Rows(0)("DataEntradaPromocao").ToString) Then
@@ -330,7 +330,7 @@ Partial Public Class f_Vendas_Add
                                         PPromoVenda = CDbl(TabPrd.Rows(0)("PrecoPromocao").ToString * 1)
                                     End If
                                 End If
-                            Else
+                            ElseIf Format(CDate(TabPrd.Rows(0)("DataEntradaPromocao").ToString), "yyyyMMdd") <= Format(Date.Now, "yyyyMMdd") Then
                                 PPromoVenda = CDbl(TabPrd.Rows(0)("PrecoPromocao").ToString * 1)
                             End If
                         End If

@@ -152,8 +152,8 @@ Partial Public Class f_Vendas_Add
             'Checar se a Promoção valida- preco promocional
             If IsNumeric(dtsData.Rows(0)("PrecoPromocao").ToString) Then
                 ' Both date checks are inclusive and compare fixed-width yyyyMMdd text, which
-                ' sorts in date order. Without a valid end date the promotion applies with no
-                ' check of the start date. Without a valid start date it never applies.
+                ' sorts in date order. Without a valid end date the promotion applies from the
+                ' start date on. Without a valid start date it never applies.
                 If IsDate(dtsData.Rows(0)("DataEntradaPromocao").ToString) Then
                     If IsDate(dtsData.Rows(0)("DataFimPromocao").ToString) Then
                         If Format(CDate(dtsData.Rows(0)("DataEntradaPromocao").ToString), "yyyyMMdd") <= Format(Now(), "yyyyMMdd") Then
@@ -162,7 +162,7 @@ Partial Public Class f_Vendas_Add
                                 grdProd.Rows(grdProd.CurrentRow.Index).Cells("Promocao").Value = "1"
                             End If
                         End If
-                    Else
+                    ElseIf Format(CDate(dtsData.Rows(0)("DataEntradaPromocao").ToString), "yyyyMMdd") <= Format(Now(), "yyyyMMdd") Then
                         grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").Value = FormatMoeda(dtsData.Rows(0)("PrecoPromocao").ToString, "")
                         grdProd.Rows(grdProd.CurrentRow.Index).Cells("Promocao").Value = "1"
                     End If
