@@ -595,10 +595,10 @@ Partial Public Class f_VendasPI
                 If IsNumeric(varCodigoBarras) Then
                     varCodigoBarras = (Format((varCodigoBarras * 1), "000000"))
                 End If
-                MySql = "Select codigoproduto, precovenda from produtos where CodigoProduto = @codigo " & " Order by CodigoProduto desc"
+                MySql = "Select codigoproduto, precovenda, PrecoPromocao, DataEntradaPromocao, DataFimPromocao from produtos where CodigoProduto = @codigo " & " Order by CodigoProduto desc"
             Else
                 i = 2
-                MySql = "Select codigoproduto, precovenda from produtos where UReferencia = @referencia " & " Order by CodigoProduto desc"
+                MySql = "Select codigoproduto, precovenda, PrecoPromocao, DataEntradaPromocao, DataFimPromocao from produtos where UReferencia = @referencia " & " Order by CodigoProduto desc"
             End If
 
         Loop

@@ -366,11 +366,11 @@ Partial Public Class f_Vendas_Add
                     varTentouCodigo = True ' Para não repetir o processo
                     ' Product codes are matched padded to 6 digits, e.g. 42 as "000042".
                     If IsNumeric(varCodigoBarras) Then varCodigoBarras = Format(varCodigoBarras * 1, "000000")
-                    SQLprocura = "Select codigoproduto, precovenda from produtos where CodigoProduto = @Codigo " & " Order by CodigoProduto desc"
+                    SQLprocura = "Select codigoproduto, precovenda, PrecoPromocao, DataEntradaPromocao, DataFimPromocao from produtos where CodigoProduto = @Codigo " & " Order by CodigoProduto desc"
                     varParametro = varCodigoBarras
                 Else  ' Deixar por último para ter uma chace de achar alguma coisa..
                     varTentouReferencia = True
-                    SQLprocura = "Select codigoproduto, precovenda from produtos where UReferencia = @Codigo " & " Order by CodigoProduto desc"
+                    SQLprocura = "Select codigoproduto, precovenda, PrecoPromocao, DataEntradaPromocao, DataFimPromocao from produtos where UReferencia = @Codigo " & " Order by CodigoProduto desc"
                     ' The reference search uses the input exactly as typed, before any scale split
                     ' or padding.
                     varParametro = varFormCodBarras
