@@ -15,12 +15,12 @@ Partial Public Class f_VendasPI
 
         Select Case myColName
             Case "CodBarras"
-                ' Reads columns by position (2 and 3) while writing by name, so reordering grid
-                ' columns changes which cell is read. Typing "3*" sets the quantity to 3 and
+                ' The lookup reads column 3 by position while the rest goes by name, so reordering
+                ' grid columns changes which cell it reads. Typing "3*" sets the quantity to 3 and
                 ' clears the barcode for the next scan.
-                If InStr(grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString, "*") Then
+                If InStr(grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").FormattedValue.ToString, "*") Then
                     Dim varQTD As String
-                    varQTD = grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString
+                    varQTD = grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").FormattedValue.ToString
                     ' Only the last character is dropped. "12*" gives 12, while "2*3" leaves "2*",
                     ' which is not numeric and falls back to 1.
                     varQTD = LeftPN(varQTD, Len(varQTD) - 1)

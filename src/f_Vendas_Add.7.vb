@@ -18,10 +18,10 @@ Partial Public Class f_Vendas_Add
         If ColunaName = "CodBarras" Then
             ' A barcode entry containing "*" is taken as a quantity, not a code: "3*" sets
             ' Quantidade to 3, a non-numeric prefix falls back to 1, and the handler exits without
-            ' recalculating totals. The check reads column index 2 and the lookup below reads
-            ' index 3, so reordering grid columns changes what is read.
-            If InStr(grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString, "*") Then
-                Dim Qtd As String = grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString
+            ' recalculating totals. The check reads the barcode cell by name and the lookup below
+            ' reads index 3, so reordering grid columns changes what the lookup reads.
+            If InStr(grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").FormattedValue.ToString, "*") Then
+                Dim Qtd As String = grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").FormattedValue.ToString
                 Qtd = LeftPN(Qtd, Len(Qtd) - 1)
                 If Not IsNumeric(Qtd) Then Qtd = "1"
                 grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = Qtd
