@@ -252,6 +252,7 @@ Partial Public Class f_VendasPI
 
         ' Each pass adds a row and fills the one above it, so every component lands in the
         ' previously blank trailing row and a new blank row always stays at the end.
+        Dim varRowKit As Integer = varRowProd
         varRowProd = grdProd.Rows.Count - 1
         For i = 0 To varDtProd.Rows.Count - 1
             grdProd.Rows.Add()
@@ -270,8 +271,7 @@ Partial Public Class f_VendasPI
 
         grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1)
         grdProd.Refresh()
-        ' Assumes the kit row sits directly above the row that was last when expansion started;
-        ' the row at that position is removed, whatever it holds.
-        grdProd.Rows.Remove(grdProd.Rows(varRowProd - 1))
+        ' The kit's own row is removed; the components were all added after it.
+        grdProd.Rows.Remove(grdProd.Rows(varRowKit))
     End Sub
 End Class

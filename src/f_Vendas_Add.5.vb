@@ -284,6 +284,7 @@ Partial Public Class f_Vendas_Add
 
         ' Components start on the last row, which Procura_Produto left blank at the bottom. Each
         ' Rows.Add keeps a fresh blank row below the one being filled.
+        Dim varRowKit As Integer = varRowProd
         varRowProd = grdProd.Rows.Count - 1
         For iX As Integer = 0 To dtsDataS.Rows.Count - 1
             grdProd.Rows.Add()
@@ -305,9 +306,8 @@ Partial Public Class f_Vendas_Add
         grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1)
         grdProd.Refresh()
 
-        ' Removes the row just above where the first component was written. When the kit was typed
-        ' on the row directly above the trailing blank row, that is the kit's own row.
-        grdProd.Rows.Remove(grdProd.Rows(varRowProd - 1))
+        ' The kit's own row is removed; the components were all added after it.
+        grdProd.Rows.Remove(grdProd.Rows(varRowKit))
     End Sub
 
     Sub Procura_Transportadora()
