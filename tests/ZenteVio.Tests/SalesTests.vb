@@ -49,4 +49,18 @@ Public Class SalesTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Acrescimo_do_cartao_entra_uma_vez_no_valor_a_pagar()
+        Inicia_Programa()
+        Consulta("Delete from pagamentos_formas Where CodigoPagamento = 'Crt.ACR'; Insert into pagamentos_formas (CodigoPagamento, Descricao, DebitoAcrescimo) values ('Crt.ACR', 'CARTAO ACRESCIMO', 3)")
+        Using varTela As f_Pagamentos = Tela("100,00")
+            varTela.cboBandeira.Text = "ACR"
+            varTela.txtCartaoValor.Text = "100,00"
+            varTela.cboTipoCD.SelectedIndex = 0
+
+            Assert.Equal(103.0, CDbl(varTela.lblValorPagar.Text))
+            Assert.Equal(103.0, CDbl(varTela.txtCartaoValor.Text))
+        End Using
+    End Sub
+
 End Class
