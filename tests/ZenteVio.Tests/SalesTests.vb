@@ -36,6 +36,22 @@ Public Class SalesTests
     End Sub
 
     <Fact>
+    Public Sub Vencimentos_refeitos_pelo_dia_31_voltam_ao_31_depois_de_fevereiro()
+        Using varTela As f_Pagamentos = Tela("800,00"), r As New Respostas(Windows.Forms.DialogResult.Yes)
+            varTela.txtParcelas.Text = "8"
+            For i As Integer = 1 To 8
+                varTela.grdVencimentos.Rows.Add(i, 30 * i, "10/01/2030", "100,00")
+            Next
+            varTela.grdVencimentos.CurrentCell = varTela.grdVencimentos.Rows(0).Cells("Vencimento")
+            varTela.grdVencimentos.Rows(0).Cells("Vencimento").Value = "31/01/2030"
+            varTela.GetType.GetMethod("grdVencimentos_CellEndEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(varTela, {varTela.grdVencimentos, New Windows.Forms.DataGridViewCellEventArgs(varTela.grdVencimentos.Columns("Vencimento").Index, 0)})
+
+            Assert.Equal("28/02/2030", varTela.grdVencimentos.Rows(1).Cells("Vencimento").Value)
+            Assert.Equal("31/03/2030", varTela.grdVencimentos.Rows(2).Cells("Vencimento").Value)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Cartao_de_debito_gera_o_recebivel_da_bandeira_e_deixa_o_resto_a_pagar()
         Using varTela As f_Pagamentos = Tela("100,00")
             varTela.cboBandeira.Text = "Visa                ·001"
