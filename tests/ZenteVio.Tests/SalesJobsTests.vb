@@ -148,6 +148,30 @@ Public Class SalesJobsTests
         End Try
     End Sub
 
+    ' Um kit que lista seus itens, lançado numa linha acima da última, dá lugar aos itens e
+    ' não leva junto o produto da linha seguinte.
+    <Fact>
+    Public Sub Kit_lancado_acima_da_ultima_linha_troca_so_a_propria_linha_pelos_itens()
+        Prepara()
+        If Consulta("Select Id from produtos Where CodigoProduto = '800005'").Rows.Count = 0 Then
+            Executa("Insert into produtos (CodigoProduto, Descricao, Unidade, PrecoVenda, TipoItem, DiscriminarItens, EstQuantidade_000001) values ('800005', 'KIT TESTE VENDAS', 'UN', '20.00', '05', '1', '100')")
+            Executa("Insert into subprodutos (CodigoProduto, CodigoComponente, Quantidade) values ('800005', '800001', '2')")
+        End If
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_Vendas_Add = Forms.f_Vendas_Add
+            Abre(varTela)
+            Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "800003")
+            Digita(varTela, varTela.grdProd, 1, "CodigoProduto", "800003")
+            Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "800005")
+            Assert.Equal("800003", varTela.grdProd.Rows(0).Cells("CodigoProduto").Value)
+            Assert.Equal("800001", varTela.grdProd.Rows(1).Cells("CodigoProduto").Value)
+            Assert.Equal("95,50", varTela.lblTotalFinal.Text)
+            varTela.LblGravada.Visible = True
+            varTela.Cancelar()
+            varTela.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Orcamento_gravado_consultado_duplicado_e_vendido()
         Prepara()
