@@ -82,7 +82,7 @@ Partial Public Class f_ContasR_Add
     End Sub
 
     Private Sub f_ContasR_Add_Load(sender As Object, e As EventArgs) Handles Me.Load
-        If Usuario_Acesso("ContasReceber", 1, varSNO.S, "") = False Then MyBase.Dispose()
+        If Usuario_Acesso("ContasReceber", 1, varSNO.S, "") = False Then MyBase.Dispose() : Exit Sub
         Skin_Form(Me, 7)
 
         f_ContasR_Mais.Show() : f_ContasR_Mais.Select()
