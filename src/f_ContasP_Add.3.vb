@@ -87,6 +87,7 @@ Partial Public Class f_ContasP_Add
     End Sub
 
     Private Sub grdAbertas_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdAbertas.CellDoubleClick
+        If e.ColumnIndex < 0 Then Exit Sub
         ' The column index round-trips through a string and back to Integer by implicit
         ' conversion.
         Dim intColuna As Integer = e.ColumnIndex.ToString * 1
@@ -441,6 +442,7 @@ Partial Public Class f_ContasP_Add
     End Sub
 
     Private Sub grdAbertas_KeyDown(sender As Object, e As KeyEventArgs) Handles grdAbertas.KeyDown
+        If sender.CurrentCell Is Nothing Then Exit Sub
         Dim intColuna As Integer = sender.CurrentCell.ColumnIndex
         Dim strColuna As String = sender.Columns(intColuna).Name
 
