@@ -413,7 +413,7 @@ Partial Public Class f_ContasP_Add
             ' This logs whenever a data error fires on the document column, using the value saved
             ' in CellBeginEdit as the old value.
             Call Grava_Log_M("CP", "AlteracaoDocumento", "", _
-             "Alterando documento da conta (CP) : " & varCliente & "  de : " & varDocumentoAnt & " para : " & sender.CurrentCell.Value)
+             "Alterando documento da conta (CP) : " & varCliente & "  de : " & varDocumentoAnt & " para : " & sender.CurrentCell.EditedFormattedValue)
             '*******************************************************
             sender.CurrentCell = sender.Rows(e.RowIndex).Cells("VencimentoAb")
             sender.CurrentCell = sender.Rows(e.RowIndex).Cells("DocumentoAB")
