@@ -169,6 +169,7 @@ Public Class FinanceJobsTests
         Entra()
         Caixa("723", "PDV - Atendimento")
         Caixa("728", "Geral")
+        Caixa("729", "PDV - Atendimento")
         Using r As New Respostas(DialogResult.Yes)
             Dim varTela As f_Caixa_FD_Cad = Telas.f_Caixa_FD_Cad
             varTela.Show()
@@ -215,6 +216,12 @@ Public Class FinanceJobsTests
 
             varTela.cmdImprimir.PerformClick()
             Assert.True(File.Exists(Path.Combine(AFuncoes.App_Path, "Relatorios", "Caixa", "PDF2-FD-Resumo.pdf")))
+            ' o encerramento (botão só visível com PDV-ExigeAbertura) fecha a sequência deste caixa, não a da abertura mais nova de outro
+            Consulta("insert into pagamentos (Caixa, CodigoLoja, OrigemPagamento, DataIND, SequenciaCaixa, Valor) values ('729', @p0, 'Abertura', @p1, '99', 0)", varVG_Empresa.CodigoLoja, Format(varTela.cmdDate.Value, "yyyyMMdd"))
+            varTela.GetType.GetMethod("cmdFechar_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(varTela, {varTela.cmdFechar, EventArgs.Empty})
+            Dim varSeq As DataTable = Consulta("select OrigemPagamento, SequenciaCaixa from pagamentos where Caixa = @p0 and OrigemPagamento in ('Abertura', 'Encerramento') order by Id", "723")
+            Assert.Equal(2, varSeq.Rows.Count)
+            Assert.Equal(varSeq.Rows(0)("SequenciaCaixa"), varSeq.Rows(1)("SequenciaCaixa"))
             varTela.Close()
         End Using
     End Sub
@@ -328,6 +335,8 @@ Public Class FinanceJobsTests
         Cliente("700016")
         Consulta("insert into caixa_planocontas (Codigo, Descricao) select @p0, @p1 from dual where not exists (select 1 from caixa_planocontas where Codigo = @p0)", "004.70", "MENSALIDADES TESTE 7")
         Consulta("delete from contas_mensalrp where CodigoParticipante = @p0", "700016")
+        Cliente("700017")
+        Consulta("delete from contas_mensalrp where CodigoParticipante = @p0", "700017")
         Consulta("insert into centrocusto (Codigo, Descricao, TipoCCEv) select '716', 'LOJA 7', 'CC' from dual where not exists (select 1 from centrocusto where Codigo = '716')")
         Using r As New Respostas(DialogResult.Yes)
             Dim varTela As f_ContasR_Mensais = Telas.f_ContasR_Mensais
@@ -350,6 +359,12 @@ Public Class FinanceJobsTests
             Assert.Equal(1, varMensal.Rows.Count)
             Assert.Equal("004.70", varMensal.Rows(0)("CPlanoContas"))
             Assert.Equal("716", varMensal.Rows(0)("CCentroCusto"))
+            ' a mensalidade seguinte, sem centro de custo escolhido, não leva o da anterior
+            varTela.cmdProdutosAdd.PerformClick()
+            varTela.txtCliente.Text = "700017" : varTela.Procura_Cliente()
+            varTela.txtVencDia.Text = "10" : varTela.txtValorInc.Text = "10,00"
+            varTela.cmdGravar.PerformClick()
+            Assert.Equal("", Consulta("select CCentroCusto from contas_mensalrp where CodigoParticipante = @p0", "700017").Rows(0)(0).ToString)
 
             varTela.cmdPesquisa.PerformClick()
             Dim varLinha As DataGridViewRow = varTela.grdGMensal.Rows.Cast(Of DataGridViewRow).First(Function(l) l.Cells("CodigoCliente").FormattedValue.ToString = "700016")
@@ -417,6 +432,10 @@ Public Class FinanceJobsTests
             varGrafico.Processa_ContasAberto(New Date(2033, 6, 8), 0)
             Assert.Equal(2, varGrafico.grdAbertas.Rows.Count)
             varGrafico.Close()
+            ' uma conta sem observação (NULL) também é listada
+            Consulta("insert into contas_rp (Id_Chave, TipoRP, CodigoParticipante, Situacao, Vencimento, ValorParcela) values ('7022D', 'P', @p0, '00', '2033-06-10', 10)", "700022")
+            varTela.cmdAberto.PerformClick()
+            Assert.Equal(4, varTela.grdPagas.Rows.Count)
             varTela.Close()
             Telas.f_ContasP_Mais.Close()
         End Using
@@ -459,8 +478,17 @@ Public Class FinanceJobsTests
             varTela.tvGrupo.SelectedNode = varTela.tvGrupo.Nodes.Find("702", True)(0)
             varTela.cmdExcluir.PerformClick()
             Assert.Equal(0, Consulta("select * from centrocusto where Codigo like '702%'").Rows.Count)
+
+            ' um centro de custo novo no topo não sobrescreve o evento que já tem o código seguinte
+            varTela.tvGrupo.SelectedNode = varTela.tvGrupo.Nodes(0)
+            Dim varProximo As String = If(varTela.tvGrupo.Nodes(0).Nodes.Count = 0, "001", Format(CInt(varTela.tvGrupo.Nodes(0).LastNode.Name) + 1, "000"))
+            Consulta("insert into centrocusto (Codigo, Descricao, TipoCCEv) values (@p0, 'EVENTO 7', 'EV')", varProximo)
+            varTela.cmdNew.PerformClick()
+            Dim varNovo As String = varTela.txtCodigo.Text
+            Assert.Equal("EV", Consulta("select TipoCCEv from centrocusto where Codigo = @p0", varProximo).Rows(0)(0))
             varTela.Close()
             Telas.f_MenuConsultas.Close()
+            Consulta("delete from centrocusto where Codigo = @p0 or Codigo = @p1", varProximo, varNovo)
         End Using
     End Sub
 
