@@ -153,6 +153,7 @@ Partial Public Class f_ProdutosInventarios
                 App_Path() & "\docs\Estoque_Tabela.xlsx", , True)
             Dim ExcelWorkSheet As Excel.Worksheet
             ExcelWorkSheet = CType(ExcelWorkBook.Worksheets("sheet1"), Excel.Worksheet)
+            Try
             'VARIÁVEIS GERAIS
             ExcelWorkSheet.Cells(2, 4) = varVG_Empresa.NomeFantasia
             ExcelWorkSheet.Cells(3, 4) = varVG_Empresa.End_Rua & ", " & varVG_Empresa.End_Numero
@@ -217,12 +218,14 @@ Partial Public Class f_ProdutosInventarios
             LblStatus.Text = ""
             ExcelWorkSheet.ExportAsFixedFormat(Excel.XlFixedFormatType.xlTypePDF, "c:\EstoqueTabela.PDF",
                                            Excel.XlFixedFormatQuality.xlQualityStandard, False, True, 1, 99, True)
+            Finally
             'ENCERRANDO O PROCESSO EXCEL PARA LIBERAR MEMÓRIA
             ExcelWorkBook.Close(False)
             ExcelApp.Quit()
             releaseObject(ExcelApp)
             releaseObject(ExcelWorkBook)
             releaseObject(ExcelWorkSheet)
+            End Try
         End If
     End Sub
 
