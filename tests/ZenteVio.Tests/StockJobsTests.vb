@@ -763,12 +763,17 @@ Public Class StockJobsTests
             varTela.txtMinGrupo.Text = "612"
             Chama(varTela, "txtMinGrupo_LostFocus", varTela.txtMinGrupo, EventArgs.Empty)
             Assert.Equal("600090", varTela.grdMinimo.Rows(0).Cells("MinCodigoProduto").Value)
-            ' 30 vendidos em 10 dias: 3 por dia; fator K 10 dá mínimo 30.
-            varTela.cmdMinDataIni.Value = New Date(2039, 1, 1)
-            varTela.cmdMinDataIni.Checked = True
-            varTela.cmdMinDataFIM.Value = New Date(2039, 1, 11)
-            varTela.cmdMinDataFIM.Checked = True
+            ' Início e fim no mesmo dia: a média é a venda desse dia, sem dividir por zero.
             varTela.txtFatorK.Text = "10"
+            varTela.cmdMinDataIni.Value = New Date(2039, 1, 3)
+            varTela.cmdMinDataIni.Checked = True
+            varTela.cmdMinDataFIM.Value = New Date(2039, 1, 3)
+            varTela.cmdMinDataFIM.Checked = True
+            Clica(varTela.cmdCalcMinimo)
+            Assert.Equal("12,000", varTela.grdMinimo.Rows(0).Cells("VMD").Value)
+            ' 30 vendidos em 10 dias (1 a 10, os dois inclusos): 3 por dia; fator K 10 dá mínimo 30.
+            varTela.cmdMinDataIni.Value = New Date(2039, 1, 1)
+            varTela.cmdMinDataFIM.Value = New Date(2039, 1, 10)
             Clica(varTela.cmdCalcMinimo)
             Assert.Equal("3,000", varTela.grdMinimo.Rows(0).Cells("VMD").Value)
             Assert.Equal(30, CInt(varTela.grdMinimo.Rows(0).Cells("MinMinimo").Value))
