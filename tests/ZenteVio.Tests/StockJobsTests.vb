@@ -705,10 +705,13 @@ Public Class StockJobsTests
     <Fact>
     Public Sub Etiquetas_A4_gravam_a_folha_e_param_sem_impressora()
         Prepara()
+        BancoDados.Config_VeltaTia("CR-ParcelamentoPadrao", "4", False, True, "*", "")
         Using r As New Respostas(DialogResult.OK)
             Dim varTela As f_ProdutosInventarios = Imprime_Etiquetas("Html - A4", "600103", "2")
             Assert.Contains(r.Textos, Function(x) x.StartsWith("Não foi possível imprimir"))
             Assert.Contains("id=""Descricao-2"">PRODUTO 600103", File.ReadAllText(App_Path() & "/Relatorios/Produtos/Etiquetas/Rel-ModeloA4.Html"))
+            ' Preço 20,00 em 4 parcelas: 5,00 cada.
+            Assert.Contains("id=""ValorParcela-2"">5,00", File.ReadAllText(App_Path() & "/Relatorios/Produtos/Etiquetas/Rel-ModeloA4.Html"))
             Assert.True(varTela.Visible)
             Telas.f_Relatorio.Close()
             varTela.Close()
