@@ -408,6 +408,15 @@ Public Class RegistersJobsTests
             Assert.Equal(2.5, CDbl(varProd("PrecoVenda")))
             Assert.Equal(1.0, CDbl(varProd("PrecoVendaAnterior")))
             Assert.Equal("Tela Edição", Consulta("select OrigemAlteracao from produtos_precos where CodigoProduto = @p0", "900031").Rows(0)(0).ToString)
+            ' Tributos dos produtos sem NCM, procurados pelo grupo: o 900032, com NCM, fica de fora.
+            Consulta("delete from produtos_ncm where Codigo = @p0; insert into produtos_ncm (Codigo, Descricao) values (@p0, 'NCM LOTE 903')", "99039030")
+            Consulta("update produtos set NCM_SH = @p0 where CodigoProduto = '900032'", "99039030")
+            varTela.cmdTributacao.PerformClick()
+            varTela.cmdGrupoEdit.PerformClick()
+            varTela.chkSemNCM.Checked = True
+            varTela.txtGrupoInterno.Text = "903"
+            varTela.Procura_GrupoIntTP()
+            Assert.Equal("900031", String.Join(" ", CType(varTela.grdProdTrib.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(l) l("CodigoProduto"))))
             varTela.Close()
         End Using
     End Sub
