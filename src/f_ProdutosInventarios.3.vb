@@ -250,6 +250,7 @@ Partial Public Class f_ProdutosInventarios
         cmdGravar.Enabled = False
         grdProdCont.Enabled = False
 
+        Dim VG_RANDOM As New Random
         For I As Integer = 0 To grdProdCont.Rows.Count - 1
             ' Only rows with a description are saved, meaning rows whose product was found.
             If grdProdCont.Rows(I).Cells("Descricao").FormattedValue.ToString <> "" Then
@@ -274,10 +275,8 @@ Partial Public Class f_ProdutosInventarios
                 DtaxSql.Rows.Add(DtaXLin)
 
                 Dim varID As String
-                Dim VG_RANDOM As New Random
-                ' The key is yyMMdd + HHmmss + milliseconds (not zero-padded) + a random 0 to 998.
-                ' Its length therefore varies by a few characters.
-                varID = Format(DateTime.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & CStr(DateTime.Now.Millisecond) & CStr(VG_RANDOM.Next(0, 999))
+                ' The key is yyMMdd + HHmmss + milliseconds + a random 0 to 998, both padded to three digits.
+                varID = Format(DateTime.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(DateTime.Now.Millisecond, "000") & Format(VG_RANDOM.Next(0, 999), "000")
 
                 DtaXLin.Item("Id_Chave") = varID
                 DtaXLin.Item("Cabin_Loja") = varVG_Empresa.CodigoLoja
