@@ -552,9 +552,9 @@ Module Af_html
                 ' report total appears once.
                 varHTMLCompleto = HTML_Tag_Set_Style(varHTMLCompleto, "totalrelatorio", "display:none;")
             End If
-            ' Every "." in the save path gets the page suffix. "Rel.html" on page 3 becomes
-            ' "Rel-P003.html", so the path should contain only the extension's dot.
-            varHTMLSavePage = varPathSave.Replace(".", "-P" & Format(varPagina, "000") & ".")
+            ' The dot before the extension gets the page suffix: "Rel.html" on page 3 becomes
+            ' "Rel-P003.html".
+            varHTMLSavePage = varPathSave.Substring(0, varPathSave.Length - System.IO.Path.GetExtension(varPathSave).Length) & "-P" & Format(varPagina, "000") & System.IO.Path.GetExtension(varPathSave)
             If varPathSave <> "" Then
                 Try
                     If File.Exists(varHTMLSavePage) Then Kill(varHTMLSavePage)
