@@ -46,6 +46,7 @@ Partial Public Class f_SPED
         varq.Fill(varTab)
 
         grdC190E.Rows.Clear()
+        Dim oRandom As New Random
         For varIndice As Integer = 0 To varTab.Rows.Count - 1
 
             LblStatus.Text = "Pesquisando produtos ... " & varTab.Rows(varIndice)("CodigoProduto").ToString()
@@ -140,10 +141,9 @@ Partial Public Class f_SPED
             ' a primary key for updates.
             cmd = New MySqlCommandBuilder(varqC190)
 
-            Dim oRandom As New Random
             ' The key is six digits of date, six of time, then milliseconds and a random number,
-            ' both unpadded. Its length therefore varies from 14 to 18 characters.
-            Dim varChaveNova As String = Format(Date.Now(), "yyMMdd") & Format(TimeOfDay(), "HHmmss") & Date.Now.Millisecond & oRandom.Next(0, 999)
+            ' both padded to three digits, so it is always 18 characters.
+            Dim varChaveNova As String = Format(Date.Now(), "yyMMdd") & Format(TimeOfDay(), "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(oRandom.Next(0, 999), "000")
 
             Dim varLinha As DataRow
             If varTabC190.Rows.Count > 0 Then

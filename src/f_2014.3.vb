@@ -140,11 +140,11 @@ Partial Public Class f_2014
         Dim k As Integer
         Dim ID_Chave As String
         Dim sSQL2 As String
+        Dim rn As New Random()
         For k = 0 To MyDAT.Rows.Count - 1
             LblStatus.Text = "Processando ... " & MyDAT.Rows(k)("Id").ToString
             Application.DoEvents()
-            Dim rn As New Random()
-            ID_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & rn.Next(0, 999)
+            ID_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(rn.Next(0, 999), "000")
             ' The ID 'Novo' is used to get an empty table with the right columns, so normally a
             ' new row is added. If a row with that ID existed, it would be reused and overwritten
             ' on every pass.
@@ -202,11 +202,11 @@ Partial Public Class f_2014
         Dim k As Integer
         Dim ID_Chave As String
         Dim sSQL2 As String
+        Dim rn As New Random()
         For k = 0 To MyDAT.Rows.Count - 1
             LblStatus.Text = "Processando ... " & MyDAT.Rows(k)("Id").ToString
             Application.DoEvents()
-            Dim rn As New Random()
-            ID_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & rn.Next(0, 999)
+            ID_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(rn.Next(0, 999), "000")
             sSQL2 = "Select * from contas_rp Where ID = 'Novo';"
             ' create a new SelectCommand based on the sSQL2 parameter
             ' create the ADO.NET objects
@@ -275,6 +275,7 @@ Partial Public Class f_2014
         Dim k As Integer
         Dim ID_Chave As String
         Dim sSQL2 As String
+        Dim rn As New Random()
         For k = 0 To MyDAT.Rows.Count - 1
             LblStatus.Text = "Processando ... " & MyDAT.Rows(k)("Id").ToString
             Application.DoEvents()
@@ -282,8 +283,7 @@ Partial Public Class f_2014
             If MyDAT.Rows(k)("Nome").ToString = "" Then
                 Continue For
             End If
-            Dim rn As New Random()
-            ID_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & rn.Next(0, 999)
+            ID_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(rn.Next(0, 999), "000")
             ' Suppliers become clients under a code starting with "9". If a client with that code
             ' already exists, the supplier is skipped, so re-running adds only new ones.
             Dim sCodCliente As String = "9" & RigthPN(MyDAT.Rows(k)("Codigo").ToString, 5)
@@ -339,11 +339,11 @@ Partial Public Class f_2014
         Dim k As Integer
         Dim ID_Chave As String
         Dim sSQL2 As String
+        Dim rn As New Random()
         For k = 0 To MyDAT.Rows.Count - 1
             LblStatus.Text = "Processando ... " & MyDAT.Rows(k)("Id").ToString
             Application.DoEvents()
-            Dim rn As New Random()
-            ID_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & rn.Next(0, 999)
+            ID_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(rn.Next(0, 999), "000")
             sSQL2 = "Select * from contas_rp Where ID = 'Novo';"
             ' create a new SelectCommand based on the sSQL2 parameter
             ' create the ADO.NET objects

@@ -489,6 +489,7 @@ Partial Public Class f_ContasP_Add
         End If
 
         Dim varQtde As Integer = 0
+        Dim rnd As New Random
         For x As Integer = 0 To grdVencimentos.RowCount - 1
             Dim Linha As DataGridViewRow = grdVencimentos.Rows(x)
             If Not IsDate(Linha.Cells("Vencimento").FormattedValue.ToString) Or Not IsNumeric(Linha.Cells("Valor").FormattedValue.ToString) Then Continue For
@@ -500,8 +501,7 @@ Partial Public Class f_ContasP_Add
             Dim rw As DataRow = dtNovo.NewRow()
             dtNovo.Rows.Add(rw)
 
-            Dim rnd As New Random
-            varIDConta = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & rnd.Next(0, 999)
+            varIDConta = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(rnd.Next(0, 999), "000")
 
             rw("Id_Chave") = varIDConta
             rw("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
