@@ -107,7 +107,6 @@ Public Class Conector
                         ' DisableFormatting returns the element on one line, without the
                         ' indentation added by ToString.
                         xmlRetorno = XElement.Parse(xmlRetorno).ToString(SaveOptions.DisableFormatting) 'SEM FORMATAÇÃO
-                        xmlRetorno = xmlRetorno.Replace("\", "&quot;")
                         xmlRetorno = xmlRetorno.Replace("&gt;", ">")
                     End If
                 End If
@@ -133,12 +132,12 @@ Public Class Conector
             Doc_Parametros = Doc_Parametros.Replace("(?ism)(?<=>)[^a-z|0-9]*(?=<)", "")
             ' The markup is escaped first, so the &lt; and &gt; produced here are not matched by
             ' the &amp; doubling below.
+            Doc_PNxmlString = Doc_PNxmlString.Replace("&lt;", "&#38;lt;")
             Doc_PNxmlString = Doc_PNxmlString.Replace("<", "&lt;")
             Doc_PNxmlString = Doc_PNxmlString.Replace(">", "&gt;")
-            Doc_PNxmlString = Doc_PNxmlString.Replace("\", "&quot;")
+            Doc_Parametros = Doc_Parametros.Replace("&lt;", "&#38;lt;")
             Doc_Parametros = Doc_Parametros.Replace("<", "&lt;")
             Doc_Parametros = Doc_Parametros.Replace(">", "&gt;")
-            Doc_Parametros = Doc_Parametros.Replace("\", "&quot;")
             Doc_PNxmlString = Doc_PNxmlString.Replace("&amp;", "&amp;amp;")
             Doc_PNxmlString = Doc_PNxmlString.Replace("&quot;", "&amp;quot;")
             Doc_Parametros = Doc_Parametros.Replace("&amp;", "&amp;amp;")
@@ -198,11 +197,13 @@ Public Class Conector
             req.Dispose()
             Try
                 'RECEBE RETORNO
-                Dim httpResponse As WebResponse = httpRequest.GetResponse
-                Dim responseStream As StreamReader = New StreamReader(httpResponse.GetResponseStream)
-                SoapRetorno = responseStream.ReadToEnd.Trim.Replace("\n", "").Replace("\t", "")
-                responseStream.Close()
-                responseStream.Dispose()
+                Using httpResponse As WebResponse = httpRequest.GetResponse
+                    Using responseStream As StreamReader = New StreamReader(httpResponse.GetResponseStream)
+                        SoapRetorno = responseStream.ReadToEnd.Trim.Replace(vbLf, "").Replace(vbTab, "")
+                        responseStream.Close()
+                        responseStream.Dispose()
+                    End Using
+                End Using
                 Retorno_DocumentoXML = XDocument.Parse(SoapRetorno)
                 'PEGA DADOS IMPORTANTES DO XML DE RETORNO
                 Retorno_WS_Codigo = SeparaXML_String(Retorno_DocumentoXML, "<Codigo>", "</Codigo>")

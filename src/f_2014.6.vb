@@ -18,6 +18,7 @@ Partial Public Class f_2014
         Dim Guarda As Microsoft.Office.Interop.Excel.Worksheet
         Excel.Visible = False
         Fica = Excel.Workbooks.Open("C:\Intel\FORNECEDORES.xls")
+        Try
         Guarda = Fica.Worksheets(1)
 
         Dim iCodigo As String
@@ -87,8 +88,10 @@ pulafora:
         Next
 
         ' The spreadsheet is closed without saving, so the source file is not changed.
+        Finally
         Fica.Close(Microsoft.Office.Interop.Excel.XlSaveAction.xlDoNotSaveChanges)
         Excel.Quit()
+        End Try
 
         LblStatus.Text = "OK"
 
@@ -102,6 +105,7 @@ pulafora:
         Dim ReadLinha As StreamReader
 
         ReadLinha = My.Computer.FileSystem.OpenTextFileReader("c:\Intel\G_RELATORIO.html")
+        Try
 
         Dim linha As String
 
@@ -302,7 +306,9 @@ pulafora:
                 End If
             End If
         Loop Until linha Is Nothing
+        Finally
         ReadLinha.Close()
+        End Try
     End Sub
 
     Private Sub PN_BotaoFlat34_Click(sender As Object, e As EventArgs) Handles PN_BotaoFlat34.Click
@@ -327,6 +333,7 @@ pulafora:
         Dim Guarda As Microsoft.Office.Interop.Excel.Worksheet
         Excel.Visible = False
         Fica = Excel.Workbooks.Open("C:\Intel\Adval.xlsx")
+        Try
         Guarda = Fica.Worksheets(1)
 
         Dim Xproduto As String
@@ -424,6 +431,7 @@ lupula:
             Next
 
         Next
+        Finally
         ' After SaveAs the workbook points at Advalcolor.xlsx. Close(True) then saves there, and
         ' Adval.xlsx keeps its original contents.
         Fica.SaveAs("C:\Intel\Advalcolor.xlsx",
@@ -431,6 +439,7 @@ lupula:
         Fica.Close(True)
 
         Excel.Quit()
+        End Try
 
     End Sub
 

@@ -87,6 +87,7 @@ Partial Public Class f_ContasP_Add
     End Sub
 
     Private Sub grdAbertas_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdAbertas.CellDoubleClick
+        If e.ColumnIndex < 0 Then Exit Sub
         ' The column index round-trips through a string and back to Integer by implicit
         ' conversion.
         Dim intColuna As Integer = e.ColumnIndex.ToString * 1
@@ -441,6 +442,7 @@ Partial Public Class f_ContasP_Add
     End Sub
 
     Private Sub grdAbertas_KeyDown(sender As Object, e As KeyEventArgs) Handles grdAbertas.KeyDown
+        If sender.CurrentCell Is Nothing Then Exit Sub
         Dim intColuna As Integer = sender.CurrentCell.ColumnIndex
         Dim strColuna As String = sender.Columns(intColuna).Name
 
@@ -487,6 +489,7 @@ Partial Public Class f_ContasP_Add
         End If
 
         Dim varQtde As Integer = 0
+        Dim rnd As New Random
         For x As Integer = 0 To grdVencimentos.RowCount - 1
             Dim Linha As DataGridViewRow = grdVencimentos.Rows(x)
             If Not IsDate(Linha.Cells("Vencimento").FormattedValue.ToString) Or Not IsNumeric(Linha.Cells("Valor").FormattedValue.ToString) Then Continue For
@@ -498,8 +501,7 @@ Partial Public Class f_ContasP_Add
             Dim rw As DataRow = dtNovo.NewRow()
             dtNovo.Rows.Add(rw)
 
-            Dim rnd As New Random
-            varIDConta = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & rnd.Next(0, 999)
+            varIDConta = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(rnd.Next(0, 999), "000")
 
             rw("Id_Chave") = varIDConta
             rw("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text

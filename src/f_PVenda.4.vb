@@ -67,9 +67,9 @@ Partial Public Class f_PVenda
                                         varPreco_BD = tabProd.Rows(0).Item("PrecoPromocao").ToString * 1
                                     End If
                                 End If
-                            Else
+                            ElseIf Not Format(CDate(tabProd.Rows(0).Item("DataEntradaPromocao").ToString), "yyyyMMdd") > Format(Date.Now, "yyyyMMdd") Then
                                 ' When the start is a date but the end is not, the promotion price
-                                ' applies without checking the start.
+                                ' applies from the start day on.
                                 varPreco_BD = tabProd.Rows(0).Item("PrecoPromocao").ToString * 1
                             End If
                         End If
@@ -102,7 +102,7 @@ Partial Public Class f_PVenda
             ' For the second pass, a numeric code is padded to six digits, so 42 becomes 000042.
             If IsNumeric(varCodigoBarras) Then varCodigoBarras = Format((varCodigoBarras * 1), "000000")
 
-            strSQL = "Select codigoproduto, precovenda from produtos where CodigoProduto = @CodigoBarras " & " Order by CodigoProduto desc"
+            strSQL = "Select codigoproduto, precovenda, PrecoPromocao, DataEntradaPromocao, DataFimPromocao from produtos where CodigoProduto = @CodigoBarras " & " Order by CodigoProduto desc"
         Loop
 
     End Function
@@ -260,6 +260,7 @@ Partial Public Class f_PVenda
         Next
 
         Calcula_Total(True, True)
+        If lblTotalFinal.Text * 1 = 0 Then Exit Sub
 
         ' Arithmetic on these label texts relies on Visual Basic converting strings to numbers
         ' under the current culture.

@@ -467,7 +467,7 @@ Partial Public Class f_SPED2
                     .Item("SituacaoNF") = "00"
                     ' Contingency sales get the key "NFCe-" & varNF_Chave, and varNF_Chave is
                     ' "0000" throughout this method.
-                    If .Item("N_ChaveNFCe") = "Contigencia" Then .Item("N_ChaveNFCe") = "NFCe-" & varNF_Chave
+                    If .Item("N_ChaveNFCe").ToString = "Contigencia" Then .Item("N_ChaveNFCe") = "NFCe-" & varNF_Chave
                 End With
                 ACBr.GetUpdateCommand()
                 ADODigita.Update(db)
@@ -502,7 +502,7 @@ Partial Public Class f_SPED2
                     Grava_Log_M("Ecac", "Consulta", varCupomF & "." & varSerieF, "Retorno : " & varSituacao_O_Cod)
                     GravaLogTXT("c:\NFCe-Consultas.TXT", varCupomF & "." & varSerieF & " Retorno : " & varSituacao_O_Cod)
                     '----------------------------------------------------
-                    Dim varArquivoNFCe As String = "NFCe-" & Format(CDbl(varCupomF) * 1, "000000-" & varSerieF) & ".xml"
+                    Dim varArquivoNFCe As String = "NFCe-" & Format(CDbl(varCupomF) * 1, "000000") & "-" & varSerieF & ".xml"
                     Call Fiscal_NFe.XML_DadosNF(varArquivoXMLBase, varDataNF, "", "", "", "", "", "", "", "", "", "", "")
 
                     Call Fiscal_NFe.Guarda_Copia_XML(varDataNF, "NFCe", varArquivoXMLBase, varArquivoNFCe, "")

@@ -549,10 +549,10 @@ Partial Public Class f_VendasPI
                                         varPreco = sqlDataSet.Rows(0)("PrecoPromocao").ToString * 1
                                     End If
                                 End If
-                            Else
+                            ElseIf Format(CDate(sqlDataSet.Rows(0)("DataEntradaPromocao").ToString), "yyyyMMdd") <= Format(System.DateTime.Now, "yyyyMMdd") Then
                                 ' With a valid start date but no valid end date, the promotional
-                                ' price applies without checking the start date. With no valid
-                                ' start date, the regular price is kept.
+                                ' price applies from the start date on. With no valid start date,
+                                ' the regular price is kept.
                                 varPreco = sqlDataSet.Rows(0)("PrecoPromocao").ToString * 1
                             End If
                         End If
@@ -595,10 +595,10 @@ Partial Public Class f_VendasPI
                 If IsNumeric(varCodigoBarras) Then
                     varCodigoBarras = (Format((varCodigoBarras * 1), "000000"))
                 End If
-                MySql = "Select codigoproduto, precovenda from produtos where CodigoProduto = @codigo " & " Order by CodigoProduto desc"
+                MySql = "Select codigoproduto, precovenda, PrecoPromocao, DataEntradaPromocao, DataFimPromocao from produtos where CodigoProduto = @codigo " & " Order by CodigoProduto desc"
             Else
                 i = 2
-                MySql = "Select codigoproduto, precovenda from produtos where UReferencia = @referencia " & " Order by CodigoProduto desc"
+                MySql = "Select codigoproduto, precovenda, PrecoPromocao, DataEntradaPromocao, DataFimPromocao from produtos where UReferencia = @referencia " & " Order by CodigoProduto desc"
             End If
 
         Loop

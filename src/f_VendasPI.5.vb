@@ -124,7 +124,7 @@ Partial Public Class f_VendasPI
 
             ' A promotion needs a numeric price and a valid start date. With a valid end date,
             ' today must fall within start and end, both inclusive; without one, the promotion
-            ' applies regardless of the start date.
+            ' applies from the start date on.
             If IsNumeric(varDtProd.Rows(0)("PrecoPromocao").ToString) Then
                 If IsDate(varDtProd.Rows(0)("DataEntradaPromocao").ToString) Then
                     If IsDate(varDtProd.Rows(0)("DataFimPromocao").ToString) Then
@@ -136,7 +136,7 @@ Partial Public Class f_VendasPI
                                 grdProd.Rows(grdProd.CurrentRow.Index).Cells("Promocao").Value = "1"
                             End If
                         End If
-                    Else
+                    ElseIf Format(CDate(varDtProd.Rows(0)("DataEntradaPromocao").ToString), "yyyyMMdd") <= Format(Date.Now, "yyyyMMdd") Then
                         grdProd.Rows(grdProd.CurrentRow.Index).Cells("ValorUnitario").Value = AFuncoes.FormatMoeda(varDtProd.Rows(0)("PrecoPromocao").ToString, "")
                         grdProd.Rows(grdProd.CurrentRow.Index).Cells("Promocao").Value = "1"
                     End If
@@ -252,6 +252,7 @@ Partial Public Class f_VendasPI
 
         ' Each pass adds a row and fills the one above it, so every component lands in the
         ' previously blank trailing row and a new blank row always stays at the end.
+        Dim varRowKit As Integer = varRowProd
         varRowProd = grdProd.Rows.Count - 1
         For i = 0 To varDtProd.Rows.Count - 1
             grdProd.Rows.Add()
@@ -270,8 +271,7 @@ Partial Public Class f_VendasPI
 
         grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1)
         grdProd.Refresh()
-        ' Assumes the kit row sits directly above the row that was last when expansion started;
-        ' the row at that position is removed, whatever it holds.
-        grdProd.Rows.Remove(grdProd.Rows(varRowProd - 1))
+        ' The kit's own row is removed; the components were all added after it.
+        grdProd.Rows.Remove(grdProd.Rows(varRowKit))
     End Sub
 End Class

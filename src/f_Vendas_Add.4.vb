@@ -320,7 +320,7 @@ Partial Public Class f_Vendas_Add
                     Dim PPromoVenda As Double = CDbl(TabPrd.Rows(0)("precovenda").ToString)
                     ' The promotion price applies when it is numeric and its start date is valid.
                     ' With a valid end date, today must fall between start and end. Without one,
-                    ' the promotion has no end. Dates are compared as yyyyMMdd strings, which sort
+                    ' the promotion has no end and applies from the start day on. Dates are compared as yyyyMMdd strings, which sort
                     ' in date order.
                     If IsNumeric(TabPrd.Rows(0)("PrecoPromocao").ToString) Then
                         If IsDate(TabPrd.Rows(0)("DataEntradaPromocao").ToString) Then
@@ -330,7 +330,7 @@ Partial Public Class f_Vendas_Add
                                         PPromoVenda = CDbl(TabPrd.Rows(0)("PrecoPromocao").ToString * 1)
                                     End If
                                 End If
-                            Else
+                            ElseIf Format(CDate(TabPrd.Rows(0)("DataEntradaPromocao").ToString), "yyyyMMdd") <= Format(Date.Now, "yyyyMMdd") Then
                                 PPromoVenda = CDbl(TabPrd.Rows(0)("PrecoPromocao").ToString * 1)
                             End If
                         End If
@@ -366,11 +366,11 @@ Partial Public Class f_Vendas_Add
                     varTentouCodigo = True ' Para não repetir o processo
                     ' Product codes are matched padded to 6 digits, e.g. 42 as "000042".
                     If IsNumeric(varCodigoBarras) Then varCodigoBarras = Format(varCodigoBarras * 1, "000000")
-                    SQLprocura = "Select codigoproduto, precovenda from produtos where CodigoProduto = @Codigo " & " Order by CodigoProduto desc"
+                    SQLprocura = "Select codigoproduto, precovenda, PrecoPromocao, DataEntradaPromocao, DataFimPromocao from produtos where CodigoProduto = @Codigo " & " Order by CodigoProduto desc"
                     varParametro = varCodigoBarras
                 Else  ' Deixar por último para ter uma chace de achar alguma coisa..
                     varTentouReferencia = True
-                    SQLprocura = "Select codigoproduto, precovenda from produtos where UReferencia = @Codigo " & " Order by CodigoProduto desc"
+                    SQLprocura = "Select codigoproduto, precovenda, PrecoPromocao, DataEntradaPromocao, DataFimPromocao from produtos where UReferencia = @Codigo " & " Order by CodigoProduto desc"
                     ' The reference search uses the input exactly as typed, before any scale split
                     ' or padding.
                     varParametro = varFormCodBarras

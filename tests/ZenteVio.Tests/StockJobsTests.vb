@@ -425,6 +425,12 @@ Public Class StockJobsTests
             Assert.Equal(60.0, CDbl(varVenda.Rows(0)("TotalVenda")))
             Assert.Equal(3.0, CDbl(Consulta("Select Quantidade from vendai Where Id_Referencia = @p0", "VDC-" & varVenda.Rows(0)("Id_Chave").ToString).Rows(0)(0)))
             Assert.Equal(7.0, CDbl(Consulta("Select EstQuantidade_000001 from produtos Where CodigoProduto = '600070'").Rows(0)(0)))
+            ' A NFC-e guardada depois de autorizada, dentro do nfeProc, também vira venda.
+            Dim varChaveProc As String = "3540051122233300018165001" & CStr(varSorte.Next(100000000, 999999999)) & "1000000015"
+            Consulta("Delete from vendac Where N_ChaveNFCe = @p0", varChaveProc)
+            File.WriteAllText(Path.Combine(varDia, "nfceproc.xml"), File.ReadAllText(Path.Combine(varDia, "nfce.xml")).Replace(varChave, varChaveProc).Replace("<?xml version=""1.0"" encoding=""UTF-8""?>", "<nfeProc xmlns=""http://www.portalfiscal.inf.br/nfe"" versao=""4.00"">") & "<protNFe/></nfeProc>")
+            Clica(varTela.cmdKWVendas)
+            Assert.Equal(1, Consulta("Select Id from vendac Where N_ChaveNFCe = @p0", varChaveProc).Rows.Count)
             varTela.Close()
         End Using
     End Sub
@@ -699,10 +705,13 @@ Public Class StockJobsTests
     <Fact>
     Public Sub Etiquetas_A4_gravam_a_folha_e_param_sem_impressora()
         Prepara()
+        BancoDados.Config_VeltaTia("CR-ParcelamentoPadrao", "4", False, True, "*", "")
         Using r As New Respostas(DialogResult.OK)
             Dim varTela As f_ProdutosInventarios = Imprime_Etiquetas("Html - A4", "600103", "2")
             Assert.Contains(r.Textos, Function(x) x.StartsWith("Não foi possível imprimir"))
             Assert.Contains("id=""Descricao-2"">PRODUTO 600103", File.ReadAllText(App_Path() & "/Relatorios/Produtos/Etiquetas/Rel-ModeloA4.Html"))
+            ' Preço 20,00 em 4 parcelas: 5,00 cada.
+            Assert.Contains("id=""ValorParcela-2"">5,00", File.ReadAllText(App_Path() & "/Relatorios/Produtos/Etiquetas/Rel-ModeloA4.Html"))
             Assert.True(varTela.Visible)
             Telas.f_Relatorio.Close()
             varTela.Close()
@@ -757,12 +766,17 @@ Public Class StockJobsTests
             varTela.txtMinGrupo.Text = "612"
             Chama(varTela, "txtMinGrupo_LostFocus", varTela.txtMinGrupo, EventArgs.Empty)
             Assert.Equal("600090", varTela.grdMinimo.Rows(0).Cells("MinCodigoProduto").Value)
-            ' 30 vendidos em 10 dias: 3 por dia; fator K 10 dá mínimo 30.
-            varTela.cmdMinDataIni.Value = New Date(2039, 1, 1)
-            varTela.cmdMinDataIni.Checked = True
-            varTela.cmdMinDataFIM.Value = New Date(2039, 1, 11)
-            varTela.cmdMinDataFIM.Checked = True
+            ' Início e fim no mesmo dia: a média é a venda desse dia, sem dividir por zero.
             varTela.txtFatorK.Text = "10"
+            varTela.cmdMinDataIni.Value = New Date(2039, 1, 3)
+            varTela.cmdMinDataIni.Checked = True
+            varTela.cmdMinDataFIM.Value = New Date(2039, 1, 3)
+            varTela.cmdMinDataFIM.Checked = True
+            Clica(varTela.cmdCalcMinimo)
+            Assert.Equal("12,000", varTela.grdMinimo.Rows(0).Cells("VMD").Value)
+            ' 30 vendidos em 10 dias (1 a 10, os dois inclusos): 3 por dia; fator K 10 dá mínimo 30.
+            varTela.cmdMinDataIni.Value = New Date(2039, 1, 1)
+            varTela.cmdMinDataFIM.Value = New Date(2039, 1, 10)
             Clica(varTela.cmdCalcMinimo)
             Assert.Equal("3,000", varTela.grdMinimo.Rows(0).Cells("VMD").Value)
             Assert.Equal(30, CInt(varTela.grdMinimo.Rows(0).Cells("MinMinimo").Value))
