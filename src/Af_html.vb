@@ -55,6 +55,17 @@ Module Af_html
     End Function
 
     ''' <summary>
+    ''' File of one page of a paged report, as written here and read by f_Relatorio and f_RelPDF:
+    ''' "C:\rel\vendas.htm" and "003" give "C:\rel\vendas-P003.htm". A path without an extension
+    ''' is returned unchanged.
+    ''' </summary>
+    Public Function ArquivoPagina(ByVal varArquivo As String, ByVal varNumero As String) As String
+        Dim varExtensao As String = System.IO.Path.GetExtension(varArquivo)
+        If varExtensao = "" Then Return varArquivo
+        Return varArquivo.Substring(0, varArquivo.Length - varExtensao.Length) & "-P" & varNumero & varExtensao
+    End Function
+
+    ''' <summary>
     ''' Appends a style to the element with the given id. The search covers the body's children and
     ''' recurses into those that have an id.
     ''' </summary>
@@ -554,7 +565,7 @@ Module Af_html
             End If
             ' The dot before the extension gets the page suffix: "Rel.html" on page 3 becomes
             ' "Rel-P003.html".
-            varHTMLSavePage = varPathSave.Substring(0, varPathSave.Length - System.IO.Path.GetExtension(varPathSave).Length) & "-P" & Format(varPagina, "000") & System.IO.Path.GetExtension(varPathSave)
+            varHTMLSavePage = ArquivoPagina(varPathSave, Format(varPagina, "000"))
             If varPathSave <> "" Then
                 Try
                     If File.Exists(varHTMLSavePage) Then Kill(varHTMLSavePage)

@@ -21,7 +21,7 @@ Public Class f_RelPDF
             If varPaginado = True Then
                 ' The page suffix goes just before the file's extension, so dots in folder names are kept.
                 ' For example, C:\rel\vendas.htm becomes C:\rel\vendas-P001.htm.
-                TargetA = PaginaArquivo("001")
+                TargetA = ArquivoPagina(varArquivo, "001")
                 LblPagina.Text = "01"
                 ' Maximum is set from the label text, so LblPaginas must hold a number before this
                 ' runs.
@@ -167,7 +167,7 @@ Public Class f_RelPDF
             ' loads the -P003 file.
             For i = paginaDE - 1 To paginaATE - 1
 
-                If varPaginado = True Then TargetA = PaginaArquivo(Format(i + 1, "000"))
+                If varPaginado = True Then TargetA = ArquivoPagina(varArquivo, Format(i + 1, "000"))
                 WebKitBrowser1.Navigate("file:///" + TargetA.Replace("\", "/").Replace(" ", "%20"))
                 WebKitBrowser1.Refresh()
                 Application.DoEvents()
@@ -179,12 +179,6 @@ Public Class f_RelPDF
             Next i
         End If
     End Sub
-
-    Private Function PaginaArquivo(ByVal pagina As String) As String
-        Dim ext As String = Path.GetExtension(varArquivo)
-        If ext = "" Then Return varArquivo
-        Return varArquivo.Substring(0, varArquivo.Length - ext.Length) & "-P" & pagina & ext
-    End Function
 
     Private Sub picNada_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picNada.Click
         WebKitBrowser1.Navigate(txtURL.Text)
@@ -204,7 +198,7 @@ Public Class f_RelPDF
         LblPagina.Text = vsPagina.Value
         Dim TargetA As String = varArquivo
         ' Format pads the page to three digits, e.g. page 7 gives -P007.
-        TargetA = PaginaArquivo(Format(LblPagina.Text * 1, "000"))
+        TargetA = ArquivoPagina(varArquivo, Format(LblPagina.Text * 1, "000"))
         ' Choosing a page pre-fills the range from that page to the last.
         txtPaginas.Text = LblPagina.Text & "-" & LblPaginas.Text
         webPrint.Url = New Uri("file://" + TargetA)

@@ -17,7 +17,7 @@ Public Class f_Relatorio
             If varPaginado = True Then
                 ' Paged reports are stored one file per page: "C:\rel\vendas.htm" becomes
                 ' "C:\rel\vendas-P001.htm". Only the dot before the extension gets the suffix.
-                varArquivoLocal = ArquivoPagina("001")
+                varArquivoLocal = ArquivoPagina(varArquivo, "001")
 
                 LblPagina.Text = "01"
                 ' LblPaginas.Text must hold a number, because the implicit conversion throws
@@ -143,7 +143,7 @@ Public Class f_Relatorio
             ' "-P007".
             For i = varPaginaInicio - 1 To varPaginaFim - 1
                 If varPaginado = True Then
-                    varArquivoLocal = ArquivoPagina(Format((i + 1), "000"))
+                    varArquivoLocal = ArquivoPagina(varArquivo, Format((i + 1), "000"))
                 End If
 
                 WebKitBrowser1.Navigate("file:///" & varArquivoLocal.Replace("\", "/").Replace(" ", "%20"))
@@ -157,12 +157,6 @@ Public Class f_Relatorio
 
         End If
         Return True
-    End Function
-
-    Private Function ArquivoPagina(ByVal varNumero As String) As String
-        Dim varExtensao As String = Path.GetExtension(varArquivo)
-        If varExtensao = "" Then Return varArquivo
-        Return varArquivo.Substring(0, varArquivo.Length - varExtensao.Length) & "-P" & varNumero & varExtensao
     End Function
 
     Private Sub picNada_Click(sender As Object, e As System.EventArgs) Handles picNada.Click
@@ -184,7 +178,7 @@ Public Class f_Relatorio
         LblPagina.Text = vsPagina.Value
 
         varArquivoLocal = varArquivo
-        varArquivoLocal = ArquivoPagina(Format((LblPagina.Text * 1), "000"))
+        varArquivoLocal = ArquivoPagina(varArquivo, Format((LblPagina.Text * 1), "000"))
         ' Presets the range from the shown page to the last page, e.g. "3-10".
         txtPaginas.Text = LblPagina.Text & "-" & LblPaginas.Text
 
