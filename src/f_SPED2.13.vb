@@ -40,7 +40,7 @@ Partial Public Class f_SPED2
         LblEcacQtd.Text = "0"
         LblEcacTotal.Text = "0"
         For wMes = 9 To 9
-            LblArquivoEcac.Text = "C:\Ecac\2016" + Format(wMes, "00") + "\002.csv"
+            LblArquivoEcac.Text = "C:\Ecac\" + Format(cmdMesAno.Value, "yyyyMM") + "\002.csv"
             ' Starting at -2 makes the header line -1, which is skipped. The first data line
             ' becomes 0.
             Dim ContaLinha As Integer = -2, SalvarBat As String
@@ -93,7 +93,6 @@ Partial Public Class f_SPED2
                         If CDate(LblDataFinalEcac.Text) < EcacData Then
                             LblDataFinalEcac.Text = Format(EcacData, "dd/MM/yyyy")
                         End If
-                        ContaEncontrados = 0
                         '
                         grdEcac.Rows.Add()
                         grdEcac.Rows(ContaLinha - ContaEncontrados).Cells("EcacData").Value = EcacData
@@ -189,9 +188,9 @@ Partial Public Class f_SPED2
                         If Verifica_Retorno(EcacNumero, 30, CaminhoRetorno, "nuvem", NFeRetorno, NFeConfValor, False, NfeTipo, "") = True Then
                             Grava_Log_M("Ecac", "ConsultaNFe", EcacNumero + "." + EcacSerie, "Retorno : " + NFeRetorno)
                             GravaLogTXT("c:\NFCe-Consultas.TXT", EcacNumero + "." + EcacSerie + " Retorno : " + NFeRetorno)
-                            ' The series is appended through the format string. For number 1234
+                            ' The series is added after the formatted number. For number 1234
                             ' and series 1 the name is "NFe-001234-1.xml".
-                            Dim NomeSave As String = "NFe-" + Format(CDbl(EcacNumero) * 1, "000000-" + EcacSerie) + ".xml"
+                            Dim NomeSave As String = "NFe-" + Format(CDbl(EcacNumero) * 1, "000000") + "-" + EcacSerie + ".xml"
                             Dim RetornoOriginal As String = CaminhoRetorno
                             XML_DadosNF(RetornoOriginal, DataInicio, "", "", "", "", "", "", "", "", "", "", "")
                             Guarda_Copia_XML(DataInicio, "NFe", CaminhoRetorno, NomeSave, "")
@@ -203,7 +202,7 @@ Partial Public Class f_SPED2
                                 grdEventos.Rows.Add("XML Importado : " + EcacNumero + "." + EcacSerie)
                                 If grdEventos.Rows.Count > 9 Then grdEventos.FirstDisplayedScrollingRowIndex = grdEventos.Rows.Count - 8
                             Else
-                                grdEcac.Rows(ContaLinha - ContaEncontrados - 2).Cells("EcacSituacao").Value = "Retorno : " + NFeRetorno
+                                grdEcac.Rows(ContaLinha - ContaEncontrados).Cells("EcacSituacao").Value = "Retorno : " + NFeRetorno
                                 Continue For
                             End If
                         Else
