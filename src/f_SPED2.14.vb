@@ -136,6 +136,7 @@ Partial Public Class f_SPED2
         '
         If varSistemaVersao = "mibera" Then grdNFCe.Rows.Clear()
         '
+        System.IO.Directory.CreateDirectory(PastaBase & "\" & Format(cmdMesAno.Value, "yyyy-MM") & "\NFCe")
         Dir = New System.IO.DirectoryInfo(PastaBase & "\" & Format(cmdMesAno.Value, "yyyy-MM") & "\NFCe")
         Arquivos = Dir.GetFiles("*.xml")
         For Each Arquivo In Arquivos
