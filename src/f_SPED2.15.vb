@@ -107,13 +107,15 @@ Partial Public Class f_SPED2
         Dim wspad As Excel.Worksheet
 
         Dim appXcel As Excel.Application
+        Dim wsmensal As Excel.Worksheet = Nothing
         'Abre o Excel
         appXcel = New Excel.Application
+        Try
         appXcel.Visible = False
 
         wbExcel = appXcel.Workbooks.Open("C:\ncmrevisado.xlsx")
         wsExcel = wbExcel.Worksheets.Item("Plan1")
-        Dim wsmensal As Excel.Worksheet = wbExcel.Worksheets.Item("Mensal")
+        wsmensal = wbExcel.Worksheets.Item("Mensal")
 
         Dim P_Pool As String = Config_VeltaTia("NFe-PatchSave", "", False, False, "*", "")
 
@@ -179,6 +181,11 @@ Partial Public Class f_SPED2
                 If xNo Is Nothing Then
                     xNomeArquivos = ""
                     xNo = xDoc.SelectSingleNode("nfe:NFe/nfe:infNFe/nfe:ide", xNsimgr)
+                End If
+
+                If xNo Is Nothing Then
+                    MsgBox("Erro no xml : " & XmlFile)
+                    Continue For
                 End If
 
                 ' The ide children are read by position, not by name, so this depends on the
@@ -468,12 +475,18 @@ Partial Public Class f_SPED2
         ' The workbook was already saved under the new name just above. Excel must quit before its
         ' COM objects are released.
         wbExcel.Close(True)
-
+        Catch
+            If wbExcel IsNot Nothing Then wbExcel.Close(False)
+            Throw
+        Finally
         'Finaliza o Excel
         appXcel.Quit()
         releaseObject(appXcel)
-        releaseObject(wbExcel)
-        releaseObject(wsExcel)
+        If wbExcel IsNot Nothing Then releaseObject(wbExcel)
+        If wsExcel IsNot Nothing Then releaseObject(wsExcel)
+        If wspad IsNot Nothing Then releaseObject(wspad)
+        If wsmensal IsNot Nothing Then releaseObject(wsmensal)
+        End Try
 
         MsgBox("OK")
 
