@@ -48,7 +48,7 @@ Partial Public Class f_SPED2
 
     Private Sub f_SPED_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Opening this screen needs level 1 access to "SPED"; without it the form is disposed.
-        If AFuncoes.Usuario_Acesso("SPED", 1, AFuncoes.varSNO.S, "") = False Then Me.Dispose()
+        If AFuncoes.Usuario_Acesso("SPED", 1, AFuncoes.varSNO.S, "") = False Then Me.Dispose() : Exit Sub
         FuncoesForm.Skin_Form(Me, 3)
         lblNomeFantasia.Text = varVG_Empresa.NomeFantasia & " - " & varVG_Empresa.Nome
 
