@@ -132,7 +132,7 @@ Partial Public Class f_SPED2
                 ' the totals.
                 If IsNumeric(grdC170E.Rows(Pd).Cells("EpValorPIS").FormattedValue.ToString) Then
                     If grdC170E.Rows(Pd).Cells("EpValorPIS").FormattedValue.ToString * 1 > 0 Then
-                        Dim varNCM As String
+                        Dim varNCM As String = ""
                         ' varNCM stays empty when the product is not in grd200.
                         For ii = 0 To grd200.Rows.Count - 1
                             If grd200.Rows(ii).Cells("CodigoProduto").FormattedValue = tbProd.Rows(Pd)("CodigoProduto").ToString Then varNCM = grd200.Rows(ii).Cells("NCM").FormattedValue & " - " & grd200.Rows(ii).Cells(3).FormattedValue : Exit For
