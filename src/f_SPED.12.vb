@@ -72,7 +72,7 @@ Partial Public Class f_SPED
             grdC170S.Rows(i).Cells("SPercPIS").Value = dt_Produtos.Rows(i).Item("PercPIS").ToString
             If IsNumeric(dt_Produtos.Rows(i).Item("ValorPIS").ToString) Then grdC170S.Rows(i).Cells("SpValorPIS").Value = Format(dt_Produtos.Rows(i).Item("ValorPIS").ToString * 1, "0.00")
 
-            grdC170S.Rows(i).Cells("SCSTCofins").Value = dt_Produtos.Rows(i).Item("CST_PIS").ToString
+            grdC170S.Rows(i).Cells("SCSTCofins").Value = grdC170S.Rows(i).Cells("SCSTPIS").Value
             grdC170S.Rows(i).Cells("SBaseCofins").Value = 0
             If IsNumeric(dt_Produtos.Rows(i).Item("BasePIS").ToString) Then grdC170S.Rows(i).Cells("SBaseCofins").Value = Format(dt_Produtos.Rows(i).Item("BasePIS").ToString * 1, "0.00")
             grdC170S.Rows(i).Cells("SPercCofins").Value = dt_Produtos.Rows(i).Item("PercCofins").ToString
