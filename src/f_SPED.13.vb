@@ -257,7 +257,7 @@ Proximo_:
         Else
             varArqTXT.WriteLine("|0110|1|1|1||")
         End If
-        varArqTXT.WriteLine("|0140|1|" & BancoDados.varVG_Empresa.Nome & "|" & Somente_Numero(BancoDados.varVG_Empresa.CNPJ) & "|RS|" & Somente_Numero(BancoDados.varVG_Empresa.InscricaoEstadual) & "|4314506|||")
+        varArqTXT.WriteLine("|0140|1|" & BancoDados.varVG_Empresa.Nome & "|" & Somente_Numero(BancoDados.varVG_Empresa.CNPJ) & "|RS|" & Somente_Numero(BancoDados.varVG_Empresa.InscricaoEstadual) & "|" & BancoDados.varVG_Empresa.CodigoMunicipio & "|||")
         ' This must equal the five lines written above (0000, 0001, 0100, 0110, 0140).
         varT0999 += 5
 
