@@ -336,11 +336,11 @@ Partial Public Class f_SPED2
             dtsADO.Rows.Add(dtRow)
         End If
 
-        Dim r As New Random
-        ' The key is six date digits, six time digits, the millisecond (1 to 3 digits, not padded)
-        ' and a random 0 to 998 (also not padded), so its length varies. A row that already exists
+        Static r As New Random
+        ' The key is six date digits, six time digits, the millisecond (padded to 3 digits)
+        ' and a random 0 to 998 (also padded to 3 digits). A row that already exists
         ' also gets a new key on every import.
-        Dim varIdChave As String = Format(Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Now.Millisecond & r.Next(0, 999)
+        Dim varIdChave As String = Format(Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Now.Millisecond, "000") & Format(r.Next(0, 999), "000")
 
         dtRow("Id_Chave") = varIdChave
         dtRow("CodigoLoja") = "000001"
@@ -366,18 +366,18 @@ Partial Public Class f_SPED2
         varLinha = Mid(varLinha, varPosicao + 1, 999)
         dtRow("ChaveNFe") = varDado
 
-        'DATA DE ENTRADA 
-        varPosicao = InStr(varLinha, "|")
-        varDado = LeftPN(varLinha, varPosicao - 1)
-        varLinha = Mid(varLinha, varPosicao + 1, 999)
-        ' Eight digits in day, month, year order are rewritten as DD/MM/YYYY.
-        dtRow("DataEntrada") = LeftPN(varDado, 2) & "/" & Mid(varDado, 3, 2) & "/" & Mid(varDado, 5, 4)
-
         'DATA DE EMISSÃO 
         varPosicao = InStr(varLinha, "|")
         varDado = LeftPN(varLinha, varPosicao - 1)
         varLinha = Mid(varLinha, varPosicao + 1, 999)
+        ' Eight digits in day, month, year order are rewritten as DD/MM/YYYY.
         dtRow("DataEmissao") = LeftPN(varDado, 2) & "/" & Mid(varDado, 3, 2) & "/" & Mid(varDado, 5, 4)
+
+        'DATA DE ENTRADA 
+        varPosicao = InStr(varLinha, "|")
+        varDado = LeftPN(varLinha, varPosicao - 1)
+        varLinha = Mid(varLinha, varPosicao + 1, 999)
+        dtRow("DataEntrada") = LeftPN(varDado, 2) & "/" & Mid(varDado, 3, 2) & "/" & Mid(varDado, 5, 4)
 
         'VALOR TOTAL DA NF_
         varPosicao = InStr(varLinha, "|")
