@@ -42,12 +42,14 @@ Public Class f_Splash
         ' KeyCode is stored as text. 114 is Keys.F3 and 115 is Keys.F4. The rest of this tick
         ' still runs after either key.
         If varKeyPress = 114 Then
+            varKeyPress = Nothing
             Timer1.Enabled = False
             f_ConfigServidor.tabS.SelectedIndex = 2
             f_ConfigServidor.ShowDialog()
         End If
 
         If varKeyPress = 115 Then
+            varKeyPress = Nothing
             Timer1.Enabled = False
             BancoDados.Repara_Banco()
         End If
