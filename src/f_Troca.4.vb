@@ -9,25 +9,26 @@ Partial Public Class f_Troca
         Dim ColunaNome As String = grdProd.Columns(ColunaAtual).Name
 
         If ColunaNome = "CodBarras" Then
-            ' A value ending in "*" is a quantity prefix rather than a code: the last character is
-            ' dropped and the rest goes to Quantidade, so "3*" gives 3 and a non-numeric prefix
-            ' gives 1. The code cell is cleared so the next scan lands in the same row, and totals
-            ' are not recalculated.
+            ' Text before a "*" is a quantity prefix and goes to Quantidade, so "3*" gives 3 and a
+            ' non-numeric prefix gives 1. What follows the "*" is the code, so "3*789" looks up 789
+            ' with quantity 3, as typing "3*" does in the sale screens. With nothing after it, the
+            ' code cell is cleared so the next scan lands in the same row, and totals are not
+            ' recalculated.
             If InStr(grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString, "*") Then
                 Dim Quantidade As String = grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString
-                Quantidade = LeftPN(Quantidade, Len(Quantidade) - 1)
+                Dim Codigo As String = Mid(Quantidade, InStr(Quantidade, "*") + 1)
+                Quantidade = LeftPN(Quantidade, InStr(Quantidade, "*") - 1)
                 If Not IsNumeric(Quantidade) Then
                     Quantidade = "1"
                 End If
                 grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value() = Quantidade
-                grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").Value() = ""
-                Exit Sub
-            Else
-                ' Procura_CodigoBarras may already have written a scale-derived quantity into this
-                ' row, so it must run before Procura_ProdutoGrd. An unmatched code yields "".
-                grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").Value() = Procura_CodigoBarras(grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString)
-                Procura_ProdutoGrd()
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").Value() = Codigo
+                If Codigo = "" Then Exit Sub
             End If
+            ' Procura_CodigoBarras may already have written a scale-derived quantity into this
+            ' row, so it must run before Procura_ProdutoGrd. An unmatched code yields "".
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").Value() = Procura_CodigoBarras(grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString)
+            Procura_ProdutoGrd()
         End If
 
         If ColunaNome = "CodigoProduto" Then
@@ -89,10 +90,11 @@ Partial Public Class f_Troca
         QuantidadeCodBarras = 1
         ' A 13-character code starting with "2" comes from a scale. Characters 8 to 12 divided by
         ' 100 give a value, and the first 7 characters are the code to look up. For
-        ' "2123456001508" that is 1.50 and "2123456".
+        ' "2123456001508" that is 1.50 and "2123456". The 0.0001 keeps a label of 1.00 from
+        ' equalling the 1 tested below, as in the sale screens.
         If LeftPN(varCodigoBarras, 1) = "2" And Len(varCodigoBarras) = 13 Then
             ' É código alterado da balança
-            QuantidadeCodBarras = Mid(varCodigoBarras, 8, 5) * 1 / 100
+            QuantidadeCodBarras = Mid(varCodigoBarras, 8, 5) * 1 / 100 + 0.0001
             varCodigoBarras = Mid(varCodigoBarras, 1, 7)
         End If
 
@@ -151,9 +153,9 @@ Partial Public Class f_Troca
 
     Private Sub grdProdEnt_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles grdProdEnt.KeyDown
         If (e.KeyCode = Keys.Delete) Then
-            If Not grdProd.CurrentRow.IsNewRow Then
-                grdProd.Rows.Remove(grdProd.CurrentRow)
-                Calcula_Total(True, True)
+            If Not grdProdEnt.CurrentRow.IsNewRow Then
+                grdProdEnt.Rows.Remove(grdProdEnt.CurrentRow)
+                CalculaCreditoGerar()
             End If
         End If
     End Sub
