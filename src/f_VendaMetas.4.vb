@@ -65,9 +65,9 @@ Partial Public Class f_VendaMetas
             If varAchei = False Then
                 n = grd1.Rows.Count - 1
                 If grd1.Rows(n).Cells("CodigoGrupo").FormattedValue.ToString = "Outros" Then
-                    grd1.Rows(n).Cells("Valor").Value = CDbl(Ds.Rows(i).Item("Valor").ToString) * 1
+                    grd1.Rows(n).Cells("Valor").Value -= CDbl(Ds.Rows(i).Item("Valor").ToString) * 1
                 Else
-                    grd1.Rows(n).Cells("Valor").Value += CDbl(Ds.Rows(i).Item("Valor").ToString) * 1
+                    grd1.Rows(n).Cells("Valor").Value -= CDbl(Ds.Rows(i).Item("Valor").ToString) * 1
                     grd1.Rows(n).Cells("Grupo").Value = "Outros"
                     grd1.Rows(n).Cells("CodigoGrupo").Value = "Outros"
                 End If
@@ -210,10 +210,10 @@ Partial Public Class f_VendaMetas
                 End If
             Next
             If varAchei = False Then
-                ' Unmatched returns only touch row 9, so grd3 must already hold at least ten rows,
-                ' or Rows(9) throws. If row 9 is not "Outros", an unmatched return changes
+                ' Unmatched returns only touch row 9, and only when grd3 holds at least ten rows.
+                ' If row 9 is not "Outros", an unmatched return changes
                 ' nothing.
-                If grd3.Rows(9).Cells("CodVendedor").Value = "Outros" Then
+                If grd3.Rows.Count > 9 AndAlso grd3.Rows(9).Cells("CodVendedor").Value = "Outros" Then
                     grd3.Rows(9).Cells("VdValor").Value -= CDbl(Ds.Rows(i).Item("Valor").ToString) * 1
                 End If
             End If
@@ -345,7 +345,7 @@ Partial Public Class f_VendaMetas
             If varAchei = False Then
                 n = grd2.Rows.Count - 1
                 If grd2.Rows(n).Cells("CodigoPgto").FormattedValue.ToString = "Outros" Then
-                    grd2.Rows(n).Cells("ValorPgto").Value = CDbl(Ds.Rows(i).Item("ValorPgto").ToString) * 1
+                    grd2.Rows(n).Cells("ValorPgto").Value += CDbl(Ds.Rows(i).Item("ValorPgto").ToString) * 1
                 Else
                     grd2.Rows(n).Cells("ValorPgto").Value += CDbl(Ds.Rows(i).Item("ValorPgto").ToString) * 1
                     grd2.Rows(n).Cells("Pagamento").Value = "Outros"
@@ -403,7 +403,7 @@ Partial Public Class f_VendaMetas
                                  "and (VendaC.CodigoLoja is null or VendaC.CodigoLoja = @CodigoLoja) "
         Dim varSQLM As String = ""
 
-        Dim varCampos As String = " usuarios.nome as Vendedor "
+        Dim varCampos As String = " vendac.CodigoVendedor, usuarios.nome as Vendedor "
 
         '' FILTRA CONVERSOR
         Dim varSQLE As String = " "
