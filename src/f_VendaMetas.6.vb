@@ -172,7 +172,10 @@ Partial Public Class f_VendaMetas
         Application.DoEvents()
 
         ' The group grid's current row is read below, so an empty group grid ends the search here.
-        If grdVGrupos.Rows.Count = 0 Then Exit Sub
+        If grdVGrupos.Rows.Count = 0 Then
+            LblProcessando.Visible = False
+            Exit Sub
+        End If
 
         Dim data2 As New DataTable
         Dim adapter2 As MySql.Data.MySqlClient.MySqlDataAdapter
@@ -284,6 +287,12 @@ Partial Public Class f_VendaMetas
         tabVd.SelectedIndex = 0
     End Sub
 
+    Private ReadOnly FonteExcluidas As New Font("Segoe UI", 10, FontStyle.Italic Or FontStyle.Strikeout)
+
+    Private Sub FonteExcluidas_Liberar(sender As Object, e As System.EventArgs) Handles MyBase.Disposed
+        FonteExcluidas.Dispose()
+    End Sub
+
     Public Sub Processa_VendasG()
 
         LblProcessando.Visible = True
@@ -329,7 +338,7 @@ Partial Public Class f_VendaMetas
             If D.Cells("Situacao").Value.ToString.Equals("2") Then
                 For i As Integer = 0 To grdDet.Rows(0).Cells.Count - 1
                     grdDet.Rows(D.Index).Cells(i).Style.ForeColor = ColorValor
-                    grdDet.Rows(D.Index).Cells(i).Style.Font = New Font("Segoe UI", 10, FontStyle.Italic Or FontStyle.Strikeout)
+                    grdDet.Rows(D.Index).Cells(i).Style.Font = FonteExcluidas
                 Next
             End If
         Next
