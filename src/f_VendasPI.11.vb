@@ -43,6 +43,7 @@ Partial Public Class f_VendasPI
             varTyOperacao.TipoNF = tbl1.Rows(0).Item("TipoNF").ToString
             varTyOperacao.GeraCaixa = tbl1.Rows(0).Item("GeraCaixa").ToString
             varTyOperacao.MovEstoque = tbl1.Rows(0).Item("MovEstoque").ToString
+            varTyOperacao.TributaNF = tbl1.Rows(0).Item("TributarNFe").ToString
             ' The intra-state CFOP columns apply when the customer's UF matches the company's or
             ' is empty. Any other UF takes the inter-state (ICFOP) columns.
             If varTyCliente.End_UF = varVG_Empresa.UF Or varTyCliente.End_UF = "" Then
@@ -66,7 +67,6 @@ Partial Public Class f_VendasPI
                     varTyOperacao.TributaNF = "0"
                 End If
             End If
-            varTyOperacao.TributaNF = tbl1.Rows(0).Item("TributarNFe").ToString
             ' For operations 035 and 036, the taxation flag comes from the "NFe-TributaManifesto"
             ' setting (default "0"). chkTributar writes that setting.
             If lblCodigoOperacao.Text = "035" Or lblCodigoOperacao.Text = "036" Then varTyOperacao.TributaNF = Config_VeltaTia("NFe-TributaManifesto", "0", False, False, "*", "")
@@ -528,7 +528,7 @@ Partial Public Class f_VendasPI
         Cmd1.SelectCommand.Parameters.AddWithValue("@Serie", varGSerieNFCe)
         Dim tbl1 As New DataTable
         Cmd1.Fill(tbl1)
-        If tbl1.Rows.Count > 0 Then
+        If tbl1.Rows.Count > 0 AndAlso Not IsDBNull(tbl1.Rows(0).Item("NDoc")) Then
             ' The next number is the series maximum plus one, padded to six digits. For example, a
             ' maximum of 41 gives "000042".
             LblProximaNFCe.Text = Format(((tbl1.Rows(0).Item("NDoc").ToString) * 1) + 1, "000000")
