@@ -85,7 +85,7 @@ Partial Public Class f_VendasPI
             End If
         End If
         ' Payment opens only for a total above zero.
-        If CDbl(lblTotalFinal.Text) * 1 > 0 Then
+        If IsNumeric(lblTotalFinal.Text) AndAlso CDbl(lblTotalFinal.Text) * 1 > 0 Then
             btnPagamento.Enabled = False
             Try
                 grdProd.Select()
