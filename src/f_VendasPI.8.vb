@@ -112,8 +112,8 @@ Partial Public Class f_VendasPI
             End If
             varHtml = varHtml.Replace("(#pagamentos)", vv1)
 
-            ' The old file is removed before writing. If writing fails, the error is only shown,
-            ' and printing below still uses the file as it stands.
+            ' The old file is removed before writing. If writing fails, the error is shown
+            ' and nothing is printed.
             Try
                 If System.IO.File.Exists(varArq) = True Then
                     Kill(varArq)
@@ -121,6 +121,7 @@ Partial Public Class f_VendasPI
                 IO.File.WriteAllText(varArq, varHtml, Encoding.Default)
             Catch ex As Exception
                 MsgBox("Erro : " & ex.Message)
+                Exit Sub
             End Try
 
             WebPrint(Me, App_Path() & "\Relatorios\Fiscal\Rel-CupomMEI.html")
@@ -162,7 +163,7 @@ Partial Public Class f_VendasPI
             End If
         End If
         ' The label is the document number, a dot, then the series, for example "1234.2".
-        Dim cTempCF As String = LblNumeroDoc.Text & "." & varGSerieNFCe
+        Dim cTempCF As String = LblNumeroDoc.Text & "." & cTempNC
         varHtml = HTMLSetValue(varHtml, "#varNFCe", cTempCF)
 
         Try
@@ -172,6 +173,7 @@ Partial Public Class f_VendasPI
             IO.File.WriteAllText(varArq, varHtml, Encoding.Default)
         Catch ex As Exception
             MsgBox("Erro : " & ex.Message)
+            Exit Sub
         End Try
 
         ' When this form is hidden, the main form becomes the print owner.
@@ -187,8 +189,8 @@ Partial Public Class f_VendasPI
 #Region "Imprimir Documentos Fiscais"
 
     ''' <summary>
-    ''' The early exits return False before the closing block runs, so cmdImprimir stays disabled
-    ''' and the controls keep their disabled state.
+    ''' The early exits return False before the closing block runs, after re-enabling cmdImprimir
+    ''' and restoring the controls.
     ''' </summary>
     Public Function ImprimeDocumento() As Boolean
         ImprimeDocumento = False
@@ -232,10 +234,14 @@ Partial Public Class f_VendasPI
                     MsgBox("Este cupom fiscal já foi gerado e o PDF não foi encontrado." & vbNewLine &
                            "Você deve tentar baixar os arquivos para corrigir esta situação." & vbNewLine & "(NUVEM)", MsgBoxStyle.Critical, "Aviso para baixar por 'NUVEM'")
                     LblStatus.Text = ""
+                    cmdImprimir.Enabled = True
+                    DesabilitaControles(Not LblGravada.Visible, True)
                     Exit Function
                 End If
             ElseIf InStr(LblNFeEmitida.Text, "contigência") <> 0 Then
                 MsgBox("Operação em contigência, baixe a atualização do status sefaz pela tela consulta documentos fiscais.", MsgBoxStyle.Information, "Aviso")
+                cmdImprimir.Enabled = True
+                DesabilitaControles(Not LblGravada.Visible, True)
                 Exit Function
             End If
 
