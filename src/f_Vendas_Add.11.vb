@@ -108,7 +108,7 @@ Partial Public Class f_Vendas_Add
                 row1 = ds1.NewRow
                 ds1.Rows.Add(row1)
 
-                varID = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & System.DateTime.Now.Millisecond & varT.Next(0, 999)
+                varID = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(System.DateTime.Now.Millisecond, "000") & Format(varT.Next(0, 999), "000")
 
                 row1("Id_Chave") = varID
                 row1("Cabin_Loja") = "000001"
