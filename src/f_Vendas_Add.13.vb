@@ -166,7 +166,7 @@ Partial Public Class f_Vendas_Add
             Dim dtb As DataTable
             dtb = New DataTable()
             adp.Fill(dtb)
-            If dtb.Rows.Count > 0 Then
+            If dtb.Rows.Count > 0 AndAlso Not IsDBNull(dtb.Rows(0).Item("NDoc")) Then
                 ' The next number is the highest stored number plus one, padded to six digits. For
                 ' example, a max of 41 gives "000042".
                 LblProximaNFCe.Text = Format((CDbl(dtb.Rows(0).Item("NDoc").ToString) * 1) + 1, "000000")
@@ -199,7 +199,7 @@ Partial Public Class f_Vendas_Add
         Dim dtb As DataTable
         dtb = New DataTable()
         adp.Fill(dtb)
-        If dtb.Rows.Count > 0 Then
+        If dtb.Rows.Count > 0 AndAlso Not IsDBNull(dtb.Rows(0).Item("NDoc")) Then
             ' The number is padded to six digits the same way as NFC-e. For example, a max of 120
             ' gives "000121".
             LblProximaNFe.Text = Format((CDbl(dtb.Rows(0).Item("NDoc").ToString) * 1) + 1, "000000")
