@@ -181,7 +181,7 @@ Public Class f_Vendas_ConsD
                         Me.grd1.Rows(Me.grd1.Rows.Count - 1).Cells("Grupo").Value = "Outros"
                         Me.grd1.Rows(Me.grd1.Rows.Count - 1).Cells("CodGrupo").Value = "Outros"
                     End If
-                Else
+                ElseIf Me.grd1.Rows.Count > 0 Then
                     Me.grd1.Rows(Me.grd1.Rows.Count - 1).Cells("Valor").Value -= dt.Rows(x)("Valor").ToString * 1.0R
                     Me.grd1.Rows(Me.grd1.Rows.Count - 1).Cells("Grupo").Value = "Outros"
                     Me.grd1.Rows(Me.grd1.Rows.Count - 1).Cells("CodGrupo").Value = "Outros"
