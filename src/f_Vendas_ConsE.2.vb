@@ -170,15 +170,18 @@ Partial Public Class f_Vendas_ConsE
 
         ' The supplier condition needs produtos_fornecedores, which only the product query joins.
         ' So with a supplier set, the sales list and its totals are left as they were.
-        If txtFornecedor.Text <> "" Then Exit Sub
+        If txtFornecedor.Text <> "" Then LblProcessando.Visible = False : Exit Sub
 
         Dim tbMR As New DataTable
         Dim comMR As MySql.Data.MySqlClient.MySqlDataAdapter
         Dim cmDR As MySql.Data.MySqlClient.MySqlCommandBuilder
         Dim varWhere As String = varWhereG()
         Dim varSQL As String
+        Dim varCaixa As String = "sum(pagamentos.valor)"
         If lblGrupo.Text <> "" Or lblProduto.Text <> "" Then
             varSQL &= " LEFT JOIN vendaI ON vendai.id_referencia = concat('VDC-', vendac.id_Chave)  left join produtos on vendai.codigoproduto = produtos.codigoproduto "
+            ' Each payment row repeats once per matching item row, so the sum is divided by that count.
+            varCaixa = "round(sum(pagamentos.valor) / count(distinct vendai.id), 2)"
         End If
         varSQL &= " Left Join usuarios on usuarios.codigo = vendac.codigovendedor "
         If f_Sobre.lblPadraoBD.Text <> "nfe" Then
@@ -186,9 +189,9 @@ Partial Public Class f_Vendas_ConsE
             varSQL &= " left join operacoes on vendac.codigotipovenda = operacoes.codigo "
             ' The payments join yields one row per payment, so rows are grouped by sale and the
             ' payments are summed into Caixa.
-            comMR = New MySql.Data.MySqlClient.MySqlDataAdapter("Select VendaC.*, concat(vendac.n_cupomfiscal,'.',vendac.numeroserie) as NFCeSerie, sum(pagamentos.valor) as caixa, usuarios.nome as Vendedor, operacoes.descricao as operacao, Clientes.nome as cliente from VendaC " & varSQL & " left join Clientes on clientes.codigo = vendac.codigocliente " & varWhere & " Group by vendac.id Order by id", ADOCom)
+            comMR = New MySql.Data.MySqlClient.MySqlDataAdapter("Select VendaC.*, concat(vendac.n_cupomfiscal,'.',vendac.numeroserie) as NFCeSerie, " & varCaixa & " as caixa, usuarios.nome as Vendedor, operacoes.descricao as operacao, Clientes.nome as cliente from VendaC " & varSQL & " left join Clientes on clientes.codigo = vendac.codigocliente " & varWhere & " Group by vendac.id Order by id", ADOCom)
         Else
-            comMR = New MySql.Data.MySqlClient.MySqlDataAdapter("Select VendaC.*, usuarios.nome as Vendedor, Clientes.nome as cliente from VendaC " & varSQL & " left join Clientes on clientes.codigo = vendac.codigocliente " & varWhere & " Order by DataInd, HoraTXT ", ADOCom)
+            comMR = New MySql.Data.MySqlClient.MySqlDataAdapter("Select VendaC.*, usuarios.nome as Vendedor, Clientes.nome as cliente from VendaC " & varSQL & " left join Clientes on clientes.codigo = vendac.codigocliente " & varWhere & " Group by vendac.id Order by DataInd, HoraTXT ", ADOCom)
         End If
         cmDR = New MySql.Data.MySqlClient.MySqlCommandBuilder(comMR)
         grdDet.AutoGenerateColumns = False
@@ -310,7 +313,7 @@ Partial Public Class f_Vendas_ConsE
         Select Case f_Sobre.lblPadraoBD.Text
             Case "nfe"
                 ' Weighted unit price: 3 units for 30.00 and 1 for 12.00 gives 42.00 / 4 = 10.50.
-                comMR = New MySql.Data.MySqlClient.MySqlDataAdapter("Select VendaI.codigoproduto, produtos.unidade, sum(VendaI.quantidade) as quantidade, sum(VendaI.subtotal) / sum(VendaI.quantidade) as valorunitario,  sum(VendaI.subtotal) as subtotal, produtos.descricao from VendaI LEFT JOIN vendaC ON vendai.id_referencia = concat('VDC-', vendac.id_Chave)  left join produtos on vendai.codigoproduto = produtos.codigoproduto " & varWhere, ADOCom)
+                comMR = New MySql.Data.MySqlClient.MySqlDataAdapter("Select VendaI.codigoproduto, produtos.unidade, sum(VendaI.quantidade) as quantidade, sum(VendaI.subtotal) / sum(VendaI.quantidade) as valorunitario,  sum(VendaI.subtotal) as subtotal, produtos.descricao from VendaI LEFT JOIN vendaC ON vendai.id_referencia = concat('VDC-', vendac.id_Chave)  left join produtos on vendai.codigoproduto = produtos.codigoproduto " & varSQL_Inner & varWhere, ADOCom)
             Case Else
                 ' Stock comes from the column of the current store, e.g. EstQuantidade_000001. For
                 ' cost, 4 units at a cost of 7.00 give Custo 28.00, and with a subtotal of 42.00,
@@ -362,7 +365,11 @@ Partial Public Class f_Vendas_ConsE
         If f_Sobre.lblPadraoBD.Text <> "nfe" Then
             ' Only sales with Situacao '1' are counted, one row per payment code, largest total
             ' first.
-            comMR = New MySql.Data.MySqlClient.MySqlDataAdapter("Select pagamentos.*, sum(pagamentos.valor) as ValorTotal from pagamentos " & varInner & varWhere & " and VendaC.Situacao = '1' Group by pagamentos.codigopagamento Order by  sum(pagamentos.valor) desc", ADOCom)
+            If lblGrupo.Text <> "" Or lblProduto.Text <> "" Then
+                comMR = New MySql.Data.MySqlClient.MySqlDataAdapter("Select t.*, sum(t.valor) as ValorTotal from (Select distinct pagamentos.* from pagamentos " & varInner & varWhere & " and VendaC.Situacao = '1') t Group by t.codigopagamento Order by  sum(t.valor) desc", ADOCom)
+            Else
+                comMR = New MySql.Data.MySqlClient.MySqlDataAdapter("Select pagamentos.*, sum(pagamentos.valor) as ValorTotal from pagamentos " & varInner & varWhere & " and VendaC.Situacao = '1' Group by pagamentos.codigopagamento Order by  sum(pagamentos.valor) desc", ADOCom)
+            End If
         End If
         cmDR = New MySql.Data.MySqlClient.MySqlCommandBuilder(comMR)
         grdPgto.AutoGenerateColumns = False
@@ -392,9 +399,9 @@ Partial Public Class f_Vendas_ConsE
     End Sub
 
     Private Sub cmdAbrir_Click(sender As Object, e As EventArgs) Handles cmdAbrir.Click
-        cmdAbrir.Enabled = False
         If grdDet.Rows.Count = 0 Then Exit Sub
         If grdDet.Rows(grdDet.CurrentRow.Index).Cells("Id").FormattedValue = "" Then Exit Sub
+        cmdAbrir.Enabled = False
         f_Vendas_Add.Show()
         f_Vendas_Add.Select()
         ' The ID must be set before Procura_Venda, which loads the sale by it.
@@ -431,9 +438,9 @@ Partial Public Class f_Vendas_ConsE
     End Sub
 
     Private Sub cmdCancelOperacao_Click(sender As Object, e As EventArgs) Handles cmdCancelOperacao.Click
-        If lblOperacao.Text = "--" Then Processa_VendasG()
         lblCodigoOperacao.Text = "000"
         lblOperacao.Text = "--"
+        If lblOperacao.Text = "--" Then Processa_VendasG()
     End Sub
 
     Private Sub cmdCaixaFind_Click(sender As Object, e As EventArgs) Handles cmdCaixaFind.Click
