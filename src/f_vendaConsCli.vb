@@ -6,6 +6,15 @@ Public Class f_vendaConsCli
     Dim varShow As Boolean = True
     Dim PosFormX As Single
     Dim PosFormY As Single
+    Private ReadOnly fonteRND As New Font("Segoe UI", 12, FontStyle.Italic)
+    Private ReadOnly fonteCancelada As New Font("Segoe UI", 12, FontStyle.Strikeout Or FontStyle.Italic)
+    Private ReadOnly fonteEstorno As New Font("Segoe UI", 12)
+
+    Private Sub Fontes_Liberar(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        fonteRND.Dispose()
+        fonteCancelada.Dispose()
+        fonteEstorno.Dispose()
+    End Sub
 
     Private Sub f_vendaConsG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
@@ -345,7 +354,7 @@ Public Class f_vendaConsCli
 
             If varRNDsTR <> "" Then
                 e.CellStyle.ForeColor = Color.DarkGreen
-                e.CellStyle.Font = New Font("Segoe UI", 12, FontStyle.Italic)
+                e.CellStyle.Font = fonteRND
             End If
 
 
@@ -353,12 +362,12 @@ Public Class f_vendaConsCli
             ' over both.
             If varSitu = "2" Then
                 e.CellStyle.ForeColor = Color.Firebrick
-                e.CellStyle.Font = New Font("Segoe UI", 12, FontStyle.Strikeout Or FontStyle.Italic)
+                e.CellStyle.Font = fonteCancelada
             End If
 
             If varTIpoV = "003" Then
                 e.CellStyle.ForeColor = Color.Chocolate
-                e.CellStyle.Font = New Font("Segoe UI", 12)
+                e.CellStyle.Font = fonteEstorno
             End If
 
         Catch ex As Exception
@@ -476,12 +485,14 @@ Public Class f_vendaConsCli
     Private Sub grdTopClientes_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdTopClientes.CellDoubleClick
         Try
             Tab1.SelectedIndex = 0
-            ' Errors while jumping to the client's sales are discarded and the grid stays as it
-            ' was.
+            ' Errors while jumping to the client's sales are shown in a message and the grid stays
+            ' as it was.
             txtCliente.Text = sender.Rows(sender.CurrentRow.Index).Cells("CodCliente").FormattedValue.ToString()
             Procura_Cliente()
             Procura_VdVend()
         Catch ex As Exception
+            LblProcessando.Visible = False
+            MsgBox(ex.Message, vbExclamation, "Aviso")
         End Try
     End Sub
 
