@@ -240,9 +240,9 @@ Partial Public Class f_vendaConsG
 
         If lblProduto.Text <> "" Then
             ' Filtering on vi.CodigoProduto after the join keeps only sales that have the product.
-            ' A sale that lists the product on two item lines comes back twice and is added twice
-            ' in GeraTotal.
-            JoinBusca = JoinBusca & " Left Join vendai vi on concat('VDC-', vc.Id_Chave) =  vi.Id_Referencia "
+            ' The joined item lines are distinct per sale, so a sale that lists the product on two
+            ' item lines still comes back once.
+            JoinBusca = JoinBusca & " Left Join (select distinct Id_Referencia, CodigoProduto from vendai where CodigoProduto = @CodigoProduto) vi on concat('VDC-', vc.Id_Chave) =  vi.Id_Referencia "
             CondigoBusca = CondigoBusca & "  and vi.CodigoProduto = @CodigoProduto"
         End If
 
@@ -426,10 +426,7 @@ Partial Public Class f_vendaConsG
 
         Next
 
-        ' When the search returns no rows, these labels are not touched and keep the totals of the
-        ' previous search.
-        If grdVendas.Rows.Count > 0 Then
-
+        ' When the search returns no rows, these labels show zero totals.
             LblEst.Text = AFuncoes.FormatMoeda(TotalVdEst * (-1), "")
             ' Gross is net plus cancelled; reversals are left out. With vTotal values 100 and 50
             ' (normal), 30 (cancelled) and 20 (type 003), gross is 180.00, net is 150 - 20 =
@@ -439,8 +436,6 @@ Partial Public Class f_vendaConsG
             LblCancel.Text = String.Format("{0:N2}", (TotalVdCanc * (-1)))
             LblCancel.ForeColor = Color.Firebrick
             LblEst.ForeColor = Color.Chocolate
-
-        End If
 
     End Sub
 
