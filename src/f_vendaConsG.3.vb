@@ -198,11 +198,16 @@ Partial Public Class f_vendaConsG
         LblTotaisMarcas.Visible = True
 
 
-        ' Busca_Produtos runs only when there are rows, so an empty result leaves the product grid
-        ' as it was.
+        ' Busca_Produtos runs only when there are rows. An empty result clears the product grid
+        ' and its totals.
         sender.enabled = True
         If grdDados.Rows.Count > 0 Then
             Me.Busca_Produtos()
+        Else
+            grdProdutos.Rows.Clear()
+            LblTotaisProdutos.Text = "0"
+            lblTotalCustoGrupos.Text = "0"
+            LblTotalLucro.Text = "0"
         End If
 
     End Sub
@@ -240,6 +245,7 @@ Partial Public Class f_vendaConsG
         left join produtos p on p.CodigoProduto = vi.CodigoProduto 
         Where (vc.DataOperacao BETWEEN '" & dtpDatade.Value.Date.ToString("yyyy/MM/dd") & "' AND '" & dtpDataate.Value.Date.ToString("yyyy/MM/dd") & "') 
         and (vc.SituacaoNF = '00' or vc.SituacaoNF = 'CT' or vc.SituacaoNF = 'TM' or vc.SituacaoNF = 'NT' or vc.SituacaoNF = '-' or vc.SituacaoNF = '09') 
+        and (vc.Situacao <> '2')
         and (vc.CodigoTipoVenda = '001' or vc.CodigoTipoVenda = '003')
         and (vc.CodigoLoja is null or vc.CodigoLoja = @CodigoLoja)"
 
@@ -252,7 +258,11 @@ Partial Public Class f_vendaConsG
                 End If
             End If
             If cbTipoPesq.Text = "Grupos" Then
-                varquery &= "and p.Grupo = @Codigo"
+                If varCodigo <> "" Then
+                    varquery &= "and p.Grupo = @Codigo"
+                Else
+                    varquery &= "and (p.Grupo = '' or p.Grupo is null) "
+                End If
             End If
 
             ' Grouping by product and type gives up to two rows per product, one per type.
