@@ -17,7 +17,7 @@ Partial Public Class f_vendaConsG
 
     ''' <summary>
     ''' Three passes build each seller row, and their order matters. Sales (001 and 051) add to
-    ''' vdVendas and vdComissao. Returns (003) subtract from vdVendas. A last query sets
+    ''' vdVendas and vdComissao. Returns (003) subtract from vdVendas and vdComissao. A last query sets
     ''' QtdVendasVd, adding sale counts and subtracting return counts.
     ''' </summary>
     Private Sub Procura_Vendas_Vendedores()
@@ -146,6 +146,7 @@ Partial Public Class f_vendaConsG
             If grdComissao.Rows(varProcura).Cells("vdComissao").FormattedValue = "" Then grdComissao.Rows(varProcura).Cells("vdComissao").Value = "0"
             If grdComissao.Rows(varProcura).Cells("vdVendas").FormattedValue = "" Then grdComissao.Rows(varProcura).Cells("vdVendas").Value = "0"
             grdComissao.Rows(varProcura).Cells("vdVendas").Value -= xtabela.Rows(varLinha)("Valor").ToString * 1
+            grdComissao.Rows(varProcura).Cells("vdComissao").Value -= varComissao * 1
         Next varLinha
 
         xtabela = New DataTable
@@ -165,11 +166,9 @@ Partial Public Class f_vendaConsG
             strSelect = "Select count(vendaC.id) as QtdVdC, VendaC.CodigoTipoVenda, vendac.codigovendedor from VendaC "
             Sql = strSelect & " Where " & varFiltro & " Group by vendaC.CodigoVendedor, VendaC.CodigoTipoVenda order by vendaC.CodigoVendedor "
         Else
-            strSelect = "Select count(vendaC.id) as QtdVdC, mid(vendaC.cabin_usu,1,3) as codigovendedor, VendaC.CodigoTipoVenda, produtos.Comissao, sum(vendai.subtotal) as Valor " & _
-                    "from vendai"
-            ' This branch reuses strTabelas as built for the returns query, which joins vendaC and
-            ' produtos. The passes must stay in this order, or this FROM clause loses its joins.
-            Sql = strSelect & strTabelas & " Where " & varFiltro & " Group by mid(vendaC.cabin_usu,1,3), vendai.codigoproduto order by mid(vendaC.cabin_usu,1,3)"
+            ' Here too the count is taken over headers, grouped by seller and sale type.
+            strSelect = "Select count(vendaC.id) as QtdVdC, mid(vendaC.cabin_usu,1,3) as codigovendedor, VendaC.CodigoTipoVenda from VendaC "
+            Sql = strSelect & " Where " & varFiltro & " Group by mid(vendaC.cabin_usu,1,3), VendaC.CodigoTipoVenda order by mid(vendaC.cabin_usu,1,3)"
         End If
         Dim AdpQtd = New MySqlDataAdapter(Sql, BancoDados.ADOCom)
         Parametros_Filtro(AdpQtd)
@@ -229,10 +228,15 @@ Partial Public Class f_vendaConsG
             ' further down.
             If IsNothing(grdComissao.CurrentRow.Index) Then Exit Sub
         Catch ex As Exception
+            LblProcessando.Visible = False
             Exit Sub
         End Try
         xvendedor = grdComissao.Rows(grdComissao.CurrentRow.Index).Cells("vdCodigo").FormattedValue
-        varFiltro = varFiltro & " and VendaC.CodigoVendedor = @Vendedor "
+        If BancoDados.Config_VeltaTia("VendaMostraVendedor", "0", False, False, "*", "") = "1" Then
+            varFiltro = varFiltro & " and VendaC.CodigoVendedor = @Vendedor "
+        Else
+            varFiltro = varFiltro & " and mid(VendaC.cabin_usu,1,3) = @Vendedor "
+        End If
 
         '' Montando o Select
         Sql = strSelect & StrJoin & strTabelas & " Where " & varFiltro & " Group by CodigoGG Order by sum(vendai.subtotal) desc"
@@ -302,7 +306,11 @@ Partial Public Class f_vendaConsG
         ' There is no check on CurrentRow here. This relies on the caller having already left when
         ' no seller row is current.
         xvendedor = grdComissao.Rows(grdComissao.CurrentRow.Index).Cells("vdCodigo").FormattedValue
-        varFiltro = varFiltro & " and VendaC.CodigoVendedor = @Vendedor "
+        If BancoDados.Config_VeltaTia("VendaMostraVendedor", "0", False, False, "*", "") = "1" Then
+            varFiltro = varFiltro & " and VendaC.CodigoVendedor = @Vendedor "
+        Else
+            varFiltro = varFiltro & " and mid(VendaC.cabin_usu,1,3) = @Vendedor "
+        End If
         ' cmdProdutos_Click later copies LblVendedorD to the product tab header.
         LblVendedorD.Text = grdComissao.Rows(grdComissao.CurrentRow.Index).Cells("vdVendedor").FormattedValue
 
@@ -335,11 +343,14 @@ Partial Public Class f_vendaConsG
     ''' Each change of the selected seller reloads the group breakdown for that seller.
     ''' </summary>
     Private Sub grdComissao_SelectionChanged(sender As Object, e As EventArgs) Handles grdComissao.SelectionChanged
+        ' Under Mono the grid raises SelectionChanged while the screen is disposed; the group grid is gone by then.
+        If Me.Disposing Then Exit Sub
         Procura_VdVendGrupos()
     End Sub
 
     Private Sub cmdProdutos_Click(sender As Object, e As EventArgs) Handles cmdProdutos.Click
         LblVendProd.Text = LblVendedorD.Text
+        If grdVGrupos.CurrentRow Is Nothing Then Exit Sub
         LblGrupoProd.Text = grdVGrupos.Rows(grdVGrupos.CurrentRow.Index).Cells("GrupoVd").FormattedValue
         Procura_Vd_Prod()
         Tab1.SelectedIndex = 4
@@ -378,7 +389,11 @@ Partial Public Class f_vendaConsG
         '' Adicionando o Vendedor
         Dim xvendedor As String
         xvendedor = grdComissao.Rows(grdComissao.CurrentRow.Index).Cells("vdCodigo").FormattedValue
-        varFiltro = varFiltro & " and VendaC.CodigoVendedor = @Vendedor "
+        If BancoDados.Config_VeltaTia("VendaMostraVendedor", "0", False, False, "*", "") = "1" Then
+            varFiltro = varFiltro & " and VendaC.CodigoVendedor = @Vendedor "
+        Else
+            varFiltro = varFiltro & " and mid(VendaC.cabin_usu,1,3) = @Vendedor "
+        End If
 
         '' Montando o Select
         ''   Monta a SELECT
