@@ -317,7 +317,7 @@ Public Class f_vendaConsPg
         For I = 0 To dtCartaoB.Rows.Count - 1
 
 
-            ' Unlike the other origin filters, C.Pagar is not skipped here.
+            ' Rows from these origins are left out of the totals.
             If dtCartaoB.Rows(I)("OrigemPagamento").ToString = "Abertura" Then
                 Continue For
             ElseIf dtCartaoB.Rows(I)("OrigemPagamento").ToString = "C.Receber" Then
@@ -327,6 +327,8 @@ Public Class f_vendaConsPg
             ElseIf dtCartaoB.Rows(I)("OrigemPagamento").ToString = "Entrada" Then
                 Continue For
             ElseIf dtCartaoB.Rows(I)("OrigemPagamento").ToString = "Retirada" Then
+                Continue For
+            ElseIf dtCartaoB.Rows(I)("OrigemPagamento").ToString = "C.Pagar" Then
                 Continue For
             End If
 
@@ -636,7 +638,7 @@ Public Class f_vendaConsPg
 
         For i = 0 To grdVendas.Rows.Count - 1
             For ii = 0 To grdVendas.Columns.Count - 1
-                If Convert.ToString(grdVendas.Rows(i).Cells(ii).Value) = "" Or "0" Or "0,00" Then
+                If Convert.ToString(grdVendas.Rows(i).Cells(ii).Value) = "" Or Convert.ToString(grdVendas.Rows(i).Cells(ii).Value) = "0" Or Convert.ToString(grdVendas.Rows(i).Cells(ii).Value) = "0,00" Then
                     grdVendas.Rows(i).Cells(ii).Value = "-"
                 End If
             Next
@@ -646,7 +648,7 @@ Public Class f_vendaConsPg
         Dim varColunas As Integer = Date.DaysInMonth(dtpDetalhes.Value.Year, dtpDetalhes.Value.Month)
 
         ' Add 2 for the description and total columns in front of the days. A 30-day month gives
-        ' 32 used entries, and the array has one slot more than that.
+        ' 32 used entries, and the one slot more holds the closing tbody tag.
         varColunas = varColunas + 2
         Dim cabeçaT(varColunas) As String
         ' Cabecalhos
@@ -662,11 +664,11 @@ Public Class f_vendaConsPg
                 If Q <> 0 And z = 0 Then
                     cabeçaT(z) += "<th>" & grdVendas.Rows(Q).Cells(z).Value & "</th>"
                 End If
-                If Q = grdVendas.Rows.Count - 1 And z = 0 Then
-                    cabeçaT(z) += "</tr> </thead>"
+                If Q = grdVendas.Rows.Count - 2 And z = 0 Then
+                    cabeçaT(z) += "</tr> </thead> <tbody>"
                 End If
                 If Q = 0 And z = 2 Then
-                    cabeçaT(z) = "<tbody> <tr> <th>( " & grdVendas.Columns(z).HeaderText & " )</th>"
+                    cabeçaT(z) = "<tr> <th>( " & grdVendas.Columns(z).HeaderText & " )</th>"
                 End If
                 If Q = 0 And z > 2 Then
                     cabeçaT(z) += "<tr><th>( " & grdVendas.Columns(z).HeaderText & " )</th>"
@@ -674,11 +676,11 @@ Public Class f_vendaConsPg
                 If z > 1 Then
                     cabeçaT(z) += "<td>" & grdVendas.Rows(Q).Cells(z).Value & "</td>"
                 End If
-                If Q = grdVendas.Rows.Count - 1 And z > 1 Then
-                    cabeçaT(z) += "<td>" & grdVendas.Rows(Q).Cells(z).Value & "</td></tr>"
+                If Q = grdVendas.Rows.Count - 2 And z > 1 Then
+                    cabeçaT(z) += "</tr>"
                 End If
-                If Q = grdVendas.Rows.Count - 1 And z = varColunas - 1 Then
-                    cabeçaT(z) += "</tbody>"
+                If Q = grdVendas.Rows.Count - 2 And z = varColunas - 1 Then
+                    cabeçaT(varColunas) = "</tbody>"
                 End If
 
             Next
@@ -689,11 +691,11 @@ Public Class f_vendaConsPg
         Dim colT As Integer = varColunas - 1
         ' Days whose Totais cell is zero or less are blanked out of the chart data.
         For z = 2 To colT
-            If grdVendas.Rows(ultimoReg).Cells(z).Value <= 0 Then
+            If Not IsNumeric(grdVendas.Rows(ultimoReg).Cells(z).Value) OrElse grdVendas.Rows(ultimoReg).Cells(z).Value <= 0 Then
                 cabeçaT(z) = ""
             End If
         Next
-        For Z = 0 To colT
+        For Z = 0 To varColunas
             varDadosDetalhes += cabeçaT(Z)
         Next
 
