@@ -126,10 +126,10 @@ Module zipwinrar
         str_RarEx_Info.CmtBuf = Nothing
         Dim FileCommentBufx As New Text.StringBuilder
         RAR = RAROpenArchive(str_RarEx_Info)
-        ' A failed open only shows a message; execution continues into the header loop with the
-        ' returned handle.
+        ' A failed open shows a message and leaves the Sub without reading headers.
         If str_RarEx_Info.OpenResult <> 0 Then
             MessageBox.Show("Unable to open the Archieve -2 !!!" + vbCr + vbLf + strFileName)
+            Exit Sub
         End If
 
         ' RARReadHeader returns 0 while it reads another entry; ERAR_END_ARCHIVE or any error code
