@@ -95,6 +95,11 @@ Partial Public Class f_SPED2
 
                 If AFuncoes.Somente_Numero(xcelsheet.Cells(varCont, 1).value.ToString) <> AFuncoes.Somente_Numero(varVG_Empresa.CNPJ) Then
                     MsgBox("Este XLS não é deste CNPJ", 16, "Aviso")
+                    xcelbook.Close(False)
+                    excelapp.Quit()
+                    releaseObject(excelapp)
+                    releaseObject(xcelbook)
+                    releaseObject(xcelsheet)
                     Exit Sub
                 End If
 
