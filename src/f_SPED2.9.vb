@@ -346,6 +346,7 @@ Partial Public Class f_SPED2
 
         Dim ws As Microsoft.Office.Interop.Excel.Worksheet
         ws = wb.Worksheets("ExtratoNFce")
+        Try
 
         '----------------------------------------------------
         Dim varDatas As String
@@ -408,9 +409,9 @@ Partial Public Class f_SPED2
                 ' '99'. Only sales matched below are set back to '00', so any still at '99'
                 ' afterwards were not in the spreadsheet.
                 Comando_SQL("Update VendaC Set SituacaoNF = '99' Where (N_ChaveNFCe <> 'Contigencia' or N_ChaveNFCe is null) and  DAY(Data) = " & Format(varData, "dd") & " AND  MONTH(Data) = " & Format(varData, "MM") & " AND YEAR(Data) = " & Format(varData, "yyyy") & " ", False)
-                ' Pads stored numbers to six digits so they compare with varCupomF. RIGHT keeps
-                ' only the last six digits, e.g. 4521 becomes 004521.
-                Comando_SQL("update vendaC set n_Cupomfiscal = RIGHT(concat('000000',n_Cupomfiscal),6) where (N_ChaveNFCe <> 'Contigencia' or N_ChaveNFCe is null) and  DAY(Data) = " & Format(varData, "dd") & " AND  MONTH(Data) = " & Format(varData, "MM") & " AND YEAR(Data) = " & Format(varData, "yyyy") & " ", False)
+                ' Pads stored numbers shorter than six digits so they compare with varCupomF, e.g.
+                ' 4521 becomes 004521; longer numbers stay as they are.
+                Comando_SQL("update vendaC set n_Cupomfiscal = RIGHT(concat('000000',n_Cupomfiscal),6) where LENGTH(n_Cupomfiscal) < 6 and (N_ChaveNFCe <> 'Contigencia' or N_ChaveNFCe is null) and  DAY(Data) = " & Format(varData, "dd") & " AND  MONTH(Data) = " & Format(varData, "MM") & " AND YEAR(Data) = " & Format(varData, "yyyy") & " ", False)
 
                 varDatas = varDatas & Format(varData, "|yyyyMMdd|")
 
@@ -539,11 +540,16 @@ Partial Public Class f_SPED2
         ' C:\ExtratoNFce.xlsx stays as it was read.
         wb.SaveAs("c:\NFCe-" & Somente_Numero(Date.Now) & ".XLSX")
         wb.Close(True)
-        app.Quit()
+        Catch
+            wb.Close(False)
+            Throw
+        Finally
+            app.Quit()
 
-        releaseObject(app)
-        releaseObject(wb)
-        releaseObject(ws)
+            releaseObject(app)
+            releaseObject(wb)
+            releaseObject(ws)
+        End Try
 
         LblStatus.Text = "OK, arquivo e-cac processado."
 
