@@ -44,7 +44,7 @@ Partial Public Class f_NotasFiscais
 
         If cboTipoB.Text = "por Cupom Fiscal" Then
             varXMLConsulta = "Consulta-" & varCNF & ".xml"
-            BancoDados.Comando_SQL("update vendaC set n_Cupomfiscal = RIGHT(concat('000000',n_Cupomfiscal),6) where vendaC.n_Cupomfiscal like '" & MySqlHelper.EscapeString(Split(txtNumeroIni.Text, ".")(0)) & "%' ", False)
+            BancoDados.Comando_SQL("update vendaC set n_Cupomfiscal = RIGHT(concat('000000',n_Cupomfiscal),6) where LENGTH(n_Cupomfiscal) < 6 and vendaC.n_Cupomfiscal like '" & MySqlHelper.EscapeString(Split(txtNumeroIni.Text, ".")(0)) & "%' ", False)
             Fiscal_NFe.Gera_Consulta_NFCeNum(txtNumeroIni.Text, "", "", "")
         End If
 

@@ -220,10 +220,10 @@ Partial Public Class f_NotasFiscais
         If cboTipoB.Text = "por Cupom Fiscal" Then
             varXML = "Consulta-" & varRazaoPadrao & ".xml"
 
-            ' Left-pads the stored receipt numbers to six digits, as "45" to "000045"; longer
-            ' values keep their last six. Quotes and backslashes in the typed number are doubled,
+            ' Left-pads the stored receipt numbers shorter than six digits, as "45" to "000045";
+            ' longer values stay as they are. Quotes and backslashes in the typed number are doubled,
             ' so it cannot break the SQL string.
-            Comando_SQL("update vendaC set n_Cupomfiscal = RIGHT(concat('000000',n_Cupomfiscal),6) where vendaC.n_Cupomfiscal like '" & Split(txtNumeroIni.Text, ".")(0).Replace("\", "\\").Replace("'", "''") & "%' ", False)
+            Comando_SQL("update vendaC set n_Cupomfiscal = RIGHT(concat('000000',n_Cupomfiscal),6) where LENGTH(n_Cupomfiscal) < 6 and vendaC.n_Cupomfiscal like '" & Split(txtNumeroIni.Text, ".")(0).Replace("\", "\\").Replace("'", "''") & "%' ", False)
 
             Dim varChave As String
             Dim varCodigoNF As String

@@ -60,11 +60,10 @@ Partial Public Class f_NotasFiscais
                     " Where (N_ChaveNFCe <> 'Contigencia' or N_ChaveNFCe is null) and  DAY(Data) = " & Format(dUltDia, "dd") & _
                     " AND  MONTH(Data) = " & Format(dUltDia, "MM") & " AND YEAR(Data) = " & Format(dUltDia, "yyyy") & " ", False)
 
-                ' Left-pads coupon numbers to six digits so they compare equal to sDia. For
-                ' example, "45" becomes "000045". Values longer than six characters keep only
-                ' their last six.
+                ' Left-pads coupon numbers shorter than six digits so they compare equal to sDia.
+                ' For example, "45" becomes "000045". Longer values stay as they are.
                 Call BancoDados.Comando_SQL("update vendaC set n_Cupomfiscal = RIGHT(concat('000000',n_Cupomfiscal),6)" & _
-                   " where (N_ChaveNFCe <> 'Contigencia' or N_ChaveNFCe is null) and " & _
+                   " where LENGTH(n_Cupomfiscal) < 6 and (N_ChaveNFCe <> 'Contigencia' or N_ChaveNFCe is null) and " & _
                    " DAY(Data) = " & Format(dUltDia, "dd") & _
                    " AND  MONTH(Data) = " & Format(dUltDia, "MM") & " AND YEAR(Data) = " & Format(dUltDia, "yyyy") & " ", False)
 

@@ -136,7 +136,7 @@ Partial Public Class f_SPED2
                 ' "|yyyyMMdd|" tokens, and InStr on the still unset string returns 0, so the first
                 ' date always runs. Contingency sales keep their number unchanged.
                 If InStr(MDtProc, Format(MData, "|yyyyMMdd|")) = 0 Then
-                    Comando_SQL("update vendaC set n_Cupomfiscal = RIGHT(concat('000000',n_Cupomfiscal),6) where (N_ChaveNFCe <> 'Contigencia' or N_ChaveNFCe is null) and " &
+                    Comando_SQL("update vendaC set n_Cupomfiscal = RIGHT(concat('000000',n_Cupomfiscal),6) where LENGTH(n_Cupomfiscal) < 6 and (N_ChaveNFCe <> 'Contigencia' or N_ChaveNFCe is null) and " &
                                 " DAY(Data) = " & Format(MData, "dd") & " AND " &
                                 " MONTH(Data) = " & Format(MData, "MM") & " AND YEAR(Data) = " & Format(MData, "yyyy") & " ", False)
                     MDtProc = MDtProc & Format(MData, "|yyyyMMdd|")

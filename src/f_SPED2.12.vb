@@ -182,7 +182,7 @@ Partial Public Class f_SPED2
             ' runs once per day. For example, "2825" becomes "002825", matching the six-digit
             ' varNota.
             If InStr(varPulo, Format(varData, "|yyyyMMdd|")) = 0 Then
-                Comando_SQL("update vendaC set n_Cupomfiscal = RIGHT(concat('000000',n_Cupomfiscal),6) where (N_ChaveNFCe <> 'Contigencia' or N_ChaveNFCe is null) and  DAY(Data) = " & Format(varData, "dd") & " AND  MONTH(Data) = " & Format(varData, "MM") & " AND YEAR(Data) = " & Format(varData, "yyyy") & " ", False)
+                Comando_SQL("update vendaC set n_Cupomfiscal = RIGHT(concat('000000',n_Cupomfiscal),6) where LENGTH(n_Cupomfiscal) < 6 and (N_ChaveNFCe <> 'Contigencia' or N_ChaveNFCe is null) and  DAY(Data) = " & Format(varData, "dd") & " AND  MONTH(Data) = " & Format(varData, "MM") & " AND YEAR(Data) = " & Format(varData, "yyyy") & " ", False)
 
                 varPulo += Format(varData, "|yyyyMMdd|")
 
