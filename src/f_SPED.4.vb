@@ -166,9 +166,9 @@ Partial Public Class f_SPED
                     '
                     If IsNumeric(grdC170E.Rows(b).Cells("EpValorPIS").FormattedValue.ToString) Then
                         If grdC170E.Rows(b).Cells("EpValorPIS").FormattedValue.ToString * 1 > 0 Then
-                            ' If the product is not in grd200, this stays Nothing and only the
+                            ' If the product is not in grd200, this stays empty and only the
                             ' code is logged.
-                            Dim varAchouNCM As String
+                            Dim varAchouNCM As String = ""
                             '
                             For i = 0 To grd200.Rows.Count - 1
                                 If grd200.Rows(i).Cells("CodigoProduto").FormattedValue = tbl.Rows(b).Item("CodigoProduto").ToString Then
