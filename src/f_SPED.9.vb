@@ -229,11 +229,11 @@ Partial Public Class f_SPED
             db_dt.Rows.Add(varRow)
         End If
 
-        Dim varRand As New Random
-        ' The key is yyMMdd and HHmmss followed by the millisecond and a random 0 to 998, neither
-        ' padded, so its length varies from 14 to 18 characters. It is written on existing rows
+        Static varRand As New Random
+        ' The key is yyMMdd and HHmmss followed by the millisecond and a random 0 to 998, both
+        ' padded to three digits, so it is always 18 characters. It is written on existing rows
         ' too, so a re-import gives the invoice a new Id_Chave.
-        Dim varID As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varRand.Next(0, 999)
+        Dim varID As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(varRand.Next(0, 999), "000")
         varRow("Id_Chave") = varID
         ' Store, issuer, entry/exit and operation type are fixed values. Every imported invoice is
         ' recorded as an incoming purchase.
@@ -261,17 +261,17 @@ Partial Public Class f_SPED
         varLinha = Mid(varLinha, Pos + 1, 999)
         varRow("ChaveNFe") = varNum
 
-        Pos = InStr(varLinha, "|")   'Data da entrada
+        Pos = InStr(varLinha, "|")   'Data da emissão
         varNum = LeftPN(varLinha, Pos - 1)
         varLinha = Mid(varLinha, Pos + 1, 999)
         ' Turns the eight-digit ddmmyyyy field into "dd/mm/yyyy" using characters 1–2, 3–4 and
         ' 5–8.
-        varRow("DataEntrada") = LeftPN(varNum, 2) & "/" & Mid(varNum, 3, 2) & "/" & Mid(varNum, 5, 4)
+        varRow("DataEmissao") = LeftPN(varNum, 2) & "/" & Mid(varNum, 3, 2) & "/" & Mid(varNum, 5, 4)
 
-        Pos = InStr(varLinha, "|")   'Data da emissão
+        Pos = InStr(varLinha, "|")   'Data da entrada
         varNum = LeftPN(varLinha, Pos - 1)
         varLinha = Mid(varLinha, Pos + 1, 999)
-        varRow("DataEmissao") = LeftPN(varNum, 2) & "/" & Mid(varNum, 3, 2) & "/" & Mid(varNum, 5, 4)
+        varRow("DataEntrada") = LeftPN(varNum, 2) & "/" & Mid(varNum, 3, 2) & "/" & Mid(varNum, 5, 4)
 
 
         Pos = InStr(varLinha, "|")   'Total da nota
