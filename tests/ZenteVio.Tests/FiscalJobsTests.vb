@@ -282,6 +282,8 @@ Public Class FiscalJobsTests
             ' Fora do lucro real: PIS 0,65% e Cofins 3% sobre os 40,00 do item que tributa; o de CST 05 fica sem.
             Assert.Contains(varPC, Function(x) x.StartsWith("|C100|1|0||65|00|1|500034|") And x.EndsWith("|0,26|1,20|||"))
             Assert.Contains(varPC, Function(x) x.StartsWith("|C175|5102|40,00|"))
+            ' O 0140 traz o município da empresa, o mesmo do 0000.
+            Assert.Contains("|0140|1|EMPRESA TESTE LTDA|11222333000181|RS||3550308|||", varPC)
             Assert.Equal(0.26, CDbl(Consulta("select ValorPIS from vendac where Id_Chave = @p0", "5FJ34A").Rows(0)(0)))
             Assert.Contains("|M990|8|", varPC)
             Assert.Contains("|9900|9900|" & varPC.Count(Function(x) x.StartsWith("|9900|")) & "|", varPC)
