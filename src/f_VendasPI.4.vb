@@ -242,6 +242,7 @@ Partial Public Class f_VendasPI
         Importadataset = New DataTable
         ImportaAdaptador.Fill(Importadataset)
 
+        If Importadataset.Rows.Count = 0 Then Exit Function
         If Importadataset.Rows.Count > 0 Then
 
             LblSituacaoNF.Text = Importadataset.Rows(0)("SituacaoNF").ToString
