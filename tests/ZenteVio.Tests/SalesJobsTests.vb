@@ -394,6 +394,14 @@ Public Class SalesJobsTests
             varTela.LblGravada.Visible = True
             varTela.Cancelar()
             varTela.Close()
+            ' Na nova venda da troca também, e a etiqueta de 1,00 dá 1,00 / 20,00; "3*" antes do código dá a quantidade 3.
+            Dim varTroca As f_Troca = Forms.f_Troca
+            varTroca.Show()
+            Digita(varTroca, varTroca.grdProd, 0, "CodBarras", "2800002001000")
+            Assert.Equal(0.05, Math.Round(CDbl(varTroca.grdProd.Rows(0).Cells("Quantidade").Value), 4))
+            Digita(varTroca, varTroca.grdProd, 1, "CodBarras", "3*7890000800001")
+            Assert.Equal({"800001", "3"}, {varTroca.grdProd.Rows(1).Cells("CodigoProduto").Value, varTroca.grdProd.Rows(1).Cells("Quantidade").Value})
+            varTroca.Close()
         End Using
     End Sub
 

@@ -389,6 +389,12 @@ Public Class SalesPrintTests
             varTroca.grdProdEnt.Rows(0).Cells("Estornar").Value = "1"
             Evento(varTroca, "grdProdEnt_CellEndEdit", varTroca.grdProdEnt, New DataGridViewCellEventArgs(varTroca.grdProdEnt.Columns("Estornar").Index, 0))
             Assert.Equal(10.0, CDbl(varTroca.lblCreditoGerar.Text.Replace("R$", "")))
+            ' Delete na grade dos devolvidos tira a linha dela e refaz o crédito; a venda é achada de novo.
+            Evento(varTroca, "grdProdEnt_KeyDown", varTroca.grdProdEnt, New KeyEventArgs(Keys.Delete))
+            Assert.Equal({"0", "0,00"}, {varTroca.grdProdEnt.Rows.Count.ToString, varTroca.lblCreditoGerar.Text.Replace("R$", "").Trim})
+            Evento(varTroca, "cmdPesqVendaDoc_Click", varTroca, EventArgs.Empty)
+            varTroca.grdProdEnt.Rows(0).Cells("Estornar").Value = "1"
+            Evento(varTroca, "grdProdEnt_CellEndEdit", varTroca.grdProdEnt, New DataGridViewCellEventArgs(varTroca.grdProdEnt.Columns("Estornar").Index, 0))
             ' O estorno sai como NF-e de entrada: a resposta 100 é dada aqui no lugar do conector.
             Directory.CreateDirectory(Path.Combine(Conector(), "Arquivos", "PDF"))
             ' A troca recria a tela de venda (Show e Hide): a abertura dela roda no Show, sem Activated.
