@@ -167,6 +167,15 @@ Public Class SalesPrintTests
             Assert.Equal(varNumero, varVenda("N_CupomFiscal").ToString)
             Assert.Equal("100", varVenda("CodigoRetornoSEFAZ").ToString)
             Assert.True(CDbl(varTela.LblProximaNFCe.Text) > CDbl(varNumero))
+            ' Atualizar a numeração numa série ainda sem NFC-e avisa que não pôde verificá-la.
+            Dim varSerie As String = BancoDados.varGSerieNFCe
+            BancoDados.varGSerieNFCe = "899"
+            Try
+                Evento(varTela, "cmdNFCePN_Click", varTela.cmdNFCePN, EventArgs.Empty)
+            Finally
+                BancoDados.varGSerieNFCe = varSerie
+            End Try
+            Assert.Contains("Não foi possível verificar a numeração.", r.Textos)
             varTela.grdProd.EndEdit() ' a edição que a tela abre fecha antes do Dispose
             varTela.Close()
             Forms.f_Principal2.Close()
