@@ -16,6 +16,7 @@ Partial Public Class f_Vendas_Add
         DtsC.SelectCommand.Parameters.AddWithValue("@Id_Chave", lblID.Text)
         Dim TabelaC As New DataTable
         DtsC.Fill(TabelaC)
+        If TabelaC.Rows.Count = 0 Then Exit Function
         'pega VendaC
 
 
