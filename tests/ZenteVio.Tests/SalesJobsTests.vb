@@ -475,6 +475,10 @@ Public Class SalesJobsTests
             varCons.grdDet.CurrentCell = varCons.grdDet.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells("Id").FormattedValue) = "8000035").Cells("Id")
             varCons.cmdAbrir.PerformClick()
             Assert.Equal({"800001", "800003"}, Forms.f_Vendas_Add.grdProd.Rows.Cast(Of DataGridViewRow).Where(Function(x) CStr(x.Cells("Descricao").FormattedValue) <> "").Select(Function(x) CStr(x.Cells("CodigoProduto").FormattedValue)).OrderBy(Function(x) x))
+            ' Venda apagada depois de listada (outro terminal): abri-la de novo deixa a tela vazia.
+            Executa("delete from vendai where Id_Referencia = 'VDC-8000035'; delete from vendac where Id_Chave = '8000035'")
+            varCons.cmdAbrir.PerformClick()
+            Assert.Equal("0,00", Forms.f_Vendas_Add.lblTotalFinal.Text)
             Forms.f_Vendas_Add.Cancelar()
             Forms.f_Vendas_Add.Close()
             varCons.Close()
