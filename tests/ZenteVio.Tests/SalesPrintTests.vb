@@ -132,6 +132,9 @@ Public Class SalesPrintTests
             Assert.Contains("PRODUTO TESTE IMPRESSAO", varHTML)
             ' O número é da loja (outras execuções podem usá-lo ao mesmo tempo): só pode ter avançado.
             Assert.True(CDbl(varTela.LblProximaNFCe.Text) > CDbl(varNumero))
+            ' "Atualizar nº" sem NFC-e da série em FiscalC: avisa que não pôde verificar.
+            Evento(varTela, "cmdNFCePN_Click", varTela.cmdNFCePN, EventArgs.Empty)
+            Assert.Contains("Não foi possível verificar a numeração.", r.Textos)
             varTela.Close()
         End Using
     End Sub
