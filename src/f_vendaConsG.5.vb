@@ -49,7 +49,11 @@ Partial Public Class f_vendaConsG
 
         Dim varvendedor As String
         varvendedor = grdComissao.Rows(grdComissao.CurrentRow.Index).Cells("vdCodigo").FormattedValue
-        vSQL = vSQL & " and VendaC.CodigoVendedor = @Vendedor "
+        If BancoDados.Config_VeltaTia("VendaMostraVendedor", "0", False, False, "*", "") = "1" Then
+            vSQL = vSQL & " and VendaC.CodigoVendedor = @Vendedor "
+        Else
+            vSQL = vSQL & " and mid(VendaC.cabin_usu,1,3) = @Vendedor "
+        End If
 
         Campos = "mid(produtos_grupos.Codigo, 1, " & 3 & ") as CodigoGG, produtos_grupos.Codigo, produtos_grupos.descricao as grupo "
         ' Cost is the summed quantity times the unit cost, e.g. 4 units at 2.50 give 10.00.
