@@ -456,6 +456,14 @@ Partial Public Class f_vendaConsG
 
     End Sub
 
+    Private ReadOnly FonteCanceladas As New Font("Segoe UI", 12, FontStyle.Strikeout Or FontStyle.Italic)
+    Private ReadOnly FonteEstornos As New Font("Segoe UI", 12)
+
+    Private Sub Fontes_Liberar(sender As Object, e As System.EventArgs) Handles MyBase.Disposed
+        FonteCanceladas.Dispose()
+        FonteEstornos.Dispose()
+    End Sub
+
     Private Sub grdVendas_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles grdVendas.CellFormatting
 
         Try
@@ -466,7 +474,7 @@ Partial Public Class f_vendaConsG
             If strSit = "2" Then
 
                 e.CellStyle.ForeColor = Color.Firebrick
-                e.CellStyle.Font = New Font("Segoe UI", 12, FontStyle.Strikeout Or FontStyle.Italic)
+                e.CellStyle.Font = FonteCanceladas
 
             End If
 
@@ -475,7 +483,7 @@ Partial Public Class f_vendaConsG
             If strTipoVd = "003" Then
 
                 e.CellStyle.ForeColor = Color.Chocolate
-                e.CellStyle.Font = New Font("Segoe UI", 12)
+                e.CellStyle.Font = FonteEstornos
 
             End If
 
