@@ -237,6 +237,12 @@ Public Class StockJobsTests
             Dim varVendedor As DataGridViewRow = varTela.grdComissao.Rows.Cast(Of DataGridViewRow).Single(Function(x) x.Cells("vdCodigo").FormattedValue.ToString = "001")
             Assert.Equal(80.0, CDbl(varVendedor.Cells("vdVendas").Value))
             Assert.Equal(2, CInt(varVendedor.Cells("QtdVendasVd").Value))
+
+            ' Uma devolução do vendedor no mês: a linha dele guarda o nome e fica com o líquido.
+            Consulta("Update vendac set CodigoTipoVenda = '003' Where Id_Chave = @p0", Grava_Venda("600020", varDia, "600030", 1, 10, "Din"))
+            Clica(varTela.cmdAtualizar)
+            Assert.Equal("ADMINISTRADOR", varTela.grd3.Rows(0).Cells("Vendedor").FormattedValue.ToString)
+            Assert.Equal(70.0, CDbl(varTela.grd3.Rows(0).Cells("VdValor").Value))
             varTela.Close()
         End Using
     End Sub
@@ -248,6 +254,14 @@ Public Class StockJobsTests
         Cadastra_Cliente("600040")
         Grava_Venda("600040", Date.Today, "600001", 1, 12, "Din")
         Grava_Venda("600040", Date.Today, "600001", 2, 24, "Din", "2")
+        ' Em outro dia, com o vendedor oculto na venda (CodigoVendedor vazio): o produto em duas linhas
+        ' da venda (1 + 1) e a devolução de 1.
+        Dim varDia As New Date(2041, 2, 14)
+        Cadastra_Fornecedor_Produto("600030", "", "7890000600030")
+        Consulta("Delete from produtos_grupos Where Codigo = '611'; Insert into produtos_grupos (Codigo, Descricao) values ('611', 'GRUPO SEIS'); Update produtos set Grupo = '611' Where CodigoProduto = '600030'")
+        Dim varVenda As String = Grava_Venda("600040", varDia, "600030", 1, 20, "Din")
+        Consulta("Update vendac set CodigoVendedor = '', TotalVenda = 40 Where Id_Chave = @p0; Insert into vendai (Id_Chave, Id_Referencia, Item, CodigoProduto, Descricao, Quantidade, ValorUnitario, Subtotal, TipoES, Unidade) values (@p1, @p2, 2, '600030', 'PRODUTO', 1, 20, 20, 'S', 'UN')", varVenda, varVenda & "3", "VDC-" & varVenda)
+        Consulta("Update vendac set CodigoVendedor = '', CodigoTipoVenda = '003' Where Id_Chave = @p0", Grava_Venda("600040", varDia, "600030", 1, 20, "Din"))
         Using r As New Respostas(DialogResult.Yes)
             Clica(Telas.f_MenuConsultas.cmdConsVDet)
             Dim varTela As f_vendaConsG = Telas.f_vendaConsG
@@ -261,6 +275,25 @@ Public Class StockJobsTests
             Assert.Equal("36,00", varTela.LblTotalBruto.Text)
             Assert.Equal("12,00", varTela.LblLiq.Text)
             Assert.Equal("-24,00", varTela.LblCancel.Text)
+
+            ' Filtro pelo produto: a venda com ele em duas linhas aparece uma vez.
+            varTela.cmdDataIni.Value = varDia
+            varTela.cmdDataFim.Value = varDia
+            varTela.txtProduto.Text = "600030"
+            Chama(varTela, "txtProduto_LostFocus", varTela.txtProduto, EventArgs.Empty)
+            Clica(varTela.PN_BotaoFlat1)
+            Assert.Equal(2, varTela.grdVendas.Rows.Count)
+
+            ' Vendedores: o grupo e o produto do vendedor, já sem a devolução.
+            Clica(varTela.cmdVendedores)
+            varTela.cmdDataIniV.Value = varDia
+            varTela.cmdDataFimV.Value = varDia
+            Clica(varTela.PN_BotaoFlat2)
+            varTela.grdComissao.CurrentCell = varTela.grdComissao.Rows(0).Cells("vdVendedor")
+            Assert.Equal(20.0, CDbl(varTela.grdVGrupos.Rows(0).Cells("VdGValor").Value))
+            varTela.grdVGrupos.CurrentCell = varTela.grdVGrupos.Rows(0).Cells("GrupoVd")
+            Clica(varTela.cmdProdutos)
+            Assert.Equal(1.0, CDbl(varTela.grdProd2.Rows(0).Cells("Quantidade2").Value))
             varTela.Close()
         End Using
     End Sub
