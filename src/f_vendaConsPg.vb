@@ -374,9 +374,10 @@ Public Class f_vendaConsPg
 
         ' The loop bound comes from dtCartaoB but the rows read are from dtCartaoP. The two counts
         ' match only because both card queries share the same filter and grouping, so keep those
-        ' clauses identical. This loop applies no origin filter, so every card row counts here.
+        ' clauses identical. Of the origin filters above, only C.Pagar is applied here.
         For I = 0 To dtCartaoB.Rows.Count - 1
 
+            If dtCartaoP.Rows(I)("OrigemPagamento").ToString = "C.Pagar" Then Continue For
             desc = dtCartaoP.Rows(I)("Descricao").ToString
 
             If desc = "Cré" Then
