@@ -161,6 +161,12 @@ Partial Public Class f_Balancas_Cad
         End If
     End Sub
 
+    Private ReadOnly fonteApagada As New Font("Segoe UI", 11, FontStyle.Italic Or FontStyle.Strikeout)
+
+    Private Sub FonteApagada_Liberar(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        fonteApagada.Dispose()
+    End Sub
+
     Private Sub grdVendas_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles grdVendas.CellFormatting
         Dim vCRM As String
 
@@ -172,7 +178,7 @@ Partial Public Class f_Balancas_Cad
 
             If vCRM = "80" Then 'CApagada
                 e.CellStyle.ForeColor = Color.Firebrick
-                e.CellStyle.Font = New Font("Segoe UI", 11, FontStyle.Italic Or FontStyle.Strikeout)
+                e.CellStyle.Font = fonteApagada
                 e.CellStyle.BackColor = Color.Silver
                 If e.ColumnIndex = grdVendas.Columns("Situacao").Index Then e.Value = "-"
             End If
