@@ -158,6 +158,16 @@ Partial Public Class f_Vendas_ConsE
         Return varWhere
     End Function
 
+    Private ReadOnly fonteAnulada As New Font("Segoe UI", 10, FontStyle.Italic)
+    Private ReadOnly fonteCaixa As New Font("Segoe UI", 10, FontStyle.Bold)
+    Private ReadOnly fonteContingencia As New Font("Segoe UI", 10, FontStyle.Bold Or FontStyle.Italic)
+
+    Private Sub Fontes_Liberar(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        fonteAnulada.Dispose()
+        fonteCaixa.Dispose()
+        fonteContingencia.Dispose()
+    End Sub
+
     Sub Processa_VendasG()
         LblProcessando.Visible = True
         ' Lets the label paint before the blocking queries run.
@@ -220,8 +230,7 @@ Partial Public Class f_Vendas_ConsE
                 ' all.
                 For counter As Integer = 0 To grdDet.Rows(0).Cells.Count - 1
                     grdDet.Rows(line.Index).Cells(counter).Style.ForeColor = varColor
-                    Dim newFont As New Font("Segoe UI", 10, FontStyle.Italic)
-                    grdDet.Rows(line.Index).Cells(counter).Style.Font = newFont
+                    grdDet.Rows(line.Index).Cells(counter).Style.Font = fonteAnulada
                 Next
                 LblAnulados.Text += varValor
             End If
@@ -238,13 +247,11 @@ Partial Public Class f_Vendas_ConsE
                 ' the sale total.
                 If line.Cells("TotalVenda").Value.ToString <> line.Cells("Caixa").Value.ToString Then
                     grdDet.Rows(line.Index).Cells("Caixa").Style.ForeColor = Color.Firebrick
-                    Dim newFont As New Font("Segoe UI", 10, FontStyle.Bold)
-                    grdDet.Rows(line.Index).Cells("Caixa").Style.Font = newFont
+                    grdDet.Rows(line.Index).Cells("Caixa").Style.Font = fonteCaixa
                 End If
                 If line.Cells("ChaveNFCe").Value.ToString = "Contigencia" Then
                     grdDet.Rows(line.Index).Cells("NFCe").Style.ForeColor = Color.Firebrick
-                    Dim newFont As New Font("Segoe UI", 10, FontStyle.Bold Or FontStyle.Italic)
-                    grdDet.Rows(line.Index).Cells("NFCe").Style.Font = newFont
+                    grdDet.Rows(line.Index).Cells("NFCe").Style.Font = fonteContingencia
                 End If
             End If
         Next
