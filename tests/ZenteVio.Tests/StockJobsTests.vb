@@ -141,6 +141,8 @@ Public Class StockJobsTests
         Prepara()
         Cadastra_Cliente("600021")
         Dim varChave As String = Grava_Venda("600021", Date.Today, "600001", 2, 40, "Din")
+        ' O produto em duas linhas da venda (1 + 1).
+        Consulta("Update vendai set Quantidade = 1, Subtotal = 20 Where Id_Referencia = @p0; Insert into vendai (Id_Chave, Id_Referencia, Item, CodigoProduto, Descricao, Quantidade, ValorUnitario, Subtotal, TipoES, Unidade) values (@p1, @p0, 2, '600001', 'PRODUTO', 1, 20, 20, 'S', 'UN')", "VDC-" & varChave, varChave & "3")
         Using r As New Respostas(DialogResult.Yes)
             Clica(Telas.f_MenuConsultas.cmdVendas)
             Dim varTela As f_Vendas_ConsE = Telas.f_Vendas_ConsE
@@ -158,6 +160,7 @@ Public Class StockJobsTests
             Clica(varTela.cmdFiltros)
             Assert.Equal(1, varTela.grdDet.Rows.Count)
             Assert.Equal(2.0, CDbl(varTela.grdProd2.Rows(0).Cells("Quantidade2").Value))
+            Assert.Equal(40.0, CDbl(varTela.grdDet.Rows(0).Cells("Caixa").Value))
 
             ' Reabrir: a venda volta para a tela de vendas.
             varTela.grdDet.CurrentCell = varTela.grdDet.Rows(0).Cells("Id")
@@ -187,7 +190,7 @@ Public Class StockJobsTests
         Consulta("Delete from produtos_grupos Where Codigo = '611'; Insert into produtos_grupos (Codigo, Descricao) values ('611', 'GRUPO SEIS');")
         Cadastra_Fornecedor_Produto("600030", "", "7890000600030")
         Consulta("Update produtos set Grupo = '611' Where CodigoProduto = '600030'")
-        Consulta("Delete vendai from vendai join vendac on vendai.Id_Referencia = concat('VDC-', vendac.Id_Chave) Where vendac.DataOperacao = @p0; Delete from vendac Where DataOperacao = @p0", Format(varDia, "yyyy-MM-dd"))
+        Consulta("Delete vendai from vendai join vendac on vendai.Id_Referencia = concat('VDC-', vendac.Id_Chave) Where vendac.DataOperacao between @p0 and @p1; Delete from vendac Where DataOperacao between @p0 and @p1", Format(varDia, "yyyy-MM-dd"), Format(varDia.AddDays(1), "yyyy-MM-dd"))
         Grava_Venda("600020", varDia, "600030", 1, 25, "Din")
         Grava_Venda("600020", varDia, "600030", 1, 15, "Din")
         Using r As New Respostas(DialogResult.Yes)
@@ -200,6 +203,10 @@ Public Class StockJobsTests
             Clica(varTela.cmdVendedores)
             Assert.Equal("ADMINISTRADOR", varTela.grdGfVend.Rows(0).Cells("Titulo").Value)
             Assert.Equal(40.0, CDbl(varTela.grdGfVend.Rows(0).Cells("VendaLiquida").Value))
+            ' Um dia só com estorno: a tela carrega, sem grupos.
+            Consulta("Update vendac set CodigoTipoVenda = '003' Where Id_Chave = @p0", Grava_Venda("600020", varDia.AddDays(1), "600030", 1, 5, "Din"))
+            varTela.cmdDate.Value = varDia.AddDays(1)
+            Assert.Equal(0, varTela.grd1.Rows.Count)
             varTela.Close()
         End Using
     End Sub
@@ -339,17 +346,24 @@ Public Class StockJobsTests
         Consulta("Delete from pagamentos Where DataIND between '20380701' and '20380731'")
         Grava_Venda("600020", varDia, "600001", 1, 30, "Din")
         Grava_Venda("600020", varDia, "600001", 1, 70, "Crt")
+        ' Uma conta paga com cartão no mês fica fora dos totais.
+        Consulta("Insert into pagamentos (Id_Referencia, CodigoLoja, CodigoPagamento, DescricaoPagamento, Valor, DataIND, OrigemPagamento) values ('CPG-600001', '000001', 'Crt', 'Cartão Visa', 5, '20380720', 'C.Pagar')")
         Using r As New Respostas(DialogResult.Yes)
             Clica(Telas.f_MenuConsultas.cmdPagamentos)
             Dim varTela As f_vendaConsPg = Telas.f_vendaConsPg
             varTela.dtpResumos.Value = varDia
             Clica(varTela.btnPesquisa)
             Assert.Equal("R$ 100,00", varTela.lblTotalP.Text)
+            Assert.Equal("R$ 70,00", varTela.lblTotalCB.Text)
 
             ' Detalhe por dia: o dinheiro do dia 20 na coluna "20".
             Clica(varTela.btnDetalhesP)
             Dim varDinheiro As DataGridViewRow = varTela.grdVendas.Rows.Cast(Of DataGridViewRow).Single(Function(x) x.Cells("DescricaoPagamento").FormattedValue.ToString = "Dinheiro")
             Assert.Equal(30.0, CDbl(varDinheiro.Cells("20").Value))
+            ' A tabela do gráfico fecha as linhas e o corpo.
+            Dim varTabela As String = File.ReadAllText(AFuncoes.App_Path() & "\Relatorios\Vendas\Detalhes.html")
+            Assert.Equal(Split(varTabela, "<tr").Length, Split(varTabela, "</tr>").Length)
+            Assert.Contains("</tbody>", varTabela)
             varTela.Close()
         End Using
     End Sub
