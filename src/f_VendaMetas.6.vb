@@ -274,6 +274,8 @@ Partial Public Class f_VendaMetas
     ''' Choosing another salesperson reloads both the group totals and the sale list.
     ''' </summary>
     Private Sub grdComissao_SelectionChanged(sender As Object, e As System.EventArgs) Handles grdComissao.SelectionChanged
+        ' Under Mono the grid raises SelectionChanged while the screen is disposed; the group grid is gone by then.
+        If Me.Disposing Then Exit Sub
         Procura_VdVendGrupos("")
         Processa_VendasG()
     End Sub
