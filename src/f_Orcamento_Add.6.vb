@@ -687,7 +687,7 @@ Partial Public Class f_Orcamento_Add
                 daI.Fill(dsI)
                 Dim rowI As DataRow = dsI.NewRow
                 dsI.Rows.Add(rowI)
-                Dim varIDI As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
+                Dim varIDI As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(varT.Next(0, 999), "000")
                 rowI("Id_Chave") = varIDI
                 rowI("Cabin_Loja") = varVG_Empresa.CodigoLoja
                 rowI("Cabin_Usu") = varUsuario
@@ -734,7 +734,7 @@ Partial Public Class f_Orcamento_Add
                 daP.Fill(dsP)
                 Dim rowP As DataRow = dsP.NewRow
                 dsP.Rows.Add(rowP)
-                Dim varIDP As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
+                Dim varIDP As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(varT.Next(0, 999), "000")
                 rowP("Id_Chave") = varIDP
                 rowP("Cabin_Loja") = varVG_Empresa.CodigoLoja
                 rowP("Cabin_Usu") = varUsuario
