@@ -284,7 +284,7 @@ Partial Public Class f_VendasPI
                 Dim rowI As DataRow = dsI.NewRow
                 dsI.Rows.Add(rowI)
 
-                Dim varIDI As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
+                Dim varIDI As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(varT.Next(0, 999), "000")
                 Dim varQtd As Double = CDbl(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString)
                 Dim varUnitario As Double = 0
                 If IsNumeric(grdProd.Rows(I).Cells("ValorUnitario").FormattedValue.ToString) Then varUnitario = CDbl(grdProd.Rows(I).Cells("ValorUnitario").FormattedValue.ToString)
