@@ -126,7 +126,7 @@ Partial Public Class f_VendasPI
                 UltRegAuxD = TabelaAuxD.NewRow()
                 TabelaAuxD.Rows.Add(UltRegAuxD)
 
-                Id_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & Randaux.Next(0, 999)
+                Id_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(Randaux.Next(0, 999), "000")
 
                 UltRegAuxD("Id_Chave") = Id_Chave
                 UltRegAuxD("Cabin_Loja") = "000001"
