@@ -352,6 +352,7 @@ Partial Public Class f_ContasR_Add
         End If
 
         Dim varQtde As Integer = 0
+        Dim rnd As New Random
         For x As Integer = 0 To grdVencimentos.RowCount - 1
             Dim Linha As DataGridViewRow = grdVencimentos.Rows(x)
             If Linha.IsNewRow Then Continue For
@@ -364,8 +365,7 @@ Partial Public Class f_ContasR_Add
             Dim rw As DataRow = dtNovo.NewRow()
             dtNovo.Rows.Add(rw)
 
-            Dim rnd As New Random
-            Dim varId_Chave As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & rnd.Next(0, 999)
+            Dim varId_Chave As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(rnd.Next(0, 999), "000")
 
             rw("Id_Chave") = varId_Chave
             rw("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
