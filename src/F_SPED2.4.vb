@@ -51,6 +51,7 @@ Partial Public Class f_SPED2
 
         AdapterFiscalC.Fill(TabelaC190)
         grdC190E.Rows.Clear()
+        Dim varRandon As New Random
         ' Grid row varC190 matches group varC190 because the grid was cleared just before the
         ' loop.
         For varC190 = 0 To TabelaC190.Rows.Count - 1
@@ -154,10 +155,9 @@ Partial Public Class f_SPED2
             End If
             AdapterTotST.Fill(TabelaTotSTI)
             Dim cb = New MySqlCommandBuilder(AdapterTotST)
-            Dim varRandon As New Random
-            ' The identifier joins yyMMdd, HHmmss, the unpadded milliseconds and a random number
-            ' from 0 to 998, so its length varies.
-            Dim varIDR As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay(), "HHmmss") & Date.Now.Millisecond & varRandon.Next(0, 999)
+            ' The identifier joins yyMMdd, HHmmss, the milliseconds and a random number from 0 to
+            ' 998, both padded to three digits, so it is always 18 characters.
+            Dim varIDR As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay(), "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(varRandon.Next(0, 999), "000")
             ' A matching record gets this group's values added to it. Otherwise a new record is
             ' inserted with the rate and a zero ST rate.
             If TabelaTotSTI.Rows.Count > 0 Then
