@@ -49,6 +49,7 @@ Partial Public Class f_SPED
 
         grdC190E.Rows.Clear()
 
+        Dim Rnd2 As New Random
         For Xc As Integer = 0 To TabelaItens.Rows.Count - 1
             LblStatus.Text = "Pesquisando produtos ... " & TabelaItens.Rows(Xc)("CodigoProduto").ToString
             Application.DoEvents()
@@ -149,11 +150,9 @@ Partial Public Class f_SPED
             TabelaItensDadosEc190.Fill(TabelaItensEc190)
             TabelaItensBuilder = New MySqlCommandBuilder(TabelaItensDadosEc190)
 
-            Dim Rnd2 As New Random
-
-            ' The key is built from the date, the time, the unpadded millisecond and a random 0 to
-            ' 998. Its length can therefore vary.
-            Dim Id_Chave2 As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & Rnd2.Next(0, 999)
+            ' The key is built from the date, the time, the millisecond and a random 0 to 998, both
+            ' padded to three digits.
+            Dim Id_Chave2 As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(Rnd2.Next(0, 999), "000")
             Dim linha As DataRow
             ' An existing row for this key gets the amounts added to it. PercICMS and PercST are
             ' set only when the row is first created.
