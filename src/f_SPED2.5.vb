@@ -43,6 +43,7 @@ Partial Public Class f_SPED2
         ADOPIS.Fill(tabPIS)
         grdC190E.Rows.Clear()
 
+        Dim varId As Random = New Random()
         For x = 0 To tabPIS.Rows.Count - 1
 
             LblStatus.Text = "Pesquisando produtos ... " & tabPIS.Rows(x).Item("CodigoProduto").ToString
@@ -123,10 +124,9 @@ Partial Public Class f_SPED2
             ADOEC170.Fill(tabC170)
             Dim cb5 As New MySqlCommandBuilder(ADOEC170)
 
-            Dim varId As Random = New Random()
-            ' Random.Next(0, 999) yields 0 to 998. The milliseconds are not zero-padded, so the
-            ' key length varies.
-            Dim varChave As String = Format(DateTime.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & DateTime.Now.Millisecond & varId.Next(0, 999)
+            ' Random.Next(0, 999) yields 0 to 998. It and the milliseconds are zero-padded to three
+            ' digits, so the key is always 18 characters.
+            Dim varChave As String = Format(DateTime.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(DateTime.Now.Millisecond, "000") & Format(varId.Next(0, 999), "000")
 
             ' Different source groups can end up with the same CST, CFOP and rate after the
             ' conversions above, for example two four-character CSTs that both become "090". Their
