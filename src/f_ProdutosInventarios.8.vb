@@ -229,6 +229,7 @@ Partial Public Class f_ProdutosInventarios
         Dim dtv As New DataTable
         dta = New MySqlDataAdapter("Select * from produtos_inventario ", ADOCom)
         dta.Fill(Dt)
+        Dim rndMill As New Random()
         For i As Integer = 0 To Dt.Rows.Count - 1
             dta = New MySqlDataAdapter("Select * from produtos_movestoquef Where Id_Referencia = @Id_Referencia ", ADOCom)
             ' Each count is tied to its movement by "INV-" plus its key. A count that already has
@@ -242,11 +243,10 @@ Partial Public Class f_ProdutosInventarios
             Dim bu As New MySqlCommandBuilder(dta)
 
             Dim drp As DataRow
-            Dim rndMill As New Random()
 
-            ' The key is yyMMdd and HHmmss, then the millisecond without padding, then a random 0
-            ' to 998. Its length therefore varies.
-            Dim sId_Chave As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Now.Millisecond & rndMill.Next(0, 999)
+            ' The key is yyMMdd and HHmmss, then the millisecond and a random 0 to 998, both padded
+            ' to three digits.
+            Dim sId_Chave As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Now.Millisecond, "000") & Format(rndMill.Next(0, 999), "000")
 
             If dtv.Rows.Count = 0 Then
                 drp = dtv.NewRow()
