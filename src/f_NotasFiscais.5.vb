@@ -115,11 +115,11 @@ Partial Public Class f_NotasFiscais
         End If
 
         'New Gera ID Chave 09-02-2018
-        Dim vMyGeraID As New Random
+        Static vMyGeraID As New Random
         Dim varId_Chave As String
-        ' The key is yyMMdd, HHmmss, the unpadded millisecond (1–3 digits) and Random.Next(0, 999)
-        ' (0–998, also unpadded), so its length varies.
-        varId_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & vMyGeraID.Next(0, 999)
+        ' The key is yyMMdd, HHmmss, the millisecond and Random.Next(0, 999) (0–998), both padded
+        ' to three digits, so it is always 18 characters.
+        varId_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(vMyGeraID.Next(0, 999), "000")
         '------------------------------------
         tr.Item("Id_Chave") = varId_Chave
 
@@ -235,7 +235,7 @@ Partial Public Class f_NotasFiscais
                 dt.Rows.Add(tiRef)
 
                 'New Gera ID Chave 09-02-2018
-                varId_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & vMyGeraID.Next(0, 999)
+                varId_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(vMyGeraID.Next(0, 999), "000")
                 '------------------------------------
                 tiRef.Item("Id_Chave") = varId_Chave
 
