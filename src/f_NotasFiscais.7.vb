@@ -198,10 +198,10 @@ Partial Public Class f_NotasFiscais
             varIncluir = True
         End If
 
-        Dim Random As New Random
-        ' Key from date, time, milliseconds and a random 0–998, e.g. 181122 + 112554 + 7 + 42 =
-        ' "181122112554742".
-        Dim Id_ChaveV As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & Random.Next(0, 999)
+        Static Random As New Random
+        ' Key from date, time, milliseconds and a random 0–998, e.g. 181122 + 112554 + 007 + 042 =
+        ' "181122112554007042".
+        Dim Id_ChaveV As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(Random.Next(0, 999), "000")
         dr("Id_Chave") = Id_ChaveV
 
         dr("CodigoLoja") = varVG_Empresa.CodigoLoja
@@ -414,7 +414,7 @@ Partial Public Class f_NotasFiscais
                 drI = dtII.NewRow
                 dtII.Rows.Add(drI)
                 ' Each new item gets its own key from the same Random instance.
-                Id_ChaveV = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & Random.Next(0, 999)
+                Id_ChaveV = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(Random.Next(0, 999), "000")
                 drI("Id_Chave") = Id_ChaveV
 
                 drI("Cabin_Loja") = "000001"
