@@ -323,9 +323,9 @@ ContinuaLoop:
             adpPgto.Fill(Dtb_Pgto)
             rowPgto = Dtb_Pgto.NewRow()
             Dtb_Pgto.Rows.Add(rowPgto)
-            ' Key is yyMMdd, HHmmss, the unpadded millisecond and a random 0 to 998, so its length
-            ' varies between rows.
-            varData = Format(Now, "yyMMdd") & Format(TimeOfDay(), "HHmmss") & Now.Millisecond & rand.Next(0, 999)
+            ' Key is yyMMdd, HHmmss, the millisecond and a random 0 to 998, both padded to three
+            ' digits.
+            varData = Format(Now, "yyMMdd") & Format(TimeOfDay(), "HHmmss") & Format(Now.Millisecond, "000") & Format(rand.Next(0, 999), "000")
             rowPgto.Item("Id_Chave") = varData
             rowPgto.Item("Cabin_Loja") = "000001"
             rowPgto.Item("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
