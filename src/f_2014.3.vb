@@ -164,11 +164,11 @@ Partial Public Class f_2014
                 drMensal("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
             End If
             ' add new detail row
-            ID_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & rn.Next(0, 999)
+            ID_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(rn.Next(0, 999), "000")
 
             ' Only this second key is stored and passed to BD_Id_Chave. The key is yyMMdd, then
-            ' HHmmss, then milliseconds and a random 0–998, with neither of the last two padded,
-            ' so its length varies from 14 to 18 characters.
+            ' HHmmss, then milliseconds and a random 0–998, both padded to three digits, so it is
+            ' always 18 characters.
             drMensal("Id_Chave") = ID_Chave
             drMensal("Empresa") = "000001"
             drMensal("CodigoParticipante") = MyDAT.Rows(k)("CodigoCliente").ToString
@@ -223,7 +223,7 @@ Partial Public Class f_2014
                 DRContas("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
             End If
             ' add new detail row
-            ID_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & rn.Next(0, 999)
+            ID_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(rn.Next(0, 999), "000")
 
             DRContas("Id_Chave") = ID_Chave
             ' The "IMP-" prefix marks imported rows. PN_BotaoFlat5_Click finds them with LIKE
@@ -304,7 +304,7 @@ Partial Public Class f_2014
                 TDRConta.Rows.Add(DRContas)
                 DRContas("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
                 ' add new detail row
-                ID_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & rn.Next(0, 999)
+                ID_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(rn.Next(0, 999), "000")
                 DRContas("Id_Chave") = ID_Chave
                 ' Copiando o restante dos campos, do 15 até ultimo. 
                 For x As Integer = 15 To DRContas.Table.Columns.Count - 1
@@ -360,7 +360,7 @@ Partial Public Class f_2014
                 DRContas("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
             End If
             ' add new detail row
-            ID_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & rn.Next(0, 999)
+            ID_Chave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(rn.Next(0, 999), "000")
 
             DRContas("Id_Chave") = ID_Chave
             DRContas("Empresa") = "000001"
