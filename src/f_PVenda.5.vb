@@ -466,7 +466,7 @@ Partial Public Class f_PVenda
                 daI.Fill(dsI)
                 Dim rowI As DataRow = dsI.NewRow
                 dsI.Rows.Add(rowI)
-                Dim varIDI As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varT.Next(0, 999)
+                Dim varIDI As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(varT.Next(0, 999), "000")
                 rowI("Id_Chave") = varIDI
                 rowI("Cabin_Loja") = varVG_Empresa.CodigoLoja
                 rowI("Cabin_Usu") = varUsuario
