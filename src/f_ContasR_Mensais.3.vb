@@ -353,6 +353,7 @@ Partial Public Class f_ContasR_Mensais
         cmdGerar.Enabled = False
         LblProcessando.Visible = True : Application.DoEvents()
         Dim Encontradas, Geradas, Pagas As Integer
+        Dim valRandomCod As New Random
 
         For X As Integer = 0 To grdGMensal.Rows.Count - 1
             If Not CBool(grdGMensal.Rows(X).Cells("Seleciona").FormattedValue.ToString) Then Continue For
@@ -381,8 +382,7 @@ Partial Public Class f_ContasR_Mensais
                 Else
                     Dim Dia As Integer = 1
                     If IsNumeric(Mensal("VencimentoDia").ToString) Then Dia = Math.Min(Math.Max(CInt(Mensal("VencimentoDia")), 1), 28)
-                    Dim valRandomCod As New Random
-                    Dim Id_Chave As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & valRandomCod.Next(0, 999)
+                    Dim Id_Chave As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(valRandomCod.Next(0, 999), "000")
                     Dim Row As DataRow = Dt.NewRow
                     Dt.Rows.Add(Row)
                     Row("Id_Chave") = Id_Chave
