@@ -458,8 +458,9 @@ Partial Public Class f_Produtos
                     linha("Cabin_Loja") = varVG_Empresa.CodigoLoja
                 End If
 
-                ' This uses the same key scheme as Grava_Registro.
-                Dim Id_Chave As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varAleatorio.Next(0, 999)
+                ' The key scheme of Grava_Registro, with the millisecond and random parts padded to
+                ' three digits.
+                Dim Id_Chave As String = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(varAleatorio.Next(0, 999), "000")
                 linha("Id_Chave") = Id_Chave
                 linha("CodigoProduto") = Me.txtCodigo.Text
                 linha("CodigoComponente") = grdGrade.Rows(n).Cells("GradeCodProd").FormattedValue.ToString
