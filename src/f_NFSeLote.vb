@@ -225,12 +225,12 @@ Partial Public Class f_NFSeLote
             vRow("Cabin_Loja") = varVG_Empresa.CodigoLoja
         End If
 
-        Dim varRand As New Random
+        Static varRand As New Random
         Dim varChave As String
 
-        ' The key is yyMMdd, then HHmmss, then milliseconds without padding, then a random 0 to
-        ' 998. Milliseconds 7 and random 42 add "742", so the key length varies.
-        varChave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varRand.Next(0, 999)
+        ' The key is yyMMdd, then HHmmss, then milliseconds and a random 0 to 998, both padded to
+        ' three digits. Milliseconds 7 and random 42 add "007042".
+        varChave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(varRand.Next(0, 999), "000")
 
         vRow("Id_Chave") = varChave
         vRow("Id_Referencia") = "NFs-" & grdLote.Rows(varRPSrow).Cells("Id").FormattedValue.ToString & grdLote.Rows(varRPSrow).Cells("Id_Conta").FormattedValue.ToString
@@ -284,7 +284,7 @@ Partial Public Class f_NFSeLote
 
         ' The same Random instance is reused. A new instance created at nearly the same moment
         ' could repeat the same sequence.
-        varChave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Date.Now.Millisecond & varRand.Next(0, 999)
+        varChave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & Format(Date.Now.Millisecond, "000") & Format(varRand.Next(0, 999), "000")
 
         vRow("Id_Chave") = varChave
         vRow("Cabin_Loja") = varVG_Empresa.CodigoLoja
