@@ -364,7 +364,7 @@ Partial Module BancoDados
             End If
         End If
 
-        Dim varCodigoTabela As New System.Random
+        Static varCodigoTabela As New System.Random
 
         Dim varCodigoPagto As String = Format(Date.Now, "yyMMdd") &
                 Format(TimeOfDay, "HHmmss") &
@@ -387,8 +387,8 @@ Partial Module BancoDados
         ' The key is generated again here, and this second value is the one stored.
         varCodigoPagto = Format(Date.Now, "yyMMdd") &
                 Format(TimeOfDay, "HHmmss") &
-                Date.Now.Millisecond &
-                varCodigoTabela.Next(0, 999)
+                Date.Now.Millisecond.ToString("000") &
+                varCodigoTabela.Next(0, 999).ToString("000")
 
         BDRTabela("Id_Chave") = varCodigoPagto
         BDRTabela("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
@@ -486,7 +486,7 @@ Partial Module BancoDados
                                  Optional varPlanoContas As String = "", Optional varCentroCusto As String = "",
                                  Optional ByVal varExtratoBanco As String = "")
 
-        Dim varCodigoTabela As New System.Random
+        Static varCodigoTabela As New System.Random
 
         Dim varCodigoPagto As String = Format(Date.Now, "yyMMdd") &
                 Format(TimeOfDay, "HHmmss") &
@@ -527,8 +527,8 @@ Partial Module BancoDados
 
         varCodigoPagto = Format(Date.Now, "yyMMdd") &
                 Format(TimeOfDay, "HHmmss") &
-                Date.Now.Millisecond &
-                varCodigoTabela.Next(0, 999)
+                Date.Now.Millisecond.ToString("000") &
+                varCodigoTabela.Next(0, 999).ToString("000")
 
         BDRTabela("Id_Chave") = varCodigoPagto
         BDRTabela("Id_Referencia") = varIdReferencia
@@ -571,7 +571,7 @@ Partial Module BancoDados
     ''' </summary>
     Function Grava_Log_M(varTela As String, varFuncao As String, varRegistro As String, varHistorico As String)
 
-        Dim varCodigoTabela As New System.Random
+        Static varCodigoTabela As New System.Random
 
         Dim varCodigoLog As String = Format(Date.Now, "yyMMdd") &
                 Format(TimeOfDay, "HHmmss") &
@@ -592,8 +592,8 @@ Partial Module BancoDados
 
         varCodigoLog = Format(Date.Now, "yyMMdd") &
                 Format(TimeOfDay, "HHmmss") &
-                Date.Now.Millisecond &
-                varCodigoTabela.Next(0, 999)
+                Date.Now.Millisecond.ToString("000") &
+                varCodigoTabela.Next(0, 999).ToString("000")
 
         BDRTabela("Id_Chave") = varCodigoLog
         BDRTabela("Cabin_Usu") = f_Principal.lblUsuarioCod.Text & " - " & f_Principal.lblUsuarioNome.Text
