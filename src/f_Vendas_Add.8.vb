@@ -107,8 +107,7 @@ Partial Public Class f_Vendas_Add
 
         'Finalização do arquivo html
         VarBuildDoc = VarBuildDoc.Replace("(#pagamentos)", VarItens)
-        ' Write errors are only shown in a message box. Printing still goes ahead with whatever
-        ' file is on disk.
+        ' Write errors are shown in a message box and nothing is printed.
         Try
             If File.Exists(Path_Local(VarArquivo)) Then
                 Kill(Path_Local(VarArquivo))
@@ -116,6 +115,7 @@ Partial Public Class f_Vendas_Add
             File.WriteAllText(VarArquivo, VarBuildDoc, System.Text.Encoding.Default)
         Catch ex As Exception
             MsgBox("Erro : " & ex.Message)
+            Exit Sub
         End Try
 
         'Chama a impressão
@@ -155,7 +155,7 @@ Partial Public Class f_Vendas_Add
             If CDbl(varGSerieNFCe) * 1 > 1 Then VarDoc = CDbl(varGSerieNFCe) * 1
         End If
         'Grava impressão
-        varNumeroCupom = LblNumeroDoc.Text & "." & varGSerieNFCe
+        varNumeroCupom = LblNumeroDoc.Text & "." & VarDoc
         VarBuildDoc = HTMLSetValue(VarBuildDoc, "#varNFCe", varNumeroCupom)
 
         'Finalização do arquivo html
@@ -166,6 +166,7 @@ Partial Public Class f_Vendas_Add
             File.WriteAllText(VarArquivo, VarBuildDoc, System.Text.Encoding.Default)
         Catch ex As Exception
             MsgBox("Erro : " & ex.Message)
+            Exit Sub
         End Try
 
         'Chama a impressão
@@ -189,8 +190,8 @@ Partial Public Class f_Vendas_Add
     End Sub
 
     ''' <summary>
-    ''' Returns True only when the end is reached. Every early exit returns False, and only the end
-    ''' re-enables cmdImprimir and the controls.
+    ''' Returns True only when the end is reached. Every early exit returns False; those for an
+    ''' issued document without its PDF or in contingency re-enable cmdImprimir and the controls.
     ''' </summary>
     Function ImprimeDocumento() As Boolean
 
@@ -295,6 +296,8 @@ Partial Public Class f_Vendas_Add
                                    "(NUVEM)", MsgBoxStyle.Critical, "Aviso para baixar por 'NUVEM'")
                             LblStatus.Text = ""
                             Resultado_Lote("NF-e já emitida, PDF não encontrado")
+                            cmdImprimir.Enabled = True
+                            DesabilitaControles(Not LblGravada.Visible, True)
                             Exit Function
                         End If
                     End If
@@ -330,11 +333,15 @@ EmiteNFe:
                            "Você deve tentar baixar os arquivos para corrigir esta situação." & vbCrLf & _
                            "(NUVEM)", MsgBoxStyle.Critical, "Aviso para baixar por 'NUVEM'")
                     LblStatus.Text = ""
+                    cmdImprimir.Enabled = True
+                    DesabilitaControles(Not LblGravada.Visible, True)
                     Exit Function
                 End If
             ElseIf InStr(LblNFeEmitida.Text, "contigência") <> 0 Then
                 MsgBox("Operação em contigência, baixe a atualização do status sefaz pela tela " & _
                        "consulta documentos fiscais.", MsgBoxStyle.Information, "Aviso")
+                cmdImprimir.Enabled = True
+                DesabilitaControles(Not LblGravada.Visible, True)
                 Exit Function
             End If
 
