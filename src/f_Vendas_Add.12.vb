@@ -146,6 +146,7 @@ Partial Public Class f_Vendas_Add
             varTyOperacao.TipoNF = TabelaP.Rows(0)("TipoNF").ToString
             varTyOperacao.GeraCaixa = TabelaP.Rows(0)("GeraCaixa").ToString
             varTyOperacao.MovEstoque = TabelaP.Rows(0)("MovEstoque").ToString
+            varTyOperacao.TributaNF = TabelaP.Rows(0)("TributarNFe").ToString
 
             ' Operation "001", a customer in the company's own UF, or a customer with no UF takes
             ' the plain CFOP columns. Any other customer takes the "I" columns (CodigoICFOP,
@@ -176,7 +177,6 @@ Partial Public Class f_Vendas_Add
             End If
             ' TributaNF comes from the operation row. For operations "035" and "036" it is then
             ' replaced by the store-wide NFe-TributaManifesto setting, which defaults to "0".
-            varTyOperacao.TributaNF = TabelaP.Rows(0)("TributarNFe").ToString
 
             If lblCodigoOperacao.Text = "035" Or lblCodigoOperacao.Text = "036" Then
                 varTyOperacao.TributaNF = Config_VeltaTia("NFe-TributaManifesto", "0", False, False, "*", "")
