@@ -72,9 +72,10 @@ Partial Public Class f_Condicional_Add
         Dim varPesagem As Double : varPesagem = 1.0
         ' A 13-digit code starting with "2" is read as a weighed-item label. Digits 8 to 12 are
         ' taken as a value in hundredths, and the first 7 characters become the lookup code. For
-        ' example, "2123456012345" gives 12,34 and code "2123456".
+        ' example, "2123456012345" gives 12,34 and code "2123456". The 0.0001 keeps a label of
+        ' 1,00 from equalling the 1 tested below, as in the sale screens.
         If LeftPN(varCodigoBarras, 1) = "2" And Len(varCodigoBarras) = 13 Then
-            varPesagem = (Mid(varCodigoBarras, 8, 5) * 1) * 1.0 / 100
+            varPesagem = (Mid(varCodigoBarras, 8, 5) * 1) * 1.0 / 100 + 0.0001
             varCodigoBarras = Mid(varCodigoBarras, 1, 7)
         End If
         ' The barcode column holds pipe-delimited codes. The pipes on both sides make only a whole
