@@ -135,9 +135,10 @@ Partial Public Class f_Produtos
 
         ' A 13-character code starting with "2" is read as a scale label: characters 8 to 12 are a
         ' value in hundredths and only the first 7 characters are looked up. For example,
-        ' "2001234012345" gives 12.34 and looks up "2001234".
+        ' "2001234012345" gives 12.34 and looks up "2001234". The 0.0001 keeps a label of 1.00
+        ' from equalling the 1 tested below, as in the sale screens.
         If LeftPN(varCodigoBarras, 1) = "2" And Len(varCodigoBarras) = 13 Then ' É etiqueta balança
-            varQuantidade = CDbl(Mid(varCodigoBarras, 8, 5)) * 1 / 100
+            varQuantidade = CDbl(Mid(varCodigoBarras, 8, 5)) * 1 / 100 + 0.0001
             varCodigoBarras = Mid(varCodigoBarras, 1, 7)
         End If
 
@@ -154,8 +155,7 @@ Partial Public Class f_Produtos
             Procura_CodigoBarras = varDTable.Rows(0).Item("codigoproduto").ToString
             If varQuantidade <> 1 Then
                 ' The label value is divided by the sale price to get the quantity, so 12.34 at a
-                ' price of 6.17 gives 2. A label worth exactly 1.00 leaves the quantity cell
-                ' unchanged.
+                ' price of 6.17 gives 2.
                 Dim varPrecoVenda As Double = varQuantidade / CDbl(varDTable.Rows(0).Item("precovenda").ToString)
                 grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = varPrecoVenda
             End If
@@ -167,25 +167,26 @@ Partial Public Class f_Produtos
         Dim varColumnIndex As Integer = e.ColumnIndex.ToString * 1
         Dim varColumnNome As String = grdProd.Columns(varColumnIndex).Name
         If varColumnNome = "CodBarras" Then
-            ' A value containing "*" in the barcode column sets the quantity for the next scan
-            ' instead of looking up a product. The last character is dropped, so "3*" gives 3, and
-            ' anything non-numeric gives 1. The barcode is then cleared. Cells(2) must stay the
-            ' CodBarras column.
+            ' Text before a "*" in the barcode column is the quantity, so "3*" gives 3, and
+            ' anything non-numeric gives 1. What follows the "*" is the code, so "3*789" looks up
+            ' 789 with quantity 3; with nothing after it the barcode is cleared for the next scan.
+            ' Cells(2) must stay the CodBarras column.
             If InStr(grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString, "*") <> 0 Then
                 Dim varCodProduto As String = grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString
-                varCodProduto = LeftPN(varCodProduto, Len(varCodProduto) - 1)
+                Dim varCodigo As String = Mid(varCodProduto, InStr(varCodProduto, "*") + 1)
+                varCodProduto = LeftPN(varCodProduto, InStr(varCodProduto, "*") - 1)
                 If Not IsNumeric(varCodProduto) Then
                     varCodProduto = "1"
                 End If
 
                 grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = varCodProduto
-                grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").Value = ""
-            Else
-                ' The code found from the barcode is written first, because Procura_Produto reads
-                ' the product code from the current row.
-                grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").Value = Procura_CodigoBarras(grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString)
-                Procura_Produto()
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").Value = varCodigo
+                If varCodigo = "" Then Exit Sub
             End If
+            ' The code found from the barcode is written first, because Procura_Produto reads
+            ' the product code from the current row.
+            grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").Value = Procura_CodigoBarras(grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString)
+            Procura_Produto()
         End If
         If varColumnNome = "CodigoProduto" Then
             Procura_Produto()
