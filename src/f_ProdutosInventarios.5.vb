@@ -232,16 +232,17 @@ Partial Public Class f_ProdutosInventarios
         Dim vColuna As String = sender.Columns(columnIndex).Name
 
         If vColuna = "EtqCodigoBarras" Then
-            ' Verifica se é precedido de qtd
+            ' Verifica se é precedido de qtd: "3*789" dá a quantidade 3 e procura o código 789.
             If InStr(sender.Rows(sender.CurrentRow.Index).Cells(2).FormattedValue.ToString, "*") <> 0 Then
                 Dim VQtd As String = sender.Rows(sender.CurrentRow.Index).Cells(2).FormattedValue.ToString
-                VQtd = LeftPN(VQtd, Len(VQtd) - 1)
+                Dim VCodigo As String = Mid(VQtd, InStr(VQtd, "*") + 1)
+                VQtd = LeftPN(VQtd, InStr(VQtd, "*") - 1)
                 If IsNumeric(VQtd) = False Then
                     VQtd = "1"
                 End If
                 sender.Rows(sender.CurrentRow.Index).Cells.Item("EtqQuantidade").Value = VQtd
-                sender.Rows(sender.CurrentRow.Index).Cells.Item("EtqCodigoBarras").Value = ""
-                Exit Sub
+                sender.Rows(sender.CurrentRow.Index).Cells.Item("EtqCodigoBarras").Value = VCodigo
+                If VCodigo = "" Then Exit Sub
             End If
             ' The barcode is turned into a product code first, so the lookup below runs the same
             ' way as for a typed code.
