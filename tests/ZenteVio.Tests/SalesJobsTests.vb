@@ -402,6 +402,13 @@ Public Class SalesJobsTests
             Digita(varTroca, varTroca.grdProd, 1, "CodBarras", "3*7890000800001")
             Assert.Equal({"800001", "3"}, {varTroca.grdProd.Rows(1).Cells("CodigoProduto").Value, varTroca.grdProd.Rows(1).Cells("Quantidade").Value})
             varTroca.Close()
+            ' Na condicional, a etiqueta de exatamente 1,00 também vira quantidade: 1,00 / 20,00.
+            Dim varCd As f_Condicional_Add = Forms.f_Condicional_Add
+            Abre(varCd)
+            Digita(varCd, varCd.grdProd, 0, "CodBarras", "2800002001002")
+            Assert.Equal(0.05, Math.Round(CDbl(varCd.grdProd.Rows(0).Cells("Entregue").Value), 4))
+            Assert.Equal("1,00", varCd.lblTotalFinal.Text)
+            varCd.Close()
         End Using
     End Sub
 
