@@ -159,24 +159,22 @@ Partial Public Class f_ProdutosInventarios
         Dim varColNome As String = grdProdCont.Columns(varCol).Name
 
         If varColNome = "CodBarras" Then
-            ' Typing a quantity followed by "*" sets the row's quantity instead of looking up a
-            ' product. For example, "3*" gives 3. The asterisk must be the last character, since
-            ' only the final character is cut off. A non-numeric rest gives 1.
+            ' Typing a quantity followed by "*" sets the row's quantity. For example, "3*" gives 3,
+            ' and "3*789" gives 3 and looks up the code 789. A non-numeric quantity gives 1.
             If InStr(grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells(2).FormattedValue.ToString, "*") Then
                 Dim varNQtd As String = grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells(2).FormattedValue.ToString
-                varNQtd = LeftPN(varNQtd, Len(varNQtd) - 1)
+                Dim varNCodigo As String = Mid(varNQtd, InStr(varNQtd, "*") + 1)
+                varNQtd = LeftPN(varNQtd, InStr(varNQtd, "*") - 1)
 
                 If Not IsNumeric(varNQtd) Then
                     varNQtd = "1"
                 End If
                 grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells("Quantidade").Value = varNQtd
-                grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells("CodBarras").Value = ""
-                Exit Sub
-            Else
-
-                grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells("CodigoProduto").Value = Procura_CodigoBarras(grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells(2).FormattedValue.ToString)
-                Procura_Produto(grdProdCont.CurrentRow.Index)
+                grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells("CodBarras").Value = varNCodigo
+                If varNCodigo = "" Then Exit Sub
             End If
+            grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells("CodigoProduto").Value = Procura_CodigoBarras(grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells(2).FormattedValue.ToString)
+            Procura_Produto(grdProdCont.CurrentRow.Index)
         End If
 
         If varColNome = "CodigoProduto" Then
