@@ -394,6 +394,21 @@ Public Class SalesJobsTests
             varTela.LblGravada.Visible = True
             varTela.Cancelar()
             varTela.Close()
+            ' Na nova venda da troca também, e a etiqueta de 1,00 dá 1,00 / 20,00; "3*" antes do código dá a quantidade 3.
+            Dim varTroca As f_Troca = Forms.f_Troca
+            varTroca.Show()
+            Digita(varTroca, varTroca.grdProd, 0, "CodBarras", "2800002001000")
+            Assert.Equal(0.05, Math.Round(CDbl(varTroca.grdProd.Rows(0).Cells("Quantidade").Value), 4))
+            Digita(varTroca, varTroca.grdProd, 1, "CodBarras", "3*7890000800001")
+            Assert.Equal({"800001", "3"}, {varTroca.grdProd.Rows(1).Cells("CodigoProduto").Value, varTroca.grdProd.Rows(1).Cells("Quantidade").Value})
+            varTroca.Close()
+            ' Na condicional, a etiqueta de exatamente 1,00 também vira quantidade: 1,00 / 20,00.
+            Dim varCd As f_Condicional_Add = Forms.f_Condicional_Add
+            Abre(varCd)
+            Digita(varCd, varCd.grdProd, 0, "CodBarras", "2800002001002")
+            Assert.Equal(0.05, Math.Round(CDbl(varCd.grdProd.Rows(0).Cells("Entregue").Value), 4))
+            Assert.Equal("1,00", varCd.lblTotalFinal.Text)
+            varCd.Close()
         End Using
     End Sub
 
@@ -467,6 +482,10 @@ Public Class SalesJobsTests
             varCons.grdDet.CurrentCell = varCons.grdDet.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells("Id").FormattedValue) = "8000035").Cells("Id")
             varCons.cmdAbrir.PerformClick()
             Assert.Equal({"800001", "800003"}, Forms.f_Vendas_Add.grdProd.Rows.Cast(Of DataGridViewRow).Where(Function(x) CStr(x.Cells("Descricao").FormattedValue) <> "").Select(Function(x) CStr(x.Cells("CodigoProduto").FormattedValue)).OrderBy(Function(x) x))
+            ' Venda apagada depois de listada (outro terminal): abri-la de novo deixa a tela vazia.
+            Executa("delete from vendai where Id_Referencia = 'VDC-8000035'; delete from vendac where Id_Chave = '8000035'")
+            varCons.cmdAbrir.PerformClick()
+            Assert.Equal("0,00", Forms.f_Vendas_Add.lblTotalFinal.Text)
             Forms.f_Vendas_Add.Cancelar()
             Forms.f_Vendas_Add.Close()
             varCons.Close()

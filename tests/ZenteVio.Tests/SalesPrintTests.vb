@@ -132,6 +132,9 @@ Public Class SalesPrintTests
             Assert.Contains("PRODUTO TESTE IMPRESSAO", varHTML)
             ' O número é da loja (outras execuções podem usá-lo ao mesmo tempo): só pode ter avançado.
             Assert.True(CDbl(varTela.LblProximaNFCe.Text) > CDbl(varNumero))
+            ' "Atualizar nº" sem NFC-e da série em FiscalC: avisa que não pôde verificar.
+            Evento(varTela, "cmdNFCePN_Click", varTela.cmdNFCePN, EventArgs.Empty)
+            Assert.Contains("Não foi possível verificar a numeração.", r.Textos)
             varTela.Close()
         End Using
     End Sub
@@ -167,6 +170,15 @@ Public Class SalesPrintTests
             Assert.Equal(varNumero, varVenda("N_CupomFiscal").ToString)
             Assert.Equal("100", varVenda("CodigoRetornoSEFAZ").ToString)
             Assert.True(CDbl(varTela.LblProximaNFCe.Text) > CDbl(varNumero))
+            ' Atualizar a numeração numa série ainda sem NFC-e avisa que não pôde verificá-la.
+            Dim varSerie As String = BancoDados.varGSerieNFCe
+            BancoDados.varGSerieNFCe = "899"
+            Try
+                Evento(varTela, "cmdNFCePN_Click", varTela.cmdNFCePN, EventArgs.Empty)
+            Finally
+                BancoDados.varGSerieNFCe = varSerie
+            End Try
+            Assert.Contains("Não foi possível verificar a numeração.", r.Textos)
             varTela.grdProd.EndEdit() ' a edição que a tela abre fecha antes do Dispose
             varTela.Close()
             Forms.f_Principal2.Close()
@@ -389,6 +401,12 @@ Public Class SalesPrintTests
             varTroca.grdProdEnt.Rows(0).Cells("Estornar").Value = "1"
             Evento(varTroca, "grdProdEnt_CellEndEdit", varTroca.grdProdEnt, New DataGridViewCellEventArgs(varTroca.grdProdEnt.Columns("Estornar").Index, 0))
             Assert.Equal(10.0, CDbl(varTroca.lblCreditoGerar.Text.Replace("R$", "")))
+            ' Delete na grade dos devolvidos tira a linha dela e refaz o crédito; a venda é achada de novo.
+            Evento(varTroca, "grdProdEnt_KeyDown", varTroca.grdProdEnt, New KeyEventArgs(Keys.Delete))
+            Assert.Equal({"0", "0,00"}, {varTroca.grdProdEnt.Rows.Count.ToString, varTroca.lblCreditoGerar.Text.Replace("R$", "").Trim})
+            Evento(varTroca, "cmdPesqVendaDoc_Click", varTroca, EventArgs.Empty)
+            varTroca.grdProdEnt.Rows(0).Cells("Estornar").Value = "1"
+            Evento(varTroca, "grdProdEnt_CellEndEdit", varTroca.grdProdEnt, New DataGridViewCellEventArgs(varTroca.grdProdEnt.Columns("Estornar").Index, 0))
             ' O estorno sai como NF-e de entrada: a resposta 100 é dada aqui no lugar do conector.
             Directory.CreateDirectory(Path.Combine(Conector(), "Arquivos", "PDF"))
             ' A troca recria a tela de venda (Show e Hide): a abertura dela roda no Show, sem Activated.

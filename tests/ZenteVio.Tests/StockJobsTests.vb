@@ -141,6 +141,8 @@ Public Class StockJobsTests
         Prepara()
         Cadastra_Cliente("600021")
         Dim varChave As String = Grava_Venda("600021", Date.Today, "600001", 2, 40, "Din")
+        ' O produto em duas linhas da venda (1 + 1).
+        Consulta("Update vendai set Quantidade = 1, Subtotal = 20 Where Id_Referencia = @p0; Insert into vendai (Id_Chave, Id_Referencia, Item, CodigoProduto, Descricao, Quantidade, ValorUnitario, Subtotal, TipoES, Unidade) values (@p1, @p0, 2, '600001', 'PRODUTO', 1, 20, 20, 'S', 'UN')", "VDC-" & varChave, varChave & "3")
         Using r As New Respostas(DialogResult.Yes)
             Clica(Telas.f_MenuConsultas.cmdVendas)
             Dim varTela As f_Vendas_ConsE = Telas.f_Vendas_ConsE
@@ -158,6 +160,7 @@ Public Class StockJobsTests
             Clica(varTela.cmdFiltros)
             Assert.Equal(1, varTela.grdDet.Rows.Count)
             Assert.Equal(2.0, CDbl(varTela.grdProd2.Rows(0).Cells("Quantidade2").Value))
+            Assert.Equal(40.0, CDbl(varTela.grdDet.Rows(0).Cells("Caixa").Value))
 
             ' Reabrir: a venda volta para a tela de vendas.
             varTela.grdDet.CurrentCell = varTela.grdDet.Rows(0).Cells("Id")
@@ -187,7 +190,7 @@ Public Class StockJobsTests
         Consulta("Delete from produtos_grupos Where Codigo = '611'; Insert into produtos_grupos (Codigo, Descricao) values ('611', 'GRUPO SEIS');")
         Cadastra_Fornecedor_Produto("600030", "", "7890000600030")
         Consulta("Update produtos set Grupo = '611' Where CodigoProduto = '600030'")
-        Consulta("Delete vendai from vendai join vendac on vendai.Id_Referencia = concat('VDC-', vendac.Id_Chave) Where vendac.DataOperacao = @p0; Delete from vendac Where DataOperacao = @p0", Format(varDia, "yyyy-MM-dd"))
+        Consulta("Delete vendai from vendai join vendac on vendai.Id_Referencia = concat('VDC-', vendac.Id_Chave) Where vendac.DataOperacao between @p0 and @p1; Delete from vendac Where DataOperacao between @p0 and @p1", Format(varDia, "yyyy-MM-dd"), Format(varDia.AddDays(1), "yyyy-MM-dd"))
         Grava_Venda("600020", varDia, "600030", 1, 25, "Din")
         Grava_Venda("600020", varDia, "600030", 1, 15, "Din")
         Using r As New Respostas(DialogResult.Yes)
@@ -200,6 +203,10 @@ Public Class StockJobsTests
             Clica(varTela.cmdVendedores)
             Assert.Equal("ADMINISTRADOR", varTela.grdGfVend.Rows(0).Cells("Titulo").Value)
             Assert.Equal(40.0, CDbl(varTela.grdGfVend.Rows(0).Cells("VendaLiquida").Value))
+            ' Um dia só com estorno: a tela carrega, sem grupos.
+            Consulta("Update vendac set CodigoTipoVenda = '003' Where Id_Chave = @p0", Grava_Venda("600020", varDia.AddDays(1), "600030", 1, 5, "Din"))
+            varTela.cmdDate.Value = varDia.AddDays(1)
+            Assert.Equal(0, varTela.grd1.Rows.Count)
             varTela.Close()
         End Using
     End Sub
@@ -237,6 +244,12 @@ Public Class StockJobsTests
             Dim varVendedor As DataGridViewRow = varTela.grdComissao.Rows.Cast(Of DataGridViewRow).Single(Function(x) x.Cells("vdCodigo").FormattedValue.ToString = "001")
             Assert.Equal(80.0, CDbl(varVendedor.Cells("vdVendas").Value))
             Assert.Equal(2, CInt(varVendedor.Cells("QtdVendasVd").Value))
+
+            ' Uma devolução do vendedor no mês: a linha dele guarda o nome e fica com o líquido.
+            Consulta("Update vendac set CodigoTipoVenda = '003' Where Id_Chave = @p0", Grava_Venda("600020", varDia, "600030", 1, 10, "Din"))
+            Clica(varTela.cmdAtualizar)
+            Assert.Equal("ADMINISTRADOR", varTela.grd3.Rows(0).Cells("Vendedor").FormattedValue.ToString)
+            Assert.Equal(70.0, CDbl(varTela.grd3.Rows(0).Cells("VdValor").Value))
             varTela.Close()
         End Using
     End Sub
@@ -248,6 +261,14 @@ Public Class StockJobsTests
         Cadastra_Cliente("600040")
         Grava_Venda("600040", Date.Today, "600001", 1, 12, "Din")
         Grava_Venda("600040", Date.Today, "600001", 2, 24, "Din", "2")
+        ' Em outro dia, com o vendedor oculto na venda (CodigoVendedor vazio): o produto em duas linhas
+        ' da venda (1 + 1) e a devolução de 1.
+        Dim varDia As New Date(2041, 2, 14)
+        Cadastra_Fornecedor_Produto("600030", "", "7890000600030")
+        Consulta("Delete from produtos_grupos Where Codigo = '611'; Insert into produtos_grupos (Codigo, Descricao) values ('611', 'GRUPO SEIS'); Update produtos set Grupo = '611' Where CodigoProduto = '600030'")
+        Dim varVenda As String = Grava_Venda("600040", varDia, "600030", 1, 20, "Din")
+        Consulta("Update vendac set CodigoVendedor = '', TotalVenda = 40 Where Id_Chave = @p0; Insert into vendai (Id_Chave, Id_Referencia, Item, CodigoProduto, Descricao, Quantidade, ValorUnitario, Subtotal, TipoES, Unidade) values (@p1, @p2, 2, '600030', 'PRODUTO', 1, 20, 20, 'S', 'UN')", varVenda, varVenda & "3", "VDC-" & varVenda)
+        Consulta("Update vendac set CodigoVendedor = '', CodigoTipoVenda = '003' Where Id_Chave = @p0", Grava_Venda("600040", varDia, "600030", 1, 20, "Din"))
         Using r As New Respostas(DialogResult.Yes)
             Clica(Telas.f_MenuConsultas.cmdConsVDet)
             Dim varTela As f_vendaConsG = Telas.f_vendaConsG
@@ -261,6 +282,25 @@ Public Class StockJobsTests
             Assert.Equal("36,00", varTela.LblTotalBruto.Text)
             Assert.Equal("12,00", varTela.LblLiq.Text)
             Assert.Equal("-24,00", varTela.LblCancel.Text)
+
+            ' Filtro pelo produto: a venda com ele em duas linhas aparece uma vez.
+            varTela.cmdDataIni.Value = varDia
+            varTela.cmdDataFim.Value = varDia
+            varTela.txtProduto.Text = "600030"
+            Chama(varTela, "txtProduto_LostFocus", varTela.txtProduto, EventArgs.Empty)
+            Clica(varTela.PN_BotaoFlat1)
+            Assert.Equal(2, varTela.grdVendas.Rows.Count)
+
+            ' Vendedores: o grupo e o produto do vendedor, já sem a devolução.
+            Clica(varTela.cmdVendedores)
+            varTela.cmdDataIniV.Value = varDia
+            varTela.cmdDataFimV.Value = varDia
+            Clica(varTela.PN_BotaoFlat2)
+            varTela.grdComissao.CurrentCell = varTela.grdComissao.Rows(0).Cells("vdVendedor")
+            Assert.Equal(20.0, CDbl(varTela.grdVGrupos.Rows(0).Cells("VdGValor").Value))
+            varTela.grdVGrupos.CurrentCell = varTela.grdVGrupos.Rows(0).Cells("GrupoVd")
+            Clica(varTela.cmdProdutos)
+            Assert.Equal(1.0, CDbl(varTela.grdProd2.Rows(0).Cells("Quantidade2").Value))
             varTela.Close()
         End Using
     End Sub
@@ -306,17 +346,24 @@ Public Class StockJobsTests
         Consulta("Delete from pagamentos Where DataIND between '20380701' and '20380731'")
         Grava_Venda("600020", varDia, "600001", 1, 30, "Din")
         Grava_Venda("600020", varDia, "600001", 1, 70, "Crt")
+        ' Uma conta paga com cartão no mês fica fora dos totais.
+        Consulta("Insert into pagamentos (Id_Referencia, CodigoLoja, CodigoPagamento, DescricaoPagamento, Valor, DataIND, OrigemPagamento) values ('CPG-600001', '000001', 'Crt', 'Cartão Visa', 5, '20380720', 'C.Pagar')")
         Using r As New Respostas(DialogResult.Yes)
             Clica(Telas.f_MenuConsultas.cmdPagamentos)
             Dim varTela As f_vendaConsPg = Telas.f_vendaConsPg
             varTela.dtpResumos.Value = varDia
             Clica(varTela.btnPesquisa)
             Assert.Equal("R$ 100,00", varTela.lblTotalP.Text)
+            Assert.Equal("R$ 70,00", varTela.lblTotalCB.Text)
 
             ' Detalhe por dia: o dinheiro do dia 20 na coluna "20".
             Clica(varTela.btnDetalhesP)
             Dim varDinheiro As DataGridViewRow = varTela.grdVendas.Rows.Cast(Of DataGridViewRow).Single(Function(x) x.Cells("DescricaoPagamento").FormattedValue.ToString = "Dinheiro")
             Assert.Equal(30.0, CDbl(varDinheiro.Cells("20").Value))
+            ' A tabela do gráfico fecha as linhas e o corpo.
+            Dim varTabela As String = File.ReadAllText(AFuncoes.App_Path() & "\Relatorios\Vendas\Detalhes.html")
+            Assert.Equal(Split(varTabela, "<tr").Length, Split(varTabela, "</tr>").Length)
+            Assert.Contains("</tbody>", varTabela)
             varTela.Close()
         End Using
     End Sub
