@@ -447,7 +447,7 @@ Partial Public Class f_Vendas_ConsE
     Private Sub cmdCancelOperacao_Click(sender As Object, e As EventArgs) Handles cmdCancelOperacao.Click
         lblCodigoOperacao.Text = "000"
         lblOperacao.Text = "--"
-        If lblOperacao.Text = "--" Then Processa_VendasG()
+        Processa_VendasG()
     End Sub
 
     Private Sub cmdCaixaFind_Click(sender As Object, e As EventArgs) Handles cmdCaixaFind.Click
