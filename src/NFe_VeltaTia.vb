@@ -2,7 +2,7 @@ Imports System.Xml
 
 ' Documento fiscal (NF-e modelo 55 / NFC-e modelo 65): LeiaXML le o XML autorizado (layout
 ' publico 4.00: nfeProc/NFe/infNFe e protNFe) para as partes abaixo; GeraNFePDF, GeraNFePDF2 e
-' GeraNFCePDF (NFe_VeltaTia.2.vb) geram o DANFE e o cupom da NFC-e em Conector.Path_DocumentoPDF.
+' GeraNFCePDF (NFe_VeltaTia.GeracaoPDF.vb) geram o DANFE e o cupom da NFC-e em Conector.Path_DocumentoPDF.
 Partial Public Class NFe_VeltaTia
 
     Public Enum TipoCabechalhoNFCe
