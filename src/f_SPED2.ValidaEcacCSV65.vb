@@ -11,7 +11,7 @@ Partial Public Class f_SPED2
     ''' </summary>
     Private Sub ValidaEcacCSV_65()
 
-        'Processo 1.8.2 Cancelamentos via Arquivo ECAC
+        'Cancelamentos via Arquivo ECAC
         Dim MInfoDeleta As String
         Dim Ml As Integer
         Dim linha As String
