@@ -47,13 +47,13 @@ Partial Public Class f_SPED2
         Dim varModelo As String
         Dim varNota As String
         Dim varImportacao_vlrTotalNota, varImportacao_vICMS, varValorContabil As String
-        Dim varData_NFe As String
+        Dim varValorNFe As String
         Dim varNFeItem As String
         Dim varSerieLivro, varNota_Livro As String
         Dim varEmpresaCidade_Code As String
         Dim varDataFind As DateTime
         Dim varWS1 As String
-        Dim varPULA, varxmlretornoModelo, varxmlretornoconsultaProt As String
+        Dim varCodigoRetorno, varxmlretornoModelo, varxmlretornoconsultaProt As String
 
         LblDataFinalEcac.Text = "01/" & Format(cmdMesAno.Value, "MM/yyyy")
 
@@ -62,7 +62,7 @@ Partial Public Class f_SPED2
         LblEcacQtd.Text = "0"
         LblEcacTotal.Text = "0"
 
-        Dim varPulo As String
+        Dim varDatasAjustadas As String
         Dim varPularVendasPara As Integer
         varPularVendasPara = 0
         Dim varProcessar As Boolean
@@ -126,7 +126,7 @@ Partial Public Class f_SPED2
             ' padded N_CupomFiscal values.
             varNota = Format(xcelsheet.Cells(varCont, 5).value.ToString * 1, "000000")
 
-            varData_NFe = xcelsheet.Cells(varCont, 10).value.ToString
+            varValorNFe = xcelsheet.Cells(varCont, 10).value.ToString
 
             varEmpresaCidade_Code = AFuncoes.Somente_Numero(xcelsheet.Cells(varCont, 7).value.ToString)
 
@@ -176,15 +176,15 @@ Partial Public Class f_SPED2
             End If
 
             LblEcacQtd.Text = LblEcacQtd.Text * 1 + 1
-            LblEcacTotal.Text = Format((LblEcacTotal.Text * 1 + varData_NFe * 1), "#,##0.00")
+            LblEcacTotal.Text = Format((LblEcacTotal.Text * 1 + varValorNFe * 1), "#,##0.00")
 
-            ' varPulo holds "|yyyyMMdd|" tokens for days already handled, so the padding update
+            ' varDatasAjustadas holds "|yyyyMMdd|" tokens for days already handled, so the padding update
             ' runs once per day. For example, "2825" becomes "002825", matching the six-digit
             ' varNota.
-            If InStr(varPulo, Format(varData, "|yyyyMMdd|")) = 0 Then
+            If InStr(varDatasAjustadas, Format(varData, "|yyyyMMdd|")) = 0 Then
                 Comando_SQL("update vendaC set n_Cupomfiscal = RIGHT(concat('000000',n_Cupomfiscal),6) where LENGTH(n_Cupomfiscal) < 6 and (N_ChaveNFCe <> 'Contigencia' or N_ChaveNFCe is null) and  DAY(Data) = " & Format(varData, "dd") & " AND  MONTH(Data) = " & Format(varData, "MM") & " AND YEAR(Data) = " & Format(varData, "yyyy") & " ", False)
 
-                varPulo += Format(varData, "|yyyyMMdd|")
+                varDatasAjustadas += Format(varData, "|yyyyMMdd|")
 
             End If
 
@@ -274,11 +274,11 @@ Partial Public Class f_SPED2
 
                 ' Both totals are converted to Double and compared exactly, so any rounding
                 ' difference counts as a mismatch.
-                If varData_NFe * 1 = varValorContabil * 1 Then
+                If varValorNFe * 1 = varValorContabil * 1 Then
                     Exit Do
                 End If
 
-                GravaLogTXT("c:\NFCe-BD-Ecac.TXT", varNota_Livro & "." & varSerieLivro & " Dif. valor : " & varValorContabil & " " & varData_NFe)
+                GravaLogTXT("c:\NFCe-BD-Ecac.TXT", varNota_Livro & "." & varSerieLivro & " Dif. valor : " & varValorContabil & " " & varValorNFe)
 
                 ' varValorContabil is reused here to hold the row key for the delete.
                 varValorContabil = Ador.Rows(0).Item("id_Chave").ToString
@@ -369,11 +369,11 @@ Prox_Reg3:
             ' The name of the query response file, e.g. note 2825 gives "Consulta-002825.xml".
             varWS1 = "Consulta-" & Format(varNota * 1, "000000") & ".xml"
 
-            If Verifica_Retorno(varNota, 30, varWS1, "nuvem", varPULA, varxmlretornoModelo, False, varxmlretornoconsultaProt, "") = True Then
+            If Verifica_Retorno(varNota, 30, varWS1, "nuvem", varCodigoRetorno, varxmlretornoModelo, False, varxmlretornoconsultaProt, "") = True Then
 
-                Grava_Log_M("Ecac", "Consulta", varNota & "." & varNFeItem, "Retorno : " & varPULA)
+                Grava_Log_M("Ecac", "Consulta", varNota & "." & varNFeItem, "Retorno : " & varCodigoRetorno)
 
-                GravaLogTXT("c:\NFCe-Consultas.TXT", varNota & "." & varNFeItem & " Retorno : " & varPULA)
+                GravaLogTXT("c:\NFCe-Consultas.TXT", varNota & "." & varNFeItem & " Retorno : " & varCodigoRetorno)
                 ' For note 2825 with series 1 this gives "NFCe-002825-1.xml". The series is added
                 ' after the formatted number.
                 varArquivoNome = "NFCe-" & Format(varNota * 1, "000000") & "-" & varNFeItem & ".xml"
@@ -399,12 +399,12 @@ Prox_Reg3:
                 ' "100", so they are stored but not imported.
                 If chkIncluirVendas.Checked = False Then
                     If Format(varDataFind, "yyyyMMdd") > Format(CDate(LblDataFinalSistema.Text), "yyyyMMdd") Then
-                        varPULA = "NI-100"
+                        varCodigoRetorno = "NI-100"
                     End If
                 End If
 
                 ' Only status "100" is imported; every other return is only stored and logged.
-                If varPULA = "100" Then
+                If varCodigoRetorno = "100" Then
                     grdEventos.Rows.Add("Importando XML : " & varNota & "." & varNFeItem)
 
                     If grdEventos.Rows.Count > 9 Then
@@ -420,8 +420,8 @@ Prox_Reg3:
                     End If
                 End If
             Else
-                Grava_Log_M("Ecac", "Consulta", varNota & "." & varNFeItem, "Retorno : " & varPULA)
-                GravaLogTXT("c:\NFCe-Consultas.TXT", varNota & "." & varNFeItem & " Retorno ERRO : " & varPULA)
+                Grava_Log_M("Ecac", "Consulta", varNota & "." & varNFeItem, "Retorno : " & varCodigoRetorno)
+                GravaLogTXT("c:\NFCe-Consultas.TXT", varNota & "." & varNFeItem & " Retorno ERRO : " & varCodigoRetorno)
             End If
 
 Prox_Reg2:
