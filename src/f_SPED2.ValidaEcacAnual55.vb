@@ -33,9 +33,9 @@ Partial Public Class f_SPED2
         Dim EcacNumero As String
         Dim EcacValor As String
         Dim id_Chave As String
-        Dim ContaEncontrados As Integer
+        Dim ContaIgnoradas As Integer
         '
-        ContaEncontrados = 0
+        ContaIgnoradas = 0
         EcacCodigo = "0000"
         LblEcacQtd.Text = "0"
         LblEcacTotal.Text = "0"
@@ -43,51 +43,51 @@ Partial Public Class f_SPED2
             LblArquivoEcac.Text = "C:\Ecac\" + Format(cmdMesAno.Value, "yyyyMM") + "\002.csv"
             ' Starting at -2 makes the header line -1, which is skipped. The first data line
             ' becomes 0.
-            Dim ContaLinha As Integer = -2, SalvarBat As String
+            Dim ContaLinha As Integer = -2, RestoLinha As String
             Dim EcacTipo As String
             For Each line As String In File.ReadLines(LblArquivoEcac.Text)
                 '
-                SalvarBat = line
+                RestoLinha = line
                 ContaLinha = ContaLinha + 1
                 Dim wProcessou As Boolean = False
                 If ContaLinha = -1 Then
                 Else
                     ' Field 1 is the issue date. The ten cuts below drop fields 1 to 10, so the
                     ' text then starts at field 11, the invoice model.
-                    EcacData = CDate(Mid(SalvarBat, 1, InStr(SalvarBat, ";") - 1))
-                    SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                    SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                    SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                    SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                    SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                    SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                    SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                    SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                    SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                    SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                    EcacTipo = Mid(SalvarBat, 1, InStr(SalvarBat, ";") - 1)
+                    EcacData = CDate(Mid(RestoLinha, 1, InStr(RestoLinha, ";") - 1))
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                    EcacTipo = Mid(RestoLinha, 1, InStr(RestoLinha, ";") - 1)
                     ' Lines of any other model are counted and not shown on the grid.
                     If EcacTipo <> "55" Then
-                        ContaEncontrados = ContaEncontrados + 1
+                        ContaIgnoradas = ContaIgnoradas + 1
                     Else
                         ' Fields 12, 13 and 14 are series, number and value. Seven more cuts then
                         ' reach field 21.
-                        SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                        EcacSerie = Mid(SalvarBat, 1, InStr(SalvarBat, ";") - 1)
-                        SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
+                        RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                        EcacSerie = Mid(RestoLinha, 1, InStr(RestoLinha, ";") - 1)
+                        RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
                         ' The number is normalised to six digits so it matches N_NFe in VendaC,
                         ' e.g. "1234" becomes "001234".
-                        EcacNumero = Format(CDbl(Mid(SalvarBat, 1, InStr(SalvarBat, ";") - 1)) * 1, "000000")
-                        SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                        EcacValor = Mid(SalvarBat, 1, InStr(SalvarBat, ";") - 1)
-                        SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                        SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                        SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                        SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                        SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                        SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                        SalvarBat = Mid(SalvarBat, InStr(SalvarBat, ";") + 1, 999999)
-                        EcacCodigo = Mid(SalvarBat, 1, InStr(SalvarBat, ";") - 1)
+                        EcacNumero = Format(CDbl(Mid(RestoLinha, 1, InStr(RestoLinha, ";") - 1)) * 1, "000000")
+                        RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                        EcacValor = Mid(RestoLinha, 1, InStr(RestoLinha, ";") - 1)
+                        RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                        RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                        RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                        RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                        RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                        RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                        RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999)
+                        EcacCodigo = Mid(RestoLinha, 1, InStr(RestoLinha, ";") - 1)
                         ' This label ends up holding the latest model 55 date. It starts from day
                         ' 01 of the selected month.
                         If CDate(LblDataFinalEcac.Text) < EcacData Then
@@ -95,11 +95,11 @@ Partial Public Class f_SPED2
                         End If
                         '
                         grdEcac.Rows.Add()
-                        grdEcac.Rows(ContaLinha - ContaEncontrados).Cells("EcacData").Value = EcacData
-                        grdEcac.Rows(ContaLinha - ContaEncontrados).Cells("EcacSerie").Value = EcacSerie
-                        grdEcac.Rows(ContaLinha - ContaEncontrados).Cells("EcacNumero").Value = EcacNumero
-                        grdEcac.Rows(ContaLinha - ContaEncontrados).Cells("EcacValor").Value = EcacValor
-                        grdEcac.Rows(ContaLinha - ContaEncontrados).Cells("EcacSituacao").Value = "Verificando..."
+                        grdEcac.Rows(ContaLinha - ContaIgnoradas).Cells("EcacData").Value = EcacData
+                        grdEcac.Rows(ContaLinha - ContaIgnoradas).Cells("EcacSerie").Value = EcacSerie
+                        grdEcac.Rows(ContaLinha - ContaIgnoradas).Cells("EcacNumero").Value = EcacNumero
+                        grdEcac.Rows(ContaLinha - ContaIgnoradas).Cells("EcacValor").Value = EcacValor
+                        grdEcac.Rows(ContaLinha - ContaIgnoradas).Cells("EcacSituacao").Value = "Verificando..."
                         LblEcacQtd.Text = (CDbl(LblEcacQtd.Text) * 1) + 1
                         LblEcacTotal.Text = Format((CDbl(LblEcacTotal.Text) * 1) + (CDbl(EcacValor) * 1), "#,##0.00")
                         ' DataBR collects each distinct date once, as "|yyyyMMdd|" tokens. The
@@ -149,7 +149,7 @@ Partial Public Class f_SPED2
                             End If
                         Loop
                         LblEcac.Text = "Validando ... " + CStr(ContaLinha) + " " + CStr(EcacData) + " " + EcacNumero
-                        grdEcac.Rows(ContaLinha - ContaEncontrados).Cells("EcacSituacao").Value = "Validando..."
+                        grdEcac.Rows(ContaLinha - ContaIgnoradas).Cells("EcacSituacao").Value = "Validando..."
                         Application.DoEvents()
                         wProcessou = True
                         ' After Exit Do, row 0 is the sale whose total matched the CSV value.
@@ -161,7 +161,7 @@ Partial Public Class f_SPED2
                         ADOSQL.Update(DTSQL)
                         ' Validated lines are hidden, so the grid keeps only the lines that still
                         ' need attention.
-                        grdEcac.Rows(ContaLinha - ContaEncontrados).Visible = False
+                        grdEcac.Rows(ContaLinha - ContaIgnoradas).Visible = False
                         ' This skips the download block below, which only runs when reached
                         ' through label 1.
                         Continue For
@@ -171,7 +171,7 @@ Partial Public Class f_SPED2
                         ' stay visible.
                         If grdEventos.Rows.Count > 9 Then grdEventos.FirstDisplayedScrollingRowIndex = grdEventos.Rows.Count - 8
                         LblEcac.Text = "Baixando XML... " + EcacNumero + "." + EcacSerie
-                        grdEcac.Rows(ContaLinha - ContaEncontrados).Cells("EcacSituacao").Value = "Baixando XML..."
+                        grdEcac.Rows(ContaLinha - ContaIgnoradas).Cells("EcacSituacao").Value = "Baixando XML..."
                         Application.DoEvents()
                         LblStatus.Text = "Atualizando NFC-e ... " + EcacNumero
                         Application.DoEvents()
@@ -202,7 +202,7 @@ Partial Public Class f_SPED2
                                 grdEventos.Rows.Add("XML Importado : " + EcacNumero + "." + EcacSerie)
                                 If grdEventos.Rows.Count > 9 Then grdEventos.FirstDisplayedScrollingRowIndex = grdEventos.Rows.Count - 8
                             Else
-                                grdEcac.Rows(ContaLinha - ContaEncontrados).Cells("EcacSituacao").Value = "Retorno : " + NFeRetorno
+                                grdEcac.Rows(ContaLinha - ContaIgnoradas).Cells("EcacSituacao").Value = "Retorno : " + NFeRetorno
                                 Continue For
                             End If
                         Else
