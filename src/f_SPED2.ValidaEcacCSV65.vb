@@ -12,14 +12,14 @@ Partial Public Class f_SPED2
     Private Sub ValidaEcacCSV_65()
 
         'Cancelamentos via Arquivo ECAC
-        Dim MInfoDeleta As String
+        Dim MRestoLinha As String
         Dim Ml As Integer
         Dim linha As String
         Dim M_SendoLimpo As Boolean
         Dim MData, M_MesAno As Date
         Dim MInfoTotal, MPatch, MComando, MSerie, MNum As String
         Dim M_DataLimite As String
-        Dim M_TipoX As Integer
+        Dim M_Ignoradas As Integer
         Dim MValor, MiCMS, MvIcmsSTRet As String
 
         Dim M_ChaveNFCe As String = "0000"
@@ -44,11 +44,11 @@ Partial Public Class f_SPED2
 
         ' Starts at -2 so the header line becomes -1 and is skipped, and data lines count from 0.
         Ml = -2
-        M_TipoX = 0
+        M_Ignoradas = 0
         For Each linha In File.ReadLines(LblArquivoEcac.Text)
 
 
-            MInfoDeleta = linha
+            MRestoLinha = linha
             Ml = Ml + 1
 
             M_SendoLimpo = False
@@ -61,49 +61,49 @@ Partial Public Class f_SPED2
                 ' field 16 is compared with ValorICMS. The key is field 21. Every field read must
                 ' be followed by ';', because a missing one gives Mid a negative length and it
                 ' throws.
-                MData = CDate(Mid(MInfoDeleta, 1, InStr(MInfoDeleta, ";") - 1))
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
+                MData = CDate(Mid(MRestoLinha, 1, InStr(MRestoLinha, ";") - 1))
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
 
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
 
-                MInfoTotal = Mid(MInfoDeleta, 1, InStr(MInfoDeleta, ";") - 1)
+                MInfoTotal = Mid(MRestoLinha, 1, InStr(MRestoLinha, ";") - 1)
 
                 ' Only model 65 lines are kept, and the rest count as skipped.
                 If MInfoTotal <> "65" Then
-                    M_TipoX = M_TipoX + 1
+                    M_Ignoradas = M_Ignoradas + 1
                     GoTo ProximaLinha
                 End If
 
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
-                MSerie = Mid(MInfoDeleta, 1, InStr(MInfoDeleta, ";") - 1)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
+                MSerie = Mid(MRestoLinha, 1, InStr(MRestoLinha, ";") - 1)
 
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
                 ' The number is padded to six digits to match the padded n_Cupomfiscal, e.g. "123"
                 ' gives "000123".
-                MNum = Format(CDbl(Mid(MInfoDeleta, 1, InStr(MInfoDeleta, ";") - 1)) * 1, "000000")
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
+                MNum = Format(CDbl(Mid(MRestoLinha, 1, InStr(MRestoLinha, ";") - 1)) * 1, "000000")
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
 
-                MValor = Mid(MInfoDeleta, 1, InStr(MInfoDeleta, ";") - 1)
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
+                MValor = Mid(MRestoLinha, 1, InStr(MRestoLinha, ";") - 1)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
 
-                MiCMS = Mid(MInfoDeleta, 1, InStr(MInfoDeleta, ";") - 1)
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
+                MiCMS = Mid(MRestoLinha, 1, InStr(MRestoLinha, ";") - 1)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
 
-                MvIcmsSTRet = Mid(MInfoDeleta, 1, InStr(MInfoDeleta, ";") - 1)
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
-                MInfoDeleta = Mid(MInfoDeleta, InStr(MInfoDeleta, ";") + 1, 999999)
-                M_ChaveNFCe = Mid(MInfoDeleta, 1, InStr(MInfoDeleta, ";") - 1)
+                MvIcmsSTRet = Mid(MRestoLinha, 1, InStr(MRestoLinha, ";") - 1)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
+                MRestoLinha = Mid(MRestoLinha, InStr(MRestoLinha, ";") + 1, 999999)
+                M_ChaveNFCe = Mid(MRestoLinha, 1, InStr(MRestoLinha, ";") - 1)
 
                 ' The label holds dd/MM/yyyy text and is read back with CDate, so the current
                 ' culture has to read the day first.
@@ -112,20 +112,20 @@ Partial Public Class f_SPED2
                 If Not chkIncluirVendas.Checked Then
                     ' Dates compare as yyyyMMdd text so that string order matches date order.
                     If Format(MData, "yyyyMMdd") > Format(CDate(LblDataFinalSistema.Text), "yyyyMMdd") Then
-                        M_TipoX = M_TipoX + 1
+                        M_Ignoradas = M_Ignoradas + 1
                         GoTo ProximaLinha
                     End If
                 End If
 
                 grdEcac.Rows.Add()
                 ' The grid row index is Ml minus the lines skipped so far, since a skipped line
-                ' adds no row. Every skip must raise M_TipoX before jumping to ProximaLinha, or
+                ' adds no row. Every skip must raise M_Ignoradas before jumping to ProximaLinha, or
                 ' later rows land on the wrong index.
-                grdEcac.Rows(Ml - M_TipoX).Cells("EcacData").Value = MData
-                grdEcac.Rows(Ml - M_TipoX).Cells("EcacSerie").Value = MSerie
-                grdEcac.Rows(Ml - M_TipoX).Cells("EcacNumero").Value = MNum
-                grdEcac.Rows(Ml - M_TipoX).Cells("EcacValor").Value = MValor
-                grdEcac.Rows(Ml - M_TipoX).Cells("EcacSituacao").Value = "Verificando..."
+                grdEcac.Rows(Ml - M_Ignoradas).Cells("EcacData").Value = MData
+                grdEcac.Rows(Ml - M_Ignoradas).Cells("EcacSerie").Value = MSerie
+                grdEcac.Rows(Ml - M_Ignoradas).Cells("EcacNumero").Value = MNum
+                grdEcac.Rows(Ml - M_Ignoradas).Cells("EcacValor").Value = MValor
+                grdEcac.Rows(Ml - M_Ignoradas).Cells("EcacSituacao").Value = "Verificando..."
                 ' Count and total live in the label text and are reparsed on every line, so their
                 ' format must stay readable by CDbl.
                 LblEcacQtd.Text = CDbl(LblEcacQtd.Text) * 1 + 1
@@ -188,7 +188,7 @@ Inicio_Valida:
 Fim_Valida:
 
                 LblEcac.Text = "Validando ... " & Ml & " " & MData & " " & MNum
-                grdEcac.Rows(Ml - M_TipoX).Cells("EcacSituacao").Value = "Validando..."
+                grdEcac.Rows(Ml - M_Ignoradas).Cells("EcacSituacao").Value = "Validando..."
 
                 Application.DoEvents()
 
@@ -208,7 +208,7 @@ MudouTudo:
                 Tdf.Update(Data_Table)
                 ' Validated lines are hidden, so the grid shows only those still needing
                 ' attention.
-                grdEcac.Rows(Ml - M_TipoX).Visible = False
+                grdEcac.Rows(Ml - M_Ignoradas).Visible = False
                 GoTo ProximaLinhaCheca
 
 
@@ -220,7 +220,7 @@ NaoExiste:
                 If grdEventos.Rows.Count > 9 Then grdEventos.FirstDisplayedScrollingRowIndex = grdEventos.Rows.Count - 8
 
                 LblEcac.Text = "Baixando XML... " & MNum & "." & MSerie
-                grdEcac.Rows(Ml - M_TipoX).Cells("EcacSituacao").Value = "Baixando XML..."
+                grdEcac.Rows(Ml - M_Ignoradas).Cells("EcacSituacao").Value = "Baixando XML..."
                 Application.DoEvents()
 
                 LblStatus.Text = "Atualizando NFC-e ... " & MNum
@@ -267,7 +267,7 @@ NaoExiste:
                         grdEventos.Rows.Add("XML Importado : " & MNum & "." & MSerie)
                         If grdEventos.Rows.Count > 9 Then grdEventos.FirstDisplayedScrollingRowIndex = grdEventos.Rows.Count - 8
                     Else
-                        grdEcac.Rows(Ml - M_TipoX).Cells("EcacSituacao").Value = "Retorno : " & M_Status
+                        grdEcac.Rows(Ml - M_Ignoradas).Cells("EcacSituacao").Value = "Retorno : " & M_Status
                     End If
                 Else
                     Grava_Log_M("Ecac", "Consulta", MNum & "." & MSerie, "Retorno : " & M_Status)
