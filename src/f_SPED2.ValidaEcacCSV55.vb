@@ -38,59 +38,59 @@ Partial Public Class f_SPED2
         Dim Chave As String, Atual As String, Valor_BD As String, ValorICMS_BD As String
 
         ' Starts at -2 so the header line becomes -1 and is skipped; data rows then count from 0,
-        ' and cont - Totreg is the grid row index.
+        ' and cont - Ignoradas is the grid row index.
         Dim cont As Integer = -2
         Dim Coluna As String
-        Dim Totreg As Integer = 0
+        Dim Ignoradas As Integer = 0
 
         For Each lin As String In File.ReadLines(LblArquivoEcac.Text)
-            Dim AItens As String = lin
+            Dim RestoLinha As String = lin
 
             cont = cont + 1
             InsereBD = False
             If cont = -1 Then
             Else
                 ' DataEmissao 0
-                DataEmissao = CDate(Mid(AItens, 1, InStr(AItens, ";") - 1))
+                DataEmissao = CDate(Mid(RestoLinha, 1, InStr(RestoLinha, ";") - 1))
                 ' Each step drops one field up to the next ";"; 999999 only means the rest of the
                 ' line. The comment gives the field index dropped.
-                AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' Empresa 1
-                AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' local 2
-                AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' Modelo 3
-                AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' Serie 4
-                AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' CNPJ 5
-                AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' Situacao 6
-                AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' CFOP 7
-                AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' Tipo 8
-                AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' Finalidade 9
-                AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' Data Entrada 10
-                AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' a 11
-                Coluna = Mid(AItens, 1, InStr(AItens, ";") - 1)
-                ' Field 12 is the model; rows that are not 55 are counted in Totreg and add no
+                RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' Empresa 1
+                RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' local 2
+                RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' Modelo 3
+                RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' Serie 4
+                RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' CNPJ 5
+                RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' Situacao 6
+                RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' CFOP 7
+                RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' Tipo 8
+                RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' Finalidade 9
+                RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' Data Entrada 10
+                RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' a 11
+                Coluna = Mid(RestoLinha, 1, InStr(RestoLinha, ";") - 1)
+                ' Field 12 is the model; rows that are not 55 are counted in Ignoradas and add no
                 ' grid row.
                 If Coluna <> "55" Then
-                    Totreg = Totreg + 1
+                    Ignoradas = Ignoradas + 1
                     GoTo proximaColuna
                 Else
-                    AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' Especie 12
-                    Serie = Mid(AItens, 1, InStr(AItens, ";") - 1)
-                    AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' Numero Superior de NF 13
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' Especie 12
+                    Serie = Mid(RestoLinha, 1, InStr(RestoLinha, ";") - 1)
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' Numero Superior de NF 13
                     ' Pads the number to six digits, e.g. "123" becomes "000123", the form used in
                     ' the query and in the file names.
-                    Numero = Format(CDbl(Mid(AItens, 1, InStr(AItens, ";") - 1)) * 1, "000000")
-                    AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' Numero Inferior de NF 14
-                    Valor = Mid(AItens, 1, InStr(AItens, ";") - 1)
-                    AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' Numero Superior de NF 15
-                    Valor = Mid(AItens, 1, InStr(AItens, ";") - 1)
-                    AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' Valor total 16
-                    Aliquota = Mid(AItens, 1, InStr(AItens, ";") - 1)
-                    AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' Valor Desconto 17
-                    ValorST = Mid(AItens, 1, InStr(AItens, ";") - 1)
-                    AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' Base ICMS normal 18
-                    AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' ICMS normal 19
-                    AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' ICMS substituição 20
-                    AItens = Mid(AItens, InStr(AItens, ";") + 1, 999999) ' IPI 21
-                    h = Mid(AItens, 1, InStr(AItens, ";") - 1)
+                    Numero = Format(CDbl(Mid(RestoLinha, 1, InStr(RestoLinha, ";") - 1)) * 1, "000000")
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' Numero Inferior de NF 14
+                    Valor = Mid(RestoLinha, 1, InStr(RestoLinha, ";") - 1)
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' Numero Superior de NF 15
+                    Valor = Mid(RestoLinha, 1, InStr(RestoLinha, ";") - 1)
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' Valor total 16
+                    Aliquota = Mid(RestoLinha, 1, InStr(RestoLinha, ";") - 1)
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' Valor Desconto 17
+                    ValorST = Mid(RestoLinha, 1, InStr(RestoLinha, ";") - 1)
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' Base ICMS normal 18
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' ICMS normal 19
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' ICMS substituição 20
+                    RestoLinha = Mid(RestoLinha, InStr(RestoLinha, ";") + 1, 999999) ' IPI 21
+                    h = Mid(RestoLinha, 1, InStr(RestoLinha, ";") - 1)
                 End If
 
                 ' identifica o ultimo lote
@@ -98,21 +98,21 @@ Partial Public Class f_SPED2
                     LblDataFinalEcac.Text = Format(DataEmissao, "dd/MM/yyyy")
                 End If
 
-                ' Invoices later than the system's final date are counted in Totreg and left out
+                ' Invoices later than the system's final date are counted in Ignoradas and left out
                 ' of the grid.
                 If Format(DataEmissao, "yyyyMMdd") > Format(CDate(LblDataFinalSistema.Text), "yyyyMMdd") Then
-                    Totreg = Totreg + 1
+                    Ignoradas = Ignoradas + 1
                     GoTo proximaColuna
                 End If
 
                 grdEcac.Rows.Add()
-                ' Totreg counts data rows that added no grid row, so cont - Totreg is the row just
-                ' added; e.g. cont = 5 with Totreg = 2 gives row 3, the fourth row added.
-                grdEcac.Rows(cont - Totreg).Cells("EcacData").Value = DataEmissao
-                grdEcac.Rows(cont - Totreg).Cells("EcacSerie").Value = Serie
-                grdEcac.Rows(cont - Totreg).Cells("EcacNumero").Value = Numero
-                grdEcac.Rows(cont - Totreg).Cells("EcacValor").Value = Valor
-                grdEcac.Rows(cont - Totreg).Cells("EcacSituacao").Value = "Verificando..."
+                ' Ignoradas counts data rows that added no grid row, so cont - Ignoradas is the row just
+                ' added; e.g. cont = 5 with Ignoradas = 2 gives row 3, the fourth row added.
+                grdEcac.Rows(cont - Ignoradas).Cells("EcacData").Value = DataEmissao
+                grdEcac.Rows(cont - Ignoradas).Cells("EcacSerie").Value = Serie
+                grdEcac.Rows(cont - Ignoradas).Cells("EcacNumero").Value = Numero
+                grdEcac.Rows(cont - Ignoradas).Cells("EcacValor").Value = Valor
+                grdEcac.Rows(cont - Ignoradas).Cells("EcacSituacao").Value = "Verificando..."
                 LblEcacQtd.Text = CDbl(LblEcacQtd.Text) * 1 + 1
                 LblEcacTotal.Text = Format(CDbl(LblEcacTotal.Text) * 1 + CDbl(Valor) * 1, "#,##0.00")
                 ' The pipes around each date keep InStr from matching part of another date, so
@@ -165,7 +165,7 @@ XRepeteNFe:
                 ' processa NFE ...
 
                 LblEcac.Text = "Validando ... " & CStr(cont) & " " & CStr(DataEmissao) & " " & Numero
-                grdEcac.Rows(cont - Totreg).Cells("EcacSituacao").Value = "Validando..."
+                grdEcac.Rows(cont - Ignoradas).Cells("EcacSituacao").Value = "Validando..."
                 System.Windows.Forms.Application.DoEvents()
 
                 InsereBD = True
@@ -179,7 +179,7 @@ XRepeteNFe:
 
                 ' Hidden rows are invoices whose sale matched and was marked valid; visible rows
                 ' are the ones left to check.
-                grdEcac.Rows(cont - Totreg).Visible = False
+                grdEcac.Rows(cont - Ignoradas).Visible = False
                 GoTo proximaColuna
 
 XRepeteNFeNuvem:
@@ -189,7 +189,7 @@ XRepeteNFeNuvem:
 
                 ' verifica retorno
                 LblEcac.Text = "Baixando XML... " & Numero & "." & Serie
-                grdEcac.Rows(cont - Totreg).Cells("EcacSituacao").Value = "Baixando XML..."
+                grdEcac.Rows(cont - Ignoradas).Cells("EcacSituacao").Value = "Baixando XML..."
                 System.Windows.Forms.Application.DoEvents()
 
                 Dim Arq As String
@@ -252,7 +252,7 @@ XRepeteNFeNuvem:
                         grdEventos.Rows.Add("XML Importado : " & Numero & "." & Serie)
                         If grdEventos.Rows.Count > 9 Then grdEventos.FirstDisplayedScrollingRowIndex = grdEventos.Rows.Count - 8
                     Else
-                        grdEcac.Rows(cont - Totreg).Cells("EcacSituacao").Value = "Retorno : " & Situacao
+                        grdEcac.Rows(cont - Ignoradas).Cells("EcacSituacao").Value = "Retorno : " & Situacao
                     End If
                 Else
                     BancoDados.Grava_Log_M("Ecac", "Consulta", Numero & "." & Serie, "Retorno : " & Situacao)
