@@ -9,7 +9,7 @@ Partial Public Class f_SPED2
         Dim P_Qtd As String
         Dim TxtLin As String
 
-        Dim p_digitocfop As Integer
+        Dim p_Posicao As Integer
         Dim p_Lin As Integer
         Dim PW_Sql As String
 
@@ -51,18 +51,18 @@ Partial Public Class f_SPED2
                 ' Drops the first 17 characters. The next three pipe-separated fields are copied
                 ' in order, e.g. "A|B|C|..." gives "A;B;C;".
                 linha = Mid(linha, 18, 999)
-                p_digitocfop = InStr(linha, "|")
-                P_Qtd = LeftPN(linha, p_digitocfop - 1)
+                p_Posicao = InStr(linha, "|")
+                P_Qtd = LeftPN(linha, p_Posicao - 1)
                 TxtLin += P_Qtd & ";"
 
-                linha = Mid(linha, p_digitocfop + 1, 999)
-                p_digitocfop = InStr(linha, "|")
-                P_Qtd = LeftPN(linha, p_digitocfop - 1)
+                linha = Mid(linha, p_Posicao + 1, 999)
+                p_Posicao = InStr(linha, "|")
+                P_Qtd = LeftPN(linha, p_Posicao - 1)
                 TxtLin += P_Qtd & ";"
 
-                linha = Mid(linha, p_digitocfop + 1, 999)
-                p_digitocfop = InStr(linha, "|")
-                P_Qtd = LeftPN(linha, p_digitocfop - 1)
+                linha = Mid(linha, p_Posicao + 1, 999)
+                p_Posicao = InStr(linha, "|")
+                P_Qtd = LeftPN(linha, p_Posicao - 1)
                 TxtLin += P_Qtd & ";"
 
                 GravaLogTXT("C:\Estoque.csv", TxtLin)
