@@ -18,8 +18,8 @@ Partial Public Class f_SPED2
             Beep()
         End If
 
-        Dim tabPIS As New DataTable
-        Dim ADOPIS As MySqlDataAdapter
+        Dim tabGrupos As New DataTable
+        Dim ADOGrupos As MySqlDataAdapter
 
         Dim Id_ChaveNF As String = grdC100E.Rows(grdC100E.CurrentRow.Index).Cells("EId_Chave").FormattedValue
         Dim STRSQLVS As String = " Where Id_Referencia = 'NFC-" & MySqlHelper.EscapeString(Id_ChaveNF) & "' "
@@ -32,31 +32,31 @@ Partial Public Class f_SPED2
         ' onto any matching row. Without the delete, a rerun would double every value.
         Comando_SQL("Delete from fiscalc190 " & STRSQLVS, False)
 
-        Dim TabPISD As New DataTable
-        Dim ADOPISD As New MySqlDataAdapter("Select FiscalC.DespesaCC, FiscalC.ValorDespesas from fiscalC Where Id_Chave = '" & MySqlHelper.EscapeString(Id_ChaveNF) & "' ", ADOCom)
-        ADOPISD.Fill(TabPISD)
+        Dim TabDespesas As New DataTable
+        Dim ADODespesas As New MySqlDataAdapter("Select FiscalC.DespesaCC, FiscalC.ValorDespesas from fiscalC Where Id_Chave = '" & MySqlHelper.EscapeString(Id_ChaveNF) & "' ", ADOCom)
+        ADODespesas.Fill(TabDespesas)
 
         Dim varTotalNF As Double = grdC100E.Rows(grdC100E.CurrentRow.Index).Cells("EValorTotal").FormattedValue
         ' Rows are grouped by CST, CFOP and rate. Dif_ICMS_Normal is taken out of the operation
         ' value, with null counted as 0.
-        ADOPIS = New MySqlDataAdapter("Select fiscali.*, sum(Dif_ICMS_Normal) as TotDifICMS,  sum(DespesasCC) as TotDespesas,  sum(ValorTotalFinal - if(Dif_ICMS_Normal is null, 0, Dif_ICMS_Normal))  as ValorOperacao, sum(Base_ICMS_Normal) as TBase_ICMS_Normal, sum(ICMS_Normal) as TICMS_Normal, sum(Base_ICMS_ST) as TBase_ICMS_ST, sum(ICMS_ST) as TICMS_ST, sum(ValorIPI) as TIPI from fiscali " & STRSQLVS & " Group by CST_ICMS, CFOP, PICMS_Normal  ", ADOCom)
-        ADOPIS.Fill(tabPIS)
+        ADOGrupos = New MySqlDataAdapter("Select fiscali.*, sum(Dif_ICMS_Normal) as TotDifICMS,  sum(DespesasCC) as TotDespesas,  sum(ValorTotalFinal - if(Dif_ICMS_Normal is null, 0, Dif_ICMS_Normal))  as ValorOperacao, sum(Base_ICMS_Normal) as TBase_ICMS_Normal, sum(ICMS_Normal) as TICMS_Normal, sum(Base_ICMS_ST) as TBase_ICMS_ST, sum(ICMS_ST) as TICMS_ST, sum(ValorIPI) as TIPI from fiscali " & STRSQLVS & " Group by CST_ICMS, CFOP, PICMS_Normal  ", ADOCom)
+        ADOGrupos.Fill(tabGrupos)
         grdC190E.Rows.Clear()
 
         Dim varId As Random = New Random()
-        For x = 0 To tabPIS.Rows.Count - 1
+        For x = 0 To tabGrupos.Rows.Count - 1
 
-            LblStatus.Text = "Pesquisando produtos ... " & tabPIS.Rows(x).Item("CodigoProduto").ToString
+            LblStatus.Text = "Pesquisando produtos ... " & tabGrupos.Rows(x).Item("CodigoProduto").ToString
 
             Application.DoEvents()
 
             grdC190E.Rows.Add()
 
-            grdC190E.Rows(x).Cells("EC190CST").Value = tabPIS.Rows(x).Item("CST_ICMS").ToString()
-            If tabPIS.Rows(x).Item("CST_ICMS").ToString().Length = 4 Then grdC190E.Rows(x).Cells("EC190CST").Value = "090"
+            grdC190E.Rows(x).Cells("EC190CST").Value = tabGrupos.Rows(x).Item("CST_ICMS").ToString()
+            If tabGrupos.Rows(x).Item("CST_ICMS").ToString().Length = 4 Then grdC190E.Rows(x).Cells("EC190CST").Value = "090"
             ' The CFOP is converted after the CST override, so the conversion sees "090" rather
             ' than the raw four-character code.
-            grdC190E.Rows(x).Cells("EC190CFOP").Value = Converte_CFOPs_CFOPe(tabPIS.Rows(x).Item("CFOP").ToString(), grdC190E.Rows(x).Cells("EC190CST").FormattedValue)
+            grdC190E.Rows(x).Cells("EC190CFOP").Value = Converte_CFOPs_CFOPe(tabGrupos.Rows(x).Item("CFOP").ToString(), grdC190E.Rows(x).Cells("EC190CST").FormattedValue)
 
             If grdC190E.Rows(x).Cells("EC190CST").Value = "000" Then
                 Dim cfopSubs As String = "-1403-2403-"
@@ -69,18 +69,18 @@ Partial Public Class f_SPED2
             End If
 
             grdC190E.Rows(x).Cells("EC190Aliquota").Value = "0"
-            If tabPIS.Rows(x).Item("PICMS_Normal").ToString() <> "" Then grdC190E.Rows(x).Cells("EC190Aliquota").Value = tabPIS.Rows(x).Item("PICMS_Normal").ToString()
+            If tabGrupos.Rows(x).Item("PICMS_Normal").ToString() <> "" Then grdC190E.Rows(x).Cells("EC190Aliquota").Value = tabGrupos.Rows(x).Item("PICMS_Normal").ToString()
 
-            grdC190E.Rows(x).Cells("EC190ValorOperacao").Value = tabPIS.Rows(x).Item("ValorOperacao").ToString()
+            grdC190E.Rows(x).Cells("EC190ValorOperacao").Value = tabGrupos.Rows(x).Item("ValorOperacao").ToString()
             ' The grouped expenses are taken out of the operation value. For the remainder, the
             ' same expenses are added back below.
-            If IsNumeric(tabPIS.Rows(x).Item("TotDespesas").ToString()) = True Then grdC190E.Rows(x).Cells("EC190ValorOperacao").Value = grdC190E.Rows(x).Cells("EC190ValorOperacao").Value - (CDbl(tabPIS.Rows(x).Item("TotDespesas").ToString()) * 1)
+            If IsNumeric(tabGrupos.Rows(x).Item("TotDespesas").ToString()) = True Then grdC190E.Rows(x).Cells("EC190ValorOperacao").Value = grdC190E.Rows(x).Cells("EC190ValorOperacao").Value - (CDbl(tabGrupos.Rows(x).Item("TotDespesas").ToString()) * 1)
 
             ' The last group takes whatever is left of the invoice total instead of its own sum,
             ' so the groups always add up to the invoice total. For example, with a total of
             ' 100.00, expenses of 0 and groups of 60.00 and 39.98, the last group shows 100.00 -
             ' 60.00 = 40.00.
-            If x = tabPIS.Rows.Count - 1 Then
+            If x = tabGrupos.Rows.Count - 1 Then
 
                 grdC190E.Rows(x).Cells("EC190ValorOperacao").Value = Format(varTotalNF, "0.00")
                 ' A negative remainder only beeps, and the value is still written.
@@ -90,14 +90,14 @@ Partial Public Class f_SPED2
             End If
             ' This subtraction must come after the last-row check above. That way the last group
             ' receives the remainder before its own value is taken off.
-            varTotalNF = varTotalNF - tabPIS.Rows(x).Item("ValorOperacao").ToString()
-            If IsNumeric(tabPIS.Rows(x).Item("TotDespesas").ToString()) = True Then varTotalNF = varTotalNF + (CDbl(tabPIS.Rows(x).Item("TotDespesas").ToString()) * 1)
+            varTotalNF = varTotalNF - tabGrupos.Rows(x).Item("ValorOperacao").ToString()
+            If IsNumeric(tabGrupos.Rows(x).Item("TotDespesas").ToString()) = True Then varTotalNF = varTotalNF + (CDbl(tabGrupos.Rows(x).Item("TotDespesas").ToString()) * 1)
 
             grdC190E.Rows(x).Cells("EC190BaseICMSN").Value = "0"
-            If tabPIS.Rows(x).Item("TBase_ICMS_Normal").ToString() <> "" Then grdC190E.Rows(x).Cells("EC190BaseICMSN").Value = Format((CDbl(tabPIS.Rows(x).Item("TBase_ICMS_Normal").ToString()) * 1), "0.00")
+            If tabGrupos.Rows(x).Item("TBase_ICMS_Normal").ToString() <> "" Then grdC190E.Rows(x).Cells("EC190BaseICMSN").Value = Format((CDbl(tabGrupos.Rows(x).Item("TBase_ICMS_Normal").ToString()) * 1), "0.00")
 
             grdC190E.Rows(x).Cells("EC190ValorICMSN").Value = "0"
-            If tabPIS.Rows(x).Item("TICMS_Normal").ToString() <> "" Then grdC190E.Rows(x).Cells("EC190ValorICMSN").Value = tabPIS.Rows(x).Item("TICMS_Normal").ToString()
+            If tabGrupos.Rows(x).Item("TICMS_Normal").ToString() <> "" Then grdC190E.Rows(x).Cells("EC190ValorICMSN").Value = tabGrupos.Rows(x).Item("TICMS_Normal").ToString()
 
             grdC190E.Rows(x).Cells("EC190BaseICMSST").Value = "0"
             grdC190E.Rows(x).Cells("EC190ValorICMSST").Value = "0"
@@ -105,24 +105,24 @@ Partial Public Class f_SPED2
 
             ' This value uses a comma decimal separator, so it reads as 0.01 only under a culture
             ' with comma decimals.
-            If RigthPN(tabPIS.Rows(x).Item("CST_ICMS").ToString(), 2) = "20" Or RigthPN(tabPIS.Rows(x).Item("CST_ICMS").ToString(), 2) = "70" Then
+            If RigthPN(tabGrupos.Rows(x).Item("CST_ICMS").ToString(), 2) = "20" Or RigthPN(tabGrupos.Rows(x).Item("CST_ICMS").ToString(), 2) = "70" Then
                 grdC190E.Rows(x).Cells("EC190BaseICMSNT").Value = "0,01"
 
             Else
                 grdC190E.Rows(x).Cells("EC190BaseICMSNT").Value = "0"
             End If
 
-            If IsNumeric(tabPIS.Rows(x).Item("TIPI").ToString()) = True Then grdC190E.Rows(x).Cells("EC190ValorIPI").Value = Format((CDbl(tabPIS.Rows(x).Item("TIPI").ToString()) * 1), "0.00") Else grdC190E.Rows(x).Cells("EC190ValorIPI").Value = "0"
+            If IsNumeric(tabGrupos.Rows(x).Item("TIPI").ToString()) = True Then grdC190E.Rows(x).Cells("EC190ValorIPI").Value = Format((CDbl(tabGrupos.Rows(x).Item("TIPI").ToString()) * 1), "0.00") Else grdC190E.Rows(x).Cells("EC190ValorIPI").Value = "0"
 
             Dim SQLVS As String = " and CST_ICMS = '" & MySqlHelper.EscapeString(grdC190E.Rows(x).Cells("EC190CST").FormattedValue) & "' and CFOPe = '" & MySqlHelper.EscapeString(grdC190E.Rows(x).Cells("EC190CFOP").FormattedValue) & "'"
             ' When the rate is empty, it is left out of the match, so only CST and CFOP select the
             ' row.
-            If tabPIS.Rows(x).Item("PICMS_Normal").ToString() <> "" Then SQLVS = SQLVS & " and PercICMS = '" & MySqlHelper.EscapeString(tabPIS.Rows(x).Item("PICMS_Normal").ToString()) & "'"
+            If tabGrupos.Rows(x).Item("PICMS_Normal").ToString() <> "" Then SQLVS = SQLVS & " and PercICMS = '" & MySqlHelper.EscapeString(tabGrupos.Rows(x).Item("PICMS_Normal").ToString()) & "'"
 
-            Dim tabC170 As New DataTable
-            Dim ADOEC170 As New MySqlDataAdapter("Select * from fiscalc190 " & STRSQLVS & SQLVS, ADOCom)
-            ADOEC170.Fill(tabC170)
-            Dim cb5 As New MySqlCommandBuilder(ADOEC170)
+            Dim tabC190 As New DataTable
+            Dim ADOC190 As New MySqlDataAdapter("Select * from fiscalc190 " & STRSQLVS & SQLVS, ADOCom)
+            ADOC190.Fill(tabC190)
+            Dim cb5 As New MySqlCommandBuilder(ADOC190)
 
             ' Random.Next(0, 999) yields 0 to 998. It and the milliseconds are zero-padded to three
             ' digits, so the key is always 18 characters.
@@ -131,9 +131,9 @@ Partial Public Class f_SPED2
             ' Different source groups can end up with the same CST, CFOP and rate after the
             ' conversions above, for example two four-character CSTs that both become "090". Their
             ' values are then summed into one row.
-            If tabC170.Rows.Count > 0 Then
+            If tabC190.Rows.Count > 0 Then
 
-                With tabC170.Rows(0)
+                With tabC190.Rows(0)
 
                     .Item("BaseCalculoICMS") += grdC190E.Rows(x).Cells("EC190BaseICMSN").FormattedValue
                     .Item("ValorICMS") += grdC190E.Rows(x).Cells("EC190ValorICMSN").FormattedValue
@@ -146,9 +146,9 @@ Partial Public Class f_SPED2
                     .Item("ValorTotalFinal") += grdC190E.Rows(x).Cells("EC190ValorOperacao").FormattedValue
                 End With
             Else
-                With tabC170
-                    Dim NewRow As DataRow = tabC170.NewRow()
-                    tabC170.Rows.Add(NewRow)
+                With tabC190
+                    Dim NewRow As DataRow = tabC190.NewRow()
+                    tabC190.Rows.Add(NewRow)
                     NewRow("Id_Referencia") = "NFC-" & Id_ChaveNF
                     NewRow("CFOPe") = grdC190E.Rows(x).Cells("EC190CFOP").FormattedValue
                     NewRow("CST_ICMS") = grdC190E.Rows(x).Cells("EC190CST").FormattedValue
@@ -167,35 +167,35 @@ Partial Public Class f_SPED2
                 End With
             End If
             cb5.GetUpdateCommand()
-            ADOEC170.Update(tabC170)
+            ADOC190.Update(tabC190)
             BD_Id_Chave("fiscalc190", varChave)
         Next
 
-        Dim tabC170Base As New DataTable
+        Dim tabC190Base As New DataTable
         ' The grid is refilled from the saved table, so it shows the merged rows rather than one
         ' row per source group.
         grdC190E.Rows.Clear()
-        Dim ADOC170Base = New MySqlDataAdapter("Select * from fiscalc190 " & STRSQLVS, ADOCom)
-        ADOC170Base.Fill(tabC170Base)
-        For x = 0 To tabC170Base.Rows.Count - 1
+        Dim ADOC190Base = New MySqlDataAdapter("Select * from fiscalc190 " & STRSQLVS, ADOCom)
+        ADOC190Base.Fill(tabC190Base)
+        For x = 0 To tabC190Base.Rows.Count - 1
 
-            LblStatus.Text = "Pesquisando C190 ... " & tabC170Base.Rows(x).Item("Id").ToString
+            LblStatus.Text = "Pesquisando C190 ... " & tabC190Base.Rows(x).Item("Id").ToString
             Application.DoEvents()
-            If tabC170Base.Rows(x).Item("ValorTotalFinal").ToString() * 1 < 0 Then Beep()
+            If tabC190Base.Rows(x).Item("ValorTotalFinal").ToString() * 1 < 0 Then Beep()
 
             grdC190E.Rows.Add()
 
-            grdC190E.Rows(x).Cells("EC190CST").Value = tabC170Base.Rows(x).Item("CST_ICMS").ToString()
-            grdC190E.Rows(x).Cells("EC190CFOP").Value = tabC170Base.Rows(x).Item("CFOPe").ToString()
-            grdC190E.Rows(x).Cells("EC190Aliquota").Value = tabC170Base.Rows(x).Item("PercICMS").ToString()
+            grdC190E.Rows(x).Cells("EC190CST").Value = tabC190Base.Rows(x).Item("CST_ICMS").ToString()
+            grdC190E.Rows(x).Cells("EC190CFOP").Value = tabC190Base.Rows(x).Item("CFOPe").ToString()
+            grdC190E.Rows(x).Cells("EC190Aliquota").Value = tabC190Base.Rows(x).Item("PercICMS").ToString()
 
-            grdC190E.Rows(x).Cells("EC190ValorOperacao").Value = tabC170Base.Rows(x).Item("ValorTotalFinal").ToString()
-            grdC190E.Rows(x).Cells("EC190BaseICMSN").Value = tabC170Base.Rows(x).Item("BaseCalculoICMS").ToString()
-            grdC190E.Rows(x).Cells("EC190ValorICMSN").Value = tabC170Base.Rows(x).Item("ValorICMS").ToString()
-            grdC190E.Rows(x).Cells("EC190BaseICMSST").Value = tabC170Base.Rows(x).Item("BaseCalculoST").ToString()
-            grdC190E.Rows(x).Cells("EC190ValorICMSST").Value = tabC170Base.Rows(x).Item("ValorST").ToString()
-            grdC190E.Rows(x).Cells("EC190BaseICMSNT").Value = tabC170Base.Rows(x).Item("ValorNaoTributado").ToString()
-            grdC190E.Rows(x).Cells("EC190ValorIPI").Value = tabC170Base.Rows(x).Item("ValorIPI").ToString()
+            grdC190E.Rows(x).Cells("EC190ValorOperacao").Value = tabC190Base.Rows(x).Item("ValorTotalFinal").ToString()
+            grdC190E.Rows(x).Cells("EC190BaseICMSN").Value = tabC190Base.Rows(x).Item("BaseCalculoICMS").ToString()
+            grdC190E.Rows(x).Cells("EC190ValorICMSN").Value = tabC190Base.Rows(x).Item("ValorICMS").ToString()
+            grdC190E.Rows(x).Cells("EC190BaseICMSST").Value = tabC190Base.Rows(x).Item("BaseCalculoST").ToString()
+            grdC190E.Rows(x).Cells("EC190ValorICMSST").Value = tabC190Base.Rows(x).Item("ValorST").ToString()
+            grdC190E.Rows(x).Cells("EC190BaseICMSNT").Value = tabC190Base.Rows(x).Item("ValorNaoTributado").ToString()
+            grdC190E.Rows(x).Cells("EC190ValorIPI").Value = tabC190Base.Rows(x).Item("ValorIPI").ToString()
 
         Next
 
