@@ -182,9 +182,7 @@ Partial Public Class f_ContasR_Mensais
     End Function
 
     Private Sub grdGMensal_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdGMensal.CellContentClick
-        Dim Codigo As String = sender.Rows(sender.CurrentRow.Index).Cells("CodigoCliente").Value.ToString
-
-        txtCliente.Text = Codigo
+        txtCliente.Text = sender.Rows(sender.CurrentRow.Index).Cells("CodigoCliente").Value.ToString
         Procura_Cliente()
     End Sub
 
