@@ -1,7 +1,7 @@
 Partial Public Class f_NFSeLote
     Inherits System.Windows.Forms.Form
 
-    Private bh, bi As Single
+    Private varMouseX, varMouseY As Single
 
     ''' <summary>
     ''' While no button is pressed this records where the cursor sits in the title bar. While
@@ -10,11 +10,11 @@ Partial Public Class f_NFSeLote
     ''' </summary>
     Private Sub barTitulo_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles barTitulo.MouseMove
         If e.Button = Windows.Forms.MouseButtons.None Then
-            bh = e.X
-            bi = e.Y
+            varMouseX = e.X
+            varMouseY = e.Y
         Else
-            Me.Left = Me.Left + (e.X - bh)
-            Me.Top = Me.Top + (e.Y - bi)
+            Me.Left = Me.Left + (e.X - varMouseX)
+            Me.Top = Me.Top + (e.Y - varMouseY)
         End If
     End Sub
     Private Sub f_Vendas_ConsE_Activated(sender As Object, e As EventArgs) Handles Me.Activated

@@ -162,8 +162,8 @@ Partial Public Class f_Troca
 #Region "Totais e produtos da nova venda"
 
     ' Ponto onde o mouse pegou a barra de título para arrastar a tela.
-    Private at As Single
-    Private au As Single
+    Private varMouseX As Single
+    Private varMouseY As Single
 
     Public Sub Calcula_Total(ByVal varRecalculaItens As Boolean, ByVal varRecalculaDesconto As Boolean)
         f_Vendas_Add.Calcula_TotalGrade(grdProd, varRecalculaItens, varRecalculaDesconto, lblTotalFinal, lblDescontoItens, Nothing)

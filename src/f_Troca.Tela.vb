@@ -117,11 +117,11 @@ Partial Public Class f_Troca
     ''' </summary>
     Private Sub barTitulo_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles barTitulo.MouseMove
         If e.Button = Windows.Forms.MouseButtons.None Then
-            at = e.X
-            au = e.Y
+            varMouseX = e.X
+            varMouseY = e.Y
         Else
-            Me.Left += (e.X - at)
-            Me.Top += (e.Y - au)
+            Me.Left += (e.X - varMouseX)
+            Me.Top += (e.Y - varMouseY)
         End If
     End Sub
 
