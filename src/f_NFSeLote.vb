@@ -17,7 +17,7 @@ Partial Public Class f_NFSeLote
             Me.Top = Me.Top + (e.Y - varMouseY)
         End If
     End Sub
-    Private Sub f_Vendas_ConsE_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub f_NFSeLote_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' Size and position are reset only on first show or when the width is no longer 1350.
         ' Otherwise every activation would undo a drag. For example, a main form at Top 100 puts
         ' this form at Top 260.
@@ -29,7 +29,7 @@ Partial Public Class f_NFSeLote
             Me.Height = f_Principal.Height - 200
         End If
     End Sub
-    Private Sub f_Vendas_ConsE_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub f_NFSeLote_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Enter moves focus to the next control. e.Handled keeps the key from reaching the focused
         ' control.
         If e.KeyChar = Chr(13) Then
@@ -40,7 +40,7 @@ Partial Public Class f_NFSeLote
         If e.KeyChar = Chr(27) Then
         End If
     End Sub
-    Private Sub f_Vendas_ConsE_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub f_NFSeLote_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         FuncoesForm.Skin_Form(Me, 4)
         LblStatus.ForeColor = Color.Yellow
         ' A 1x1 item size hides the tab headers, so pages change only through cmdFiltros.

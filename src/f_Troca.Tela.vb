@@ -5,7 +5,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class f_Troca
     Inherits System.Windows.Forms.Form
 
-    Private Sub f_Orcamento_Add_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub f_Troca_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Fades the form in when varShow is set or the height is not 505. Clearing varShow stops
         ' later activations from fading again, unless the height differs.
         If varShow = True Or Me.Height <> 505 Then
@@ -14,7 +14,7 @@ Partial Public Class f_Troca
         End If
     End Sub
 
-    Private Sub f_Orcamento_Add_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub f_Troca_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Skin_Form(Me, 4)
 
         ' Shrinks the tab headers to 1x1 so they are hardly visible; pages are switched by
