@@ -157,8 +157,8 @@ Partial Public Class f_SPED
                     ' belonging to an earlier product.
                     Tabela.Clear()
 
-                    Dim adDispneumatico As New MySqlDataAdapter("Select produtos_ncm.TributaPC from produtos left join produtos_ncm on produtos.ncm_sh = produtos_ncm.codigo " & sql1, ADOCom)
-                    adDispneumatico.Fill(Tabela)
+                    Dim adProdutosNCM As New MySqlDataAdapter("Select produtos_ncm.TributaPC from produtos left join produtos_ncm on produtos.ncm_sh = produtos_ncm.codigo " & sql1, ADOCom)
+                    adProdutosNCM.Fill(Tabela)
 
                     If Tabela.Rows.Count > 0 Then
                         ' Because of the left join, a product with no NCM row gives an empty
@@ -194,8 +194,8 @@ Partial Public Class f_SPED
                     Application.DoEvents()
 
                     Tabela.Clear()
-                    Dim adDispneumatico As New MySqlDataAdapter("Select produtos_ncm.TributaPC, produtos.* from produtos left join produtos_ncm on produtos.ncm_sh = produtos_ncm.codigo " & sql1, ADOCom)
-                    adDispneumatico.Fill(Tabela)
+                    Dim adProdutosNCM As New MySqlDataAdapter("Select produtos_ncm.TributaPC, produtos.* from produtos left join produtos_ncm on produtos.ncm_sh = produtos_ncm.codigo " & sql1, ADOCom)
+                    adProdutosNCM.Fill(Tabela)
                     For j = 0 To Tabela.Rows.Count - 1
                         If Tabela.Rows(j)("ISENTOPIS").ToString = "NAO" Then
                             LblErros.Visible = True
