@@ -510,7 +510,7 @@ Partial Public Class f_SPED
 
 
         If varVG_Empresa.RegimeApuracao = "LR" Then
-            Linha = "|M200|" & CDbl(varPIS_Cred_AuxV_Passivo) & "|" & Format(varTotalNotas * (varAliq_PIS_Ativo / 100), "0.00") & "|0|" & varPisCred_LR_Ativo & "|0|0|" & varPisCred_LR_Ativo & "|0|0|0|0|" & (varPisCred_LR_Ativo) & "|"
+            Linha = "|M200|" & varPIS_Cred_AuxV_Passivo & "|" & Format(varTotalNotas * (varAliq_PIS_Ativo / 100), "0.00") & "|0|" & varPisCred_LR_Ativo & "|0|0|" & varPisCred_LR_Ativo & "|0|0|0|0|" & (varPisCred_LR_Ativo) & "|"
         Else
             Linha = "|M200|0|0|0|0|0|0|0|" & varPisCred_LR_Ativo & "|0|0|" & varPisCred_LR_Ativo & "|" & varPisCred_LR_Ativo & "|"
         End If
