@@ -203,8 +203,7 @@ Partial Module BancoDados
                 End If
                 Application.DoEvents()
 
-                Dim varSQLLimpa As String = "Delete from xmls_enviar"
-                Comando_SQL(varSQLLimpa, False)
+                Comando_SQL("Delete from xmls_enviar", False)
 
                 iNome = iNome & " -> " & Format(Date.Now, "HH:mm:ss")
                 varSQL2 = "update _autoexec set executado = '1', id_Chave = '" & iNome & "' Where id = '" & myTable.Rows(W)("id").ToString & "'"

@@ -123,8 +123,7 @@ Partial Module BancoDados
             If Config_VeltaTia("VendaMostraVendedor", "0", False, False, "*", "") = "0" Then
                 ' Takes the first three characters of cabin_usu, e.g. 'ABC123' gives 'ABC'; rows
                 ' whose codigovendedor is NULL, not empty, are left alone.
-                Dim varsSQL As String = "Update vendac set codigovendedor = mid(cabin_usu,1,3) where codigovendedor = '' "
-                Comando_SQL(varsSQL, True)
+                Comando_SQL("Update vendac set codigovendedor = mid(cabin_usu,1,3) where codigovendedor = '' ", True)
 
             End If
 
