@@ -390,7 +390,7 @@ Partial Public Class f_PVenda
 #Region "Tecla de função"
 
     Private Sub grdProd_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles grdProd.CellBeginEdit
-        Dim varColumnIndex As Integer = e.ColumnIndex.ToString * 1
+        Dim varColumnIndex As Integer = e.ColumnIndex
         Dim varCol As String = grdProd.Columns(varColumnIndex).Name
         ' Editing the unit price requires the VendaValorItem access. Without it the edit is
         ' cancelled before it starts.
@@ -405,7 +405,7 @@ Partial Public Class f_PVenda
     End Sub
 
     Private Sub grdProd_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellContentDoubleClick
-        Dim Coluna As Integer = e.ColumnIndex.ToString * 1
+        Dim Coluna As Integer = e.ColumnIndex
         Dim varCol As String = grdProd.Columns(Coluna).Name
         ' Double-clicking a product code opens the product form on that code.
         If varCol = "CodigoProduto" Then

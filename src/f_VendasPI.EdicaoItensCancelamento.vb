@@ -8,8 +8,7 @@ Partial Public Class f_VendasPI
     Private Sub grdProd_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
         If f_Vendas_Add.Linha_Nova_Depois(grdProd, e, AddressOf grdProd_CellEndEdit) Then Exit Sub
         Dim vLinha As Int32
-        ' The string round trip yields the same column index as an integer.
-        vLinha = e.ColumnIndex.ToString * 1
+        vLinha = e.ColumnIndex
         Dim myColName As String = grdProd.Columns(vLinha).Name
         Dim varCalculaTotais As Boolean = True
 

@@ -371,7 +371,6 @@ Partial Public Class f_VendasPI
         ' In checkout, rows that already have a product description cannot be edited.
         If varCheckOut = True And varDescricao <> "" Then e.Cancel = True
         varIndice = e.ColumnIndex
-        varIndice = varIndice.ToString * 1
         varColuna = grdProd.Columns(varIndice).Name
         If varColuna = "ValorUnitario" Then
             If Usuario_Acesso("VendaValorItem", 1, varSNO.S, "") = False Then e.Cancel = True
@@ -382,7 +381,7 @@ Partial Public Class f_VendasPI
         End If
     End Sub
     Private Sub grdProd_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdProd.CellContentDoubleClick
-        Dim varIndice As Integer = e.ColumnIndex.ToString * 1
+        Dim varIndice As Integer = e.ColumnIndex
         Dim varColuna As String = grdProd.Columns(varIndice).Name
         ' Opens the product screen on the clicked row's code.
         If varColuna = "CodigoProduto" Then

@@ -12,7 +12,7 @@ Partial Public Class f_Vendas_Add
 
     Private Sub grdProd_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
         If f_Vendas_Add.Linha_Nova_Depois(grdProd, e, AddressOf grdProd_CellEndEdit) Then Exit Sub
-        Dim Coluna As Integer = e.ColumnIndex.ToString * 1
+        Dim Coluna As Integer = e.ColumnIndex
         Dim ColunaName As String = grdProd.Columns(Coluna).Name
         Dim Calcula As Boolean = True
         If ColunaName = "CodBarras" Then

@@ -40,9 +40,7 @@ Partial Public Class f_Vendas_Add
     Private Sub grdVencimentos_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdVencimentos.CellEndEdit
 
         Dim indcoluna As Integer
-        ' The column index is converted to a string and multiplied by 1, which turns it back into
-        ' the same integer. For example, 3 becomes "3", then 3.
-        indcoluna = e.ColumnIndex.ToString() * 1
+        indcoluna = e.ColumnIndex
         Dim varColuna As String
         varColuna = grdVencimentos.Columns(indcoluna).Name
 

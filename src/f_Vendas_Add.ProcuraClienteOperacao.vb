@@ -464,7 +464,7 @@ Partial Public Class f_Vendas_Add
 
         Dim varNcoluna As Integer = e.ColumnIndex
 
-        Dim varNColuna2 As Integer = CInt(CDbl(varNcoluna.ToString) * 1)
+        Dim varNColuna2 As Integer = varNcoluna
 
         Dim varColumnName As String = grdProd.Columns(varNColuna2).Name
 
@@ -494,7 +494,7 @@ Partial Public Class f_Vendas_Add
 
     Private Sub grdProd_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellContentDoubleClick
 
-        Dim varNColuna As Integer = CInt(CDbl(e.ColumnIndex.ToString) * 1)
+        Dim varNColuna As Integer = e.ColumnIndex
         Dim varColumnName As String = grdProd.Columns(varNColuna).Name
 
         If varColumnName = "CodigoProduto" Then
