@@ -7,9 +7,9 @@ Partial Public Class f_VendasPI
 
     Private Sub grdProd_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
         If f_Vendas_Add.Linha_Nova_Depois(grdProd, e, AddressOf grdProd_CellEndEdit) Then Exit Sub
-        Dim vLinha As Int32
-        vLinha = e.ColumnIndex
-        Dim myColName As String = grdProd.Columns(vLinha).Name
+        Dim vColuna As Int32
+        vColuna = e.ColumnIndex
+        Dim myColName As String = grdProd.Columns(vColuna).Name
         Dim varCalculaTotais As Boolean = True
 
         Select Case myColName
@@ -350,9 +350,9 @@ Partial Public Class f_VendasPI
         End If
 
         ' Runs for every key, including right after a Delete has removed a row.
-        Dim vLinha As Int32
-        vLinha = grdProd.CurrentCell.ColumnIndex
-        Dim myColName As String = grdProd.Columns(vLinha).Name
+        Dim vColuna As Int32
+        vColuna = grdProd.CurrentCell.ColumnIndex
+        Dim myColName As String = grdProd.Columns(vColuna).Name
         If myColName = "ValorUnitario" Then
             If e.KeyCode = Keys.V Then
                 ' V restores the registered price into the unit price.
