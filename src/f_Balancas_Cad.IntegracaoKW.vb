@@ -473,7 +473,7 @@ Partial Public Class f_Balancas_Cad
 
     End Sub
 
-    Private Sub cmdKW_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdKWExp.Click
+    Private Sub cmdKWExp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdKWExp.Click
 
         LblCaminhoKW.Text = Config_VeltaTia("KW-PathD", "C:\KW", False, False, "*", "")
         Dim varHoraInicio As Date = Date.Now

@@ -25,7 +25,7 @@ Partial Public Class f_Produtos
         End If
     End Sub
 
-    Private Sub f_Produtos_Cad_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub f_Produtos_Load(sender As Object, e As EventArgs) Handles Me.Load
         If Usuario_Acesso("CadastroProdutos", 1, varSNO.S, "") = False Then
             Me.Dispose()
             Exit Sub

@@ -437,7 +437,7 @@ Partial Public Class f_Produtos
         f_GrupoProdutos_Cad.Select()
     End Sub
 
-    Private Sub cmdTributacao_Click_1(sender As Object, e As EventArgs) Handles cmdTributacao.Click
+    Private Sub cmdTributacao_Click(sender As Object, e As EventArgs) Handles cmdTributacao.Click
         tab1.SelectedIndex = 2
     End Sub
 
@@ -552,7 +552,7 @@ Partial Public Class f_Produtos
         Carrega_GradeItens()
     End Sub
 
-    Private Sub cmdDetalhar_Click(sender As Object, e As EventArgs) Handles cmdGrade.Click
+    Private Sub cmdGrade_Click(sender As Object, e As EventArgs) Handles cmdGrade.Click
         tab1.SelectedIndex = 5
     End Sub
 

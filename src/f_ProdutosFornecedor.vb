@@ -7,7 +7,7 @@ Partial Public Class f_ProdutosFornecedor
         Efect_Form(Me, "Minimize", "D")
     End Sub
 
-    Private Sub f_Compras_ConsE_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
+    Private Sub f_ProdutosFornecedor_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         ' This runs on every activation. Because varShow is cleared, later activations at width
         ' 1350 skip the fade-in and the log entry.
         If varShow = True Or Not Me.Width = 1350 Then
@@ -17,7 +17,7 @@ Partial Public Class f_ProdutosFornecedor
         End If
     End Sub
 
-    Private Sub f_Compras_ConsE_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+    Private Sub f_ProdutosFornecedor_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         Skin_Form(Me, 4)
         ' A 1x1 item size hides the tab headers, so pages are switched only from code.
         Me.tab1.ItemSize = New System.Drawing.Size(1, 1)

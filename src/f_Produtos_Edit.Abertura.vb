@@ -6,7 +6,7 @@ Partial Public Class f_Produtos_Edit
 
 #Region "grd"
 
-    Private Sub grd1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grdSugestao.KeyDown
+    Private Sub grdSugestao_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grdSugestao.KeyDown
         Dim i As Integer
         Dim varNameCol As String
         varNameCol = sender.Columns(sender.CurrentCell.ColumnIndex).Name
@@ -50,7 +50,7 @@ Partial Public Class f_Produtos_Edit
 
 #End Region
 
-    Private Sub f_Produtos_Find_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub f_Produtos_Edit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Skin_Form(Me, 6)
 
         LblStatus.ForeColor = Color.White
