@@ -13,7 +13,7 @@ Partial Public Class f_Balancas_Cad
         Directory.CreateDirectory(Path.GetDirectoryName(Path_Local(vArquivoTxt)))
 
         Using vSW As StreamWriter = New StreamWriter(vArquivoTxt)
-            Me.MySqlDataTable(vSW)
+            Me.Gera_PriceTab(vSW)
             ' Closing here means the file is complete before the message appears.
             vSW.Close()
 
@@ -22,7 +22,7 @@ Partial Public Class f_Balancas_Cad
         End Using
     End Sub
 
-    Private Sub MySqlDataTable(ByVal StreamWriter As StreamWriter)
+    Private Sub Gera_PriceTab(ByVal StreamWriter As StreamWriter)
 
         Dim vCodigo, vDescricao, vValor, vC As String
         vC = ""

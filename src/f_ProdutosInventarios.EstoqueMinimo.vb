@@ -121,7 +121,7 @@ Partial Public Class f_ProdutosInventarios
     End Sub
 
     Private Sub Label11_Click(sender As Object, e As EventArgs) Handles Label11.Click
-        EtiquetaXLS()
+        EtiquetaWord()
     End Sub
 
     Private Sub cmdConfigCont_Click(sender As Object, e As EventArgs) Handles cmdConfigCont.Click

@@ -8,7 +8,7 @@ Partial Public Class f_ProdutosInventarios
     ''' Fills the chosen Word template with company data and, per sheet, the numbered placeholders
     ''' of each label, printing one sheet each time its slots are used.
     ''' </summary>
-    Private Sub EtiquetaXLS()
+    Private Sub EtiquetaWord()
         Dim AppWd As New Word.Application
         Dim DocsWd As Word.Documents
         Dim DocWd As Word.Document = Nothing
