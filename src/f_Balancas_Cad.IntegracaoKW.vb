@@ -17,10 +17,10 @@ Partial Public Class f_Balancas_Cad
         ' Grava dados de Vendas a Prazo
         ' =========================================================
         Dim drAux1 As DataRow
-        Dim Grava_Dt As String
+        Dim varIdChave As String
         Dim Rd As New Random
         'Montar Id_Chave
-        Grava_Dt = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & DateTime.Now.Millisecond & Rd.Next(0, 999)
+        varIdChave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & DateTime.Now.Millisecond & Rd.Next(0, 999)
 
         ' Carrega dados p/ objetos
         Dim selAux1 As String = "Select * from Contas_RP Where Id_Chave = 'NovoNovoNovo';"
@@ -35,9 +35,9 @@ Partial Public Class f_Balancas_Cad
         ' The key is rebuilt here, after the fill, and this is the value stored. Milliseconds are
         ' not padded and Random.Next(0, 999) gives 0 to 998, so the key length varies. Six date
         ' digits and six time digits followed by "7" and "12" give 15 characters.
-        Grava_Dt = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & DateTime.Now.Millisecond & Rd.Next(0, 999)
+        varIdChave = Format(Date.Now, "yyMMdd") & Format(TimeOfDay, "HHmmss") & DateTime.Now.Millisecond & Rd.Next(0, 999)
 
-        drAux1("Id_Chave") = Grava_Dt
+        drAux1("Id_Chave") = varIdChave
 
         drAux1("Id_Referencia") = varIdReferencia
         drAux1("Empresa") = varVG_Empresa.CodigoLoja
@@ -62,7 +62,7 @@ Partial Public Class f_Balancas_Cad
         bdAux1.GetUpdateCommand()
         daAux1.Update(dsAux1)
 
-        BD_Id_Chave("Contas_RP", Grava_Dt)
+        BD_Id_Chave("Contas_RP", varIdChave)
 
     End Function
     ''' <summary>

@@ -156,8 +156,8 @@ Partial Public Class f_Produtos
             If varQuantidade <> 1 Then
                 ' The label value is divided by the sale price to get the quantity, so 12.34 at a
                 ' price of 6.17 gives 2.
-                Dim varPrecoVenda As Double = varQuantidade / CDbl(varDTable.Rows(0).Item("precovenda").ToString)
-                grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = varPrecoVenda
+                Dim varNQtd As Double = varQuantidade / CDbl(varDTable.Rows(0).Item("precovenda").ToString)
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = varNQtd
             End If
         End If
 
@@ -172,16 +172,16 @@ Partial Public Class f_Produtos
             ' 789 with quantity 3; with nothing after it the barcode is cleared for the next scan.
             ' Cells(2) must stay the CodBarras column.
             If InStr(grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString, "*") <> 0 Then
-                Dim varCodProduto As String = grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString
-                Dim varCodigo As String = Mid(varCodProduto, InStr(varCodProduto, "*") + 1)
-                varCodProduto = LeftPN(varCodProduto, InStr(varCodProduto, "*") - 1)
-                If Not IsNumeric(varCodProduto) Then
-                    varCodProduto = "1"
+                Dim varNQtd As String = grdProd.Rows(grdProd.CurrentRow.Index).Cells(2).FormattedValue.ToString
+                Dim varNCodigo As String = Mid(varNQtd, InStr(varNQtd, "*") + 1)
+                varNQtd = LeftPN(varNQtd, InStr(varNQtd, "*") - 1)
+                If Not IsNumeric(varNQtd) Then
+                    varNQtd = "1"
                 End If
 
-                grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = varCodProduto
-                grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").Value = varCodigo
-                If varCodigo = "" Then Exit Sub
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = varNQtd
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodBarras").Value = varNCodigo
+                If varNCodigo = "" Then Exit Sub
             End If
             ' The code found from the barcode is written first, because Procura_Produto reads
             ' the product code from the current row.
@@ -313,8 +313,8 @@ Partial Public Class f_Produtos
         If varDTable.Rows.Count > 0 Then
             Procura_CodigoBarrasPP = varDTable.Rows(0).Item("codigoproduto").ToString
             If varQuantidade <> 1 Then
-                Dim varPrecoVenda As Double = varQuantidade / CDbl(varDTable.Rows(0).Item("precovenda").ToString)
-                grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = varPrecoVenda
+                Dim varNQtd As Double = varQuantidade / CDbl(varDTable.Rows(0).Item("precovenda").ToString)
+                grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").Value = varNQtd
             End If
         End If
 
