@@ -307,13 +307,11 @@ Partial Public Class f_Produtos_Edit
             Exit Sub
         End If
         Dim xValor1, xValor2 As Double
-        Dim xresult As String
 
         xValor1 = grdSugestao.Rows(grdSugestao.CurrentRow.Index).Cells("Custo").FormattedValue
         xValor2 = grdSugestao.Rows(grdSugestao.CurrentRow.Index).Cells("Margem").FormattedValue
 
-        xresult = Format(xValor1 + ((xValor1 * xValor2) / 100), "0.00")
-        grdSugestao.Rows(grdSugestao.CurrentRow.Index).Cells("Sugestao").Value = xresult
+        grdSugestao.Rows(grdSugestao.CurrentRow.Index).Cells("Sugestao").Value = Format(xValor1 + ((xValor1 * xValor2) / 100), "0.00")
 
     End Sub
     ''' <summary>
