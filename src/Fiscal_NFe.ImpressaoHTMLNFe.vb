@@ -12,7 +12,6 @@ Partial Module Fiscal_NFe
     Public Function Gera_Cancelamento_NFCe(varCupomFical As String, varSerie As String, varChaveNFCe As String, varNProtocolo As String,
                                      Optional varJustificativa As String = "estou cancelando este documento para testes") As Boolean
 
-        Dim RetForm As Boolean
         Dim varXD As String
         Dim varDHEvento As String
 
@@ -98,9 +97,8 @@ Partial Module Fiscal_NFe
         varxArquivo.WriteEndElement() 'Evento
         varxArquivo.WriteFullEndElement() 'EnvioEvento
         varxArquivo.Close()
-        RetForm = True
 
-        Return RetForm
+        Return True
 
     End Function
 #End Region
