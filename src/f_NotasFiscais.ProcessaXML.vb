@@ -248,7 +248,7 @@ Partial Public Class f_NotasFiscais
 
                 'Quantidade
                 xmlNode = xmlDoc.SelectSingleNode(patchNotas & "nfe:NFe/nfe:infNFe/nfe:det[" & quantidadeProduto & "]/nfe:prod/nfe:qCom", ns)
-                tiRef.Item("Quantidade") = CDbl(Replace(CStr(xmlNode.InnerText), ".", ","))
+                tiRef.Item("Quantidade") = CDbl(Replace(xmlNode.InnerText, ".", ","))
 
                 tiRef.Item("DescricaoComplemento") = ""
                 tiRef.Item("TipoES") = "S"
@@ -265,14 +265,14 @@ Partial Public Class f_NotasFiscais
                 tiRef.Item("Tabela") = ""
                 'Valor Unitario
                 xmlNode = xmlDoc.SelectSingleNode(patchNotas & "nfe:NFe/nfe:infNFe/nfe:det[" & quantidadeProduto & "]/nfe:prod/nfe:vUnCom", ns)
-                tiRef.Item("ValorUnitario") = CDbl(Replace(CStr(xmlNode.InnerText), ".", ","))
+                tiRef.Item("ValorUnitario") = CDbl(Replace(xmlNode.InnerText, ".", ","))
 
                 tiRef.Item("PDesconto") = "0"
                 tiRef.Item("Desconto") = "0"
 
                 'SubTotal
                 xmlNode = xmlDoc.SelectSingleNode(patchNotas & "nfe:NFe/nfe:infNFe/nfe:det[" & quantidadeProduto & "]/nfe:prod/nfe:vProd", ns)
-                tiRef.Item("Subtotal") = CDbl(Replace(CStr(xmlNode.InnerText), ".", ","))
+                tiRef.Item("Subtotal") = CDbl(Replace(xmlNode.InnerText, ".", ","))
 
                 xmlNode = xmlDoc.SelectSingleNode(patchNotas & "nfe:NFe/nfe:infNFe/nfe:det[" & quantidadeProduto & "]/nfe:prod/nfe:vDesc", ns)
 
