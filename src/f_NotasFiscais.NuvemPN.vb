@@ -8,7 +8,7 @@ Partial Public Class f_NotasFiscais
     ''' month. It then records the outcome and files XML/PDF copies as
     ''' &lt;path&gt;\yyyy-MM\&lt;mode&gt;\.
     ''' </summary>
-    Private Sub PN_BotaoFlat1_Click(sender As Object, e As EventArgs) Handles cmdNuvemPN.Click
+    Private Sub cmdNuvemPN_Click(sender As Object, e As EventArgs) Handles cmdNuvemPN.Click
         ' Cleared on every click so values from the previous lookup cannot be carried into this
         ' one.
         varSEFAZ_TipoDoc = ""
@@ -30,20 +30,20 @@ Partial Public Class f_NotasFiscais
         Application.DoEvents()
 
         Fiscal_NFe.Limpa_Migrate(True, True)
-        Dim varCNF As String = txtNumeroIni.Text
+        Dim varNumeroPadrao As String = txtNumeroIni.Text
         ' Drops everything from the first dot and pads to six digits, so "123.0" becomes "000123".
         ' Outside month mode, text that is not numeric throws here.
-        If cboTipoB.Text <> "por Mês" AndAlso InStr(varCNF, ".") <> 0 Then varCNF = Format(Mid(varCNF, 1, InStr(varCNF, ".") - 1) * 1, "000000")
-        If cboTipoB.Text <> "por Mês" Then varCNF = Format(varCNF * 1, "000000")
+        If cboTipoB.Text <> "por Mês" AndAlso InStr(varNumeroPadrao, ".") <> 0 Then varNumeroPadrao = Format(Mid(varNumeroPadrao, 1, InStr(varNumeroPadrao, ".") - 1) * 1, "000000")
+        If cboTipoB.Text <> "por Mês" Then varNumeroPadrao = Format(varNumeroPadrao * 1, "000000")
         Dim varXMLConsulta As String
 
         If cboTipoB.Text = "por Nota Fiscal" Then
-            varXMLConsulta = "Consulta-" & varCNF & ".xml"
-            Fiscal_NFe.Gera_Consulta_NFeNum(varCNF, "", "", "")
+            varXMLConsulta = "Consulta-" & varNumeroPadrao & ".xml"
+            Fiscal_NFe.Gera_Consulta_NFeNum(varNumeroPadrao, "", "", "")
         End If
 
         If cboTipoB.Text = "por Cupom Fiscal" Then
-            varXMLConsulta = "Consulta-" & varCNF & ".xml"
+            varXMLConsulta = "Consulta-" & varNumeroPadrao & ".xml"
             BancoDados.Comando_SQL("update vendaC set n_Cupomfiscal = RIGHT(concat('000000',n_Cupomfiscal),6) where LENGTH(n_Cupomfiscal) < 6 and vendaC.n_Cupomfiscal like '" & MySqlHelper.EscapeString(Split(txtNumeroIni.Text, ".")(0)) & "%' ", False)
             Fiscal_NFe.Gera_Consulta_NFCeNum(txtNumeroIni.Text, "", "", "")
         End If
@@ -74,19 +74,19 @@ Partial Public Class f_NotasFiscais
 
         If varModoNFe <> "" Then
             'Pega retorno do emissor
-            Dim varMsgRetornoSefaz As String = "" : Dim varMsgRejeicao As String = ""
+            Dim varArquivoRetorno As String = "" : Dim varMsgRejeicao As String = ""
 
-            Dim varNotaEmitidaOK As Integer = 60
+            Dim varTimeOut As Integer = 60
             Dim varPatchImport As String = "nuvem"
-            Dim varAlertaSiscomex As Boolean = False
+            Dim varMsgErro As Boolean = False
             Dim varRetornoAux As String = ""
-            If Fiscal_NFe.Verifica_Retorno(varCNF, varNotaEmitidaOK, varXMLConsulta, varPatchImport, varNFeCodigoRetorno, varMsgRetornoSefaz, varAlertaSiscomex, varMsgRejeicao, varRetornoAux) = True Then
+            If Fiscal_NFe.Verifica_Retorno(varNumeroPadrao, varTimeOut, varXMLConsulta, varPatchImport, varNFeCodigoRetorno, varArquivoRetorno, varMsgErro, varMsgRejeicao, varRetornoAux) = True Then
                 varSEFAZ_Retorno = varNFeCodigoRetorno
                 ' Only 100 and 110 count as authorized here. Every other code, including 101, is
                 ' recorded as not authorized, and the method stops before anything is filed.
                 If varNFeCodigoRetorno <> "100" And varNFeCodigoRetorno <> "110" Then
                     LogNFeTXT("Nuvem-Erro", txtNumeroIni.Text, varNFeCodigoRetorno)
-                    Fiscal_NFe.MigrateExcluirArquivo(varMsgRetornoSefaz)
+                    Fiscal_NFe.MigrateExcluirArquivo(varArquivoRetorno)
                     LblStatus.Text = "Não autorizada : " & varMsgRejeicao & "  " & Now
                     ' "09" is the default rejected situation. A 101 return overrides it with "02".
                     varSEFAZ_Situacao = "09"
@@ -104,14 +104,14 @@ Partial Public Class f_NotasFiscais
                     varSEFAZ_Mensagem = ""
                 End If
                 Dim varChaveAcesso As String
+                Dim varArqXML As String
                 Dim varArqPDF As String
-                Dim varArqXMLSave As String
                 Fiscal_NFe.XML_DadosNF(varXMLConsulta, "", "", "", varChaveAcesso, "", "", "", "", "", "", varSEFAZ_cNF, "")
                 lblChave.Text = "NFCe-" & varChaveAcesso
 
-                Fiscal_NFe.MigrateCaminhoArquivos(varMsgRetornoSefaz, varArqXMLSave, varArqPDF)
+                Fiscal_NFe.MigrateCaminhoArquivos(varArquivoRetorno, varArqPDF, varArqXML)
 
-                Verifica_XML_BD(varArqPDF, True, False)
+                Verifica_XML_BD(varArqXML, True, False)
             Else
                 LblStatus.Text = "Retorno não processado. " & txtNumeroIni.Text & "  " & Now
                 ' Only a 117 return (with or without the "Erro-" prefix) is recorded, with
