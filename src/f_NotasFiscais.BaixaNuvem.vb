@@ -183,19 +183,19 @@ Partial Public Class f_NotasFiscais
 
         Limpa_Migrate(True, True)
 
-        Dim varRazaoPadrao As String
-        varRazaoPadrao = txtNumeroIni.Text
+        Dim varNumeroPadrao As String
+        varNumeroPadrao = txtNumeroIni.Text
         ' A number with a series, as "123.2", keeps only the part before the dot, so it becomes
         ' "000123". Outside month mode, text that is not numeric or is empty makes the "* 1"
         ' conversion throw.
-        If cboTipoB.Text <> "por Mês" AndAlso InStr(varRazaoPadrao, ".") Then varRazaoPadrao = Format((Mid(varRazaoPadrao, 1, InStr(varRazaoPadrao, ".") - 1) * 1), "000000")
-        If cboTipoB.Text <> "por Mês" Then varRazaoPadrao = Format((varRazaoPadrao * 1), "000000")
+        If cboTipoB.Text <> "por Mês" AndAlso InStr(varNumeroPadrao, ".") Then varNumeroPadrao = Format((Mid(varNumeroPadrao, 1, InStr(varNumeroPadrao, ".") - 1) * 1), "000000")
+        If cboTipoB.Text <> "por Mês" Then varNumeroPadrao = Format((varNumeroPadrao * 1), "000000")
 
         Dim varXML As String
         Dim varArquivoPDF As String
 
         If cboTipoB.Text = "por Nota Fiscal" Then
-            varXML = "Consulta-" & varRazaoPadrao & ".xml"
+            varXML = "Consulta-" & varNumeroPadrao & ".xml"
 
             Dim varChave As String
             Dim varCodigoNF As String
@@ -209,16 +209,16 @@ Partial Public Class f_NotasFiscais
                 varCodigoNF = Somente_Numero(Me.grdDet.Rows(Me.grdDet.CurrentRow.Index).Cells("DocCodigoNF").FormattedValue)
                 varData = Me.grdDet.Rows(Me.grdDet.CurrentRow.Index).Cells("Data").FormattedValue
             End If
-            Gera_Consulta_NFeNum(varRazaoPadrao, varCodigoNF, varData, varChave)
+            Gera_Consulta_NFeNum(varNumeroPadrao, varCodigoNF, varData, varChave)
 
             Dim varLote As String
             varLote = "1"
 
-            varXML = "Cons-NFe-" & varRazaoPadrao & "-" & varLote & ".xml"
+            varXML = "Cons-NFe-" & varNumeroPadrao & "-" & varLote & ".xml"
         End If
 
         If cboTipoB.Text = "por Cupom Fiscal" Then
-            varXML = "Consulta-" & varRazaoPadrao & ".xml"
+            varXML = "Consulta-" & varNumeroPadrao & ".xml"
 
             ' Left-pads the stored receipt numbers shorter than six digits, as "45" to "000045";
             ' longer values stay as they are. Quotes and backslashes in the typed number are doubled,
@@ -245,7 +245,7 @@ Partial Public Class f_NotasFiscais
             ' "Cons-NFCe-000123-2.xml". Without a dot the lot stays "1".
             If InStr(txtNumeroIni.Text, ".") Then varLote = Mid(txtNumeroIni.Text, InStr(txtNumeroIni.Text, ".") + 1, 5)
 
-            varXML = "Cons-NFCe-" & varRazaoPadrao & "-" & varLote & ".xml"
+            varXML = "Cons-NFCe-" & varNumeroPadrao & "-" & varLote & ".xml"
         End If
 
         If cboTipoB.Text = "por NF Serviços" Then
@@ -300,7 +300,7 @@ Partial Public Class f_NotasFiscais
             varMigrate = "nuvem"
             varMensagem = ""
 
-            If Verifica_Retorno(varRazaoPadrao, varIntervalo, varXML, varMigrate, varNFeCodigoRetorno, varFileZip, False, varMensagem, varSEFAZ_chaveDFe) = True Then
+            If Verifica_Retorno(varNumeroPadrao, varIntervalo, varXML, varMigrate, varNFeCodigoRetorno, varFileZip, False, varMensagem, varSEFAZ_chaveDFe) = True Then
                 varSEFAZ_Retorno = varNFeCodigoRetorno
 
                 ' Only 100 and 110 count as success. Any other code removes the downloaded file,
@@ -356,7 +356,7 @@ Partial Public Class f_NotasFiscais
                 Else
                     varArquivoPDF = "C:\Migrate\Arquivos\PDF\" & Somente_Numero(varFileZip) & ".PDF"
 
-                    lblChave.Text = varRazaoPadrao
+                    lblChave.Text = varNumeroPadrao
                 End If
 
                 ' The status is saved before any PDF is opened, so a failure to open it does not
