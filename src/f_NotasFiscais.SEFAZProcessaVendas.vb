@@ -122,12 +122,12 @@ Partial Public Class f_NotasFiscais
     Private Sub LogNFeTXT(varEtapa As String, varNFe As String, varTempoEspera As String)
         Dim PathLog As String = AFuncoes.App_Path() & "\Nfe-Log.TXT"
 
-        Dim Objetoreader As IO.StreamWriter = IO.File.AppendText(PathLog)
+        Dim Objetowriter As IO.StreamWriter = IO.File.AppendText(PathLog)
         Dim varMsgLog As String = Now & " - " & varEtapa & " - " & varNFe & " - " & varTempoEspera
-        Objetoreader.Write(varMsgLog & vbCrLf)
+        Objetowriter.Write(varMsgLog & vbCrLf)
 
-        Objetoreader.Flush()
-        Objetoreader.Close()
+        Objetowriter.Flush()
+        Objetowriter.Close()
     End Sub
 
     '##########################################################################################################################################
