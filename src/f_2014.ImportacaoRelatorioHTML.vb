@@ -14,12 +14,12 @@ Partial Public Class f_2014
     Private Sub PN_BotaoFlat32_Click(sender As Object, e As EventArgs) Handles PN_BotaoFlat32.Click
 
         Dim Excel As New Microsoft.Office.Interop.Excel.Application
-        Dim Fica As Microsoft.Office.Interop.Excel.Workbook
-        Dim Guarda As Microsoft.Office.Interop.Excel.Worksheet
+        Dim PastaTrabalho As Microsoft.Office.Interop.Excel.Workbook
+        Dim Planilha As Microsoft.Office.Interop.Excel.Worksheet
         Excel.Visible = False
-        Fica = Excel.Workbooks.Open("C:\Intel\FORNECEDORES.xls")
+        PastaTrabalho = Excel.Workbooks.Open("C:\Intel\FORNECEDORES.xls")
         Try
-        Guarda = Fica.Worksheets(1)
+        Planilha = PastaTrabalho.Worksheets(1)
 
         Dim iCodigo As String
 
@@ -39,7 +39,7 @@ Partial Public Class f_2014
             Try
                 ' A blank code cell has no value, so ToString throws. The import then stops at the
                 ' first empty row after showing a message.
-                iCodigo = Trim(Guarda.Cells(linha, 1).value.ToString)
+                iCodigo = Trim(Planilha.Cells(linha, 1).value.ToString)
             Catch ex As Exception
                 MsgBox(ex.Message)
                 Beep()
@@ -50,7 +50,7 @@ Partial Public Class f_2014
             Try
                 ' A missing name is not an error; the supplier is inserted with an empty
                 ' Descricao.
-                NomeFantasia = Trim(Guarda.Cells(linha, 2).value.ToString)
+                NomeFantasia = Trim(Planilha.Cells(linha, 2).value.ToString)
             Catch ex As Exception
 
             End Try
@@ -89,7 +89,7 @@ pulafora:
 
         ' The spreadsheet is closed without saving, so the source file is not changed.
         Finally
-        Fica.Close(Microsoft.Office.Interop.Excel.XlSaveAction.xlDoNotSaveChanges)
+        PastaTrabalho.Close(Microsoft.Office.Interop.Excel.XlSaveAction.xlDoNotSaveChanges)
         Excel.Quit()
         End Try
 
@@ -329,12 +329,12 @@ pulafora:
         CorTextoNegativo = RGB(155, 0, 0)
 
         Dim Excel As New Microsoft.Office.Interop.Excel.Application
-        Dim Fica As Microsoft.Office.Interop.Excel.Workbook
-        Dim Guarda As Microsoft.Office.Interop.Excel.Worksheet
+        Dim PastaTrabalho As Microsoft.Office.Interop.Excel.Workbook
+        Dim Planilha As Microsoft.Office.Interop.Excel.Worksheet
         Excel.Visible = False
-        Fica = Excel.Workbooks.Open("C:\Intel\Adval.xlsx")
+        PastaTrabalho = Excel.Workbooks.Open("C:\Intel\Adval.xlsx")
         Try
-        Guarda = Fica.Worksheets(1)
+        Planilha = PastaTrabalho.Worksheets(1)
 
         Dim Xproduto As String
         Dim YFabricante As String
@@ -355,12 +355,12 @@ pulafora:
             LblStatus.Text = "Processando ... " & linha
             Application.DoEvents()
 
-            ativob = Guarda.Cells(linha, 1).value
+            ativob = Planilha.Cells(linha, 1).value
 
-            Fabricante = Guarda.Cells(linha, 12).value
-            Fabricanteb = Guarda.Cells(linha, 13).value
-            PrecoAtacadoC = Guarda.Cells(linha, 14).value
-            RefFabricante = Guarda.Cells(linha, 16).value
+            Fabricante = Planilha.Cells(linha, 12).value
+            Fabricanteb = Planilha.Cells(linha, 13).value
+            PrecoAtacadoC = Planilha.Cells(linha, 14).value
+            RefFabricante = Planilha.Cells(linha, 16).value
 
             ContaInicio = linha + 1
             ContaFinal = linha + 25
@@ -376,12 +376,12 @@ pulafora:
                 If percorrei > 8360 Then
                     Exit For
                 End If
-                Xproduto = Guarda.Cells(percorrei, 1).value
-                YFabricante = Guarda.Cells(percorrei, 12).value
-                YFabricanteb = Guarda.Cells(percorrei, 13).value
-                PrecoAtacadoCb = Guarda.Cells(percorrei, 14).value
-                RefFabricanteb = Guarda.Cells(percorrei, 16).value
-                PrecoAtacadob = Guarda.Cells(percorrei, 21).value
+                Xproduto = Planilha.Cells(percorrei, 1).value
+                YFabricante = Planilha.Cells(percorrei, 12).value
+                YFabricanteb = Planilha.Cells(percorrei, 13).value
+                PrecoAtacadoCb = Planilha.Cells(percorrei, 14).value
+                RefFabricanteb = Planilha.Cells(percorrei, 16).value
+                PrecoAtacadob = Planilha.Cells(percorrei, 21).value
 
                 ' Columns 1, 12, 14 and 16 must match, and column 13 is not compared. Values are
                 ' held as text, so a blank cell (Nothing) equals empty text and two rows blank in
@@ -391,28 +391,28 @@ pulafora:
                     ' If column 14 of this row is already in dark red, an earlier row marked it as
                     ' a copy, so it does not mark more rows. Only the first row of a group stays
                     ' the reference.
-                    If Guarda.Cells(linha, 14).Font.Color = CorTextoNegativo Then
+                    If Planilha.Cells(linha, 14).Font.Color = CorTextoNegativo Then
                         Exit For
                     End If
 
                     ' Multiplying by 1 stores columns 14 to 16 of the copy as numbers in columns
                     ' 24 to 26. Non-numeric text in any of them throws and stops the run.
-                    Guarda.Cells(percorrei, 24).value = PrecoAtacadoCb * 1
-                    PrecoAtacadoCb = Guarda.Cells(percorrei, 15).value
-                    Guarda.Cells(percorrei, 25).value = PrecoAtacadoCb * 1
-                    PrecoAtacadoCb = Guarda.Cells(percorrei, 16).value
-                    Guarda.Cells(percorrei, 26).value = PrecoAtacadoCb * 1
+                    Planilha.Cells(percorrei, 24).value = PrecoAtacadoCb * 1
+                    PrecoAtacadoCb = Planilha.Cells(percorrei, 15).value
+                    Planilha.Cells(percorrei, 25).value = PrecoAtacadoCb * 1
+                    PrecoAtacadoCb = Planilha.Cells(percorrei, 16).value
+                    Planilha.Cells(percorrei, 26).value = PrecoAtacadoCb * 1
                     ' 1 Regra Geral
                     For percorrer = 12 To 13
-                        Guarda.Cells(linha, percorrer).Interior.Color = CorLinhaFonteBrancoAmbar
-                        Guarda.Cells(percorrei, percorrer).Font.Color = CorTextoNegativo
+                        Planilha.Cells(linha, percorrer).Interior.Color = CorLinhaFonteBrancoAmbar
+                        Planilha.Cells(percorrei, percorrer).Font.Color = CorTextoNegativo
                     Next
 
                     ' Precocusto
                     For percorrer = 14 To 16
-                        Guarda.Cells(linha, percorrer).Interior.Color = CorLinhaFonteBrancoAmbar
-                        Guarda.Cells(percorrei, percorrer).Font.Color = CorTextoNegativo
-                        Guarda.Cells(percorrei, percorrer).Interior.Color = CorColPrecoAtaque
+                        Planilha.Cells(linha, percorrer).Interior.Color = CorLinhaFonteBrancoAmbar
+                        Planilha.Cells(percorrei, percorrer).Font.Color = CorTextoNegativo
+                        Planilha.Cells(percorrei, percorrer).Interior.Color = CorColPrecoAtaque
                     Next
                     ' The key from column 21 is written with single quotes removed.
                     GravaLogTXT("c:\intel\chaves.txt", PrecoAtacadob.Replace("'", ""))
@@ -434,9 +434,9 @@ lupula:
         Finally
         ' After SaveAs the workbook points at Advalcolor.xlsx. Close(True) then saves there, and
         ' Adval.xlsx keeps its original contents.
-        Fica.SaveAs("C:\Intel\Advalcolor.xlsx",
+        PastaTrabalho.SaveAs("C:\Intel\Advalcolor.xlsx",
              FileFormat:=Microsoft.Office.Interop.Excel.XlFileFormat.xlOpenXMLWorkbook)
-        Fica.Close(True)
+        PastaTrabalho.Close(True)
 
         Excel.Quit()
         End Try
