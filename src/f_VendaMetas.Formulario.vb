@@ -9,22 +9,23 @@ Imports System.Media
 Partial Public Class f_VendaMetas
     Inherits System.Windows.Forms.Form
 
-    Private bd, be As Single
+    Private varMouseX, varMouseY As Single
 
     Private Sub cmdMinimizar_Click(sender As Object, e As System.EventArgs) Handles cmdMinimizar.Click
     End Sub
 
     ''' <summary>
     ''' Drags the form by its title bar. While no button is held, the pointer position is stored in
-    ''' bd and be. Once a button is held, the form moves by the distance from that stored point.
+    ''' varMouseX and varMouseY. Once a button is held, the form moves by the distance from that
+    ''' stored point.
     ''' </summary>
     Private Sub barTitulo_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles barTitulo.MouseMove
         If e.Button = Windows.Forms.MouseButtons.None Then 'se nao foi clicado o mouse pegamos as coordenadas deste ponto
-            bd = e.X
-            be = e.Y
+            varMouseX = e.X
+            varMouseY = e.Y
         Else 'se o mouse foi clicado entao podemos mover o form
-            Me.Left = Me.Left + (e.X - bd)
-            Me.Top = Me.Top + (e.Y - be)
+            Me.Left = Me.Left + (e.X - varMouseX)
+            Me.Top = Me.Top + (e.Y - varMouseY)
         End If
     End Sub
 

@@ -3,7 +3,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class f_vendaConsG
     Inherits System.Windows.Forms.Form
 
-    Private w, z As Single
+    Private varMouseX, varMouseY As Single
 
     Private Sub f_vendaConsG_Load(sender As Object, e As EventArgs) Handles Me.Load
 
@@ -160,13 +160,13 @@ Partial Public Class f_vendaConsG
 
             ' With no button pressed, this stores the cursor offset. While a button is held, the
             ' form moves by the distance from that offset.
-            w = e.X
-            z = e.Y
+            varMouseX = e.X
+            varMouseY = e.Y
 
         Else
 
-            Me.Left = Me.Left + (e.X - w)
-            Me.Top = Me.Top + (e.Y - z)
+            Me.Left = Me.Left + (e.X - varMouseX)
+            Me.Top = Me.Top + (e.Y - varMouseY)
 
         End If
 
