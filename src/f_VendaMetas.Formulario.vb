@@ -29,7 +29,7 @@ Partial Public Class f_VendaMetas
         End If
     End Sub
 
-    Private Sub f_DRE_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
+    Private Sub f_VendaMetas_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
 
         ' Size and position are set again when varShow is set or when the width has moved off
         ' 1350. The form is placed relative to f_Principal.
@@ -45,7 +45,7 @@ Partial Public Class f_VendaMetas
 
     End Sub
 
-    Private Sub f_DRE_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub f_VendaMetas_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
 
         ' Enter moves focus to the next control, as Tab does. Handled stops the key from going on
         ' to the control.
@@ -59,7 +59,7 @@ Partial Public Class f_VendaMetas
         End If
     End Sub
 
-    Private Sub f_DRE_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub f_VendaMetas_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         FuncoesForm.Skin_Form(Me, 12)
 
         ' Item size 1x1 hides the tab headers, so pages are changed only from code.

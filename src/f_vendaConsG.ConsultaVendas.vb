@@ -172,7 +172,7 @@ Partial Public Class f_vendaConsG
 
     End Sub
 
-    Private Sub f_DRE_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub f_vendaConsG_Activated(sender As Object, e As EventArgs) Handles Me.Activated
 
         ' Forces the width to 1275 and places the form relative to f_Principal on first show, or
         ' whenever the width has changed.
@@ -189,7 +189,7 @@ Partial Public Class f_vendaConsG
 
     End Sub
 
-    Private Sub f_DRE_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub f_vendaConsG_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
 
         ' ENTER - Simula o pressionar a tecla Tab
         If e.KeyChar = Chr(13) Then
@@ -495,7 +495,7 @@ Partial Public Class f_vendaConsG
 
     End Sub
 
-    Private Sub PN_BotaoFlat2_Click(sender As Object, e As EventArgs) Handles cmdFiltro.Click
+    Private Sub cmdFiltro_Click(sender As Object, e As EventArgs) Handles cmdFiltro.Click
 
         If Tab1.SelectedIndex = 0 Then
 
