@@ -234,7 +234,7 @@ Partial Public Class f_Condicional_Add
     End Sub
 
     Private Sub grdProd_CellContentDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellContentDoubleClick
-        Dim varIndex As Integer = e.ColumnIndex.ToString * 1
+        Dim varIndex As Integer = e.ColumnIndex
         Select Case grdProd.Columns(varIndex).Name
             Case "CodigoProduto"
                 f_Produtos.txtCodigo.Text = grdProd.Rows(grdProd.CurrentRow.Index).Cells("CodigoProduto").FormattedValue.ToString
@@ -244,7 +244,7 @@ Partial Public Class f_Condicional_Add
 
     Private Sub grdProd_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
         If f_Vendas_Add.Linha_Nova_Depois(grdProd, e, AddressOf grdProd_CellEndEdit) Then Exit Sub
-        Dim varIndex As Integer = e.ColumnIndex.ToString * 1
+        Dim varIndex As Integer = e.ColumnIndex
         Select Case grdProd.Columns(varIndex).Name
             Case "CodBarras"
                 ' A barcode cell ending in "*" sets the quantity instead of looking up a product.

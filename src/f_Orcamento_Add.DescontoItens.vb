@@ -127,7 +127,7 @@ Partial Public Class f_Orcamento_Add
     Private Sub grdProd_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles grdProd.CellBeginEdit
         Dim varColInt As Integer
         Dim varNome As String
-        varColInt = e.ColumnIndex.ToString * 1
+        varColInt = e.ColumnIndex
         varNome = grdProd.Columns(varColInt).Name
 
         If varNome = "ValorUnitario" Then
@@ -142,7 +142,7 @@ Partial Public Class f_Orcamento_Add
     Private Sub grdProd_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellContentDoubleClick
         Dim varColInt As Integer
         Dim varNome As String
-        varColInt = e.ColumnIndex.ToString * 1
+        varColInt = e.ColumnIndex
         varNome = grdProd.Columns(varColInt).Name
 
         If varNome = "CodigoProduto" Then
@@ -158,7 +158,7 @@ Partial Public Class f_Orcamento_Add
         If f_Vendas_Add.Linha_Nova_Depois(grdProd, e, AddressOf grdProd_CellEndEdit) Then Exit Sub
         Dim varColInt As Integer
         Dim varNome As String
-        varColInt = e.ColumnIndex.ToString * 1
+        varColInt = e.ColumnIndex
         varNome = grdProd.Columns(varColInt).Name
 
         If varNome = "CodBarras" Then

@@ -41,7 +41,7 @@ Partial Public Class f_Pagamentos
     End Sub
 
     Private Sub grdVencimentos_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdVencimentos.CellEndEdit
-        Dim index As Integer = e.ColumnIndex.ToString() * 1
+        Dim index As Integer = e.ColumnIndex
 
         Select Case grdVencimentos.Columns(index).Name
             Case "CodBarras"
@@ -531,7 +531,7 @@ Partial Public Class f_Pagamentos
 
     Private Sub grdVencimentos_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles grdVencimentos.CellBeginEdit
 
-        Dim index As Integer = e.ColumnIndex.ToString() * 1
+        Dim index As Integer = e.ColumnIndex
         Dim colName As String = sender.Columns(index).Name
 
         Select Case colName

@@ -8,9 +8,9 @@ Partial Public Class f_Vendas_ConsE
     '-----------------------------------------------------------------------------GRUPOS-----------------------------------------------------------------------------------------------
     'Filtro por grupos internos
     Private Sub grdG_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdG.CellContentDoubleClick
-        ' Round-trips the column index through a string back to an Integer. The column is then
-        ' matched by its header text, not its name, so renaming the header breaks the check.
-        Dim varNumcelula As Integer = e.ColumnIndex.ToString * 1
+        ' The column is matched by its header text, not its name, so renaming the header breaks
+        ' the check.
+        Dim varNumcelula As Integer = e.ColumnIndex
         Dim varGrid As Object
         varGrid = sender
         Dim varNomeColuna As String

@@ -408,7 +408,7 @@ Partial Public Class f_Vendas_ConsE
         End If
     End Sub
     Private Sub grdProd2_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdProd2.CellContentDoubleClick
-        Dim VCol As Integer = e.ColumnIndex.ToString * 1
+        Dim VCol As Integer = e.ColumnIndex
         Dim varNomeColuna As String = grdProd2.Columns(VCol).HeaderText
         ' Columns are matched by header text, so renaming a header disables opening the product.
         If varNomeColuna = "Cód. Prod." Or varNomeColuna = "Descrição" Then
@@ -446,7 +446,7 @@ Partial Public Class f_Vendas_ConsE
 
     Private Sub grdDet_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdDet.CellContentDoubleClick
         Dim varTipoBanco As String = f_Sobre.lblPadraoBD.Text
-        Dim VCol As Integer = e.ColumnIndex.ToString * 1
+        Dim VCol As Integer = e.ColumnIndex
         Dim varNomeColuna As String = sender.Columns(VCol).HeaderText
         ' The client record is opened only when the default database setting is not "nfe".
         If varNomeColuna = "Cliente" And varTipoBanco <> "nfe" Then
