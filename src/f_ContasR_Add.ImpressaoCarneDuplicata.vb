@@ -454,7 +454,6 @@ Partial Public Class f_ContasR_Add
         End If
     End Sub
 
-    '#100 - logomarca #
     Private Sub picIcone_Click(sender As Object, e As EventArgs) Handles picIcone.Click
         ' Export runs only when varVeltaTiaLocal is True.
         If varVeltaTiaLocal = True Then
