@@ -335,7 +335,7 @@ Partial Public Class f_CaixaDemonstrativo_Add
 
     Private Sub txtPContas_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtPContas.KeyDown
 
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             Procura_PConta()
         End If
 
@@ -380,7 +380,7 @@ Partial Public Class f_CaixaDemonstrativo_Add
 
     Private Sub txtCCusto_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtCCusto.KeyDown
 
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             Procura_CCusto()
         End If
 

@@ -463,8 +463,7 @@ Partial Public Class f_Caixa_FD_Cad
     End Sub
     '***************************************************************************************************
     Private Sub txtSql_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSql.KeyDown
-        ' Key code 13 is Enter.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             Dim dtRd As New DataTable
             Dim varSQL As String = ""
             ' The search covers every date and register in pagamentos, matching the reason text

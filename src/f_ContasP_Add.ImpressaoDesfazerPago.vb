@@ -336,7 +336,7 @@ Partial Public Class f_ContasP_Add
     End Sub
 
     Private Sub txtCCusto2_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtCCusto2.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtCCusto.Text = txtCCusto2.Text
             Call Procura_CCusto()
         End If
