@@ -179,9 +179,9 @@ Partial Public Class f_ContasP_Add
         ' Clientes.Codigo.
         If IsNumeric(txtCliente.Text) Then txtCliente.Text = Format(CDbl(txtCliente.Text) * 1, "000000")
         Dim varsql As String = "Select * from Clientes Where Codigo = @Codigo;"
-        Dim ADO_Insert As New MySql.Data.MySqlClient.MySqlDataAdapter(varsql, ADOCom)
-        ADO_Insert.SelectCommand.Parameters.AddWithValue("@Codigo", txtCliente.Text)
-        Dim myTable As New DataTable() : ADO_Insert.Fill(myTable)
+        Dim ADO_Cli As New MySql.Data.MySqlClient.MySqlDataAdapter(varsql, ADOCom)
+        ADO_Cli.SelectCommand.Parameters.AddWithValue("@Codigo", txtCliente.Text)
+        Dim myTable As New DataTable() : ADO_Cli.Fill(myTable)
         If myTable.Rows.Count > 0 Then
             lblCliente.Text = myTable.Rows.Item(0).Item("Nome").ToString
             txtCPF.Text = myTable.Rows.Item(0).Item("CPF").ToString
@@ -197,8 +197,8 @@ Partial Public Class f_ContasP_Add
         ' The register code is padded to three digits, e.g. "7" becomes "007".
         lblCaixaCod.Text = Format(CDbl(lblCaixaCod.Text) * 1, "000")
         Dim varsql As String = "Select * from Caixas Where CodigoLoja = '" & varVG_Empresa.CodigoLoja & "' and CodigoCaixa = '" & lblCaixaCod.Text & "';"
-        Dim ADO_Insert As New MySql.Data.MySqlClient.MySqlDataAdapter(varsql, ADOCom)
-        Dim myTable As New DataTable() : ADO_Insert.Fill(myTable)
+        Dim ADO_Caixa As New MySql.Data.MySqlClient.MySqlDataAdapter(varsql, ADOCom)
+        Dim myTable As New DataTable() : ADO_Caixa.Fill(myTable)
         If myTable.Rows.Count > 0 Then
             ' A PDV register without a linked main register is refused, and its labels stay empty.
             If myTable.Rows.Item(0).Item("TipoCaixa").ToString = "PDV - Atendimento" And myTable.Rows.Item(0).Item("CaixaVinculado").ToString = "" Then
