@@ -337,7 +337,7 @@ Proximo_Cone:
         f_Caixa_CC_Find.Select()
     End Sub
 
-    Private Sub PN_BotaoFlat3_Click_1(sender As System.Object, e As System.EventArgs) Handles PN_BotaoFlat3.Click
+    Private Sub PN_BotaoFlat3_Click(sender As System.Object, e As System.EventArgs) Handles PN_BotaoFlat3.Click
         Processa_Caixas()
         Processa_Caixa()
     End Sub

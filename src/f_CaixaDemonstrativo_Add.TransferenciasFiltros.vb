@@ -222,7 +222,7 @@ Partial Public Class f_CaixaDemonstrativo_Add
 
     End Sub
 
-    Private Sub PN_BotaoFlat3_Click(sender As System.Object, e As System.EventArgs) Handles cmdTransferencias.Click
+    Private Sub cmdTransferencias_Click(sender As System.Object, e As System.EventArgs) Handles cmdTransferencias.Click
 
         ' The button toggles between the transfer tab and the main tab; printing is offered only
         ' on the main tab.
