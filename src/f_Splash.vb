@@ -120,10 +120,10 @@ Public Class f_Splash
             f_Terminal.Verifica_Terminal()
             varLoop = varLoop + 1
             f_Terminal.GravaLogin()
-            Dim popcd As String = varVG_Empresa.CodigoLoja
+            Dim varCodigoLoja As String = varVG_Empresa.CodigoLoja
             ' An empty store code falls back to "000001".
-            If popcd = "" Then popcd = "000001"
-            varVG_EmpresaLocal = BancoDados.Config_VeltaTia("Empresa-Local", popcd, True, False, "*", "")
+            If varCodigoLoja = "" Then varCodigoLoja = "000001"
+            varVG_EmpresaLocal = BancoDados.Config_VeltaTia("Empresa-Local", varCodigoLoja, True, False, "*", "")
             If varVG_EmpresaLocal <> "000001" Then BancoDados.Empresa_Dados(BancoDados.Config_VeltaTia("Empresa-Local", "000001", True, False, "*", "")) ' Limpa
 
         End If
