@@ -164,7 +164,7 @@ Public Class f_vendaConsPg
     ''' </summary>
     Private Sub GeraGraficos()
         'Atribui variaveis   
-        Dim PHPZ As String = AFuncoes.App_Path & "\Relatorios\Vendas\PgtoSDadosP.html"
+        Dim BDadosP As String = AFuncoes.App_Path & "\Relatorios\Vendas\PgtoSDadosP.html"
         Dim BDados As String = AFuncoes.App_Path & "\Relatorios\Vendas\PgtoSDados.html"
         Dim BDadosD As String = AFuncoes.App_Path & "\Relatorios\Vendas\PgtoSDadosD.html"
 
@@ -174,7 +174,7 @@ Public Class f_vendaConsPg
         Dim BDadosDetalhes As String = AFuncoes.App_Path & "\Relatorios\Vendas\Detalhes.html"
 
         ''Começo de relatório
-        Dim objReader As New StreamReader(PHPZ)
+        Dim objReader As New StreamReader(BDadosP)
         ' A StreamWriter opened this way truncates the file, so each run replaces the previous
         ' page.
         Dim objWriter As New StreamWriter(PizzaP)
