@@ -636,11 +636,11 @@ TemAviso:
 		HTML = System.Text.RegularExpressions.Regex.Replace(HTML, "<.+?>", " ", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
 		HTML = System.Text.RegularExpressions.Regex.Replace(HTML, "\r\r+", vbCr + vbCr, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
 
-		Dim Lupn As String() = Microsoft.VisualBasic.Split("&Aacute; &aacute; &Acirc; &acirc; &acute; &AElig; &aelig; &Agrave; &agrave; &amp; &Aring; &aring; &Atilde; &atilde; &Auml; &auml; &brvbar; &Ccedil; &ccedil; &cedil; &cent; &copy; &curren; &deg; &divide; &Eacute; &eacute; &Ecirc; &ecirc; &Egrave; &egrave; &ETH; &eth; &Euml; &euml; &frac12; &frac14; &frac34; &gt; &Iacute; &iacute; &Icirc; &icirc; &iexcl; &Igrave; &igrave; &iquest; &Iuml; &iuml; &laquo; &lt; &macr; &micro; &middot; &nbsp; &not; &Ntilde; &ntilde; &Oacute; &oacute; &Ocirc; &ocirc; &Ograve; &ograve; &ordf; &ordm; &Oslash; &oslash; &Otilde; &otilde; &Ouml; &ouml; &para; &plusmn; &pound; &quot; &raquo; &reg; &sect; &shy; &sup1; &sup2; &sup3; &szlig; &THORN; &thorn; &times; &Uacute; &uacute; &Ucirc; &ucirc; &Ugrave; &ugrave; &uml; &Uuml; &uuml; &Yacute; &yacute; &yen; &yuml;", " ")
+		Dim FromItem As String() = Microsoft.VisualBasic.Split("&Aacute; &aacute; &Acirc; &acirc; &acute; &AElig; &aelig; &Agrave; &agrave; &amp; &Aring; &aring; &Atilde; &atilde; &Auml; &auml; &brvbar; &Ccedil; &ccedil; &cedil; &cent; &copy; &curren; &deg; &divide; &Eacute; &eacute; &Ecirc; &ecirc; &Egrave; &egrave; &ETH; &eth; &Euml; &euml; &frac12; &frac14; &frac34; &gt; &Iacute; &iacute; &Icirc; &icirc; &iexcl; &Igrave; &igrave; &iquest; &Iuml; &iuml; &laquo; &lt; &macr; &micro; &middot; &nbsp; &not; &Ntilde; &ntilde; &Oacute; &oacute; &Ocirc; &ocirc; &Ograve; &ograve; &ordf; &ordm; &Oslash; &oslash; &Otilde; &otilde; &Ouml; &ouml; &para; &plusmn; &pound; &quot; &raquo; &reg; &sect; &shy; &sup1; &sup2; &sup3; &szlig; &THORN; &thorn; &times; &Uacute; &uacute; &Ucirc; &ucirc; &Ugrave; &ugrave; &uml; &Uuml; &uuml; &Yacute; &yacute; &yen; &yuml;", " ")
 		Dim ToItem As String() = Microsoft.VisualBasic.Split("Á á Â â ´ Æ æ À à & Å å Ã ã Ä ä ¦ Ç ç ¸ ¢ © ¤ ° ÷ É é Ê ê È è Ð ð Ë ë ½ ¼ ¾ > Í í Î î ¡ Ì ì ¿ Ï ï « < ¯ µ •  ¬ Ñ ñ Ó ó Ô ô Ò ò ª º Ø ø Õ õ Ö ö ¶ ± £ "" » ® § ¬ ¹ ² ³ ß Þ þ × Ú ú Û û Ù ù ¨ Ü ü Ý ý ¥ ÿ", " ")
 
-		For I As Integer = 0 To Lupn.Length - 1
-			HTML = HTML.Replace(Lupn(I), ToItem(I))
+		For I As Integer = 0 To FromItem.Length - 1
+			HTML = HTML.Replace(FromItem(I), ToItem(I))
 		Next
 		HTML = HTML.Replace(vbCr, vbCrLf)
 
