@@ -143,8 +143,6 @@ Public Class f_FTP
 
         Dim infoArquivo As IO.FileInfo = New System.IO.FileInfo(Path_Local(varArquivo))
 
-        Dim girirFtp As String = "ftp://" & varServidorPNFTP & "/" & infoArquivo.Name
-
         If varSistemaVersao = "cusco" And varTela <> "XML2" Then Grava_Log_Net("FTP", "upload-arq", "", varArquivo)
         Dim reqFTP As Net.FtpWebRequest
         ' Create an Ftp Request
