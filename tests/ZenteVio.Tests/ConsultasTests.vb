@@ -25,7 +25,7 @@ Public Class ConsultasTests
         End Using
     End Function
 
-    ' 27. Abre com as vendas do dia (horas lidas dos seletores), desenha os dois gráficos e a lista de
+    ' Abre com as vendas do dia (horas lidas dos seletores), desenha os dois gráficos e a lista de
     ' produtos que vai para a planilha tem todos os produtos.
     <Fact>
     Public Sub Operacoes_realizadas_abrem_com_as_vendas_do_dia()

@@ -84,7 +84,7 @@ Public Class StockJobsTests
         Return varArquivo
     End Function
 
-    ' 19. Entrada de compra pelo XML do fornecedor: grava fiscalc/fiscali, dá entrada no estoque e
+    ' Entrada de compra pelo XML do fornecedor: grava fiscalc/fiscali, dá entrada no estoque e
     ' passa o vencimento para o contas a pagar.
     <Fact>
     Public Sub Compra_pelo_XML_grava_a_nota_da_entrada_no_estoque_e_abre_o_contas_a_pagar()
@@ -135,7 +135,7 @@ Public Class StockJobsTests
         End Using
     End Sub
 
-    ' 27. Operações realizadas: filtros por cliente e produto, reabrir a venda e excluí-la.
+    ' Operações realizadas: filtros por cliente e produto, reabrir a venda e excluí-la.
     <Fact>
     Public Sub Operacoes_realizadas_filtram_reabrem_e_excluem_a_venda()
         Prepara()
@@ -182,7 +182,7 @@ Public Class StockJobsTests
         End Using
     End Sub
 
-    ' 28. Resumo do dia (Meu dia): vendas do dia por grupo de produtos e por vendedor.
+    ' Resumo do dia (Meu dia): vendas do dia por grupo de produtos e por vendedor.
     <Fact>
     Public Sub Resumo_do_dia_soma_as_vendas_por_grupo()
         Prepara()
@@ -211,7 +211,7 @@ Public Class StockJobsTests
         End Using
     End Sub
 
-    ' 29. Vendas do mês: calendário do mês com o total, vendas por grupo no período e por vendedor.
+    ' Vendas do mês: calendário do mês com o total, vendas por grupo no período e por vendedor.
     <Fact>
     Public Sub Vendas_do_mes_montam_o_calendario_e_o_total()
         Prepara()
@@ -254,7 +254,7 @@ Public Class StockJobsTests
         End Using
     End Sub
 
-    ' 30. Vendas detalhadas: filtro pelo cliente e total.
+    ' Vendas detalhadas: filtro pelo cliente e total.
     <Fact>
     Public Sub Vendas_detalhadas_listam_as_vendas_do_cliente()
         Prepara()
@@ -305,7 +305,7 @@ Public Class StockJobsTests
         End Using
     End Sub
 
-    ' 31. Pontos de clientes: melhores clientes; a premiação pede ao menos 3 vendas e marca as escolhidas.
+    ' Pontos de clientes: melhores clientes; a premiação pede ao menos 3 vendas e marca as escolhidas.
     <Fact>
     Public Sub Pontos_de_clientes_premiam_com_tres_vendas()
         Prepara()
@@ -338,7 +338,7 @@ Public Class StockJobsTests
         End Using
     End Sub
 
-    ' 32. Vendas por forma de pagamento: resumo do mês e detalhe por dia.
+    ' Vendas por forma de pagamento: resumo do mês e detalhe por dia.
     <Fact>
     Public Sub Vendas_por_pagamento_somam_o_mes_por_forma()
         Prepara()
@@ -368,7 +368,7 @@ Public Class StockJobsTests
         End Using
     End Sub
 
-    ' 35. Inventário: a contagem lançada grava produtos_inventario e acerta o estoque.
+    ' Inventário: a contagem lançada grava produtos_inventario e acerta o estoque.
     <Fact>
     Public Sub Contagem_de_estoque_grava_o_inventario_e_acerta_o_estoque()
         Prepara()
@@ -429,7 +429,7 @@ Public Class StockJobsTests
         End Using
     End Sub
 
-    ' 36. Balanças: arquivos do KW (clientes e produtos), tabela de preços do Gertec e vendas do KW.
+    ' Balanças: arquivos do KW (clientes e produtos), tabela de preços do Gertec e vendas do KW.
     <Fact>
     Public Sub Balancas_geram_os_arquivos_do_KW_e_do_Gertec()
         Prepara()
@@ -506,7 +506,7 @@ Public Class StockJobsTests
 
     ' --- Regras e caminhos de erro em que as tarefas acima se apoiam ---
 
-    ' 19. Compra digitada à vista: o custo leva frete e IPI e tira o desconto; o total vai inteiro
+    ' Compra digitada à vista: o custo leva frete e IPI e tira o desconto; o total vai inteiro
     ' para o contas a pagar.
     <Fact>
     Public Sub Compra_digitada_calcula_o_custo_e_passa_o_total_a_vista()
@@ -726,7 +726,7 @@ Public Class StockJobsTests
         Return varTela
     End Function
 
-    ' 35. Etiquetas "PDF - Argox": uma etiqueta por unidade pedida de cada produto.
+    ' Etiquetas "PDF - Argox": uma etiqueta por unidade pedida de cada produto.
     <Fact>
     Public Sub Etiquetas_PDF_Argox_saem_na_quantidade_pedida()
         Prepara()
@@ -747,7 +747,7 @@ Public Class StockJobsTests
         Assert.Equal(2 * 2, varTextos.Where(Function(x) x = "600102").Count)
     End Sub
 
-    ' 35. Etiquetas "Html - A4": a folha é gravada; sem impressora o trabalho para ali com aviso e a
+    ' Etiquetas "Html - A4": a folha é gravada; sem impressora o trabalho para ali com aviso e a
     ' tela fica.
     <Fact>
     Public Sub Etiquetas_A4_gravam_a_folha_e_param_sem_impressora()
@@ -765,7 +765,7 @@ Public Class StockJobsTests
         End Using
     End Sub
 
-    ' 35. Contagem: a lista do grupo segue as opções da tela; o relatório de promoção a deixa só com
+    ' Contagem: a lista do grupo segue as opções da tela; o relatório de promoção a deixa só com
     ' os produtos em promoção, e gravar uma contagem vazia não traz os produtos ativos.
     <Fact>
     Public Sub Contagem_lista_o_grupo_pelas_opcoes_e_pela_promocao()
@@ -795,7 +795,7 @@ Public Class StockJobsTests
         End Using
     End Sub
 
-    ' 35. Estoque mínimo: média de venda por dia do período vezes o fator K, gravada no produto.
+    ' Estoque mínimo: média de venda por dia do período vezes o fator K, gravada no produto.
     <Fact>
     Public Sub Estoque_minimo_calcula_pela_venda_media_e_grava()
         Prepara()
