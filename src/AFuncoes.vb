@@ -1855,8 +1855,7 @@ TemAviso:
 		Using m As IO.MemoryStream = New IO.MemoryStream()
 			image.Save(m, formato)
 			Dim imageBytes As Byte() = m.ToArray()
-			Dim base64String As String = Convert.ToBase64String(imageBytes)
-			Return base64String
+			Return Convert.ToBase64String(imageBytes)
 		End Using
 
 	End Function
