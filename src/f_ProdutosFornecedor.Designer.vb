@@ -112,8 +112,8 @@ Partial Class f_ProdutosFornecedor
     Friend WithEvents chkVendasM As CheckBox
 
     Private varShow As Boolean
-    Private ax As Single
-    Private ay As Single
+    Private varMouseX As Single
+    Private varMouseY As Single
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

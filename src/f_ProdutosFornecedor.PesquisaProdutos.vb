@@ -441,11 +441,11 @@ Inicio:
         ' With no button pressed the grab point is recorded; while dragging, the form moves by the
         ' mouse offset from that point.
         If e.Button = 0 Then
-            ax = e.X
-            ay = e.Y
+            varMouseX = e.X
+            varMouseY = e.Y
         Else
-            Me.Left = Me.Left + (e.X - ax)
-            Me.Top = Me.Top + (e.Y - ay)
+            Me.Left = Me.Left + (e.X - varMouseX)
+            Me.Top = Me.Top + (e.Y - varMouseY)
         End If
     End Sub
     Private Sub cmdAtualizar_Click(sender As Object, e As EventArgs) Handles cmdAtualizar.Click

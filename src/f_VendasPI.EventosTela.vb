@@ -513,12 +513,12 @@ Partial Public Class f_VendasPI
             ' With no button pressed, this stores where the mouse sits on the label. While
             ' dragging, the form moves by the difference. Because the label moves with the form,
             ' the stored offset stays valid.
-            ac = e.X
-            ad = e.Y
+            varMouseX = e.X
+            varMouseY = e.Y
             Exit Sub
         End If
-        Me.Left = Me.Left + (e.X - ac)
-        Me.Top = Me.Top + (e.Y - ad)
+        Me.Left = Me.Left + (e.X - varMouseX)
+        Me.Top = Me.Top + (e.Y - varMouseY)
 
     End Sub
 

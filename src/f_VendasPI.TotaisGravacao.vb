@@ -160,8 +160,8 @@ Partial Public Class f_VendasPI
 #Region "Totais, conferência e gravação"
 
     ' Ponto onde o mouse pegou LblVersaoCO para arrastar a tela.
-    Private ac As Single
-    Private ad As Single
+    Private varMouseX As Single
+    Private varMouseY As Single
 
     Public Sub Calcula_Total(ByVal varRecalculaItens As Boolean, ByVal varRecalculaDesconto As Boolean)
         f_Vendas_Add.Calcula_TotalGrade(grdProd, varRecalculaItens, varRecalculaDesconto, lblTotalFinal, lblDescontoItens, txtDesconto, lblTotalServicos, lblFTotalBruto, lblTotCusto, lblLucro, lblTribAproximado)

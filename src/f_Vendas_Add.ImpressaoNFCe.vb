@@ -488,21 +488,21 @@ Re_ImprimeFim:
         Efect_Form(Me, "Minimize", "D")
     End Sub
 
-    Private ai As Single
-    Private aj As Single
+    Private varMouseX As Single
+    Private varMouseY As Single
 
     Private Sub barTitulo_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles barTitulo.MouseMove
 
-        ' The window cannot be dragged in checkout mode. ai/aj hold the point where the button was
-        ' pressed.
+        ' The window cannot be dragged in checkout mode. varMouseX/varMouseY hold the point where the
+        ' button was pressed.
         If varCheckOut Then Exit Sub
 
         If e.Button = Windows.Forms.MouseButtons.None Then
-            ai = e.X
-            aj = e.Y
+            varMouseX = e.X
+            varMouseY = e.Y
         Else
-            Me.Left = Me.Left + (e.X - ai)
-            Me.Top = Me.Top + (e.Y - aj)
+            Me.Left = Me.Left + (e.X - varMouseX)
+            Me.Top = Me.Top + (e.Y - varMouseY)
         End If
 
     End Sub

@@ -2,8 +2,8 @@ Imports System.IO
 Imports MySql.Data.MySqlClient
 Public Class f_vendaConsPg
     'Barra de titulo 
-    Dim aa As Single
-    Dim ab As Single
+    Dim varMouseX As Single
+    Dim varMouseY As Single
 
     Dim varShow As Boolean = True
 
@@ -28,11 +28,11 @@ Public Class f_vendaConsPg
     Private Sub barTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseMove
 
         If e.Button = Windows.Forms.MouseButtons.None Then
-            aa = e.X
-            ab = e.Y
+            varMouseX = e.X
+            varMouseY = e.Y
         Else
-            Me.Left = Me.Left + (e.X - aa)
-            Me.Top = Me.Top + (e.Y - ab)
+            Me.Left = Me.Left + (e.X - varMouseX)
+            Me.Top = Me.Top + (e.Y - varMouseY)
         End If
     End Sub
     Private Sub f_vendaConsG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
