@@ -2,19 +2,19 @@ Public Class f_CadastroSimples_Cad
 
     Private varShow As Boolean = True
 
-    Private Sub f_Caixas_Cad_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub f_CadastroSimples_Cad_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         If varShow Or Me.Height <> 505 Then
             Efect_Form(Me, "OpacyON", "D")
             varShow = False
         End If
     End Sub
 
-    Private Sub f_Caixas_Cad_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub f_CadastroSimples_Cad_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview lets the form see Escape before the focused control.
         If e.KeyChar = Chr(27) Then cmdCancelar.PerformClick()
     End Sub
 
-    Private Sub f_GrupoFiscal_Cad_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub f_CadastroSimples_Cad_Load(sender As Object, e As EventArgs) Handles Me.Load
         Skin_Form(Me, 6)
     End Sub
 

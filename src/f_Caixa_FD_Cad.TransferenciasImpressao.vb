@@ -128,7 +128,7 @@ Partial Public Class f_Caixa_FD_Cad
         AFuncoes.TextBoxMoeda(sender)
     End Sub
     '***************************************************************************************************
-    Private Sub cmdFindCaixa_Click(sender As Object, e As EventArgs) Handles cmdCaixaFind.Click
+    Private Sub cmdCaixaFind_Click(sender As Object, e As EventArgs) Handles cmdCaixaFind.Click
         f_Caixas_Find.Show()
         ' Tells the shared find form which field to fill. "Caixa-FD-Dest" is used for the
         ' destination.

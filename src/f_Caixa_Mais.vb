@@ -55,7 +55,7 @@ Public Class f_Caixa_Mais
         f_Caixa_PC_Find.Select()
     End Sub
 
-    Private Sub cmdHistorico_Click(sender As Object, e As EventArgs) Handles cmdDemonstrativo.Click
+    Private Sub cmdDemonstrativo_Click(sender As Object, e As EventArgs) Handles cmdDemonstrativo.Click
         f_CaixaDemonstrativo_Add.Show()
         f_CaixaDemonstrativo_Add.Select()
     End Sub

@@ -2,14 +2,14 @@ Imports System.Drawing.Drawing2D
 Public Class f_ConfigServidor
     Dim varShow As Boolean = False
 
-    Private Sub f_Atualizacoes_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub f_ConfigServidor_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         If varShow = True Or Me.Height <> 505 Then
             Call FuncoesForm.Efect_Form(Me, "OpacyON", "D")
             varShow = False
         End If
     End Sub
 
-    Private Sub f_Atualizacoes_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub f_ConfigServidor_Load(sender As Object, e As EventArgs) Handles Me.Load
         Call FuncoesForm.Skin_Form(Me, 10)
 
         ' Shrinks the tab headers so pages are switched from code through SelectedIndex.

@@ -8,7 +8,7 @@ Public Class f_FindGeral
     Public varWhereG As String
     Dim varShow As Boolean = True
 #End Region
-    Private Sub f_GrupoFiscal_Find_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub f_FindGeral_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' The slide-in effect runs only on the first activation; later ones just refocus the
         ' search box.
         If varShow = True Then

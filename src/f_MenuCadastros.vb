@@ -12,14 +12,14 @@ Public Class f_MenuCadastros
     ''' Activated fires each time the form regains focus. varShow limits the entry effect to the
     ''' first activation.
     ''' </summary>
-    Private Sub f_MenuMeuDia_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub f_MenuCadastros_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         If varShow = True Then
             FuncoesForm.Efect_Form(Me, "Left", "M")
             varShow = False
         End If
     End Sub
 
-    Private Sub f_MenuMeuDia_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub f_MenuCadastros_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SetStyle(ControlStyles.SupportsTransparentBackColor, True)
 
         ' Skin colours replace the designer colours. Hover and pressed share one colour.

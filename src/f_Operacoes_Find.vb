@@ -99,7 +99,7 @@ Public Class f_Operacoes_Find
         Call Efect_Form(Me, "OpacyOff", "D")
     End Sub
 
-    Private Sub f_Clientes_Find_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub f_Operacoes_Find_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call Skin_Form(Me, 6)
         Call Procura_Registros()
     End Sub

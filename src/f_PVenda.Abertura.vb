@@ -2,7 +2,7 @@ Partial Public Class f_PVenda
     Inherits System.Windows.Forms.Form
 
 #Region "Variaveis"
-    Private Sub f_Orcamento_Add_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub f_PVenda_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' Activated fires every time the form regains focus. The reset only runs when varShow is
         ' set or the height is not 505, and never while varMaximizar is True.
         If (varShow Or Me.Height <> 505) And varMaximizar = False Then
@@ -22,7 +22,7 @@ Partial Public Class f_PVenda
 #End Region
 
 #Region "Atalhos Teclado"
-    Private Sub f_Orcamento_Add_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub f_PVenda_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Then   ''Procurar Produtos
             cmdProdutosFind.PerformClick()
         End If
@@ -44,7 +44,7 @@ Partial Public Class f_PVenda
 #End Region
 
 #Region "Form load"
-    Private Sub f_Orcamento_Add_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub f_PVenda_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         If Usuario_Acesso("PreVenda", 1, AFuncoes.varSNO.S, "") = False Then
             Me.Dispose()

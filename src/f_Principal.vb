@@ -7,7 +7,7 @@ Public Class f_Principal
     Dim varPedeSenha As Boolean = False
 
 
-    Private Sub Form1_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub f_Principal_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         varMPAtivado = True
         ' varShow makes this block run on the first activation only.
         If varShow Then
@@ -25,7 +25,7 @@ Public Class f_Principal
     End Sub
 
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub f_Principal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 
         Me.Top = 0

@@ -5,7 +5,7 @@ Public Class f_Produtos_CalcPV
     Dim mousey As Integer
     Dim varShow As Boolean = True
 
-    Private Sub f_Caixas_Cad_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub f_Produtos_CalcPV_Activated(sender As Object, e As EventArgs) Handles Me.Activated
 
         ' The fade runs on first activation and again whenever the height is not 505.
         If varShow = True Or Me.Height <> 505 Then
@@ -18,7 +18,7 @@ Public Class f_Produtos_CalcPV
 
     End Sub
 
-    Private Sub f_Caixas_Cad_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub f_Produtos_CalcPV_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
 
         If e.KeyChar = ChrW(Keys.Escape) Then
 
@@ -26,7 +26,7 @@ Public Class f_Produtos_CalcPV
 
     End Sub
 
-    Private Sub f_GrupoFiscal_Cad_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub f_Produtos_CalcPV_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Skin_Form(Me, 7)
 

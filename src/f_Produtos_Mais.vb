@@ -15,7 +15,7 @@ Public Class f_Produtos_Mais
         Efect_Form(Me, "Up", "D")
     End Sub
 
-    Private Sub f_Vendas_Mais_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub f_Produtos_Mais_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Skin_Form(Me, 4)
 
         cmdIntegracao.BackColor = Skin_Cor(6, 5)
@@ -59,7 +59,7 @@ Public Class f_Produtos_Mais
         f_ProdutosFornecedor.Select()
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles cmdKw.Click
+    Private Sub cmdKw_Click(sender As System.Object, e As System.EventArgs) Handles cmdKw.Click
         f_Balancas_Cad.tabI.SelectedIndex = 2
         f_Balancas_Cad.Show()
         f_Balancas_Cad.Select()

@@ -6,7 +6,7 @@ Public Class f_Produtos_NCM_Find
     Private Shared ReadOnly fonteCodigo As New Drawing.Font("Segoe UI", 8, FontStyle.Italic)
     Private Shared ReadOnly fonteDescricao As New Drawing.Font("Segoe UI", 10, FontStyle.Italic)
 
-    Private Sub f_Produtos_Find_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub f_Produtos_NCM_Find_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' The entry effect runs only on the first activation.
         If varShow = True Then
             Efect_Form(Me, "Down", "D")
@@ -70,7 +70,7 @@ Public Class f_Produtos_NCM_Find
     End Sub
 
 
-    Private Sub f_Produtos_Find_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub f_Produtos_NCM_Find_Load(sender As Object, e As EventArgs) Handles Me.Load
         Skin_Form(Me, 6)
     End Sub
 

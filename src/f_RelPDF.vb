@@ -10,7 +10,7 @@ Public Class f_RelPDF
     Public varArquivo As String
     Public varPaginado As Boolean = True
 
-    Private Sub f_Atualizacoes_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub f_RelPDF_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' This runs on the first activation and on any activation while the width is not 1350.
         If varShow = True Or Me.Width <> 1350 Then
             FuncoesForm.Efect_Form(Me, "OpacyON", "C")
@@ -39,7 +39,7 @@ Public Class f_RelPDF
         End If
     End Sub
 
-    Private Sub f_Atualizacoes_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub f_RelPDF_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         FuncoesForm.Skin_Form(Me, 10)
 
     End Sub

@@ -6,7 +6,7 @@ Public Class f_Relatorio
     Public varPaginado As Boolean = True
 
 
-    Private Sub f_Atualizacoes_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
+    Private Sub f_Relatorio_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         ' Runs on the first activation, and again whenever the width differs from the designed
         ' 1350, so the current page is reloaded.
         If varShow Or (Me.Width <> 1350) Then
@@ -36,7 +36,7 @@ Public Class f_Relatorio
 
         End If
     End Sub
-    Private Sub f_Atualizacoes_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub f_Relatorio_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         FuncoesForm.Skin_Form(Me, 10)
     End Sub
 

@@ -134,7 +134,7 @@ Partial Public Class f_SPED
         Pesquisa_C100E()
     End Sub
 
-    Private Sub cmdContagem_Click(sender As Object, e As EventArgs) Handles cmdVerificaNCM.Click
+    Private Sub cmdVerificaNCM_Click(sender As Object, e As EventArgs) Handles cmdVerificaNCM.Click
         ' Verificar NCM x CST
         Dim Tabela As New DataTable
 

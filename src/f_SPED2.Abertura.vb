@@ -37,7 +37,7 @@ Partial Public Class f_SPED2
 
 #End Region
 
-    Private Sub f_SPED_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub f_SPED2_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' The effect runs on the first activation, or whenever the width is not 1350, for example
         ' after the minimize button shrank it to 200.
         If varShow = True Or Not Me.Width = 1350 Then
@@ -46,7 +46,7 @@ Partial Public Class f_SPED2
         End If
     End Sub
 
-    Private Sub f_SPED_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub f_SPED2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Opening this screen needs level 1 access to "SPED"; without it the form is disposed.
         If AFuncoes.Usuario_Acesso("SPED", 1, AFuncoes.varSNO.S, "") = False Then Me.Dispose() : Exit Sub
         FuncoesForm.Skin_Form(Me, 3)

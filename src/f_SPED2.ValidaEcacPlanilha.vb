@@ -187,7 +187,7 @@ Partial Public Class f_SPED2
 
     End Sub
 
-    Private Sub cmdContagem_Click(sender As Object, e As EventArgs) Handles cmdVerificaNCM.Click
+    Private Sub cmdVerificaNCM_Click(sender As Object, e As EventArgs) Handles cmdVerificaNCM.Click
 
         Dim varString As String
 

@@ -17,7 +17,7 @@ Public Class f_Splash
 
     End Sub
 
-    Private Sub f_Sobre_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub f_Splash_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Af_Fontes.Fontes_PDF() ' fontes de todos os PDFs, antes do primeiro
 
         ' Keeps the text after the first space of the about-form label, e.g. "Versão Gold" gives

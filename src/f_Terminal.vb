@@ -5,14 +5,14 @@ Public Class f_Terminal
     Dim varShow As Boolean = True
     Dim varTipoLiberacaoNet As String
 
-    Private Sub f_Sobre_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub f_Terminal_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         If varShow = True Or Not Me.Height = 505 Then
             Efect_Form(Me, "OpacyON", "D")
             varShow = False
         End If
     End Sub
 
-    Private Sub f_Sobre_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub f_Terminal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Skin_Form(Me, 0)
         Identifica_Terminal()
         Verifica_Terminal()

@@ -16,7 +16,7 @@ Imports System.Security.Principal
 Partial Public Class f_VendasPI
     Inherits System.Windows.Forms.Form
 
-    Private Sub f_Vendas_Add_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub f_VendasPI_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
         If BancoDados.varVeltaTiaLocal Then cmdFindVendas.Visible = True
         ' Without sale-entry access, the form is disposed before any setup runs.

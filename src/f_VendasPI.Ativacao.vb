@@ -4,14 +4,14 @@ Partial Public Class f_VendasPI
     ' A abertura do primeiro Activated roda quando a tela aparece: mostrada como filha num painel
     ' (openChildForm, f_Principal2) ela não recebe Activated, e no Mono ele vem só depois do Show.
     Private Sub f_VendasPI_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
-        If Me.Visible And varShow Then f_Vendas_Add_Activated(sender, e)
+        If Me.Visible And varShow Then f_VendasPI_Activated(sender, e)
     End Sub
 
     ''' <summary>
     ''' Runs on every activation, so the access check repeats each time; if it fails, the form is
     ''' hidden and nothing else runs.
     ''' </summary>
-    Private Sub f_Vendas_Add_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub f_VendasPI_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Dim bt As String = "LancarVendas"
         Dim bseq As Integer = 1
         If Usuario_Acesso(bt, bseq, varSNO.S, "") Then
@@ -55,7 +55,7 @@ Partial Public Class f_VendasPI
 
     End Sub
 
-    Private Sub f_Vendas_Add_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub f_VendasPI_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Then cmdProdutosFind.PerformClick()
         If e.KeyCode = Keys.F2 Then cmdClientesFind.PerformClick()
         If e.KeyCode = Keys.F3 Then

@@ -49,7 +49,7 @@ Partial Public Class f_Vendas_ConsE
     Private Sub txtCliente_LostFocus(sender As Object, e As EventArgs) Handles txtCliente.LostFocus
         Procura_Cliente()
     End Sub
-    Private Sub cmdDateFim_ValueChanged(sender As Object, e As EventArgs) Handles cmdDataFim.ValueChanged
+    Private Sub cmdDataFim_ValueChanged(sender As Object, e As EventArgs) Handles cmdDataFim.ValueChanged
         Processa_VendasG()
     End Sub
     Private Sub cmdProdutos_Click(sender As Object, e As EventArgs) Handles cmdProdutos.Click

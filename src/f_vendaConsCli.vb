@@ -16,7 +16,7 @@ Public Class f_vendaConsCli
         fonteEstorno.Dispose()
     End Sub
 
-    Private Sub f_vendaConsG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub f_vendaConsCli_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         If varSistemaVersao = "prime" Then
             cmdFiltro.Visible = False
@@ -93,7 +93,7 @@ Public Class f_vendaConsCli
         Me.Top = Me.Top + (e.Y - PosFormY)
     End Sub
 
-    Private Sub f_DRE_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+    Private Sub f_vendaConsCli_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
         ' This runs on the first activation and whenever the width has changed, restoring the
         ' width and placing the form relative to f_Principal.
         If varShow = True Or Not Me.Width = 1275 Then
@@ -104,7 +104,7 @@ Public Class f_vendaConsCli
         End If
     End Sub
 
-    Private Sub f_DRE_KeyPress(sender As Object, e As KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub f_vendaConsCli_KeyPress(sender As Object, e As KeyPressEventArgs) Handles MyBase.KeyPress
         If e.KeyChar = Chr(13) Then
 
             Dim car As Control = sender
@@ -375,7 +375,7 @@ Public Class f_vendaConsCli
         End Try
     End Sub
 
-    Private Sub PN_BotaoFlat2_Click(sender As Object, e As EventArgs) Handles cmdFiltro.Click
+    Private Sub cmdFiltro_Click(sender As Object, e As EventArgs) Handles cmdFiltro.Click
 
         If Tab1.SelectedIndex = 0 Then
             Tab1.SelectedIndex = 1
@@ -470,7 +470,7 @@ Public Class f_vendaConsCli
 
     End Sub
 
-    Private Sub PN_BotaoFlat2_Click_1(sender As Object, e As EventArgs) Handles PN_BotaoFlat2.Click
+    Private Sub PN_BotaoFlat2_Click(sender As Object, e As EventArgs) Handles PN_BotaoFlat2.Click
 
         If Tab1.SelectedIndex = 0 Then
             Tab1.SelectedIndex = 2

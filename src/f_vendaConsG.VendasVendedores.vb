@@ -335,7 +335,7 @@ Partial Public Class f_vendaConsG
         Next i
     End Sub
 
-    Private Sub PN_BotaoFlat2_Click_1(sender As Object, e As EventArgs) Handles PN_BotaoFlat2.Click
+    Private Sub PN_BotaoFlat2_Click(sender As Object, e As EventArgs) Handles PN_BotaoFlat2.Click
         Procura_Vendas_Vendedores()
     End Sub
 

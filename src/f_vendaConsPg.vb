@@ -35,7 +35,7 @@ Public Class f_vendaConsPg
             Me.Top = Me.Top + (e.Y - varMouseY)
         End If
     End Sub
-    Private Sub f_vendaConsG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub f_vendaConsPg_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' ShowUpDown turns the picker into a spinner instead of a calendar drop-down.
         dtpResumos.ShowUpDown = True
         dtpDetalhes.ShowUpDown = True

@@ -1,7 +1,7 @@
 Public Class pPreModal
     Public varForm As Form
     Dim varSituacao As Integer = 0
-    Private Sub f_PreModal_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+    Private Sub pPreModal_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
         Me.Top = 0
         Me.Left = 0
         Me.Height = Screen.PrimaryScreen.WorkingArea.Height

@@ -312,7 +312,7 @@ Public Class FiscalJobsTests
             Abre(varTela)
             varTela.cmdMesAno.Value = New Date(2021, 2, 15)
             varTela.lstErros.Items.Clear()
-            Evento(varTela, "cmdContagem_Click")
+            Evento(varTela, "cmdVerificaNCM_Click")
             Dim varAvisos As List(Of String) = varTela.lstErros.Items.Cast(Of Object).Select(Function(x) x.ToString).ToList
             Assert.Contains("- CST de PIS divergente do NCM no produto : 500150", varAvisos)
             Assert.DoesNotContain("- CST de PIS divergente do NCM no produto : 500151", varAvisos)

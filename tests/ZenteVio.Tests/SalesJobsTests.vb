@@ -245,7 +245,7 @@ Public Class SalesJobsTests
         Prepara()
         Using r As New Respostas(DialogResult.Yes)
             Dim varPV As f_PVenda = Forms.f_PVenda
-            Abre(varPV, "f_Orcamento_Add_Activated")
+            Abre(varPV)
             varPV.txtCliente.Text = "800001"
             Evento(varPV, "txtCliente_KeyPress", varPV.txtCliente, New KeyPressEventArgs(Chr(13)))
             Digita(varPV, varPV.grdProd, 0, "CodigoProduto", "800001")
@@ -362,7 +362,7 @@ Public Class SalesJobsTests
             Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "800001")
             Digita(varTela, varTela.grdProd, 0, "Quantidade", "5")
             Assert.Equal("50,00", varTela.lblTotalFinal.Text)
-            Evento(varTela, "f_Vendas_Add_KeyDown", varTela, New KeyEventArgs(Keys.F5))
+            Evento(varTela, "f_VendasPI_KeyDown", varTela, New KeyEventArgs(Keys.F5))
             Forms.f_Pagamentos.txtDinheiro.Text = "50,00"
             Evento(Forms.f_Pagamentos, "txtDinheiro_KeyPress", Forms.f_Pagamentos.txtDinheiro, New KeyPressEventArgs(Chr(13))) : System.Windows.Forms.Application.DoEvents()
             varTela.btnGravar.PerformClick()
@@ -446,7 +446,7 @@ Public Class SalesJobsTests
             For Each varTela As Form In {Forms.f_Orcamento_Add, Forms.f_PVenda}
                 Dim Tela = Function(varNome As String) CObj(varTela.Controls.Find(varNome, True)(0))
                 Dim varGrade As DataGridView = Tela("grdProd")
-                Abre(varTela, "f_Orcamento_Add_Activated")
+                Abre(varTela)
                 Digita(varTela, varGrade, 0, "CodigoProduto", "800001")
                 Digita(varTela, varGrade, 1, "CodigoProduto", "800003")
                 Tela("cmdGravar").PerformClick()
