@@ -86,7 +86,7 @@ Partial Public Class f_Clientes_Cad
     Private Sub grdDep_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdDep.CellEndEdit
 
         ' sender is the grid. Its members are reached late-bound, which needs Option Strict off.
-        Dim vCol As Integer = e.ColumnIndex.ToString * 1
+        Dim vCol As Integer = e.ColumnIndex
         Dim varNomeCol As String = sender.Columns(vCol).Name
 
         If varNomeCol = "depCodigo" Then
@@ -368,7 +368,7 @@ Partial Public Class f_Clientes_Cad
 
     Private Sub grdRefP_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdRefP.CellEndEdit
 
-        Dim vCol As Integer = e.ColumnIndex.ToString * 1
+        Dim vCol As Integer = e.ColumnIndex
         Dim varNomeCol As String = sender.Columns(vCol).Name
 
         If varNomeCol = "rpCodigo" Then
@@ -464,7 +464,7 @@ Partial Public Class f_Clientes_Cad
     Private Sub grdTelefone_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdTelefone.CellEndEdit
         If f_Vendas_Add.Linha_Nova_Depois(grdTelefone, e, AddressOf grdTelefone_CellEndEdit) Then Exit Sub
 
-        Dim vCol As Integer = e.ColumnIndex.ToString * 1
+        Dim vCol As Integer = e.ColumnIndex
         Dim varNomeCol As String = sender.Columns(vCol).Name
 
         If varNomeCol = "Telefone" Then

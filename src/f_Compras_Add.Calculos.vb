@@ -156,7 +156,7 @@ Partial Public Class f_Compras_Add
         If f_Vendas_Add.Linha_Nova_Depois(grdProd, e, AddressOf grdProd_CellEndEdit) Then Exit Sub
 
         ' Branching is by column name, so reordering columns does not change behaviour.
-        Dim varColuna As Integer = e.ColumnIndex.ToString() * 1
+        Dim varColuna As Integer = e.ColumnIndex
         Dim varColunaName As String = grdProd.Columns(varColuna).Name
 
         'Codigo de Barra

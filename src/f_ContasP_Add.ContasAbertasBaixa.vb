@@ -90,7 +90,7 @@ Partial Public Class f_ContasP_Add
         If e.ColumnIndex < 0 Then Exit Sub
         ' The column index round-trips through a string and back to Integer by implicit
         ' conversion.
-        Dim intColuna As Integer = e.ColumnIndex.ToString * 1
+        Dim intColuna As Integer = e.ColumnIndex
         Dim strColuna As String = sender.Columns(intColuna).Name
 
         If sender.Rows.Count = 0 Then
@@ -117,7 +117,7 @@ Partial Public Class f_ContasP_Add
     End Sub
 
     Private Sub grdAbertas_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdAbertas.CellEndEdit
-        Dim intColuna As Integer = e.ColumnIndex.ToString * 1
+        Dim intColuna As Integer = e.ColumnIndex
         Dim strColuna As String = grdAbertas.Columns(intColuna).Name
         If strColuna = "ValorParcela" Then
             grdAbertas.Rows(grdAbertas.CurrentRow.Index).Cells("ValorParcela").Style.ForeColor = Color.Black

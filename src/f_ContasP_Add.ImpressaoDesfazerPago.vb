@@ -108,7 +108,7 @@ Partial Public Class f_ContasP_Add
 
         ' Columns are identified by Name, so renaming a grid column in the designer silently
         ' disables this handler.
-        varIndex = e.ColumnIndex.ToString * 1
+        varIndex = e.ColumnIndex
         vNomeColuna = sender.Columns(varIndex).Name
 
         If sender.Rows.Count = 0 Then Exit Sub
@@ -359,7 +359,7 @@ Partial Public Class f_ContasP_Add
         Dim varIndex As Integer
         Dim vNomeColuna As String
 
-        varIndex = e.ColumnIndex.ToString * 1
+        varIndex = e.ColumnIndex
         vNomeColuna = sender.Columns(varIndex).Name
 
         If vNomeColuna = "VencimentoAb" Then
@@ -381,7 +381,7 @@ Partial Public Class f_ContasP_Add
         Dim vNomeColuna As String
         Dim varValorCV As String
 
-        varIndex = e.ColumnIndex.ToString * 1
+        varIndex = e.ColumnIndex
         vNomeColuna = sender.Columns(varIndex).Name
 
         If vNomeColuna = "VencimentoAb" Then

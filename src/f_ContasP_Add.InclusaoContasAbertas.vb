@@ -274,7 +274,7 @@ Partial Public Class f_ContasP_Add
         End If
     End Sub
     Private Sub grdVencimentos_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdVencimentos.CellEndEdit
-        Dim iColuna As Integer = e.ColumnIndex.ToString * 1
+        Dim iColuna As Integer = e.ColumnIndex
         Dim varNomeColuna As String = grdVencimentos.Columns(iColuna).Name
 
         If varNomeColuna = "Valor" Then

@@ -185,7 +185,7 @@ Partial Public Class f_ContasP_ConsE
 
 
     Private Sub grdPagas_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdPagas.CellContentDoubleClick
-        Dim numcol As Integer = e.ColumnIndex.ToString * 1
+        Dim numcol As Integer = e.ColumnIndex
         Dim Col_Nome As String
         Col_Nome = sender.Columns(numcol).Name
 

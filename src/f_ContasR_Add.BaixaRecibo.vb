@@ -374,7 +374,7 @@ Partial Public Class f_ContasR_Add
         Dim value As String = sender.EditingControl.Text
         sender.CancelEdit()
         Dim ic As Integer
-        ic = e.ColumnIndex.ToString * 1
+        ic = e.ColumnIndex
         Dim NomeColuna As String = sender.Columns(ic).Name
         Select Case NomeColuna
             Case "VencimentoAb"

@@ -11,7 +11,7 @@ Partial Public Class f_ContasR_Add
 
     Private Sub grdAbertas_CellDoubleClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdAbertas.CellDoubleClick
         If e.ColumnIndex < 0 Then Exit Sub
-        Dim varColuna As Integer = e.ColumnIndex.ToString * 1
+        Dim varColuna As Integer = e.ColumnIndex
         Dim varColunaAb As String = sender.Columns(varColuna).Name
         If sender.Rows.Count = 0 Then Exit Sub
         If varColunaAb = "PlanoContas" Then
@@ -38,7 +38,7 @@ Partial Public Class f_ContasR_Add
 
 #Region "GRID VALIDAR CELULA"
     Private Sub grdAbertas_CellEndEdit(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdAbertas.CellEndEdit
-        Dim varColuna As Integer = e.ColumnIndex.ToString * 1
+        Dim varColuna As Integer = e.ColumnIndex
         Dim varColunaAb As String = sender.Columns(varColuna).Name
         If varColunaAb = "VencimentoAb" Then
             If Not IsDate(sender.Rows(sender.CurrentRow.Index).Cells(varColunaAb).FormattedValue.ToString) Then

@@ -104,7 +104,7 @@ Partial Public Class f_ContasR_Mensais
     Private Sub grdGMensal_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdGMensal.CellEndEdit
         Dim Campo As Integer
 
-        Campo = CDbl(e.ColumnIndex.ToString) * 1
+        Campo = e.ColumnIndex
 
         ' Rows without an Id have no database record, so their edits are not saved.
         If sender.Rows(sender.CurrentRow.Index).Cells("Id").FormattedValue.ToString <> "" Then

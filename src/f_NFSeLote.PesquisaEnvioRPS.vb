@@ -166,7 +166,7 @@ Partial Public Class f_NFSeLote
     End Sub
 
     Private Sub grdLote_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdLote.CellContentDoubleClick
-        Dim nColNum As Int32 = e.ColumnIndex.ToString * 1
+        Dim nColNum As Int32 = e.ColumnIndex
         Dim txtColTipo As String = sender.Columns(nColNum).HeaderText
         ' The client form opens only from the Cliente column and only when varSistemaPadraoBD is
         ' not "nfe". The client code is passed through its txtCPF field.

@@ -164,7 +164,7 @@ Partial Public Class f_Produtos
     End Function
 
     Private Sub grdProd_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
-        Dim varColumnIndex As Integer = e.ColumnIndex.ToString * 1
+        Dim varColumnIndex As Integer = e.ColumnIndex
         Dim varColumnNome As String = grdProd.Columns(varColumnIndex).Name
         If varColumnNome = "CodBarras" Then
             ' Text before a "*" in the barcode column is the quantity, so "3*" gives 3, and
@@ -321,7 +321,7 @@ Partial Public Class f_Produtos
     End Function
 
     Private Sub grdCodigoBarras_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdCodigoBarras.CellEndEdit
-        Dim varColumnIndex As Integer = e.ColumnIndex.ToString * 1
+        Dim varColumnIndex As Integer = e.ColumnIndex
         Dim varColumnNome As String = grdCodigoBarras.Columns(varColumnIndex).Name
         If varColumnNome = "CodigoBarras" Then
             Dim varCodProduto As String = Procura_CodigoBarrasPP(grdCodigoBarras.Rows(grdCodigoBarras.CurrentRow.Index).Cells(0).FormattedValue.ToString)

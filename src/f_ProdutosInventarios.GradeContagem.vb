@@ -155,7 +155,7 @@ Partial Public Class f_ProdutosInventarios
     End Sub
 
     Private Sub grdProdCont_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdProdCont.CellEndEdit
-        Dim varCol As Integer = CDbl(e.ColumnIndex.ToString) * 1
+        Dim varCol As Integer = e.ColumnIndex
         Dim varColNome As String = grdProdCont.Columns(varCol).Name
 
         If varColNome = "CodBarras" Then

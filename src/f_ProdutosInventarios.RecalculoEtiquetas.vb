@@ -228,7 +228,7 @@ Partial Public Class f_ProdutosInventarios
     End Sub
 
     Private Sub grdEtiquetas_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdEtiquetas.CellEndEdit
-        Dim columnIndex As Integer = (e.ColumnIndex.ToString * 1)
+        Dim columnIndex As Integer = e.ColumnIndex
         Dim vColuna As String = sender.Columns(columnIndex).Name
 
         If vColuna = "EtqCodigoBarras" Then

@@ -15,7 +15,7 @@ Partial Public Class f_Produtos_Edit
 
     Private Sub grdSugestao_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdSugestao.CellEndEdit
 
-        Dim coluna As Integer = e.ColumnIndex.ToString * 1
+        Dim coluna As Integer = e.ColumnIndex
 
         ' Dispatch is by the column's Name, so renaming a grid column in the designer silently
         ' stops its recalculation here.

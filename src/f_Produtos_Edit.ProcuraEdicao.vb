@@ -342,7 +342,7 @@ Partial Public Class f_Produtos_Edit
 
         ' The column name is looked up from the index, so the checks below do not depend on column
         ' order.
-        Dim varColIndex As Integer = (e.ColumnIndex.ToString * 1)
+        Dim varColIndex As Integer = e.ColumnIndex
         Dim varColName As String = sender.Columns(varColIndex).Name
 
         ' A grid with no rows has nothing to act on.
@@ -380,7 +380,7 @@ Partial Public Class f_Produtos_Edit
 
     Private Sub grdProdG_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles grdProdG.CellEndEdit
 
-        Dim varColIndex As Integer = (e.ColumnIndex.ToString * 1)
+        Dim varColIndex As Integer = e.ColumnIndex
         Dim varColName As String = sender.Columns(varColIndex).Name
 
         If varColName = "GCodGrupo" Then

@@ -5,7 +5,7 @@ Partial Public Class f_Troca
 
     Private Sub grdProd_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdProd.CellEndEdit
         If f_Vendas_Add.Linha_Nova_Depois(grdProd, e, AddressOf grdProd_CellEndEdit) Then Exit Sub
-        Dim ColunaAtual As Integer = e.ColumnIndex.ToString * 1
+        Dim ColunaAtual As Integer = e.ColumnIndex
         Dim ColunaNome As String = grdProd.Columns(ColunaAtual).Name
 
         If ColunaNome = "CodBarras" Then
