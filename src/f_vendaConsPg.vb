@@ -2,8 +2,8 @@ Imports System.IO
 Imports MySql.Data.MySqlClient
 Public Class f_vendaConsPg
     'Barra de titulo 
-    Dim aa As Single
-    Dim ab As Single
+    Dim varMouseX As Single
+    Dim varMouseY As Single
 
     Dim varShow As Boolean = True
 
@@ -28,14 +28,14 @@ Public Class f_vendaConsPg
     Private Sub barTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles barTitulo.MouseMove
 
         If e.Button = Windows.Forms.MouseButtons.None Then
-            aa = e.X
-            ab = e.Y
+            varMouseX = e.X
+            varMouseY = e.Y
         Else
-            Me.Left = Me.Left + (e.X - aa)
-            Me.Top = Me.Top + (e.Y - ab)
+            Me.Left = Me.Left + (e.X - varMouseX)
+            Me.Top = Me.Top + (e.Y - varMouseY)
         End If
     End Sub
-    Private Sub f_vendaConsG_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub f_vendaConsPg_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' ShowUpDown turns the picker into a spinner instead of a calendar drop-down.
         dtpResumos.ShowUpDown = True
         dtpDetalhes.ShowUpDown = True
@@ -164,7 +164,7 @@ Public Class f_vendaConsPg
     ''' </summary>
     Private Sub GeraGraficos()
         'Atribui variaveis   
-        Dim PHPZ As String = AFuncoes.App_Path & "\Relatorios\Vendas\PgtoSDadosP.html"
+        Dim BDadosP As String = AFuncoes.App_Path & "\Relatorios\Vendas\PgtoSDadosP.html"
         Dim BDados As String = AFuncoes.App_Path & "\Relatorios\Vendas\PgtoSDados.html"
         Dim BDadosD As String = AFuncoes.App_Path & "\Relatorios\Vendas\PgtoSDadosD.html"
 
@@ -174,7 +174,7 @@ Public Class f_vendaConsPg
         Dim BDadosDetalhes As String = AFuncoes.App_Path & "\Relatorios\Vendas\Detalhes.html"
 
         ''Começo de relatório
-        Dim objReader As New StreamReader(PHPZ)
+        Dim objReader As New StreamReader(BDadosP)
         ' A StreamWriter opened this way truncates the file, so each run replaces the previous
         ' page.
         Dim objWriter As New StreamWriter(PizzaP)
