@@ -255,6 +255,7 @@ Partial Module Fiscal_NFe
         ' When there is change, the payment lines come from the payment grid, not from the XML.
         ' Rows with an empty Descricao and the grid's own "Troco" row are skipped, and the change
         ' is added once at the end from lblTroco.
+        If IsNumeric(f_Pagamentos.lblTroco.Text) = False Then f_Pagamentos.lblTroco.Text = "0,00"
         If f_Pagamentos.lblTroco.Text * 1 > 0 Then
             varFormaPgto = "Outros"
             Dim varValorPgto As String = ""

@@ -160,4 +160,22 @@ Public Class FiscalNFeTests
         End Try
     End Sub
 
+    ' Cupom NFC-e com a tela de pagamentos sem troco (lblTroco vazio, como fica enquanto falta pagar):
+    ' o cupom sai com os pagamentos do XML.
+    <Fact>
+    Public Sub NFCe_html_sem_troco_na_tela_de_pagamentos_traz_os_pagamentos_do_XML()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
+        Inicia_Programa()
+        Dim varXML As String = Path.Combine(Path.GetTempPath(), "NFCe-" & Guid.NewGuid().ToString("N") & ".xml")
+        File.WriteAllText(varXML, XMLNFCe.Replace("</total>", "</total><pag><tPag>01</tPag><vPag>90.50</vPag></pag>"))
+        Forms.f_Pagamentos.lblTroco.Text = ""
+        Forms.f_Pagamentos.lblDisponivel.Text = ""
+        Try
+            Fiscal_NFe.Imprime_NFCe_HTML(varXML, False)
+            Assert.Contains("<tr><td align='left'>Dinheiro</td><td align='right'>90,50</td></tr>", File.ReadAllText(Path.Combine(AFuncoes.App_Path, "Relatorios", "Fiscal", "Rel-NFCe.html"), System.Text.Encoding.Default))
+        Finally
+            File.Delete(varXML)
+        End Try
+    End Sub
+
 End Class
