@@ -64,7 +64,8 @@ Partial Public Class f_2014
         For a As Integer = 0 To rp.Rows.Count - 1
             LblStatus.Text = "Processando ... " & rp.Rows(a)("Id").ToString
             Application.DoEvents()
-            rw = tb.Rows(a)
+            rw = tb.Select("Id_Referencia = 'IMP-" & rp.Rows(a)("Id").ToString & "'").FirstOrDefault
+            If rw Is Nothing Then Continue For
             ' The invoice number is copied only when both the participant and the due date,
             ' compared as text, agree.
             If rw("CodigoParticipante") = rp.Rows(a)("CodigoCedente").ToString Then

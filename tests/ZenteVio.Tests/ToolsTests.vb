@@ -133,4 +133,19 @@ Public Class ToolsTests
         Assert.Equal(varAntes, File.ReadAllBytes("C:/Intel/FORNECEDORES.xls"))
     End Sub
 
+    ' f_2014, corrigir contas a pagar: cada conta a pagar em aberto leva o título à sua conta importada
+    ' ("IMP-" e o Id), mesmo com as contas em outra ordem e uma sem conta importada.
+    <Fact>
+    Public Sub F2014_corrige_contas_a_pagar_pela_conta_importada()
+        Entra()
+        Consulta("Delete from ctapagar Where Id in (600101, 600102, 600103); Insert into ctapagar (Id, CodigoCedente, Titulo, Vencimento, Pago) values (600101, '600101', 'T-600101', '2026-03-10', 'N'), (600102, '600102', 'T-600102', '2026-04-10', 'N'), (600103, '600103', 'T-600103', '2026-05-10', 'N')")
+        Consulta("Delete from contas_rp Where Id_Referencia like 'IMP-6001%'; Insert into contas_rp (Id_Chave, Id_Referencia, TipoRP, CodigoParticipante, Vencimento) values ('6CP101', 'IMP-600101', 'P', '600101', '2026-03-10'), ('6CP102', 'IMP-600102', 'P', '600102', '2026-04-10')")
+        Using r As New Respostas(DialogResult.OK)
+            Forms.f_2014.Show()
+            Clica(Forms.f_2014.PN_BotaoFlat11)
+            Forms.f_2014.Close()
+        End Using
+        Assert.Equal({"T-600101", "T-600102"}, Consulta("Select NumeroFaturaBco from contas_rp Where Id_Referencia like 'IMP-6001%' Order by Id_Referencia").Rows.Cast(Of DataRow).Select(Function(x) x(0).ToString).ToArray)
+    End Sub
+
 End Class
