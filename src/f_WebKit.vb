@@ -21,13 +21,12 @@ Public Class f_WebKit
 
         Me.WebKitBrowser1.Refresh()
         Application.DoEvents()
-        ' The page is printed only when no preview was asked for. TempoMilisec is then called with
-        ' 2000 in both cases.
+        ' Navigate returns before the page is loaded: the 2000 ms pause, taken in both cases, lets it
+        ' load. The page is then printed only when no preview was asked for.
+        TempoMilisec(2000, True)
         If varMostrarImpressao = False Then
             Me.WebKitBrowser1.Print()
         End If
-
-        TempoMilisec(2000, True)
     End Sub
 
     Private Sub cmdSair_Click(sender As Object, e As EventArgs) Handles cmdSair.Click
