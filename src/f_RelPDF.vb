@@ -137,8 +137,8 @@ Public Class f_RelPDF
                 WebKitBrowser1.Navigate("file:///" + TargetA.Replace("\", "/").Replace(" ", "%20"))
                 WebKitBrowser1.Refresh()
                 Application.DoEvents()
-                WebKitBrowser1.Print()
                 AFuncoes.TempoMilisec(2000, True)
+                WebKitBrowser1.Print()
             End If
 
             Dim paginaDE As Integer = 1
@@ -171,10 +171,10 @@ Public Class f_RelPDF
                 WebKitBrowser1.Navigate("file:///" + TargetA.Replace("\", "/").Replace(" ", "%20"))
                 WebKitBrowser1.Refresh()
                 Application.DoEvents()
-                WebKitBrowser1.Print()
-                ' A fixed 2000 ms wait is followed by the report's extra pause before the next
-                ' page loads.
+                ' Navigate returns before the page is loaded: a fixed 2000 ms wait lets it load
+                ' before Print, and the report's extra pause follows before the next page loads.
                 AFuncoes.TempoMilisec(2000, True)
+                WebKitBrowser1.Print()
                 AFuncoes.TempoMilisec(lblTempoPaginas.Text, True)
             Next i
         End If
