@@ -1409,11 +1409,11 @@ TemAviso:
 		Dim Agora_Inicial As String
 		Dim Agora As String
 
-		Agora_Inicial = Format$(TimeOfDay, "HHmmss") & Format$(Date.Now.Millisecond, "000")
-		Agora = Format$(TimeOfDay, "HHmmss") & Format$(Date.Now.Millisecond, "000")
+		Agora_Inicial = Date.Now.Ticks \ 10000
+		Agora = Agora_Inicial
 
 		Do
-			Agora = Format$(TimeOfDay, "HHmmss") & Format$(Date.Now.Millisecond, "000")
+			Agora = Date.Now.Ticks \ 10000
 			If (Agora * 1) - (Agora_Inicial * 1) > varTempoMiliSegundos Then
 				Exit Sub
 			End If
