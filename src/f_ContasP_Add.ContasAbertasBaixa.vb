@@ -470,11 +470,11 @@ Partial Public Class f_ContasP_Add
 
         'Guarda o endereço no HTML
         Arquivo = App_Path() & "\docs\Rel-CR\CR2.html"
-        ' An existing CR2.html is kept unchanged; the new report is written only when the file is
-        ' absent.
-        If System.IO.File.Exists(Path_Local(Arquivo)) = False Then
-            System.IO.File.WriteAllText(Arquivo, html, System.Text.Encoding.UTF8)
+        ' An earlier CR2.html is replaced by the report of the grid as it is now.
+        If System.IO.File.Exists(Path_Local(Arquivo)) = True Then
+            Kill(Path_Local(Arquivo))
         End If
+        System.IO.File.WriteAllText(Arquivo, html, System.Text.Encoding.UTF8)
     End Sub
 #Region " Gravação / Baixa "
     ''' <summary>

@@ -158,10 +158,11 @@ Partial Public Class f_ContasP_ConsE
         Dim contents As String = System.IO.File.ReadAllText(pagina)
         contents = ReplaceRegex(contents, "#relatorio#", GridToHTML(Me.grdPagas, False, True, 0, 0, ""))
         pagina = App_Path() & "\docs\Rel-CP\CP2.html"
-        ' CP2.html is written only when absent, so an existing copy is never overwritten.
-        If Not File.Exists(Path_Local(pagina)) Then
-            System.IO.File.WriteAllText(pagina, contents, System.Text.Encoding.UTF8)
+        ' An earlier CP2.html is replaced by the report of the grid as it is now.
+        If File.Exists(Path_Local(pagina)) Then
+            Kill(Path_Local(pagina))
         End If
+        System.IO.File.WriteAllText(pagina, contents, System.Text.Encoding.UTF8)
     End Sub
 
 

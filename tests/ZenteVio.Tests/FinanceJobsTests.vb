@@ -672,4 +672,25 @@ Public Class FinanceJobsTests
         End Try
     End Sub
 
+    ' Relatório em HTML das contas (ImprimeHTML): pedido outra vez, o CP2.html/CR2.html traz a grade de agora, não a do pedido anterior.
+    <Fact>
+    Public Sub Relatorio_HTML_das_contas_pedido_de_novo_traz_a_grade_atual()
+        Entra()
+        For Each varCaso As Object() In {New Object() {New f_ContasP_ConsE, "Rel-CP", "CP", "grdPagas", "Participante"}, New Object() {New f_ContasP_Add, "Rel-CR", "CR", "grdAbertas", "Fornecedor"}}
+            Dim varTela As Form = varCaso(0)
+            Dim varPasta As String = Path.Combine(AFuncoes.App_Path, "docs", varCaso(1))
+            Directory.CreateDirectory(varPasta)
+            File.WriteAllText(Path.Combine(varPasta, varCaso(2) & ".html"), "<html>#relatorio#</html>")
+            Dim varGrade As DataGridView = varTela.Controls.Find(varCaso(3), True)(0)
+            varGrade.Rows(varGrade.Rows.Add()).Cells(varCaso(4)).Value = "ANA"
+            varTela.GetType.GetMethod("ImprimeHTML", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(varTela, Nothing)
+            varGrade.Rows(0).Cells(varCaso(4)).Value = "BRUNO"
+            varTela.GetType.GetMethod("ImprimeHTML", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(varTela, Nothing)
+            Dim varTexto As String = File.ReadAllText(Path.Combine(varPasta, varCaso(2) & "2.html"))
+            Directory.Delete(varPasta, True)
+            varTela.Dispose()
+            Assert.Contains("BRUNO", varTexto)
+        Next
+    End Sub
+
 End Class
