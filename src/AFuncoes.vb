@@ -306,8 +306,8 @@ Module AFuncoes
 		End If
 
 		If RigthPN(varArquivoPDF.ToLower, 4) = "html" Then
-			If IO.File.Exists(Path_Local(varArquivoPDF.ToLower.Replace(".html", ".pdf"))) Then
-				varArquivoPDF = varArquivoPDF.ToLower.Replace(".html", ".pdf")
+			If IO.File.Exists(Path_Local(IO.Path.ChangeExtension(varArquivoPDF, ".pdf"))) Then
+				varArquivoPDF = IO.Path.ChangeExtension(varArquivoPDF, ".pdf")
 			End If
 		End If
 

@@ -539,4 +539,32 @@ Public Class SalesPrintTests
         End Try
     End Sub
 
+    ' Orçamento impresso pelos modelos PDF2 (cupom e A4): vai à impressora o PDF gerado, não o modelo HTML.
+    <Fact>
+    Public Sub Orcamento_impresso_manda_o_PDF_gerado_a_impressora()
+        Prepara()
+        Dim varAux As String = Path.Combine(Environment.CurrentDirectory, "C:", "VeltaTia", "P.Auxiliares", "SumatraPDF", "PDFView.exe")
+        Dim varFila As String = Path.Combine(Environment.CurrentDirectory, "C:", "VeltaTia", "Sistema", "Relatorios", "PDFs")
+        Directory.CreateDirectory(Path.GetDirectoryName(varAux))
+        Process.Start("ln", "-sf /bin/true " & varAux).WaitForExit()
+        Try
+            Using r As New Respostas(DialogResult.Yes)
+                Forms.f_Orcamento_Add = Nothing
+                Dim varOrc As f_Orcamento_Add = Forms.f_Orcamento_Add
+                varOrc.Show()
+                System.Windows.Forms.Application.DoEvents()
+                Evento(varOrc, "f_Orcamento_Add_Activated", varOrc, EventArgs.Empty)
+                For Each varBotao As PN_BotaoFlat In {varOrc.cmdImprimir, varOrc.cmdImprimirA4}
+                    Digita(varOrc, varOrc.grdProd, 0, "CodigoProduto", "400001")
+                    If Directory.Exists(varFila) Then Directory.Delete(varFila, True)
+                    varBotao.PerformClick()
+                    Assert.Equal("%PDF", File.ReadAllText(Directory.GetFiles(varFila).Single).Substring(0, 4))
+                Next
+                varOrc.Close()
+            End Using
+        Finally
+            File.Delete(varAux)
+        End Try
+    End Sub
+
 End Class
