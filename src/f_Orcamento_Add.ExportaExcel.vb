@@ -68,7 +68,7 @@ Partial Public Class f_Orcamento_Add
                     oType = "txtc"
                 End If
 
-                If grdProd.Columns(c).HeaderText = "Cód. Prod." Then
+                If grdProd.Columns(c).HeaderText = "Código" Then
                     FColumn = True
                     wd = 10
                     oType = "txtc"
@@ -77,7 +77,7 @@ Partial Public Class f_Orcamento_Add
                     FColumn = True
                     wd = 50
                 End If
-                If grdProd.Columns(c).HeaderText = "Quant." Then
+                If grdProd.Columns(c).HeaderText = "Qtd" Then
                     FColumn = True
                     wd = 9
                     oType = "N0"
@@ -87,12 +87,12 @@ Partial Public Class f_Orcamento_Add
                     FColumn = True
                     wd = 5
                 End If
-                If grdProd.Columns(c).HeaderText = "V.Unit." Then
+                If grdProd.Columns(c).HeaderText = "Valor Unit." Then
                     FColumn = True
                     wd = 12
                     oType = "N2"
                 End If
-                If grdProd.Columns(c).HeaderText = "Subtotal" Then
+                If grdProd.Columns(c).HeaderText = "Total" Then
                     FColumn = True
                     wd = 9
                     oType = "N2"

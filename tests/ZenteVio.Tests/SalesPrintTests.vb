@@ -567,4 +567,27 @@ Public Class SalesPrintTests
         End Try
     End Sub
 
+    ' Orçamento exportado para o Excel: código, quantidade, valor unitário e total da grade saem na planilha, com o título.
+    <Fact>
+    Public Sub Orcamento_exportado_leva_quantidade_e_valores()
+        Prepara()
+        Dim varPasta As String = Path.Combine(AFuncoes.App_Path, "Excel")
+        Using r As New Respostas(DialogResult.Yes)
+            Forms.f_Orcamento_Add = Nothing
+            Dim varOrc As f_Orcamento_Add = Forms.f_Orcamento_Add
+            varOrc.Show()
+            System.Windows.Forms.Application.DoEvents()
+            Evento(varOrc, "f_Orcamento_Add_Activated", varOrc, EventArgs.Empty)
+            Digita(varOrc, varOrc.grdProd, 0, "CodigoProduto", "400001")
+            Digita(varOrc, varOrc.grdProd, 0, "Quantidade", "2")
+            If Directory.Exists(varPasta) Then Array.ForEach(Directory.GetFiles(varPasta, "Orc-*.xlsx"), AddressOf File.Delete)
+            varOrc.cmdExcel.PerformClick()
+            Dim varFolha = New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(Directory.GetFiles(varPasta, "Orc-*.xlsx").Single).Worksheets(1)
+            Dim varColunas As String() = {"CodigoProduto", "Quantidade", "ValorUnitario", "Total"}
+            Assert.Equal({"Código", "Qtd", "Valor Unit.", "Total"}, varColunas.Select(Function(x) CStr(varFolha.Cells(2, varOrc.grdProd.Columns(x).Index + 2).Value)))
+            Assert.Equal({"400001", "2", "10", "20"}, varColunas.Select(Function(x) CStr(varFolha.Cells(3, varOrc.grdProd.Columns(x).Index + 2).Value)))
+            varOrc.Close()
+        End Using
+    End Sub
+
 End Class
