@@ -63,14 +63,20 @@ Partial Public Class f_ProdutosInventarios
             '' Verificar se o Codigo está na planilha ou não...
 
             If Not IsNothing(td) Then
-                ' An "x" in column 2, in either case, greys out the cost cell and skips the row.
+                ' An "x" in column 2, in either case, deletes the code from its shop's table, greys out the
+                ' cost cell and skips the row.
                 If td.ToLower = "x" Then
 
                     If Loja = "Sis" Then
-                        Sql = "Delete from produtoss where codigoproduto = '" & CodigoProduto & "'"
+                        Sql = "Delete from produtoss where codigoproduto = @CodigoProduto"
                     End If
                     If Loja = "Fer" Then
-                        Sql = "Delete from produtosf where codigoproduto = '" & CodigoProduto & "'"
+                        Sql = "Delete from produtosf where codigoproduto = @CodigoProduto"
+                    End If
+                    If Sql <> "" Then
+                        Dim cmdD As New MySqlCommand(Sql, ADOCom)
+                        cmdD.Parameters.AddWithValue("@CodigoProduto", If(CodigoProduto, ""))
+                        cmdD.ExecuteNonQuery()
                     End If
 
                     Dim bdy = RGB(200, 200, 200)

@@ -838,4 +838,29 @@ Public Class StockJobsTests
         End Using
     End Sub
 
+    ' Planilha Defend (ImportaDefend): a linha marcada com x na coluna 2 tira o produto da lista da sua loja (Sis: produtoss, Fer: produtosf).
+    <Fact>
+    Public Sub Planilha_Defend_tira_da_loja_os_produtos_marcados_com_x()
+        Prepara()
+        Consulta("Delete from produtoss Where CodigoProduto in ('600801', '600802'); Delete from produtosf Where CodigoProduto = '600803';" &
+                 "Insert into produtoss (CodigoProduto) values ('600801'), ('600802'); Insert into produtosf (CodigoProduto) values ('600803')")
+        Directory.CreateDirectory("C:/Intel")
+        Dim varPlan = New Microsoft.Office.Interop.Excel.Application().Workbooks.Add()
+        Dim varLinhas As String()() = {({"x", "Sis", "600801"}), ({Nothing, "Sis", "600802"}), ({"X", "Fer", "600803"})}
+        For i As Integer = 0 To 2
+            For c As Integer = 0 To 2
+                If varLinhas(i)(c) IsNot Nothing Then varPlan.Worksheets(1).Cells(3 + i, 2 + c).Value = varLinhas(i)(c)
+            Next
+        Next
+        varPlan.SaveAs("C:\Intel\Defend.xlsx")
+        varPlan.Close()
+        Using r As New Respostas(DialogResult.OK)
+            Using varTela As New f_ProdutosInventarios
+                Chama(varTela, "ImportaDefend")
+            End Using
+        End Using
+        Assert.Equal({"600802"}, Consulta("Select CodigoProduto from produtoss Where CodigoProduto in ('600801', '600802')").Rows.Cast(Of DataRow).Select(Function(x) x(0).ToString))
+        Assert.Equal(0, Consulta("Select * from produtosf Where CodigoProduto = '600803'").Rows.Count)
+    End Sub
+
 End Class
