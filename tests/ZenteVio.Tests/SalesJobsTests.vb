@@ -172,6 +172,30 @@ Public Class SalesJobsTests
         End Using
     End Sub
 
+    ' O mesmo kit na tela nova de venda (f_VendasPI).
+    <Fact>
+    Public Sub Kit_lancado_acima_da_ultima_linha_na_tela_nova_troca_so_a_propria_linha()
+        Prepara()
+        If Consulta("Select Id from produtos Where CodigoProduto = '800005'").Rows.Count = 0 Then
+            Executa("Insert into produtos (CodigoProduto, Descricao, Unidade, PrecoVenda, TipoItem, DiscriminarItens, EstQuantidade_000001) values ('800005', 'KIT TESTE VENDAS', 'UN', '20.00', '05', '1', '100')")
+            Executa("Insert into subprodutos (CodigoProduto, CodigoComponente, Quantidade) values ('800005', '800001', '2')")
+        End If
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_VendasPI = Forms.f_VendasPI
+            Forms.f_Principal2.Show()
+            FuncoesForm.openChildForm(varTela)
+            System.Windows.Forms.Application.DoEvents()
+            Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "800003")
+            Digita(varTela, varTela.grdProd, 1, "CodigoProduto", "800003")
+            Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "800005")
+            Assert.Equal("800003", varTela.grdProd.Rows(0).Cells("CodigoProduto").Value)
+            Assert.Equal("800001", varTela.grdProd.Rows(1).Cells("CodigoProduto").Value)
+            Assert.Equal("95,50", varTela.lblTotalFinal.Text)
+            varTela.Close()
+            Forms.f_Principal2.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Orcamento_gravado_consultado_duplicado_e_vendido()
         Prepara()
