@@ -161,7 +161,7 @@ Partial Public Class f_Vendas_Add
                 varTyOperacao.CFOP_PA_ST = TabelaP.Rows(0)("CodigoICFOPSTPP").ToString
 
                 ' A customer whose PaisOrigem is "Uruguai" overrides all four CFOP fields with
-                ' "7102", whatever the operation row holds.
+                ' "7102" and TributaNF with "0", whatever the operation row holds.
                 If varTyCliente.PaisOrigem = "Uruguai" Then
                     varTyOperacao.CFOP_N = "7102"
                     varTyOperacao.CFOP_ST = "7102"
@@ -173,8 +173,8 @@ Partial Public Class f_Vendas_Add
                 End If
 
             End If
-            ' TributaNF comes from the operation row. For operations "035" and "036" it is then
-            ' replaced by the store-wide NFe-TributaManifesto setting, which defaults to "0".
+            ' For operations "035" and "036" TributaNF is then replaced by the store-wide
+            ' NFe-TributaManifesto setting, which defaults to "0".
 
             If lblCodigoOperacao.Text = "035" Or lblCodigoOperacao.Text = "036" Then
                 varTyOperacao.TributaNF = Config_VeltaTia("NFe-TributaManifesto", "0", False, False, "*", "")
