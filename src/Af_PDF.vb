@@ -119,8 +119,9 @@ Partial Public Module Af_PDF
                     Dim size As XSize = gfx.MeasureString(varCharRs, font)
                     Dim varSize As Double = size.Width
                     ' The word that makes the line too wide is not yet removed from txt (that
-                    ' happens at 113), so it begins the next line.
-                    If varSize > width Then
+                    ' happens at 113), so it begins the next line. A first word wider than the
+                    ' line is kept and fills the line alone.
+                    If varSize > width And varCharRs <> varChar & " " Then
                         Exit Do
                     End If
                     ' When the text is used up, an empty trailing word adds only 2 points.

@@ -178,4 +178,23 @@ Public Class TemplatesTests
         Next
     End Sub
 
+    ' Etiqueta "PDF - Argox" cuja descrição tem uma palavra mais larga que a coluna (word-wrap) e mais
+    ' palavras depois: o PDF sai (a medida da altura não fica presa na palavra).
+    <Fact>
+    Public Sub Etiqueta_com_palavra_mais_larga_que_a_coluna_gera_o_PDF()
+        Inicia()
+        Dim varArquivo As String = Saida("PDF-Argox.html")
+        File.Copy(Modelo("Produtos\Etiquetas\PDF-Argox.html"), varArquivo)
+        Using varTela As New f_ProdutosInventarios
+            Dim grdPDF As New DataGridView With {.Name = "grdEtiquetasPDF", .AllowUserToAddRows = False}
+            For Each varColuna In {"EtqDescricao", "EtqCodigoProduto", "EtqPrecoVenda"}
+                grdPDF.Columns.Add(varColuna, varColuna)
+            Next
+            grdPDF.Rows.Add("PARAFUSO-SEXTAVADO-INOX-M8X50-ZINCADO CAIXA 100", "600101", "20,00")
+            varTela.Controls.Add(grdPDF)
+            Assert.True(Threading.Tasks.Task.Run(Sub() Af_PDF.GeraPDF(varTela, varArquivo, False)).Wait(30000))
+        End Using
+        Assert.Contains("600101", Textos_PDF(PDFdoModelo(varArquivo)))
+    End Sub
+
 End Class
