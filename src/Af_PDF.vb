@@ -1475,6 +1475,9 @@ Partial Public Module Af_PDF
                         'a label será substituido pelo valor do input, 
                         'pode ser Text / SelectedValue / ButtonTitle ( ex. nas comaos da master que podem mudar o titulo ) 
                         Dim varObjetoNome As String = Mid(element.Id, 2, 99)
+                        If InStr(varObjetoNome, ".") Then
+                            varObjetoNome = LeftPN(varObjetoNome, (InStr(varObjetoNome, ".") - 1))
+                        End If
                         Dim varCtrlObj As Control = Procura_Control(varForm, varObjetoNome)
                         If TypeOf varCtrlObj Is DateTimePicker Then
                             Dim varObjCtrl As DateTimePicker = varCtrlObj

@@ -197,4 +197,22 @@ Public Class TemplatesTests
         Assert.Contains("600101", Textos_PDF(PDFdoModelo(varArquivo)))
     End Sub
 
+    ' Um LABEL do cabeçalho que nomeia o controle com a propriedade depois do ponto (&lblID.Text)
+    ' traz o texto do controle.
+    <Fact>
+    Public Sub Cabecalho_com_controle_e_propriedade_traz_o_texto_do_controle()
+        Inicia()
+        Dim varArquivo As String = Saida("PDF-Carne.html")
+        File.WriteAllText(varArquivo, File.ReadAllText(Modelo("ContasReceber\PDF-Carne.html")).Replace("<div id=""cabecalho"">",
+            "<div id=""cabecalho""><label id=""&lblID.Text"" style=""top:40px;left:5px;width:216px;height:10px;font-size:7px;text-align:left""></label>"))
+        Using varTela As New f_ContasR_Add
+            varTela.lblID.Text = "CR-000321"
+            varTela.grdVencimentos.Rows.Add({"", "1/1", "DOC-78", "", "10/01/2027", "100,00"})
+
+            Af_PDF.GeraPDF(varTela, varArquivo, False)
+        End Using
+
+        Assert.Contains("CR-000321", Textos_PDF(PDFdoModelo(varArquivo)))
+    End Sub
+
 End Class
