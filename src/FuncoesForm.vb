@@ -243,16 +243,18 @@ Module FuncoesForm
     ''' <summary>
     ''' Scales the panel and its children in place by the screen ratio, so a second call on the same
     ''' panel scales it again. With a width ratio of 1366 / 1024 ≈ 1.334, a panel 300 wide becomes
-    ''' 400.
+    ''' 400. With varSoFilhos only the children are scaled (a nested panel already scaled by its parent).
     ''' </summary>
-    Public Sub pnl_Resolucao(ByRef varPanelO As Object)
+    Public Sub pnl_Resolucao(ByRef varPanelO As Object, Optional ByVal varSoFilhos As Boolean = False)
         If varRatio.mHeight = 0 Then
             varRatio.mHeight = Screen.PrimaryScreen.WorkingArea.Height / 576
             varRatio.mWidth = Screen.PrimaryScreen.WorkingArea.Width / 1024
         End If
 
-        varPanelO.Width = varPanelO.Width * varRatio.mWidth
-        varPanelO.Height = varPanelO.Height * varRatio.mHeight
+        If Not varSoFilhos Then
+            varPanelO.Width = varPanelO.Width * varRatio.mWidth
+            varPanelO.Height = varPanelO.Height * varRatio.mHeight
+        End If
         For I As Object = 0 To varPanelO.Controls.Count - 1
             varPanelO.Controls(I).Top = varPanelO.Controls(I).Top * varRatio.mHeight
 
@@ -298,11 +300,12 @@ Module FuncoesForm
                     For j As Object = 0 To varPanelO.Controls(I).Controls.Count - 1
                         ' A child panel or group tagged "NaoRedimencionar" has already been
                         ' resized and moved above. The tag only keeps its own children from being
-                        ' scaled.
+                        ' scaled. Any other has its children scaled once.
                         If varPanelO.Controls(I).tag = "NaoRedimencionar" Then
                             Exit For
                         End If
-                        pnl_Resolucao(varPanelO.Controls(I))
+                        pnl_Resolucao(varPanelO.Controls(I), True)
+                        Exit For
 
                     Next
                 End If

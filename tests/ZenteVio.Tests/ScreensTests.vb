@@ -84,4 +84,18 @@ Public Class ScreensTests
         Assert.True(Forms.f_MenuConsultas.Visible)
     End Sub
 
+    ' pnl_Resolucao escala pela tela uma vez só o painel de dentro e os seus controles, por muitos que sejam.
+    <Fact>
+    Public Sub Painel_dentro_de_painel_escala_uma_vez_so()
+        Dim varPainel As New Panel With {.Size = New Drawing.Size(400, 300)}
+        Dim varDentro As New Panel With {.Size = New Drawing.Size(200, 100)}
+        For i As Integer = 1 To 3
+            varDentro.Controls.Add(New Label With {.Left = 10 * i, .Size = New Drawing.Size(20, 10)})
+        Next
+        varPainel.Controls.Add(varDentro)
+        FuncoesForm.pnl_Resolucao(varPainel)
+        Assert.Equal(CInt(200 * varRatio.mWidth), varDentro.Width)
+        Assert.Equal(CInt(30 * varRatio.mWidth), varDentro.Controls(2).Left)
+    End Sub
+
 End Class
