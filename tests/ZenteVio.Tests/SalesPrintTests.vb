@@ -539,4 +539,55 @@ Public Class SalesPrintTests
         End Try
     End Sub
 
+    ' Orçamento impresso pelos modelos PDF2 (cupom e A4): vai à impressora o PDF gerado, não o modelo HTML.
+    <Fact>
+    Public Sub Orcamento_impresso_manda_o_PDF_gerado_a_impressora()
+        Prepara()
+        Dim varAux As String = Path.Combine(Environment.CurrentDirectory, "C:", "VeltaTia", "P.Auxiliares", "SumatraPDF", "PDFView.exe")
+        Dim varFila As String = Path.Combine(Environment.CurrentDirectory, "C:", "VeltaTia", "Sistema", "Relatorios", "PDFs")
+        Directory.CreateDirectory(Path.GetDirectoryName(varAux))
+        Process.Start("ln", "-sf /bin/true " & varAux).WaitForExit()
+        Try
+            Using r As New Respostas(DialogResult.Yes)
+                Forms.f_Orcamento_Add = Nothing
+                Dim varOrc As f_Orcamento_Add = Forms.f_Orcamento_Add
+                varOrc.Show()
+                System.Windows.Forms.Application.DoEvents()
+                Evento(varOrc, "f_Orcamento_Add_Activated", varOrc, EventArgs.Empty)
+                For Each varBotao As PN_BotaoFlat In {varOrc.cmdImprimir, varOrc.cmdImprimirA4}
+                    Digita(varOrc, varOrc.grdProd, 0, "CodigoProduto", "400001")
+                    If Directory.Exists(varFila) Then Directory.Delete(varFila, True)
+                    varBotao.PerformClick()
+                    Assert.Equal("%PDF", File.ReadAllText(Directory.GetFiles(varFila).Single).Substring(0, 4))
+                Next
+                varOrc.Close()
+            End Using
+        Finally
+            File.Delete(varAux)
+        End Try
+    End Sub
+
+    ' Orçamento exportado para o Excel: código, quantidade, valor unitário e total da grade saem na planilha, com o título.
+    <Fact>
+    Public Sub Orcamento_exportado_leva_quantidade_e_valores()
+        Prepara()
+        Dim varPasta As String = Path.Combine(AFuncoes.App_Path, "Excel")
+        Using r As New Respostas(DialogResult.Yes)
+            Forms.f_Orcamento_Add = Nothing
+            Dim varOrc As f_Orcamento_Add = Forms.f_Orcamento_Add
+            varOrc.Show()
+            System.Windows.Forms.Application.DoEvents()
+            Evento(varOrc, "f_Orcamento_Add_Activated", varOrc, EventArgs.Empty)
+            Digita(varOrc, varOrc.grdProd, 0, "CodigoProduto", "400001")
+            Digita(varOrc, varOrc.grdProd, 0, "Quantidade", "2")
+            If Directory.Exists(varPasta) Then Array.ForEach(Directory.GetFiles(varPasta, "Orc-*.xlsx"), AddressOf File.Delete)
+            varOrc.cmdExcel.PerformClick()
+            Dim varFolha = New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(Directory.GetFiles(varPasta, "Orc-*.xlsx").Single).Worksheets(1)
+            Dim varColunas As String() = {"CodigoProduto", "Quantidade", "ValorUnitario", "Total"}
+            Assert.Equal({"Código", "Qtd", "Valor Unit.", "Total"}, varColunas.Select(Function(x) CStr(varFolha.Cells(2, varOrc.grdProd.Columns(x).Index + 2).Value)))
+            Assert.Equal({"400001", "2", "10", "20"}, varColunas.Select(Function(x) CStr(varFolha.Cells(3, varOrc.grdProd.Columns(x).Index + 2).Value)))
+            varOrc.Close()
+        End Using
+    End Sub
+
 End Class

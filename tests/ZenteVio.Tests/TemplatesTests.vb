@@ -178,4 +178,41 @@ Public Class TemplatesTests
         Next
     End Sub
 
+    ' Etiqueta "PDF - Argox" cuja descrição tem uma palavra mais larga que a coluna (word-wrap) e mais
+    ' palavras depois: o PDF sai (a medida da altura não fica presa na palavra).
+    <Fact>
+    Public Sub Etiqueta_com_palavra_mais_larga_que_a_coluna_gera_o_PDF()
+        Inicia()
+        Dim varArquivo As String = Saida("PDF-Argox.html")
+        File.Copy(Modelo("Produtos\Etiquetas\PDF-Argox.html"), varArquivo)
+        Using varTela As New f_ProdutosInventarios
+            Dim grdPDF As New DataGridView With {.Name = "grdEtiquetasPDF", .AllowUserToAddRows = False}
+            For Each varColuna In {"EtqDescricao", "EtqCodigoProduto", "EtqPrecoVenda"}
+                grdPDF.Columns.Add(varColuna, varColuna)
+            Next
+            grdPDF.Rows.Add("PARAFUSO-SEXTAVADO-INOX-M8X50-ZINCADO CAIXA 100", "600101", "20,00")
+            varTela.Controls.Add(grdPDF)
+            Assert.True(Threading.Tasks.Task.Run(Sub() Af_PDF.GeraPDF(varTela, varArquivo, False)).Wait(30000))
+        End Using
+        Assert.Contains("600101", Textos_PDF(PDFdoModelo(varArquivo)))
+    End Sub
+
+    ' Um LABEL do cabeçalho que nomeia o controle com a propriedade depois do ponto (&lblID.Text)
+    ' traz o texto do controle.
+    <Fact>
+    Public Sub Cabecalho_com_controle_e_propriedade_traz_o_texto_do_controle()
+        Inicia()
+        Dim varArquivo As String = Saida("PDF-Carne.html")
+        File.WriteAllText(varArquivo, File.ReadAllText(Modelo("ContasReceber\PDF-Carne.html")).Replace("<div id=""cabecalho"">",
+            "<div id=""cabecalho""><label id=""&lblID.Text"" style=""top:40px;left:5px;width:216px;height:10px;font-size:7px;text-align:left""></label>"))
+        Using varTela As New f_ContasR_Add
+            varTela.lblID.Text = "CR-000321"
+            varTela.grdVencimentos.Rows.Add({"", "1/1", "DOC-78", "", "10/01/2027", "100,00"})
+
+            Af_PDF.GeraPDF(varTela, varArquivo, False)
+        End Using
+
+        Assert.Contains("CR-000321", Textos_PDF(PDFdoModelo(varArquivo)))
+    End Sub
+
 End Class
