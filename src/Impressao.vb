@@ -23,7 +23,7 @@ Module Impressao
     ''' Builds the report page by page from the template. Each page is written to xmlDestino.xml and
     ''' then printed and/or added to the PDF.
     ''' </summary>
-    Public Sub Imprime_PDF2PRN(varArquivoOrigem As String, varFormaImpressao As Short, ByRef form As Form, Optional ByVal varArquivoPDF As String = "")
+    Public Sub Imprime_PDF2PRN(varArquivoOrigem As String, varFormaImpressao As Short, ByRef form As Form, Optional ByVal varArquivoPDF As String = "", Optional ByRef varPaginasContadas As Integer = 0)
         'Rotina irá imprimir/gerar o relatório a partir de um XML preconfigurado
 
         If System.IO.File.Exists(Path_Local(varArquivoOrigem)) = False Then
@@ -37,7 +37,8 @@ Module Impressao
             varArquivoPDF = System.IO.Path.ChangeExtension(varArquivoOrigem, ".pdf")
         End If
 
-        ' Modes: 0 prints only, 1 saves a PDF only, and 2 prints and saves a PDF.
+        ' Modes: 0 prints only, 1 saves a PDF only, and 2 prints and saves a PDF; -1 (the page
+        ' count for #TotalPaginas) renders nothing.
         If varFormaImpressao = 1 Or varFormaImpressao = 2 Then
             ' ImpressaoPdfSharp adds one page to any PDF already at this path. The file is removed
             ' first so that pages from an earlier run do not stay in front of the new ones.
@@ -64,6 +65,12 @@ Module Impressao
 
         Dim xDocumentOrigem As XDocument = XDocument.Load(varArquivoOrigem)
         Dim rootXmlOrigem As XElement = xDocumentOrigem.Root
+
+        ' "#TotalPaginas" needs the page count before the first page is drawn, so the report is
+        ' first laid out once in mode -1, which renders nothing, only to count its pages.
+        If varFormaImpressao <> -1 And rootXmlOrigem.Descendants("Conteudo").Any(Function(x) x.Value = "#TotalPaginas") Then
+            Imprime_PDF2PRN(varArquivoOrigem, -1, form, varArquivoPDF, varTotalPaginas)
+        End If
 
         Dim xmlDestino As XmlTextWriter
 
@@ -113,6 +120,10 @@ Module Impressao
                 End If
 
                 For Each NodeFilhoDtSql As XElement In NodeFilho.Descendants
+
+                    ' The elements inside DataTableXML belong to the grid, which draws them once
+                    ' per row below, so they are not drawn again here after the rows.
+                    If NodeFilhoDtSql.Ancestors("DataTableXML").Any() Then Continue For
 
                     ' Body elements break at varMaxPosY, while grid rows further down break at
                     ' varMaxAltura (AlturaYMaxima, default 1050). The check runs before the
@@ -265,6 +276,8 @@ Module Impressao
                 Next
             End If
         Next
+
+        varPaginasContadas = varPaginaAtual
 
         ' Closes and renders the last page. With no CORPO in the template no writer was ever
         ' created, and this block ends in the generic message.
@@ -1472,9 +1485,8 @@ Module Impressao
         Dim varFonteFamilia As String = ""
         Dim varTamanho As String = ""
         Dim varEstilo As String = ""
-        ' varAlinhamento is not reset for each TEXTO. An element without Alinhamento reuses the
-        ' previous element's box rule, while tf.Alignment goes back to Left. If no element has set
-        ' it yet, no box is computed.
+        ' varAlinhamento goes back to Esquerda for each TEXTO, as tf.Alignment goes back to Left,
+        ' so an element without Alinhamento gets its own box, left-aligned.
         Dim varAlinhamento As String 'Esquerda, Direita
         Dim varPathImagem As String = ""
         Dim brush As XSolidBrush
@@ -1538,6 +1550,7 @@ Module Impressao
                 varFonteFamilia = "Nunito-Regular"
                 varTamanho = "10"
                 varEstilo = "Regular"
+                varAlinhamento = "Esquerda"
                 tf.Alignment = XParagraphAlignment.Left
                 brush = New XSolidBrush(XBrushes.Black)
 

@@ -181,7 +181,59 @@ Public Class DocTemplatesTests
         Assert.Contains("150,00", varTexto)
     End Sub
 
+    ' Um modelo de relatório A4 (RelatoriosXML) escrito pelo teste, impresso em PDF pela tela de venda com
+    ' os itens dados na grade grdProd; devolve o caminho do PDF.
+    Private Function Imprime_Modelo(ByVal varCabecalho As String, ByVal varCorpo As String, ParamArray varItens() As String) As String
+        Dim varModelo As String = Path.Combine(Path.GetTempPath, "zv-modelo-" & Guid.NewGuid.ToString("N") & ".xml")
+        File.WriteAllText(varModelo, "<Relatorio><RelatorioConfig><NomeRelatorio>Teste</NomeRelatorio><ModoPapel>A4</ModoPapel><AlturaYMaxima>1050</AlturaYMaxima><Modo>Producao</Modo></RelatorioConfig>" &
+                          "<Cabeçalho_Rodape>" & varCabecalho & "</Cabeçalho_Rodape><CORPO>" & varCorpo & "</CORPO></Relatorio>")
+        Using r As New Respostas(DialogResult.OK), varTela As New f_Vendas_Add
+            varTela.grdProd.Rows.Clear()
+            For Each varItem As String In varItens
+                varTela.grdProd.Rows(varTela.grdProd.Rows.Add()).Cells("Descricao").Value = varItem
+            Next
+            Impressao.Imprime_PDF2PRN(varModelo, 1, varTela, "")
+        End Using
+        File.Delete(varModelo)
+        Return Path.ChangeExtension(varModelo, ".pdf")
+    End Function
+
+    ' Uma LINHA dentro da grade (DataTableXML) sai uma vez por item, não mais uma depois dos itens.
+    <Fact>
+    Public Sub Modelo_com_linha_na_grade_traca_uma_linha_por_item()
+        Prepara()
+        Dim varPDF As String = Imprime_Modelo("<TEXTO><PosY>40</PosY><PosX>40</PosX><Alinhamento>Esquerda</Alinhamento><Conteudo>ITENS</Conteudo></TEXTO>",
+            "<DataTableXML><OrigemDados>GRID</OrigemDados><NomeOrigem>grdProd</NomeOrigem>" &
+            "<Coluna><PosY>A+20</PosY><PosX>40</PosX><Width>300</Width><Height>16</Height><Alinhamento>Esquerda</Alinhamento><ConteudoOrigem>Descricao</ConteudoOrigem></Coluna>" &
+            "<LINHA><PosXI>40</PosXI><PosYI>A+16</PosYI><PosXF>340</PosXF><PosYF>A</PosYF></LINHA></DataTableXML>", "CADEIRA", "MESA")
+        Dim varPagina As PdfSharp.Pdf.PdfPage = PdfSharp.Pdf.IO.PdfReader.Open(varPDF, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages(0)
+        Assert.Equal(2, PdfSharp.Pdf.Content.ContentReader.ReadContent(varPagina).OfType(Of PdfSharp.Pdf.Content.Objects.COperator).Count(Function(x) x.OpCode.Name = "l"))
+        File.Delete(varPDF)
+    End Sub
+
+    ' Um TEXTO sem Alinhamento sai à esquerda na sua própria caixa.
+    <Fact>
+    Public Sub Modelo_com_texto_sem_alinhamento_escreve_o_texto()
+        Prepara()
+        Dim varPDF As String = Imprime_Modelo("<TEXTO><PosY>40</PosY><PosX>40</PosX><Width>300</Width><Height>16</Height><Conteudo>SEM ALINHAMENTO</Conteudo></TEXTO>", "")
+        Assert.Equal({"SEM", "ALINHAMENTO"}, Textos_Tj(varPDF))
+        File.Delete(varPDF)
+    End Sub
+
+    ' "#TotalPaginas" traz o número de páginas do relatório.
+    <Fact>
+    Public Sub Modelo_com_total_de_paginas_traz_o_numero_de_paginas()
+        Prepara()
+        Dim varPDF As String = Imprime_Modelo("<TEXTO><PosY>40</PosY><PosX>40</PosX><Width>20</Width><Alinhamento>Esquerda</Alinhamento><Conteudo>#PaginaAtual</Conteudo></TEXTO>" &
+            "<TEXTO><PosY>40</PosY><PosX>60</PosX><Width>20</Width><Alinhamento>Esquerda</Alinhamento><Conteudo>de</Conteudo></TEXTO>" &
+            "<TEXTO><PosY>40</PosY><PosX>80</PosX><Width>20</Width><Alinhamento>Esquerda</Alinhamento><Conteudo>#TotalPaginas</Conteudo></TEXTO>",
+            "<TEXTO><PosY>1150</PosY><PosX>40</PosX><Alinhamento>Esquerda</Alinhamento><Conteudo>FIM</Conteudo></TEXTO>")
+        Assert.Equal("1 de 2 FIM 2 de 2 ", Textos_PDF(varPDF))
+        File.Delete(varPDF)
+    End Sub
+
     ' NF-e impressa pelo XML autorizado (sem o PDF do conector): docs\NFe.xlsx preenchida e exportada.
+    ' As outras despesas (vOutro) vão para a sua casa no quadro do imposto.
     <Fact>
     Public Sub NFe_pelo_XML_preenche_a_planilha_do_DANFE()
         Prepara()
@@ -194,13 +246,13 @@ Public Class DocTemplatesTests
 <dest><CPF>12345678909</CPF><xNome>CONSUMIDOR DESTINO</xNome><enderDest><xLgr>RUA DOIS</xLgr><nro>20</nro><xBairro>CENTRO</xBairro><cMun>3550308</cMun><xMun>CAMPINAS</xMun><UF>SP</UF></enderDest><indIEDest>9</indIEDest></dest>
 <det nItem=""1""><prod><cProd>600906</cProd><cEAN>SEM GTIN</cEAN><xProd>CADEIRA DOC</xProd><NCM>94017900</NCM><CFOP>5102</CFOP><uCom>UN</uCom><qCom>2.0000</qCom><vUnCom>60.00</vUnCom><vProd>120.00</vProd><cEANTrib>SEM GTIN</cEANTrib><uTrib>UN</uTrib><qTrib>2.0000</qTrib><vUnTrib>60.00</vUnTrib><indTot>1</indTot></prod>
 <imposto><ICMS><ICMSSN102><orig>0</orig><CSOSN>102</CSOSN></ICMSSN102></ICMS></imposto></det>
-<total><ICMSTot><vBC>0.00</vBC><vICMS>0.00</vICMS><vBCST>0.00</vBCST><vST>0.00</vST><vProd>120.00</vProd><vFrete>0.00</vFrete><vSeg>0.00</vSeg><vDesc>0.00</vDesc><vIPI>0.00</vIPI><vNF>120.00</vNF></ICMSTot></total>
+<total><ICMSTot><vBC>0.00</vBC><vICMS>0.00</vICMS><vBCST>0.00</vBCST><vST>0.00</vST><vProd>120.00</vProd><vFrete>0.00</vFrete><vSeg>0.00</vSeg><vDesc>0.00</vDesc><vIPI>0.00</vIPI><vOutro>12.25</vOutro><vNF>132.25</vNF></ICMSTot></total>
 <infAdic><infCpl>DOCUMENTO DE TESTE</infCpl></infAdic>
 </infNFe></NFe></nfeProc>")
         If File.Exists("c:\DocEmitidos.PDF") Then File.Delete("c:\DocEmitidos.PDF")
         Fiscal_NFe.Imprime_XML_NFe(varXML, True)
         Dim varTexto As String = Textos_PDF("c:\DocEmitidos.PDF")
-        For Each varEsperado In {"CHAVE DE ACESSO", "3526 1211 2223 3300 0181", "000001234", "EMPRESA EMITENTE LTDA", "CONSUMIDOR DESTINO", "CADEIRA DOC", "0102", "120,00", "DOCUMENTO DE TESTE"}
+        For Each varEsperado In {"CHAVE DE ACESSO", "3526 1211 2223 3300 0181", "000001234", "EMPRESA EMITENTE LTDA", "CONSUMIDOR DESTINO", "CADEIRA DOC", "0102", "120,00", "12,25", "DOCUMENTO DE TESTE"}
             Assert.Contains(varEsperado, varTexto)
         Next
     End Sub
