@@ -68,8 +68,8 @@ Partial Module Fiscal_NFe
             varVG_Empresa.CRT = "3"
         End If
         ' This label is what the date-range, manifest and cancel requests read to choose test
-        ' mode, so after any NFe lookup they treat the session as production.
-        f_Sobre.LblModo.Text = "Producao"
+        ' mode, so a session in test mode stays in it after an NFe lookup.
+        If f_Sobre.LblModo.Text <> "Testes" Then f_Sobre.LblModo.Text = "Producao"
         xmlTW.WriteElementString("ChaveAcesso", varChaveAcesso)
         xmlTW.WriteStartElement("Consulta")
         xmlTW.WriteElementString("ModeloDocumento", "NFe")
@@ -344,7 +344,7 @@ Partial Module Fiscal_NFe
         xmlTW.WriteElementString("ChaveParceiro", "YOUR_PARTNER_KEY")
         Dim varChaveAcesso As String = Config_VeltaTia("NFe-ChaveAcesso", "", , , varVG_Empresa.CodigoLoja)
         Dim varModoTeste As String = f_Sobre.LblModo.Text
-        ' Test mode depends only on this label's text, which the NFe lookup sets to "Producao".
+        ' Test mode depends only on this label's text.
         If f_Sobre.LblModo.Text = "Testes" Then
             varChaveAcesso = "YOUR_TEST_ACCESS_KEY"
         End If

@@ -87,6 +87,27 @@ Public Class FiscalNFeTests
         End Try
     End Sub
 
+    ' Numa sessão em testes, a consulta de uma NF-e pelo número não passa a sessão para produção: a
+    ' consulta por período que vem depois ainda pede o ambiente de testes.
+    <Fact>
+    Public Sub Consulta_da_NFe_pelo_numero_mantem_a_sessao_em_testes()
+        Inicia_Programa()
+        Dim varConector As String = Fiscal_NFe.varVGPastaMigrate
+        Dim varPasta As String = Pasta()
+        Dim varModo As String = Forms.f_Sobre.LblModo.Text
+        Forms.f_Sobre.LblModo.Text = "Testes"
+        Try
+            Fiscal_NFe.Gera_Consulta_NFeNum("123", "", "", "")
+            Assert.Equal("Testes", Forms.f_Sobre.LblModo.Text)
+            Fiscal_NFe.Gera_Consulta_DataHora(New Date(2026, 12, 1, 10, 0, 0), 30, "NFe")
+            Assert.Contains("<tpAmb>2</tpAmb>", File.ReadAllText(Directory.GetFiles(Path.Combine(varPasta, "Entrada"), "Consulta-*.xml").Single))
+        Finally
+            Forms.f_Sobre.LblModo.Text = varModo
+            Fiscal_NFe.varVGPastaMigrate = varConector
+            Directory.Delete(varPasta, True)
+        End Try
+    End Sub
+
     ' NF-e em lote (Operações realizadas): duas vendas gravadas recebem NF-e em sequência, respondidas
     ' como o conector responde (documento em Arquivos\XML, CaminhoXML completo); cada uma guarda número,
     ' chave e protocolo, o DANFE (NFe-ImpressaoDireta 1) sai ao lado do XML e o lote termina com "OK".
