@@ -23,8 +23,13 @@ Partial Module Fiscal_NFe
         excel.Visible = False
         ' The template is opened read-only and later closed without saving, so the file on disk is
         ' never changed.
-        Dim oWB As Microsoft.Office.Interop.Excel.Workbook = excel.Workbooks.Open(App_Path() & "\docs\NFe.xlsx", , True) 'seu arquivo -- relative path
-        Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet = oWB.Worksheets("sheet1")
+        Dim oWB As Microsoft.Office.Interop.Excel.Workbook
+        Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
+        ' Whatever stops the print (a missing tag, a read error), Excel is closed and released in
+        ' the Finally below.
+        Try
+        oWB = excel.Workbooks.Open(App_Path() & "\docs\NFe.xlsx", , True) 'seu arquivo -- relative path
+        oSheet = oWB.Worksheets("sheet1")
 
         varPatchXML = varPath
 
@@ -209,7 +214,7 @@ DoNovoItem:
         val = FormatMoeda(noeXML.InnerText.Replace(".", ","))
         oSheet.Cells(31, 27) = " " & val & " "
 
-        noeXML = xmlToApplication.SelectSingleNode(strCamDefault & "nfe:NFe/nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vDesc", namespaceManager)
+        noeXML = xmlToApplication.SelectSingleNode(strCamDefault & "nfe:NFe/nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vOutro", namespaceManager)
         val = FormatMoeda(noeXML.InnerText.Replace(".", ","))
         oSheet.Cells(31, 34) = " " & val & " "
 
@@ -318,11 +323,13 @@ DoNovoItem:
         Else
             oSheet.PrintOut(1, 1, 1, , , , True)
         End If
-        oWB.Close(False)
+        Finally
+        If oWB IsNot Nothing Then oWB.Close(False)
         excel.Quit()
         releaseObject(excel)
-        releaseObject(oWB)
-        releaseObject(oSheet)
+        If oWB IsNot Nothing Then releaseObject(oWB)
+        If oSheet IsNot Nothing Then releaseObject(oSheet)
+        End Try
 
     End Sub
 
