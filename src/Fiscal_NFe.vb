@@ -332,9 +332,9 @@ Partial Module Fiscal_NFe
 
     Public Function Gera_Consulta_DataHora(varDataHoraINI As Date, varMinutos As Integer, varTipoNF As String) As Boolean
         Dim varDataINI As String = Format(varDataHoraINI, "yyyy-MM-dd") & "T" & Format(varDataHoraINI, "HH:mm:ss")
-        ' The date part always comes from the start, so a window that passes midnight wraps the
-        ' clock only; 23:50 plus 20 minutes gives an end of T00:10:00 on the start date.
-        Dim varDataFIM As String = Format(varDataHoraINI, "yyyy-MM-dd") & "T" & Format(varDataHoraINI.AddMinutes(varMinutos), "HH:mm:ss")
+        ' The end takes its date from the end time, so a window that passes midnight ends on the
+        ' next day; 23:50 plus 20 minutes gives an end of T00:10:00 on the following date.
+        Dim varDataFIM As String = Format(varDataHoraINI.AddMinutes(varMinutos), "yyyy-MM-dd") & "T" & Format(varDataHoraINI.AddMinutes(varMinutos), "HH:mm:ss")
 
         ' This request is staged in the root of C:, not in C:\PNXML.
         Dim xmlTW As XmlTextWriter = New XmlTextWriter("C:\NFe-Consulta.xml", Nothing)

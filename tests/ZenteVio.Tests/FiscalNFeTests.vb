@@ -108,6 +108,23 @@ Public Class FiscalNFeTests
         End Try
     End Sub
 
+    ' A fração da consulta por período que passa da meia-noite termina no dia seguinte, depois do início.
+    <Fact>
+    Public Sub Consulta_por_periodo_que_passa_da_meia_noite_termina_no_dia_seguinte()
+        Inicia_Programa()
+        Dim varConector As String = Fiscal_NFe.varVGPastaMigrate
+        Dim varPasta As String = Pasta()
+        Try
+            Fiscal_NFe.Gera_Consulta_DataHora(New Date(2026, 12, 1, 23, 30, 0), 60, "NFe")
+            Dim varPedido As String = File.ReadAllText(Directory.GetFiles(Path.Combine(varPasta, "Entrada"), "Consulta-*.xml").Single)
+            Assert.Contains("<DataEmissaoInicial>2026-12-01T23:30:00</DataEmissaoInicial>", varPedido)
+            Assert.Contains("<DataEmissaoFinal>2026-12-02T00:30:00</DataEmissaoFinal>", varPedido)
+        Finally
+            Fiscal_NFe.varVGPastaMigrate = varConector
+            Directory.Delete(varPasta, True)
+        End Try
+    End Sub
+
     ' NF-e em lote (Operações realizadas): duas vendas gravadas recebem NF-e em sequência, respondidas
     ' como o conector responde (documento em Arquivos\XML, CaminhoXML completo); cada uma guarda número,
     ' chave e protocolo, o DANFE (NFe-ImpressaoDireta 1) sai ao lado do XML e o lote termina com "OK".
