@@ -282,8 +282,8 @@ Partial Public Class f_VendaMetas
         GeraResumo(varData)
     End Sub
     ''' <summary>
-    ''' Rebuilds vendaresumo for one day. It deletes that day's rows and inserts one row per product
-    ''' sold. Days before today also get a '000000' row with zero values. Then each product's
+    ''' Rebuilds this store's vendaresumo rows for one day. It deletes them and inserts one row per
+    ''' product sold. Days before today also get a '000000' row with zero values. Then each product's
     ''' returns are subtracted, either from its row or as a new negative row.
     ''' </summary>
     Sub GeraResumo(ByVal varData As DateTime)
@@ -321,8 +321,10 @@ Partial Public Class f_VendaMetas
         Meses_adp.Fill(Meses_dt)
 
         ' Deleting first lets the summary be generated again for the same day without duplicating
-        ' rows.
-        Comando_SQL("Delete from vendaresumo where datavenda = '" & Format(varData, "yyyy-MM-dd") & "' ", False)
+        ' rows. Only this store's rows are deleted, as only they are written again below.
+        Dim cmdResumo As New MySql.Data.MySqlClient.MySqlCommand("Delete from vendaresumo where datavenda = '" & Format(varData, "yyyy-MM-dd") & "' and CodigoLoja = @CodigoLoja ", ADOCom)
+        cmdResumo.Parameters.AddWithValue("@CodigoLoja", varVG_Empresa.CodigoLoja)
+        cmdResumo.ExecuteNonQuery()
 
         ' This query is meant to return no rows. It supplies the table schema for NewRow and for
         ' the command builder.
@@ -411,9 +413,10 @@ Partial Public Class f_VendaMetas
             VrCBuilder = Nothing
             novaLinha = Nothing
 
-            vVrTexto = "Select * from vendaresumo Where DataVenda = '" & Format(varData, "yyyy-MM-dd") & "' and CodigoProduto = @CodigoProduto ;"
+            vVrTexto = "Select * from vendaresumo Where DataVenda = '" & Format(varData, "yyyy-MM-dd") & "' and CodigoProduto = @CodigoProduto and CodigoLoja = @CodigoLoja ;"
             VrVrAdp = New MySql.Data.MySqlClient.MySqlDataAdapter(vVrTexto, ADOCom)
             VrVrAdp.SelectCommand.Parameters.AddWithValue("@CodigoProduto", Meses_dt.Rows(j)("CodigoProduto").ToString)
+            VrVrAdp.SelectCommand.Parameters.AddWithValue("@CodigoLoja", varVG_Empresa.CodigoLoja)
             VrVrAdp.Fill(VrData)
 
             VrCBuilder = New MySql.Data.MySqlClient.MySqlCommandBuilder(VrVrAdp)

@@ -52,7 +52,7 @@ Partial Public Class f_VendaMetas
 
         For varI = 0 To grdpG.Rows.Count - 1
             Dim varColunn As String = grdpG.Rows(varI).Cells(0).FormattedValue.ToString
-            varExtra = " Where vendaresumo.CodigoProduto <> '000000' "
+            varExtra = " Where vendaresumo.CodigoProduto <> '000000' and vendaresumo.CodigoLoja = @loja "
             varExtra = varExtra & " and DataVenda >= '" & Format(cmdDataIni.Value, "yyyy-MM-dd") & "' "
             varExtra = varExtra & " and DataVenda <= '" & Format(cmdDataFim.Value, "yyyy-MM-dd") & "' "
             ' @grupo gets "%" appended, so group "01" also matches "0101" and "0102". Both date
@@ -60,6 +60,7 @@ Partial Public Class f_VendaMetas
             varExtra = varExtra & " and CodigoGrupo like @grupo Group by DataVenda "
             Dim varAdapter As New MySqlDataAdapter("Select DataVenda, CodigoGrupo, sum(ValorTotal) as  TotalG from vendaresumo " & varExtra, ADOCom)
             varAdapter.SelectCommand.Parameters.AddWithValue("@grupo", varColunn & "%")
+            varAdapter.SelectCommand.Parameters.AddWithValue("@loja", varVG_Empresa.CodigoLoja)
 
             ' varTable is reused, so it is cleared to keep one group's days from mixing with the
             ' next.
