@@ -1579,7 +1579,7 @@ TemAviso:
 
 		Dim ROW As DataGridViewRow
 		For Each ROW In varGrid.Rows
-			If ROW.Cells(varColuna).Value.ToString.Equals(varValor) Then
+			If ROW.Cells(varColuna).Value IsNot Nothing AndAlso ROW.Cells(varColuna).Value.ToString.Equals(varValor) Then
 				Find_Row = ROW.Index
 				Exit Function
 			End If

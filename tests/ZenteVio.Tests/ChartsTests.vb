@@ -19,6 +19,21 @@ Public Class ChartsTests
         Assert.Equal(New Double() {100.0R, 42.5R, 100.0R}, Chart1.Series("CR").Points.Select(Function(p) p.YValues(0)).ToArray())
     End Sub
 
+    ' Linha da grade pelo valor (AFuncoes.Find_Row, a dos gráficos por grupo e por vendedor): a linha
+    ' nova da grade e a linha de célula vazia não param a busca; o valor que não está lá dá -1, ou
+    ' uma linha nova no fim com ele.
+    <Fact>
+    Public Sub Find_Row_passa_pela_linha_nova_e_pela_celula_vazia()
+        Dim grdGrafGs As New DataGridView
+        grdGrafGs.Columns.Add("Titulo", "Titulo ->")
+        grdGrafGs.Rows.Add("12/05/2038")
+        Assert.Equal(-1, AFuncoes.Find_Row(grdGrafGs, "Titulo", "13/05/2038"))
+        grdGrafGs.AllowUserToAddRows = False
+        grdGrafGs.Rows.Add()
+        Assert.Equal(2, AFuncoes.Find_Row(grdGrafGs, "Titulo", "13/05/2038", True))
+        Assert.Equal("13/05/2038", grdGrafGs.Rows(2).Cells("Titulo").Value)
+    End Sub
+
     ' Clique num botão da tela (o OnClick do próprio botão, mesmo em aba que não está à vista).
     Private Shared Sub Clica(ByVal varBotao As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(varBotao, {EventArgs.Empty})
