@@ -69,6 +69,8 @@ Partial Public Class f_SPED
     Private Sub Grava_C100S_NFCe()
         For varI1 As Integer = 0 To grdC100S.Rows.Count - 1
             grdC100S.CurrentCell = grdC100S.Rows(varI1).Cells(1)
+            ' An entry ("0") has its PIS/Cofins CSTs converted to the entry codes in Pesquisa_C170S.
+            varTipoES_NFS = IIf(grdC100S.Rows(varI1).Cells("TipoES").FormattedValue.ToString = "0", "E", "S")
             Pesquisa_C170S()
             varLinha = "|C100|" & grdC100S.Rows(varI1).Cells("TipoES").FormattedValue & "|"
 

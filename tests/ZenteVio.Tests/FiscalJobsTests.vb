@@ -292,6 +292,39 @@ Public Class FiscalJobsTests
         End Using
     End Sub
 
+    ' EFD-Contribuições com uma NF-e de entrada (devolução, operação 003) e uma de saída no mês, ambas
+    ' com item de CST de PIS 01: no C170 da entrada o CST de PIS e o de Cofins vêm os dois convertidos
+    ' para a entrada (50), mesmo com a saída por último no mês; no da saída ficam 01.
+    <Fact>
+    Public Sub SPED_contribuicoes_converte_os_CST_da_NFe_de_entrada()
+        Entra()
+        Consulta("insert into clientes (Codigo, Nome, CPF) select @p0, 'PARTICIPANTE FISCAL 5', '529.982.247-25' from dual where not exists (select 1 from clientes where Codigo = @p0)", "500031")
+        Consulta("insert into produtos (CodigoProduto, Descricao, Unidade, CST_PISs) select @p0, 'PRODUTO FISCAL 5C', 'UN', '01' from dual where not exists (select 1 from produtos where CodigoProduto = @p0)", "500131")
+        For Each varNota In {"5FJ31E;003;2021-05-03;500311;1202", "5FJ31S;001;2021-05-04;500312;5102"}
+            Dim varC() As String = varNota.Split(";"c)
+            Consulta("delete from vendai where Id_Referencia = @p0; delete from vendac where Id_Chave = @p1", "VDC-" & varC(0), varC(0))
+            Consulta("insert into vendac (Id_Chave, CodigoLoja, CodigoCliente, N_NFe, Data, DataOperacao, Situacao, SituacaoNF, TotalVenda, CodigoTipoVenda, cabup_data) values (@p0, @p1, '500031', @p2, @p3, @p3, '1', '00', 30, @p4, '20210503')", varC(0), varVG_Empresa.CodigoLoja, varC(3), varC(2), varC(1))
+            Consulta("insert into vendai (Id_Chave, Id_Referencia, Item, CodigoProduto, Descricao, Quantidade, ValorUnitario, Subtotal, CFOP, CST, Unidade, TipoES, cabup_data) values (@p0, @p1, 1, '500131', 'PRODUTO FISCAL 5C', 1, 30, 30, @p2, '000', 'UN', 'S', '20210503')", varC(0) & "I", "VDC-" & varC(0), varC(4))
+        Next
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_SPED = Forms.f_SPED
+            Abre(varTela)
+            varTela.cmdMesAno.Value = New Date(2021, 5, 15)
+            Evento(varTela, "cmdSPED_PIS_Click")
+            Dim varPC() As String = File.ReadAllLines(Path.Combine(Environment.CurrentDirectory, "C:", "SPED-PC-001.TXT"))
+            ' Cada C170 segue o C100 da sua nota; os campos 25 e 31 são o CST de PIS e o de Cofins.
+            Dim varCST As New Dictionary(Of String, String)
+            Dim varNumero As String = ""
+            For Each varLinha As String In varPC
+                If varLinha.StartsWith("|C100|") Then varNumero = varLinha.Split("|"c)(8)
+                If varLinha.StartsWith("|C170|") Then varCST(varNumero) = varLinha.Split("|"c)(25) & "/" & varLinha.Split("|"c)(31)
+            Next
+            Assert.Equal("50/50", varCST("500311"))
+            Assert.Equal("01/01", varCST("500312"))
+            varTela.Close()
+        End Using
+    End Sub
+
     ' Aviso de NCM do SPED: o item de compra com crédito de PIS/Cofins cujo NCM não tributa PIS/Cofins
     ' é apontado; o de NCM que tributa, não.
     <Fact>
