@@ -693,4 +693,19 @@ Public Class FinanceJobsTests
         Next
     End Sub
 
+    ' Tecla na grade das contas a pagar em aberto ainda vazia (nenhum fornecedor procurado): a tela segue aberta, sem erro.
+    <Fact>
+    Public Sub Contas_pagar_tecla_na_grade_de_abertas_vazia()
+        Entra()
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As New f_ContasP_Add
+            varTela.Show()
+            Application.DoEvents()
+            Assert.Equal(0, varTela.grdAbertas.Rows.Count)
+            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(varTela.grdAbertas, {New KeyEventArgs(Keys.F1)})
+            Assert.True(varTela.Visible)
+            varTela.Close()
+        End Using
+    End Sub
+
 End Class
