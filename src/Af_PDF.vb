@@ -429,6 +429,7 @@ Partial Public Module Af_PDF
                     'guarda os valores de subtoais por coluna
                     Dim varSubTotais(10) As Double
                     Dim varTotais(10) As Double
+                    varColunaAgrupador_Valor = ""
                     Dim varColunas As Integer = 0
                     For varNr As Integer = 0 To 5
                         Try
@@ -714,8 +715,10 @@ Partial Public Module Af_PDF
         Dim varPaginasAuto As Integer = 1
 
         ' This second dry run only fills varPaginasAuto for "#Paginas", so it must run before the
-        ' header is drawn on the next line. It also leaves varTopG at the measured body end.
+        ' header is drawn. It leaves varTopG at the measured body end, so the body starts again
+        ' from 0, as the dry run did.
         PDF_GetHPDF(varForm, varPathOrigem, varPaginasAuto)
+        varTopG = 0
         Imprime_Cabecalho(gfx, varHtmlReader, varForm, varPaginaAtual, varPaginasAuto)
 
         Dim varDiv_Corpo As Boolean = False
@@ -1108,6 +1111,7 @@ Partial Public Module Af_PDF
                     'guarda os valores de subtoais por coluna
                     Dim varSubTotais(10) As Double
                     Dim varTotais(10) As Double
+                    varColunaAgrupador_Valor = ""
                     Dim varColunas As Integer = 0
                     ' Counts the printed lines per grid row: the leading non-empty rows of
                     ' varColunasNome, at most 6.
@@ -1652,6 +1656,7 @@ Partial Public Module Af_PDF
             Next
         Next
         varColunaAgrupador = ""
+        varColunaSel = ""
 
         Dim varHtmlModelo As String = System.IO.File.ReadAllText(varPathOrigem, System.Text.Encoding.Default)
 

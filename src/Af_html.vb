@@ -108,9 +108,9 @@ Module Af_html
                 ' The new declaration is appended after the existing style, so it overrides any
                 ' earlier value for the same property.
                 WKBrow.Document.Body.Children.Item(i).Style += ";" & varAddStyle
-                ' The first match returns at once and yields only the body's outer HTML of this
-                ' level, without any head section.
-                Return WKBrow.Document.Body.OuterHtml
+                ' The first match returns at once, with the head section and the same link
+                ' cleanup as the end of the walk.
+                Return varHtlmHead & WKBrow.Document.Body.OuterHtml.Replace("about:", "")
             End If
 
             If CDbl(varTaglHtml) > 0 Then
@@ -771,10 +771,11 @@ Module Af_html
                 Dim HTMLGrade As String = "<#" & varCtrl.Name & ">"
                 Dim HTMLGradeFim As String = "</#" & varCtrl.Name & ">"
                 If InStr(varHTMLOrigem.ToLower, HTMLGrade.ToLower) Then
-                    Dim HTMLGradeSet As String = Mid$(varHTMLOrigem, InStr(varHTMLOrigem.ToLower, HTMLGrade.ToLower), InStr(varHTMLOrigem.ToLower, HTMLGradeFim.ToLower) - InStr(varHTMLOrigem, HTMLGrade) + Len(HTMLGrade) + 1)
-                    Dim varColunasSet As String = Mid$(varHTMLOrigem, InStr(varHTMLOrigem, HTMLGrade) + Len(HTMLGrade) + 1, 9999)
+                    Dim HTMLGradeSet As String = Mid$(varHTMLOrigem, InStr(varHTMLOrigem.ToLower, HTMLGrade.ToLower), InStr(varHTMLOrigem.ToLower, HTMLGradeFim.ToLower) - InStr(varHTMLOrigem.ToLower, HTMLGrade.ToLower) + Len(HTMLGrade) + 1)
+                    Dim varColunasSet As String = Mid$(varHTMLOrigem, InStr(varHTMLOrigem.ToLower, HTMLGrade.ToLower) + Len(HTMLGrade) + 1, 9999)
                     varColunasSet = Mid$(varColunasSet, 1, InStr(varColunasSet.ToLower, HTMLGradeFim.ToLower) - 1)
-                    Dim varHTML = GridToHTML(CType(varCtrl, DataGridView), False, False, 0, 0, varColunasSet)
+                    ' The range ends at the grid's last data row, so every row reaches the report.
+                    Dim varHTML = GridToHTML(CType(varCtrl, DataGridView), False, False, 0, CType(varCtrl, DataGridView).Rows.Count - IIf(CType(varCtrl, DataGridView).AllowUserToAddRows, 2, 1), varColunasSet)
                     varHTMLOrigem = varHTMLOrigem.Replace(HTMLGradeSet, varHTML)
                 End If
             End If

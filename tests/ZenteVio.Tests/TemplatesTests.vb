@@ -215,4 +215,61 @@ Public Class TemplatesTests
         Assert.Contains("CR-000321", Textos_PDF(PDFdoModelo(varArquivo)))
     End Sub
 
+    ' Grade dentro de um painel, fora do modo listagem: o bloco da grade no modelo, com a marca em
+    ' outras maiúsculas que o nome do controle, recebe todas as linhas e o resto do modelo fica.
+    <Fact>
+    Public Sub Grade_em_painel_leva_todas_as_linhas_ao_bloco_do_modelo()
+        Inicia()
+        Dim varModelo As String = Saida("Itens.html")
+        File.WriteAllText(varModelo, "<html><head><title>Itens</title></head><body><table><#GRDITENS>" & vbLf & "(desc)(qtd)" & vbLf & "</#GRDITENS></table><p>Fim</p></body></html>", System.Text.Encoding.Default)
+        Dim varArquivo As String = Saida("Rel-Itens.html")
+        Using varTela As New Form
+            Dim varPainel As New Panel
+            Dim varGrade As New DataGridView With {.Name = "grdItens", .AllowUserToAddRows = False}
+            varGrade.Columns.Add("desc", "Descrição")
+            varGrade.Columns.Add("qtd", "Qtde")
+            varGrade.Rows.Add("Parafuso", "2")
+            varGrade.Rows.Add("Porca", "10")
+            varGrade.Rows.Add("Arruela", "5")
+            varPainel.Controls.Add(varGrade)
+            varTela.Controls.Add(varPainel)
+
+            Af_html.Form_to_HTML(varTela, varModelo, varArquivo, "", "")
+        End Using
+
+        Dim varHtml As String = File.ReadAllText(varArquivo, System.Text.Encoding.Default)
+        Assert.Contains("<table><tr><td>Parafuso</td><td>2</td></tr>" & vbNewLine & "<tr><td>Porca</td><td>10</td></tr>" & vbNewLine &
+                        "<tr><td>Arruela</td><td>5</td></tr>" & vbNewLine & "</table><p>Fim</p>", varHtml)
+    End Sub
+
+    ' Listagem de várias páginas com o total no topo do corpo: as páginas antes da última escondem o
+    ' total e guardam o cabeçalho (título e estilos) do modelo.
+    <Fact>
+    Public Sub Listagem_esconde_o_total_e_guarda_o_cabecalho_nas_primeiras_paginas()
+        Inicia()
+        Dim varModelo As String = Saida("Lista.html")
+        File.WriteAllText(varModelo, "<html><head><title>Lista</title><style>td { border: 1px solid; }</style></head><body>" &
+            "<p id='#tipo'>listagem</p><p id='#grade'>grdItens</p><p id='#linhasporpagina'>1</p>" &
+            "<table><#grdItens>" & vbLf & "(desc)" & vbLf & "</#grdItens></table><p id='totalrelatorio'>Total: 2 itens</p></body></html>", System.Text.Encoding.Default)
+        Dim varArquivo As String = Saida("Rel-Lista.html")
+        Using varTela As New Form
+            Dim varGrade As New DataGridView With {.Name = "grdItens", .AllowUserToAddRows = False}
+            varGrade.Columns.Add("desc", "Descrição")
+            varGrade.Rows.Add("Parafuso")
+            varGrade.Rows.Add("Porca")
+            varTela.Controls.Add(varGrade)
+
+            Af_html.Form_to_HTML(varTela, varModelo, varArquivo, "", "")
+        End Using
+
+        Dim varPagina1 As String = File.ReadAllText(Af_html.ArquivoPagina(varArquivo, "001"), System.Text.Encoding.Default)
+        Dim varPagina2 As String = File.ReadAllText(Af_html.ArquivoPagina(varArquivo, "002"), System.Text.Encoding.Default)
+        Assert.Contains("Parafuso", varPagina1)
+        Assert.Contains("<title>Lista</title><style>td { border: 1px solid; }</style>", varPagina1)
+        Assert.Matches("id='totalrelatorio'[^>]*display:none", varPagina1)
+        Assert.Contains("Porca", varPagina2)
+        Assert.Contains("<title>Lista</title>", varPagina2)
+        Assert.DoesNotContain("display:none", varPagina2)
+    End Sub
+
 End Class
