@@ -429,7 +429,7 @@ Partial Public Module Af_PDF
                     'guarda os valores de subtoais por coluna
                     Dim varSubTotais(10) As Double
                     Dim varTotais(10) As Double
-                    varColunaAgrupador_Valor = ""
+                    varColunaAgrupador_Valor = Nothing
                     Dim varColunas As Integer = 0
                     For varNr As Integer = 0 To 5
                         Try
@@ -466,7 +466,7 @@ Partial Public Module Af_PDF
 
                             If varColunaAgrupador <> "" Then
                                 'se foi definido uma coluna para agrupar valores
-                                If varColunaAgrupador_Valor = "" Then
+                                If varColunaAgrupador_Valor Is Nothing Then
                                     'nunca processou, então este é o primeiro valor do agrupamento
                                     'grava o primeiro valor de agrupamento
                                     varColunaAgrupador_Valor = varObjTable.Rows(varRow).Cells(varColunaAgrupador).FormattedValue.ToString
@@ -1111,7 +1111,7 @@ Partial Public Module Af_PDF
                     'guarda os valores de subtoais por coluna
                     Dim varSubTotais(10) As Double
                     Dim varTotais(10) As Double
-                    varColunaAgrupador_Valor = ""
+                    varColunaAgrupador_Valor = Nothing
                     Dim varColunas As Integer = 0
                     ' Counts the printed lines per grid row: the leading non-empty rows of
                     ' varColunasNome, at most 6.
@@ -1151,7 +1151,7 @@ Partial Public Module Af_PDF
 
                             If varColunaAgrupador <> "" Then
                                 'se foi definido uma coluna para agrupar valores
-                                If varColunaAgrupador_Valor = "" Then
+                                If varColunaAgrupador_Valor Is Nothing Then
                                     'nunca processou, então este é o primeiro valor do agrupamento
                                     'grava o primeiro valor de agrupamento
                                     varColunaAgrupador_Valor = varObjTable.Rows(varRow).Cells(varColunaAgrupador).FormattedValue.ToString

@@ -48,6 +48,9 @@ Public Class TemplatesTests
         Assert.Contains("<tr><td align='left'>Dinheiro</td><td align='right'>50,00</td></tr>", varHtml)
         Assert.DoesNotContain("(#produtos)", varHtml)
         Assert.Matches("#OutrosValores['""][^>]*display:none", varHtml)
+        ' o cupom sem desconto guarda o cabeçalho do modelo (título e estilos da bobina)
+        Assert.Contains("<title>NFC-e</title>", varHtml)
+        Assert.Contains("width: 72mm", varHtml)
     End Sub
 
     <Fact>
@@ -136,6 +139,29 @@ Public Class TemplatesTests
         Assert.Contains("TOTAL : 15,50", varTexto)
         Assert.Contains("TOTAL : 7,00", varTexto)
         Assert.Contains("TOTAL GERAL : 22,50", varTexto)
+    End Sub
+
+    ' Contas por cliente com parcelas sem cliente (participante vazio): elas formam o seu grupo e
+    ' entram no total geral.
+    <Fact>
+    Public Sub Contas_por_cliente_sem_cliente_entram_no_total_geral()
+        Inicia()
+        Dim varArquivo As String = Saida("PDF-TotCli.html")
+        File.Copy(Modelo("ContasReceber\PDF-TotCli.html"), varArquivo)
+        Using varTela As New f_ContasP_ConsE
+            For Each varConta In {({"", "3,00"}), ({"", "2,00"}), ({"Ana", "10,00"})}
+                Dim varLinha As Integer = varTela.grdPagas.Rows.Add()
+                varTela.grdPagas.Rows(varLinha).Cells("Participante").Value = varConta(0)
+                varTela.grdPagas.Rows(varLinha).Cells("ValorParcela").Value = varConta(1)
+            Next
+
+            Af_PDF.GeraPDF(varTela, varArquivo, False)
+        End Using
+
+        Dim varTexto As String = Textos_PDF(PDFdoModelo(varArquivo))
+        Assert.Contains("TOTAL : 5,00", varTexto)
+        Assert.Contains("TOTAL : 10,00", varTexto)
+        Assert.Contains("TOTAL GERAL : 15,00", varTexto)
     End Sub
 
     ' O carnê depois dos totais por cliente: a coluna que agrupava aquele relatório não passa para este.
