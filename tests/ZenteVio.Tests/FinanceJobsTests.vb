@@ -672,7 +672,7 @@ Public Class FinanceJobsTests
         End Try
     End Sub
 
-    ' Relatório em HTML das contas (ImprimeHTML): pedido outra vez, o CP2.html/CR2.html traz a grade de agora, não a do pedido anterior.
+    ' Relatório em HTML das contas (ImprimeHTML): pedido outra vez, o CP2.html/CR2.html traz a grade de agora, não a do pedido anterior, e com todas as linhas.
     <Fact>
     Public Sub Relatorio_HTML_das_contas_pedido_de_novo_traz_a_grade_atual()
         Entra()
@@ -685,11 +685,13 @@ Public Class FinanceJobsTests
             varGrade.Rows(varGrade.Rows.Add()).Cells(varCaso(4)).Value = "ANA"
             varTela.GetType.GetMethod("ImprimeHTML", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(varTela, Nothing)
             varGrade.Rows(0).Cells(varCaso(4)).Value = "BRUNO"
+            varGrade.Rows(varGrade.Rows.Add()).Cells(varCaso(4)).Value = "CARLA"
             varTela.GetType.GetMethod("ImprimeHTML", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(varTela, Nothing)
             Dim varTexto As String = File.ReadAllText(Path.Combine(varPasta, varCaso(2) & "2.html"))
             Directory.Delete(varPasta, True)
             varTela.Dispose()
             Assert.Contains("BRUNO", varTexto)
+            Assert.Contains("CARLA", varTexto)
         Next
     End Sub
 
