@@ -16,6 +16,7 @@ Partial Public Class f_ProdutosInventarios
         Dim varCodigoProduto As String = grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells("CodigoProduto").FormattedValue.ToString
         Dim varCodBarras As String = grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells("CodBarras").FormattedValue.ToString
         Dim varQuantidade As String = grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells("Quantidade").FormattedValue.ToString
+        Dim varDescricao As String = grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells("Descricao").FormattedValue.ToString
 
         ' The row is cleared before the duplicate scan below, so the current row cannot match
         ' itself.
@@ -71,8 +72,11 @@ Partial Public Class f_ProdutosInventarios
             grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells("Unidade").Value = DTxSql.Rows(0).Item("Unidade").ToString
 
             ' The stock column is chosen by store, as EstQuantidade_<store code>. The stored stock
-            ' replaces the quantity in the row, and a non-numeric value shows "0".
-            If IsNumeric(DTxSql.Rows(0).Item("EstQuantidade_" & varVG_Empresa.CodigoLoja).ToString) Then
+            ' replaces the quantity in the row, and a non-numeric value shows "0". A quantity given
+            ' on a row with no product yet ("3*" or a weighted barcode before the scan, or typed
+            ' before the code) is the count and stays.
+            If varQuantidade <> "" And varDescricao = "" Then
+            ElseIf IsNumeric(DTxSql.Rows(0).Item("EstQuantidade_" & varVG_Empresa.CodigoLoja).ToString) Then
                 grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells("Quantidade").Value = CDbl(DTxSql.Rows(0).Item("EstQuantidade_" & varVG_Empresa.CodigoLoja).ToString) * 1
             Else
                 grdProdCont.Rows(grdProdCont.CurrentRow.Index).Cells("Quantidade").Value = "0"

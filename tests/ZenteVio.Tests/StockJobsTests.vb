@@ -429,6 +429,31 @@ Public Class StockJobsTests
         End Using
     End Sub
 
+    ' Contagem: a quantidade dada antes do produto ("3*" antes do código de barras, ou a da etiqueta
+    ' de balança) é a contada e é a gravada, não o estoque do cadastro.
+    <Fact>
+    Public Sub Contagem_grava_a_quantidade_do_asterisco_e_da_etiqueta_de_balanca()
+        Prepara()
+        Cadastra_Fornecedor_Produto("600064", "", "7890000600641")
+        Cadastra_Fornecedor_Produto("600065", "", "2600065")
+        Using r As New Respostas(DialogResult.Yes)
+            Clica(Telas.f_MenuCadastrosOutros.cmdInventarios)
+            Dim varTela As f_ProdutosInventarios = Telas.f_ProdutosInventarios
+            Clica(varTela.cmdContagem)
+            varTela.grdProdCont.Rows.Clear()
+            varTela.grdProdCont.Rows.Add()
+            varTela.grdProdCont.Rows.Add()
+            Digita(varTela, varTela.grdProdCont, 0, "CodBarras", "3*7890000600641")
+            ' Etiqueta de balança: valor 00040 sobre o preço 20 dá 2.
+            Digita(varTela, varTela.grdProdCont, 1, "CodBarras", "2600065000405")
+            Assert.Equal("PRODUTO 600065", varTela.grdProdCont.Rows(1).Cells("Descricao").Value)
+            Clica(varTela.cmdGravar)
+            varTela.Close()
+        End Using
+        Assert.Equal(3.0, CDbl(Consulta("Select EstQuantidade_000001 from produtos Where CodigoProduto = '600064'").Rows(0)(0)))
+        Assert.Equal(2.0, CDbl(Consulta("Select EstQuantidade_000001 from produtos Where CodigoProduto = '600065'").Rows(0)(0)))
+    End Sub
+
     ' Balanças: arquivos do KW (clientes e produtos), tabela de preços do Gertec e vendas do KW.
     <Fact>
     Public Sub Balancas_geram_os_arquivos_do_KW_e_do_Gertec()
