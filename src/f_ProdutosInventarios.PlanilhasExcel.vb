@@ -165,16 +165,17 @@ Partial Public Class f_ProdutosInventarios
 
         Dim sProdutos As String = ""
 
-        ' Codes are joined with a "Cod" marker, so codes 10 and 25 give "Cod10Cod25". The lookup
-        ' below is a substring search on this text.
+        ' Codes are joined between a "Cod" marker and a ";", so codes 10 and 25 give
+        ' "Cod10;Cod25;". The lookup below is a substring search on this text, and the ";" keeps
+        ' code 10 from being found in "Cod102;".
         For eLinha = 5 To 3369
-            sProdutos = sProdutos & "Cod" & wsExcel.Cells(eLinha, 2).value
+            sProdutos = sProdutos & "Cod" & wsExcel.Cells(eLinha, 2).value & ";"
         Next
 
         For eLinha = 5 To 2428
 
             Ach = False
-            If InStr(sProdutos, "Cod" & wsExcel2.Cells(eLinha, 2).value) <> 0 Then
+            If InStr(sProdutos, "Cod" & wsExcel2.Cells(eLinha, 2).value & ";") <> 0 Then
                 Ach = True
             End If
 

@@ -888,4 +888,42 @@ Public Class StockJobsTests
         Assert.Equal(0, Consulta("Select * from produtosf Where CodigoProduto = '600803'").Rows.Count)
     End Sub
 
+    ' Planilha de estoques (ExportaNovaEra2): o código da aba EstoqueC que falta na EstoqueO fica em
+    ' azul e negrito, também quando é o começo de um código de lá.
+    <Fact>
+    Public Sub Planilha_de_estoques_destaca_o_codigo_que_falta_mesmo_sendo_inicio_de_outro()
+        Prepara()
+        Using varLivro As New ClosedXML.Excel.XLWorkbook
+            varLivro.AddWorksheet("EstoqueO").Cell(5, 2).SetValue("600123")
+            Dim varPlan = varLivro.AddWorksheet("EstoqueC")
+            varPlan.Cell(5, 2).SetValue("600123")
+            varPlan.Cell(5, 5).SetValue(4)
+            varPlan.Cell(6, 2).SetValue("60012")
+            varPlan.Cell(6, 5).SetValue(2)
+            varLivro.SaveAs("C:/NCM-2.xlsx")
+        End Using
+        For Each varAntigo As String In Directory.GetFiles("C:", "NCM-*.XLSX")
+            File.Delete(varAntigo)
+        Next
+        ' A planilha é gravada em "c:\", que é a pasta "C:" como no disco do Windows e na pasta do
+        ' programa (o start.sh liga "c:" a "C:"). A pasta "c:" à parte dos testes dá lugar a essa
+        ' ligação enquanto isso: com as duas, o Mono copia o arquivo para uma e o procura na outra.
+        Directory.Move("c:", "c-testes")
+        Process.Start("ln", "-s C: c:").WaitForExit()
+        Try
+            Using r As New Respostas(DialogResult.OK)
+                Using varTela As New f_ProdutosInventarios
+                    Chama(varTela, "ExportaNovaEra2")
+                End Using
+            End Using
+        Finally
+            File.Delete("c:")
+            Directory.Move("c-testes", "c:")
+        End Try
+        Using varLivro As New ClosedXML.Excel.XLWorkbook(Directory.GetFiles("C:", "NCM-*.XLSX").Single)
+            Assert.False(varLivro.Worksheet("EstoqueC").Cell(5, 2).Style.Font.Bold)
+            Assert.True(varLivro.Worksheet("EstoqueC").Cell(6, 2).Style.Font.Bold)
+        End Using
+    End Sub
+
 End Class
