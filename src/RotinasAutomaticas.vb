@@ -85,7 +85,7 @@ Module RotinasAutomaticas
             vAdapter = New MySqlDataAdapter(vSQL, ADOCom)
             vAdapter.Fill(vData)
             ' The configpn key 9998-UltimoDiaInventario must exist. If it does not, Rows(0) throws
-            ' and the routine ends silently in the Catch.
+            ' and the routine ends in the Catch, which shows the failure.
             vDataInvent = vData.Rows(0)(0).ToString
 
             ' The date is stored as dd/MM/yyyy, unlike the yyyy-MM-dd used in the SQL dates.
@@ -189,6 +189,13 @@ Module RotinasAutomaticas
 
 
         Catch ex As Exception
+            ' An open inventory left for this date would stop every later run from generating it,
+            ' so what this run wrote is removed and the failure shown.
+            vCommand = New MySqlCommand("Delete produtos_inventario_prontos from produtos_inventario_prontos join produtos_inventario on produtos_inventario_prontos.ID_Inventario = produtos_inventario.Id Where produtos_inventario.Fechado = 'A' and produtos_inventario.CodigoLoja = @Loja and produtos_inventario.DataInventario = @Data; Delete from produtos_inventario Where Fechado = 'A' and CodigoLoja = @Loja and DataInventario = @Data;", ADOCom)
+            vCommand.Parameters.AddWithValue("@Loja", varVG_Empresa.CodigoLoja)
+            vCommand.Parameters.AddWithValue("@Data", Format(vDataInventario, "yyyy-MM-dd"))
+            vCommand.ExecuteNonQuery()
+            MsgBox("Não foi possível gerar o inventário : " & vDataInventario & vbCrLf & ex.Message, MsgBoxStyle.Information, "Aviso")
             Exit Sub
         End Try
 

@@ -57,4 +57,29 @@ Public Class StartRunTests
         Assert.Equal(1, Consulta("Select Id from produtos_inventario Where Fechado = 'A' and Finalidade = 'N' and CodigoLoja = @p0 and DataInventario = @p1", varVG_Empresa.CodigoLoja, Format(varData, "yyyy-MM-dd")).Rows.Count)
     End Sub
 
+    ' Sem a chave 9998-UltimoDiaInventario a geração falha: a partida avisa em vez de seguir calada, e
+    ' não fica inventário aberto pela metade que impeça a próxima de gerá-lo.
+    <Fact>
+    Public Sub Inicio_do_mes_que_falha_avisa_e_gera_o_inventario_na_proxima_partida()
+        Inicia_Programa()
+        Dim varData As String = Format(New Date(Now.Year, Now.Month, 1).AddDays(-1), "yyyy-MM-dd")
+        Dim varAbertos As String = "Select Id from produtos_inventario Where Fechado = 'A' and CodigoLoja = @p0 and DataInventario = @p1"
+        Consulta("Delete produtos_inventario_prontos from produtos_inventario_prontos join produtos_inventario on produtos_inventario_prontos.ID_Inventario = produtos_inventario.Id Where Fechado = 'A' and CodigoLoja = @p0 and DataInventario = @p1; Delete from produtos_inventario Where Fechado = 'A' and CodigoLoja = @p0 and DataInventario = @p1", varVG_Empresa.CodigoLoja, varData)
+        Consulta("Update configpn set Codigo = '9998-UltimoDiaInventario-X' Where Codigo = '9998-UltimoDiaInventario'")
+        Try
+            Using varMsg As New Respostas(DialogResult.OK)
+                Estoque_ConfereInventario()
+                Assert.Contains(varMsg.Textos, Function(x) x.StartsWith("Não foi possível gerar o inventário"))
+            End Using
+            Assert.Equal(0, Consulta(varAbertos, varVG_Empresa.CodigoLoja, varData).Rows.Count)
+        Finally
+            Consulta("Update configpn set Codigo = '9998-UltimoDiaInventario' Where Codigo = '9998-UltimoDiaInventario-X'")
+        End Try
+
+        Using varMsg As New Respostas(DialogResult.OK)
+            Estoque_ConfereInventario()
+        End Using
+        Assert.Equal(1, Consulta(varAbertos, varVG_Empresa.CodigoLoja, varData).Rows.Count)
+    End Sub
+
 End Class
