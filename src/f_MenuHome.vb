@@ -258,6 +258,9 @@ Public Class f_MenuHome
     End Sub
 
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
+        ' A trial SPED from fixed test data and folders, as f_MenuHome_Click, for the development
+        ' computer only: a click on the home picture elsewhere would overwrite the shop's SPED.TXT.
+        If GetNomeComputador() <> "DESKTOP-DEV01" Then Exit Sub
         Dim CSped As New cSPED
 
         CSped.vEmitente.CNPJ = "11222333000181"

@@ -84,6 +84,20 @@ Public Class ScreensTests
         Assert.True(Forms.f_MenuConsultas.Visible)
     End Sub
 
+    ' A figura da tela inicial não gera, clicada, o SPED de teste (CNPJ, nome e pastas fixos) por cima
+    ' do SPED.TXT da empresa.
+    <Fact>
+    Public Sub Clique_na_figura_da_tela_inicial_nao_grava_o_SPED_de_teste()
+        Entra()
+        Directory.CreateDirectory("C:/SPED")
+        File.WriteAllText("C:/SPED/SPED.TXT", "SPED DA EMPRESA")
+        Using r As New Respostas(DialogResult.OK)
+            Clica(Forms.f_MenuHome, "PictureBox1_Click")
+            Assert.Empty(r.Textos)
+        End Using
+        Assert.Equal("SPED DA EMPRESA", File.ReadAllText("C:/SPED/SPED.TXT"))
+    End Sub
+
     ' pnl_Resolucao escala pela tela uma vez só o painel de dentro e os seus controles, por muitos que sejam.
     <Fact>
     Public Sub Painel_dentro_de_painel_escala_uma_vez_so()
