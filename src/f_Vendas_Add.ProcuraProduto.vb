@@ -117,6 +117,8 @@ Partial Public Class f_Vendas_Add
             ' Otherwise a kit is sold as a single line.
             If dtsData.Rows(0)("TipoItem").ToString = "05" Then
                 If dtsData.Rows(0)("DiscriminarItens").ToString = "1" Then
+                    ' A linha do kit fica descrita até sair: no Mono, grdProd_SelectionChanged volta a célula atual à linha de cima sem descrição, e os itens iriam para a linha do kit.
+                    grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").Value = dtsData.Rows(0)("Descricao").ToString
                     SubProduto_Discriminar(varProd, grdProd.CurrentRow.Index, grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").FormattedValue.ToString * 1)
 
                     Calcula_Total(True, True)
@@ -282,15 +284,17 @@ Partial Public Class f_Vendas_Add
         Dim dtsDataS As New DataTable
         dataS.Fill(dtsDataS)
 
-        ' Components start on the last row, which Procura_Produto left blank at the bottom. Each
-        ' Rows.Add keeps a fresh blank row below the one being filled.
+        ' Each component goes on the row Rows.Add puts above the blank row at the bottom, so a
+        ' component kit expanded before it leaves the next component below its own items.
         Dim varRowKit As Integer = varRowProd
-        varRowProd = grdProd.Rows.Count - 1
         For iX As Integer = 0 To dtsDataS.Rows.Count - 1
-            grdProd.Rows.Add()
+            varRowProd = grdProd.Rows.Add()
             grdProd.Refresh()
-            grdProd.Rows(varRowProd + iX).Cells("CodigoProduto").Value = dtsDataS.Rows(iX)("CodigoComponente").ToString
-            grdProd.CurrentCell = grdProd.Rows(varRowProd + iX).Cells(1)
+            grdProd.Rows(varRowProd).Cells("CodigoProduto").Value = dtsDataS.Rows(iX)("CodigoComponente").ToString
+            ' The lookup keeps a quantity already in the row. The component quantity is multiplied
+            ' by the kit quantity, e.g. 2 per kit × 3 kits = 6, and a component kit passes it on.
+            grdProd.Rows(varRowProd).Cells("Quantidade").Value = dtsDataS.Rows(iX)("Quantidade").ToString * varQuant
+            grdProd.CurrentCell = grdProd.Rows(varRowProd).Cells(1)
             grdProd.Refresh()
 
             ' Procura_Produto works only on CurrentRow, so the current cell must point at the
@@ -299,9 +303,6 @@ Partial Public Class f_Vendas_Add
             Procura_Produto()
 
             grdProd.Refresh()
-            ' This runs after the lookup has set the quantity to 1. The component quantity is
-            ' multiplied by the kit quantity, e.g. 2 per kit × 3 kits = 6.
-            grdProd.Rows(varRowProd + iX).Cells("Quantidade").Value = dtsDataS.Rows(iX)("Quantidade").ToString * varQuant
         Next
         grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1)
         grdProd.Refresh()

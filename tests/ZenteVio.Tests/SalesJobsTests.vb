@@ -196,6 +196,54 @@ Public Class SalesJobsTests
         End Using
     End Sub
 
+    ' O kit que lista seus itens, lançado na última linha (a de sempre), dá lugar aos itens com
+    ' descrição e preço.
+    <Fact>
+    Public Sub Kit_lancado_na_ultima_linha_troca_a_linha_pelos_itens()
+        Prepara()
+        If Consulta("Select Id from produtos Where CodigoProduto = '800005'").Rows.Count = 0 Then
+            Executa("Insert into produtos (CodigoProduto, Descricao, Unidade, PrecoVenda, TipoItem, DiscriminarItens, EstQuantidade_000001) values ('800005', 'KIT TESTE VENDAS', 'UN', '20.00', '05', '1', '100')")
+            Executa("Insert into subprodutos (CodigoProduto, CodigoComponente, Quantidade) values ('800005', '800001', '2')")
+        End If
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_Vendas_Add = Forms.f_Vendas_Add
+            Abre(varTela)
+            Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "800005")
+            Assert.Equal("800001", varTela.grdProd.Rows(0).Cells("CodigoProduto").Value)
+            Assert.NotEqual("", varTela.grdProd.Rows(0).Cells("Descricao").FormattedValue.ToString)
+            Assert.Equal("20,00", varTela.lblTotalFinal.Text)
+            varTela.LblGravada.Visible = True
+            varTela.Cancelar()
+            varTela.Close()
+        End Using
+    End Sub
+
+    ' Um kit cujo primeiro item é outro kit que também lista seus itens: cada item de dentro
+    ' fica com a sua linha e a quantidade multiplicada pelas dos dois kits, e o item seguinte do
+    ' kit de fora vem depois deles.
+    <Fact>
+    Public Sub Kit_dentro_de_kit_lanca_todos_os_itens_com_as_quantidades_dos_dois()
+        Prepara()
+        If Consulta("Select Id from produtos Where CodigoProduto = '800007'").Rows.Count = 0 Then
+            Executa("Insert into produtos (CodigoProduto, Descricao, Unidade, PrecoVenda, TipoItem, DiscriminarItens, EstQuantidade_000001) values ('800007', 'KIT DE KITS TESTE VENDAS', 'UN', '50.00', '05', '1', '100'), ('800008', 'KIT INTERNO TESTE VENDAS', 'UN', '30.00', '05', '1', '100')")
+            Executa("Insert into subprodutos (CodigoProduto, CodigoComponente, Quantidade) values ('800007', '800008', '2'), ('800007', '800001', '1'), ('800008', '800001', '3'), ('800008', '800003', '1')")
+        End If
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTela As f_Vendas_Add = Forms.f_Vendas_Add
+            Abre(varTela)
+            Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "800007")
+            Dim varLinhas As New List(Of String)
+            For Each varLinha As DataGridViewRow In varTela.grdProd.Rows
+                If Not varLinha.IsNewRow Then varLinhas.Add(varLinha.Cells("CodigoProduto").FormattedValue.ToString & " x " & Val(CStr(varLinha.Cells("Quantidade").FormattedValue).Replace(",", ".")))
+            Next
+            Assert.Equal({"800001 x 6", "800003 x 2", "800001 x 1"}, varLinhas.ToArray)
+            Assert.Equal("221,00", varTela.lblTotalFinal.Text)
+            varTela.LblGravada.Visible = True
+            varTela.Cancelar()
+            varTela.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Orcamento_gravado_consultado_duplicado_e_vendido()
         Prepara()
