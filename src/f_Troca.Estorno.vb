@@ -372,7 +372,7 @@ Partial Public Class f_Troca
                 If f_Vendas_Add.grdProd.Rows(II).IsNewRow Then f_Vendas_Add.grdProd.Rows.Add() : f_Vendas_Add.grdProd.CurrentCell = f_Vendas_Add.grdProd.Rows(II).Cells(1)
                 f_Vendas_Add.grdProd.Rows(II).Cells("CodigoProduto").Value = grdProd.Rows(I).Cells("CodigoProduto").FormattedValue.ToString
                 f_Vendas_Add.Procura_Produto()
-                f_Vendas_Add.grdProd.CurrentCell = f_Vendas_Add.grdProd.Rows(I).Cells(4)
+                f_Vendas_Add.grdProd.CurrentCell = f_Vendas_Add.grdProd.Rows(II).Cells(4)
                 f_Vendas_Add.grdProd.Rows(II).Cells("Quantidade").Value = grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString
                 Dim NovoTotal As Double = grdProd.Rows(I).Cells("total").FormattedValue.ToString / grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString
                 f_Vendas_Add.grdProd.Rows(II).Cells("Total").Value = CDbl(grdProd.Rows(I).Cells("Quantidade").FormattedValue.ToString) * NovoTotal
