@@ -640,8 +640,12 @@ Verifica_Retorno:
                 row("N_NFe") = varNumeroNFDp
 
                 row("N_ChaveNFe") = varChaveNFe
-                If Fiscal_NFe.varNFeCodigoRetorno = "205" Then
+                ' 110 (uso denegado) marks the sale denied and 101 cancelled; only 100 marks it
+                ' authorised.
+                If Fiscal_NFe.varNFeCodigoRetorno = "110" Then
                     row("Situacao") = "5"
+                ElseIf Fiscal_NFe.varNFeCodigoRetorno = "101" Then
+                    row("Situacao") = "2"
                 Else
 
                     row("Situacao") = "1"

@@ -240,6 +240,51 @@ Public Class SalesPrintTests
         End Using
     End Sub
 
+    ' NF-e em duplicidade (539): a tela consulta o número na SEFAZ (pedido Cons-NFe-<número>-1.xml) e,
+    ' sendo a nota do mesmo cliente e total, guarda na venda desse número o que a consulta disse:
+    ' cancelada (101) fica cancelada (Situacao 2) e denegada (110) fica denegada (5), não autorizada (1).
+    <Fact>
+    Public Sub NFe_em_duplicidade_guarda_na_venda_o_cancelamento_ou_a_denegacao()
+        Prepara()
+        Directory.CreateDirectory(Path.Combine(Conector(), "Arquivos", "XML"))
+        Dim varPasta As String = Path.Combine(Path.GetTempPath(), "duplicidade-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(varPasta)
+        Dim varPatchSave As String = BancoDados.Config_VeltaTia("NFe-PatchSave", "", False, False, "*", "")
+        BancoDados.Config_VeltaTia("NFe-PatchSave", varPasta, False, True, "*", "")
+        Dim varSituacoes As New List(Of String)
+        Try
+            For Each varCodigo As String In {"101", "110"}
+                Dim varNumero As String = Format(700000 + New Random().Next(1, 99999), "000000")
+                Dim varId As String = "DUP" & varNumero
+                Consulta("Insert into vendac (Id_Chave, CodigoCliente, TotalVenda, N_NFe, Situacao) values (@p0, '400001', 10, @p1, '1')", varId, varNumero)
+                Using r As New Respostas(DialogResult.Yes)
+                    Dim varTela As f_Vendas_Add = Vende(1, "1")
+                    Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 20}
+                        AddHandler varRelogio.Tick, Sub()
+                                                        For Each varPedido As String In Directory.GetFiles(Path.Combine(Conector(), "Entrada"), "Cons-NFe-" & varNumero & "-1.xml")
+                                                            File.Delete(varPedido)
+                                                            File.WriteAllText(Path.Combine(Conector(), "Arquivos", "XML", "NFe-" & varNumero & "-1.xml"), "<nfeProc xmlns='http://www.portalfiscal.inf.br/nfe' versao='4.00'><NFe><infNFe versao='4.00' Id='NFe3526121122233300018155001000" & varNumero & "1400000019'>" &
+                                                                "<ide><mod>55</mod><serie>1</serie><nNF>" & CInt(varNumero) & "</nNF><dhEmi>2026-12-14T10:00:00-03:00</dhEmi><tpNF>1</tpNF></ide><dest><CPF>52998224725</CPF></dest>" &
+                                                                "<total><ICMSTot><vProd>10.00</vProd><vNF>10.00</vNF></ICMSTot></total></infNFe></NFe></nfeProc>")
+                                                            File.WriteAllText(Path.Combine(Conector(), "Saida", "Cons-NFe-" & varNumero & "-1.xml"), "<Documento><DocModelo>55</DocModelo><DocNumero>" & varNumero & "</DocNumero><DocSitCodigo>" & varCodigo & "</DocSitCodigo><CaminhoXML>C:\VeltaTia\Conector\Arquivos\XML\NFe-" & varNumero & "-1.xml</CaminhoXML></Documento>")
+                                                        Next
+                                                    End Sub
+                        varRelogio.Start()
+                        Evento(varTela, "Trata_Duplicidade", varNumero) ' como Imprime_NFe no retorno 539
+                    End Using
+                    varTela.LblGravada.Visible = True
+                    varTela.Cancelar()
+                    varTela.Close()
+                End Using
+                varSituacoes.Add(Consulta("Select Situacao from vendac Where Id_Chave = @p0", varId).Rows(0)(0).ToString)
+            Next
+        Finally
+            BancoDados.Config_VeltaTia("NFe-PatchSave", varPatchSave, False, True, "*", "")
+            Directory.Delete(varPasta, True)
+        End Try
+        Assert.Equal({"2", "5"}, varSituacoes.ToArray)
+    End Sub
+
     ' Talão Manual (índice 3, aceito com SPD-Ativo "0"): grava a venda e gera o recibo pelo modelo
     ' RelatoriosXML\ReciboServicoA4.xml.
     <Fact>
