@@ -49,7 +49,7 @@ Partial Public Class f_Pagamentos
 
     End Sub
 
-    Sub Calcula_Troco()
+    Sub Calcula_Troco(Optional varTrocoMoeda As String = "")
         Dim valor_recebido As Double = 0
         Dim varValorPagar As Double
         Dim intTroco As Integer
@@ -128,6 +128,9 @@ Partial Public Class f_Pagamentos
         '-------------------------------------------------------------------------------------
 
         LblValorPago.Text = valor_recebido
+        ' A foreign-currency payment passes its change in that currency, shown and used by the
+        ' save or print below; the change row above stays in reais.
+        If varTrocoMoeda <> "" Then lblTroco.Text = varTrocoMoeda
         ' Reaching the full amount immediately runs Executa_Comando, so any payment that completes
         ' the sale also prints or saves it without another keypress.
         If valor_recebido >= varValorPagar * 1 Then Executa_Comando()
@@ -232,11 +235,10 @@ Partial Public Class f_Pagamentos
                 ' For foreign currency, the grid records the value in LblReais rather than the
                 ' typed amount.
                 grdPgtos.Rows.Add("Din", "Dinheiro", LblReais.Text, LblReais.Text)
-                ' The remaining amount is saved first because Calcula_Troco blanks lblValorPagar
-                ' once the sale is covered. The change is then recomputed from the typed amount.
+                ' The change is the typed amount minus the remaining amount in the currency, and
+                ' Calcula_Troco takes it before it saves or prints.
                 Dim varValorPagar As String = lblValorPagar.Text
-                Calcula_Troco()
-                lblTroco.Text = FormatMoeda(CDbl(txtDinheiro.Text) * 1 - CDbl(varValorPagar), "")
+                Calcula_Troco(FormatMoeda(CDbl(txtDinheiro.Text) * 1 - CDbl(varValorPagar), ""))
 
             Else
                 grdPgtos.Rows.Add("Din", "Dinheiro", txtDinheiro.Text, txtDinheiro.Text)

@@ -148,6 +148,32 @@ Public Class SalesJobsTests
         End Try
     End Sub
 
+    ' Venda de 30,00 paga com 150 pesos (cotação 0,25: 120 pesos a pagar), gravando pelo F5: o troco
+    ' avisado antes de gravar é o da moeda, 30,00, o mesmo que a tela deixa.
+    <Fact>
+    Public Sub Pagamento_em_pesos_avisa_o_troco_da_moeda_antes_de_gravar()
+        Prepara()
+        Executa("Delete from cotacoes Where DataCotacao >= curdate(); Insert into cotacoes (DataCotacao, Moeda, Valor) values (now(), 'Dolar', 5), (now(), 'Peso', 0.25)")
+        BancoDados.Config_VeltaTia("Caixa-CotacaoMoedas", "1", False, True, "*", "")
+        Dim varAntes As Integer = Consulta("Select Id from vendac Where CodigoCliente = '800001'").Rows.Count
+        Try
+            Using r As New Respostas(DialogResult.Yes)
+                Dim varPgto As f_Pagamentos = Venda_Ate_Pagamento("3")
+                Assert.True(varPgto.cboMoedas.Visible)
+                varPgto.cboMoedas.SelectedIndex = 1
+                Assert.Equal("120,00", varPgto.lblValorPagar.Text)
+                varPgto.txtDinheiro.Text = "150,00"
+                Evento(varPgto, "txtDinheiro_KeyPress", varPgto.txtDinheiro, New KeyPressEventArgs(Chr(13))) : System.Windows.Forms.Application.DoEvents()
+                Assert.Contains("TROCO : 30,00", r.Textos)
+                Assert.Equal("30,00", varPgto.lblTroco.Text)
+                Forms.f_Vendas_Add.Close()
+            End Using
+        Finally
+            BancoDados.Config_VeltaTia("Caixa-CotacaoMoedas", "0", False, True, "*", "")
+        End Try
+        Assert.Equal(varAntes + 1, Consulta("Select Id from vendac Where CodigoCliente = '800001'").Rows.Count)
+    End Sub
+
     ' Um kit que lista seus itens, lançado numa linha acima da última, dá lugar aos itens e
     ' não leva junto o produto da linha seguinte.
     <Fact>
