@@ -117,7 +117,8 @@ Partial Public Class f_Vendas_Add
             ' Otherwise a kit is sold as a single line.
             If dtsData.Rows(0)("TipoItem").ToString = "05" Then
                 If dtsData.Rows(0)("DiscriminarItens").ToString = "1" Then
-                    ' A linha do kit fica descrita até sair: no Mono, grdProd_SelectionChanged volta a célula atual à linha de cima sem descrição, e os itens iriam para a linha do kit.
+                    ' The kit row keeps its description until it is removed: under Mono grdProd_SelectionChanged
+                    ' moves the current cell back to a row above with no description, and the items would go on it.
                     grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").Value = dtsData.Rows(0)("Descricao").ToString
                     SubProduto_Discriminar(varProd, grdProd.CurrentRow.Index, grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").FormattedValue.ToString * 1)
 
