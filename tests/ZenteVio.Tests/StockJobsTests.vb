@@ -908,6 +908,7 @@ Public Class StockJobsTests
         ' A planilha é gravada em "c:\", que é a pasta "C:" como no disco do Windows e na pasta do
         ' programa (o start.sh liga "c:" a "C:"). A pasta "c:" à parte dos testes dá lugar a essa
         ' ligação enquanto isso: com as duas, o Mono copia o arquivo para uma e o procura na outra.
+        Directory.CreateDirectory("c:")
         Directory.Move("c:", "c-testes")
         Process.Start("ln", "-s C: c:").WaitForExit()
         Try
