@@ -101,6 +101,9 @@ Partial Public Class f_VendasPI
             ' is recalculated there; no kit data is written to this row.
             If varDtProd.Rows(0)("TipoItem").ToString = "05" Then
                 If varDtProd.Rows(0)("DiscriminarItens").ToString = "1" Then
+                    ' The kit row keeps its description until it is removed: under Mono grdProd_SelectionChanged
+                    ' moves the current cell back to a row above with no description, and the items would go on it.
+                    grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").Value = varDtProd.Rows(0)("Descricao").ToString
                     SubProduto_Discriminar(varProdutoCodigo, grdProd.CurrentRow.Index, grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").FormattedValue.ToString * 1)
                     Calcula_Total(True, True)
                     Exit Sub
@@ -250,23 +253,22 @@ Partial Public Class f_VendasPI
         Dim varDtProd As New DataTable
         varAdapt.Fill(varDtProd)
 
-        ' Each pass adds a row and fills the one above it, so every component lands in the
-        ' previously blank trailing row and a new blank row always stays at the end.
+        ' Each component goes on the row Rows.Add puts above the blank row at the bottom, so a
+        ' component kit expanded before it leaves the next component below its own items.
         Dim varRowKit As Integer = varRowProd
-        varRowProd = grdProd.Rows.Count - 1
         For i = 0 To varDtProd.Rows.Count - 1
-            grdProd.Rows.Add()
+            varRowProd = grdProd.Rows.Add()
             grdProd.Refresh()
-            grdProd.Rows(varRowProd + i).Cells("CodigoProduto").Value = varDtProd.Rows(i)("CodigoComponente").ToString
-            grdProd.CurrentCell = grdProd.Rows(varRowProd + i).Cells(1)
+            grdProd.Rows(varRowProd).Cells("CodigoProduto").Value = varDtProd.Rows(i)("CodigoComponente").ToString
+            ' The lookup keeps a quantity already in the row. The component quantity is multiplied
+            ' by the kit quantity, e.g. 2 per kit times 3 kits = 6, and a component kit passes it on.
+            grdProd.Rows(varRowProd).Cells("Quantidade").Value = varDtProd.Rows(i)("Quantidade").ToString * varQuant
+            grdProd.CurrentCell = grdProd.Rows(varRowProd).Cells(1)
             grdProd.Refresh()
             ' Each component goes through the full lookup, so the repeated-product prompt,
             ' pricing, stock and kit rules all apply to it as well.
             Procura_Produto()
             grdProd.Refresh()
-            ' Set after the lookup, because the lookup leaves a blank quantity at 1; for example 2
-            ' per kit times 3 kits gives 6.
-            grdProd.Rows(varRowProd + i).Cells("Quantidade").Value = varDtProd.Rows(i)("Quantidade").ToString * varQuant
         Next
 
         grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1)

@@ -222,8 +222,32 @@ Public Class SalesJobsTests
         End Using
     End Sub
 
+    ' Abre nova a tela de venda ou a de pré-venda (f_VendasPI, como f_Principal2 a abre, filha num painel).
+    Private Function Abre_Tela_de_Itens(ByVal varNome As String) As Form
+        If varNome = "f_VendasPI" Then
+            Forms.f_VendasPI = Nothing
+            Forms.f_Principal2.Show()
+            FuncoesForm.openChildForm(Forms.f_VendasPI)
+            System.Windows.Forms.Application.DoEvents()
+            Return Forms.f_VendasPI
+        End If
+        Forms.f_Vendas_Add = Nothing
+        Abre(Forms.f_Vendas_Add)
+        Return Forms.f_Vendas_Add
+    End Function
+
+    ' Fecha sem gravar a tela de Abre_Tela_de_Itens.
+    Private Sub Fecha_Tela_de_Itens(ByVal varTela As Form)
+        If TypeOf varTela Is f_Vendas_Add Then
+            DirectCast(varTela, f_Vendas_Add).LblGravada.Visible = True
+            DirectCast(varTela, f_Vendas_Add).Cancelar()
+        End If
+        varTela.Close()
+        If TypeOf varTela Is f_VendasPI Then Forms.f_Principal2.Close()
+    End Sub
+
     ' O kit que lista seus itens, lançado na última linha (a de sempre), dá lugar aos itens com
-    ' descrição e preço.
+    ' descrição e preço, na venda e na pré-venda.
     <Fact>
     Public Sub Kit_lancado_na_ultima_linha_troca_a_linha_pelos_itens()
         Prepara()
@@ -232,21 +256,21 @@ Public Class SalesJobsTests
             Executa("Insert into subprodutos (CodigoProduto, CodigoComponente, Quantidade) values ('800005', '800001', '2')")
         End If
         Using r As New Respostas(DialogResult.Yes)
-            Dim varTela As f_Vendas_Add = Forms.f_Vendas_Add
-            Abre(varTela)
-            Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "800005")
-            Assert.Equal("800001", varTela.grdProd.Rows(0).Cells("CodigoProduto").Value)
-            Assert.NotEqual("", varTela.grdProd.Rows(0).Cells("Descricao").FormattedValue.ToString)
-            Assert.Equal("20,00", varTela.lblTotalFinal.Text)
-            varTela.LblGravada.Visible = True
-            varTela.Cancelar()
-            varTela.Close()
+            For Each varNome As String In {"f_Vendas_Add", "f_VendasPI"}
+                Dim varTela As Form = Abre_Tela_de_Itens(varNome)
+                Dim varGrade As DataGridView = varTela.Controls.Find("grdProd", True)(0)
+                Digita(varTela, varGrade, 0, "CodigoProduto", "800005")
+                Assert.Equal(varNome & " 800001", varNome & " " & varGrade.Rows(0).Cells("CodigoProduto").Value)
+                Assert.NotEqual("", varGrade.Rows(0).Cells("Descricao").FormattedValue.ToString)
+                Assert.Equal(varNome & " 20,00", varNome & " " & varTela.Controls.Find("lblTotalFinal", True)(0).Text)
+                Fecha_Tela_de_Itens(varTela)
+            Next
         End Using
     End Sub
 
     ' Um kit cujo primeiro item é outro kit que também lista seus itens: cada item de dentro
     ' fica com a sua linha e a quantidade multiplicada pelas dos dois kits, e o item seguinte do
-    ' kit de fora vem depois deles.
+    ' kit de fora vem depois deles; na venda e na pré-venda.
     <Fact>
     Public Sub Kit_dentro_de_kit_lanca_todos_os_itens_com_as_quantidades_dos_dois()
         Prepara()
@@ -255,18 +279,18 @@ Public Class SalesJobsTests
             Executa("Insert into subprodutos (CodigoProduto, CodigoComponente, Quantidade) values ('800007', '800008', '2'), ('800007', '800001', '1'), ('800008', '800001', '3'), ('800008', '800003', '1')")
         End If
         Using r As New Respostas(DialogResult.Yes)
-            Dim varTela As f_Vendas_Add = Forms.f_Vendas_Add
-            Abre(varTela)
-            Digita(varTela, varTela.grdProd, 0, "CodigoProduto", "800007")
-            Dim varLinhas As New List(Of String)
-            For Each varLinha As DataGridViewRow In varTela.grdProd.Rows
-                If Not varLinha.IsNewRow Then varLinhas.Add(varLinha.Cells("CodigoProduto").FormattedValue.ToString & " x " & Val(CStr(varLinha.Cells("Quantidade").FormattedValue).Replace(",", ".")))
+            For Each varNome As String In {"f_Vendas_Add", "f_VendasPI"}
+                Dim varTela As Form = Abre_Tela_de_Itens(varNome)
+                Dim varGrade As DataGridView = varTela.Controls.Find("grdProd", True)(0)
+                Digita(varTela, varGrade, 0, "CodigoProduto", "800007")
+                Dim varLinhas As New List(Of String) From {varNome}
+                For Each varLinha As DataGridViewRow In varGrade.Rows
+                    If Not varLinha.IsNewRow Then varLinhas.Add(varLinha.Cells("CodigoProduto").FormattedValue.ToString & " x " & Val(CStr(varLinha.Cells("Quantidade").FormattedValue).Replace(",", ".")))
+                Next
+                Assert.Equal({varNome, "800001 x 6", "800003 x 2", "800001 x 1"}, varLinhas.ToArray)
+                Assert.Equal(varNome & " 221,00", varNome & " " & varTela.Controls.Find("lblTotalFinal", True)(0).Text)
+                Fecha_Tela_de_Itens(varTela)
             Next
-            Assert.Equal({"800001 x 6", "800003 x 2", "800001 x 1"}, varLinhas.ToArray)
-            Assert.Equal("221,00", varTela.lblTotalFinal.Text)
-            varTela.LblGravada.Visible = True
-            varTela.Cancelar()
-            varTela.Close()
         End Using
     End Sub
 
