@@ -173,7 +173,10 @@ Partial Public Class f_Orcamento_Add
             If dt.Rows(0).Item("TipoItem").ToString = "05" Then
                 If dt.Rows(0).Item("DiscriminarItens").ToString = "1" Then
                     ' A kit (TipoItem "05") set to list its items is replaced by its components,
-                    ' and this row is not filled.
+                    ' and this row is not filled beyond its description, which it keeps until it is removed:
+                    ' under Mono grdProd_SelectionChanged moves the current cell back to a row above with no
+                    ' description, and the items would go on it.
+                    grdProd.Rows(grdProd.CurrentRow.Index).Cells("Descricao").Value = dt.Rows(0).Item("Descricao").ToString
                     SubProduto_Discriminar(varCodigoProduto, grdProd.CurrentRow.Index, grdProd.Rows(grdProd.CurrentRow.Index).Cells("Quantidade").FormattedValue.ToString * 1)
                     Exit Sub
                 End If
@@ -291,21 +294,22 @@ Partial Public Class f_Orcamento_Add
         Dim dt As New DataTable
         da.Fill(dt)
 
-        ' Components are appended after the last grid row and not inserted at the kit's row, so
-        ' the index passed in is replaced here.
+        ' Components are appended after the last grid row and not inserted at the kit's row: each
+        ' goes on the row Rows.Add puts above the blank row at the bottom, so a component kit
+        ' expanded before it leaves the next component below its own items.
         Dim varRowKit As Integer = varRowProd
-        varRowProd = grdProd.Rows.Count - 1
         For i As Integer = 0 To dt.Rows.Count - 1
-            grdProd.Rows.Add()
+            varRowProd = grdProd.Rows.Add()
             grdProd.Refresh()
-            grdProd.Rows(varRowProd + i).Cells("CodigoProduto").Value = dt.Rows(i).Item("CodigoComponente").ToString
-            grdProd.CurrentCell = grdProd.Rows(varRowProd + i).Cells(1)
+            grdProd.Rows(varRowProd).Cells("CodigoProduto").Value = dt.Rows(i).Item("CodigoComponente").ToString
+            ' The component quantity is set before Procura_Produto, which keeps it, and is
+            ' multiplied by the kit quantity: 2 per kit times 3 kits gives 6, and a component kit
+            ' passes it on.
+            grdProd.Rows(varRowProd).Cells("Quantidade").Value = dt.Rows(i).Item("Quantidade").ToString * varQuant
+            grdProd.CurrentCell = grdProd.Rows(varRowProd).Cells(1)
             grdProd.Refresh()
             Procura_Produto()
             grdProd.Refresh()
-            ' The component quantity is set after Procura_Produto, which would otherwise leave it
-            ' at its own default. For example, 2 per kit times 3 kits gives 6.
-            grdProd.Rows(varRowProd + i).Cells("Quantidade").Value = dt.Rows(i).Item("Quantidade").ToString * varQuant
         Next
 
         grdProd.CurrentCell = grdProd.Rows(grdProd.Rows.Count - 1).Cells(1)
