@@ -469,8 +469,12 @@ proxi:
                 rowA("N_NFe") = varNumeroNFDp
                 rowA("N_ChaveNFe") = vfChaveNFe
                 ' não auto imprimir
-                If varNFeCodigoRetorno = "205" Then
+                ' 110 (uso denegado) marks the sale denied and 101 cancelled; only 100 marks it
+                ' authorised.
+                If varNFeCodigoRetorno = "110" Then
                     rowA("Situacao") = "5"
+                ElseIf varNFeCodigoRetorno = "101" Then
+                    rowA("Situacao") = "2"
                 Else
                     rowA("Situacao") = "1"
                 End If

@@ -242,7 +242,8 @@ Public Class SalesPrintTests
 
     ' NF-e em duplicidade (539): a tela consulta o número na SEFAZ (pedido Cons-NFe-<número>-1.xml) e,
     ' sendo a nota do mesmo cliente e total, guarda na venda desse número o que a consulta disse:
-    ' cancelada (101) fica cancelada (Situacao 2) e denegada (110) fica denegada (5), não autorizada (1).
+    ' cancelada (101) fica cancelada (Situacao 2) e denegada (110) fica denegada (5), não autorizada (1);
+    ' na venda e na tela nova (f_VendasPI).
     <Fact>
     Public Sub NFe_em_duplicidade_guarda_na_venda_o_cancelamento_ou_a_denegacao()
         Prepara()
@@ -253,12 +254,27 @@ Public Class SalesPrintTests
         BancoDados.Config_VeltaTia("NFe-PatchSave", varPasta, False, True, "*", "")
         Dim varSituacoes As New List(Of String)
         Try
-            For Each varCodigo As String In {"101", "110"}
+            For Each varCaso As String In {"101", "110", "PI101", "PI110"}
+                Dim varCodigo As String = varCaso.Replace("PI", "")
                 Dim varNumero As String = Format(700000 + New Random().Next(1, 99999), "000000")
                 Dim varId As String = "DUP" & varNumero
                 Consulta("Insert into vendac (Id_Chave, CodigoCliente, TotalVenda, N_NFe, Situacao) values (@p0, '400001', 10, @p1, '1')", varId, varNumero)
                 Using r As New Respostas(DialogResult.Yes)
-                    Dim varTela As f_Vendas_Add = Vende(1, "1")
+                    Dim varTela As Form, varPI As f_VendasPI = Nothing
+                    If varCaso.StartsWith("PI") Then
+                        ' A venda de 10,00 do cliente 400001 na tela nova, filha de f_Principal2.
+                        varPI = New f_VendasPI
+                        varTela = varPI
+                        Forms.f_Principal2.Show()
+                        FuncoesForm.openChildForm(varPI)
+                        System.Windows.Forms.Application.DoEvents()
+                        varPI.txtCliente.Text = "400001"
+                        Evento(varPI, "txtCliente_KeyPress", varPI.txtCliente, New KeyPressEventArgs(Chr(13)))
+                        Digita(varPI, varPI.grdProd, 0, "CodigoProduto", "400001")
+                        Digita(varPI, varPI.grdProd, 0, "Quantidade", "1")
+                    Else
+                        varTela = Vende(1, "1")
+                    End If
                     Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 20}
                         AddHandler varRelogio.Tick, Sub()
                                                         For Each varPedido As String In Directory.GetFiles(Path.Combine(Conector(), "Entrada"), "Cons-NFe-" & varNumero & "-1.xml")
@@ -272,9 +288,16 @@ Public Class SalesPrintTests
                         varRelogio.Start()
                         Evento(varTela, "Trata_Duplicidade", varNumero) ' como Imprime_NFe no retorno 539
                     End Using
-                    varTela.LblGravada.Visible = True
-                    varTela.Cancelar()
-                    varTela.Close()
+                    If varPI IsNot Nothing Then
+                        varPI.grdProd.EndEdit()
+                        varPI.Close()
+                        varPI.Dispose()
+                        Forms.f_Principal2.Close()
+                    Else
+                        DirectCast(varTela, f_Vendas_Add).LblGravada.Visible = True
+                        DirectCast(varTela, f_Vendas_Add).Cancelar()
+                        varTela.Close()
+                    End If
                 End Using
                 varSituacoes.Add(Consulta("Select Situacao from vendac Where Id_Chave = @p0", varId).Rows(0)(0).ToString)
             Next
@@ -282,7 +305,7 @@ Public Class SalesPrintTests
             BancoDados.Config_VeltaTia("NFe-PatchSave", varPatchSave, False, True, "*", "")
             Directory.Delete(varPasta, True)
         End Try
-        Assert.Equal({"2", "5"}, varSituacoes.ToArray)
+        Assert.Equal({"2", "5", "2", "5"}, varSituacoes.ToArray)
     End Sub
 
     ' Talão Manual (índice 3, aceito com SPD-Ativo "0"): grava a venda e gera o recibo pelo modelo
