@@ -68,8 +68,8 @@ Partial Module Fiscal_NFe
             varVG_Empresa.CRT = "3"
         End If
         ' This label is what the date-range, manifest and cancel requests read to choose test
-        ' mode, so after any NFe lookup they treat the session as production.
-        f_Sobre.LblModo.Text = "Producao"
+        ' mode, so a session in test mode stays in it after an NFe lookup.
+        If f_Sobre.LblModo.Text <> "Testes" Then f_Sobre.LblModo.Text = "Producao"
         xmlTW.WriteElementString("ChaveAcesso", varChaveAcesso)
         xmlTW.WriteStartElement("Consulta")
         xmlTW.WriteElementString("ModeloDocumento", "NFe")
@@ -332,9 +332,9 @@ Partial Module Fiscal_NFe
 
     Public Function Gera_Consulta_DataHora(varDataHoraINI As Date, varMinutos As Integer, varTipoNF As String) As Boolean
         Dim varDataINI As String = Format(varDataHoraINI, "yyyy-MM-dd") & "T" & Format(varDataHoraINI, "HH:mm:ss")
-        ' The date part always comes from the start, so a window that passes midnight wraps the
-        ' clock only; 23:50 plus 20 minutes gives an end of T00:10:00 on the start date.
-        Dim varDataFIM As String = Format(varDataHoraINI, "yyyy-MM-dd") & "T" & Format(varDataHoraINI.AddMinutes(varMinutos), "HH:mm:ss")
+        ' The end takes its date from the end time, so a window that passes midnight ends on the
+        ' next day; 23:50 plus 20 minutes gives an end of T00:10:00 on the following date.
+        Dim varDataFIM As String = Format(varDataHoraINI.AddMinutes(varMinutos), "yyyy-MM-dd") & "T" & Format(varDataHoraINI.AddMinutes(varMinutos), "HH:mm:ss")
 
         ' This request is staged in the root of C:, not in C:\PNXML.
         Dim xmlTW As XmlTextWriter = New XmlTextWriter("C:\NFe-Consulta.xml", Nothing)
@@ -344,7 +344,7 @@ Partial Module Fiscal_NFe
         xmlTW.WriteElementString("ChaveParceiro", "YOUR_PARTNER_KEY")
         Dim varChaveAcesso As String = Config_VeltaTia("NFe-ChaveAcesso", "", , , varVG_Empresa.CodigoLoja)
         Dim varModoTeste As String = f_Sobre.LblModo.Text
-        ' Test mode depends only on this label's text, which the NFe lookup sets to "Producao".
+        ' Test mode depends only on this label's text.
         If f_Sobre.LblModo.Text = "Testes" Then
             varChaveAcesso = "YOUR_TEST_ACCESS_KEY"
         End If

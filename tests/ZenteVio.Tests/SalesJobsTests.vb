@@ -148,6 +148,32 @@ Public Class SalesJobsTests
         End Try
     End Sub
 
+    ' Venda de 30,00 paga com 150 pesos (cotação 0,25: 120 pesos a pagar), gravando pelo F5: o troco
+    ' avisado antes de gravar é o da moeda, 30,00, o mesmo que a tela deixa.
+    <Fact>
+    Public Sub Pagamento_em_pesos_avisa_o_troco_da_moeda_antes_de_gravar()
+        Prepara()
+        Executa("Delete from cotacoes Where DataCotacao >= curdate(); Insert into cotacoes (DataCotacao, Moeda, Valor) values (now(), 'Dolar', 5), (now(), 'Peso', 0.25)")
+        BancoDados.Config_VeltaTia("Caixa-CotacaoMoedas", "1", False, True, "*", "")
+        Dim varAntes As Integer = Consulta("Select Id from vendac Where CodigoCliente = '800001'").Rows.Count
+        Try
+            Using r As New Respostas(DialogResult.Yes)
+                Dim varPgto As f_Pagamentos = Venda_Ate_Pagamento("3")
+                Assert.True(varPgto.cboMoedas.Visible)
+                varPgto.cboMoedas.SelectedIndex = 1
+                Assert.Equal("120,00", varPgto.lblValorPagar.Text)
+                varPgto.txtDinheiro.Text = "150,00"
+                Evento(varPgto, "txtDinheiro_KeyPress", varPgto.txtDinheiro, New KeyPressEventArgs(Chr(13))) : System.Windows.Forms.Application.DoEvents()
+                Assert.Contains("TROCO : 30,00", r.Textos)
+                Assert.Equal("30,00", varPgto.lblTroco.Text)
+                Forms.f_Vendas_Add.Close()
+            End Using
+        Finally
+            BancoDados.Config_VeltaTia("Caixa-CotacaoMoedas", "0", False, True, "*", "")
+        End Try
+        Assert.Equal(varAntes + 1, Consulta("Select Id from vendac Where CodigoCliente = '800001'").Rows.Count)
+    End Sub
+
     ' Um kit que lista seus itens, lançado numa linha acima da última, dá lugar aos itens e
     ' não leva junto o produto da linha seguinte.
     <Fact>
@@ -193,6 +219,78 @@ Public Class SalesJobsTests
             Assert.Equal("95,50", varTela.lblTotalFinal.Text)
             varTela.Close()
             Forms.f_Principal2.Close()
+        End Using
+    End Sub
+
+    ' Abre nova a tela de venda ou a de pré-venda (f_VendasPI, como f_Principal2 a abre, filha num painel).
+    Private Function Abre_Tela_de_Itens(ByVal varNome As String) As Form
+        If varNome = "f_VendasPI" Then
+            Forms.f_VendasPI = Nothing
+            Forms.f_Principal2.Show()
+            FuncoesForm.openChildForm(Forms.f_VendasPI)
+            System.Windows.Forms.Application.DoEvents()
+            Return Forms.f_VendasPI
+        End If
+        Forms.f_Vendas_Add = Nothing
+        Abre(Forms.f_Vendas_Add)
+        Return Forms.f_Vendas_Add
+    End Function
+
+    ' Fecha sem gravar a tela de Abre_Tela_de_Itens.
+    Private Sub Fecha_Tela_de_Itens(ByVal varTela As Form)
+        If TypeOf varTela Is f_Vendas_Add Then
+            DirectCast(varTela, f_Vendas_Add).LblGravada.Visible = True
+            DirectCast(varTela, f_Vendas_Add).Cancelar()
+        End If
+        varTela.Close()
+        If TypeOf varTela Is f_VendasPI Then Forms.f_Principal2.Close()
+    End Sub
+
+    ' O kit que lista seus itens, lançado na última linha (a de sempre), dá lugar aos itens com
+    ' descrição e preço, na venda e na pré-venda.
+    <Fact>
+    Public Sub Kit_lancado_na_ultima_linha_troca_a_linha_pelos_itens()
+        Prepara()
+        If Consulta("Select Id from produtos Where CodigoProduto = '800005'").Rows.Count = 0 Then
+            Executa("Insert into produtos (CodigoProduto, Descricao, Unidade, PrecoVenda, TipoItem, DiscriminarItens, EstQuantidade_000001) values ('800005', 'KIT TESTE VENDAS', 'UN', '20.00', '05', '1', '100')")
+            Executa("Insert into subprodutos (CodigoProduto, CodigoComponente, Quantidade) values ('800005', '800001', '2')")
+        End If
+        Using r As New Respostas(DialogResult.Yes)
+            For Each varNome As String In {"f_Vendas_Add", "f_VendasPI"}
+                Dim varTela As Form = Abre_Tela_de_Itens(varNome)
+                Dim varGrade As DataGridView = varTela.Controls.Find("grdProd", True)(0)
+                Digita(varTela, varGrade, 0, "CodigoProduto", "800005")
+                Assert.Equal(varNome & " 800001", varNome & " " & varGrade.Rows(0).Cells("CodigoProduto").Value)
+                Assert.NotEqual("", varGrade.Rows(0).Cells("Descricao").FormattedValue.ToString)
+                Assert.Equal(varNome & " 20,00", varNome & " " & varTela.Controls.Find("lblTotalFinal", True)(0).Text)
+                Fecha_Tela_de_Itens(varTela)
+            Next
+        End Using
+    End Sub
+
+    ' Um kit cujo primeiro item é outro kit que também lista seus itens: cada item de dentro
+    ' fica com a sua linha e a quantidade multiplicada pelas dos dois kits, e o item seguinte do
+    ' kit de fora vem depois deles; na venda e na pré-venda.
+    <Fact>
+    Public Sub Kit_dentro_de_kit_lanca_todos_os_itens_com_as_quantidades_dos_dois()
+        Prepara()
+        If Consulta("Select Id from produtos Where CodigoProduto = '800007'").Rows.Count = 0 Then
+            Executa("Insert into produtos (CodigoProduto, Descricao, Unidade, PrecoVenda, TipoItem, DiscriminarItens, EstQuantidade_000001) values ('800007', 'KIT DE KITS TESTE VENDAS', 'UN', '50.00', '05', '1', '100'), ('800008', 'KIT INTERNO TESTE VENDAS', 'UN', '30.00', '05', '1', '100')")
+            Executa("Insert into subprodutos (CodigoProduto, CodigoComponente, Quantidade) values ('800007', '800008', '2'), ('800007', '800001', '1'), ('800008', '800001', '3'), ('800008', '800003', '1')")
+        End If
+        Using r As New Respostas(DialogResult.Yes)
+            For Each varNome As String In {"f_Vendas_Add", "f_VendasPI"}
+                Dim varTela As Form = Abre_Tela_de_Itens(varNome)
+                Dim varGrade As DataGridView = varTela.Controls.Find("grdProd", True)(0)
+                Digita(varTela, varGrade, 0, "CodigoProduto", "800007")
+                Dim varLinhas As New List(Of String) From {varNome}
+                For Each varLinha As DataGridViewRow In varGrade.Rows
+                    If Not varLinha.IsNewRow Then varLinhas.Add(varLinha.Cells("CodigoProduto").FormattedValue.ToString & " x " & Val(CStr(varLinha.Cells("Quantidade").FormattedValue).Replace(",", ".")))
+                Next
+                Assert.Equal({varNome, "800001 x 6", "800003 x 2", "800001 x 1"}, varLinhas.ToArray)
+                Assert.Equal(varNome & " 221,00", varNome & " " & varTela.Controls.Find("lblTotalFinal", True)(0).Text)
+                Fecha_Tela_de_Itens(varTela)
+            Next
         End Using
     End Sub
 

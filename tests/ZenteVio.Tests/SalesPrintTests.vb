@@ -240,6 +240,74 @@ Public Class SalesPrintTests
         End Using
     End Sub
 
+    ' NF-e em duplicidade (539): a tela consulta o número na SEFAZ (pedido Cons-NFe-<número>-1.xml) e,
+    ' sendo a nota do mesmo cliente e total, guarda na venda desse número o que a consulta disse:
+    ' cancelada (101) fica cancelada (Situacao 2) e denegada (110) fica denegada (5), não autorizada (1);
+    ' na venda e na tela nova (f_VendasPI).
+    <Fact>
+    Public Sub NFe_em_duplicidade_guarda_na_venda_o_cancelamento_ou_a_denegacao()
+        Prepara()
+        Directory.CreateDirectory(Path.Combine(Conector(), "Arquivos", "XML"))
+        Dim varPasta As String = Path.Combine(Path.GetTempPath(), "duplicidade-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(varPasta)
+        Dim varPatchSave As String = BancoDados.Config_VeltaTia("NFe-PatchSave", "", False, False, "*", "")
+        BancoDados.Config_VeltaTia("NFe-PatchSave", varPasta, False, True, "*", "")
+        Dim varSituacoes As New List(Of String)
+        Try
+            For Each varCaso As String In {"101", "110", "PI101", "PI110"}
+                Dim varCodigo As String = varCaso.Replace("PI", "")
+                Dim varNumero As String = Format(700000 + New Random().Next(1, 99999), "000000")
+                Dim varId As String = "DUP" & varNumero
+                Consulta("Insert into vendac (Id_Chave, CodigoCliente, TotalVenda, N_NFe, Situacao) values (@p0, '400001', 10, @p1, '1')", varId, varNumero)
+                Using r As New Respostas(DialogResult.Yes)
+                    Dim varTela As Form, varPI As f_VendasPI = Nothing
+                    If varCaso.StartsWith("PI") Then
+                        ' A venda de 10,00 do cliente 400001 na tela nova, filha de f_Principal2.
+                        varPI = New f_VendasPI
+                        varTela = varPI
+                        Forms.f_Principal2.Show()
+                        FuncoesForm.openChildForm(varPI)
+                        System.Windows.Forms.Application.DoEvents()
+                        varPI.txtCliente.Text = "400001"
+                        Evento(varPI, "txtCliente_KeyPress", varPI.txtCliente, New KeyPressEventArgs(Chr(13)))
+                        Digita(varPI, varPI.grdProd, 0, "CodigoProduto", "400001")
+                        Digita(varPI, varPI.grdProd, 0, "Quantidade", "1")
+                    Else
+                        varTela = Vende(1, "1")
+                    End If
+                    Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 20}
+                        AddHandler varRelogio.Tick, Sub()
+                                                        For Each varPedido As String In Directory.GetFiles(Path.Combine(Conector(), "Entrada"), "Cons-NFe-" & varNumero & "-1.xml")
+                                                            File.Delete(varPedido)
+                                                            File.WriteAllText(Path.Combine(Conector(), "Arquivos", "XML", "NFe-" & varNumero & "-1.xml"), "<nfeProc xmlns='http://www.portalfiscal.inf.br/nfe' versao='4.00'><NFe><infNFe versao='4.00' Id='NFe3526121122233300018155001000" & varNumero & "1400000019'>" &
+                                                                "<ide><mod>55</mod><serie>1</serie><nNF>" & CInt(varNumero) & "</nNF><dhEmi>2026-12-14T10:00:00-03:00</dhEmi><tpNF>1</tpNF></ide><dest><CPF>52998224725</CPF></dest>" &
+                                                                "<total><ICMSTot><vProd>10.00</vProd><vNF>10.00</vNF></ICMSTot></total></infNFe></NFe></nfeProc>")
+                                                            File.WriteAllText(Path.Combine(Conector(), "Saida", "Cons-NFe-" & varNumero & "-1.xml"), "<Documento><DocModelo>55</DocModelo><DocNumero>" & varNumero & "</DocNumero><DocSitCodigo>" & varCodigo & "</DocSitCodigo><CaminhoXML>C:\VeltaTia\Conector\Arquivos\XML\NFe-" & varNumero & "-1.xml</CaminhoXML></Documento>")
+                                                        Next
+                                                    End Sub
+                        varRelogio.Start()
+                        Evento(varTela, "Trata_Duplicidade", varNumero) ' como Imprime_NFe no retorno 539
+                    End Using
+                    If varPI IsNot Nothing Then
+                        varPI.grdProd.EndEdit()
+                        varPI.Close()
+                        varPI.Dispose()
+                        Forms.f_Principal2.Close()
+                    Else
+                        DirectCast(varTela, f_Vendas_Add).LblGravada.Visible = True
+                        DirectCast(varTela, f_Vendas_Add).Cancelar()
+                        varTela.Close()
+                    End If
+                End Using
+                varSituacoes.Add(Consulta("Select Situacao from vendac Where Id_Chave = @p0", varId).Rows(0)(0).ToString)
+            Next
+        Finally
+            BancoDados.Config_VeltaTia("NFe-PatchSave", varPatchSave, False, True, "*", "")
+            Directory.Delete(varPasta, True)
+        End Try
+        Assert.Equal({"2", "5", "2", "5"}, varSituacoes.ToArray)
+    End Sub
+
     ' Talão Manual (índice 3, aceito com SPD-Ativo "0"): grava a venda e gera o recibo pelo modelo
     ' RelatoriosXML\ReciboServicoA4.xml.
     <Fact>
@@ -473,6 +541,37 @@ Public Class SalesPrintTests
         ' a venda leva o número da NFC-e, que foi autorizada e impressa.
         Assert.NotEqual("", varVenda("N_CupomFiscal").ToString)
         Assert.True(File.GetLastWriteTime(Path.Combine(AFuncoes.App_Path, "Relatorios", "Fiscal", "Rel-NFCe.html")) > varInicio)
+    End Sub
+
+    ' Job 15, troca (saída): as linhas da nova venda com quantidade zero ficam fora, e o item que
+    ' vem depois delas vai para a primeira linha da tela de venda.
+    <Fact>
+    Public Sub Troca_nova_venda_deixa_fora_as_linhas_com_quantidade_zero()
+        Prepara()
+        Directory.CreateDirectory(Path.Combine(Conector(), "Arquivos", "XML"))
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTroca As f_Troca = Forms.f_Troca
+            varTroca.Show()
+            System.Windows.Forms.Application.DoEvents()
+            varTroca.txtCliente.Text = "400001"
+            Evento(varTroca, "txtCliente_KeyPress", varTroca.txtCliente, New KeyPressEventArgs(Chr(13)))
+            Evento(varTroca, "cmdSai_Click", varTroca.cmdSai, EventArgs.Empty)
+            For varLinha As Integer = 0 To 2
+                Digita(varTroca, varTroca.grdProd, varLinha, "CodigoProduto", "40000" & (varLinha + 1))
+                Digita(varTroca, varTroca.grdProd, varLinha, "Quantidade", IIf(varLinha < 2, "0", "1"))
+            Next
+            Assert.Equal("10,00", varTroca.lblTotalFinal.Text)
+            Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 20}
+                AddHandler varRelogio.Tick, AddressOf Autoriza_NFCe
+                Forms.f_Vendas_Add = Nothing
+                varRelogio.Start()
+                Evento(varTroca, "Envia_Venda") ' o clique de cmdImprimirVenda
+            End Using
+            varTroca.Close()
+        End Using
+        Dim varVenda As DataRow = Consulta("Select * from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)
+        Assert.Equal(10.0, CDbl(varVenda("TotalVenda")))
+        Assert.Equal({"400003"}, Consulta("Select CodigoProduto from vendai Where Id_Referencia = @p0", "VDC-" & varVenda("Id_Chave").ToString).Rows.Cast(Of DataRow).Select(Function(x) x(0).ToString).ToArray)
     End Sub
 
     ' Endereço do cliente no orçamento e na venda (Procura_Cliente): cada rótulo preenchido se lê

@@ -429,6 +429,31 @@ Public Class StockJobsTests
         End Using
     End Sub
 
+    ' Contagem: a quantidade dada antes do produto ("3*" antes do código de barras, ou a da etiqueta
+    ' de balança) é a contada e é a gravada, não o estoque do cadastro.
+    <Fact>
+    Public Sub Contagem_grava_a_quantidade_do_asterisco_e_da_etiqueta_de_balanca()
+        Prepara()
+        Cadastra_Fornecedor_Produto("600064", "", "7890000600641")
+        Cadastra_Fornecedor_Produto("600065", "", "2600065")
+        Using r As New Respostas(DialogResult.Yes)
+            Clica(Telas.f_MenuCadastrosOutros.cmdInventarios)
+            Dim varTela As f_ProdutosInventarios = Telas.f_ProdutosInventarios
+            Clica(varTela.cmdContagem)
+            varTela.grdProdCont.Rows.Clear()
+            varTela.grdProdCont.Rows.Add()
+            varTela.grdProdCont.Rows.Add()
+            Digita(varTela, varTela.grdProdCont, 0, "CodBarras", "3*7890000600641")
+            ' Etiqueta de balança: valor 00040 sobre o preço 20 dá 2.
+            Digita(varTela, varTela.grdProdCont, 1, "CodBarras", "2600065000405")
+            Assert.Equal("PRODUTO 600065", varTela.grdProdCont.Rows(1).Cells("Descricao").Value)
+            Clica(varTela.cmdGravar)
+            varTela.Close()
+        End Using
+        Assert.Equal(3.0, CDbl(Consulta("Select EstQuantidade_000001 from produtos Where CodigoProduto = '600064'").Rows(0)(0)))
+        Assert.Equal(2.0, CDbl(Consulta("Select EstQuantidade_000001 from produtos Where CodigoProduto = '600065'").Rows(0)(0)))
+    End Sub
+
     ' Balanças: arquivos do KW (clientes e produtos), tabela de preços do Gertec e vendas do KW.
     <Fact>
     Public Sub Balancas_geram_os_arquivos_do_KW_e_do_Gertec()
@@ -861,6 +886,45 @@ Public Class StockJobsTests
         End Using
         Assert.Equal({"600802"}, Consulta("Select CodigoProduto from produtoss Where CodigoProduto in ('600801', '600802')").Rows.Cast(Of DataRow).Select(Function(x) x(0).ToString))
         Assert.Equal(0, Consulta("Select * from produtosf Where CodigoProduto = '600803'").Rows.Count)
+    End Sub
+
+    ' Planilha de estoques (ExportaNovaEra2): o código da aba EstoqueC que falta na EstoqueO fica em
+    ' azul e negrito, também quando é o começo de um código de lá.
+    <Fact>
+    Public Sub Planilha_de_estoques_destaca_o_codigo_que_falta_mesmo_sendo_inicio_de_outro()
+        Prepara()
+        Using varLivro As New ClosedXML.Excel.XLWorkbook
+            varLivro.AddWorksheet("EstoqueO").Cell(5, 2).SetValue("600123")
+            Dim varPlan = varLivro.AddWorksheet("EstoqueC")
+            varPlan.Cell(5, 2).SetValue("600123")
+            varPlan.Cell(5, 5).SetValue(4)
+            varPlan.Cell(6, 2).SetValue("60012")
+            varPlan.Cell(6, 5).SetValue(2)
+            varLivro.SaveAs("C:/NCM-2.xlsx")
+        End Using
+        For Each varAntigo As String In Directory.GetFiles("C:", "NCM-*.XLSX")
+            File.Delete(varAntigo)
+        Next
+        ' A planilha é gravada em "c:\", que é a pasta "C:" como no disco do Windows e na pasta do
+        ' programa (o start.sh liga "c:" a "C:"). A pasta "c:" à parte dos testes dá lugar a essa
+        ' ligação enquanto isso: com as duas, o Mono copia o arquivo para uma e o procura na outra.
+        Directory.CreateDirectory("c:")
+        Directory.Move("c:", "c-testes")
+        Process.Start("ln", "-s C: c:").WaitForExit()
+        Try
+            Using r As New Respostas(DialogResult.OK)
+                Using varTela As New f_ProdutosInventarios
+                    Chama(varTela, "ExportaNovaEra2")
+                End Using
+            End Using
+        Finally
+            File.Delete("c:")
+            Directory.Move("c-testes", "c:")
+        End Try
+        Using varLivro As New ClosedXML.Excel.XLWorkbook(Directory.GetFiles("C:", "NCM-*.XLSX").Single)
+            Assert.False(varLivro.Worksheet("EstoqueC").Cell(5, 2).Style.Font.Bold)
+            Assert.True(varLivro.Worksheet("EstoqueC").Cell(6, 2).Style.Font.Bold)
+        End Using
     End Sub
 
 End Class
