@@ -119,37 +119,15 @@ Public Class TemplatesTests
         Assert.DoesNotContain("DOC-02", varTexto)
     End Sub
 
-    ' Contas por cliente: subtotal a cada cliente e total geral (linhas 3 e 4 da TABLE do modelo).
+    ' Contas por cliente: subtotal a cada cliente e total geral (linhas 3 e 4 da TABLE do modelo). As
+    ' parcelas sem cliente (participante vazio) formam o seu grupo e entram no total geral.
     <Fact>
     Public Sub Contas_por_cliente_somam_cada_cliente()
         Inicia()
         Dim varArquivo As String = Saida("PDF-TotCli.html")
         File.Copy(Modelo("ContasReceber\PDF-TotCli.html"), varArquivo)
         Using varTela As New f_ContasP_ConsE
-            For Each varConta In {({"Ana", "10,00"}), ({"Ana", "5,50"}), ({"Bruno", "7,00"})}
-                Dim varLinha As Integer = varTela.grdPagas.Rows.Add()
-                varTela.grdPagas.Rows(varLinha).Cells("Participante").Value = varConta(0)
-                varTela.grdPagas.Rows(varLinha).Cells("ValorParcela").Value = varConta(1)
-            Next
-
-            Af_PDF.GeraPDF(varTela, varArquivo, False)
-        End Using
-
-        Dim varTexto As String = Textos_PDF(PDFdoModelo(varArquivo))
-        Assert.Contains("TOTAL : 15,50", varTexto)
-        Assert.Contains("TOTAL : 7,00", varTexto)
-        Assert.Contains("TOTAL GERAL : 22,50", varTexto)
-    End Sub
-
-    ' Contas por cliente com parcelas sem cliente (participante vazio): elas formam o seu grupo e
-    ' entram no total geral.
-    <Fact>
-    Public Sub Contas_por_cliente_sem_cliente_entram_no_total_geral()
-        Inicia()
-        Dim varArquivo As String = Saida("PDF-TotCli.html")
-        File.Copy(Modelo("ContasReceber\PDF-TotCli.html"), varArquivo)
-        Using varTela As New f_ContasP_ConsE
-            For Each varConta In {({"", "3,00"}), ({"", "2,00"}), ({"Ana", "10,00"})}
+            For Each varConta In {({"", "3,00"}), ({"", "2,00"}), ({"Ana", "10,00"}), ({"Ana", "5,50"}), ({"Bruno", "7,00"})}
                 Dim varLinha As Integer = varTela.grdPagas.Rows.Add()
                 varTela.grdPagas.Rows(varLinha).Cells("Participante").Value = varConta(0)
                 varTela.grdPagas.Rows(varLinha).Cells("ValorParcela").Value = varConta(1)
@@ -160,8 +138,9 @@ Public Class TemplatesTests
 
         Dim varTexto As String = Textos_PDF(PDFdoModelo(varArquivo))
         Assert.Contains("TOTAL : 5,00", varTexto)
-        Assert.Contains("TOTAL : 10,00", varTexto)
-        Assert.Contains("TOTAL GERAL : 15,00", varTexto)
+        Assert.Contains("TOTAL : 15,50", varTexto)
+        Assert.Contains("TOTAL : 7,00", varTexto)
+        Assert.Contains("TOTAL GERAL : 27,50", varTexto)
     End Sub
 
     ' O carnê depois dos totais por cliente: a coluna que agrupava aquele relatório não passa para este.
