@@ -246,31 +246,10 @@ Public Class SalesJobsTests
         If TypeOf varTela Is f_VendasPI Then Forms.f_Principal2.Close()
     End Sub
 
-    ' O kit que lista seus itens, lançado na última linha (a de sempre), dá lugar aos itens com
-    ' descrição e preço, na venda e na pré-venda.
-    <Fact>
-    Public Sub Kit_lancado_na_ultima_linha_troca_a_linha_pelos_itens()
-        Prepara()
-        If Consulta("Select Id from produtos Where CodigoProduto = '800005'").Rows.Count = 0 Then
-            Executa("Insert into produtos (CodigoProduto, Descricao, Unidade, PrecoVenda, TipoItem, DiscriminarItens, EstQuantidade_000001) values ('800005', 'KIT TESTE VENDAS', 'UN', '20.00', '05', '1', '100')")
-            Executa("Insert into subprodutos (CodigoProduto, CodigoComponente, Quantidade) values ('800005', '800001', '2')")
-        End If
-        Using r As New Respostas(DialogResult.Yes)
-            For Each varNome As String In {"f_Vendas_Add", "f_VendasPI"}
-                Dim varTela As Form = Abre_Tela_de_Itens(varNome)
-                Dim varGrade As DataGridView = varTela.Controls.Find("grdProd", True)(0)
-                Digita(varTela, varGrade, 0, "CodigoProduto", "800005")
-                Assert.Equal(varNome & " 800001", varNome & " " & varGrade.Rows(0).Cells("CodigoProduto").Value)
-                Assert.NotEqual("", varGrade.Rows(0).Cells("Descricao").FormattedValue.ToString)
-                Assert.Equal(varNome & " 20,00", varNome & " " & varTela.Controls.Find("lblTotalFinal", True)(0).Text)
-                Fecha_Tela_de_Itens(varTela)
-            Next
-        End Using
-    End Sub
-
     ' Um kit cujo primeiro item é outro kit que também lista seus itens: cada item de dentro
     ' fica com a sua linha e a quantidade multiplicada pelas dos dois kits, e o item seguinte do
-    ' kit de fora vem depois deles; na venda e na pré-venda.
+    ' kit de fora vem depois deles, com descrição e preço, também lançado na última linha (a de
+    ' sempre); na venda e na pré-venda.
     <Fact>
     Public Sub Kit_dentro_de_kit_lanca_todos_os_itens_com_as_quantidades_dos_dois()
         Prepara()
@@ -288,6 +267,7 @@ Public Class SalesJobsTests
                     If Not varLinha.IsNewRow Then varLinhas.Add(varLinha.Cells("CodigoProduto").FormattedValue.ToString & " x " & Val(CStr(varLinha.Cells("Quantidade").FormattedValue).Replace(",", ".")))
                 Next
                 Assert.Equal({varNome, "800001 x 6", "800003 x 2", "800001 x 1"}, varLinhas.ToArray)
+                Assert.NotEqual("", varGrade.Rows(0).Cells("Descricao").FormattedValue.ToString)
                 Assert.Equal(varNome & " 221,00", varNome & " " & varTela.Controls.Find("lblTotalFinal", True)(0).Text)
                 Fecha_Tela_de_Itens(varTela)
             Next

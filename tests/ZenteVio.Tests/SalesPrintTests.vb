@@ -506,7 +506,8 @@ Public Class SalesPrintTests
     End Sub
 
     ' Job 15, troca (saída): a nova venda da troca usa o crédito do cliente e vai para a tela de venda,
-    ' que grava e emite a NFC-e (a resposta 100 é dada aqui no lugar do conector).
+    ' que grava e emite a NFC-e (a resposta 100 é dada aqui no lugar do conector). As linhas com
+    ' quantidade zero ficam fora, e os itens que vêm depois delas vão para as primeiras linhas.
     <Fact>
     Public Sub Troca_nova_venda_com_credito_emite_a_NFCe()
         Prepara()
@@ -519,9 +520,10 @@ Public Class SalesPrintTests
             varTroca.txtCliente.Text = "400001"
             Evento(varTroca, "txtCliente_KeyPress", varTroca.txtCliente, New KeyPressEventArgs(Chr(13)))
             Evento(varTroca, "cmdSai_Click", varTroca.cmdSai, EventArgs.Empty)
-            For varLinha As Integer = 0 To 2
-                Digita(varTroca, varTroca.grdProd, varLinha, "CodigoProduto", "40000" & (varLinha + 1))
-                Digita(varTroca, varTroca.grdProd, varLinha, "Quantidade", "1")
+            Dim varItens As String()() = {({"400002", "0"}), ({"400003", "0"}), ({"400001", "1"}), ({"400002", "1"}), ({"400003", "1"})}
+            For varLinha As Integer = 0 To 4
+                Digita(varTroca, varTroca.grdProd, varLinha, "CodigoProduto", varItens(varLinha)(0))
+                Digita(varTroca, varTroca.grdProd, varLinha, "Quantidade", varItens(varLinha)(1))
             Next
             Assert.Equal("30,00", varTroca.lblTotalFinal.Text)
             varTroca.txtCreditoUt.Text = "10,00"
@@ -541,37 +543,6 @@ Public Class SalesPrintTests
         ' a venda leva o número da NFC-e, que foi autorizada e impressa.
         Assert.NotEqual("", varVenda("N_CupomFiscal").ToString)
         Assert.True(File.GetLastWriteTime(Path.Combine(AFuncoes.App_Path, "Relatorios", "Fiscal", "Rel-NFCe.html")) > varInicio)
-    End Sub
-
-    ' Job 15, troca (saída): as linhas da nova venda com quantidade zero ficam fora, e o item que
-    ' vem depois delas vai para a primeira linha da tela de venda.
-    <Fact>
-    Public Sub Troca_nova_venda_deixa_fora_as_linhas_com_quantidade_zero()
-        Prepara()
-        Directory.CreateDirectory(Path.Combine(Conector(), "Arquivos", "XML"))
-        Using r As New Respostas(DialogResult.Yes)
-            Dim varTroca As f_Troca = Forms.f_Troca
-            varTroca.Show()
-            System.Windows.Forms.Application.DoEvents()
-            varTroca.txtCliente.Text = "400001"
-            Evento(varTroca, "txtCliente_KeyPress", varTroca.txtCliente, New KeyPressEventArgs(Chr(13)))
-            Evento(varTroca, "cmdSai_Click", varTroca.cmdSai, EventArgs.Empty)
-            For varLinha As Integer = 0 To 2
-                Digita(varTroca, varTroca.grdProd, varLinha, "CodigoProduto", "40000" & (varLinha + 1))
-                Digita(varTroca, varTroca.grdProd, varLinha, "Quantidade", IIf(varLinha < 2, "0", "1"))
-            Next
-            Assert.Equal("10,00", varTroca.lblTotalFinal.Text)
-            Using varRelogio As New System.Windows.Forms.Timer With {.Interval = 20}
-                AddHandler varRelogio.Tick, AddressOf Autoriza_NFCe
-                Forms.f_Vendas_Add = Nothing
-                varRelogio.Start()
-                Evento(varTroca, "Envia_Venda") ' o clique de cmdImprimirVenda
-            End Using
-            varTroca.Close()
-        End Using
-        Dim varVenda As DataRow = Consulta("Select * from vendac Where CodigoCliente = '400001' Order by Id Desc").Rows(0)
-        Assert.Equal(10.0, CDbl(varVenda("TotalVenda")))
-        Assert.Equal({"400003"}, Consulta("Select CodigoProduto from vendai Where Id_Referencia = @p0", "VDC-" & varVenda("Id_Chave").ToString).Rows.Cast(Of DataRow).Select(Function(x) x(0).ToString).ToArray)
     End Sub
 
     ' Endereço do cliente no orçamento e na venda (Procura_Cliente): cada rótulo preenchido se lê
