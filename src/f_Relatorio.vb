@@ -105,7 +105,7 @@ Public Class f_Relatorio
                 '' Impressão de arquivo sem paginação
                 WebKitBrowser1.Navigate("file:///" & varArquivoLocal.Replace("\", "/").Replace(" ", "%20"))
                 WebKitBrowser1.Refresh()
-                Application.DoEvents()
+                TempoMilisec(2000, True)
 
                 WebKitBrowser1.Print()
                 TempoMilisec(2000, True)
@@ -148,7 +148,7 @@ Public Class f_Relatorio
 
                 WebKitBrowser1.Navigate("file:///" & varArquivoLocal.Replace("\", "/").Replace(" ", "%20"))
                 WebKitBrowser1.Refresh()
-                Application.DoEvents()
+                TempoMilisec(2000, True)
                 WebKitBrowser1.Print()
                 TempoMilisec(2000, True)
                 TempoMilisec(lblTempoPaginas.Text, True)
