@@ -176,7 +176,7 @@ Module Af_html
                 ' The outer HTML is captured before and after the text change. Every identical
                 ' copy of the old markup in the string is then replaced by the new one.
                 varIHTMLOuterHtml = wbSet.Document.GetElementById(varTagId).GetAttribute("OuterHtml")
-                With CType(varIHTMLDocument2.getElementById(varTagId), mshtml.IHTMLDOMNode2)
+                With varHTMLElement
                     .InnerText = varTexto
                 End With
 
