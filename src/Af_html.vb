@@ -686,11 +686,10 @@ Module Af_html
                 RelatorioGrade_to_HTML(varDtGrd, varPathSave, varPathSave)
                 Dim varLinhasPorPag = 10
                 If HTML_GetValue(varHTMLOriginal, "#linhasporpagina") <> "" Then varLinhasPorPag = CInt(HTML_GetValue(varHTMLOriginal, "#linhasporpagina"))
-                Dim varRowTotal As Integer = varDtGrd.Rows.Count - 1
-                ' Page count from Rows.Count - 1 in steps of 10 lines. For example, 26 rows give
-                ' 25, and 25/10 - 0.1 = 2.4, so Int gives 2 and the result is 3. With 21 rows,
-                ' 20/10 - 0.1 = 1.9, so the result is 2.
-                varPaginas = Int((varRowTotal / varLinhasPorPag) - 0.1) + 1
+                Dim varRowTotal As Integer = varDtGrd.Rows.Count - IIf(varDtGrd.AllowUserToAddRows, 1, 0)
+                ' The data rows (without the new-entry row) over the lines per page, rounded up, as
+                ' RelatorioGrade_to_HTML wrote the pages: 41 rows at 40 lines give 2.
+                varPaginas = Math.Ceiling(varRowTotal / varLinhasPorPag)
             End If
         End If
 

@@ -102,4 +102,30 @@ Public Class ReportsTests
         End Using
     End Sub
 
+    ' Listagem de 11 linhas a 10 por página numa grade sem a linha nova: as duas páginas gravadas são as
+    ' que Form_to_HTML devolve ao visualizador (f_Relatorio), que só mostra e imprime essas.
+    <Fact>
+    Public Sub Form_to_HTML_devolve_todas_as_paginas_da_listagem()
+        Inicia_Programa()
+        Dim varPasta As String = Pasta()
+        Dim varModelo As String = Path.Combine(varPasta, "Lista.html")
+        File.WriteAllText(varModelo, "<html><body><p id='#tipo'>listagem</p><p id='#grade'>grdItens</p><p id='#linhasporpagina'>10</p>" &
+            "<table><#grdItens>" & vbLf & "(desc)" & vbLf & "</#grdItens></table></body></html>", System.Text.Encoding.Default)
+        Dim varArquivo As String = Path.Combine(varPasta, "Rel-Lista.html")
+        Dim varPaginas As String = ""
+        Using varTela As New Form
+            Dim varGrade As New DataGridView With {.Name = "grdItens", .AllowUserToAddRows = False}
+            varGrade.Columns.Add("desc", "Descrição")
+            For varI As Integer = 1 To 11
+                varGrade.Rows.Add("Item " & varI)
+            Next
+            varTela.Controls.Add(varGrade)
+
+            Af_html.Form_to_HTML(varTela, varModelo, varArquivo, varPaginas)
+        End Using
+
+        Assert.Equal("2", varPaginas)
+        Assert.Contains("Item 11", File.ReadAllText(Af_html.ArquivoPagina(varArquivo, "002"), System.Text.Encoding.Default))
+    End Sub
+
 End Class
