@@ -224,10 +224,11 @@ Partial Public Module Af_PDF
         Dim varColunaAgrupador_Valor As String
 
 
-        ' Both values are module-level and keep what the previous report left, so they are reset
+        ' These values are module-level and keep what the previous report left, so they are reset
         ' before measuring.
         varTopG = 0
         varColunaSel = ""
+        varTabLineHeight = 0
 
         If varPathOrigem = "" Then
             varPathOrigem = App_Path() & "/Relatorios/Modelo.html"
@@ -420,6 +421,7 @@ Partial Public Module Af_PDF
 
                     Dim varObjTable As DataGridView = Procura_DataGridView(varForm, varTableId)
                     TableColunas(varPathOrigem, varTableId, gfx, varObjTable)
+                    If varTabLineHeight = 0 Then varTabLineHeight = 15
 
                     If IsNothing(varObjTable) Then
                         MsgBox("Não foi possível encontrar na tela a datagridview solicitada : " & vbCrLf & varTableId, MsgBoxStyle.Critical, "Erro no relatório")
@@ -1098,7 +1100,8 @@ Partial Public Module Af_PDF
                     TableColunas(varPathOrigem, varTableId, gfx, varObjTable)
 
                     ' The line height defaults to 15 only when nothing set it. varTabLineHeight is
-                    ' module-level, so a value from an earlier table or report carries over.
+                    ' module-level, so a value from an earlier table carries over (PDF_GetHPDF
+                    ' starts each report from nothing).
                     If varTabLineHeight = 0 Then varTabLineHeight = 15
 
                     ' A TABLE whose id names no DataGridView on varForm stops the whole report,

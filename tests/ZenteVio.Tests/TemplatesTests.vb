@@ -202,6 +202,28 @@ Public Class TemplatesTests
         Assert.Contains("600101", Textos_PDF(PDFdoModelo(varArquivo)))
     End Sub
 
+    ' Uma TABLE sem font-size nem line-height, depois do recibo (font-size 7): as linhas têm 15 de
+    ' altura na medida (#Paginas) e no PDF, e 60 linhas dão duas páginas.
+    <Fact>
+    Public Sub Tabela_sem_tamanho_de_fonte_conta_as_paginas_com_linhas_de_15()
+        Recibo_traz_so_as_parcelas_marcadas()
+        Dim varArquivo As String = Saida("PDF-Itens.html")
+        File.WriteAllText(varArquivo, "<html><body><div id=""cabecalho""><label id=""#Paginas"" style=""top:20px;left:20px;width:100px;height:10px;font-size:8px;text-align:left""></label></div>" &
+            "<div id=""corpo""><table id=""grdItens"" style=""top:50px;left:20px""><tr><td style=""width:200px"">desc</td></tr><tr><th>Item</th></tr></table></div></body></html>", System.Text.Encoding.Default)
+        Using varTela As New Form
+            Dim varGrade As New DataGridView With {.Name = "grdItens", .AllowUserToAddRows = False}
+            varGrade.Columns.Add("desc", "Item")
+            For i As Integer = 1 To 60
+                varGrade.Rows.Add("PARAFUSO")
+            Next
+            varTela.Controls.Add(varGrade)
+            Af_PDF.GeraPDF(varTela, varArquivo, False)
+        End Using
+
+        Assert.Equal(2, PdfSharp.Pdf.IO.PdfReader.Open(PDFdoModelo(varArquivo), PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).PageCount)
+        Assert.StartsWith("02 ", Textos_PDF(PDFdoModelo(varArquivo)))
+    End Sub
+
     ' Um LABEL do cabeçalho que nomeia o controle com a propriedade depois do ponto (&lblID.Text)
     ' traz o texto do controle.
     <Fact>
