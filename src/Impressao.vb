@@ -1771,9 +1771,9 @@ Module Impressao
                     pen = New XPen(XColor.FromArgb(Color.FromName(varCor).ToArgb()), Convert.ToInt32(varCaneta))
                 End If
 
-                ' XRect takes x, y, width and height. The PosXF and PosYF of a QUADRADO are
-                ' therefore used here as width and height, not as the opposite corner.
-                gfx.DrawRectangle(pen, New XRect(Convert.ToInt32(varPosXI) * varFator, Convert.ToInt32(varPosYI) * varFator, Convert.ToInt32(varPosXF) * varFator, Convert.ToInt32(varPosYF) * varFator))
+                ' PosXF and PosYF are the opposite corner (Escreve_QuadradoTAG writes them as page
+                ' coordinates, like a LINHA's end), so the rectangle runs between the two points.
+                gfx.DrawRectangle(pen, New XRect(New XPoint(Convert.ToInt32(varPosXI) * varFator, Convert.ToInt32(varPosYI) * varFator), New XPoint(Convert.ToInt32(varPosXF) * varFator, Convert.ToInt32(varPosYF) * varFator)))
 
             End If
 

@@ -3,6 +3,7 @@ Imports System.IO
 Imports System.Reflection
 Imports System.Threading
 Imports System.Windows.Forms
+Imports PdfSharp.Pdf.Content.Objects
 
 ' Modelos que o programa lê ao lado do executável (docs\ e RelatoriosXML\): cada tarefa pela
 ' rotina do próprio programa, sobre o modelo que vai junto, conferindo o que sai.
@@ -208,6 +209,19 @@ Public Class DocTemplatesTests
             "<LINHA><PosXI>40</PosXI><PosYI>A+16</PosYI><PosXF>340</PosXF><PosYF>A</PosYF></LINHA></DataTableXML>", "CADEIRA", "MESA")
         Dim varPagina As PdfSharp.Pdf.PdfPage = PdfSharp.Pdf.IO.PdfReader.Open(varPDF, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages(0)
         Assert.Equal(2, PdfSharp.Pdf.Content.ContentReader.ReadContent(varPagina).OfType(Of PdfSharp.Pdf.Content.Objects.COperator).Count(Function(x) x.OpCode.Name = "l"))
+        File.Delete(varPDF)
+    End Sub
+
+    ' Um QUADRADOGRID no título da grade vai de (PosXI, PosYI) ao canto oposto (PosXF, PosYF): 300 x 16,
+    ' em pontos 217,5 x 11,6.
+    <Fact>
+    Public Sub Modelo_com_quadrado_no_titulo_da_grade_vai_ate_o_canto_oposto()
+        Prepara()
+        Dim varPDF As String = Imprime_Modelo("<TEXTO><PosY>40</PosY><PosX>40</PosX><Conteudo>ITENS</Conteudo></TEXTO>", "<TituloGrid><QUADRADOGRID><PosXI>40</PosXI><PosYI>100</PosYI><PosXF>340</PosXF><PosYF>A+16</PosYF></QUADRADOGRID></TituloGrid>" &
+            "<DataTableXML><OrigemDados>GRID</OrigemDados><NomeOrigem>grdProd</NomeOrigem></DataTableXML>")
+        Dim varPagina As PdfSharp.Pdf.PdfPage = PdfSharp.Pdf.IO.PdfReader.Open(varPDF, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).Pages(0)
+        Dim varRe As COperator = PdfSharp.Pdf.Content.ContentReader.ReadContent(varPagina).OfType(Of COperator).Single(Function(x) x.OpCode.Name = "re")
+        Assert.Equal({217.5, 11.6}, varRe.Operands.Skip(2).Select(Function(x) Math.Round(Math.Abs(If(TypeOf x Is CReal, CType(x, CReal).Value, CType(x, CInteger).Value)), 1)))
         File.Delete(varPDF)
     End Sub
 
