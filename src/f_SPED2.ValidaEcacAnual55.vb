@@ -114,20 +114,22 @@ Partial Public Class f_SPED2
                         Dim x_IdChave As String
                         Dim x_Valor As String
                         Dim ADOSQLx As MySqlCommandBuilder
-                        ' Each pass re-reads the sales with this number in the selected month. If
-                        ' the first row's TotalVenda equals the CSV value, the loop exits and that
-                        ' row is marked valid. Otherwise the row is logged and deleted, and the
-                        ' query runs again. Mismatched duplicates are therefore removed one at a
-                        ' time. When no row is left, the code jumps to label 1 and the invoice XML
-                        ' is downloaded instead.
+                        ' Each pass re-reads the sales with this number and series in the selected
+                        ' month (ECF holds the series an imported NF-e stored; a sale without one
+                        ' matches any series). If the first row's TotalVenda equals the CSV value,
+                        ' the loop exits and that row is marked valid. Otherwise the row is logged
+                        ' and deleted, and the query runs again. Mismatched duplicates are therefore
+                        ' removed one at a time. When no row is left, the code jumps to label 1 and
+                        ' the invoice XML is downloaded instead.
                         Do
                             LblEcac.Text = "Processando ... " + CStr(ContaLinha) + " " + CStr(EcacData) + " " + EcacNumero
                             Application.DoEvents()
                             ' The month filter compares the first seven characters of Data with
                             ' "yyyy-MM". It only matches while Data reads back in that form.
-                            SQL = "Select * from VendaC Where N_NFe = @N_NFe and mid(Data, 1, 7) = @AnoMes "
+                            SQL = "Select * from VendaC Where N_NFe = @N_NFe and (ECF = @Serie or ECF is null or ECF = '') and mid(Data, 1, 7) = @AnoMes "
                             ADOSQL = New MySqlDataAdapter(SQL, ADOCom)
                             ADOSQL.SelectCommand.Parameters.AddWithValue("@N_NFe", EcacNumero)
+                            ADOSQL.SelectCommand.Parameters.AddWithValue("@Serie", EcacSerie)
                             ADOSQL.SelectCommand.Parameters.AddWithValue("@AnoMes", Format(cmdMesAno.Value, "yyyy-MM"))
                             DTSQL = New DataTable
                             ' The command builder lets Update below generate the UPDATE from this

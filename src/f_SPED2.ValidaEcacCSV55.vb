@@ -119,15 +119,16 @@ Partial Public Class f_SPED2
                 ' each day is stored once.
                 If InStr(Datas, Format(DataEmissao, "|yyyyMMdd|")) = 0 Then Datas = Datas & Format(DataEmissao, "|yyyyMMdd|")
 
-' Re-entered after each delete: the query runs again, so every sale of this number and month that
-' differs is removed one per pass, and once none remain the invoice goes to the XML download.
+' Re-entered after each delete: the query runs again, so every sale of this number, series (ECF, or
+' none stored) and month that differs is removed one per pass, and once none remain the invoice goes to the XML download.
 XRepeteNFe:
                 LblEcac.Text = "Processando ... " & CStr(cont) & " " & CStr(DataEmissao) & " " & Numero
                 System.Windows.Forms.Application.DoEvents()
 
                 ' backup vendas gravadas
-                c = "Select * from VendaC Where N_NFe = '" & Numero & "' and mid(Data, 1, 7) = '" & Format(cmdMesAno.Value, "yyyy-MM") & "' "
+                c = "Select * from VendaC Where N_NFe = '" & Numero & "' and (ECF = @Serie or ECF is null or ECF = '') and mid(Data, 1, 7) = '" & Format(cmdMesAno.Value, "yyyy-MM") & "' "
                 Dim DadosB As New MySqlDataAdapter(c, BancoDados.ADOCom)
+                DadosB.SelectCommand.Parameters.AddWithValue("@Serie", Serie)
                 Dim DadosBT As New DataTable
                 Dim autoCmdB As New MySqlCommandBuilder(DadosB)
                 DadosB.Fill(DadosBT)

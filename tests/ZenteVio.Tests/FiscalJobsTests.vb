@@ -574,4 +574,29 @@ Public Class FiscalJobsTests
         End Try
     End Sub
 
+    ' Conferência do e-CAC (CSV anual e CSV de NF-e): duas NF-e do mês com o mesmo número e séries diferentes,
+    ' cada uma com o seu valor, são as duas validadas; a de outra série não é apagada como diferença de valor.
+    <Fact>
+    Public Sub SPED_ecac_valida_NFe_de_mesmo_numero_em_cada_serie()
+        Entra()
+        Dim varTela As f_SPED2 = Forms.f_SPED2
+        varTela.cmdMesAno.Value = New Date(2026, 11, 15)
+        varTela.LblDataFinalSistema.Text = "30/11/2026"
+        Dim varCSV As String = Path.Combine(Environment.CurrentDirectory, "C:", "Ecac", "202611", "002.csv")
+        Directory.CreateDirectory(Path.GetDirectoryName(varCSV))
+        ' O CSV anual (modelo no 11º campo) e o de NF-e (modelo no 12º), com as mesmas duas notas.
+        For Each varLeiaute In {"ValidaEcacCSV_Anual_55;05/11/2026;x;x;x;x;x;x;x;x;x;55;{0};500052;{1};x;x;x;x;x;x;C;", "ValidaEcacCSV_55;05/11/2026;x;x;x;x;x;x;x;x;x;x;55;{0};500052;0;{1};0;0;0;0;0;0;"}
+            Dim varMetodo As String = varLeiaute.Split(";"c)(0), varLinha As String = varLeiaute.Substring(varMetodo.Length + 1)
+            File.WriteAllLines(varCSV, {"cabecalho", String.Format(varLinha, "1", "10,00"), String.Format(varLinha, "2", "20,00")})
+            varTela.LblArquivoEcac.Text = varCSV
+            Consulta("delete from vendac where N_NFe = '500052'")
+            For Each varSerie In {"1", "2"}
+                Consulta("insert into vendac (Id_Chave, CodigoLoja, N_NFe, ECF, Data, Situacao, SituacaoNF, TotalVenda, ValorICMS) values (@p0, @p1, '500052', @p2, '2026-11-05', '9', '99', @p3, 0)", "5FJ52" & varSerie, varVG_Empresa.CodigoLoja, varSerie, CInt(varSerie) * 10)
+            Next
+            Evento(varTela, varMetodo, {})
+            Assert.Equal({"1", "1"}, Consulta("select Situacao from vendac where N_NFe = '500052'").Rows.Cast(Of DataRow).Select(Function(x) x(0).ToString).ToArray)
+        Next
+        varTela.Close()
+    End Sub
+
 End Class
