@@ -123,12 +123,12 @@ Partial Public Class f_NotasFiscais
             node_loja = xmlDoc.SelectSingleNode(varNodePai1 & "nfe:NFe/nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vST", nsMgr)
             Dim varVST = node_loja.InnerText
             ' For model 65 this walks the rows that share number and series. A row whose
-            ' TotalVenda equals vNF minus vST is the same sale, e.g. 110.00 - 10.00 = 100.00. If
-            ' no row matches by the last one, a new row is appended.
+            ' TotalVenda equals vNF, the total stored below, is the same sale. If no row matches
+            ' by the last one, a new row is appended.
             Do While True
                 If varTipoModelo = "65" Then
                     '-----IMPORTAR MESMO QUE TENHA ECF IGUAL--------------'
-                    If Math.Round(CDbl(dr("TotalVenda")), 2) <> Math.Round(CDbl(varVProd.Replace(".", ",")) - CDbl(varVST.Replace(".", ",")), 2) Then
+                    If Math.Round(CDbl(dr("TotalVenda")), 2) <> Math.Round(CDbl(varVProd.Replace(".", ",")), 2) Then
                         If varRegistro >= dtC.Rows.Count - 1 Then
                             dr = dtC.NewRow
                             dtC.Rows.Add(dr)

@@ -27,19 +27,21 @@ Public Class FiscalScreensTests
             "<ide><cUF>35</cUF><cNF>5000006{2}</cNF><natOp>Venda</natOp><mod>{0}5</mod><serie>1</serie><nNF>5000{1}</nNF><dhEmi>2026-12-11T09:00:00-03:00</dhEmi><tpNF>1</tpNF></ide>" &
             "<dest><CPF>52998224725</CPF><xNome>CONSUMIDOR FISCAL 6</xNome></dest>" &
             "<det nItem='1'><prod><cProd>500101</cProd><xProd>PRODUTO FISCAL 5A</xProd><CFOP>5102</CFOP><uCom>UN</uCom><qCom>2.0000</qCom><vUnCom>15.00</vUnCom><vProd>30.00</vProd></prod><imposto><ICMS><ICMSSN102><orig>0</orig><CSOSN>102</CSOSN></ICMSSN102></ICMS></imposto></det>" &
-            "<total><ICMSTot><vBC>0.00</vBC><vICMS>0.00</vICMS><vST>0.00</vST><vProd>30.00</vProd><vDesc>0.00</vDesc><vNF>30.00</vNF></ICMSTot></total>" &
+            "<total><ICMSTot><vBC>0.00</vBC><vICMS>0.00</vICMS><vST>{3}</vST><vProd>30.00</vProd><vDesc>0.00</vDesc><vNF>{4}</vNF></ICMSTot></total>" &
             "<pag><detPag><tPag>01</tPag><vPag>30.00</vPag></detPag></pag></infNFe></NFe></nfeProc>"
         Dim varPasta As String = Path.Combine(Path.GetTempPath(), "fiscal6-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(varPasta)
         Dim varNFe As String = Path.Combine(varPasta, "nfe-500060.xml"), varNFCe As String = Path.Combine(varPasta, "nfce-500061.xml")
-        File.WriteAllText(varNFe, String.Format(varIde, "5", "60", "0"))
-        File.WriteAllText(varNFCe, String.Format(varIde, "6", "61", "1"))
+        File.WriteAllText(varNFe, String.Format(varIde, "5", "60", "0", "0.00", "30.00"))
+        File.WriteAllText(varNFCe, String.Format(varIde, "6", "61", "1", "5.00", "35.00"))
         Dim varPatchSave As String = BancoDados.Config_VeltaTia("NFe-PatchSave", "", False, False, "*", "")
         BancoDados.Config_VeltaTia("NFe-PatchSave", varPasta, False, True, "*", "")
         Try
             Using r As New Respostas(Windows.Forms.DialogResult.Yes)
                 Dim varTela As f_NotasFiscais = Forms.f_NotasFiscais
                 varTela.GetType.GetMethod("Processa_XML", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(varTela, {varNFe})
+                varTela.Verifica_XML_BD(varNFCe)
+                ' Importada de novo (com ST no total), acha a venda que a primeira gravou e não a repete.
                 varTela.Verifica_XML_BD(varNFCe)
                 varTela.Close()
             End Using
@@ -50,6 +52,7 @@ Public Class FiscalScreensTests
         Dim varVenda As DataRow = Consulta("select * from vendac where N_NFe = '500060'").Rows(0)
         Assert.Equal("NFe-35261211222333000181550010005000601500000607", varVenda("N_ChaveNFe"))
         Assert.Equal(30.0, CDbl(varVenda("TotalVenda")))
+        Assert.Equal(1, Consulta("select * from vendac where N_CupomFiscal = '500061'").Rows.Count)
         varVenda = Consulta("select * from vendac where N_CupomFiscal = '500061'").Rows(0)
         Assert.Equal("NFCe-35261211222333000181650010005000611500000617", varVenda("N_ChaveNFCe"))
         Assert.Equal("1", varVenda("NumeroSerie"))
