@@ -152,14 +152,17 @@ DoNovoItem:
         oSheet.Cells(4, 35) = " "
 
         noeXML = xmlToApplication.SelectSingleNode(strCamDefault & "nfe:NFe/nfe:infNFe/nfe:dest/nfe:CNPJ", namespaceManager)
-        ' The recipient has either a CNPJ or a CPF. The CPF is looked up only when no CNPJ exists.
+        ' The recipient has a CNPJ, a CPF or, a foreign buyer, neither. The CPF is looked up only
+        ' when no CNPJ exists.
         If Not IsNothing(noeXML) Then 'Buscar o CNPJ
             Dim varCNPJ_CPFDestinatario As String = noeXML.InnerText
             oSheet.Cells(22, 39) = " " & varCNPJ_CPFDestinatario
         Else
             noeXML = xmlToApplication.SelectSingleNode(strCamDefault & "nfe:NFe/nfe:infNFe/nfe:dest/nfe:CPF", namespaceManager)
-            Dim varCNPJ_CPFDestinatario As String = noeXML.InnerText 'buscar o CPF
-            oSheet.Cells(22, 39) = " " & varCNPJ_CPFDestinatario
+            If Not IsNothing(noeXML) Then
+                Dim varCNPJ_CPFDestinatario As String = noeXML.InnerText 'buscar o CPF
+                oSheet.Cells(22, 39) = " " & varCNPJ_CPFDestinatario
+            End If
 
         End If
 

@@ -216,4 +216,27 @@ Public Class FiscalNFeTests
         End Try
     End Sub
 
+    ' DANFE pelo XML (Excel) de uma NF-e a comprador estrangeiro: o destinatário tem idEstrangeiro, sem CNPJ nem CPF.
+    <Fact>
+    Public Sub DANFE_pelo_XML_de_comprador_estrangeiro()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
+        Inicia_Programa()
+        Af_Fontes.Fontes_PDF()
+        Dim varXML As String = Path.Combine(Path.GetTempPath(), "NFe-" & Guid.NewGuid().ToString("N") & ".xml")
+        File.WriteAllText(varXML, "<nfeProc xmlns='http://www.portalfiscal.inf.br/nfe' versao='4.00'><NFe><infNFe Id='NFe43261211222333000181550010000001591123456780' versao='4.00'>" &
+            "<ide><cUF>43</cUF><cNF>12345678</cNF><natOp>Venda</natOp><mod>55</mod><serie>1</serie><nNF>159</nNF><dhEmi>2026-12-14T10:20:30-03:00</dhEmi><tpNF>1</tpNF></ide>" &
+            "<emit><CNPJ>11222333000181</CNPJ><xNome>EMPRESA EMITENTE LTDA</xNome><enderEmit><xLgr>RUA UM</xLgr><nro>10</nro></enderEmit><IE>111111111111</IE></emit>" &
+            "<dest><idEstrangeiro>AR123456</idEstrangeiro><xNome>COMPRADOR ESTRANGEIRO</xNome><enderDest><xLgr>CALLE UNO</xLgr><nro>5</nro><xMun>EXTERIOR</xMun></enderDest></dest>" &
+            "<det nItem='1'><prod><cProd>159</cProd><xProd>PRODUTO EXPORTADO</xProd><NCM>94017900</NCM><CFOP>7102</CFOP><uCom>UN</uCom><qCom>1.0000</qCom><vUnCom>50.00</vUnCom><vProd>50.00</vProd></prod><imposto><ICMS><ICMS40><orig>0</orig><CST>41</CST></ICMS40></ICMS></imposto></det>" &
+            "<total><ICMSTot><vBC>0.00</vBC><vICMS>0.00</vICMS><vBCST>0.00</vBCST><vST>0.00</vST><vProd>50.00</vProd><vFrete>0.00</vFrete><vSeg>0.00</vSeg><vDesc>0.00</vDesc><vIPI>0.00</vIPI><vOutro>0.00</vOutro><vNF>50.00</vNF></ICMSTot></total></infNFe></NFe></nfeProc>")
+        Directory.CreateDirectory("c:")
+        If File.Exists("c:\DocEmitidos.PDF") Then File.Delete("c:\DocEmitidos.PDF")
+        Try
+            Fiscal_NFe.Imprime_XML_NFe(varXML, True)
+            Assert.Contains("COMPRADOR ESTRANGEIRO", Textos_PDF("c:\DocEmitidos.PDF"))
+        Finally
+            File.Delete(varXML)
+        End Try
+    End Sub
+
 End Class
