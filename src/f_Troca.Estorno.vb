@@ -101,7 +101,7 @@ Partial Public Class f_Troca
             " from VendaI LEFT JOIN vendaC ON vendai.id_referencia = concat('VDC-', vendac.id_Chave) " &
             " left join produtos on vendai.codigoproduto = produtos.codigoproduto " &
             " Left join usuarios on vendac.codigovendedor = usuarios.codigo " &
-            " Left join clientes on vendac.codigocliente = clientes.codigo " & Condicao & " group by N_CupomFiscal Order by Data Desc, Id Desc Limit 100 "
+            " Left join clientes on vendac.codigocliente = clientes.codigo " & Condicao & " group by VendaC.Id_Chave Order by Data Desc, Id Desc Limit 100 "
         AdaptadorSQL = New MySqlDataAdapter(varComandoSQL, ADOCom)
         ' Both parameters are always added. Each is used only when its filter was appended above,
         ' which happens only after a successful product or customer lookup filled the label.

@@ -505,6 +505,33 @@ Public Class SalesPrintTests
         Assert.Equal(10.0, CDbl(varCredito.Rows(0)(0)))
     End Sub
 
+    ' Troca, vendas do cliente (Vendas): cada venda é uma linha, também as de mesmo cupom em séries
+    ' diferentes e as notas fiscais, que não têm cupom.
+    <Fact>
+    Public Sub Troca_lista_cada_venda_do_cliente_numa_linha()
+        Prepara()
+        Consulta("Delete vendai from vendai join vendac on vendai.Id_Referencia = concat('VDC-', vendac.Id_Chave) Where vendac.CodigoCliente = '400056'; Delete from vendac Where CodigoCliente = '400056'; Delete from clientes Where Codigo = '400056'; Insert into clientes (Codigo, Nome) values ('400056', 'CLIENTE LISTA TROCA')")
+        For Each varVenda In {"7TRL01;000777;1;", "7TRL02;000777;2;", "7TRL03;;1;000881", "7TRL04;;1;000882"}
+            Dim varC() As String = varVenda.Split(";"c)
+            Consulta("Insert into vendac (Id_Chave, CodigoCliente, CodigoVendedor, CodigoTipoVenda, DataOperacao, Data, Situacao, N_CupomFiscal, NumeroSerie, N_NotaFiscal, TotalVenda) values (@p0, '400056', '001', '001', curdate(), curdate(), '1', nullif(@p1, ''), @p2, nullif(@p3, ''), 10); Insert into vendai (Id_Chave, Id_Referencia, Item, CodigoProduto, Quantidade, Subtotal) values (@p4, @p5, 1, '400001', 1, 10)",
+                     varC(0), varC(1), varC(2), varC(3), varC(0) & "1", "VDC-" & varC(0))
+        Next
+        Using r As New Respostas(DialogResult.Yes)
+            Dim varTroca As f_Troca = Forms.f_Troca
+            varTroca.Show()
+            System.Windows.Forms.Application.DoEvents()
+            varTroca.txtCliente.Text = "400056"
+            Evento(varTroca, "txtCliente_KeyPress", varTroca.txtCliente, New KeyPressEventArgs(Chr(13)))
+            For Each varTipo In {0, 1}
+                varTroca.cboTipoNF.SelectedIndex = varTipo
+                Evento(varTroca, "cmdVendas_Click", varTroca, EventArgs.Empty)
+                Assert.Equal(4, varTroca.grdDet.Rows.Count)
+                Assert.Equal(If(varTipo = 0, {"cf- 000777.1", "cf- 000777.2"}, {"nf- 000881.1", "nf- 000882.1"}), varTroca.grdDet.Rows.Cast(Of DataGridViewRow).Select(Function(x) x.Cells("Documento").FormattedValue.ToString).Where(Function(x) x <> "").OrderBy(Function(x) x).ToArray())
+            Next
+            varTroca.Close()
+        End Using
+    End Sub
+
     ' Job 15, troca (saída): a nova venda da troca usa o crédito do cliente e vai para a tela de venda,
     ' que grava e emite a NFC-e (a resposta 100 é dada aqui no lugar do conector). As linhas com
     ' quantidade zero ficam fora, e os itens que vêm depois delas vão para as primeiras linhas.
