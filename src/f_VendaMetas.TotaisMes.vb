@@ -64,9 +64,13 @@ Partial Public Class f_VendaMetas
             Next
             If varAchei = False Then
                 n = grd1.Rows.Count - 1
-                If grd1.Rows(n).Cells("CodigoGrupo").FormattedValue.ToString = "Outros" Then
+                If n >= 0 AndAlso grd1.Rows(n).Cells("CodigoGrupo").FormattedValue.ToString = "Outros" Then
                     grd1.Rows(n).Cells("Valor").Value -= CDbl(Ds.Rows(i).Item("Valor").ToString) * 1
                 Else
+                    ' The last row is a group's own (or there is none): the return goes to a new
+                    ' "Outros" row at the end (Valor is the first column of the grid's table).
+                    CType(grd1.DataSource, DataTable).Rows.Add(0)
+                    n = grd1.Rows.Count - 1
                     grd1.Rows(n).Cells("Valor").Value -= CDbl(Ds.Rows(i).Item("Valor").ToString) * 1
                     grd1.Rows(n).Cells("Grupo").Value = "Outros"
                     grd1.Rows(n).Cells("CodigoGrupo").Value = "Outros"
@@ -344,9 +348,13 @@ Partial Public Class f_VendaMetas
             Next
             If varAchei = False Then
                 n = grd2.Rows.Count - 1
-                If grd2.Rows(n).Cells("CodigoPgto").FormattedValue.ToString = "Outros" Then
+                If n >= 0 AndAlso grd2.Rows(n).Cells("CodigoPgto").FormattedValue.ToString = "Outros" Then
                     grd2.Rows(n).Cells("ValorPgto").Value += CDbl(Ds.Rows(i).Item("ValorPgto").ToString) * 1
                 Else
+                    ' The last row is a payment's own (or there is none): the return goes to a new
+                    ' "Outros" row at the end (ValorPgto is the third column of the grid's table).
+                    CType(grd2.DataSource, DataTable).Rows.Add(Nothing, Nothing, 0)
+                    n = grd2.Rows.Count - 1
                     grd2.Rows(n).Cells("ValorPgto").Value += CDbl(Ds.Rows(i).Item("ValorPgto").ToString) * 1
                     grd2.Rows(n).Cells("Pagamento").Value = "Outros"
                     grd2.Rows(n).Cells("CodigoPgto").Value = "Outros"
@@ -439,7 +447,7 @@ Partial Public Class f_VendaMetas
         End If
 
         ' This runs after the fold into "Outros". Returns of salespeople folded away match no row
-        ' and are subtracted from the last row instead.
+        ' and are subtracted from the "Outros" row instead (a new one when there is none).
         Procura_EstVendedor()
         Monta_Grafico_Vend()
 
@@ -449,7 +457,7 @@ Partial Public Class f_VendaMetas
 
         '' Vendas - Grupos
         Dim cmd As MySqlDataAdapter
-        ' Subtracts returns per salesperson from grd3. Unmatched ones go to the last row.
+        ' Subtracts returns per salesperson from grd3. Unmatched ones go to the "Outros" row.
         Dim Ds As DataTable = New DataTable
         Dim varData As String = Format(cmdMesAno.Value, "yyyyMM")
 
@@ -495,9 +503,13 @@ Partial Public Class f_VendaMetas
             Next
             If varAchei = False Then
                 n = grd3.Rows.Count - 1
-                If grd3.Rows(n).Cells("CodVendedor").FormattedValue.ToString = "Outros" Then
+                If n >= 0 AndAlso grd3.Rows(n).Cells("CodVendedor").FormattedValue.ToString = "Outros" Then
                     grd3.Rows(n).Cells("VdValor").Value -= CDbl(Ds.Rows(i).Item("Valor").ToString) * 1
                 Else
+                    ' The last row is a salesperson's own (or there is none): the return goes to a
+                    ' new "Outros" row at the end (Valor is the first column of the grid's table).
+                    CType(grd3.DataSource, DataTable).Rows.Add(0)
+                    n = grd3.Rows.Count - 1
                     grd3.Rows(n).Cells("VdValor").Value -= CDbl(Ds.Rows(i).Item("Valor").ToString) * 1
                     grd3.Rows(n).Cells("Vendedor").Value = "Outros"
                     grd3.Rows(n).Cells("CodVendedor").Value = "Outros"

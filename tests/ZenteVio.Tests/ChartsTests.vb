@@ -80,4 +80,33 @@ Public Class ChartsTests
         End Using
     End Sub
 
+    ' Vendas do mês por vendedor (f_VendaMetas, Atualizar): a devolução de um vendedor que não vendeu
+    ' no mês vai para uma linha "Outros" nova, sem tirar o valor e o nome do último vendedor da grade;
+    ' num mês só com devolução ela é a única linha.
+    <Fact>
+    Public Sub Devolucao_de_vendedor_sem_venda_no_mes_vai_para_Outros()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
+        Inicia_Programa()
+        ZenteVio.My.MyProject.Forms.f_Principal.lblUsuarioCod.Text = "001"
+        ZenteVio.My.MyProject.Forms.f_Principal.lblUsuarioNome.Text = "ADMINISTRADOR"
+        Consulta("Delete vendai from vendai join vendac on vendai.Id_Referencia = concat('VDC-', vendac.Id_Chave) Where vendac.DataOperacao between '2039-06-01' and '2039-07-31'; Delete from vendac Where DataOperacao between '2039-06-01' and '2039-07-31'")
+        For Each varVenda In {"7VMS01;001;001;2039-06-10;100", "7VMS02;003;702;2039-06-11;30", "7VMS03;003;702;2039-07-02;20"}
+            Dim varC() As String = varVenda.Split(";"c)
+            Consulta("Insert into vendac (Id_Chave, CodigoLoja, CodigoTipoVenda, CodigoVendedor, DataOperacao, Data, Situacao, SituacaoNF, TotalVenda) values (@p0, @p1, @p2, @p3, @p4, @p4, '1', '00', @p5); Insert into vendai (Id_Chave, Id_Referencia, Item, CodigoProduto, Quantidade, Subtotal) values (@p6, @p7, 1, '700033', 1, @p5)",
+                     varC(0), varVG_Empresa.CodigoLoja, varC(1), varC(2), varC(3), CDbl(varC(4)), varC(0) & "1", "VDC-" & varC(0))
+        Next
+        Using r As New Respostas(DialogResult.Yes)
+            Clica(ZenteVio.My.MyProject.Forms.f_MenuConsultas.cmdCVendas)
+            Dim varTela As f_VendaMetas = ZenteVio.My.MyProject.Forms.f_VendaMetas
+            Dim varLinhas As Func(Of String()) = Function() varTela.grd3.Rows.Cast(Of DataGridViewRow).Select(Function(x) x.Cells("Vendedor").FormattedValue.ToString & " " & CDbl(x.Cells("VdValor").Value)).ToArray()
+            varTela.cmdMesAno.Value = New Date(2039, 6, 1)
+            Clica(varTela.cmdAtualizar)
+            Assert.Equal({"ADMINISTRADOR 100", "Outros -30"}, varLinhas())
+            varTela.cmdMesAno.Value = New Date(2039, 7, 1)
+            Clica(varTela.cmdAtualizar)
+            Assert.Equal({"Outros -20"}, varLinhas())
+            varTela.Close()
+        End Using
+    End Sub
+
 End Class
