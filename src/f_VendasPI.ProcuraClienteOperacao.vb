@@ -208,8 +208,8 @@ Partial Public Class f_VendasPI
             varTyOperacao.TipoCaixa = dtbOP.Rows(0)("TipoCaixa").ToString
             varTyOperacao.GeraCaixa = dtbOP.Rows(0)("GeraCaixa").ToString
             ' 001 gets a default chart-of-accounts code, which a non-empty CodigoPlanoContas in
-            ' the row then replaces.
-            If lblCodigoOperacao.Text = "001" Then varTyOperacao.CodPlanoContas = "004.01"
+            ' the row then replaces; other codes start with none.
+            varTyOperacao.CodPlanoContas = If(lblCodigoOperacao.Text = "001", "004.01", "")
             If dtbOP.Rows(0)("CodigoPlanoContas").ToString <> "" Then
                 varTyOperacao.CodPlanoContas = dtbOP.Rows(0)("CodigoPlanoContas").ToString
             End If

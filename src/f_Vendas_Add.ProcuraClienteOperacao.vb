@@ -244,9 +244,9 @@ Partial Public Class f_Vendas_Add
             varTyOperacao.TipoCaixa = varDT.Rows(0)("TipoCaixa").ToString
             varTyOperacao.GeraCaixa = varDT.Rows(0)("GeraCaixa").ToString
 
-            ' The default plan applies only to 001, and the operation's own plan overrides it. For
-            ' other codes with no plan, the earlier value is kept.
-            If lblCodigoOperacao.Text = "001" Then varTyOperacao.CodPlanoContas = "004.01"
+            ' The default plan applies only to 001, and the operation's own plan overrides it. Other
+            ' codes with no plan have none (not the one of the operation chosen before).
+            varTyOperacao.CodPlanoContas = If(lblCodigoOperacao.Text = "001", "004.01", "")
             If varDT.Rows(0)("CodigoPlanoContas").ToString <> "" Then varTyOperacao.CodPlanoContas = varDT.Rows(0)("CodigoPlanoContas").ToString
 
             varTyOperacao.TipoPreco = varDT.Rows(0)("TipoPreco").ToString
