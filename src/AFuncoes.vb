@@ -1180,6 +1180,7 @@ TemAviso:
 			End If
 
 		Catch ex As Exception
+			CEP_resultado = Nothing
 
 		End Try
 

@@ -695,6 +695,20 @@ Public Class RegistersJobsTests
         End Using
     End Sub
 
+    ' Busca de CEP com erro de rede (um proxy que recusa a conexão): o endereço da busca anterior não fica no resultado.
+    <Fact>
+    Public Sub Busca_de_CEP_que_falha_nao_deixa_o_endereco_da_anterior()
+        Dim varProxy As System.Net.IWebProxy = System.Net.WebRequest.DefaultWebProxy
+        System.Net.WebRequest.DefaultWebProxy = New System.Net.WebProxy("http://127.0.0.1:1")
+        Try
+            AFuncoes.CEP_resultado.Endereco = "RUA DA BUSCA ANTERIOR"
+            AFuncoes.Pesquisa_CEP("01001-000")
+            Assert.True(String.IsNullOrEmpty(AFuncoes.CEP_resultado.Endereco))
+        Finally
+            System.Net.WebRequest.DefaultWebProxy = varProxy
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Cliente_sem_sexo_reaberto_e_regravado_continua_sem_sexo()
         Entra()
