@@ -198,16 +198,16 @@ Module Exemplos
 
         Dim process__1 As System.Diagnostics.Process
 
-        ' Runs the scripts numbered 1665 to 3001 inclusive, 1337 in all. The name is built by
-        ' appending the number to "mysql-00", so 1665 gives mysql-001665.sql.
-        Dim intX As Integer = 1665
+        ' This loop writes mysql-00N.sql from the binary log mysql-bin.00N for N from 1577 to
+        ' 3001. These are the files the loop below reads, so they are written first.
+        Dim intX As Integer = 1577
 
         Do
 
             psi = New ProcessStartInfo()
             psi.FileName = "cmd"
-            psi.Arguments = "/c D:\MySql\bin\mysql.exe -u usuario_db -pSENHA_DB < C:\jp\sql\mysql-00" & intX & ".sql "
-            psi.WindowStyle = ProcessWindowStyle.Minimized
+            psi.Arguments = "/c D:\MySql\bin\mysqlbinlog.exe c:\jp\mysql-bin.00" & intX & " > C:\jp\sql\mysql-00" & intX & ".sql "
+            psi.WindowStyle = ProcessWindowStyle.Normal
 
             process__1 = System.Diagnostics.Process.Start(psi)
 
@@ -241,16 +241,16 @@ Module Exemplos
         Loop While intX <= 3001
 
 
-        ' This loop writes mysql-00N.sql from the binary log mysql-bin.00N for N from 1577 to
-        ' 3001. These are the same files the loop above reads.
-        Dim intY As Integer = 1577
+        ' Runs the scripts numbered 1665 to 3001 inclusive, 1337 in all. The name is built by
+        ' appending the number to "mysql-00", so 1665 gives mysql-001665.sql.
+        Dim intY As Integer = 1665
 
         Do
 
             psi = New ProcessStartInfo()
             psi.FileName = "cmd"
-            psi.Arguments = "/c D:\MySql\bin\mysqlbinlog.exe c:\jp\mysql-bin.00" & intY & " > C:\jp\sql\mysql-00" & intY & ".sql "
-            psi.WindowStyle = ProcessWindowStyle.Normal
+            psi.Arguments = "/c D:\MySql\bin\mysql.exe -u usuario_db -pSENHA_DB < C:\jp\sql\mysql-00" & intY & ".sql "
+            psi.WindowStyle = ProcessWindowStyle.Minimized
 
             process__1 = System.Diagnostics.Process.Start(psi)
 
