@@ -111,7 +111,7 @@ Public Class Af_HtmlDoc
 End Class
 
 Public Class Af_HtmlElemento
-    Implements IHTMLElement, IHTMLDOMNode2
+    Implements IHTMLElement
 
     Private ReadOnly varNo As HtmlNode
 
@@ -175,7 +175,7 @@ Public Class Af_HtmlElemento
     ''' O texto como o navegador mostra: sem entidades, espacos seguidos num so, BR como quebra de
     ''' linha. Gravar troca o conteudo por esse texto (com &amp;, &lt;, &gt; e BR).
     ''' </summary>
-    Public Property InnerText As String Implements IHTMLDOMNode2.InnerText
+    Public Property InnerText As String
         Get
             Return Regex.Replace(Texto(varNo), " *" & vbCrLf & " *", vbCrLf).Trim(" "c)
         End Get

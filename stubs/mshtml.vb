@@ -15,8 +15,4 @@ Namespace mshtml
         Property outerHTML As String
     End Interface
 
-    Public Interface IHTMLDOMNode2
-        Property InnerText As String
-    End Interface
-
 End Namespace
