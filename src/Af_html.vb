@@ -235,9 +235,9 @@ Module Af_html
             varHTML &= "</tr>"
         End If
 
-        ' An end row of 0 becomes 1 only when the grid allows adding rows. Otherwise 0 means row 0
-        ' alone. Both ends of the range are inclusive.
-        If varRowFim = 0 And dt.AllowUserToAddRows Then varRowFim = 1
+        ' An end row of 0 means the grid's last data row (the new-entry row left out), so 0 to 0
+        ' gives every row. Both ends of the range are inclusive.
+        If varRowFim = 0 Then varRowFim = dt.Rows.Count - IIf(dt.AllowUserToAddRows, 2, 1)
         '-------------------------------------------------------------------------
         'Percorrendo todas as colunas
         If varColunas = "" Then
@@ -773,8 +773,7 @@ Module Af_html
                     Dim HTMLGradeSet As String = Mid$(varHTMLOrigem, InStr(varHTMLOrigem.ToLower, HTMLGrade.ToLower), InStr(varHTMLOrigem.ToLower, HTMLGradeFim.ToLower) - InStr(varHTMLOrigem.ToLower, HTMLGrade.ToLower) + Len(HTMLGrade) + 1)
                     Dim varColunasSet As String = Mid$(varHTMLOrigem, InStr(varHTMLOrigem.ToLower, HTMLGrade.ToLower) + Len(HTMLGrade) + 1, 9999)
                     varColunasSet = Mid$(varColunasSet, 1, InStr(varColunasSet.ToLower, HTMLGradeFim.ToLower) - 1)
-                    ' The range ends at the grid's last data row, so every row reaches the report.
-                    Dim varHTML = GridToHTML(CType(varCtrl, DataGridView), False, False, 0, CType(varCtrl, DataGridView).Rows.Count - IIf(CType(varCtrl, DataGridView).AllowUserToAddRows, 2, 1), varColunasSet)
+                    Dim varHTML = GridToHTML(CType(varCtrl, DataGridView), False, False, 0, 0, varColunasSet)
                     varHTMLOrigem = varHTMLOrigem.Replace(HTMLGradeSet, varHTML)
                 End If
             End If

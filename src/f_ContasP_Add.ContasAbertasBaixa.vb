@@ -466,7 +466,7 @@ Partial Public Class f_ContasP_Add
         Dim html As String = System.IO.File.ReadAllText(Arquivo)
 
         ' The template must contain the #relatorio# marker for the grid to appear.
-        html = ReplaceRegex(html, "#relatorio#", Af_html.GridToHTML(grdAbertas, False, True, 0, grdAbertas.Rows.Count - IIf(grdAbertas.AllowUserToAddRows, 2, 1), ""))
+        html = ReplaceRegex(html, "#relatorio#", Af_html.GridToHTML(grdAbertas, False, True, 0, 0, ""))
 
         'Guarda o endereço no HTML
         Arquivo = App_Path() & "\docs\Rel-CR\CR2.html"

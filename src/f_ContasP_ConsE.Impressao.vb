@@ -156,7 +156,7 @@ Partial Public Class f_ContasP_ConsE
     Private Sub ImprimeHTML()
         Dim pagina As String = App_Path() & "\docs\Rel-CP\CP.html"
         Dim contents As String = System.IO.File.ReadAllText(pagina)
-        contents = ReplaceRegex(contents, "#relatorio#", GridToHTML(Me.grdPagas, False, True, 0, Me.grdPagas.Rows.Count - IIf(Me.grdPagas.AllowUserToAddRows, 2, 1), ""))
+        contents = ReplaceRegex(contents, "#relatorio#", GridToHTML(Me.grdPagas, False, True, 0, 0, ""))
         pagina = App_Path() & "\docs\Rel-CP\CP2.html"
         ' An earlier CP2.html is replaced by the report of the grid as it is now.
         If File.Exists(Path_Local(pagina)) Then
